@@ -1,0 +1,3 @@
+Partial Public Class F_Configurazioni
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,62 @@
+Partial Class F_Configurazioni
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RagioneSocialeInCorsivo As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents FontRagioneSociale As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents RagioneSocialeGrassetto As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents RigheGrassetto As System.Windows.Forms.CheckBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents FontRighe As System.Windows.Forms.ComboBox
+    Friend WithEvents DimensioneCarattereRigheInStampa As System.Windows.Forms.ComboBox
+    Friend WithEvents RigheInCorsivo As System.Windows.Forms.CheckBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents EsempioRighe As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ColoreRagioneSociale As System.Windows.Forms.Button
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents ColoreRighe As System.Windows.Forms.Button
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents ColoreLinea As System.Windows.Forms.Button
+    Friend WithEvents VisualizzaImmagineFinePaginaInDocumenti As System.Windows.Forms.CheckBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents PercorsoImmagineFinePagina As System.Windows.Forms.TextBox
+    Friend WithEvents ImmagineFinePaginaDocumenti As System.Windows.Forms.PictureBox
+    Friend WithEvents CancellaImmagineFinePagina As System.Windows.Forms.Button
+    Friend WithEvents SelezionaImmagineFinePagina As System.Windows.Forms.Button
+    Friend WithEvents ImpostaParametriDefault As System.Windows.Forms.Button
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents DecimaliValuta As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents EsempioRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents RispostaRecuperoPassword As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents DomandaRecuperoPassword As System.Windows.Forms.TextBox
+    Friend WithEvents InformazioniRecuperoPassword As System.Windows.Forms.PictureBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents SuggerimentoRecuperoPassword As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox25 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents FormatoNumerazioneDocumenti As System.Windows.Forms.ComboBox
+    Friend WithEvents PermessiRiba As System.Windows.Forms.CheckBox
+    Friend WithEvents PermessiRegistroELiquidazioneIva As System.Windows.Forms.CheckBox
+    Friend WithEvents PermessiProvvigioniAgenti As System.Windows.Forms.CheckBox
+    Friend WithEvents PermessiRaggruppamentoDocumenti As System.Windows.Forms.CheckBox
+    Friend WithEvents PermessiBanco As System.Windows.Forms.CheckBox
+    Friend WithEvents IT As System.Windows.Forms.CheckBox
+    Friend WithEvents PermessiStampaMultiplaDocumenti As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents NomeCodiceIdentificativoArticoloIMEI As System.Windows.Forms.RadioButton
+    Friend WithEvents NomeCodiceIdentificativoArticoloMatricola As System.Windows.Forms.RadioButton
+
+End Class

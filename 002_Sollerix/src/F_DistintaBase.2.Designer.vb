@@ -1,0 +1,49 @@
+Partial Class F_DistintaBase
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelArticolo As System.Windows.Forms.Label
+    Friend WithEvents GrigliaArticoli As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrigliaComponenti As System.Windows.Forms.DataGridView
+    Friend WithEvents PulsantePerImmagine As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Campo4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo1 As System.Windows.Forms.ComboBox
+    Friend WithEvents CercaInQualunqueParte As System.Windows.Forms.RadioButton
+    Friend WithEvents CercaIniziali As System.Windows.Forms.RadioButton
+    Friend WithEvents DescrizioneRic As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceRic As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Ordinamento As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents ResetCampi As System.Windows.Forms.Button
+    Friend WithEvents ImpostaPrezzo As System.Windows.Forms.Button
+    Friend WithEvents ListinoDaAggiornare As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBoxTotale As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents ListinoVisualizzato As System.Windows.Forms.ComboBox
+    Friend WithEvents TotaleDistinta As System.Windows.Forms.TextBox
+    Friend WithEvents AggiornaPrezzo As System.Windows.Forms.Button
+    Friend WithEvents AggiornaAnnulla As System.Windows.Forms.Button
+    Friend WithEvents TipologiaArticolo As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxOpzioniKIT As System.Windows.Forms.GroupBox
+    Friend WithEvents NascondiCodiceEDescrizioneKIT As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBoxInfoProduzione As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxInfoKIT As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBoxTipologiaPrezziDistinta As System.Windows.Forms.GroupBox
+    Friend WithEvents TipologiaPrezziDistinta As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo4 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo3 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo2 As System.Windows.Forms.Label
+End Class

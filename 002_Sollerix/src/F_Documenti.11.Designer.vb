@@ -1,0 +1,54 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GrigliaScadenze As System.Windows.Forms.DataGridView
+    Friend WithEvents PulisciCampiRiferimento As System.Windows.Forms.Button
+    Friend WithEvents TrasformaDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmagineGeneraDocumento0 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineGeneraDocumento1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ChiudiGeneraDocumento As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox27 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxMagazzino As System.Windows.Forms.GroupBox
+    Friend WithEvents Magazzino As System.Windows.Forms.ComboBox
+    Friend WithEvents CodiceMagazzino As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox28 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelListinoInUso As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ComboPrezziIvaInclusa As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCampo4 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo3 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo2 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo1 As System.Windows.Forms.Label
+    Friend WithEvents Campo4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Campo1 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox32 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox29 As System.Windows.Forms.GroupBox
+    Friend WithEvents FunzioniRighe As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox33 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents LabelMagazzino As System.Windows.Forms.Label
+    Friend WithEvents GroupBox34 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxDatiAccompagnatori As System.Windows.Forms.GroupBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxNoteDocumento As System.Windows.Forms.GroupBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents VisualizzaDatiAccompagnatori As System.Windows.Forms.Button
+    Friend WithEvents VisualizzaNote As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox35 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox36 As System.Windows.Forms.GroupBox
+    Friend WithEvents ImmagineSalva1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineSalva0 As System.Windows.Forms.PictureBox
+End Class

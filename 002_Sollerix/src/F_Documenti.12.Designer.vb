@@ -1,0 +1,50 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabelSplitPayment As System.Windows.Forms.Label
+    Friend WithEvents LinkLabelChiudiAnteprimaDocumento As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents BonificoPagamentoManuale As System.Windows.Forms.CheckBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents QRCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox37 As System.Windows.Forms.GroupBox
+    Friend WithEvents AbilitaEnasarco As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox38 As System.Windows.Forms.GroupBox
+    Friend WithEvents EnasarcoPagato As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBoxEnasarco As System.Windows.Forms.GroupBox
+    Friend WithEvents PercentualeCalcoloEnasarco As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleEnasarco As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleImponibileEnasarco As System.Windows.Forms.TextBox
+    Friend WithEvents PercentualeEnasarco As System.Windows.Forms.TextBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents SelezionaEnasarco As System.Windows.Forms.Button
+    Friend WithEvents DeselezionaEnasarco As System.Windows.Forms.Button
+    Friend WithEvents LabelCalcoloRitenuta As System.Windows.Forms.Label
+    Friend WithEvents LabelCalcoloEnasarco As System.Windows.Forms.Label
+    Friend WithEvents LabelCalcoloRitenutaImporto As System.Windows.Forms.Label
+    Friend WithEvents LabelCalcoloEnasarcoImporto As System.Windows.Forms.Label
+    Friend WithEvents InfoEnasarco As System.Windows.Forms.PictureBox
+    Friend WithEvents DataRiferimentoEnasarco As System.Windows.Forms.TextBox
+    Friend WithEvents Commessa As System.Windows.Forms.RadioButton
+    Friend WithEvents Destinazione As System.Windows.Forms.RadioButton
+    Friend WithEvents Intestatario As System.Windows.Forms.RadioButton
+    Friend WithEvents CodiceUfficio As System.Windows.Forms.TextBox
+    Friend WithEvents PEC As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCampoAltro As System.Windows.Forms.Label
+    Friend WithEvents GroupBox39 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxIntestatario As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelCodiceFiscale As System.Windows.Forms.Label
+    Friend WithEvents LabelPartitaIva As System.Windows.Forms.Label
+    Friend WithEvents LabelPEC As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceUfficio As System.Windows.Forms.Label
+    Friend WithEvents LabelNazione As System.Windows.Forms.Label
+    Friend WithEvents LabelProvincia As System.Windows.Forms.Label
+    Friend WithEvents LabelComune As System.Windows.Forms.Label
+    Friend WithEvents LabelCap As System.Windows.Forms.Label
+    Friend WithEvents LabelIndirizzo As System.Windows.Forms.Label
+    Friend WithEvents LabelRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceAnagrafica As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxDestinazione As System.Windows.Forms.GroupBox
+End Class

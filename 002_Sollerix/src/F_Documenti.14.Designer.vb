@@ -1,0 +1,49 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AggiornaAnagraficaWebService As System.Windows.Forms.Button
+    Friend WithEvents TimerAggiornamentoAnagraficaTramiteWebService As System.Windows.Forms.Timer
+    Friend WithEvents ScontaRigheDocumentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBoxIntestatarioFatturaSemplificata As System.Windows.Forms.GroupBox
+    Friend WithEvents CodiceClienteFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents RagioneSocialeClienteFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceFiscaleFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents TipoDocumentoFatturaElettronicaTrasforma As System.Windows.Forms.TextBox
+    Friend WithEvents TipoFatturaElettronicaSemplificataTrasforma As System.Windows.Forms.CheckBox
+    Friend WithEvents TipoFatturaElettronicaSemplificata As System.Windows.Forms.CheckBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents PECFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceUfficioFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents PartitaIvaFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents PredefinitoCodiceFiscale As System.Windows.Forms.RadioButton
+    Friend WithEvents PredefinitoPartitaIva As System.Windows.Forms.RadioButton
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents SiglaNazioneFatturaSemplificata As System.Windows.Forms.TextBox
+    Friend WithEvents CaricaDatiUltimoDocumento As System.Windows.Forms.Button
+    Friend WithEvents InformazioniScontoNettoDaPagare As PictureBox
+    Friend WithEvents LabelNettoDaPagare As Label
+    Friend WithEvents PercentualeScontoNettoDaPagare As TextBox
+    Friend WithEvents Label41 As Label
+    Friend WithEvents AbilitaScontoNettoDaPagare As CheckBox
+    Friend WithEvents Etichette As ToolStripMenuItem
+    Friend WithEvents StampaEtichettaIntestatario As ToolStripMenuItem
+    Friend WithEvents StampaEtichettaDestinazione As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents StampaEtichettaRigheDocumento As ToolStripMenuItem
+    Friend WithEvents GroupBoxAltriDati As System.Windows.Forms.GroupBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents GrigliaAltriDati As System.Windows.Forms.DataGridView
+    Friend WithEvents CodiceDestinazione As System.Windows.Forms.TextBox
+    Friend WithEvents TabPageFatturazioneElettronica As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBoxAltriDatiGestionali As System.Windows.Forms.GroupBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents RiferimentoNumero As System.Windows.Forms.TextBox
+    Friend WithEvents TipoDato As System.Windows.Forms.TextBox
+    Friend WithEvents RiferimentoData As System.Windows.Forms.TextBox
+End Class

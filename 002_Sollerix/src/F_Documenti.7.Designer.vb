@@ -1,0 +1,55 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DocumentoAFornitore As System.Windows.Forms.CheckBox
+    Friend WithEvents DocumentoACliente As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents pagMesiDaPrimaRata As System.Windows.Forms.TextBox
+    Friend WithEvents PagRipartizioneIva As System.Windows.Forms.TextBox
+    Friend WithEvents pagDecorrenzaRate As System.Windows.Forms.TextBox
+    Friend WithEvents pagGiorniDaPrimaRata As System.Windows.Forms.TextBox
+    Friend WithEvents pagGiorniDaFineMese As System.Windows.Forms.TextBox
+    Friend WithEvents pagMesiTraRate As System.Windows.Forms.TextBox
+    Friend WithEvents pagNumeroRate As System.Windows.Forms.TextBox
+    Friend WithEvents pagGiorniTraRate As System.Windows.Forms.TextBox
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents TimerGrigliaArticoli As System.Windows.Forms.Timer
+    Friend WithEvents VisualizzaOpzioniDocumento As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineChiudiParametriDocumento As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineApriParametriDocumento As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelParametriDocumento As System.Windows.Forms.Label
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
+    Friend WithEvents CreaCredito As System.Windows.Forms.CheckBox
+    Friend WithEvents CreaDebito As System.Windows.Forms.CheckBox
+    Friend WithEvents NumeroBollo As System.Windows.Forms.TextBox
+    Friend WithEvents NettoDaPagare As System.Windows.Forms.Label
+    Friend WithEvents TotaleDocumento As System.Windows.Forms.Label
+    Friend WithEvents TotaleIva As System.Windows.Forms.Label
+    Friend WithEvents TotaleImponibile As System.Windows.Forms.Label
+    Friend WithEvents EsportazioneXML As System.Windows.Forms.CheckBox
+    Friend WithEvents ImpostaDocumentoComePagato As System.Windows.Forms.CheckBox
+    Friend WithEvents AbilitaMessaggioFineDocumento As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox25 As System.Windows.Forms.GroupBox
+    Friend WithEvents DatiAccompagnatori As System.Windows.Forms.CheckBox
+    Friend WithEvents ResetCampiDestinazione As System.Windows.Forms.Button
+    Friend WithEvents StampaFoglioAdesivoPerPacchi As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxSpeseIncasso As System.Windows.Forms.GroupBox
+    Friend WithEvents ImportoSpeseIncasso As System.Windows.Forms.TextBox
+    Friend WithEvents DescrizioneSpeseIncasso As System.Windows.Forms.TextBox
+    Friend WithEvents LabelDescrizioneSpeseIncasso As System.Windows.Forms.Label
+    Friend WithEvents LabelImportoSpeseIncasso As System.Windows.Forms.Label
+    Friend WithEvents LabelImportoDescrizioneIncasso As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceIvaSpeseIncasso As System.Windows.Forms.Label
+    Friend WithEvents CodiceIvaSpeseIncasso As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelModalitaPrezzi As System.Windows.Forms.Label
+    Friend WithEvents ResetCampiSpeseIncasso As System.Windows.Forms.Button
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents PercentualeCalcoloRitenuta As System.Windows.Forms.TextBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents LabelEsigibilitaIva As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents VisualizzaMagazziniInRighe As System.Windows.Forms.CheckBox
+    Friend WithEvents GrigliaTotaliImporti As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox26 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrigliaTotaliQuantita As System.Windows.Forms.DataGridView
+    Friend WithEvents VisualizzaLotti As System.Windows.Forms.CheckBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Lotti As System.Windows.Forms.CheckBox
+    Friend WithEvents CreaAutomaticamenteLotto As System.Windows.Forms.CheckBox
+    Friend WithEvents TipoPagamento As System.Windows.Forms.TextBox
+    Friend WithEvents SplitPayment As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelCorpo As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbrLeft As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrCenter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrRight As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbrElenchiPuntati As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbrColore As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbrBold As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrItalic As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrUnderline As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrOpzioniSelezionate As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbrCopia As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrTaglia As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbrIncolla As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tbrFont As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RigaOFT As System.Windows.Forms.RichTextBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopiaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TagliaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncollaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents GroupBox30 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataLiquidazioneIva As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox31 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabControlTotali As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageImporti As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageQuantita As System.Windows.Forms.TabPage
+    Friend WithEvents InfoArticoloNonDisponibile As System.Windows.Forms.Label
+    Friend WithEvents TimerArticoloNonDisponibile As System.Windows.Forms.Timer
+    Friend WithEvents RiBaPagamentoManuale As System.Windows.Forms.CheckBox
+    Friend WithEvents SezioneTotaliInStampa As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TipoSottraiAggiungi As System.Windows.Forms.ComboBox
+End Class

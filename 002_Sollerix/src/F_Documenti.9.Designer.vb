@@ -1,0 +1,54 @@
+Partial Class F_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabelDescrizioneAnticipazioni As System.Windows.Forms.Label
+    Friend WithEvents LabelDescrizioneBollo As System.Windows.Forms.Label
+    Friend WithEvents LabelDescrizioneAcconto As System.Windows.Forms.Label
+    Friend WithEvents LabelDescrizioneSpese As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceIvaSpese As System.Windows.Forms.Label
+    Friend WithEvents LabelNumeroBollo As System.Windows.Forms.Label
+    Friend WithEvents ColoreSoldi As System.Windows.Forms.Panel
+    Friend WithEvents LabelImportoAnticipazione As System.Windows.Forms.Label
+    Friend WithEvents LabelImportoBollo As System.Windows.Forms.Label
+    Friend WithEvents LabelImportoAcconto As System.Windows.Forms.Label
+    Friend WithEvents LabelImportoSpese As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents FormatoStampa As System.Windows.Forms.TextBox
+    Friend WithEvents RegistroIva As System.Windows.Forms.TextBox
+    Friend WithEvents TipoPercentualeAgente As System.Windows.Forms.TextBox
+    Friend WithEvents AnnotazioniCommessa As System.Windows.Forms.TextBox
+    Friend WithEvents DescrizioneCommessa As System.Windows.Forms.ComboBox
+    Friend WithEvents CodiceCommessa As System.Windows.Forms.TextBox
+    Friend WithEvents IndiceCommessa As System.Windows.Forms.ComboBox
+    Friend WithEvents ResetCampiCommessa As System.Windows.Forms.Button
+    Friend WithEvents ApriCommessa As System.Windows.Forms.Button
+    Friend WithEvents InserisciCodiceArticoloFornitore As System.Windows.Forms.CheckBox
+    Friend WithEvents TipoDocumentoFatturaElettronica As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents EsistenzaProvvigioniPerGruppo As System.Windows.Forms.CheckBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents LabelSelezionaAgente As System.Windows.Forms.Label
+    Friend WithEvents RitenutaSuSpese As System.Windows.Forms.CheckBox
+    Friend WithEvents RitenutaPagata As System.Windows.Forms.CheckBox
+    Friend WithEvents Altro As System.Windows.Forms.TextBox
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Allegati As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalvaDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancellaDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuovoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Stampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Indietro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Avanti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents ImmagineDuplica1 As PictureBox
+    Friend WithEvents ImmaginePubblicaInAnnuncio0 As PictureBox
+    Friend WithEvents ImmagineAllegati As PictureBox
+    Friend WithEvents ImmaginePubblicaInAnnuncio1 As PictureBox
+    Friend WithEvents ImmagineCancella1 As PictureBox
+    Friend WithEvents ImmagineMovimenti0 As PictureBox
+    Friend WithEvents ImmagineCancella0 As PictureBox
+    Friend WithEvents ImmagineMovimenti1 As PictureBox
+    Friend WithEvents ImmagineAllegati1 As PictureBox
+    Friend WithEvents ImmagineDuplica0 As PictureBox
+End Class

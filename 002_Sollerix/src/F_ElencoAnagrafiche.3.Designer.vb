@@ -1,0 +1,49 @@
+Partial Class F_ElencoAnagrafiche
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Provincia As System.Windows.Forms.TextBox
+    Friend WithEvents VisualizzaCap As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaProvincia As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCognome As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaNome As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaRagioneSociale As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaPIva As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo9 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo8 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo7 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo6 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo5 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo4 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo3 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo2 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCampo1 As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaWeb As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaEmail As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCodiceFiscale As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaStato As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaComune As System.Windows.Forms.CheckBox
+    Friend WithEvents VisualizzaCodice As System.Windows.Forms.CheckBox
+    Friend WithEvents Codice As System.Windows.Forms.TextBox
+    Friend WithEvents LabelAnagraficheVisualizzate As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PulsantePerImmagine As System.Windows.Forms.Button
+    Friend WithEvents CercaInQualunqueParte As System.Windows.Forms.RadioButton
+    Friend WithEvents CercaIniziali As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ResetCampiRicerca As System.Windows.Forms.Button
+    Friend WithEvents Tipologia As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents InformazioneEsportazione As System.Windows.Forms.PictureBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents DelimitatorePuntoeVirgola As System.Windows.Forms.RadioButton
+    Friend WithEvents DelimitatoreTab As System.Windows.Forms.RadioButton
+    Friend WithEvents Esporta As System.Windows.Forms.Button
+    Friend WithEvents TimerProgressBarEsportazione As System.Windows.Forms.Timer
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents VisualizzaIndirizzo As System.Windows.Forms.CheckBox
+    Friend WithEvents Indirizzo As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CodiceAgente As System.Windows.Forms.ComboBox
+    Friend WithEvents Agente As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class F_ElencoAnagrafiche
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents VisualizzaAgente As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelWeb As System.Windows.Forms.Label
+    Friend WithEvents LabelEmail As System.Windows.Forms.Label
+    Friend WithEvents LabelComune As System.Windows.Forms.Label
+    Friend WithEvents LabelIndirizzo As System.Windows.Forms.Label
+    Friend WithEvents LabelCognome As System.Windows.Forms.Label
+    Friend WithEvents LabelNome As System.Windows.Forms.Label
+    Friend WithEvents LabelRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents LabelCodice As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo9 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo8 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo7 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo6 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo5 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo4 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo3 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo2 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo1 As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceFiscale As System.Windows.Forms.Label
+    Friend WithEvents LabelPartitaIva As System.Windows.Forms.Label
+    Friend WithEvents LabelStato As System.Windows.Forms.Label
+    Friend WithEvents LabelProvincia As System.Windows.Forms.Label
+    Friend WithEvents LabelCap As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBarMenu As System.Windows.Forms.ProgressBar
+    Friend WithEvents LabelMenuTitolo As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EsportaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Stampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents InTXTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MailingListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerStampa As System.Windows.Forms.Timer
+    Friend WithEvents VisualizzaRecapiti As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelRecapiti As System.Windows.Forms.Label
+    Friend WithEvents Recapiti As System.Windows.Forms.TextBox
+    Friend WithEvents VisualizzaPEC As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelPEC As System.Windows.Forms.Label
+    Friend WithEvents PEC As System.Windows.Forms.TextBox
+    Friend WithEvents VisualizzaCodiceIdentificativoFE As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelCodiceIdentificativoFE As System.Windows.Forms.Label
+    Friend WithEvents CodiceIdentificativoFE As System.Windows.Forms.TextBox
+    Friend WithEvents Etichette As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CercaAncheInDestinazione As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelZona As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class F_ElencoDocumenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents IndirizzoDestinazione As System.Windows.Forms.TextBox
+    Friend WithEvents TelefonoDestinazione As System.Windows.Forms.TextBox
+    Friend WithEvents CapDestinazione As System.Windows.Forms.TextBox
+    Friend WithEvents ResetDestinazione As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents NumeroDocumento As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceBanca As System.Windows.Forms.ComboBox
+    Friend WithEvents Banca As System.Windows.Forms.ComboBox
+    Friend WithEvents AlRiferimento As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents CodiceFiscale As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelProvinciaDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelComuneDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelCapDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelIndirizzoDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelTelefonoDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelStatoDestinazione As System.Windows.Forms.Label
+    Friend WithEvents LabelAlRiferimento As System.Windows.Forms.Label
+    Friend WithEvents LabelDalRiferimento As System.Windows.Forms.Label
+    Friend WithEvents LabelNumeroRiferimento As System.Windows.Forms.Label
+    Friend WithEvents LabelRiferimento As System.Windows.Forms.Label
+    Friend WithEvents LabelRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents LabelCodice As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceFiscale As System.Windows.Forms.Label
+    Friend WithEvents LabelPartitaIva As System.Windows.Forms.Label
+    Friend WithEvents LabelAlDocumento As System.Windows.Forms.Label
+    Friend WithEvents LabelDalDocumento As System.Windows.Forms.Label
+    Friend WithEvents LabelNumeroDocumento As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Pagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents CodicePagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EsportaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Stampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelMenuTitolo As System.Windows.Forms.Label
+    Friend WithEvents ProgressBarMenu As System.Windows.Forms.ProgressBar
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

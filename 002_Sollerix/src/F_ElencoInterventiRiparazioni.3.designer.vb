@@ -1,0 +1,4 @@
+Partial Class F_ElencoInterventiRiparazioni
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class F_EsportazioneXML
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DenominazioneCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComuneCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents NazioneCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents CapCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents IndirizzoCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents PersonaFisicaCessionario As System.Windows.Forms.RadioButton
+    Friend WithEvents PersonaGiuridicaCessionario As System.Windows.Forms.RadioButton
+    Friend WithEvents CodiceFiscaleCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents IndiceCessionario As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxCodiceRitenutaEnasarco As System.Windows.Forms.GroupBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage11 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage13 As System.Windows.Forms.TabPage
+    Friend WithEvents PulsantePerImmagine As System.Windows.Forms.Button
+    Friend WithEvents NumeroDDT As System.Windows.Forms.TextBox
+    Friend WithEvents DataDDT As System.Windows.Forms.TextBox
+    Friend WithEvents CancellaTuttoDDT As System.Windows.Forms.Button
+    Friend WithEvents InserisciDDT As System.Windows.Forms.Button
+    Friend WithEvents GrigliaDDT As System.Windows.Forms.DataGridView
+    Friend WithEvents CancellaTuttoOrdini As System.Windows.Forms.Button
+    Friend WithEvents GrigliaOrdini As System.Windows.Forms.DataGridView
+    Friend WithEvents CodiceCIGOrdini As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCUPOrdini As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCommessaOrdini As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCIGContratto As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCUPContratto As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCommessaContratto As System.Windows.Forms.TextBox
+    Friend WithEvents CancellaTuttoContratto As System.Windows.Forms.Button
+    Friend WithEvents GrigliaContratto As System.Windows.Forms.DataGridView
+    Friend WithEvents CodiceCIGConvenzione As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceCUPConvenzione As System.Windows.Forms.TextBox
+End Class

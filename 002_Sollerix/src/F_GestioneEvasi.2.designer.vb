@@ -1,0 +1,49 @@
+Partial Class F_GestioneEvasi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrigliaTemp As System.Windows.Forms.DataGridView
+    Friend WithEvents GrigliaEvasioneArticoli As DataGridViewEnterChangeCellAndNotRow
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents ResetDalAl As System.Windows.Forms.Button
+    Friend WithEvents Mese As System.Windows.Forms.ComboBox
+    Friend WithEvents Dal As System.Windows.Forms.TextBox
+    Friend WithEvents Anno As System.Windows.Forms.ComboBox
+    Friend WithEvents MeseCorrente As System.Windows.Forms.Button
+    Friend WithEvents Al As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents RagioneSociale As System.Windows.Forms.ComboBox
+    Friend WithEvents PartitaIva As System.Windows.Forms.TextBox
+    Friend WithEvents IndiceAnagrafica As System.Windows.Forms.ComboBox
+    Friend WithEvents CodiceAnagrafica As System.Windows.Forms.TextBox
+    Friend WithEvents ResetRagioneSociale As System.Windows.Forms.Button
+    Friend WithEvents EvadiArticoli As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Doc As System.Windows.Forms.ComboBox
+    Friend WithEvents CodiceDocumento As System.Windows.Forms.ComboBox
+    Friend WithEvents TipoDocumento As System.Windows.Forms.TextBox
+    Friend WithEvents CreaDocumento As System.Windows.Forms.Button
+    Friend WithEvents LabelAl As System.Windows.Forms.Label
+    Friend WithEvents LabelDal As System.Windows.Forms.Label
+    Friend WithEvents LabelPartitaIva As System.Windows.Forms.Label
+    Friend WithEvents LabelRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents LabelCodice As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBarMenu As System.Windows.Forms.ProgressBar
+    Friend WithEvents LabelMenuTitolo As System.Windows.Forms.Label
+    Friend WithEvents TimerProgressBar As System.Windows.Forms.Timer
+    Friend WithEvents EsportaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerProgressBarEsportazione As System.Windows.Forms.Timer
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents InformazioneEsportazione As System.Windows.Forms.PictureBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents DelimitatorePuntoeVirgola As System.Windows.Forms.RadioButton
+    Friend WithEvents DelimitatoreTab As System.Windows.Forms.RadioButton
+End Class

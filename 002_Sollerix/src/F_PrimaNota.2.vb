@@ -1,0 +1,4 @@
+Partial Public Class F_PrimaNota
+    Inherits System.Windows.Forms.Form
+
+End Class

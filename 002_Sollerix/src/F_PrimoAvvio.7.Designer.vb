@@ -1,0 +1,57 @@
+Partial Class F_PrimoAvvio
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LicenzaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBoxIntestazioneNonConfigurata As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents TimerLampeggioAggiornamento As System.Windows.Forms.Timer
+    Friend WithEvents AttivaLicenza As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Assistenza As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Manuale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Forum As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmaginePredefinito As System.Windows.Forms.PictureBox
+    Friend WithEvents Strumenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RiBa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegistroLiquidazioneIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StampaSituazioneCompletaPagamentiDocumenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProvvigioniAgenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ElencoClientiFornitori As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StampaMovimentiSeriale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MovimentiMagazzino As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpostamentoArticoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RicercaLotti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultaCommesse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EvasioneArticoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RaggruppamentoDocumenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StampaMultiplaDocumenti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TabPageHome As System.Windows.Forms.TabPage
+    Friend WithEvents GrigliaSezioni As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBoxSezioni As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ImmagineVuota As PictureBox
+    Friend WithEvents ImmagineSezionePredefinita As PictureBox
+    Friend WithEvents ChiudiPersonalizzaSezioni As PictureBox
+    Friend WithEvents PersonalizzaSezioni As ToolStripMenuItem
+    Friend WithEvents GrigliaInfoSoftware As DataGridView
+    Friend WithEvents LabelBenvenuto As Label
+    Friend WithEvents Label2Start As Label
+    Friend WithEvents Label1Start As Label
+    Friend WithEvents PictureBox10 As PictureBox
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents PanelCorpo As Panel
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tbrLeft As ToolStripButton
+    Friend WithEvents tbrCenter As ToolStripButton
+    Friend WithEvents tbrRight As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents tbrElenchiPuntati As ToolStripButton
+End Class

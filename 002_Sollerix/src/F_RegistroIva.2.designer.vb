@@ -1,0 +1,57 @@
+Partial  Class F_RegistroIva
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox6 As  System.Windows.Forms.GroupBox
+    Friend WithEvents InformazioneEsportazione As  System.Windows.Forms.PictureBox
+    Friend WithEvents Label30 As  System.Windows.Forms.Label
+    Friend WithEvents Label29 As  System.Windows.Forms.Label
+    Friend WithEvents DelimitatorePuntoeVirgola As  System.Windows.Forms.RadioButton
+    Friend WithEvents DelimitatoreTab As  System.Windows.Forms.RadioButton
+    Friend WithEvents EsportaVendite As  System.Windows.Forms.Button
+    Friend WithEvents GroupBoxTrimestre As  System.Windows.Forms.GroupBox
+    Friend WithEvents Trimestre As  System.Windows.Forms.ComboBox
+    Friend WithEvents Annuale As  System.Windows.Forms.RadioButton
+    Friend WithEvents Trimestrale As  System.Windows.Forms.RadioButton
+    Friend WithEvents Mensile As  System.Windows.Forms.RadioButton
+    Friend WithEvents Anno As  System.Windows.Forms.ComboBox
+    Friend WithEvents Mese As  System.Windows.Forms.ComboBox
+    Friend WithEvents TimerProgressBarEsportazione As  System.Windows.Forms.Timer
+    Friend WithEvents SaveFileDialog1 As  System.Windows.Forms.SaveFileDialog
+    Friend WithEvents IvaACredito As  System.Windows.Forms.Label
+    Friend WithEvents IvaADebito As  System.Windows.Forms.Label
+    Friend WithEvents LabelADebito As  System.Windows.Forms.Label
+    Friend WithEvents LabelSaldoPrecedente As  System.Windows.Forms.Label
+    Friend WithEvents LabelAccontoVersato As  System.Windows.Forms.Label
+    Friend WithEvents AccontoGiaVersato As  System.Windows.Forms.TextBox
+    Friend WithEvents IvaDaVersareACredito As  System.Windows.Forms.Label
+    Friend WithEvents IvaDaVersareADebito As  System.Windows.Forms.Label
+    Friend WithEvents SaldoPrecedenteACredito As  System.Windows.Forms.TextBox
+    Friend WithEvents SaldoPrecedenteADebito As  System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As  System.Windows.Forms.GroupBox
+    Friend WithEvents EsportaAcquisti As  System.Windows.Forms.Button
+    Friend WithEvents RiportaCreditoInPeriodoSuccessivo As  System.Windows.Forms.Button
+    Friend WithEvents Label3 As  System.Windows.Forms.Label
+    Friend WithEvents Label2 As  System.Windows.Forms.Label
+    Friend WithEvents Label1 As  System.Windows.Forms.Label
+    Friend WithEvents GroupBoxCalcoli As  System.Windows.Forms.GroupBox
+    Friend WithEvents LabelMaggiorazione3 As  System.Windows.Forms.Label
+    Friend WithEvents LabelMaggiorazione2 As  System.Windows.Forms.Label
+    Friend WithEvents Maggiorazione As  System.Windows.Forms.TextBox
+    Friend WithEvents LabelMaggiorazione As  System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As  System.Windows.Forms.GroupBox
+    Friend WithEvents Griglia As  System.Windows.Forms.DataGridView
+    Friend WithEvents ImmagineApriDoc As  System.Windows.Forms.Button
+    Friend WithEvents ImmagineBianca As  System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As  System.Windows.Forms.GroupBox
+    Friend WithEvents OrdinamentoDecrescente As  System.Windows.Forms.RadioButton
+    Friend WithEvents Label6 As  System.Windows.Forms.Label
+    Friend WithEvents OrdinamentoCrescente As  System.Windows.Forms.RadioButton
+    Friend WithEvents Label5 As  System.Windows.Forms.Label
+    Friend WithEvents RiportaDebitoInPeriodoSuccessivo As  System.Windows.Forms.Button
+    Friend WithEvents Label9 As  System.Windows.Forms.Label
+    Friend WithEvents GrigliaRiepilogo As  System.Windows.Forms.DataGridView
+    Friend WithEvents Label4 As  System.Windows.Forms.Label
+    Friend WithEvents MenuStrip2 As  System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As  System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelMenuTitolo As  System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class F_Scadenzario
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class F_SchedaAnagrafica
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataNascita As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Fax As System.Windows.Forms.TextBox
+    Friend WithEvents Attiva As System.Windows.Forms.CheckBox
+    Friend WithEvents Indice As System.Windows.Forms.ComboBox
+    Friend WithEvents Nome As System.Windows.Forms.TextBox
+    Friend WithEvents Cognome As System.Windows.Forms.TextBox
+    Friend WithEvents ProponiCodice As System.Windows.Forms.Button
+    Friend WithEvents AttenzioneAnagraficaEsistente As System.Windows.Forms.Label
+    Friend WithEvents Ricerca As System.Windows.Forms.Button
+    Friend WithEvents VisitaWeb2 As System.Windows.Forms.Button
+    Friend WithEvents InviaEmail2 As System.Windows.Forms.Button
+    Friend WithEvents VisitaWeb1 As System.Windows.Forms.Button
+    Friend WithEvents InviaEmail1 As System.Windows.Forms.Button
+    Friend WithEvents CalcolaCF As System.Windows.Forms.Button
+    Friend WithEvents ProvinciaTrovata As System.Windows.Forms.TextBox
+    Friend WithEvents CapTrovato As System.Windows.Forms.TextBox
+    Friend WithEvents ComuneTrovato As System.Windows.Forms.TextBox
+    Friend WithEvents ComuniTrovati As System.Windows.Forms.ListBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents PercorsoImmagine As System.Windows.Forms.TextBox
+    Friend WithEvents CancImmagine As System.Windows.Forms.Button
+    Friend WithEvents SelezionaImmagine As System.Windows.Forms.Button
+    Friend WithEvents Immagine As System.Windows.Forms.PictureBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ImmagineAnagrafica As System.Windows.Forms.CheckBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents ProponiCodiceAutomaticamente As System.Windows.Forms.CheckBox
+    Friend WithEvents Bic As System.Windows.Forms.TextBox
+    Friend WithEvents Iban As System.Windows.Forms.TextBox
+    Friend WithEvents Agenzia As System.Windows.Forms.TextBox
+    Friend WithEvents Banca As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents CodiceBancaAssociata As System.Windows.Forms.ComboBox
+    Friend WithEvents BicAssociata As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents IbanAssociata As System.Windows.Forms.TextBox
+    Friend WithEvents AgenziaAssociata As System.Windows.Forms.TextBox
+    Friend WithEvents BancaAssociata As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents NoteBanca As System.Windows.Forms.TextBox
+    Friend WithEvents GrigliaTipologiaAnagrafica As System.Windows.Forms.DataGridView
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents NumeroIscrizioneAlbo As System.Windows.Forms.TextBox
+    Friend WithEvents Femmina As System.Windows.Forms.CheckBox
+    Friend WithEvents Maschio As System.Windows.Forms.CheckBox
+End Class

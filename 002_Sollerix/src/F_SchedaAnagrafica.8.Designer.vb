@@ -1,0 +1,57 @@
+Partial Class F_SchedaAnagrafica
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents RagioneSocialeDestinazione As System.Windows.Forms.TextBox
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Note As System.Windows.Forms.TextBox
+    Friend WithEvents InserisciDestinazione As System.Windows.Forms.Button
+    Friend WithEvents PulsantePerImmagine As System.Windows.Forms.Button
+    Friend WithEvents RigaSelezionata As System.Windows.Forms.TextBox
+    Friend WithEvents Predefinita As System.Windows.Forms.CheckBox
+    Friend WithEvents Agente As System.Windows.Forms.ComboBox
+    Friend WithEvents CodiceAgente As System.Windows.Forms.ComboBox
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents ImportoFido As System.Windows.Forms.TextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents NoteFido As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents BloccaSuperamentoFido As System.Windows.Forms.CheckBox
+    Friend WithEvents SoloSeAmministratore As System.Windows.Forms.CheckBox
+    Friend WithEvents ImmagineNoImage As System.Windows.Forms.PictureBox
+    Friend WithEvents ResetCampiDestinazione As System.Windows.Forms.Button
+    Friend WithEvents StampaFoglioAdesivoPerPacchi As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents CodiceUfficio As System.Windows.Forms.TextBox
+    Friend WithEvents PEC As System.Windows.Forms.TextBox
+    Friend WithEvents AziendaPrivata As System.Windows.Forms.CheckBox
+    Friend WithEvents PubblicaAmministrazione As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelNUmeroCaratteriCodiceUfficio As System.Windows.Forms.Label
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents ComuneStabileOrganizzazione As System.Windows.Forms.TextBox
+    Friend WithEvents NazioneStabileOrganizzazione As System.Windows.Forms.TextBox
+    Friend WithEvents CapStabileOrganizzazione As System.Windows.Forms.TextBox
+    Friend WithEvents IndirizzoStabileOrganizzazione As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents LabelAgente As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents IvaSpese As System.Windows.Forms.ComboBox
+    Friend WithEvents DescrizioneSpese As System.Windows.Forms.ComboBox
+    Friend WithEvents ImportoSpese As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents InfoBancaAssociata As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineInfoGrigia As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineInfoBlu As System.Windows.Forms.PictureBox
+    Friend WithEvents InfoAgente As System.Windows.Forms.TextBox
+    Friend WithEvents Altro As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCampoAltro As System.Windows.Forms.Label
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,57 @@
+Partial Class F_SchedaArticolo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImmaginePubblicaInAnnuncio0 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmaginePubblicaInAnnuncio1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxOpzioni As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelListinoVendita5Imponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita4Imponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita3Imponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita2Imponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita1Imponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoAcquistoImponibile As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita5Ivato As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita4Ivato As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita3Ivato As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita2Ivato As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoVendita1Ivato As System.Windows.Forms.Label
+    Friend WithEvents LabelListinoAcquistoIvato As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxUltimiPrezzi As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxMagazzinoInUso As System.Windows.Forms.TextBox
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBoxSpostamentoArticolo As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxImmagine As System.Windows.Forms.GroupBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents LabelSerialiDisponibili As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents LabelCodiceDescrizione As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ValoreCodiceFatturaPA As System.Windows.Forms.ComboBox
+    Friend WithEvents InfoCodiciCarburanti As System.Windows.Forms.LinkLabel
+    Friend WithEvents GroupBoxCampoCalcolato As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelCampoCalcolato As System.Windows.Forms.Label
+    Friend WithEvents UMCampoCalcolato As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents ValoreCampoCalcolato As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents DicituraAggiuntivaCampoCalcolato As System.Windows.Forms.TextBox
+    Friend WithEvents Etichette As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelListinoVendita5ScontoTEXT As System.Windows.Forms.Label
+    Friend WithEvents ScontoVendita5TEXT As System.Windows.Forms.TextBox
+    Friend WithEvents LabelListinoVendita4ScontoTEXT As System.Windows.Forms.Label
+    Friend WithEvents ScontoVendita4TEXT As System.Windows.Forms.TextBox
+    Friend WithEvents LabelListinoVendita3ScontoTEXT As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class F_SchedaAutomezzo
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GrigliaBollo As System.Windows.Forms.DataGridView
+    Friend WithEvents ImportoAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents TipologiaAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents NumeroPolizzaAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents CompagniaAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents InserisciAssicurazione As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents NumeroIdentificativoBollo As System.Windows.Forms.TextBox
+    Friend WithEvents DataBollo As System.Windows.Forms.TextBox
+    Friend WithEvents InserisciBollo As System.Windows.Forms.Button
+    Friend WithEvents IndiceAssicurazione As System.Windows.Forms.TextBox
+    Friend WithEvents IndiceBollo As System.Windows.Forms.TextBox
+    Friend WithEvents ResetCampiAssicurazione As System.Windows.Forms.Button
+    Friend WithEvents ResetCampiBollo As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TimerTabBollo As System.Windows.Forms.Timer
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents PulsanteAllegati As System.Windows.Forms.Button
+    Friend WithEvents ImmagineAllegato As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineAllegatoBianca As System.Windows.Forms.PictureBox
+    Friend WithEvents Litri As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents FiltraPerAnnoDiRiferimento As System.Windows.Forms.Button
+    Friend WithEvents AnnoDiRiferimento As System.Windows.Forms.TextBox
+    Friend WithEvents PulisciAnnoDiRiferimento As System.Windows.Forms.Button
+    Friend WithEvents InfoAnnoDiRiferimento As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelKmOre As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ScadenzaAssicurazione As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ScadenzaBollo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ScadenzaRevisione As System.Windows.Forms.DateTimePicker
+    Friend WithEvents AbilitaScadenzaBollo As System.Windows.Forms.CheckBox
+    Friend WithEvents AbilitaScadenzaRevisione As System.Windows.Forms.CheckBox
+    Friend WithEvents AbilitaScadenzaAssicurazione As System.Windows.Forms.CheckBox
+    Friend WithEvents CopriScadenzaRevisione As System.Windows.Forms.Panel
+    Friend WithEvents CopriScadenzaBollo As System.Windows.Forms.Panel
+    Friend WithEvents CopriScadenzaAssicurazione As System.Windows.Forms.Panel
+    Friend WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+End Class

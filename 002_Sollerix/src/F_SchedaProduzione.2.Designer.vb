@@ -1,0 +1,53 @@
+Partial Class F_SchedaProduzione
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBoxDatiArticolo As System.Windows.Forms.GroupBox
+    Friend WithEvents Annotazioni As System.Windows.Forms.TextBox
+    Friend WithEvents TipoSchedaProduzione As System.Windows.Forms.TextBox
+    Friend WithEvents Indice As System.Windows.Forms.TextBox
+    Friend WithEvents NumeroSchedaProduzione As System.Windows.Forms.TextBox
+    Friend WithEvents DataSchedaProduzione As System.Windows.Forms.TextBox
+    Friend WithEvents DataRiferimento As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents IndiceArticoloDaProdurre As System.Windows.Forms.ComboBox
+    Friend WithEvents DescrizioneArticoloDaProdurre As System.Windows.Forms.TextBox
+    Friend WithEvents CodiceArticoloDaProdurre As System.Windows.Forms.TextBox
+    Friend WithEvents QuantitaArticoloDaProdurre As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrigliaComponenti As System.Windows.Forms.DataGridView
+    Friend WithEvents StatoSchedaProduzione As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxStatoSchedaPrenotazione As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBoxInfoProduzione As System.Windows.Forms.GroupBox
+    Friend WithEvents InfoProduzione As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxCosto As System.Windows.Forms.GroupBox
+    Friend WithEvents CostoProduzione As System.Windows.Forms.Label
+    Friend WithEvents AggiornaArticoloDaProdurre As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxMagazzino As System.Windows.Forms.GroupBox
+    Friend WithEvents Magazzino As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelMagazzino As System.Windows.Forms.Label
+    Friend WithEvents CodiceMagazzino As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBoxLotto As System.Windows.Forms.GroupBox
+    Friend WithEvents NumeroLotto As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ScadenzaLotto As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Chiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Allegati As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalvaSchedaProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancellaSchedaProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NuovoSchedaProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Stampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmagineAllegati0 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineAllegati1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineStampa0 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineStampa1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineCancella0 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImmagineCancella1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelMenuTitolo As System.Windows.Forms.Label
+    Friend WithEvents ImmagineAllegati As System.Windows.Forms.PictureBox
+    Friend WithEvents ProgressBarMenu As System.Windows.Forms.ProgressBar
+    Friend WithEvents Indietro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Avanti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+End Class

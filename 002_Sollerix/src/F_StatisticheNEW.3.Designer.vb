@@ -1,0 +1,4 @@
+Partial Class F_StatisticheNEW
+    Inherits System.Windows.Forms.Form
+
+End Class

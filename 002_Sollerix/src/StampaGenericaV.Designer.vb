@@ -1,0 +1,231 @@
+Imports DataDynamics.ActiveReports
+Imports DataDynamics.ActiveReports.Document
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class StampaGenericaV
+	Inherits DataDynamics.ActiveReports.ActiveReport
+
+    Private WithEvents PageHeader1 As DataDynamics.ActiveReports.PageHeader
+    Private WithEvents Detail1 As DataDynamics.ActiveReports.Detail
+    Private WithEvents PageFooter1 As DataDynamics.ActiveReports.PageFooter
+	
+	
+	Public Sub New()
+        MyBase.New()
+		
+		'This call is required by the Active Reports Designer
+        InitializeComponent()
+
+		'Add any initialization after the InitializeComponent() call
+
+	End Sub
+
+    'Overrides dispose to clean up the component list. Do not modify it.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+	
+	'NOTE: The following procedure is required by the Data Dynamics Active Reports Designer
+	'It can be modified using the Active Reports Designer.  
+	'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+	Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StampaGenericaV))
+        Dim OleDBDataSource2 As DataDynamics.ActiveReports.DataSources.OleDBDataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource
+        Me.txtGrassetto1 = New DataDynamics.ActiveReports.TextBox
+        Me.txtDescrizione1 = New DataDynamics.ActiveReports.TextBox
+        Me.Pagine = New DataDynamics.ActiveReports.ReportInfo
+        Me.Logo = New DataDynamics.ActiveReports.Picture
+        Me.Intestazione_RagioneSociale = New DataDynamics.ActiveReports.TextBox
+        Me.Intestazione_Riga1 = New DataDynamics.ActiveReports.TextBox
+        Me.LineaIntestazione = New DataDynamics.ActiveReports.Line
+        Me.Intestazione_Riga2 = New DataDynamics.ActiveReports.TextBox
+        Me.Intestazione_Riga3 = New DataDynamics.ActiveReports.TextBox
+        Me.Intestazione_Riga4 = New DataDynamics.ActiveReports.TextBox
+        Me.Intestazione_Riga5 = New DataDynamics.ActiveReports.TextBox
+        Me.PageHeader1 = New DataDynamics.ActiveReports.PageHeader
+        Me.Detail1 = New DataDynamics.ActiveReports.Detail
+        Me.PageFooter1 = New DataDynamics.ActiveReports.PageFooter
+        Me.GroupHeader1 = New DataDynamics.ActiveReports.GroupHeader
+        Me.GroupFooter1 = New DataDynamics.ActiveReports.GroupFooter
+        Me.LogoFull = New DataDynamics.ActiveReports.Picture
+        CType(Me.txtGrassetto1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtDescrizione1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Pagine, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Logo, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_RagioneSociale, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_Riga1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_Riga2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_Riga3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_Riga4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Intestazione_Riga5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LogoFull, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'txtGrassetto1
+        '
+        Me.txtGrassetto1.DataField = "Grassetto"
+        resources.ApplyResources(Me.txtGrassetto1, "txtGrassetto1")
+        Me.txtGrassetto1.Name = "txtGrassetto1"
+        Me.txtGrassetto1.Visible = False
+        '
+        'txtDescrizione1
+        '
+        Me.txtDescrizione1.DataField = "Descrizione"
+        resources.ApplyResources(Me.txtDescrizione1, "txtDescrizione1")
+        Me.txtDescrizione1.Name = "txtDescrizione1"
+        '
+        'Pagine
+        '
+        Me.Pagine.FormatString = "Pagina {PageNumber} di {PageCount}"
+        resources.ApplyResources(Me.Pagine, "Pagine")
+        Me.Pagine.Name = "Pagine"
+        '
+        'Logo
+        '
+        resources.ApplyResources(Me.Logo, "Logo")
+        Me.Logo.ImageData = CType(resources.GetObject("Logo.ImageData"), System.IO.Stream)
+        Me.Logo.Name = "Logo"
+        Me.Logo.SizeMode = DataDynamics.ActiveReports.SizeModes.Stretch
+        '
+        'Intestazione_RagioneSociale
+        '
+        resources.ApplyResources(Me.Intestazione_RagioneSociale, "Intestazione_RagioneSociale")
+        Me.Intestazione_RagioneSociale.Name = "Intestazione_RagioneSociale"
+        '
+        'Intestazione_Riga1
+        '
+        resources.ApplyResources(Me.Intestazione_Riga1, "Intestazione_Riga1")
+        Me.Intestazione_Riga1.Name = "Intestazione_Riga1"
+        '
+        'LineaIntestazione
+        '
+        resources.ApplyResources(Me.LineaIntestazione, "LineaIntestazione")
+        Me.LineaIntestazione.LineColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.LineaIntestazione.LineWeight = 3.0!
+        Me.LineaIntestazione.Name = "LineaIntestazione"
+        Me.LineaIntestazione.X1 = 2.107481!
+        Me.LineaIntestazione.X2 = 7.341339!
+        Me.LineaIntestazione.Y1 = 0.4228347!
+        Me.LineaIntestazione.Y2 = 0.4244094!
+        '
+        'Intestazione_Riga2
+        '
+        resources.ApplyResources(Me.Intestazione_Riga2, "Intestazione_Riga2")
+        Me.Intestazione_Riga2.Name = "Intestazione_Riga2"
+        '
+        'Intestazione_Riga3
+        '
+        resources.ApplyResources(Me.Intestazione_Riga3, "Intestazione_Riga3")
+        Me.Intestazione_Riga3.Name = "Intestazione_Riga3"
+        '
+        'Intestazione_Riga4
+        '
+        resources.ApplyResources(Me.Intestazione_Riga4, "Intestazione_Riga4")
+        Me.Intestazione_Riga4.Name = "Intestazione_Riga4"
+        '
+        'Intestazione_Riga5
+        '
+        resources.ApplyResources(Me.Intestazione_Riga5, "Intestazione_Riga5")
+        Me.Intestazione_Riga5.Name = "Intestazione_Riga5"
+        '
+        'PageHeader1
+        '
+        Me.PageHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Logo, Me.Intestazione_RagioneSociale, Me.Intestazione_Riga1, Me.LineaIntestazione, Me.Intestazione_Riga2, Me.Intestazione_Riga3, Me.Intestazione_Riga4, Me.Intestazione_Riga5, Me.LogoFull})
+        Me.PageHeader1.Height = 1.555118!
+        Me.PageHeader1.Name = "PageHeader1"
+        '
+        'Detail1
+        '
+        Me.Detail1.ColumnSpacing = 0.0!
+        Me.Detail1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.txtGrassetto1, Me.txtDescrizione1})
+        Me.Detail1.Height = 0.1480315!
+        Me.Detail1.Name = "Detail1"
+        '
+        'PageFooter1
+        '
+        Me.PageFooter1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Pagine})
+        Me.PageFooter1.Height = 0.3020833!
+        Me.PageFooter1.Name = "PageFooter1"
+        '
+        'GroupHeader1
+        '
+        Me.GroupHeader1.Height = 0.25!
+        Me.GroupHeader1.Name = "GroupHeader1"
+        Me.GroupHeader1.Visible = False
+        '
+        'GroupFooter1
+        '
+        Me.GroupFooter1.Height = 0.1950464!
+        Me.GroupFooter1.Name = "GroupFooter1"
+        Me.GroupFooter1.PrintAtBottom = True
+        Me.GroupFooter1.Visible = False
+        '
+        'LogoFull
+        '
+        resources.ApplyResources(Me.LogoFull, "LogoFull")
+        Me.LogoFull.ImageData = CType(resources.GetObject("LogoFull.ImageData"), System.IO.Stream)
+        Me.LogoFull.Name = "LogoFull"
+        Me.LogoFull.SizeMode = DataDynamics.ActiveReports.SizeModes.Stretch
+        Me.LogoFull.Visible = False
+        '
+        'Report
+        '
+        Me.MasterReport = False
+        OleDBDataSource2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=F:\SVILUPPO\Sollerix 2012\Progetto\Bi" & _
+            "n\Debug\Azienda1.ftt;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        OleDBDataSource2.SQL = "Select * FROM TabellaStampa, TabellaConfigurazioni, TabellaLogoAzienda"
+        Me.DataSource = OleDBDataSource2
+        Me.PageSettings.DefaultPaperSize = False
+        Me.PageSettings.Margins.Bottom = 0.3937007!
+        Me.PageSettings.Margins.Left = 0.3937007!
+        Me.PageSettings.Margins.Right = 0.3937007!
+        Me.PageSettings.Margins.Top = 0.3937007!
+        Me.PageSettings.PaperHeight = 11.69291!
+        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.A4
+        Me.PageSettings.PaperWidth = 8.267716!
+        Me.PrintWidth = 7.480315!
+        Me.ScriptLanguage = "VB.NET"
+        Me.Sections.Add(Me.PageHeader1)
+        Me.Sections.Add(Me.GroupHeader1)
+        Me.Sections.Add(Me.Detail1)
+        Me.Sections.Add(Me.GroupFooter1)
+        Me.Sections.Add(Me.PageFooter1)
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: Arial; font-style: normal; text-decoration: none; font-weight: norma" & _
+                    "l; font-size: 10pt; color: Black; ddo-char-set: 204", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-size: 16pt; font-weight: bold", "Heading1", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-family: Times New Roman; font-size: 14pt; font-weight: bold; font-style: ita" & _
+                    "lic", "Heading2", "Normal"))
+        Me.StyleSheet.Add(New DDCssLib.StyleSheetRule("font-size: 13pt; font-weight: bold", "Heading3", "Normal"))
+        CType(Me.txtGrassetto1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtDescrizione1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Pagine, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Logo, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_RagioneSociale, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_Riga1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_Riga2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_Riga3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_Riga4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Intestazione_Riga5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LogoFull, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Private WithEvents txtGrassetto1 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents txtDescrizione1 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents Pagine As DataDynamics.ActiveReports.ReportInfo
+    Private WithEvents Logo As DataDynamics.ActiveReports.Picture
+    Private WithEvents Intestazione_RagioneSociale As DataDynamics.ActiveReports.TextBox
+    Private WithEvents Intestazione_Riga1 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents LineaIntestazione As DataDynamics.ActiveReports.Line
+    Private WithEvents Intestazione_Riga2 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents Intestazione_Riga3 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents Intestazione_Riga4 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents Intestazione_Riga5 As DataDynamics.ActiveReports.TextBox
+    Private WithEvents GroupHeader1 As DataDynamics.ActiveReports.GroupHeader
+    Private WithEvents GroupFooter1 As DataDynamics.ActiveReports.GroupFooter
+    Private WithEvents LogoFull As DataDynamics.ActiveReports.Picture
+
+End Class
