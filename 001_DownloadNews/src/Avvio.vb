@@ -18,17 +18,6 @@ Public Class Avvio
 
     Private g_CartellaCondivisa As String
 
-    Private Declare Auto Function GetPrivateProfileString Lib "kernel32.dll" _
-        (ByVal lpApplicationName As String, ByVal lpKeyName As String, _
-        ByVal lpDefault As String, ByVal lpReturnedString As String, _
-        ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-
-    Private Declare Auto Function WritePrivateProfileString Lib "kernel32.dll" ( _
-    ByVal lpApplicationName As String, _
-    ByVal lpKeyName As String, _
-    ByVal lpString As String, _
-    ByVal lpFileName As String) As Integer
-
     Private Sub Avvio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error Resume Next
@@ -37,6 +26,7 @@ Public Class Avvio
         If g_NomeSoftware = "" Then
             g_NomeSoftware = "Sollerix"
         End If
+        Dim strSito As String = LeggiSuIni(My.Application.Info.DirectoryPath + "\" + "Parametri.ini", "Generali", "IndirizzoSito", "https://www.vendor.example")
 
         g_CartellaCondivisa = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & g_NomeSoftware
 
@@ -71,13 +61,13 @@ Public Class Avvio
 
             If UCase(TrovaWorkGroup()) <> "NIC" Then
                 If LinkIDU = "Si" Then
-                    Dim strLinkArgo As String = "https://www.vendor.example/services/idu.php?IDU=" & strIdu & "&Licenza=" & strLicenza & "&Versione=" & strVersione & "&Release=" & strRelease & "&Step=" & strStep & "&Numero=" & strNumero & "&Pr=" & strPr & "&HD=" & strHD & "&SistemaOperativo=" & SistemaOp & "&Risoluzione=" & SistemaRis
+                    Dim strLinkArgo As String = strSito & "/services/idu.php?IDU=" & strIdu & "&Licenza=" & strLicenza & "&Versione=" & strVersione & "&Release=" & strRelease & "&Step=" & strStep & "&Numero=" & strNumero & "&Pr=" & strPr & "&HD=" & strHD & "&SistemaOperativo=" & SistemaOp & "&Risoluzione=" & SistemaRis
 
                     WebBrowserIDU.Url = New System.Uri(strLinkArgo)
                     WebBrowserIDU.Navigate(strLinkArgo)
                 End If
 
-                Dim strLinkInstall As String = "https://www.vendor.example/services/idu-install.php?HD=" & strHD & "&Licenza=" & strLicenza & "&Versione=" & strVersione & "&Release=" & strRelease & "&Step=" & strStep & "&Numero=" & strNumero & "&Pr=" & strPr & "&HD=" & strHD
+                Dim strLinkInstall As String = strSito & "/services/idu-install.php?HD=" & strHD & "&Licenza=" & strLicenza & "&Versione=" & strVersione & "&Release=" & strRelease & "&Step=" & strStep & "&Numero=" & strNumero & "&Pr=" & strPr & "&HD=" & strHD
 
                 WebBrowserInstall.Url = New System.Uri(strLinkInstall)
                 WebBrowserInstall.Navigate(strLinkInstall)
@@ -100,7 +90,7 @@ Public Class Avvio
 
         If g_NomeSoftware = "Sollerix" Then
             My.Computer.Network.DownloadFile(
-             "https://www.vendor.example/news/" & g_NomeFileInfoOnLine & ".bin",
+             strSito & "/news/" & g_NomeFileInfoOnLine & ".bin",
               g_CartellaCondivisa & "\" & g_NomeFileInfoOnLine & ".ini",
             "", "", False, 10000, True)
 
@@ -110,7 +100,7 @@ Public Class Avvio
 
             'Publisher
             My.Computer.Network.DownloadFile(
-             "https://www.vendor.example/news/" & g_NomeFileNewsOnLine & ".bin",
+             strSito & "/news/" & g_NomeFileNewsOnLine & ".bin",
               g_CartellaCondivisa & "\" & g_NomeFileNewsOnLine & ".ini",
             "", "", False, 10000, True)
 
@@ -120,7 +110,7 @@ Public Class Avvio
 
             'Wfpro.exe
             My.Computer.Network.DownloadFile(
-             "https://www.vendor.example/news/" & g_NomeFileWFOnLine & ".bin",
+             strSito & "/news/" & g_NomeFileWFOnLine & ".bin",
               g_CartellaCondivisa & "\" & g_NomeFileWFOnLine & ".exe",
             "", "", False, 10000, True)
         Else
@@ -150,7 +140,7 @@ Public Class Avvio
             "", "", False, 10000, True)
         End If
 
-        Dim strData_Web = "https://www.vendor.example/services/data"
+        Dim strData_Web = strSito & "/services/data"
 
         ' Per abilitare HttpWebRequest all'accesso a tutti gli URI di Internet ed effettarre
         ' una richiesta HTTP in out, utilizzare il metodo statistico Create per inizializzare

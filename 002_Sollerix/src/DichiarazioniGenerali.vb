@@ -810,6 +810,8 @@ Module DichiarazioniGenerali
     Public g_CloudCodeScaduto As Boolean
     Public g_CloudCodeNonCorretto As Boolean
     Public g_ScadenzaAccessoCloud As String
+    Public g_StatoSemaforo As String
+    Public PER_Disabilitato As Boolean
     Public g_TitoloMessaggioPerUtentiCloud As String
     Public g_LinkTitoloMessaggioPerUtentiCloud As String
     Public g_MessaggioPerUtentiCloud As String

@@ -299,7 +299,7 @@ Public Class F_Backup
         With Cm1
             .Connection = Cn1
             ' The "TABLE" restriction keeps views and system tables out of the list.
-            Tabella = Cn1.GetOleDbSchemaTable(Data.OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+            Tabella = Cn1.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
         End With
         Cn1.Close()
 

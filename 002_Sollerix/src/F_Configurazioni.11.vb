@@ -267,7 +267,7 @@ Partial Public Class F_Configurazioni
         Try
 
             Dim dsN As New System.Data.DataSet
-            Dim AdapterN As New System.Data.OleDb.OleDbDataAdapter(Comando, ConnessioneDB)
+            Dim AdapterN As New OleDb.OleDbDataAdapter(Comando, ConnessioneDB)
             Dim ColonnaIndice As DataGridViewTextBoxColumn
             Dim ColonnaNomeUtente As DataGridViewTextBoxColumn
             Dim ColonnaPasswordUtente As DataGridViewTextBoxColumn
@@ -507,8 +507,8 @@ Partial Public Class F_Configurazioni
     Private Sub InserisciUtenteDispositiviMobili_Click(sender As Object, e As EventArgs) Handles InserisciUtenteDispositiviMobili.Click
 
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
-        Dim CmdR As System.Data.OleDb.OleDbDataReader
+        Dim Cmd As New OleDb.OleDbCommand
+        Dim CmdR As OleDb.OleDbDataReader
 
         If Utente.Text = "" Then
             MsgBox("Attenzione, inserire il nome dell'utente!", MsgBoxStyle.Critical)

@@ -312,7 +312,7 @@ Partial Public Class F_Configurazioni
 
         '==================================================================================================
         'Salvo i dati nel database
-        Dim Connessione As System.Data.OleDb.OleDbConnection
+        Dim Connessione As OleDb.OleDbConnection
         Dim StringaSql As String
 
         StringaSql = "SELECT * FROM TabellaLogoAzienda"
@@ -367,7 +367,7 @@ Partial Public Class F_Configurazioni
     '■■■▐▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▄▌■■■■■■■■■■■■■
     '■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■■
     Public Sub CaricaImmagine()
-        Dim Connessione As System.Data.OleDb.OleDbConnection
+        Dim Connessione As OleDb.OleDbConnection
         Dim StringaSql As String
 
         StringaSql = "SELECT * FROM TabellaLogoAzienda"

@@ -271,7 +271,7 @@ Partial Public Class F_Configurazioni
             ColPasswordUtente.DataPropertyName = "PasswordUtente"
             ColPasswordUtente.HeaderText = "PasswordUtente"
             ColPasswordUtente.Name = "PasswordUtente"
-            ColPasswordUtente.Width = 0
+            ColPasswordUtente.Width = ColPasswordUtente.MinimumWidth ' Mono refuses a width under MinimumWidth; .NET clamps 0 to it.
 
             Dim ColAttivo As New DataGridViewCheckBoxColumn
             ColAttivo.DataPropertyName = "Attivo"

@@ -57,8 +57,8 @@ Partial Public Class F_Configurazioni
     ''' ConnessioneDB must be open with no other reader active on it.
     ''' </summary>
     Sub CaricaPermessiUtente(ByVal IndiceTMP As Long)
-        Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim Lettore As Data.OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Lettore As OleDb.OleDbDataReader
 
         g_Comando = "Select * from TabellaUtenti where indice = " & IndiceTMP & ""
         Comando.CommandText = g_Comando
@@ -261,8 +261,8 @@ Partial Public Class F_Configurazioni
     ''' grid, so it must run after the click has already re-sorted the grid.
     ''' </summary>
     Sub SalvaOrdinamentoGrigliaUtenti(ByVal NomeForm As String, ByVal NomeGriglia As String, ByVal NumeroColonnaCliccata As Integer)
-        Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim Lettore As Data.OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Lettore As OleDb.OleDbDataReader
 
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = '" & ConvertiInStringa(NomeForm) & "' and Griglia = '" & ConvertiInStringa(NomeGriglia) & "'"
         Comando.CommandText = g_Comando
@@ -310,7 +310,7 @@ Partial Public Class F_Configurazioni
     End Sub
 
     Sub CancellaUt()
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
 
         ' An empty or non-numeric index gives Val 0, which means no user is selected, so nothing
         ' is deleted.

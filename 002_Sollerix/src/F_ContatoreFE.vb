@@ -353,7 +353,7 @@ L0:
     End Sub
 
     Private Sub Acquista_Click(sender As System.Object, e As System.EventArgs) Handles Acquista.Click
-        If UtenteEvnoLinDaBloccare(g_CodiceCliente2CSolution) = True Then
+        If UtenteXPlainDaBloccare(g_CodiceCliente2CSolution) = True Then
             MsgBox("Utente non abilitato all'acquisto!" & Chr(10) & Chr(13) & "Contattare EvnoLin a info@assistenza.example", MsgBoxStyle.Critical)
             Exit Sub
         End If

@@ -17,7 +17,7 @@ Partial Class F_CreazioneAggiornamentoDB
         ' therefore raises nothing to the caller. Each statement succeeds or is skipped on its
         ' own, so a run can leave the table with only some of its columns.
         On Error Resume Next
-        Dim Comando_1 As New System.Data.OleDb.OleDbCommand
+        Dim Comando_1 As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaVariabili"
 
         ' The whole block runs only when the stored version, converted with ConvertiInNumero, is
@@ -122,7 +122,7 @@ Partial Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaNomeSoftware()
         On Error Resume Next
-        Dim Comando_2 As New System.Data.OleDb.OleDbCommand
+        Dim Comando_2 As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaNomeSoftware"
 
         If (ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase)) Then
@@ -180,7 +180,7 @@ Partial Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaLicenza()
         On Error Resume Next
-        Dim Comando_2_b As New System.Data.OleDb.OleDbCommand
+        Dim Comando_2_b As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaLicenza"
 
         If (ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase)) Then
@@ -272,7 +272,7 @@ Partial Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaStampa()
         On Error Resume Next
-        Dim Comando_3 As New System.Data.OleDb.OleDbCommand
+        Dim Comando_3 As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaStampa"
 
         If (ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase)) Then
@@ -329,7 +329,7 @@ Partial Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaScadenze()
         On Error Resume Next
-        Dim Comando_4 As New System.Data.OleDb.OleDbCommand
+        Dim Comando_4 As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaScadenze"
 
         If (ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase)) Then
@@ -685,7 +685,7 @@ Partial Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaOrdinamentoGriglia()
         On Error Resume Next
-        Dim Comando_6 As New System.Data.OleDb.OleDbCommand
+        Dim Comando_6 As New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaOrdinamentoGriglia"
 
         If (ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase)) Then

@@ -13,7 +13,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' reaches the caller, so a wrong column definition fails without any notice.
         On Error Resume Next
         ' This one command object carries every statement. Only CommandText changes between steps.
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
 
         Dim NomeTabella As String
         ' The name is joined into the SQL unbracketed, so it must stay a plain identifier with no

@@ -16,7 +16,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         On Error Resume Next
         ' The one a_Command object serves every statement below. Each step sets both the text and
         ' the connection again before executing.
-        Dim a_Command As New System.Data.OleDb.OleDbCommand(), NomeTabella As String
+        Dim a_Command As New OleDb.OleDbCommand(), NomeTabella As String
 
         ' The name is a fixed literal concatenated into every statement. Changing it here affects
         ' only the statements in this method, not other code that queries the table by name.

@@ -19,7 +19,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaAssociataSchedaProduzione"
 
 		' Both versions go through ConvertiInNumero before the comparison, so they are compared by
@@ -235,7 +235,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaDestinazioniAnagrafica"
 
 		If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
@@ -401,7 +401,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaPrimaNota"
 
 		If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
@@ -514,7 +514,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaContiPrimaNota"
 
 		If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
@@ -592,7 +592,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaContatoriPubblicita"
 
 		If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
@@ -696,7 +696,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
 		On Error Resume Next
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 		Dim NomeTabella As String = "TabellaRiferimentiDocumenti"
 
 		If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then

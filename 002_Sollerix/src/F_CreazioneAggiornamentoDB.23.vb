@@ -121,7 +121,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         On Error Resume Next
 
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim NomeTabellaVERSIONE As String
         NomeTabellaVERSIONE = "TabellaRigheSpostamentoArticoli"
 
@@ -317,7 +317,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         On Error Resume Next
 
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim NomeTabellaVERSIONE As String
 
         NomeTabellaVERSIONE = "TabellaAllegati"
@@ -407,7 +407,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         On Error Resume Next
 
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim NomeTabellaVERSIONE As String
         NomeTabellaVERSIONE = "TabellaMemo"
 
@@ -475,7 +475,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         On Error Resume Next
 
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim NomeTabellaVERSIONE As String
         NomeTabellaVERSIONE = "TabellaCommesse"
 

@@ -10,7 +10,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' there fails too, while any column still missing is added. A single rejected ADD leaves
         ' the table without that column, and execution carries on.
         On Error Resume Next
-        Dim Aggiornamento As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim Aggiornamento As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaDiarioPresenze"
         ' Nothing runs unless the version before the upgrade is lower than VersioneNEWDatabase.
         ' The comparison uses the ConvertiInNumero results, not the raw version strings.
@@ -252,7 +252,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaTabellaTipologieDiarioPresenze()
         On Error Resume Next
-        Dim Aggiornamento As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim Aggiornamento As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaTipologieDiarioPresenze"
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
             If TipoDB = "Access" Then g_Comando = "CREATE TABLE " & NomeTabella & " " Else g_Comando = "CREATE TABLE " & NomeTabella & " (Indice INT IDENTITY (1,1) PRIMARY KEY)"
@@ -294,7 +294,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaAutomezziAziendali()
         On Error Resume Next
-        Dim Aggiornamento As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim Aggiornamento As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaAutomezziAziendali"
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
             If TipoDB = "Access" Then g_Comando = "CREATE TABLE " & NomeTabella & " " Else g_Comando = "CREATE TABLE " & NomeTabella & " (Indice INT IDENTITY (1,1) PRIMARY KEY)"
@@ -395,7 +395,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     ''' </summary>
     Public Sub TabellaRigheAutomezziAziendali()
         On Error Resume Next
-        Dim Aggiornamento As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim Aggiornamento As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim NomeTabella As String = "TabellaRigheAutomezziAziendali"
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) < ConvertiInNumero(VersioneNEWDatabase) Then
             If TipoDB = "Access" Then g_Comando = "CREATE TABLE " & NomeTabella & " " Else g_Comando = "CREATE TABLE " & NomeTabella & " (Indice INT IDENTITY (1,1) PRIMARY KEY)"

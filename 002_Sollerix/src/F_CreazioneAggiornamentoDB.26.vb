@@ -12,7 +12,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' gets whichever listed columns it lacks.
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         ' The CREATE and the first columns run only when the database version before the upgrade
         ' is lower than VersioneNEWDatabase. Columns added after that block are attempted on every
         ' run.
@@ -67,7 +67,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     Public Sub TabellaAppuntamenti()
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         Dim Tabella As String = "TabellaAppuntamenti"
 
         'Creo la tabella se non esiste
@@ -225,7 +225,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     Public Sub TabellaDatiCombo()
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         Dim Tabella As String = "TabellaDatiCombo"
 
         'Creo la tabella se non esiste
@@ -277,7 +277,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     Public Sub TabellaCondizioniAllegate()
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         Dim Tabella As String = "TabellaCondizioniAllegate"
 
         'Creo la tabella se non esiste
@@ -323,7 +323,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     Public Sub TabellaFattureElettroniche()
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         Dim Tabella As String = "TabellaFattureElettroniche"
 
         'Creo la tabella se non esiste
@@ -369,7 +369,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     Public Sub TabellaMassimaliEnasarco()
         On Error Resume Next
 
-        Dim Cmd As New System.Data.OleDb.OleDbCommand
+        Dim Cmd As New OleDb.OleDbCommand
         Dim Tabella As String = "TabellaMassimaliEnasarco"
 
         'Creo la tabella se non esiste

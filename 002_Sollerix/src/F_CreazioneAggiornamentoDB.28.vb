@@ -16,7 +16,7 @@ Partial Class F_CreazioneAggiornamentoDB
         ' sub again adds only the columns that are missing. A failure for any other reason is
         ' skipped the same way and reported nowhere.
         On Error Resume Next
-        Dim ComandoDB As New System.Data.OleDb.OleDbCommand
+        Dim ComandoDB As New OleDb.OleDbCommand
         Dim RifTabella As String = "TabellaRigheSchedaAssistenza"
 
         ' Any TipoDB other than exactly "Access" takes the SQL Server path.
@@ -235,7 +235,7 @@ Partial Class F_CreazioneAggiornamentoDB
     Public Sub TabellaProgrammazioneInterventi()
 
         On Error Resume Next
-        Dim ComandoDB As New System.Data.OleDb.OleDbCommand
+        Dim ComandoDB As New OleDb.OleDbCommand
         Dim RifTabella As String = "TabellaProgrammazioneInterventi"
 
         If TipoDB = "Access" Then
@@ -369,7 +369,7 @@ Partial Class F_CreazioneAggiornamentoDB
     Public Sub TabellaInterventiProgrammati()
 
         On Error Resume Next
-        Dim ComandoDB As New System.Data.OleDb.OleDbCommand
+        Dim ComandoDB As New OleDb.OleDbCommand
         Dim RifTabella As String = "TabellaInterventiProgrammati"
 
         If TipoDB = "Access" Then
@@ -523,7 +523,7 @@ Partial Class F_CreazioneAggiornamentoDB
     Public Sub TabellaRigheSchedaAssistenzaApp()
 
         On Error Resume Next
-        Dim ComandoDB As New System.Data.OleDb.OleDbCommand
+        Dim ComandoDB As New OleDb.OleDbCommand
         Dim RifTabella As String = "TabellaRigheSchedaAssistenzaApp"
 
         If TipoDB = "Access" Then

@@ -500,7 +500,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
     ''' gives "COLUMN Id TEXT(255)"; ("SQL", "Id", "TEXT", "255") gives "Id VARCHAR(255)"; ("SQL",
     ''' "ValoreLong", "LONG", "") gives "ValoreLong INT".
     ''' </summary>
-    Public Function CampoDB(ByVal TipoDB As String, ByVal NomeCampo As String, ByVal TipoCampo As String, ByVal LunghezzaCampo As String) As String
+    Public Function CampoDB(ByVal TipoDB As String, ByVal NomeCampo As String, ByVal TipoCampo As String, Optional ByVal LunghezzaCampo As String = "") As String
 
         Dim Risultato As String
         Dim NomeCampoVariabile As String

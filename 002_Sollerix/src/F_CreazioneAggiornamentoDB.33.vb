@@ -7,35 +7,35 @@ Partial Public Class F_CreazioneAggiornamentoDB
         '*** Allineo banche cliente
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) >= ConvertiInNumero(VersioneNEWDatabase) Then Exit Sub
 
-        Dim CMD_SelectDocumenti As New System.Data.OleDb.OleDbCommand
+        Dim CMD_SelectDocumenti As New OleDb.OleDbCommand
 
-        Dim CMD_UpdateDocumento As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento1 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento2 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento3 As New System.Data.OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento1 As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento2 As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento3 As New OleDb.OleDbCommand
 
-        Dim CMD_SelectTipoPagamento As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectTipoPagamento1 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectTipoPagamento2 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectTipoPagamento3 As New System.Data.OleDb.OleDbCommand
+        Dim CMD_SelectTipoPagamento As New OleDb.OleDbCommand
+        Dim CMD_SelectTipoPagamento1 As New OleDb.OleDbCommand
+        Dim CMD_SelectTipoPagamento2 As New OleDb.OleDbCommand
+        Dim CMD_SelectTipoPagamento3 As New OleDb.OleDbCommand
 
-        Dim CMD_UpdateDocumento4 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento5 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento6 As New System.Data.OleDb.OleDbCommand
-        Dim CMD_UpdateDocumento7 As New System.Data.OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento4 As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento5 As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento6 As New OleDb.OleDbCommand
+        Dim CMD_UpdateDocumento7 As New OleDb.OleDbCommand
 
-        Dim CMD_SelectAnagrafiche As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectBanche As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectBanchePredefinite As New System.Data.OleDb.OleDbCommand
+        Dim CMD_SelectAnagrafiche As New OleDb.OleDbCommand
+        Dim CMD_SelectBanche As New OleDb.OleDbCommand
+        Dim CMD_SelectBanchePredefinite As New OleDb.OleDbCommand
 
-        Dim DR_Documenti As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento1 As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento2 As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento3 As System.Data.OleDb.OleDbDataReader
-        Dim DR_Anagrafiche As System.Data.OleDb.OleDbDataReader
-        Dim DR_Banche As System.Data.OleDb.OleDbDataReader
-        Dim DR_BanchePredefinite As System.Data.OleDb.OleDbDataReader
+        Dim DR_Documenti As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento1 As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento2 As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento3 As OleDb.OleDbDataReader
+        Dim DR_Anagrafiche As OleDb.OleDbDataReader
+        Dim DR_Banche As OleDb.OleDbDataReader
+        Dim DR_BanchePredefinite As OleDb.OleDbDataReader
 
 
         ' Only documents whose DescrizioneBancaCliente is still null are taken. Both branches
@@ -415,11 +415,11 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' does nothing.
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) >= ConvertiInNumero(VersioneNEWDatabase) Then Exit Sub
 
-        Dim CMD_InsertPag As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectPag As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectCodice As New System.Data.OleDb.OleDbCommand
-        Dim DR_Pagamenti As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento As System.Data.OleDb.OleDbDataReader
+        Dim CMD_InsertPag As New OleDb.OleDbCommand
+        Dim CMD_SelectPag As New OleDb.OleDbCommand
+        Dim CMD_SelectCodice As New OleDb.OleDbCommand
+        Dim DR_Pagamenti As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento As OleDb.OleDbDataReader
         Dim Codice As String = ""
 
 
@@ -498,11 +498,11 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' does nothing.
         If ConvertiInNumero(g_VersioneDatabasePrimaDellAggiornamento) >= ConvertiInNumero(VersioneNEWDatabase) Then Exit Sub
 
-        Dim CMD_InsertPag As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectPag As New System.Data.OleDb.OleDbCommand
-        Dim CMD_SelectCodice As New System.Data.OleDb.OleDbCommand
-        Dim DR_Pagamenti As System.Data.OleDb.OleDbDataReader
-        Dim DR_TipoPagamento As System.Data.OleDb.OleDbDataReader
+        Dim CMD_InsertPag As New OleDb.OleDbCommand
+        Dim CMD_SelectPag As New OleDb.OleDbCommand
+        Dim CMD_SelectCodice As New OleDb.OleDbCommand
+        Dim DR_Pagamenti As OleDb.OleDbDataReader
+        Dim DR_TipoPagamento As OleDb.OleDbDataReader
         Dim Codice As String = ""
 
         ' Codes are numbered as in InserisciPagamentoRiBa: the highest numeric Codice plus one.

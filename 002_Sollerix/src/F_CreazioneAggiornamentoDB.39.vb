@@ -1,7 +1,6 @@
 Partial Public Class F_CreazioneAggiornamentoDB
     Inherits System.Windows.Forms.Form
 
-    Private VersioneNEWDatabase$
 
     ''' <summary>
     ''' Fills OrdinamentoNumerico from the numeric value of Codice on every record where it is Null.
@@ -15,9 +14,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO2 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO3 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
+        Dim ComandoADO2 As New OleDb.OleDbCommand
+        Dim ComandoADO3 As New OleDb.OleDbCommand
 
         g_Comando = "Select * from TabellaAnagrafiche where IsNull(OrdinamentoNumerico) "
 
@@ -30,7 +29,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ComandoADO1.CommandText = g_Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim Reader As System.Data.OleDb.OleDbDataReader
+        Dim Reader As OleDb.OleDbDataReader
         Reader = ComandoADO1.ExecuteReader()
 
         If Reader.HasRows Then
@@ -81,7 +80,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
 
         On Error Resume Next
 
@@ -108,7 +107,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         On Error Resume Next
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
 
         ' This step has no version check, so it runs on every upgrade. On Error Resume Next
         ' ignores any error from ALTER TABLE, such as an existing constraint or stored rows that
@@ -131,7 +130,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
 
         ' Only Null values are set, so a document type that already has an export choice keeps it.
         ' 'FA' and 'NC' are handled by two separate updates.
@@ -170,7 +169,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand, ComandoADO2 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand, ComandoADO2 As New OleDb.OleDbCommand
 
         Dim Comando$ = "Select * FROM TabellaPagamenti where IsNull(CodicePerFatturaPA) "
         If g_ArchivioinCloud Then
@@ -179,7 +178,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ComandoADO1.CommandText = Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim Reader As System.Data.OleDb.OleDbDataReader
+        Dim Reader As OleDb.OleDbDataReader
         Reader = ComandoADO1.ExecuteReader()
 
         If Reader.HasRows Then
@@ -224,7 +223,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand, ComandoADO2 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand, ComandoADO2 As New OleDb.OleDbCommand
 
         ' Besides the version check, a stored flag makes this step run only once. The flag is
         ' written after the loop, so an interrupted run repeats all the writes, and they set the
@@ -242,7 +241,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ComandoADO1.CommandText = Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim Reader As System.Data.OleDb.OleDbDataReader
+        Dim Reader As OleDb.OleDbDataReader
         Reader = ComandoADO1.ExecuteReader()
 
         If Reader.HasRows Then
@@ -264,7 +263,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
 
         On Error Resume Next
 
@@ -294,7 +293,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
 
         On Error Resume Next
 
@@ -326,15 +325,15 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim Comando1 As New System.Data.OleDb.OleDbCommand
-        Dim Comando2 As New System.Data.OleDb.OleDbCommand
-        Dim Comando3 As New System.Data.OleDb.OleDbCommand
-        Dim Comando4 As New System.Data.OleDb.OleDbCommand
+        Dim Comando1 As New OleDb.OleDbCommand
+        Dim Comando2 As New OleDb.OleDbCommand
+        Dim Comando3 As New OleDb.OleDbCommand
+        Dim Comando4 As New OleDb.OleDbCommand
 
         g_Comando = "Select Indice from TabellaMagazziniAssociataArticoli where Indice > 0 "
         Comando1.CommandText = g_Comando
         Comando1.Connection = ConnessioneDB
-        Dim ReaderMagazziniAssociataArticoli As System.Data.OleDb.OleDbDataReader = Comando1.ExecuteReader()
+        Dim ReaderMagazziniAssociataArticoli As OleDb.OleDbDataReader = Comando1.ExecuteReader()
         ' Runs only while the association table is empty. Any existing row makes the step exit, so
         ' a second run never adds a second '01' link for an article.
         If ReaderMagazziniAssociataArticoli.HasRows Then
@@ -356,7 +355,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         g_Comando = "Select count(*) as TotaleArticoliDaAggiornare from TabellaArticoli where Indice > 0 "
         Comando1.CommandText = g_Comando
         Comando1.Connection = ConnessioneDB
-        Dim ReaderArticoli As System.Data.OleDb.OleDbDataReader = Comando1.ExecuteReader()
+        Dim ReaderArticoli As OleDb.OleDbDataReader = Comando1.ExecuteReader()
         If ReaderArticoli.HasRows Then
             ReaderArticoli.Read()
             If Not IsDBNull(ReaderArticoli("TotaleArticoliDaAggiornare")) Then
@@ -437,16 +436,16 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO2 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO3 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
+        Dim ComandoADO2 As New OleDb.OleDbCommand
+        Dim ComandoADO3 As New OleDb.OleDbCommand
         Dim g_Comando$
 
         g_Comando = "SELECT Indice, IndiceArticoloComposto FROM TabellaDistintaBase Where Indice > 0 "
         ComandoADO1.CommandText = g_Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim ReaderDistintaBase As System.Data.OleDb.OleDbDataReader
+        Dim ReaderDistintaBase As OleDb.OleDbDataReader
         ReaderDistintaBase = ComandoADO1.ExecuteReader()
         If ReaderDistintaBase.HasRows Then
             While ReaderDistintaBase.Read()
@@ -457,7 +456,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 ComandoADO2.CommandText = g_Comando
                 ComandoADO2.Connection = ConnessioneDB
 
-                Dim ReaderArticoli As System.Data.OleDb.OleDbDataReader
+                Dim ReaderArticoli As OleDb.OleDbDataReader
                 ReaderArticoli = ComandoADO2.ExecuteReader()
 
                 If Not ReaderArticoli.HasRows Then
@@ -487,9 +486,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Exit Sub
         End If
 
-        Dim ComandoADO1 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO2 As New System.Data.OleDb.OleDbCommand
-        Dim ComandoADO3 As New System.Data.OleDb.OleDbCommand
+        Dim ComandoADO1 As New OleDb.OleDbCommand
+        Dim ComandoADO2 As New OleDb.OleDbCommand
+        Dim ComandoADO3 As New OleDb.OleDbCommand
         Dim Comando$, NomeClienteFornitore$
         Dim PercentualeDetrazioneIva#
 
@@ -511,7 +510,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ComandoADO1.CommandText = g_Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim ReaderRighe As System.Data.OleDb.OleDbDataReader
+        Dim ReaderRighe As OleDb.OleDbDataReader
         ReaderRighe = ComandoADO1.ExecuteReader()
 
         PrimoGiroDoc = True
@@ -560,7 +559,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ComandoADO1.CommandText = g_Comando
         ComandoADO1.Connection = ConnessioneDB
 
-        Dim ReaderRigheVendita As System.Data.OleDb.OleDbDataReader
+        Dim ReaderRigheVendita As OleDb.OleDbDataReader
         ReaderRigheVendita = ComandoADO1.ExecuteReader()
 
         ' PrimoGiroDoc is reset so that the first sales row does not clear the total just because

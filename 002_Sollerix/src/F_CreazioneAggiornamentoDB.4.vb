@@ -40,9 +40,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Dim xClsIdTable As New Guid("{00000609-0000-0010-8000-00AA006D2EA4}")
             Dim xClsIdKey As New Guid("{00000621-0000-0010-8000-00AA006D2EA4}")
             'Creo gli oggetti
-            Dim xCatalog As ADOX.Catalog = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(xClsIdCatalog)), ADOX.Catalog)
-            Dim xTable As ADOX.Table = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(xClsIdTable)), ADOX.Table)
-            Dim xKey As ADOX.Key = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(xClsIdKey)), ADOX.Key)
+            Dim xCatalog As ADOX.Catalog = CType(CreateObject("ADOX.Catalog"), ADOX.Catalog)
+            Dim xTable As ADOX.Table = CType(CreateObject("ADOX.Table"), ADOX.Table)
+            Dim xKey As ADOX.Key = CType(CreateObject("ADOX.Key"), ADOX.Key)
 
             ' For example, "C:\Dati" and "Ditta.mdb" give "C:\Dati\Ditta.mdb".
             Dim PercorsoIntegraleDB As String = PercorsoDB + "\" + NomeDB

@@ -18,7 +18,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         ' One command object serves every statement. Before each execution its CommandText and
         ' Connection are set again, so no step relies on what the previous step left in it.
-        Dim Rs As Data.OleDb.OleDbCommand = New Data.OleDb.OleDbCommand
+        Dim Rs As OleDb.OleDbCommand = New OleDb.OleDbCommand
 
         Dim s_Tabella As String
 

@@ -6,7 +6,6 @@ Partial Public Class F_CreazioneAggiornamentoDB
     ''' creation blocks run only when the stored version is strictly lower. For example, stored 5
     ''' and new 6 run them; 6 and 6 do not.
     ''' </summary>
-    Dim VersioneNEWDatabase$
 
 #Region " Creazione abserver.mdb "
 

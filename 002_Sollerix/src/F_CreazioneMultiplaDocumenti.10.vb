@@ -796,4 +796,13 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     End Sub
 
+    ''' <summary>
+    ''' Refills the item picker from the search boxes, the free fields, the warehouse and the price
+    ''' list chosen in Listino.
+    ''' </summary>
+    Public Sub AggiornaGrigliaArticoli()
+        RiempiGrigliaArticoliDocumento(GrigliaArticoli, CodiceRic.Text, DescrizioneRic.Text, CercaIniziali.Checked, Campo1.Text, Campo2.Text, Campo3.Text, Campo4.Text,
+                                       CodiceMagazzino.Text, Listino.Text, Not NascondiPrezzoDiAcquisto.Checked)
+    End Sub
+
 End Class

@@ -231,7 +231,7 @@ Public Class F_DBSQLServer
         Else
             ConnessioneDBTMP2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PathDataBaseTMP & "\dbms.mdb;Jet OLEDB:Database Password=<DB_PASSWORD>"
         End If
-        Comando = New OleDb.OleDbCommand
+        Comando = New OleDbCommand
 
         ConnessioneDBTMP2.Open()
         Comando.Connection = ConnessioneDBTMP2
@@ -599,7 +599,7 @@ Errore:
 
             ConnessioneDBLocaleApp.Open()
 
-            LocaleAdapter = New OleDb.OleDbDataAdapter("SELECT * FROM " & NomeTabella, ConnessioneDBLocaleApp)
+            LocaleAdapter = New OleDbDataAdapter("SELECT * FROM " & NomeTabella, ConnessioneDBLocaleApp)
 
             LocaleAdapter.Fill(LocaleTMP)
 

@@ -194,7 +194,7 @@ Partial Public Class F_DistintaBase
                 GrigliaComponenti.Rows(GrigliaComponenti.RowCount - 1).Cells(5).Value = DtrComponenti.Item("QuantitaArticolo")
                 GrigliaComponenti.Rows(GrigliaComponenti.RowCount - 1).Cells(7).Value = DtrComponenti.Item("PrezzoArticolo")
                 GrigliaComponenti.Rows(GrigliaComponenti.RowCount - 1).Cells(8).Value = DtrComponenti.Item("Listino")
-                GrigliaComponenti.Rows(GrigliaComponenti.RowCount - 1).Cells(14).Value = DtrComponenti.Item("Ordinamento")
+                GrigliaComponenti.Rows(GrigliaComponenti.RowCount - 1).Cells(15).Value = DtrComponenti.Item("Ordinamento")
                 ' Every stored row carries this flag, so the checkbox ends with the value of the
                 ' last row read.
                 If Not IsDBNull(DtrComponenti.Item("NascondiCodiceEDescrizioneKIT")) Then
@@ -599,7 +599,46 @@ Partial Public Class F_DistintaBase
         Call AggiornaGrigliaComponenti()
         Call CaricaComponenti()
         Modificato = False
+        RegistrazioneCompletata = True
         F_MsgBox.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the total of the bill of materials into the price list chosen in ListinoDaAggiornare
+    ''' ("Imposta come: X"), as FunzioniGenerali.AggiornaPrezzoArticoloComposto does; "« Cancella
+    ''' Prezzi Articolo »" empties the item's prices, and an empty choice leaves them alone.
+    ''' </summary>
+    Sub ImpostaPrezzoDistintaInListino()
+
+        Dim Totale As Double = 0
+        Dim Listino As String = ""
+
+        For Riga As Integer = 0 To GrigliaComponenti.RowCount - 1
+            Totale = Totale + ConvertiInNumero(GrigliaComponenti.Rows(Riga).Cells(7).FormattedValue) * ConvertiInNumero(GrigliaComponenti.Rows(Riga).Cells(5).FormattedValue)
+        Next
+
+        Select Case ListinoDaAggiornare.Text
+            Case "Imposta come: Acquisto" : Listino = "Acquisto"
+            Case "Imposta come: Vendita 1" : Listino = "Vendita1"
+            Case "Imposta come: Vendita 2" : Listino = "Vendita2"
+            Case "Imposta come: Vendita 3" : Listino = "Vendita3"
+            Case "Imposta come: Vendita 4" : Listino = "Vendita4"
+            Case "Imposta come: Vendita 5" : Listino = "Vendita5"
+            Case "« Cancella Prezzi Articolo »"
+                Dim Comando As New OleDb.OleDbCommand
+                Comando.CommandText = "UPDATE TabellaArticoli SET PrezzoAcquisto = null, PrezzoVendita1 = null, PrezzoVendita2 = null, PrezzoVendita3 = null, PrezzoVendita4 = null, PrezzoVendita5 = null, " &
+                    "PrezzoAcquistoIvaInclusa = null, PrezzoVendita1IvaInclusa = null, PrezzoVendita2IvaInclusa = null, PrezzoVendita3IvaInclusa = null, PrezzoVendita4IvaInclusa = null, PrezzoVendita5IvaInclusa = null WHERE Codice = ?"
+                Comando.Parameters.AddWithValue("Codice", CodiceArticoloTMP)
+                Comando.Connection = ConnessioneDB
+                Comando.ExecuteNonQuery()
+                Comando.Dispose()
+                Exit Sub
+            Case Else
+                Exit Sub
+        End Select
+
+        AggiornaPrezziArticolo(CodiceArticoloTMP, Listino, Totale, "", 0, 0, TrovaValoreCodiceIva(TrovaDatiArticolo(CodiceArticoloTMP, "CodiceIva")), False, "")
 
     End Sub
 

@@ -305,7 +305,7 @@ BloccoRegistrazione:
 			g_Comando += "TrasportoAMezzoDi = '" & ConvertiInStringa(TrasportoAMezzoDi.Text) & "', "
 
 			'-------------------data inizio trasporto-----------------------
-			If IsDateBratevia(DataInizioTrasporto.Text) Then
+			If IsDateCris(DataInizioTrasporto.Text) Then
 				g_Comando += "DataInizioTrasporto = '" & DateValue(DataInizioTrasporto.Text) & "', "
 			Else
 				g_Comando += "DataInizioTrasporto = NULL, "
@@ -515,7 +515,7 @@ BloccoRegistrazione:
 			g_Comando += "'" & ConvertiInStringa(TrasportoAMezzoDi.Text) & "', "
 
 			'-------------------data inizio trasporto-----------------------
-			If IsDateBratevia(DataInizioTrasporto.Text) Then
+			If IsDateCris(DataInizioTrasporto.Text) Then
 				g_Comando += "'" & DateValue(DataInizioTrasporto.Text) & "', "
 			Else
 				g_Comando += "NULL, "
@@ -702,7 +702,7 @@ BloccoRegistrazione:
 		'----------------aggiorna con insert completata ovvero con indice-------------------------------
 		g_Comando = "UPDATE TabellaDocumenti SET "
 
-		If IsDateBratevia(DataLiquidazioneIva.Text) Then
+		If IsDateCris(DataLiquidazioneIva.Text) Then
 			g_Comando += "DataLiquidazioneIva = '" & DateValue(DataLiquidazioneIva.Text) & "', "
 		Else
 			g_Comando += "DataLiquidazioneIva = Null, "
@@ -780,7 +780,7 @@ BloccoRegistrazione:
 		g_Comando += "EnasarcoPagato = " & EnasarcoPagato.Checked.GetHashCode & ", "
 
 		'------------------DATA RIFERIMENTO ENASARCO-------------------
-		If IsDateBratevia(DataRiferimentoEnasarco.Text) Then
+		If IsDateCris(DataRiferimentoEnasarco.Text) Then
 			g_Comando += "DataRiferimentoEnasarco = '" & DateValue(DataRiferimentoEnasarco.Text) & "', "
 		Else
 			g_Comando += "DataRiferimentoEnasarco = Null, "
@@ -821,7 +821,7 @@ BloccoRegistrazione:
         g_Comando += "RiferimentoTesto = '" & ConvertiInStringa(Trim(RiferimentoTesto.Text)) & "', "
         g_Comando += "RiferimentoNumero = " & Str(ConvertiInNumero(RiferimentoNumero.Text)) & ", "
 
-        If IsDateBratevia(RiferimentoData.Text) Then
+        If IsDateCris(RiferimentoData.Text) Then
             g_Comando += "RiferimentoData = '" & DateValue(RiferimentoData.Text) & "' "
         Else
             g_Comando += "RiferimentoData = Null "
@@ -1067,4 +1067,48 @@ Canc:
 	End Sub
 
 	
+	''' <summary>
+	''' Checks the header before a save; the first failure shows a message, focuses the field and
+	''' returns False.
+	''' </summary>
+	Public Function ControllaCampi() As Boolean
+		ControllaCampi = True
+
+		If Trim(CodiceDocumento.Text) = "" Then
+			MsgBox("Attenzione, selezionare il tipo di documento!", vbCritical)
+			CodiceDocumento.Focus()
+			Return False
+		End If
+
+		If IsDateCris(DataDocumento.Text) = False Then
+			MsgBox("Attenzione la data del documento non è corretta!", vbCritical)
+			DataDocumento.Focus()
+			Return False
+		End If
+
+		If Val(NumeroDocumento.Text) <= 0 Then
+			MsgBox("Attenzione il numero del documento non è corretto!", vbCritical)
+			NumeroDocumento.Focus()
+			Return False
+		End If
+
+		' A document that creates a credit or a debit needs its customer or supplier, unless it is
+		' a simplified e-invoice, which the save turns into the generic customer.
+		If CreaCreditoDebito.Text <> "" And TipoFatturaElettronicaSemplificata.Checked = False Then
+			If Trim(RagioneSociale.Text) = "" And Trim(Cognome.Text) = "" Then
+				MsgBox("Attenzione, valorizzare l'intestatario del documento!", vbCritical)
+				RagioneSociale.Focus()
+				Return False
+			End If
+		End If
+
+		If DaTerzi.Checked = True Then
+			If IsDateCris(DataRiferimento.Text) = False Then
+				MsgBox("Attenzione la data del documento del fornitore non è corretta!", vbCritical)
+				DataRiferimento.Focus()
+				Return False
+			End If
+		End If
+	End Function
+
 End Class

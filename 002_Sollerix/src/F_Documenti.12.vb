@@ -579,4 +579,68 @@ errore:
 
 #End Region
 
+    ''' <summary>
+    ''' Empties the form for a new document: header, customer, destination, bank, job, transport,
+    ''' expenses, notes and the grids. Document type, series and model stay as they are. Number and
+    ''' date survive when NonPulireNumeroDocumentoEDataDocumento is set; the date otherwise becomes
+    ''' today.
+    ''' </summary>
+    Public Sub PulisciCampi()
+        Dim CampiDaPulire() As Control = {Indice, IndiceAnagrafica, CodiceAnagrafica, RagioneSociale, Cognome, Nome, Indirizzo, Cap, Comune, Provincia, Stato,
+            PartitaIva, CodiceFiscale, CodiceUfficio, PEC, Altro, CodiceFiscaleFatturaSemplificata, CodiceUfficioFatturaSemplificata, PECFatturaSemplificata, PartitaIvaFatturaSemplificata,
+            IndiceDestinazione, CodiceDestinazione, RagioneSocialeDestinazione, IndirizzoDestinazione, CapDestinazione, ComuneDestinazione, ProvinciaDestinazione, StatoDestinazione, TelefonoDestinazione, NoteDestinazione,
+            CodicePagamento, Pagamento, CodiceBanca, Banca, Agenzia, Iban, Bic,
+            CodiceAgente, Agente, PercentualeProvvigioneAgente,
+            IndiceVettore, CodiceVettore, RagioneSocialeVettore, IndirizzoVettore, CapVettore, ComuneVettore, ProvinciaVettore, PartitaIvaVettore, NumeroIscrizioneAlboVettore,
+            CodiceAutomezzo, DescrizioneAutomezzo, Modello, Targa, Proprietario,
+            Causale, Porto, Aspetto, TrasportoAMezzoDi, Colli, Peso, DataInizioTrasporto, OraInizioTrasporto,
+            DescrizioneSpese, ImportoSpese, IvaSpese, DescrizioneSpeseIncasso, ImportoSpeseIncasso, CodiceIvaSpeseIncasso,
+            DescrizioneAcconto, CodicePagamentoAcconto, PagamentoAcconto, ImportoAcconto, DescrizioneBollo, NumeroBollo, ImportoBollo, IvaBollo,
+            DescrizioneSottraiAggiungi, ImportoSottraiAggiungi, PercentualeScontoNettoDaPagare,
+            Riferimento, NumeroRiferimento, DataRiferimento, DataLiquidazioneIva, DataRiferimentoEnasarco, ComboRiferimentoDocumento,
+            CausaleFE, TipoDato, RiferimentoTesto, RiferimentoNumero, RiferimentoData,
+            NoteDocumento, OggettoOFT, AnnotazioniOFT, TotaleImponibile, TotaleIva, TotaleDocumento, NettoDaPagare, TotaleRitenuta, TotaleImponibileRitenuta,
+            TotaleEnasarco, TotaleImponibileEnasarco, TempoRegistrazione, LabelProgressivoFE, LabelProgressivoInvioFEInviato}
+
+        For Each Campo As Control In CampiDaPulire
+            If Campo IsNot Nothing Then Campo.Text = ""
+        Next
+
+        If Not PulisciCampiPerOFT Then
+            PulisciCampiBanca()
+            PulisciCampiBancaCliente()
+            PulisciCampiCommessa()
+            PulisciCampiDocumentiDiRiferimento()
+            PulisciCampiScadenze()
+        End If
+
+        If NonPulireNumeroDocumentoEDataDocumento = False Then
+            NumeroDocumento.Text = ""
+            DataDocumento.Text = FormatDateTime(Now.Date, DateFormat.ShortDate)
+        End If
+
+        Fatturato.Checked = False
+        DocumentoBloccato.Checked = False
+        RitenutaPagata.Checked = False
+        EnasarcoPagato.Checked = False
+        ImpostaDocumentoComePagato.Checked = False
+
+        ' The entry row of Righe stays: a grid with RowCount 1 holds only the empty last row.
+        If Righe.ColumnCount > 0 Then
+            Righe.RowCount = 1
+            PulisciRiga(0)
+        End If
+        GrigliaIvaDocumento.RowCount = 0
+        GrigliaScadenze.RowCount = 0
+        GrigliaRiferimenti.RowCount = 0
+        GrigliaAltriDati.RowCount = 0
+        If ModelloX.Checked Then
+            PulisciVRigheOFT()
+            PulisciCampiRigheOFT()
+        End If
+
+        Modificato = False
+        DocumentoModificato = False
+    End Sub
+
 End Class

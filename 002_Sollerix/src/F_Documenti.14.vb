@@ -477,4 +477,26 @@ Partial Public Class F_Documenti
     End Function
 
 
+    ''' <summary>
+    ''' Empties the customer (holder) fields filled by CaricaDatiAnagrafica.
+    ''' </summary>
+    Public Sub PulisciCampiAnagrafica()
+        IndiceAnagrafica.Text = ""
+        CodiceAnagrafica.Text = ""
+        RagioneSociale.Text = ""
+        Cognome.Text = ""
+        Nome.Text = ""
+        Indirizzo.Text = ""
+        Cap.Text = ""
+        Comune.Text = ""
+        Provincia.Text = ""
+        Stato.Text = ""
+        PartitaIva.Text = ""
+        CodiceFiscale.Text = ""
+        CodiceUfficio.Text = ""
+        PEC.Text = ""
+        Altro.Text = ""
+        SplitPayment.Checked = False
+    End Sub
+
 End Class

@@ -973,4 +973,26 @@ Partial Public Class F_Documenti
 
     End Sub
 
+    ''' <summary>
+    ''' Empties the company's own bank fields (CaricaDatiBancaDaCodice).
+    ''' </summary>
+    Public Sub PulisciCampiBanca()
+        CodiceBanca.Text = ""
+        Banca.Text = ""
+        Agenzia.Text = ""
+        Iban.Text = ""
+        Bic.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Empties the customer's bank fields (CaricaDatiBancaCliente).
+    ''' </summary>
+    Public Sub PulisciCampiBancaCliente()
+        DescrizioneBancaCliente.Text = ""
+        AgenziaBancaCliente.Text = ""
+        IbanBancaCliente.Text = ""
+        BicBancaCliente.Text = ""
+        NoteBancaCliente.Text = ""
+    End Sub
+
 End Class

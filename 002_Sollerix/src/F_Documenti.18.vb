@@ -560,4 +560,75 @@ Partial Public Class F_Documenti
 
     End Sub
 
+    ''' <summary>
+    ''' Sum of the instalments in the due-date grid, added to the customer's open debts by the
+    ''' credit-limit check of the save.
+    ''' </summary>
+    Public Function SommaImportiScadenze() As Double
+        Dim Somma As Double = 0
+        For i As Integer = 0 To GrigliaScadenze.RowCount - 1
+            Somma = Somma + ConvertiInNumero(GrigliaScadenze.Rows(i).Cells(1).FormattedValue)
+        Next
+        ' With no instalments yet, the document's amount due is what the customer will owe.
+        If GrigliaScadenze.RowCount = 0 Then
+            If ConvertiInNumero(NettoDaPagare.Text) <> 0 Then Somma = ConvertiInNumero(NettoDaPagare.Text) Else Somma = ConvertiInNumero(TotaleDocumento.Text)
+        End If
+        Return Somma
+    End Function
+
+    ''' <summary>
+    ''' Brings the schedule (TabellaScadenze) in line with the due-date grid. When the stored
+    ''' instalments differ in count, date or amount (TrovateScadenzeDifferenti) they are deleted with
+    ''' their payments and written again, one per grid row, through CreaNuovaScadenza; otherwise only
+    ''' the customer, payment and bank data of the stored instalments are refreshed.
+    ''' </summary>
+    Public Sub AggionaSituazioneScadenze()
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Stato As String
+        Dim Dare, Avere As Double
+        Dim RiferimentoInterno As String = TipoDocumento.Text & " N° " & NumeroDocumento.Text & SerieDocumento.Text & " del " & DataDocumento.Text
+        Dim RiferimentoFornitore As String = ""
+        Dim Esigibilita As String
+
+        If DaTerzi.Checked Then RiferimentoFornitore = Riferimento.Text & " N° " & NumeroRiferimento.Text & " del " & DataRiferimento.Text
+        If LabelEsigibilitaIva.Text = """IMMEDIATA""" Then Esigibilita = "Immediata" Else Esigibilita = "Differita"
+
+        If TrovateScadenzeDifferenti() Then
+            CancellaScadenzeAssociate()
+            ' A document marked as paid settles each instalment at once.
+            If ImpostaDocumentoComePagato.Checked Then Stato = "Saldata" Else Stato = "Aperta"
+            For i As Integer = 0 To GrigliaScadenze.RowCount - 1
+                Dare = 0
+                Avere = 0
+                If CreaCreditoDebito.Text = "Credito" Then
+                    Avere = ConvertiInNumero(GrigliaScadenze.Rows(i).Cells(1).FormattedValue)
+                Else
+                    Dare = ConvertiInNumero(GrigliaScadenze.Rows(i).Cells(1).FormattedValue)
+                End If
+                CreaNuovaScadenza(CLng(Val(Indice.Text)), CodiceDocumento.Text, CLng(Val(NumeroDocumento.Text)), DateValue(GrigliaScadenze.Rows(i).Cells(0).FormattedValue),
+                                  CLng(Val(IndiceAnagrafica.Text)), RagioneSociale.Text, CStr(i + 1), IIf(DaTerzi.Checked, RiferimentoFornitore, RiferimentoInterno),
+                                  RiferimentoInterno, RiferimentoFornitore, CodicePagamento.Text, Pagamento.Text, CodiceBanca.Text, Banca.Text,
+                                  Dare, Avere, IIf(Stato = "Saldata", 0, Dare + Avere), Stato, CodiceAgente.Text, Agente.Text, Esigibilita, RegistroIva.Text,
+                                  CLng(Val(IndiceCommessa.Text)), CodiceCommessa.Text, ConvertiTrueFalse(RiBaPagamentoManuale.Checked), ConvertiTrueFalse(BonificoPagamentoManuale.Checked),
+                                  DescrizioneBancaCliente.Text, IbanBancaCliente.Text)
+            Next
+        Else
+            g_Comando = "UPDATE TabellaScadenze SET IndiceAnagrafica = ?, Anagrafica = ?, CodicePagamento = ?, Pagamento = ?, CodiceBanca = ?, Banca = ?, RiferimentoDocumentoInterno = ?, CodiceAgente = ?, Agente = ? WHERE IndiceDocumentoAssociato = ?"
+            Comando.Parameters.AddWithValue("@IndiceAnagrafica", CInt(Val(IndiceAnagrafica.Text)))
+            Comando.Parameters.AddWithValue("@Anagrafica", RagioneSociale.Text)
+            Comando.Parameters.AddWithValue("@CodicePagamento", CodicePagamento.Text)
+            Comando.Parameters.AddWithValue("@Pagamento", Pagamento.Text)
+            Comando.Parameters.AddWithValue("@CodiceBanca", CodiceBanca.Text)
+            Comando.Parameters.AddWithValue("@Banca", Banca.Text)
+            Comando.Parameters.AddWithValue("@RiferimentoDocumentoInterno", RiferimentoInterno)
+            Comando.Parameters.AddWithValue("@CodiceAgente", CodiceAgente.Text)
+            Comando.Parameters.AddWithValue("@Agente", Agente.Text)
+            Comando.Parameters.AddWithValue("@IndiceDocumentoAssociato", CInt(Val(Indice.Text)))
+            Comando.CommandText = g_Comando
+            Comando.Connection = ConnessioneDB
+            Comando.ExecuteNonQuery()
+            Comando.Dispose()
+        End If
+    End Sub
+
 End Class

@@ -128,9 +128,9 @@ Partial Public Class F_Documenti
                     Righe.Rows(Conta).Cells(NumColNumeroLotto).Value = ""
                 End If
                 If Not IsDBNull(DatiRighe("ScadenzaLotto")) Then
-                    ' An expiry date that fails IsDateBratevia is shown as empty instead of being
+                    ' An expiry date that fails IsDateCris is shown as empty instead of being
                     ' kept as invalid text.
-                    If IsDateBratevia(DatiRighe("ScadenzaLotto")) = True Then
+                    If IsDateCris(DatiRighe("ScadenzaLotto")) = True Then
                         Righe.Rows(Conta).Cells(NumColScadenzaLotto).Value = DatiRighe("ScadenzaLotto")
                     Else
                         Righe.Rows(Conta).Cells(NumColScadenzaLotto).Value = ""
@@ -189,7 +189,7 @@ Partial Public Class F_Documenti
                         Stringa = Stringa & "'" & Replace(Trim(ConvertiInStringa(Righe.Rows(Conta).Cells(NumColNumeroLotto).FormattedValue)), "'", "''") & "', "
                         ' An expiry date is written as a quoted date string only when it
                         ' validates. Otherwise the column gets Null.
-                        If IsDateBratevia(Righe.Rows(Conta).Cells(NumColScadenzaLotto).FormattedValue) Then
+                        If IsDateCris(Righe.Rows(Conta).Cells(NumColScadenzaLotto).FormattedValue) Then
                             Stringa = Stringa & "'" & DateValue(Righe.Rows(Conta).Cells(NumColScadenzaLotto).FormattedValue) & "', "
                         Else
                             Stringa = Stringa & "Null, "

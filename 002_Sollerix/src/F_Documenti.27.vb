@@ -331,7 +331,7 @@ Partial Public Class F_Documenti
     ''' <summary>
     ''' There is no Handles clause, so this handler runs only if it is attached with AddHandler.
     ''' </summary>
-    Private Sub F_Documenti_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub F_Documenti_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
 
         ' Without a current cell there is no column to filter on.
         If Righe.CurrentCell Is Nothing Then Exit Sub

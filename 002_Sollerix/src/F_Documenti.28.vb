@@ -89,7 +89,7 @@ Partial Public Class F_Documenti
 
     End Sub
 
-    Private Sub F_Documenti_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub F_Documenti_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' Every branch below indexes the current row, so nothing is done without a current cell.
         If Righe.CurrentCell Is Nothing Then Exit Sub
 
@@ -284,7 +284,7 @@ Partial Public Class F_Documenti
         End If
     End Sub
 
-    Private Sub F_Documenti_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub F_Documenti_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyUp
         ' Errors in any statement are skipped and execution goes on with the next one.
         On Error Resume Next
         Select Case Righe.CurrentCell.ColumnIndex

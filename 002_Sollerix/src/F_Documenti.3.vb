@@ -12,7 +12,7 @@ Partial Public Class F_Documenti
     ''' cleared here, so they apply to this opening only. In those cases the saved size is not
     ''' restored, and it is not written back on close.
     ''' </summary>
-    Private Sub F_Documenti_Shown(sender As Object, e As EventArgs)
+    Private Sub F_Documenti_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         NonSalvareDimensioniFormInChiusura = False
         If g_FormDocumentiApertoDaBanco = True Then
@@ -44,7 +44,7 @@ Partial Public Class F_Documenti
 
     End Sub
 
-    Private Sub F_Documenti_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_Documenti_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         PosizionaComboTipoPrezzi()
         ' The column grows one pixel per pixel of form width beyond 1030. For example, width 1280
         ' gives 250 and width 1400 gives 370.
@@ -62,7 +62,7 @@ Partial Public Class F_Documenti
     ''' it is handled, so the reload happens once per request.
     ''' </summary>
     Private Sub F_Documenti_Activated(ByVal sender As Object, _
-    ByVal e As System.EventArgs)
+    ByVal e As System.EventArgs) Handles Me.Activated
 
         ScadenzeManuali.TabStop = False
         ScadenzeAutomatiche.TabStop = False
@@ -171,7 +171,7 @@ Partial Public Class F_Documenti
 
     End Sub
 
-    Private Sub F_Documenti_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub F_Documenti_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Errors are ignored from here to the end, so a failure closing other forms or writing
         ' settings never blocks closing.
@@ -209,6 +209,110 @@ Partial Public Class F_Documenti
         On Error GoTo 0
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Prepares the editor: title, grids, lists, saved choices, warehouses and the towns archive,
+    ''' then shows what the opener asked for: the document in g_IndiceDocumento, or a new document
+    ''' of the code chosen in the main window's menu (g_CodiceDocumentoSelezionatoInGrigliaAvvio),
+    ''' else of the default code.
+    ''' </summary>
+    Private Sub F_Documenti_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim CodiceDaAprire As String
+
+        If g_IconaFormImposta = True Then Me.Icon = g_IconaForm
+
+        TitoloFormDefault = "Sollerix    -    Documenti"
+        Select Case g_TipoDatabaseUtilizzato
+            Case "Access"
+                TitoloFormDefault = TitoloFormDefault & "    -    Azienda: " & Chr(34) & Path.GetFileNameWithoutExtension(g_DBNome) & Chr(34)
+            Case "SQLServerLocale"
+                TitoloFormDefault = TitoloFormDefault & "    -    Azienda: " & Chr(34) & g_NomeDatabaseSQLLocale & Chr(34)
+        End Select
+        Me.Text = TitoloFormDefault
+
+        If ControllaEsistenzaDocumentiConfigurati() = False Then
+            MsgBox("Attenzione, nessun tipo di documento attivo: configurare i documenti prima di proseguire!", MsgBoxStyle.Critical)
+        End If
+
+        ' Towns archive used by the town and postcode lookups.
+        ConnessioneDBCOMUNI = New OleDbConnection
+        If File.Exists(g_PercorsoArchivioComuniASShared) Then
+            g_StringaConnessioneDBCOMUNI = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoArchivioComuniASShared
+        Else
+            g_StringaConnessioneDBCOMUNI = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoArchivioComuniOLD
+        End If
+
+        Righe.DefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Regular)
+        Righe.ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Regular)
+        Righe.DefaultCellStyle.ForeColor = Color.Black
+        If g_ArchivioinCloud = True Then TimerGrigliaArticoli.Interval = 200 Else TimerGrigliaArticoli.Interval = 50
+
+        Viewer1.Visible = False
+        LinkLabelChiudiAnteprimaDocumento.Visible = False
+        GroupBoxArticoli.Visible = False
+
+        LabelCampo1.Text = g_NomeCampo1Articolo
+        LabelCampo2.Text = g_NomeCampo2Articolo
+        LabelCampo3.Text = g_NomeCampo3Articolo
+        LabelCampo4.Text = g_NomeCampo4Articolo
+        CaricaCampo1()
+        CaricaCampo2()
+        CaricaCampo3()
+        CaricaCampo4()
+        Campo1.Text = LeggiVarString("F_Documenti_Campo1")
+        Campo2.Text = LeggiVarString("F_Documenti_Campo2")
+        Campo3.Text = LeggiVarString("F_Documenti_Campo3")
+        Campo4.Text = LeggiVarString("F_Documenti_Campo4")
+        PredefinitoPartitaIva.Checked = Converti10(LeggiVarInteger("F_Documenti_PredefinitoPartitaIva"))
+        PredefinitoCodiceFiscale.Checked = Not PredefinitoPartitaIva.Checked
+        NascondiPrezzoDiAcquisto.Checked = Converti10(LeggiVarInteger("F_Documenti_NascondiPrezzoDiAcquisto"))
+        CercaIniziali.Checked = Converti10(LeggiVarInteger("F_Documenti_CercaIniziali"))
+        CercaInQualunqueParte.Checked = Not CercaIniziali.Checked
+
+        CaricaMagazzini()
+
+        PulisciGrigliaRighe()
+        DimensionaGrigliaRighe()
+        DimensionaGrigliaScadenze()
+        DimensionaGrigliaRiferimenti()
+        DimensionaGrigliaAltriDati()
+        DimensionaGrigliaTotaliImporti()
+        DimensionaGrigliaTotaliQuantita()
+        AggiornaGrigliaIva()
+
+        CaricaCombo()
+        CaricaAgenti()
+        CaricaPagamenti()
+        CaricaCodiciBanche()
+        CaricaComboCommesse()
+        CaricaComboRagioneSociale()
+
+        ' The type list selects the default type while it loads; the opener's choice wins.
+        CaricaDocumenti()
+        If g_CodiceDocumentoSelezionatoInGrigliaAvvio <> "" Then
+            CodiceDaAprire = g_CodiceDocumentoSelezionatoInGrigliaAvvio
+            g_CodiceDocumentoSelezionatoInGrigliaAvvio = ""
+        Else
+            CodiceDaAprire = g_CodiceDocumentoPredefinito
+        End If
+        If CodiceDaAprire <> "" And CodiceDaAprire <> CodiceDocumento.Text Then
+            CodiceDocumento.Text = CodiceDaAprire
+            Doc.SelectedIndex = CodiceDocumento.SelectedIndex
+        End If
+        CodiceMagazzino.Text = g_CodiceMagazzino
+
+        If g_IndiceDocumento <> 0 Then
+            Indice.Text = g_IndiceDocumento
+            g_IndiceDocumento = 0
+            CaricaDocumento()
+        ElseIf CodiceDocumento.Text <> "" Then
+            NuovoDocumento_Click(Me, EventArgs.Empty)
+        End If
+        Modificato = False
+
+        TimerAvvio.Interval = 100
+        TimerAvvio.Start()
     End Sub
 
 End Class

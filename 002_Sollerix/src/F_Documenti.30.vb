@@ -2,6 +2,8 @@ Partial Public Class F_Documenti
     Inherits System.Windows.Forms.Form
 
     Private Sub Righe_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Righe.CellEnter
+        ' The grid raises CellEnter while PulisciGrigliaRighe is still building its columns.
+        If Righe.ColumnCount <= NumColAltriDati Then Exit Sub
 
         Me.KeyPreview = True        'Indica che solo questo form utilizza la gestione dello scorrimento della griglia con il tasto "Invio"
         RigaAttuale = Righe.CurrentCell.RowIndex

@@ -8,7 +8,7 @@ Partial Public Class F_Documenti
 
         Dim daterzi As Boolean
         Dim CreDeb As String
-        Dim cmd As New System.Data.OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand
         Dim TestoEsigibilita As String
 
 
@@ -206,9 +206,9 @@ Partial Public Class F_Documenti
         ' and continues with the next one.
         On Error Resume Next
 
-        Dim cmd As New System.Data.OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand
         Dim Contatore As Integer
-        Dim Lettore As System.Data.OleDb.OleDbDataReader
+        Dim Lettore As OleDb.OleDbDataReader
         Dim NumeroRiga As Integer
         Dim ArticoloInRigaUnica As Boolean
         Dim TipologiaPrezziDistinta As String

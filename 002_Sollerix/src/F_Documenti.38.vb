@@ -370,4 +370,48 @@ Partial Public Class F_Documenti
         End If
 
     End Sub
+    ''' <summary>
+    ''' Fills the warehouse combos (codes and descriptions in step), as F_CreazioneMultiplaDocumenti
+    ''' does, and selects the default warehouse.
+    ''' </summary>
+    Public Sub CaricaMagazzini()
+        NonChiedereDiModificareIMgazziniDiOgniArticolo = True
+        CodiceMagazzino.Text = ""
+        CodiceMagazzino.Items.Clear()
+        Magazzino.Text = ""
+        Magazzino.Items.Clear()
+        If g_EsistenzaPiuMagazzini Then
+            For Indice As Integer = 1 To 99
+                If VMagazzini(Indice, 1) = "" Then Exit For
+                CodiceMagazzino.Items.Add(VMagazzini(Indice, 1))
+                Magazzino.Items.Add(VMagazzini(Indice, 2))
+            Next
+            Magazzino.Enabled = True
+        Else
+            CodiceMagazzino.Items.Add(g_CodiceMagazzino & "")
+            Magazzino.Items.Add(g_DescrizioneMagazzino & "")
+            Magazzino.Enabled = False
+        End If
+        CodiceMagazzino.Text = g_CodiceMagazzino
+        Magazzino.Text = g_DescrizioneMagazzino
+        NonChiedereDiModificareIMgazziniDiOgniArticolo = False
+    End Sub
+
+    Private Sub Magazzino_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Magazzino.SelectedIndexChanged
+        If Magazzino.SelectedIndex < 0 Or Magazzino.SelectedIndex >= CodiceMagazzino.Items.Count Then Exit Sub
+        CodiceMagazzino.Text = CodiceMagazzino.Items.Item(Magazzino.SelectedIndex)
+    End Sub
+
+    Private Sub CodiceMagazzino_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceMagazzino.SelectedIndexChanged
+        If CodiceMagazzino.SelectedIndex < 0 Or CodiceMagazzino.SelectedIndex >= Magazzino.Items.Count Then Exit Sub
+        Magazzino.SelectedIndex = CodiceMagazzino.SelectedIndex
+        ' The picker follows the warehouse; otherwise the lines may follow it too.
+        If GroupBoxArticoli.Visible = True Then
+            AggiornaGrigliaArticoli()
+        ElseIf NonChiedereDiModificareIMgazziniDiOgniArticolo = False Then
+            CambiaMagazziniInRighe()
+        End If
+        If NonChiedereDiModificareIMgazziniDiOgniArticolo = False Then Modificato = True
+    End Sub
+
 End Class

@@ -629,4 +629,16 @@ Partial Public Class F_Documenti
     Private Sub DescrizioneRic_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DescrizioneRic.KeyUp
         TimerGrigliaArticoli.Start()
     End Sub
+    ''' <summary>
+    ''' Refills the item picker from the search boxes, the free fields, the warehouse and the price
+    ''' list named in LabelListinoInUso (the text between the quotes).
+    ''' </summary>
+    Public Sub AggiornaGrigliaArticoli()
+        Dim Listino As String = "Vendita 1"
+        Dim Parti() As String = Split(LabelListinoInUso.Text, """")
+        If Parti.Length >= 3 Then Listino = Trim(Parti(1))
+        RiempiGrigliaArticoliDocumento(GrigliaArticoli, CodiceRic.Text, DescrizioneRic.Text, CercaIniziali.Checked, Campo1.Text, Campo2.Text, Campo3.Text, Campo4.Text,
+                                       CodiceMagazzino.Text, Listino, Not NascondiPrezzoDiAcquisto.Checked)
+    End Sub
+
 End Class

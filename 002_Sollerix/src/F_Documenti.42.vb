@@ -167,8 +167,8 @@ Partial Public Class F_Documenti
         End If
     End Sub
     Public Sub CaricaSerieTrasforma()
-        Dim DRS As System.Data.OleDb.OleDbDataReader
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim DRS As OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
         ' Cleared first so a code with no table row leaves the series empty and not stale.
         SerieDocumentoTrasforma.Text = ""
         g_Comando = "Select Serie FROM TabellaTipiDiDocumenti WHERE codice = '" & ConvertiInStringa(CodiceDocumentoTrasforma.Text) & "'"
@@ -182,8 +182,8 @@ Partial Public Class F_Documenti
         DRS.Close()
     End Sub
     Public Sub CaricaTipoDocumentoTrasforma()
-        Dim DRS As System.Data.OleDb.OleDbDataReader
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim DRS As OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
         g_Comando = "Select Documento, Gruppo, TipoDocumentoFatturaElettronica FROM TabellaTipiDiDocumenti where Codice = '" & ConvertiInStringa(CodiceDocumentoTrasforma.Text) & "' "
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
@@ -230,7 +230,7 @@ Partial Public Class F_Documenti
     Private Sub DataDocumentoTrasforma_LostFocus(sender As Object, e As System.EventArgs) Handles DataDocumentoTrasforma.LostFocus
         DataDocumentoTrasforma.Text = ConvertiInData(DataDocumentoTrasforma.Text)
         ' A text that does not convert to a valid date is replaced with today's date.
-        If IsDateBratevia(DataDocumentoTrasforma.Text) = False Then DataDocumentoTrasforma.Text = Now.Date
+        If IsDateCris(DataDocumentoTrasforma.Text) = False Then DataDocumentoTrasforma.Text = Now.Date
     End Sub
     ''' <summary>
     ''' Order matters: the type is loaded first because it fills GruppoNumerazioneTrasforma, which
@@ -258,8 +258,8 @@ Partial Public Class F_Documenti
     ''' series is not part of the query.
     ''' </summary>
     Public Sub ProponiNumeroDocumentoTrasforma()
-        Dim DRS As System.Data.OleDb.OleDbDataReader
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim DRS As OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
         ' With no valid date there is no year to filter on, so the current number is left
         ' untouched.
         If IsDate(DataDocumentoTrasforma.Text) = False Then Exit Sub
@@ -287,8 +287,8 @@ Partial Public Class F_Documenti
     ''' the user is warned here and True is returned.
     ''' </summary>
     Public Function EsistenzaDocumentoDaCreareInTrasformazione() As Boolean
-        Dim DRS As System.Data.OleDb.OleDbDataReader
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim DRS As OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
         EsistenzaDocumentoDaCreareInTrasformazione = False
         ' Val reads leading digits only: "12a" gives 12, and a non-numeric text gives 0.
         g_Comando = " Select Indice FROM TabellaDocumenti WHERE year(datevalue(DataDocumento)) = " & Year(DateValue(DataDocumentoTrasforma.Text)) & "  and CodiceDocumento = '" & ConvertiInStringa(CodiceDocumentoTrasforma.Text) & "' and NumeroDocumento = " & Val(NumeroDocumentoTrasforma.Text) & " " & " and SerieDocumento = '" & ConvertiInStringa(SerieDocumentoTrasforma.Text) & "' "

@@ -10,8 +10,8 @@ Partial Public Class F_Documenti
 #Region "Trasforma Documento"
 
     Public Sub Trasforma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trasforma.Click
-        Dim Comando As New Data.OleDb.OleDbCommand
-        Dim Comando2 As New Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Comando2 As New OleDb.OleDbCommand
 
         Dim CodiceFiscaleTemp As String
         Dim Interrogazione2 As String

@@ -410,7 +410,7 @@ L0:
         VRigaOFT(VRigaTMP, 5) = FormatNumber(ConvertiInNumero(PrezzoUnitarioOFT.Text) * ConvertiInNumero(QtaOFT.Text), DecimaliPrezzoDocumento, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         VRigaOFT(VRigaTMP, 6) = RigaOFT.Rtf
     End Sub
-    Private Sub RigaOFT_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub RigaOFT_TextChanged(sender As Object, e As System.EventArgs) Handles RigaOFT.TextChanged
         InserisciRigaInvettoreOFT(ScrollBarRigheOFT.Value)
     End Sub
 

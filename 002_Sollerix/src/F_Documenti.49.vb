@@ -555,4 +555,16 @@ InizioQuery:
         F_GuadagnoDocumento.Dispose()
         Cursor = Cursors.Default
     End Sub
+    ''' <summary>
+    ''' Empties the job-order fields filled by CaricaDatiCommessa.
+    ''' </summary>
+    Public Sub PulisciCampiCommessa()
+        NonAggiornareCommessa = True
+        IndiceCommessa.Text = ""
+        CodiceCommessa.Text = ""
+        DescrizioneCommessa.Text = ""
+        AnnotazioniCommessa.Text = ""
+        NonAggiornareCommessa = False
+    End Sub
+
 End Class

@@ -202,7 +202,7 @@ Partial Public Class F_Documenti
     End Sub
 
     Public Sub AggiornaEnasarcoAnagrafica()
-        If Not IsDateBratevia(DataDocumento.Text) Or Not IsDateBratevia(DataRiferimentoEnasarco.Text) Then Exit Sub
+        If Not IsDateCris(DataDocumento.Text) Or Not IsDateCris(DataRiferimentoEnasarco.Text) Then Exit Sub
         LabelCalcoloEnasarco.Text = "Tot. Cliente al " & DateValue(DataRiferimentoEnasarco.Text) & " »"
         If CreaCredito.Checked Then LabelCalcoloEnasarcoImporto.Text = FormatNumber(TotaleEnasarcoAnnoAnagrafica + (ConvertiInNumeroPerDB(TotaleImponibileEnasarco.Text) / 100 * ConvertiInNumero(PercentualeCalcoloEnasarco.Text)), g_DecimaliValuta)
         If CreaDebito.Checked Then LabelCalcoloEnasarcoImporto.Text = FormatNumber(TotaleEnasarcoAnnoAnagrafica - (ConvertiInNumeroPerDB(TotaleImponibileEnasarco.Text) / 100 * ConvertiInNumero(PercentualeCalcoloEnasarco.Text)), g_DecimaliValuta)
@@ -234,7 +234,7 @@ Partial Public Class F_Documenti
     End Sub
 
     Public Sub AggiornaRitenutaAnagrafica()
-        If Not IsDateBratevia(DataDocumento.Text) Then Exit Sub
+        If Not IsDateCris(DataDocumento.Text) Then Exit Sub
         LabelCalcoloRitenuta.Text = "Ritenute al " & DateValue(DataDocumento.Text) & " »"
         If CreaCredito.Checked Then LabelCalcoloRitenutaImporto.Text = FormatNumber(TotaleRitenutaAnnoAnagrafica + (ConvertiInNumeroPerDB(TotaleRitenuta.Text) * -1), g_DecimaliValuta)
         If CreaDebito.Checked Then LabelCalcoloRitenutaImporto.Text = FormatNumber(TotaleRitenutaAnnoAnagrafica - (ConvertiInNumeroPerDB(TotaleRitenuta.Text) * -1), g_DecimaliValuta)
@@ -243,7 +243,7 @@ Partial Public Class F_Documenti
     Private Sub DataRiferimentoEnasarco_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataRiferimentoEnasarco.DoubleClick
         'seleziono la data dal calendario INIZIO
         On Error Resume Next
-        If Not IsDateBratevia(DataRiferimentoEnasarco.Text) Then g_DataSelezionata = DataDocumento.Text Else g_DataSelezionata = DataRiferimentoEnasarco.Text
+        If Not IsDateCris(DataRiferimentoEnasarco.Text) Then g_DataSelezionata = DataDocumento.Text Else g_DataSelezionata = DataRiferimentoEnasarco.Text
         F_Calendario.ShowDialog()
         If Not g_DataSelezionata = DataRiferimentoEnasarco.Text Then
             DataRiferimentoEnasarco.Text = g_DataSelezionata
@@ -266,7 +266,7 @@ Partial Public Class F_Documenti
 
     Private Sub DataRiferimentoEnasarco_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataRiferimentoEnasarco.TextChanged
         If AbilitaEnasarco.Enabled Then
-            If IsDateBratevia(DataRiferimentoEnasarco.Text) Then
+            If IsDateCris(DataRiferimentoEnasarco.Text) Then
                 ValorizzaVariabiliEnasarco(CStr(Year(DateValue(DataRiferimentoEnasarco.Text))))
                 PercentualeEnasarco.Text = g_EnasarcoProposto
                 PercentualeCalcoloEnasarco.Text = g_PercentualeCalcoloEnasarcoProposto

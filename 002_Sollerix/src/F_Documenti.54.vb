@@ -741,4 +741,54 @@ Partial Public Class F_Documenti
 
     End Sub
 
+    ''' <summary>
+    ''' Adds, above the entry row, a discount line for a total amount asked to the user: a negative
+    ''' price on one unit, with the VAT code of the first line that has one.
+    ''' </summary>
+    Private Sub InserisciTotaleScontoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InserisciTotaleScontoToolStripMenuItem.Click
+        Dim Importo As Double
+        Dim CodiceIva As String = ""
+        Dim Riga As Integer
+
+        Importo = ConvertiInNumero(InputBox("Importo totale dello sconto da inserire:", "Inserisci totale sconto"))
+        If Importo = 0 Then Exit Sub
+        For R As Integer = 0 To Righe.RowCount - 2
+            If Trim(Convert.ToString(Righe.Rows(R).Cells(NumColCodiceIva).Value)) <> "" Then
+                CodiceIva = Trim(Convert.ToString(Righe.Rows(R).Cells(NumColCodiceIva).Value))
+                Exit For
+            End If
+        Next
+        If CodiceIva = "" Then
+            MsgBox("Attenzione, inserire prima le righe del documento!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
+        Righe.Rows.Insert(Righe.RowCount - 1, 1)
+        Riga = Righe.RowCount - 2
+        Righe.Rows(Riga).Cells(NumColDescrizione).Value = "Sconto"
+        Righe.Rows(Riga).Cells(NumColQta).Value = FormatNumber(1, DecimaliQtaDocumento)
+        Righe.Rows(Riga).Cells(NumColPrezzoUnitario).Value = FormatNumber(-Math.Abs(Importo), DecimaliPrezzoDocumento)
+        Righe.Rows(Riga).Cells(NumColCodiceIva).Value = CodiceIva
+        Righe.Rows(Riga).Cells(NumColArticolo).Value = 0
+        Righe.Rows(Riga).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(Riga), g_DecimaliValuta)
+        CalcolaTotali()
+        Modificato = True
+    End Sub
+
+    ''' <summary>
+    ''' Hands the item lines of the document to the counter sale (F_Banco), which then registers
+    ''' them as a new counter document.
+    ''' </summary>
+    Private Sub EsportaArticoliInVenditaAlBancoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EsportaArticoliInVenditaAlBancoToolStripMenuItem.Click
+        Dim Esportati As Integer = 0
+        F_Banco.Show()
+        For R As Integer = 0 To Righe.RowCount - 2
+            If Val(Convert.ToString(Righe.Rows(R).Cells(NumColArticolo).Value)) = 1 Then
+                If F_Banco.AggiungiArticolo(Trim(Convert.ToString(Righe.Rows(R).Cells(NumColCodice).Value)), ConvertiInNumero(Righe.Rows(R).Cells(NumColQta).FormattedValue)) Then Esportati += 1
+            End If
+        Next
+        F_Banco.BringToFront()
+        MsgBox("Articoli esportati in vendita al banco: " & Esportati, MsgBoxStyle.Information)
+    End Sub
+
 End Class

@@ -560,4 +560,112 @@ Partial Public Class F_Documenti
 
     End Sub
 
+    ''' <summary>
+    ''' Keeps column 6 of GrigliaAltriDati (the grid row of Righe an extra-data row belongs to) in
+    ''' step when a line is inserted at, or deleted from, position Riga.
+    ''' </summary>
+    Public Sub RiallineaNumeriRiga(ByVal Operazione As String, ByVal Riga As Integer)
+        For R As Integer = 0 To GrigliaAltriDati.RowCount - 1
+            Dim NumeroRiga As Integer = Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue)
+            If Operazione = "Inserimento" And NumeroRiga >= Riga Then
+                GrigliaAltriDati.Rows(R).Cells(6).Value = NumeroRiga + 1
+            End If
+            If Operazione = "Cancellazione" And NumeroRiga > Riga Then
+                GrigliaAltriDati.Rows(R).Cells(6).Value = NumeroRiga - 1
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Removes the extra-data rows linked to line Riga of Righe.
+    ''' </summary>
+    Public Sub CancellaRigheCorrispondentiAltriDati(ByVal Riga As Integer)
+        For R As Integer = GrigliaAltriDati.RowCount - 1 To 0 Step -1
+            If Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = Riga Then GrigliaAltriDati.Rows.RemoveAt(R)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Colours the "Altri Dati" button of each line that has extra data, and resets the others.
+    ''' </summary>
+    Public Sub ColoraPulsanteAltriDati()
+        For Riga As Integer = 0 To Righe.RowCount - 1
+            Dim ConDati As Boolean = False
+            For R As Integer = 0 To GrigliaAltriDati.RowCount - 1
+                If Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = Riga Then
+                    ConDati = True
+                    Exit For
+                End If
+            Next
+            If ConDati Then
+                Righe.Rows(Riga).Cells(NumColAltriDati).Style.BackColor = Color.LightGreen
+                Righe.Rows(Riga).Cells(NumColAltriDati).Style.Font = New Font("Arial", 9, FontStyle.Bold)
+            Else
+                Righe.Rows(Riga).Cells(NumColAltriDati).Style.BackColor = Color.Empty
+                Righe.Rows(Riga).Cells(NumColAltriDati).Style.Font = Nothing
+            End If
+        Next
+    End Sub
+
+    Private Sub DatiFE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CausaleFE.TextChanged, TipoDato.TextChanged, RiferimentoTesto.TextChanged, RiferimentoNumero.TextChanged, RiferimentoData.TextChanged
+        Modificato = True
+    End Sub
+
+    Private Sub RiferimentoNumero_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RiferimentoNumero.LostFocus
+        ' Shown as loaded: with the currency's decimals, and blank when zero.
+        If ConvertiInNumeroPerDB(RiferimentoNumero.Text) = 0 Then
+            RiferimentoNumero.Text = ""
+        Else
+            RiferimentoNumero.Text = FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), g_DecimaliValuta)
+        End If
+    End Sub
+
+    Private Sub RiferimentoData_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RiferimentoData.DoubleClick
+        On Error Resume Next
+        g_DataSelezionata = RiferimentoData.Text
+        F_Calendario.ShowDialog()
+        If g_DataSelezionata <> "" Then RiferimentoData.Text = g_DataSelezionata
+        On Error GoTo 0
+    End Sub
+
+    Private Sub RiferimentoData_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RiferimentoData.LostFocus
+        RiferimentoData.Text = ConvertiInData(RiferimentoData.Text)
+        If IsDateCris(RiferimentoData.Text) = False Then RiferimentoData.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Copies the e-invoice header data (reason, data type, references) of the latest document
+    ''' with this code, as CaricaDatiUltimoDocumento does for the transport data.
+    ''' </summary>
+    Private Sub CaricaDatiFEUltimoDocumento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CaricaDatiFEUltimoDocumento.Click
+        Dim cmd0 As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+
+        g_Comando = " select * from TabellaDocumenti where CodiceDocumento = ? and Indice <> ? ORDER BY DataDocumento Desc, NumeroDocumento DESC "
+        cmd0.CommandText = g_Comando
+        cmd0.Parameters.AddWithValue("@CodiceDocumento", CodiceDocumento.Text)
+        cmd0.Parameters.AddWithValue("@Indice", CInt(Val(Indice.Text)))
+        cmd0.Connection = ConnessioneDB
+        Lettore = cmd0.ExecuteReader()
+
+        CausaleFE.Text = ""
+        TipoDato.Text = ""
+        RiferimentoTesto.Text = ""
+        RiferimentoNumero.Text = ""
+        RiferimentoData.Text = ""
+
+        If Lettore.HasRows = True Then
+            Lettore.Read()
+            If Not IsDBNull(Lettore("CausaleFE")) Then CausaleFE.Text = Lettore("CausaleFE")
+            If Not IsDBNull(Lettore("TipoDato")) Then TipoDato.Text = Lettore("TipoDato")
+            If Not IsDBNull(Lettore("RiferimentoTesto")) Then RiferimentoTesto.Text = Lettore("RiferimentoTesto")
+            If Not IsDBNull(Lettore("RiferimentoNumero")) Then
+                If ConvertiInNumeroPerDB(Lettore("RiferimentoNumero")) <> 0 Then RiferimentoNumero.Text = FormatNumber(Lettore("RiferimentoNumero"), g_DecimaliValuta)
+            End If
+            If Not IsDBNull(Lettore("RiferimentoData")) Then RiferimentoData.Text = Lettore("RiferimentoData")
+        End If
+
+        Lettore.Close()
+    End Sub
+
 End Class

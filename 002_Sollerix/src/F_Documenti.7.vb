@@ -488,4 +488,25 @@ Partial Public Class F_Documenti
         Modificato = False
     End Sub
 
+    ''' <summary>
+    ''' Sets the year suffix shown after the document number (for example "/2024"), taken from the
+    ''' document date; Trasforma appends it to the numbers it shows.
+    ''' </summary>
+    Public Sub AggiornaLabelAnnoNumerazione()
+        If IsDateCris(DataDocumento.Text) Then
+            LabelAnnoNumerazione.Text = "/" & Year(DateValue(DataDocumento.Text))
+        Else
+            LabelAnnoNumerazione.Text = ""
+        End If
+    End Sub
+
+    Private Sub LabelNumeroDocumento_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelNumeroDocumento.TextChanged
+        ' The year label's position depends on whether the number caption reads "Prot.".
+        If LabelNumeroDocumento.Text = "Prot." Then
+            LabelAnnoNumerazione.Left = 307
+        Else
+            LabelAnnoNumerazione.Left = 293
+        End If
+    End Sub
+
 End Class

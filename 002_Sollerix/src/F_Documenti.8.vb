@@ -862,12 +862,12 @@ Partial Public Class F_Documenti
 
     End Function
 
-    Private Sub CodiceDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CodiceDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodiceDocumento.TextChanged
         Modificato = True
     End Sub
 
 
-    Private Sub TipoDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TipoDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TipoDocumento.TextChanged
         Modificato = True
     End Sub
 
@@ -879,7 +879,7 @@ Partial Public Class F_Documenti
     End Sub
 
 
-    Private Sub SerieDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SerieDocumento_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SerieDocumento.TextChanged
 
         Modificato = True
 
@@ -973,5 +973,29 @@ Partial Public Class F_Documenti
 
     End Sub
 
+
+    ''' <summary>
+    ''' Agent commission of the document, computed as InserisciMovimentoInTabellaMovimentiAgenti
+    ''' does: each line's taxable amount times its commission rate, or, in the simplified model,
+    ''' the document's taxable amount less collection expenses times the agent's rate.
+    ''' </summary>
+    Public Function InserisciRigaProvvigioneDebito() As Double
+        Dim Provvigione As Double = 0
+        Dim Imponibile As Double
+        If ModelloX.Checked = False Then
+            For i As Integer = 0 To Righe.RowCount - 2
+                If IvaInclusa.Checked = False Then
+                    Imponibile = ConvertiInNumero(Righe.Rows(i).Cells(NumColPrezzoTotale).FormattedValue)
+                    Provvigione = Provvigione + (Imponibile / 100) * ConvertiInNumero(Righe.Rows(i).Cells(5).FormattedValue)
+                Else
+                    Imponibile = FormatNumber(ConvertiInNumero(Righe.Rows(i).Cells(NumColImponibile).FormattedValue), g_DecimaliValuta)
+                    Provvigione = FormatNumber(Provvigione + (Imponibile / 100) * ConvertiInNumero(Righe.Rows(i).Cells(5).FormattedValue), g_DecimaliValuta)
+                End If
+            Next
+        Else
+            Provvigione = (CalcolaTotaleImponibileOFT() - ConvertiInNumero(ImportoSpeseIncasso.Text)) / 100 * ConvertiInNumeroPerDB(PercentualeProvvigioneAgente.Text)
+        End If
+        Return Provvigione
+    End Function
 
 End Class

@@ -282,9 +282,9 @@ Partial Public Class F_Documenti
     Function DocumentoEsistenteMaSenzaCliente() As Boolean
 
 
-        Dim Comando As New Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim Sql As String
-        Dim Lettore As Data.OleDb.OleDbDataReader
+        Dim Lettore As OleDb.OleDbDataReader
 
         DocumentoEsistenteMaSenzaCliente = False
 
@@ -320,9 +320,9 @@ Partial Public Class F_Documenti
     Function DocumentoEsistenteMaConImportoDiverso() As Boolean
 
 
-        Dim Comando As New Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim Sql As String
-        Dim Lettore As Data.OleDb.OleDbDataReader
+        Dim Lettore As OleDb.OleDbDataReader
 
 
         DocumentoEsistenteMaConImportoDiverso = False

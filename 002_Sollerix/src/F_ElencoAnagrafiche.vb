@@ -1,13 +1,33 @@
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class F_ElencoAnagrafiche
     Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    ' The filter query that AggiornaGriglia builds and the print and export pieces reuse.
+    Private Query As String
 
     Friend WithEvents ZonaDestinazione As System.Windows.Forms.ComboBox
 
     Private NonEseguireAggiorna As Boolean
 
-    Private Sub F_ElencoAnagrafiche_Shown(sender As Object, e As EventArgs)
+    Private Sub F_ElencoAnagrafiche_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If File.Exists(g_CartellaCondivisa & "\ResizeForm.ini") Then
             ' With "No", the saved size is used and the form is centred. With "Si", the form is
             ' maximized. Any other value, or no file, keeps the designer size.
@@ -33,7 +53,7 @@ Partial Public Class F_ElencoAnagrafiche
 
     End Sub
 
-    Private Sub F_ElencoAnagrafiche_Activated(sender As Object, e As EventArgs)
+    Private Sub F_ElencoAnagrafiche_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' Any failing line is skipped and the next one still runs, for example when a stored row
         ' index is beyond the rows the grid now holds.
@@ -65,7 +85,7 @@ Partial Public Class F_ElencoAnagrafiche
 
     End Sub
 
-    Private Sub F_ElencoAnagrafiche_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub F_ElencoAnagrafiche_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Errors are skipped so that closing the preview cannot stop the size and the search
         ' option from being saved.
@@ -88,7 +108,7 @@ Partial Public Class F_ElencoAnagrafiche
 
     End Sub
 
-    Private Sub F_ElencoAnagrafiche_Load(sender As Object, e As EventArgs)
+    Private Sub F_ElencoAnagrafiche_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Immissione Icona al Form
         If g_IconaFormImposta = True Then

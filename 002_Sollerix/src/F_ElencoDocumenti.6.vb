@@ -481,9 +481,9 @@ Partial Public Class F_ElencoDocumenti
         End If
         'Verifico se la data è valida oppure se è stata inserita una data errata
         DalRiferimento.Text = ConvertiInData(DalRiferimento.Text)
-        ' Any text that IsDateBratevia rejects is cleared, so this box holds either a checked date
+        ' Any text that IsDateCris rejects is cleared, so this box holds either a checked date
         ' or nothing. No grid refresh happens here.
-        If IsDateBratevia(DalRiferimento.Text) = False Then
+        If IsDateCris(DalRiferimento.Text) = False Then
             DalRiferimento.Text = ""
         End If
     End Sub
@@ -521,7 +521,7 @@ Partial Public Class F_ElencoDocumenti
         End If
         'Verifico se la data è valida oppure se è stata inserita una data errata
         AlRiferimento.Text = ConvertiInData(AlRiferimento.Text)
-        If IsDateBratevia(AlRiferimento.Text) = False Then
+        If IsDateCris(AlRiferimento.Text) = False Then
             AlRiferimento.Text = ""
         End If
     End Sub
@@ -691,7 +691,7 @@ Partial Public Class F_ElencoDocumenti
         End If
         'Verifico se la data è valida oppure se è stata inserita una data errata
         Dal.Text = ConvertiInData(Dal.Text)
-        If IsDateBratevia(Dal.Text) = False Then
+        If IsDateCris(Dal.Text) = False Then
             Dal.Text = ""
         End If
     End Sub

@@ -68,7 +68,7 @@ Partial Public Class F_ElencoDocumenti
         ' cleared, so AggiornaGriglia never sees a partial date from this field.
         Al.Text = ConvertiInData(Al.Text)
 
-        If IsDateBratevia(Al.Text) = False Then Al.Text = ""
+        If IsDateCris(Al.Text) = False Then Al.Text = ""
 
     End Sub
 

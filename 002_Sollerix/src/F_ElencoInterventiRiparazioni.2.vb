@@ -668,7 +668,7 @@ PrendiErrore:
         ' never holds an invalid date.
         Dal.Text = ConvertiInData(Dal.Text)
 
-        If IsDateBratevia(Dal.Text) = False Then Me.Dal.Text = ""
+        If IsDateCris(Dal.Text) = False Then Me.Dal.Text = ""
 
     End Sub
 

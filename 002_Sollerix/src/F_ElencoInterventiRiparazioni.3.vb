@@ -18,9 +18,9 @@ Partial Public Class F_ElencoInterventiRiparazioni
         'Traduco la data
         Al.Text = ConvertiInData(Al.Text)
 
-        ' Anything IsDateBratevia does not accept is cleared, so a bad date never stays behind as a
+        ' Anything IsDateCris does not accept is cleared, so a bad date never stays behind as a
         ' filter value.
-        If IsDateBratevia(Al.Text) = False Then
+        If IsDateCris(Al.Text) = False Then
             Al.Text = ""
         End If
     End Sub
@@ -644,7 +644,7 @@ Partial Public Class F_ElencoInterventiRiparazioni
 
         ' A rejected job start date is emptied, which removes it from the filter. The list itself
         ' is not refreshed here.
-        If IsDateBratevia(DalIntervento.Text) = False Then
+        If IsDateCris(DalIntervento.Text) = False Then
             DalIntervento.Text = ""
         End If
     End Sub
@@ -697,7 +697,7 @@ Partial Public Class F_ElencoInterventiRiparazioni
         AlIntervento.Text = ConvertiInData(AlIntervento.Text)
 
         ' Clearing a rejected date raises AlIntervento_TextChanged, which decides the hint again.
-        If IsDateBratevia(AlIntervento.Text) = False Then
+        If IsDateCris(AlIntervento.Text) = False Then
             AlIntervento.Text = ""
         End If
     End Sub

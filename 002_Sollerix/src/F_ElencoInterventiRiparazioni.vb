@@ -287,27 +287,27 @@ Partial Public Class F_ElencoInterventiRiparazioni
 
         ' Each date end is optional: both bounds, from-only and to-only each add their own
         ' condition. The dates go into the query as text for datevalue to parse.
-        If FunzioniGenerali.IsDateBratevia(Dal.Text) And FunzioniGenerali.IsDateBratevia(Al.Text) Then
+        If FunzioniGenerali.IsDateCris(Dal.Text) And FunzioniGenerali.IsDateCris(Al.Text) Then
             stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataSchedaAssistenza >= datevalue( '" & Dal.Text & "') " &
                                       " and TabellaSchedaAssistenza.DataSchedaAssistenza <= datevalue( '" & Al.Text & "') "
         End If
-        If FunzioniGenerali.IsDateBratevia(Dal.Text) And Not FunzioniGenerali.IsDateBratevia(Al.Text) Then
+        If FunzioniGenerali.IsDateCris(Dal.Text) And Not FunzioniGenerali.IsDateCris(Al.Text) Then
             stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataSchedaAssistenza >= datevalue( '" & Dal.Text & "') "
         End If
-        If Not FunzioniGenerali.IsDateBratevia(Dal.Text) And FunzioniGenerali.IsDateBratevia(Al.Text) Then
+        If Not FunzioniGenerali.IsDateCris(Dal.Text) And FunzioniGenerali.IsDateCris(Al.Text) Then
             stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataSchedaAssistenza <= datevalue( '" & Al.Text & "') "
         End If
 
         ' Intervention dates filter only the INT list.
         If CodiceSchedaAssistenza.Text = "INT" Then
-            If FunzioniGenerali.IsDateBratevia(DalIntervento.Text) And FunzioniGenerali.IsDateBratevia(AlIntervento.Text) Then
+            If FunzioniGenerali.IsDateCris(DalIntervento.Text) And FunzioniGenerali.IsDateCris(AlIntervento.Text) Then
                 stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataInterventoRiparazione >= datevalue( '" & DalIntervento.Text & "') " &
                                           " and TabellaSchedaAssistenza.DataInterventoRiparazione <= datevalue( '" & AlIntervento.Text & "') "
             End If
-            If FunzioniGenerali.IsDateBratevia(DalIntervento.Text) And Not FunzioniGenerali.IsDateBratevia(AlIntervento.Text) Then
+            If FunzioniGenerali.IsDateCris(DalIntervento.Text) And Not FunzioniGenerali.IsDateCris(AlIntervento.Text) Then
                 stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataInterventoRiparazione >= datevalue( '" & DalIntervento.Text & "') "
             End If
-            If Not FunzioniGenerali.IsDateBratevia(DalIntervento.Text) And FunzioniGenerali.IsDateBratevia(AlIntervento.Text) Then
+            If Not FunzioniGenerali.IsDateCris(DalIntervento.Text) And FunzioniGenerali.IsDateCris(AlIntervento.Text) Then
                 stringaSQL = stringaSQL & " and TabellaSchedaAssistenza.DataInterventoRiparazione <= datevalue( '" & AlIntervento.Text & "') "
             End If
         End If

@@ -107,11 +107,11 @@ Public Class F_ElencoInventari
         Sql = "Select * From TabellaInventario WHERE Indice > 0 "
         ' Either bound may be missing. A valid bound adds its condition, and with neither bound
         ' there is no date filter. The date text goes into datevalue unchanged.
-        If IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) Then
+        If IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
             Sql = Sql & " and DataRiferimentoInventario >= datevalue( '" & Dal.Text &  "') " & " and DataRiferimentoInventario <= datevalue( '" & Al.Text &  "') "
         End If
-        If IsDateBratevia(Dal.Text) And Not IsDateBratevia(Al.Text) Then Sql = Sql & " and DataRiferimentoInventario >= datevalue( '" & Dal.Text &  "') "
-        If Not IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) Then Sql = Sql & " and DataRiferimentoInventario <= datevalue( '" & Al.Text &  "') "
+        If IsDateCris(Dal.Text) And Not IsDateCris(Al.Text) Then Sql = Sql & " and DataRiferimentoInventario >= datevalue( '" & Dal.Text &  "') "
+        If Not IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then Sql = Sql & " and DataRiferimentoInventario <= datevalue( '" & Al.Text &  "') "
         Sql = Sql & " ORDER BY DataRiferimentoInventario DESC "
 
         If g_ArchivioinCloud Then
@@ -218,7 +218,7 @@ Public Class F_ElencoInventari
     ''' not requery, and emptying the box drops that bound.
     ''' </summary>
     Private Sub Dal_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Dal.KeyUp
-        If IsDateBratevia(Dal.Text) Or Dal.Text = "" Then AggiornaGriglia()
+        If IsDateCris(Dal.Text) Or Dal.Text = "" Then AggiornaGriglia()
     End Sub
 
     Private Sub Al_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles Al.DoubleClick
@@ -231,7 +231,7 @@ Public Class F_ElencoInventari
     End Sub
 
     Private Sub Al_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Al.KeyUp
-        If IsDateBratevia(Al.Text) Or Al.Text = "" Then AggiornaGriglia()
+        If IsDateCris(Al.Text) Or Al.Text = "" Then AggiornaGriglia()
     End Sub
     
     Private Sub Griglia_Click(sender As Object, e As EventArgs) Handles Griglia.Click
@@ -620,7 +620,7 @@ ExportError_EsportaFileTXT:
         ' emptied here, TextChanged shows the placeholder again, because the box no longer has
         ' focus.
         Dal.Text = ConvertiInData(Dal.Text)
-        If Not IsDateBratevia(Dal.Text) Then Dal.Text = ""
+        If Not IsDateCris(Dal.Text) Then Dal.Text = ""
 
     End Sub
     ''' <summary>
@@ -655,7 +655,7 @@ ExportError_EsportaFileTXT:
             LabelAl.Visible = False
         End If
         Al.Text = ConvertiInData(Al.Text)
-        If Not IsDateBratevia(Al.Text) Then Al.Text = ""
+        If Not IsDateCris(Al.Text) Then Al.Text = ""
 
 
     End Sub

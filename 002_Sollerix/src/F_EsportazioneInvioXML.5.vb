@@ -404,4 +404,329 @@ Partial Public Class F_EsportazioneInvioXML
         ' The error check runs last so it sees every field, grid and enabled state set above.
         Call ControllaErrori()
     End Sub
+
+    ''' <summary>
+    ''' Fills Righe with the lines of the document from TabellaRighe. The export code reads the
+    ''' cells by position: 0 Codice, 1 Descrizione, 2 UM, 3 Qta, 4 PrezzoUnitario, 5 ScontoTEXT,
+    ''' 6 Sconto1, 7 Sconto2, 8 CodiceIva, 9 Totale, 10 Ritenuta ("1"/"0"), 11 Enasarco ("1"/"0"),
+    ''' 12 Articolo, 13 Scarica, 14 Seriale, 15 Imponibile, 16 Iva, 17 Ivato, 18 NumeroLotto,
+    ''' 19 ScadenzaLotto.
+    ''' </summary>
+    Public Sub AggiornaGrigliaRighe(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+        Dim Campi() As String = {"Codice", "Descrizione", "UM", "Qta", "PrezzoUnitario", "ScontoTEXT", "Sconto1", "Sconto2", "CodiceIva", "Totale", "Ritenuta", "Enasarco", "Articolo", "Scarica", "Seriale", "Imponibile", "Iva", "Ivato", "NumeroLotto", "ScadenzaLotto"}
+        Dim c As Integer
+
+        Righe.DataSource = Nothing
+        Righe.Rows.Clear()
+        Righe.ColumnCount = Campi.Length
+        For c = 0 To Campi.Length - 1
+            Righe.Columns(c).Name = Campi(c)
+            Righe.Columns(c).HeaderText = Campi(c)
+            Righe.Columns(c).SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
+        Righe.AllowUserToAddRows = False
+
+        Comando.CommandText = "Select * FROM TabellaRighe where IndiceDocumento = ? order by Indice "
+        Comando.Parameters.AddWithValue("@IndiceDocumento", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = Righe.Rows.Add()
+            For c = 0 To Campi.Length - 1
+                Dim Valore As Object = Lettore(Campi(c))
+                If IsDBNull(Valore) Then
+                    Righe.Rows(r).Cells(c).Value = ""
+                ElseIf Campi(c) = "Ritenuta" Or Campi(c) = "Enasarco" Then
+                    Righe.Rows(r).Cells(c).Value = IIf(CInt(Valore) <> 0, "1", "0")
+                ElseIf Campi(c) = "ScadenzaLotto" Then
+                    Righe.Rows(r).Cells(c).Value = IIf(IsDateCris(Valore), FormatDateTime(Valore, DateFormat.ShortDate), "")
+                ElseIf Campi(c) = "Qta" Or Campi(c) = "PrezzoUnitario" Or Campi(c) = "Totale" Or Campi(c) = "Imponibile" Or Campi(c) = "Iva" Or Campi(c) = "Ivato" Then
+                    ' Zero amounts are shown empty, as in the document window.
+                    Righe.Rows(r).Cells(c).Value = IIf(CDbl(Valore) = 0, "", CStr(Valore))
+                Else
+                    Righe.Rows(r).Cells(c).Value = CStr(Valore)
+                End If
+            Next
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        Righe.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaRiferimenti with the documents this one came from (TabellaRiferimentiDocumenti),
+    ''' with the same columns as F_Documenti: 0 Indice, 1 IndiceDocumentoAssociato,
+    ''' 2 IndiceDocumentoRiferimento, 3 DocumentoRiferimento, 4 Numero, 5 Data.
+    ''' </summary>
+    Public Sub AggiornaDocumentiDiRiferimento(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+
+        GrigliaRiferimenti.DataSource = Nothing
+        GrigliaRiferimenti.Rows.Clear()
+        GrigliaRiferimenti.ColumnCount = 6
+        GrigliaRiferimenti.AllowUserToAddRows = False
+
+        Comando.CommandText = "Select * FROM TabellaRiferimentiDocumenti where IndiceDocumentoAssociato = ? order by DataDocumentoRiferimento DESC, Indice "
+        Comando.Parameters.AddWithValue("@IndiceDocumentoAssociato", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = GrigliaRiferimenti.Rows.Add()
+            GrigliaRiferimenti.Rows(r).Cells(0).Value = Lettore("Indice")
+            GrigliaRiferimenti.Rows(r).Cells(1).Value = Lettore("IndiceDocumentoAssociato")
+            GrigliaRiferimenti.Rows(r).Cells(2).Value = Lettore("IndiceDocumentoRiferimento")
+            GrigliaRiferimenti.Rows(r).Cells(3).Value = Lettore("DocumentoRiferimento")
+            GrigliaRiferimenti.Rows(r).Cells(4).Value = Lettore("NumeroDocumentoRiferimento")
+            If Not IsDBNull(Lettore("DataDocumentoRiferimento")) Then GrigliaRiferimenti.Rows(r).Cells(5).Value = FormatDateTime(Lettore("DataDocumentoRiferimento"), DateFormat.ShortDate)
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        GrigliaRiferimenti.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaAltriDati with the other management data of the lines
+    ''' (TabellaAltriDatiRigheDocumento), with the columns of F_Documenti: 6 NumeroRiga,
+    ''' 8 TipoDato, 9 RiferimentoTesto, 10 RiferimentoNumero, 11 RiferimentoData.
+    ''' </summary>
+    Public Sub AggiornaGrigliaAltriDati(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+        Dim Campi() As String = {"Indice", "IndiceAssociatoDocumento", "CodiceDocumento", "NumeroDocumento", "SerieDocumento", "DataDocumento", "NumeroRiga", "Ordinamento", "TipoDato", "RiferimentoTesto", "RiferimentoNumero", "RiferimentoData"}
+        Dim c As Integer
+
+        GrigliaAltriDati.DataSource = Nothing
+        GrigliaAltriDati.Rows.Clear()
+        GrigliaAltriDati.ColumnCount = Campi.Length
+        GrigliaAltriDati.AllowUserToAddRows = False
+        For c = 0 To Campi.Length - 1
+            GrigliaAltriDati.Columns(c).HeaderText = Campi(c)
+        Next
+
+        Comando.CommandText = "Select * FROM TabellaAltriDatiRigheDocumento where IndiceAssociatoDocumento = ? ORDER BY NumeroRiga, Ordinamento "
+        Comando.Parameters.AddWithValue("@IndiceAssociatoDocumento", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = GrigliaAltriDati.Rows.Add()
+            For c = 0 To Campi.Length - 1
+                If IsDBNull(Lettore(Campi(c))) Then
+                    GrigliaAltriDati.Rows(r).Cells(c).Value = ""
+                ElseIf Campi(c) = "DataDocumento" Or Campi(c) = "RiferimentoData" Then
+                    GrigliaAltriDati.Rows(r).Cells(c).Value = FormatDateTime(Lettore(Campi(c)), DateFormat.ShortDate)
+                Else
+                    GrigliaAltriDati.Rows(r).Cells(c).Value = Lettore(Campi(c))
+                End If
+            Next
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        GrigliaAltriDati.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaScadenze with the due dates of the document (TabellaScadenzeDocumenti): 0 date
+    ''' as short-date text, 1 amount, in date order.
+    ''' </summary>
+    Public Sub AggiornaScadenze(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+
+        GrigliaScadenze.DataSource = Nothing
+        GrigliaScadenze.Rows.Clear()
+        GrigliaScadenze.ColumnCount = 2
+        GrigliaScadenze.AllowUserToAddRows = False
+        GrigliaScadenze.Columns(0).HeaderText = "Scadenza"
+        GrigliaScadenze.Columns(1).HeaderText = "Importo"
+
+        Comando.CommandText = "Select DataScadenza, ImportoScadenza FROM TabellaScadenzeDocumenti where IndiceDocumento = ? order by DataScadenza "
+        Comando.Parameters.AddWithValue("@IndiceDocumento", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = GrigliaScadenze.Rows.Add()
+            GrigliaScadenze.Rows(r).Cells(0).Value = FormatDateTime(Lettore("DataScadenza"), DateFormat.ShortDate)
+            GrigliaScadenze.Rows(r).Cells(1).Value = Lettore("ImportoScadenza")
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        GrigliaScadenze.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaIvaDocumento with the VAT summary saved with the document
+    ''' (TabellaIvaDelDocumento): 0 code, 1 rate, 2 taxable, 3 tax, as CompilaGrigliaIva in
+    ''' F_Documenti lays it out.
+    ''' </summary>
+    Public Sub AggiornaGrigliaIva(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+
+        GrigliaIvaDocumento.DataSource = Nothing
+        GrigliaIvaDocumento.Rows.Clear()
+        GrigliaIvaDocumento.ColumnCount = 4
+        GrigliaIvaDocumento.AllowUserToAddRows = False
+        GrigliaIvaDocumento.Columns(0).HeaderText = "Cod."
+        GrigliaIvaDocumento.Columns(1).HeaderText = "%"
+        GrigliaIvaDocumento.Columns(2).HeaderText = "Imponibile"
+        GrigliaIvaDocumento.Columns(3).HeaderText = "Iva"
+
+        Comando.CommandText = "Select Codice, Valore, Imponibile, Importo FROM TabellaIvaDelDocumento where IndiceDocumento = ? order by Valore "
+        Comando.Parameters.AddWithValue("@IndiceDocumento", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = GrigliaIvaDocumento.Rows.Add()
+            GrigliaIvaDocumento.Rows(r).Cells(0).Value = Lettore("Codice")
+            GrigliaIvaDocumento.Rows(r).Cells(1).Value = FormatNumber(Lettore("Valore"), 2)
+            GrigliaIvaDocumento.Rows(r).Cells(2).Value = FormatNumber(Lettore("Imponibile"), g_DecimaliValuta)
+            GrigliaIvaDocumento.Rows(r).Cells(3).Value = FormatNumber(Lettore("Importo"), g_DecimaliValuta)
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        GrigliaIvaDocumento.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaCollegamentiRigheRiferimentiDocumenti with the links between invoice lines
+    ''' and reference documents (TabellaAssociataDatiAggiuntiviPA): 0 Tipo (as in
+    ''' TabellaDatiAggiuntiviPA: DDT, Ordine, ...), 1 NumeroDocumentoPA, 2 NumeroLinea.
+    ''' </summary>
+    Public Sub AggiornaGrigliaCollegamentiRigheRiferimentiDocumenti(ByVal IndiceDocumentoTMP As Long)
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+
+        GrigliaCollegamentiRigheRiferimentiDocumenti.DataSource = Nothing
+        GrigliaCollegamentiRigheRiferimentiDocumenti.Rows.Clear()
+        GrigliaCollegamentiRigheRiferimentiDocumenti.ColumnCount = 3
+        GrigliaCollegamentiRigheRiferimentiDocumenti.AllowUserToAddRows = False
+        GrigliaCollegamentiRigheRiferimentiDocumenti.Columns(0).HeaderText = "Tipo"
+        GrigliaCollegamentiRigheRiferimentiDocumenti.Columns(1).HeaderText = "N° documento"
+        GrigliaCollegamentiRigheRiferimentiDocumenti.Columns(2).HeaderText = "N° linea"
+
+        Comando.CommandText = "Select Tipo, NumeroDocumentoPA, NumeroLinea FROM TabellaAssociataDatiAggiuntiviPA where IndiceDocumento = ? order by Tipo, NumeroDocumentoPA, NumeroLinea "
+        Comando.Parameters.AddWithValue("@IndiceDocumento", IndiceDocumentoTMP)
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader()
+        While Lettore.Read()
+            Dim r As Integer = GrigliaCollegamentiRigheRiferimentiDocumenti.Rows.Add()
+            GrigliaCollegamentiRigheRiferimentiDocumenti.Rows(r).Cells(0).Value = IIf(IsDBNull(Lettore("Tipo")), "", Lettore("Tipo"))
+            GrigliaCollegamentiRigheRiferimentiDocumenti.Rows(r).Cells(1).Value = IIf(IsDBNull(Lettore("NumeroDocumentoPA")), "", Lettore("NumeroDocumentoPA"))
+            GrigliaCollegamentiRigheRiferimentiDocumenti.Rows(r).Cells(2).Value = IIf(IsDBNull(Lettore("NumeroLinea")), "", Lettore("NumeroLinea"))
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+
+        GrigliaCollegamentiRigheRiferimentiDocumenti.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' For an invoice issued on behalf of a third party, or a self-billed integration invoice, the
+    ''' party of the document is the cedente and the company is the cessionario, as
+    ''' F_EsportazioneXML.CaricaDatiFatturaContoTerzi does; values saved for the cedente's VAT
+    ''' number are restored.
+    ''' </summary>
+    Public Sub CaricaDatiFatturaContoTerzi_Integrazione()
+        IDPaeseCedente.Text = "IT"
+        IDCodiceCedente.Text = PartitaIva.Text
+
+        PersonaGiuridica.Checked = Converti10(CInt(Val(LeggiVarString("F_EsportazioneXML_PersonaGiuridica_" & IDCodiceCedente.Text))))
+        PersonaFisica.Checked = Converti10(CInt(Val(LeggiVarString("F_EsportazioneXML_PersonaFisica_" & IDCodiceCedente.Text))))
+        If PersonaGiuridica.Checked = False And PersonaFisica.Checked = False Then PersonaGiuridica.Checked = True
+
+        DenominazioneCedente.Text = RagioneSociale.Text
+        CognomeCedente.Text = Cognome.Text
+        NomeCedente.Text = Nome.Text
+        If CognomeCedente.Text = "" Then
+            NomeCedente.Text = LeggiVarString("F_EsportazioneXML_NomeCedente_" & IDCodiceCedente.Text)
+            CognomeCedente.Text = LeggiVarString("F_EsportazioneXML_CognomeCedente_" & IDCodiceCedente.Text)
+        End If
+
+        Dim RegimeSalvato As String = LeggiVarString("F_EsportazioneXML_RegimeFiscaleCedente_" & IDCodiceCedente.Text)
+        If RegimeSalvato <> "" Then RegimeFiscale.Text = RegimeSalvato
+        RiferimentoAmministrazione.Text = LeggiVarString("F_EsportazioneXML_RiferimentoAmministrazione_" & IDCodiceCedente.Text)
+
+        IndirizzoCedente.Text = Indirizzo.Text
+        CapCedente.Text = Cap.Text
+        ComuneCedente.Text = Comune.Text
+        NazioneCedente.Text = "IT"
+    End Sub
+
+    ''' <summary>
+    ''' Computes the base of the discount on the net payable, as F_Documenti does: line totals plus
+    ''' costs, plus the VAT summary, minus withholding and Enasarco, with the +/- correction. The
+    ''' stamp duty is left out, since this is the XML export.
+    ''' </summary>
+    Sub ValorizzaLabelBaseDiScontoNettoDaPagare()
+        Dim Riga As Integer
+        Dim PrezzoT, vPrezzoT, totaleScontoRitenuta, totaleScontoEnasarco, SumOfImponibileTotale, SumOfImponibileTotaleTerzi, tImponibile As Double
+        Dim CorrPercRit_p As Double = ConvertiInNumero(PercentualeRitenuta.Text)
+        Dim CorrPercRit As Double = ConvertiInNumero(PercentualeCalcoloRitenuta.Text)
+        Dim CorrPercEna_t As Double = ConvertiInNumero(PercentualeEnasarco.Text)
+        Dim CorrPercEna As Double = ConvertiInNumero(PercentualeCalcoloEnasarco.Text)
+        Dim ImportoBollo_t As Double = ConvertiInNumero(ImportoBollo.Text)
+        Dim AggiungiSottraiCorr_t As Double = ConvertiInNumero(ImportoSottraiAggiungi.Text)
+
+        If CorrPercRit = 0 Then CorrPercRit = 100
+        If CorrPercEna = 0 Then CorrPercEna = 100
+
+        For Riga = 0 To Righe.RowCount - 1
+            PrezzoT = ConvertiInNumero(Righe.Rows(Riga).Cells(9).FormattedValue)
+            vPrezzoT += PrezzoT
+            If Righe.Rows(Riga).Cells(10).FormattedValue = "1" Then totaleScontoRitenuta += PrezzoT / 100 * CorrPercRit / 100 * CorrPercRit_p
+            If Righe.Rows(Riga).Cells(11).FormattedValue = "1" Then totaleScontoEnasarco += PrezzoT / 100 * CorrPercEna / 100 * CorrPercEna_t
+        Next
+
+        If ConvertiInNumero(ImportoSpese.Text) <> 0 And IvaSpese.Text <> "" Then
+            PrezzoT = ConvertiInNumero(ImportoSpese.Text)
+            vPrezzoT += PrezzoT
+            If RitenutaSuSpese.Checked = True Then totaleScontoRitenuta += PrezzoT / 100 * CorrPercRit / 100 * CorrPercRit_p
+            If AbilitaEnasarco.Checked = True And TrovaValoreCodiceIva(IvaSpese.Text) > 0 Then totaleScontoEnasarco += PrezzoT / 100 * CorrPercEna / 100 * CorrPercEna_t
+        End If
+
+        If ConvertiInNumero(ImportoSpeseIncasso.Text) <> 0 And CodiceIvaSpeseIncasso.Text <> "" Then
+            PrezzoT = ConvertiInNumero(ImportoSpeseIncasso.Text)
+            vPrezzoT += PrezzoT
+            If AbilitaRitenuta.Checked = True Then totaleScontoRitenuta += PrezzoT / 100 * CorrPercRit / 100 * CorrPercRit_p
+            If AbilitaEnasarco.Checked = True And TrovaValoreCodiceIva(CodiceIvaSpeseIncasso.Text) > 0 Then totaleScontoEnasarco += PrezzoT / 100 * CorrPercEna / 100 * CorrPercEna_t
+        End If
+
+        For Riga = 0 To GrigliaIvaDocumento.RowCount - 1
+            SumOfImponibileTotale += ConvertiInNumero(GrigliaIvaDocumento.Rows(Riga).Cells(3).FormattedValue)
+            If DocumentoDaTerzi.Checked = True Then
+                Dim claRighe As String = TrovaClasseCodiceIva(GrigliaIvaDocumento.Rows(Riga).Cells(0).FormattedValue)
+                If claRighe = "Acq. intra-UE" Or claRighe = "N6 - Acq. rev. charge" Then SumOfImponibileTotaleTerzi += ConvertiInNumero(GrigliaIvaDocumento.Rows(Riga).Cells(3).FormattedValue)
+            End If
+        Next
+
+        If totaleScontoRitenuta <> 0 Or totaleScontoEnasarco <> 0 Or SumOfImponibileTotaleTerzi <> 0 Or ImportoBollo_t <> 0 Or SplitPayment.Checked = True Then
+            If SplitPayment.Checked = True Then
+                tImponibile = vPrezzoT - totaleScontoRitenuta - totaleScontoEnasarco - SumOfImponibileTotaleTerzi
+            Else
+                tImponibile = vPrezzoT + SumOfImponibileTotale - totaleScontoRitenuta - totaleScontoEnasarco - SumOfImponibileTotaleTerzi
+            End If
+        End If
+
+        If TipoSottraiAggiungi.Text <> "" And AggiungiSottraiCorr_t <> 0 Then
+            If tImponibile = 0 Then tImponibile = ConvertiInNumero(TotaleDocumento.Text)
+            If TipoSottraiAggiungi.Text = "+" Then tImponibile += AggiungiSottraiCorr_t Else tImponibile -= AggiungiSottraiCorr_t
+        End If
+
+        If tImponibile <> 0 Then
+            LabelNettoDaPagare.Text = FormatNumber(tImponibile, g_DecimaliValuta) & " €"
+        ElseIf UtentePrivato.Checked = True Or PartitaIva.Text = "" Then
+            LabelNettoDaPagare.Text = FormatNumber(ConvertiInNumero(TotaleDocumento.Text), g_DecimaliValuta) & " €"
+        Else
+            LabelNettoDaPagare.Text = FormatNumber(ConvertiInNumero(TotaleImponibile.Text), g_DecimaliValuta) & " €"
+        End If
+    End Sub
+
 End Class

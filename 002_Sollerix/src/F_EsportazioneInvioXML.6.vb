@@ -360,7 +360,7 @@ Partial Public Class F_EsportazioneInvioXML
         Dim ContatoreConvenzioni As Integer = 0
         Dim ContatoreCoduPEC As Integer = 0
         Dim ContatoreFattureCollegate As Integer = 0
-        Dim TrovatoPerCella2 As Boolean = NO
+        Dim TrovatoPerCella2 As Boolean = False
 
         'non specificato alcun collegamento (nessun riferimento riportato scelto dal Cliente)
 
@@ -422,7 +422,7 @@ Partial Public Class F_EsportazioneInvioXML
         For cont = 0 To GrigliaRiferimentiDocumenti.RowCount - 1
 
             ' Reset for each reference row, so one unlinked reference is enough to return False.
-            TrovatoPerCella2 = NO
+            TrovatoPerCella2 = False
 
             For cont2 = 0 To GrigliaCollegamentiRigheRiferimentiDocumenti.RowCount - 1
                 'in base al tipo di documento e numero indice esiste una corrispondenza?
@@ -430,7 +430,7 @@ Partial Public Class F_EsportazioneInvioXML
                 If GrigliaRiferimentiDocumenti.Rows(cont).Cells(2).FormattedValue = GrigliaCollegamentiRigheRiferimentiDocumenti.Rows(cont2).Cells(0).FormattedValue And GrigliaRiferimentiDocumenti.Rows(cont).Cells(4).FormattedValue = GrigliaCollegamentiRigheRiferimentiDocumenti.Rows(cont2).Cells(1).FormattedValue Then
 
                     ' The first matching link is enough; duplicate link rows are not reported.
-                    TrovatoPerCella2 = YES
+                    TrovatoPerCella2 = True
                     Exit For
 
                 End If
@@ -438,7 +438,7 @@ Partial Public Class F_EsportazioneInvioXML
             Next
 
             'se non trovato interrompi funzione
-            If TrovatoPerCella2 = NO Then Return False
+            If TrovatoPerCella2 = False Then Return False
 
         Next
 
@@ -555,5 +555,77 @@ Partial Public Class F_EsportazioneInvioXML
         Return Risultato
 
     End Function
+
+    ''' <summary>
+    ''' Appends a message both to the Messaggi text and as a new row in GrigliaErrori (as in
+    ''' F_EsportazioneXML): the grid copy drops the leading "- ".
+    ''' </summary>
+    Public Sub InserisciMessaggio(ByVal Messaggio As String)
+        If Trim(Messaggi.Text) = "" Then
+            Messaggi.Text = Messaggio
+        Else
+            Messaggi.Text &= vbCrLf & Messaggio
+        End If
+        GrigliaErrori.Rows.Add()
+        GrigliaErrori.Rows.Item(GrigliaErrori.RowCount - 1).Cells(1).Value = Mid(Messaggio, 3, Len(Messaggio) - 2)
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the error grid with a 15-pixel image column and a text column that fills the
+    ''' remaining width, as F_EsportazioneXML does.
+    ''' </summary>
+    Public Sub DimensionaGrigliaErrori()
+        Dim i As Integer
+        GrigliaErrori.Visible = False
+        GrigliaErrori.DataSource = Nothing
+        GrigliaErrori.RowCount = 1
+        GrigliaErrori.ColumnCount = 0
+        GrigliaErrori.Refresh()
+
+        Dim ImmagineGrid As New DataGridViewImageColumn
+        ImmagineGrid.HeaderText = ""
+        ImmagineGrid.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        ImmagineGrid.Width = 15
+
+        Dim TestoColonnaGrid As New DataGridViewTextBoxColumn
+        TestoColonnaGrid.HeaderText = " "
+        TestoColonnaGrid.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+        TestoColonnaGrid.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+
+        GrigliaErrori.Columns.Insert(0, ImmagineGrid)
+        GrigliaErrori.Columns.Insert(1, TestoColonnaGrid)
+
+        For i = 0 To GrigliaErrori.ColumnCount - 1
+            GrigliaErrori.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
+
+        GrigliaErrori.ClearSelection()
+        GrigliaErrori.Visible = True
+
+    End Sub
+
+    Private Sub GrigliaErrori_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles GrigliaErrori.RowsAdded
+        GrigliaErrori.Rows(GrigliaErrori.RowCount - 1).Cells(0).Value = ImmaginePallino.Image
+    End Sub
+
+    Private Sub GrigliaErrori_MouseUp(sender As Object, e As MouseEventArgs) Handles GrigliaErrori.MouseUp
+        GrigliaErrori.ClearSelection()
+    End Sub
+
+    Private Sub GrigliaErrori_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaErrori.SelectionChanged
+        GrigliaErrori.ClearSelection()
+    End Sub
+
+    Private Sub Messaggi_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Messaggi.TextChanged
+        If Trim(Messaggi.Text) = "" Then
+            Label6.Text = "Non sono stati riscontrati errori ..."
+            Label6.ForeColor = Color.Gray
+            Label6.BackColor = Color.FromArgb(230, 230, 230)
+        Else
+            Label6.Text = "Attenzione! Sono stati riscontrati errori ..."
+            Label6.ForeColor = Color.White
+            Label6.BackColor = Color.Maroon
+        End If
+    End Sub
 
 End Class

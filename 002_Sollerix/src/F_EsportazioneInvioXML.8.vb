@@ -250,7 +250,7 @@ Partial Public Class F_EsportazioneInvioXML
         End If
 
         'Fatture EvnoLin
-        If UtenteEvnoLinDaBloccare(g_CodiceCliente2CSolution) = True Then
+        If UtenteXPlainDaBloccare(g_CodiceCliente2CSolution) = True Then
             MsgBox("Utente non abilitato al servizio di invio delle fatture elettroniche!" & vbLf & vbCr & "Contattare EvnoLin a info@assistenza.example", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -421,6 +421,40 @@ Partial Public Class F_EsportazioneInvioXML
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Sends the exported file to the hub (which signs it, passes it to the SdI and keeps it). On
+    ''' success the progressive is recorded as sent; on failure the previous progressive is put back
+    ''' and the reason is shown, or written to the error file in a multiple send.
+    ''' </summary>
+    Public Sub InviaFatturaAlloSdi(ByVal NomeFileTMP As String)
+        Dim Risposta As String
+        Dim IdHub As String = ""
+
+        InvioFEAvvenutoConSuccesso = False
+
+        If ErroreCreazioneXML = True Or File.Exists(NomeFileTMP) = False Then
+            Risposta = "File della fattura elettronica non creato."
+        Else
+            Risposta = F_InviaFatturaXML2CSolution.InviaFileAlloSdi(NomeFileTMP, IdHub)
+        End If
+
+        If Risposta = "" Then
+            InvioFEAvvenutoConSuccesso = True
+            InserisciModificaCancellaProgressivo("InserisciProgressivoInviato", Trim(ProgressivoInvioTrasmissione.Text), g_IndiceFatturaDaEsportareInviare, "", "")
+            LabelProgressivoInvioFEInviato.Text = Trim(ProgressivoInvioTrasmissione.Text)
+            LabelStatoFE.Text = "Inviata (Id " & IdHub & ")"
+        Else
+            ' The number goes back to what it was before this attempt ("" for a first send).
+            InserisciModificaCancellaProgressivo("Modifica", Trim(ProgressivoInvioTrasmissione.Text), g_IndiceFatturaDaEsportareInviare, ProgressivoPrecedente, TipoDocumento.Text & " n° " & NumeroDocumento.Text & SerieDocumento.Text & " del " & DataDocumento.Text)
+            LabelStatoFE.Text = "Non inviata"
+            If g_InviaEsportaFattura <> "" Then
+                ScriviErroreInTXT((g_DescrizionwFatturaDaEsportareInviare), "- Invio non riuscito: " & Risposta)
+            Else
+                MsgBox("Invio non riuscito:" & vbCrLf & Risposta, MsgBoxStyle.Critical)
+            End If
+        End If
     End Sub
 
 End Class

@@ -739,7 +739,7 @@ Partial Public Class F_EsportazioneInvioXML
                     XMLFile.WriteElementString("PesoLordo", ConvertiInNumeroPerXML(Format(ConvertiInNumero(Peso.Text), "0.00"))) '</PesoLordo>
                 End If
 
-                If IsDateBratevia(Trim(DataInizioTrasporto.Text)) Then
+                If IsDateCris(Trim(DataInizioTrasporto.Text)) Then
                     XMLFile.WriteElementString("DataInizioTrasporto", Year(DateValue(Trim(DataInizioTrasporto.Text))) & "-" & Format(DateValue(Trim(DataInizioTrasporto.Text)).Month, "00") & "-" & Format(DateValue(Trim(DataInizioTrasporto.Text)).Day, "00")) '</DataInizioTrasporto>
                 End If
             End If
@@ -907,7 +907,7 @@ Partial Public Class F_EsportazioneInvioXML
                         XMLFile.WriteStartElement("AltriDatiGestionali") ' <AltriDatiGestionali>
                         XMLFile.WriteElementString("TipoDato", "LOTTO") '</TipoDato>
                         XMLFile.WriteElementString("RiferimentoTesto", Trim(PulisciStringaFeXml(Righe.Rows(ii).Cells(18).FormattedValue))) '</RiferimentoTesto>
-                        If IsDateBratevia(Righe.Rows(ii).Cells(19).FormattedValue) Then
+                        If IsDateCris(Righe.Rows(ii).Cells(19).FormattedValue) Then
                             XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(Righe.Rows(ii).Cells(19).FormattedValue))) & "-" & Format(DateValue(Trim(Righe.Rows(ii).Cells(19).FormattedValue)).Month, "00") & "-" & Format(DateValue(Trim(Righe.Rows(ii).Cells(19).FormattedValue)).Day, "00")) '</Data>
                         End If
                         XMLFile.WriteEndElement() '</AltriDatiGestionali>
@@ -947,7 +947,7 @@ Partial Public Class F_EsportazioneInvioXML
                                     XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(GrigliaAltriDati.Rows(j).Cells(10).FormattedValue), 2))) '</RiferimentoNumero>
                                 End If
 
-                                If IsDateBratevia(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue) Then
+                                If IsDateCris(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue) Then
                                     XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue))) & "-" & Format(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue)).Month, "00") & "-" & Format(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue)).Day, "00")) '</RiferimentoData>
                                 End If
 
@@ -966,7 +966,7 @@ Partial Public Class F_EsportazioneInvioXML
                         If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                             XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2))) '</RiferimentoNumero>
                         End If
-                        If IsDateBratevia(RiferimentoData.Text) Then
+                        If IsDateCris(RiferimentoData.Text) Then
                             XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Month, "00") & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Day, "00")) '</Data>
                         End If
                         XMLFile.WriteEndElement() '</AltriDatiGestionali>
@@ -1051,7 +1051,7 @@ Partial Public Class F_EsportazioneInvioXML
                                                     XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(GrigliaAltriDati.Rows(j).Cells(10).FormattedValue), 2))) '</RiferimentoNumero>
                                                 End If
 
-                                                If IsDateBratevia(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue) Then
+                                                If IsDateCris(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue) Then
                                                     XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue))) & "-" & Format(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue)).Month, "00") & "-" & Format(DateValue(Trim(GrigliaAltriDati.Rows(j).Cells(11).FormattedValue)).Day, "00")) '</RiferimentoData>
                                                 End If
 
@@ -1069,7 +1069,7 @@ Partial Public Class F_EsportazioneInvioXML
                                         If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                                             XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2))) '</RiferimentoNumero>
                                         End If
-                                        If IsDateBratevia(RiferimentoData.Text) Then
+                                        If IsDateCris(RiferimentoData.Text) Then
                                             XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Month, "00") & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Day, "00")) '</Data>
                                         End If
                                         XMLFile.WriteEndElement() '</AltriDatiGestionali>
@@ -1147,7 +1147,7 @@ Partial Public Class F_EsportazioneInvioXML
                         If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                             XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2))) '</RiferimentoNumero>
                         End If
-                        If IsDateBratevia(RiferimentoData.Text) Then
+                        If IsDateCris(RiferimentoData.Text) Then
                             XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Month, "00") & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Day, "00")) '</Data>
                         End If
                         XMLFile.WriteEndElement() '</AltriDatiGestionali>
@@ -1205,7 +1205,7 @@ Partial Public Class F_EsportazioneInvioXML
                                         ' on as 3.5.
                                         XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(Math.Abs(ConvertiInNumero(RiferimentoNumero.Text)))) '</RiferimentoNumero>
                                     End If
-                                    If IsDateBratevia(RiferimentoData.Text) Then
+                                    If IsDateCris(RiferimentoData.Text) Then
                                         XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Month, "00") & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Day, "00")) '</Data>
                                     End If
                                     XMLFile.WriteEndElement() '</AltriDatiGestionali>

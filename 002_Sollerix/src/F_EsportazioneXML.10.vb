@@ -17,7 +17,7 @@ Partial Public Class F_EsportazioneXML
         ' date. This runs before the duplicate check, so the date field is cleared even when the
         ' insert is then refused. No conversion happens here; normalising is left to the date
         ' field's Enter and LostFocus handlers.
-        If Not IsDateBratevia(DataContratto.Text) Then
+        If Not IsDateCris(DataContratto.Text) Then
             DataContratto.Text = ""
         End If
 
@@ -120,7 +120,7 @@ Partial Public Class F_EsportazioneXML
             ' still not a valid date, then moves on to the number. LostFocus repeats the same two
             ' steps.
             DataContratto.Text = ConvertiInDataSenzaMsgbox(DataContratto.Text)
-            If Not IsDateBratevia(DataContratto.Text) Then
+            If Not IsDateCris(DataContratto.Text) Then
                 DataContratto.Text = ""
             End If
             NumeroContratto.Focus()
@@ -141,7 +141,7 @@ Partial Public Class F_EsportazioneXML
     End Sub
     Private Sub DataContratto_LostFocus(sender As Object, e As EventArgs)
         DataContratto.Text = ConvertiInDataSenzaMsgbox(DataContratto.Text)
-        If Not IsDateBratevia(DataContratto.Text) Then
+        If Not IsDateCris(DataContratto.Text) Then
             DataContratto.Text = ""
         End If
     End Sub
@@ -300,7 +300,7 @@ Partial Public Class F_EsportazioneXML
             Exit Sub
         End If
 
-        If Not IsDateBratevia(DataConvenzione.Text) Then
+        If Not IsDateCris(DataConvenzione.Text) Then
             DataConvenzione.Text = ""
         End If
 
@@ -375,7 +375,7 @@ Partial Public Class F_EsportazioneXML
     Private Sub DataConvenzione_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If CShort(Asc(e.KeyChar)) = 13 Then
             DataConvenzione.Text = ConvertiInDataSenzaMsgbox(DataConvenzione.Text)
-            If Not IsDateBratevia(DataConvenzione.Text) Then
+            If Not IsDateCris(DataConvenzione.Text) Then
                 DataConvenzione.Text = ""
             End If
             NumeroConvenzione.Focus()
@@ -393,7 +393,7 @@ Partial Public Class F_EsportazioneXML
     End Sub
     Private Sub DataConvenzione_LostFocus(sender As Object, e As EventArgs)
         DataConvenzione.Text = ConvertiInDataSenzaMsgbox(DataConvenzione.Text)
-        If Not IsDateBratevia(DataConvenzione.Text) Then
+        If Not IsDateCris(DataConvenzione.Text) Then
             DataConvenzione.Text = ""
         End If
     End Sub
@@ -532,7 +532,7 @@ Partial Public Class F_EsportazioneXML
 
         ' An invalid date is blanked before the duplicate check, so it stays blank even if the
         ' number is refused.
-        If Not IsDateBratevia(DataRicezione.Text) Then
+        If Not IsDateCris(DataRicezione.Text) Then
             DataRicezione.Text = ""
         End If
 
@@ -608,7 +608,7 @@ Partial Public Class F_EsportazioneXML
     Private Sub DataRicezione_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If CShort(Asc(e.KeyChar)) = 13 Then
             DataRicezione.Text = ConvertiInDataSenzaMsgbox(DataRicezione.Text)
-            If Not IsDateBratevia(DataRicezione.Text) Then
+            If Not IsDateCris(DataRicezione.Text) Then
                 DataRicezione.Text = ""
             End If
             NumeroRicezione.Focus()
@@ -627,7 +627,7 @@ Partial Public Class F_EsportazioneXML
     End Sub
     Private Sub DataRicezione_LostFocus(sender As Object, e As EventArgs)
         DataRicezione.Text = ConvertiInDataSenzaMsgbox(DataRicezione.Text)
-        If Not IsDateBratevia(DataRicezione.Text) Then
+        If Not IsDateCris(DataRicezione.Text) Then
             DataRicezione.Text = ""
         End If
     End Sub

@@ -68,9 +68,9 @@ Partial Public Class F_EsportazioneXML
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaOrdini.Rows(c).Cells(3).FormattedValue)) & "', "
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaOrdini.Rows(c).Cells(4).FormattedValue)) & "', "
                 g_Comando += "'" & "GrigliaOrdini" & "', "
-                ' Only a cell that passes IsDateBratevia goes through DateValue. Any other cell
+                ' Only a cell that passes IsDateCris goes through DateValue. Any other cell
                 ' stores an unquoted SQL Null in Data.
-                If IsDateBratevia(GrigliaOrdini.Rows(c).Cells(0).FormattedValue) = True Then
+                If IsDateCris(GrigliaOrdini.Rows(c).Cells(0).FormattedValue) = True Then
                     g_Comando += "'" & DateValue(GrigliaOrdini.Rows(c).Cells(0).FormattedValue) & "' "
                 Else
                     g_Comando += "Null "
@@ -97,7 +97,7 @@ Partial Public Class F_EsportazioneXML
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaContratto.Rows(c).Cells(3).FormattedValue)) & "', "
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaContratto.Rows(c).Cells(4).FormattedValue)) & "', "
                 g_Comando += "'" & "GrigliaContratto" & "', "
-                If IsDateBratevia(GrigliaContratto.Rows(c).Cells(0).FormattedValue) = True Then
+                If IsDateCris(GrigliaContratto.Rows(c).Cells(0).FormattedValue) = True Then
                     g_Comando += "'" & DateValue(GrigliaContratto.Rows(c).Cells(0).FormattedValue) & "' "
                 Else
                     g_Comando += "Null "
@@ -124,7 +124,7 @@ Partial Public Class F_EsportazioneXML
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaConvenzione.Rows(c).Cells(3).FormattedValue)) & "', "
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaConvenzione.Rows(c).Cells(4).FormattedValue)) & "', "
                 g_Comando += "'" & "GrigliaConvenzione" & "', "
-                If IsDateBratevia(GrigliaConvenzione.Rows(c).Cells(0).FormattedValue) = True Then
+                If IsDateCris(GrigliaConvenzione.Rows(c).Cells(0).FormattedValue) = True Then
                     g_Comando += "'" & DateValue(GrigliaConvenzione.Rows(c).Cells(0).FormattedValue) & "' "
                 Else
                     g_Comando += "Null "
@@ -151,7 +151,7 @@ Partial Public Class F_EsportazioneXML
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaRicezione.Rows(c).Cells(3).FormattedValue)) & "', "
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaRicezione.Rows(c).Cells(4).FormattedValue)) & "', "
                 g_Comando += "'" & "GrigliaRicezione" & "', "
-                If IsDateBratevia(GrigliaRicezione.Rows(c).Cells(0).FormattedValue) = True Then
+                If IsDateCris(GrigliaRicezione.Rows(c).Cells(0).FormattedValue) = True Then
                     g_Comando += "'" & DateValue(GrigliaRicezione.Rows(c).Cells(0).FormattedValue) & "' "
                 Else
                     g_Comando += "Null "
@@ -178,7 +178,7 @@ Partial Public Class F_EsportazioneXML
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaFatture.Rows(c).Cells(3).FormattedValue)) & "', "
                 g_Comando += "'" & ConvertiInStringa(Trim(GrigliaFatture.Rows(c).Cells(4).FormattedValue)) & "', "
                 g_Comando += "'" & "GrigliaFatture" & "', "
-                If IsDateBratevia(GrigliaFatture.Rows(c).Cells(0).FormattedValue) = True Then
+                If IsDateCris(GrigliaFatture.Rows(c).Cells(0).FormattedValue) = True Then
                     g_Comando += "'" & DateValue(GrigliaFatture.Rows(c).Cells(0).FormattedValue) & "' "
                 Else
                     g_Comando += "Null "

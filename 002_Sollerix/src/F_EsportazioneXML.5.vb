@@ -264,4 +264,72 @@ Partial Public Class F_EsportazioneXML
         GrigliaErrori.ClearSelection()
     End Sub
 
+    ''' <summary>
+    ''' Fills the line-number list of the other management data with the numbers that the export
+    ''' gives the document lines (1, 2, ...): a line counts when it has a quantity and a
+    ''' description, as in the export loop.
+    ''' </summary>
+    Public Sub CaricaLineeAltriDatiGestionali()
+        Dim Riga As Integer
+        Dim NumeroLinea As Integer = 0
+        NumeroLineaAltriDatiGestionali.Items.Clear()
+        For Riga = 0 To F_Documenti.Righe.RowCount - 1
+            If ConvertiInNumeroPerDB(F_Documenti.Righe.Rows(Riga).Cells(3).FormattedValue) > 0 And Trim(F_Documenti.Righe.Rows(Riga).Cells(1).FormattedValue) <> "" Then
+                NumeroLinea += 1
+                NumeroLineaAltriDatiGestionali.Items.Add(NumeroLinea)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The fields without which no file can be written: transmitter code, recipient code of the
+    ''' right length, the progressive and, for the cedente, a name. Shows the first missing one and
+    ''' returns False.
+    ''' </summary>
+    Public Function ControllaCampi() As Boolean
+        Dim Mancante As String = ""
+        If Trim(IDPaeseTrasmittente.Text) = "" Or Trim(IDCodiceTrasmittente.Text) = "" Then
+            Mancante = "Codice fiscale del trasmittente (configurazioni)"
+        ElseIf Len(Trim(CodiceDestinatarioTrasmissione.Text)) <> CodiceDestinatarioTrasmissione.MaxLength Then
+            Mancante = "Codice destinatario"
+        ElseIf Trim(DenominazioneCedente.Text) = "" And (Trim(CognomeCedente.Text) = "" Or Trim(NomeCedente.Text) = "") Then
+            Mancante = "Denominazione o nome e cognome del cedente"
+        ElseIf Trim(FormatoTrasmissione.Text) = "" Then
+            Mancante = "Formato trasmissione"
+        End If
+        If Mancante <> "" Then
+            MsgBox("Attenzione, campo obbligatorio mancante o non corretto:" & vbCrLf & Mancante, MsgBoxStyle.Exclamation)
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' With more than one reference of a kind, every reference must be linked to at least one line
+    ''' in TabellaAssociataDatiAggiuntiviPA (Tipo = grid name, NumeroDocumentoPA = column 1).
+    ''' A single reference applies to the whole document and needs no link.
+    ''' </summary>
+    Public Function ControllaSeAssociazioniEseguite() As Boolean
+        Dim Griglie() As DataGridView = {GrigliaDDT, GrigliaOrdini, GrigliaContratto, GrigliaConvenzione, GrigliaRicezione, GrigliaFatture}
+        Dim Comando As New OleDb.OleDbCommand
+        Comando.Connection = ConnessioneDB
+        Comando.CommandText = "Select count(*) FROM TabellaAssociataDatiAggiuntiviPA where IndiceDocumento = ? and Tipo = ? and NumeroDocumentoPA = ?"
+        For Each Griglia As DataGridView In Griglie
+            If Griglia.RowCount > 1 Then
+                For Riga As Integer = 0 To Griglia.RowCount - 1
+                    Comando.Parameters.Clear()
+                    Comando.Parameters.AddWithValue("@IndiceDocumento", CLng(Val(F_Documenti.Indice.Text)))
+                    Comando.Parameters.AddWithValue("@Tipo", Griglia.Name)
+                    Comando.Parameters.AddWithValue("@NumeroDocumentoPA", CStr(Griglia.Rows(Riga).Cells(1).FormattedValue))
+                    If CInt(Comando.ExecuteScalar()) = 0 Then
+                        Comando.Dispose()
+                        Return False
+                    End If
+                Next
+            End If
+        Next
+        Comando.Dispose()
+        Return True
+    End Function
+
 End Class

@@ -182,12 +182,12 @@ Partial Public Class F_EsportazioneXML
 
         g_ChiChiamaFormInvio = "Invio"
         ' ShowDialog blocks, so the result read below is the one from this send attempt.
-        F_InviaFatturaXMLzalvoVo.ShowDialog()
+        F_InviaFatturaXML2CSolution.ShowDialog()
 
 
         Me.Cursor = Cursors.WaitCursor
 
-        If F_InviaFatturaXMLzalvoVo.InvioFEAvvenutoConSuccesso <> True Then
+        If F_InviaFatturaXML2CSolution.InvioFEAvvenutoConSuccesso <> True Then
             ' On failure the number goes back to the saved value, which is still "" when the
             ' number was newly inserted above.
             InserisciModificaCancellaProgressivo("Modifica", Trim(ProgressivoInvioTrasmissione.Text), Val(F_Documenti.Indice.Text), DaProgressionaAInserito, F_Documenti.TipoDocumento.Text & " n° " & F_Documenti.NumeroDocumento.Text & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text)

@@ -350,7 +350,7 @@ Partial Public Class F_EsportazioneXML
         XmlTextWriter.WriteElementString("Divisa", "EUR")
 
         'Data
-        XmlTextWriter.WriteElementString("Data", Year(DateValue(F_Documenti.DataDocumento.Text)) & "-" & Format(Month(DateValue(F_Documenti.DataDocumento.Text)), "00") & "-" & Format(Day(DateValue(F_Documenti.DataDocumento.Text)), "00"))
+        XmlTextWriter.WriteElementString("Data", Year(DateValue(F_Documenti.DataDocumento.Text)) & "-" & Format(Month(DateValue(F_Documenti.DataDocumento.Text)), "00") & "-" & Format(DateAndTime.Day(DateValue(F_Documenti.DataDocumento.Text)), "00"))
 
         'Numero
         If F_Documenti.SerieDocumento.Visible = True And (F_Documenti.SerieDocumento.Text) <> "" Then
@@ -535,7 +535,7 @@ Partial Public Class F_EsportazioneXML
                 End If
                 XmlTextWriter.WriteElementString("IdDocumento", Trim(GrigliaOrdini.Rows(i).Cells(1).FormattedValue))
                 If Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue) <> "" Then
-                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))), "00"))
+                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaOrdini.Rows(i).Cells(0).FormattedValue))), "00"))
                 End If
                 If Trim(GrigliaOrdini.Rows(i).Cells(2).FormattedValue) <> "" Then
                     XmlTextWriter.WriteElementString("CodiceCommessaConvenzione", Trim(GrigliaOrdini.Rows(i).Cells(2).FormattedValue))
@@ -572,7 +572,7 @@ Partial Public Class F_EsportazioneXML
                 End If
                 XmlTextWriter.WriteElementString("IdDocumento", Trim(GrigliaContratto.Rows(i).Cells(1).FormattedValue))
                 If Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue) <> "" Then
-                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))), "00"))
+                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaContratto.Rows(i).Cells(0).FormattedValue))), "00"))
                 End If
                 If Trim(GrigliaContratto.Rows(i).Cells(2).FormattedValue) <> "" Then
                     XmlTextWriter.WriteElementString("CodiceCommessaConvenzione", Trim(GrigliaContratto.Rows(i).Cells(2).FormattedValue))
@@ -608,7 +608,7 @@ Partial Public Class F_EsportazioneXML
                 End If
                 XmlTextWriter.WriteElementString("IdDocumento", Trim(GrigliaConvenzione.Rows(i).Cells(1).FormattedValue))
                 If Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue) <> "" Then
-                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))), "00"))
+                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaConvenzione.Rows(i).Cells(0).FormattedValue))), "00"))
                 End If
                 If Trim(GrigliaConvenzione.Rows(i).Cells(2).FormattedValue) <> "" Then
                     XmlTextWriter.WriteElementString("CodiceCommessaConvenzione", Trim(GrigliaConvenzione.Rows(i).Cells(2).FormattedValue))
@@ -644,7 +644,7 @@ Partial Public Class F_EsportazioneXML
                 End If
                 XmlTextWriter.WriteElementString("IdDocumento", Trim(GrigliaRicezione.Rows(i).Cells(1).FormattedValue))
                 If Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue) <> "" Then
-                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))), "00"))
+                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaRicezione.Rows(i).Cells(0).FormattedValue))), "00"))
                 End If
                 If Trim(GrigliaRicezione.Rows(i).Cells(2).FormattedValue) <> "" Then
                     XmlTextWriter.WriteElementString("CodiceCommessaConvenzione", Trim(GrigliaRicezione.Rows(i).Cells(2).FormattedValue))
@@ -680,7 +680,7 @@ Partial Public Class F_EsportazioneXML
                 End If
                 XmlTextWriter.WriteElementString("IdDocumento", Trim(GrigliaFatture.Rows(i).Cells(1).FormattedValue))
                 If Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue) <> "" Then
-                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))), "00"))
+                    XmlTextWriter.WriteElementString("Data", Year(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaFatture.Rows(i).Cells(0).FormattedValue))), "00"))
                 End If
                 If Trim(GrigliaFatture.Rows(i).Cells(2).FormattedValue) <> "" Then
                     XmlTextWriter.WriteElementString("CodiceCommessaConvenzione", Trim(GrigliaFatture.Rows(i).Cells(2).FormattedValue))
@@ -703,7 +703,7 @@ Partial Public Class F_EsportazioneXML
                 ' requires. The DDT date is not checked for emptiness, so an empty or unreadable
                 ' date cell jumps to ErrorHandler.
                 XmlTextWriter.WriteElementString("NumeroDDT", Trim(GrigliaDDT.Rows(i).Cells(1).FormattedValue))
-                XmlTextWriter.WriteElementString("DataDDT", Year(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))), "00"))
+                XmlTextWriter.WriteElementString("DataDDT", Year(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))) & "-" & Format(Month(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(GrigliaDDT.Rows(i).Cells(0).FormattedValue))), "00"))
                 If GrigliaDDT.RowCount > 1 Then
                     Condizione = "Select NumeroLinea FROM TabellaAssociataDatiAggiuntiviPA where IndiceDocumento = " & (Val(F_Documenti.Indice.Text)) & " and Tipo = 'GrigliaDDT' and NumeroDocumentoPA = ?"
                     Comando.CommandText = Condizione
@@ -782,10 +782,10 @@ Partial Public Class F_EsportazioneXML
                     XmlTextWriter.WriteElementString("PesoLordo", ConvertiInNumeroPerXML(Format(ConvertiInNumero(F_Documenti.Peso.Text), "0.00")))
                 End If
 
-                ' The start date is checked with IsDateBratevia before DateValue runs, so an
+                ' The start date is checked with IsDateCris before DateValue runs, so an
                 ' invalid date is skipped instead of raising an error.
-                If IsDateBratevia(Trim(F_Documenti.DataInizioTrasporto.Text)) = True Then
-                    XmlTextWriter.WriteElementString("DataInizioTrasporto", Year(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))) & "-" & Format(Month(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))), "00") & "-" & Format(Day(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))), "00"))
+                If IsDateCris(Trim(F_Documenti.DataInizioTrasporto.Text)) = True Then
+                    XmlTextWriter.WriteElementString("DataInizioTrasporto", Year(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))) & "-" & Format(Month(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(F_Documenti.DataInizioTrasporto.Text))), "00"))
                 End If
 
             End If
@@ -963,8 +963,8 @@ Partial Public Class F_EsportazioneXML
                         XmlTextWriter.WriteStartElement("AltriDatiGestionali")
                         XmlTextWriter.WriteElementString("TipoDato", "LOTTO")
                         XmlTextWriter.WriteElementString("RiferimentoTesto", Trim(FunzioniGenerali.PulisciStringaFeXml(F_Documenti.Righe.Rows(i).Cells(27).FormattedValue)))
-                        If IsDateBratevia(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue) = True Then
-                            XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))), "00"))
+                        If IsDateCris(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue) = True Then
+                            XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(F_Documenti.Righe.Rows(i).Cells(28).FormattedValue))), "00"))
                         End If
                         XmlTextWriter.WriteEndElement()
                     End If
@@ -1001,8 +1001,8 @@ Partial Public Class F_EsportazioneXML
                                 If ConvertiInNumero(F_Documenti.GrigliaAltriDati.Rows(k).Cells(10).FormattedValue) <> 0 Then
                                     XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(F_Documenti.GrigliaAltriDati.Rows(k).Cells(10).FormattedValue), 2)))
                                 End If
-                                If IsDateBratevia(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue) = True Then
-                                    XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00"))
+                                If IsDateCris(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue) = True Then
+                                    XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00"))
                                 End If
                                 XmlTextWriter.WriteEndElement()
                             End If
@@ -1023,8 +1023,8 @@ Partial Public Class F_EsportazioneXML
                             If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                                 XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2)))
                             End If
-                            If IsDateBratevia(RiferimentoData.Text) = True Then
-                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(Day(DateValue(Trim(RiferimentoData.Text))), "00"))
+                            If IsDateCris(RiferimentoData.Text) = True Then
+                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(RiferimentoData.Text))), "00"))
                             End If
                             XmlTextWriter.WriteEndElement()
                         End If
@@ -1112,8 +1112,8 @@ Partial Public Class F_EsportazioneXML
                                                 If ConvertiInNumero(F_Documenti.GrigliaAltriDati.Rows(k).Cells(10).FormattedValue) <> 0 Then
                                                     XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(F_Documenti.GrigliaAltriDati.Rows(k).Cells(10).FormattedValue), 2)))
                                                 End If
-                                                If IsDateBratevia(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue) = True Then
-                                                    XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00") & "-" & Format(Day(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00"))
+                                                If IsDateCris(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue) = True Then
+                                                    XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))) & "-" & Format(Month(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(F_Documenti.GrigliaAltriDati.Rows(k).Cells(11).FormattedValue))), "00"))
                                                 End If
                                                 XmlTextWriter.WriteEndElement()
                                             End If
@@ -1130,8 +1130,8 @@ Partial Public Class F_EsportazioneXML
                                             If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                                                 XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2)))
                                             End If
-                                            If IsDateBratevia(RiferimentoData.Text) = True Then
-                                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(Day(DateValue(Trim(RiferimentoData.Text))), "00"))
+                                            If IsDateCris(RiferimentoData.Text) = True Then
+                                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(RiferimentoData.Text))), "00"))
                                             End If
                                             XmlTextWriter.WriteEndElement()
                                         End If
@@ -1217,8 +1217,8 @@ Partial Public Class F_EsportazioneXML
                             If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                                 XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2)))
                             End If
-                            If IsDateBratevia(RiferimentoData.Text) = True Then
-                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(Day(DateValue(Trim(RiferimentoData.Text))), "00"))
+                            If IsDateCris(RiferimentoData.Text) = True Then
+                                XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(RiferimentoData.Text))), "00"))
                             End If
                             XmlTextWriter.WriteEndElement()
                         End If
@@ -1267,8 +1267,8 @@ Partial Public Class F_EsportazioneXML
                                         If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
                                             XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(Math.Abs(ConvertiInNumero(RiferimentoNumero.Text))))
                                         End If
-                                        If IsDateBratevia(RiferimentoData.Text) = True Then
-                                            XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(Day(DateValue(Trim(RiferimentoData.Text))), "00"))
+                                        If IsDateCris(RiferimentoData.Text) = True Then
+                                            XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(RiferimentoData.Text))), "00"))
                                         End If
                                         XmlTextWriter.WriteEndElement()
                                     End If
@@ -1444,7 +1444,7 @@ Partial Public Class F_EsportazioneXML
                         ' single instalment it is written only when that date is later than the
                         ' document date, so an immediate payment carries no DataScadenzaPagamento.
                         If F_Documenti.GrigliaScadenze.RowCount > 1 Or DateValue(F_Documenti.GrigliaScadenze.Rows(0).Cells(0).FormattedValue) > DateValue(F_Documenti.DataDocumento.Text) Then
-                            XmlTextWriter.WriteElementString("DataScadenzaPagamento", Year(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)) & "-" & Format(Month(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00") & "-" & Format(Day(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00"))
+                            XmlTextWriter.WriteElementString("DataScadenzaPagamento", Year(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)) & "-" & Format(Month(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00") & "-" & Format(DateAndTime.Day(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00"))
                         End If
                         XmlTextWriter.WriteElementString("ImportoPagamento", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(F_Documenti.GrigliaScadenze.Rows(i).Cells(1).FormattedValue), g_DecimaliValuta)))
                         ' Bank transfers carry the seller's bank data. RiBa carries the customer's
@@ -1493,7 +1493,7 @@ Partial Public Class F_EsportazioneXML
                             XmlTextWriter.WriteElementString("ModalitaPagamento", "MP12")
                         End If
                         If F_Documenti.GrigliaScadenze.RowCount > 1 Or DateValue(F_Documenti.GrigliaScadenze.Rows(0).Cells(0).FormattedValue) > DateValue(F_Documenti.DataDocumento.Text) Then
-                            XmlTextWriter.WriteElementString("DataScadenzaPagamento", Year(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)) & "-" & Format(Month(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00") & "-" & Format(Day(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00"))
+                            XmlTextWriter.WriteElementString("DataScadenzaPagamento", Year(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)) & "-" & Format(Month(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00") & "-" & Format(DateAndTime.Day(DateValue(F_Documenti.GrigliaScadenze.Rows(i).Cells(0).FormattedValue)), "00"))
                         End If
                         XmlTextWriter.WriteElementString("ImportoPagamento", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(F_Documenti.GrigliaScadenze.Rows(i).Cells(1).FormattedValue), g_DecimaliValuta)))
                         If F_Documenti.BonificoPagamentoManuale.Checked = True Then

@@ -323,7 +323,7 @@ Partial Public Class F_EsportazioneXML
         writer.WriteElementString("Divisa", "EUR")
         ' DateValue parses the text with the current culture. Under an Italian culture "5/3/2024"
         ' becomes "2024-03-05".
-        writer.WriteElementString("Data", Year(DateValue(F_Documenti.DataDocumento.Text)) & "-" & Format(Month(DateValue(F_Documenti.DataDocumento.Text)), "00") & "-" & Format(Day(DateValue(F_Documenti.DataDocumento.Text)), "00"))
+        writer.WriteElementString("Data", Year(DateValue(F_Documenti.DataDocumento.Text)) & "-" & Format(Month(DateValue(F_Documenti.DataDocumento.Text)), "00") & "-" & Format(DateAndTime.Day(DateValue(F_Documenti.DataDocumento.Text)), "00"))
 
 
         '**** MODIFICA DOPO CONFUSIONE ****

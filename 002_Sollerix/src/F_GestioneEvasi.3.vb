@@ -545,4 +545,119 @@ Partial Public Class F_GestioneEvasi
 
     End Sub
 
+    ''' <summary>
+    ''' Builds the columns of GrigliaEvasioneArticoli as CaricaGriglia fills them: 0 document index,
+    ''' 1 line index, 2 document, 3 customer/supplier, 4 item code, 5 description, 6 quantity and
+    ''' unit, 7 open for suppliers (OF), 8 open for customers (OC), 9 quantity to deliver now (the
+    ''' only editable one), 10 already delivered, 11 taxable amount.
+    ''' </summary>
+    Sub DimensionaGriglia()
+        Dim Intestazioni() As String = {"Indice", "Riga", "Documento", "Cliente/Fornitore", "Codice", "Descrizione", "Q.tà", "Da evadere OF", "Da evadere OC", "Evadi", "Evasi", "Imponibile"}
+        Dim Larghezze() As Integer = {0, 0, 220, 180, 110, 260, 80, 95, 95, 80, 0, 90}
+
+        GrigliaEvasioneArticoli.DataSource = Nothing
+        GrigliaEvasioneArticoli.AllowUserToAddRows = False
+        GrigliaEvasioneArticoli.Rows.Clear()
+        GrigliaEvasioneArticoli.Columns.Clear()
+        For c As Integer = 0 To Intestazioni.Length - 1
+            Dim Colonna As New DataGridViewTextBoxColumn
+            Colonna.HeaderText = Intestazioni(c)
+            Colonna.Name = "Colonna" & c
+            Colonna.SortMode = DataGridViewColumnSortMode.NotSortable
+            Colonna.ReadOnly = (c <> 9)
+            If Larghezze(c) = 0 Then Colonna.Visible = False Else Colonna.Width = Larghezze(c)
+            If c >= 6 Then Colonna.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            GrigliaEvasioneArticoli.Columns.Add(Colonna)
+        Next
+        GrigliaEvasioneArticoli.Columns(9).DefaultCellStyle.BackColor = Color.LightYellow
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrigliaTemp with the order lines still to deliver (supplier or customer quantity above
+    ''' what was delivered), filtered as the form says, one document's lines together. Columns, as
+    ''' CaricaGriglia reads them: 0 document index, 1 line index, 2 code, 3 type, 4 number, 5 series,
+    ''' 6 date, 7 item code, 8 description, 9 unit, 10 quantity, 11 ordered to supplier, 12 ordered
+    ''' for customer, 13 delivered, 14 customer code, 15 customer name, 16 warehouse, 17 taxable.
+    ''' </summary>
+    Sub CaricaGrigliaTEMP()
+        Dim Comando As New OleDbCommand
+        Dim Lettore As OleDbDataReader
+        Dim Campi() As ComboBox = {Campo1, Campo2, Campo3, Campo4, Campo5}
+
+        g_Comando = "Select TabellaRighe.IndiceDocumento, TabellaRighe.Indice, TabellaRighe.CodiceDocumento, TabellaRighe.TipoDocumento, TabellaRighe.NumeroDocumento, TabellaRighe.SerieDocumento, TabellaRighe.DataDocumento, " &
+                    "TabellaRighe.Codice, TabellaRighe.Descrizione255, TabellaRighe.UM, TabellaRighe.Qta, TabellaRighe.OrdinaAFornitore, TabellaRighe.OrdinaPerCliente, TabellaRighe.TotaleEvasi, " &
+                    "TabellaDocumenti.CodiceAnagrafica, TabellaDocumenti.RagioneSociale, TabellaRighe.CodiceMagazzino, TabellaRighe.Imponibile " &
+                    "FROM TabellaRighe INNER JOIN TabellaDocumenti ON TabellaDocumenti.Indice = TabellaRighe.IndiceDocumento " &
+                    "WHERE TabellaRighe.Articolo = 1 and (TabellaRighe.OrdinaAFornitore > 0 or TabellaRighe.OrdinaPerCliente > 0) " &
+                    "and (TabellaRighe.TotaleEvasi is null or TabellaRighe.TotaleEvasi < TabellaRighe.Qta) "
+        If CodiceDocumento.Text <> "" Then
+            g_Comando &= " and TabellaRighe.CodiceDocumento = ? "
+            Comando.Parameters.AddWithValue("@CodiceDocumento", CodiceDocumento.Text)
+        End If
+        If IsDateCris(Dal.Text) Then
+            g_Comando &= " and TabellaRighe.DataDocumento >= ? "
+            Comando.Parameters.AddWithValue("@Dal", DateValue(Dal.Text))
+        End If
+        If IsDateCris(Al.Text) Then
+            g_Comando &= " and TabellaRighe.DataDocumento <= ? "
+            Comando.Parameters.AddWithValue("@Al", DateValue(Al.Text))
+        End If
+        If Val(IndiceAnagrafica.Text) <> 0 Then
+            g_Comando &= " and TabellaDocumenti.IndiceAnagrafica = ? "
+            Comando.Parameters.AddWithValue("@IndiceAnagrafica", CInt(Val(IndiceAnagrafica.Text)))
+        ElseIf CodiceAnagrafica.Text <> "" Then
+            g_Comando &= " and TabellaDocumenti.CodiceAnagrafica = ? "
+            Comando.Parameters.AddWithValue("@CodiceAnagrafica", CodiceAnagrafica.Text)
+        End If
+        If Codice.Text <> "" Then
+            g_Comando &= " and TabellaRighe.Codice like ? "
+            Comando.Parameters.AddWithValue("@Codice", "%" & Codice.Text & "%")
+        End If
+        If Descrizione.Text <> "" Then
+            g_Comando &= " and TabellaRighe.Descrizione255 like ? "
+            Comando.Parameters.AddWithValue("@Descrizione", "%" & Descrizione.Text & "%")
+        End If
+        For c As Integer = 0 To 4
+            If Campi(c).Text <> "" Then
+                g_Comando &= " and TabellaRighe.Codice in (Select Codice from TabellaArticoli where Campo" & (c + 1) & " = ?) "
+                Comando.Parameters.AddWithValue("@Campo" & (c + 1), Campi(c).Text)
+            End If
+        Next
+        If CodiceMagazzino.Text <> "" And CodiceMagazzino.Text <> "Tutti" Then
+            g_Comando &= " and TabellaRighe.CodiceMagazzino = ? "
+            Comando.Parameters.AddWithValue("@CodiceMagazzino", CodiceMagazzino.Text)
+        End If
+        If ComboRiferimentoDocumento.Text <> "" Then
+            g_Comando &= " and TabellaDocumenti.ComboRiferimentoDocumento = ? "
+            Comando.Parameters.AddWithValue("@ComboRiferimentoDocumento", ComboRiferimentoDocumento.Text)
+        End If
+        g_Comando &= " ORDER BY TabellaRighe.DataDocumento, TabellaRighe.IndiceDocumento, TabellaRighe.Indice "
+
+        If g_ArchivioinCloud = True Then g_Comando = TraduciQueryPerSQL(g_Comando)
+
+        GrigliaTemp.DataSource = Nothing
+        GrigliaTemp.Rows.Clear()
+        GrigliaTemp.ColumnCount = 18
+
+        Comando.CommandText = g_Comando
+        Comando.Connection = ConnessioneDB
+        Lettore = Comando.ExecuteReader
+        While Lettore.Read
+            Dim Valori(17) As Object
+            For c As Integer = 0 To 17
+                If IsDBNull(Lettore(c)) Then Valori(c) = "" Else Valori(c) = Lettore(c)
+            Next
+            If IsDate(Valori(6)) Then Valori(6) = FormatDateTime(Valori(6), DateFormat.ShortDate)
+            GrigliaTemp.Rows.Add(Valori)
+        End While
+        Lettore.Close()
+        Comando.Dispose()
+    End Sub
+
+    Private Sub Magazzino_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Magazzino.SelectedIndexChanged
+        If NonFareSelectedIndexChangedMagazzini Then Exit Sub
+        CodiceMagazzino.SelectedIndex = Magazzino.SelectedIndex
+        Aggiorna()
+    End Sub
+
 End Class

@@ -534,7 +534,7 @@ Partial Public Class F_GestioneEvasi
         ' The text is normalised to a date, and anything that does not pass the date check is
         ' cleared.
         Me.Dal.Text = ConvertiInData(Dal.Text)
-        If IsDateBratevia(Dal.Text) = False Then Dal.Text = ""
+        If IsDateCris(Dal.Text) = False Then Dal.Text = ""
     End Sub
 
     Private Sub Dal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dal.TextChanged

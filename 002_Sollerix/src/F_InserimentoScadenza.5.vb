@@ -505,7 +505,7 @@ Partial Public Class F_InserimentoScadenza
         Dim Comando As New OleDb.OleDbCommand
 
         'Controllo che la data sia corretta
-        If IsDateBratevia(DataPagamento.Text) = False Then
+        If IsDateCris(DataPagamento.Text) = False Then
 
             'Avviso l'utente
             MsgBox("Attenzione valorizzare correttamente la data!", MsgBoxStyle.Critical)

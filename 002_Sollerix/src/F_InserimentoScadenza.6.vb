@@ -607,7 +607,7 @@ Partial Public Class F_InserimentoScadenza
         ' Normalizes the text and blanks it if it is not a valid date. Blanking fires
         ' Data_TextChanged, which shows the placeholder again since focus has already left.
         Data.Text = ConvertiInData(Data.Text)
-        If IsDateBratevia(Data.Text) = False Then Data.Text = ""
+        If IsDateCris(Data.Text) = False Then Data.Text = ""
     End Sub
     Private Sub Data_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Data.TextChanged
         ' The label covering the field acts as a placeholder: visible only when the field is empty

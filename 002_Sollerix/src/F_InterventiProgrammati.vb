@@ -6,10 +6,10 @@ Public Class F_InterventiProgrammati
     Private NoGrigliaClick As Boolean
     Private QueryDaInviarePerCloud As String 'I comandi di aggiornamento vengono accumulati e inviati tutti insieme
 
-    Private Sub F_InterventiProgrammati_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub F_InterventiProgrammati_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call SalvaDimensioniDelForm(Me.Name, Me.Width, Me.Height, Me.WindowState)
     End Sub
-    Private Sub F_InterventiProgrammati_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_InterventiProgrammati_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         'Imposta Dimensione Form
         If File.Exists(DichiarazioniGenerali.g_CartellaCondivisa + "\ResizeForm.ini") Then

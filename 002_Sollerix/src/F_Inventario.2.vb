@@ -63,4 +63,86 @@ Partial Public Class F_Inventario
         On Error GoTo 0
     End Sub
 
+    Private Sub F_Inventario_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        If g_IconaFormImposta = True Then Me.Icon = g_IconaForm
+        Me.Text = "Sollerix    -    Inventario"
+        Select Case g_TipoDatabaseUtilizzato
+            Case "Access"
+                Me.Text = Me.Text & "    -    Azienda: " & Chr(34) & Path.GetFileNameWithoutExtension(g_DBNome) & Chr(34)
+            Case "SQLServerLocale"
+                Me.Text = Me.Text & "    -    Azienda: " & Chr(34) & g_NomeDatabaseSQLLocale & Chr(34)
+        End Select
+
+        Griglia.DefaultCellStyle.Font = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
+        Griglia.DefaultCellStyle.ForeColor = Color.Black
+
+        CaricaMagazzini()
+        CaricaCampo(Campo1, "Campo1")
+        CaricaCampo(Campo2, "Campo2")
+        CaricaCampo(Campo3, "Campo3")
+        CaricaCampo(Campo4, "Campo4")
+        LabelCampo1.Text = g_NomeCampo1Articolo
+        LabelCampo2.Text = g_NomeCampo2Articolo
+        LabelCampo3.Text = g_NomeCampo3Articolo
+        LabelCampo4.Text = g_NomeCampo4Articolo
+
+        ' An inventory asked for by another form (F_ElencoInventari, F_MovimentiArticolo) is loaded;
+        ' otherwise a new one is proposed.
+        If g_IndiceInventario <> 0 Then
+            PulisciCampi()
+            Indice.Text = g_IndiceInventario
+            CaricaInventario()
+            g_IndiceInventario = 0
+        Else
+            PulisciCampi()
+            ProponiNumeroInventario()
+            AggiornaGriglia()
+        End If
+
+        Modificato = False
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills the two warehouse combos in parallel (same index, same warehouse), as F_Magazzino does
+    ''' but without "Tutti": an inventory is always of one warehouse.
+    ''' </summary>
+    Sub CaricaMagazzini()
+        CodiceMagazzino.Items.Clear()
+        Magazzino.Items.Clear()
+        For l As Integer = 1 To 99
+            If VMagazzini(l, 1) = "" Then Exit For
+            CodiceMagazzino.Items.Add(VMagazzini(l, 1))
+            Magazzino.Items.Add(VMagazzini(l, 2))
+        Next
+        If CodiceMagazzino.Items.Count = 0 Then
+            CodiceMagazzino.Items.Add(g_CodiceMagazzino)
+            Magazzino.Items.Add(g_DescrizioneMagazzino)
+        End If
+        CodiceMagazzino.Text = g_CodiceMagazzino
+        Magazzino.Text = g_DescrizioneMagazzino
+    End Sub
+
+    ''' <summary>
+    ''' Reloads one group-field combo with the distinct values of TabellaArticoli (as
+    ''' F_MovimentiMagazzino.CaricaCampo1), keeping the typed text.
+    ''' </summary>
+    Sub CaricaCampo(ByVal Combo As ComboBox, ByVal NomeCampo As String)
+        On Error Resume Next
+        Dim MyCommand As New OleDb.OleDbCommand
+        Dim MyReader As OleDb.OleDbDataReader
+        Dim ValoreAttuale As String = Combo.Text
+        Combo.Items.Clear()
+        Combo.Text = ValoreAttuale
+        MyCommand.CommandText = "Select " & NomeCampo & " FROM TabellaArticoli WHERE " & NomeCampo & " <> '' group by " & NomeCampo & " order by " & NomeCampo
+        MyCommand.Connection = ConnessioneDB
+        MyReader = MyCommand.ExecuteReader
+        Do While MyReader.Read
+            Combo.Items.Add(MyReader.Item(NomeCampo))
+        Loop
+        MyReader.Close()
+        On Error GoTo 0
+    End Sub
+
 End Class

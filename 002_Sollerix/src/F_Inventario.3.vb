@@ -514,4 +514,272 @@ Partial Public Class F_Inventario
 
     End Function
 
+    ''' <summary>
+    ''' Writes the actual quantity of one inventory row (twin of InserisciPrezzo). An empty or zero
+    ''' quantity is stored as NULL.
+    ''' </summary>
+    Sub InserisciQtaEffettiva(ByVal Indice As Long, ByVal Qta As String)
+        Dim Comando As New OleDb.OleDbCommand
+        Comando.CommandText = "UPDATE TabellaRigheInventario SET QtaEffettiva = ? WHERE Indice = ?"
+        If ConvertiInNumero(Qta) = 0 Then
+            Comando.Parameters.AddWithValue("QtaEffettiva", DBNull.Value)
+        Else
+            Comando.Parameters.AddWithValue("QtaEffettiva", CDbl(ConvertiInNumero(Qta)))
+        End If
+        Comando.Parameters.AddWithValue("Indice", Indice)
+        Comando.Connection = ConnessioneDB
+        Comando.ExecuteNonQuery()
+        Comando.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the grid with the rows of the loaded inventory, filtered by the search boxes. The
+    ''' columns keep the names of the TabellaRigheInventario fields, because StampaInventario builds
+    ''' its ORDER BY from them: 0 Indice, 1 Codice, 2 Descrizione, 3 UM, 4 Prezzo, 5 Sconto1Acquisto,
+    ''' 6 Sconto2Acquisto, 7 net price, 8 ValoreIva, 9 TipoCalcolo, 10 Qta (at the reference date),
+    ''' 11 QtaEffettiva, 12 value.
+    ''' </summary>
+    Public Sub AggiornaGriglia()
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Sql As String
+
+        Griglia.Visible = False
+        Griglia.DataSource = Nothing : Griglia.RowCount = 1 : Griglia.ColumnCount = 0 : Griglia.Refresh()
+        Griglia.AutoGenerateColumns = False
+
+        Sql = "Select * FROM TabellaRigheInventario WHERE IndiceInventario = ? "
+        Comando.Parameters.AddWithValue("IndiceInventario", CLng(Val(Indice.Text)))
+
+        ' The three search modes, as in F_Magazzino: prefix, anywhere, exact.
+        Dim Confronto As String = " = ? "
+        Dim Modello As String = "{0}"
+        If CercaIniziali.Checked Then Confronto = " like ? " : Modello = "{0}%"
+        If CercaInQualunqueParte.Checked Then Confronto = " like ? " : Modello = "%{0}%"
+        If Codice.Text <> "" Then
+            Sql = Sql & " and Codice" & Confronto
+            Comando.Parameters.AddWithValue("Codice", String.Format(Modello, Codice.Text))
+        End If
+        If Descrizione.Text <> "" Then
+            Sql = Sql & " and Descrizione255" & Confronto
+            Comando.Parameters.AddWithValue("Descrizione", String.Format(Modello, Descrizione.Text))
+        End If
+        If Trim(CodiceAggiuntivo.Text) <> "" Then
+            Sql = Sql & " and Codice in (Select CodiceArticoloAssociato from TabellaCodiciABarre where CodiceABarre" & Confronto & ") "
+            Comando.Parameters.AddWithValue("CodiceABarre", String.Format(Modello, CodiceAggiuntivo.Text))
+        End If
+        ' The group fields belong to the item, so they are matched through TabellaArticoli.
+        Dim Campi() As ComboBox = {Campo1, Campo2, Campo3, Campo4}
+        For n As Integer = 0 To 3
+            If Campi(n).Text <> "" Then
+                Sql = Sql & " and Codice in (Select Codice from TabellaArticoli where Campo" & (n + 1) & " = ?) "
+                Comando.Parameters.AddWithValue("Campo" & (n + 1), Campi(n).Text)
+            End If
+        Next
+        Sql = Sql & " ORDER BY Descrizione255 "
+
+        If g_ArchivioinCloud = True Then Sql = TraduciQueryPerSQL(Sql)
+        Comando.CommandText = Sql
+        Comando.Connection = ConnessioneDB
+
+        Try
+            Dim Tabella As New DataSet
+            Dim Adattatore As New OleDb.OleDbDataAdapter(Comando)
+            Adattatore.Fill(Tabella, "TabellaRigheInventario")
+
+            ' Net price and value are computed here: discounts in cascade on the price.
+            Dim Righe As DataTable = Tabella.Tables("TabellaRigheInventario")
+            Righe.Columns.Add("PrezzoNetto", GetType(Double))
+            Righe.Columns.Add("Valore", GetType(Double))
+            For Each Riga As DataRow In Righe.Rows
+                Dim Prezzo As Double = IIf(IsDBNull(Riga("Prezzo")), 0, Riga("Prezzo"))
+                Dim S1 As Double = IIf(IsDBNull(Riga("Sconto1Acquisto")), 0, Riga("Sconto1Acquisto"))
+                Dim S2 As Double = IIf(IsDBNull(Riga("Sconto2Acquisto")), 0, Riga("Sconto2Acquisto"))
+                Dim Q As Double = IIf(IsDBNull(Riga("QtaEffettiva")), 0, Riga("QtaEffettiva"))
+                Dim Netto As Double = (Prezzo - Prezzo / 100 * S1)
+                Netto = Netto - Netto / 100 * S2
+                Riga("PrezzoNetto") = Netto
+                Riga("Valore") = Netto * Q
+            Next
+
+            Dim Colonne(12) As DataGridViewTextBoxColumn
+            Dim Nomi() As String = {"Indice", "Codice", "Descrizione", "UM", "Prezzo", "Sconto1Acquisto", "Sconto2Acquisto", "PrezzoNetto", "ValoreIva", "TipoCalcolo", "Qta", "QtaEffettiva", "Valore"}
+            Dim Titoli() As String = {"Indice", "Codice", "Descrizione", "UM", "Prezzo", "Sc.1", "Sc.2", "Netto", "Iva", "Calcolo", "Q.tà al ...", "Q.tà effettiva", "Valore"}
+            Dim Larghezze() As Integer = {50, 120, 280, 45, 85, 50, 50, 85, 45, 75, 95, 95, 95}
+            For n As Integer = 0 To 12
+                Colonne(n) = New DataGridViewTextBoxColumn
+                Colonne(n).DataPropertyName = Nomi(n)
+                Colonne(n).Name = Nomi(n)
+                Colonne(n).HeaderText = Titoli(n)
+                Colonne(n).Width = Larghezze(n)
+                Select Case n
+                    Case 4, 7, 12
+                        Colonne(n).DefaultCellStyle.Format = "N" & g_DecimaliPrezzo
+                        Colonne(n).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    Case 5, 6, 8, 10, 11
+                        Colonne(n).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                End Select
+                If n = 10 Or n = 11 Then Colonne(n).DefaultCellStyle.Format = "N" & g_DecimaliQta
+                Griglia.Columns.Insert(n, Colonne(n))
+            Next
+            Colonne(11).DefaultCellStyle.BackColor = Color.LightYellow
+            ' Descrizione stretches with the form, as F_Inventario_Resize expects.
+            ColumnDescrizione = Colonne(2)
+            ColumnDescrizione.Width = Math.Max(150, Me.Width - 1280 + 280)
+
+            Griglia.DataSource = Righe.DefaultView
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+
+        Griglia.Columns(0).Visible = False
+        If IsDateCris(DataRiferimentoInventario.Text) Then
+            Griglia.Columns(10).HeaderText = "Q.tà al " & DataRiferimentoInventario.Text
+        End If
+
+        ' The saved sort of this grid (ColumnHeaderMouseClick) is applied again.
+        Dim ColonnaOrdinata As Integer = CaricaOrdinamentoGriglia(Me.Name, Griglia.Name, "Colonna")
+        If ColonnaOrdinata > 0 And ColonnaOrdinata < Griglia.ColumnCount Then
+            Griglia.Sort(Griglia.Columns(ColonnaOrdinata), CaricaOrdinamentoGriglia(Me.Name, Griglia.Name, "Ordinamento"))
+        End If
+
+        LabelNumeroArticoli.Text = "Articoli: " & Griglia.RowCount
+        Griglia.Visible = True
+        Griglia.ClearSelection()
+        IndiceSelezione.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Resets the header to a new, unsaved inventory of the current warehouse.
+    ''' </summary>
+    Public Sub PulisciCampi()
+        Indice.Text = ""
+        IndiceSelezione.Text = ""
+        CodiceInventario.Text = "INV"
+        TipoInventario.Text = "Inventario"
+        NumeroInventario.Text = ""
+        DataInventario.Text = Now.Date
+        DataRiferimentoInventario.Text = Now.Date
+        Annotazioni.Text = ""
+        Valore.Text = ""
+        ValoreArticoliMaggioriDiZero.Text = ""
+        PrezzoDaListino.Checked = True
+        CodiceMagazzino.Text = g_CodiceMagazzino
+        Magazzino.Text = g_DescrizioneMagazzino
+        RegistrazioneCompletata = False
+        Modificato = False
+    End Sub
+
+    ''' <summary>
+    ''' Loads the header of the inventory whose Indice is in Indice.Text, then its rows.
+    ''' </summary>
+    Public Sub CaricaInventario()
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Reader As OleDb.OleDbDataReader
+
+        Comando.CommandText = "Select * from TabellaInventario where Indice = ?"
+        Comando.Parameters.AddWithValue("Indice", CLng(Val(Indice.Text)))
+        Comando.Connection = ConnessioneDB
+        Reader = Comando.ExecuteReader
+        If Reader.HasRows Then
+            Reader.Read()
+            CodiceInventario.Text = IIf(IsDBNull(Reader("CodiceInventario")), "", Reader("CodiceInventario"))
+            TipoInventario.Text = IIf(IsDBNull(Reader("TipoInventario")), "", Reader("TipoInventario"))
+            NumeroInventario.Text = IIf(IsDBNull(Reader("NumeroInventario")), "", Reader("NumeroInventario"))
+            If Not IsDBNull(Reader("DataInventario")) Then DataInventario.Text = CDate(Reader("DataInventario")).ToShortDateString
+            If Not IsDBNull(Reader("DataRiferimentoInventario")) Then DataRiferimentoInventario.Text = CDate(Reader("DataRiferimentoInventario")).ToShortDateString
+            Annotazioni.Text = IIf(IsDBNull(Reader("Annotazioni")), "", Reader("Annotazioni"))
+            If IIf(IsDBNull(Reader("TipoCalcolo")), "", Reader("TipoCalcolo")) = "Medio" Then
+                PrezzoMedio.Checked = True
+            Else
+                PrezzoDaListino.Checked = True
+            End If
+            If Not IsDBNull(Reader("CodiceMagazzino")) Then
+                If CodiceMagazzino.Items.Contains(Reader("CodiceMagazzino")) Then
+                    CodiceMagazzino.SelectedIndex = CodiceMagazzino.Items.IndexOf(Reader("CodiceMagazzino"))
+                Else
+                    CodiceMagazzino.Text = Reader("CodiceMagazzino")
+                End If
+            End If
+        End If
+        Reader.Close()
+        Comando.Dispose()
+
+        AggiornaGriglia()
+        CalcolaValoreInventario_Click("", AcceptButton)
+
+        ' Loading fills the header boxes, whose TextChanged handlers set Modificato.
+        Modificato = False
+        SalvaInventario.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Asks whether to save unsaved changes. True lets the caller go on: Yes with a successful
+    ''' save, or No. Cancel, or a save that stopped, returns False.
+    ''' </summary>
+    Public Function VerificaModificato() As Boolean
+        VerificaModificato = False
+        Select Case MsgBox("Salvare le modifiche apportate?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
+            Case MsgBoxResult.Yes
+                RegistrazioneCompletata = False
+                SalvaInventario_Click("", AcceptButton)
+                VerificaModificato = RegistrazioneCompletata
+            Case MsgBoxResult.No
+                VerificaModificato = True
+            Case MsgBoxResult.Cancel
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Proposes the next free number for the code and the year of DataInventario.
+    ''' </summary>
+    Public Sub ProponiNumeroInventario()
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Reader As OleDb.OleDbDataReader
+        Dim Anno As Integer = Now.Year
+        If IsDateCris(DataInventario.Text) Then Anno = Year(DateValue(DataInventario.Text))
+
+        Comando.CommandText = "Select NumeroInventario from TabellaInventario where CodiceInventario = ? and year(DataInventario) = ? order by NumeroInventario desc"
+        Comando.Parameters.AddWithValue("CodiceInventario", CodiceInventario.Text)
+        Comando.Parameters.AddWithValue("Anno", Anno)
+        Comando.Connection = ConnessioneDB
+        Reader = Comando.ExecuteReader
+        NumeroInventario.Text = 1
+        If Reader.HasRows Then
+            Reader.Read()
+            If Not IsDBNull(Reader("NumeroInventario")) Then NumeroInventario.Text = Val(Reader("NumeroInventario")) + 1
+        End If
+        Reader.Close()
+        Comando.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Checks the header before saving. The first failing check shows a message, puts the focus
+    ''' on the field and returns False.
+    ''' </summary>
+    Public Function ControllaCampi() As Boolean
+        ControllaCampi = False
+        If Val(NumeroInventario.Text) <= 0 Then
+            MsgBox("Attenzione, inserire il numero dell'inventario!", MsgBoxStyle.Exclamation)
+            NumeroInventario.Focus()
+            Exit Function
+        End If
+        If Not IsDateCris(DataInventario.Text) Then
+            MsgBox("Attenzione, inserire la data dell'inventario!", MsgBoxStyle.Exclamation)
+            DataInventario.Focus()
+            Exit Function
+        End If
+        If Not IsDateCris(DataRiferimentoInventario.Text) Then
+            MsgBox("Attenzione, inserire la data di riferimento dell'inventario!", MsgBoxStyle.Exclamation)
+            DataRiferimentoInventario.Focus()
+            Exit Function
+        End If
+        If Trim(CodiceMagazzino.Text) = "" Or CodiceMagazzino.Text = "Tutti" Then
+            MsgBox("Attenzione, selezionare il magazzino!", MsgBoxStyle.Exclamation)
+            Magazzino.Focus()
+            Exit Function
+        End If
+        ControllaCampi = True
+    End Function
+
 End Class

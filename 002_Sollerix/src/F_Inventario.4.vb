@@ -269,7 +269,7 @@ Partial Public Class F_Inventario
     ''' </summary>
     Private Sub DataInventario_LostFocus(sender As Object, e As EventArgs) Handles DataInventario.LostFocus
         DataInventario.Text = ConvertiInData(DataInventario.Text)
-        If Not IsDateBratevia(DataInventario.Text) Then DataInventario.Text = Now.Date
+        If Not IsDateCris(DataInventario.Text) Then DataInventario.Text = Now.Date
     End Sub
 
     ''' <summary>
@@ -282,7 +282,7 @@ Partial Public Class F_Inventario
         F_Calendario.ShowDialog()
         If g_DataSelezionata <> "" Then DataRiferimentoInventario.Text = g_DataSelezionata
 
-        If IsDateBratevia(DataRiferimentoInventario.Text) Then
+        If IsDateCris(DataRiferimentoInventario.Text) Then
             Griglia.Columns.Item(10).HeaderText = "Q.tà al " + DataRiferimentoInventario.Text
         Else
             Griglia.Columns.Item(10).HeaderText = "Q.tà al ..."

@@ -469,4 +469,76 @@ Partial Public Class F_Inventario
         AggiornaGriglia()
     End Sub
 
+    Private Sub Griglia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Griglia.Click
+        On Error Resume Next
+        If Griglia.SelectedRows.Count = 0 Or Griglia.ColumnCount <= 1 Then Exit Sub
+        IndiceSelezione.Text = Griglia.Rows(Griglia.CurrentRow.Index).Cells(0).FormattedValue
+        RigaSelezionata = Griglia.CurrentRow.Index
+        PrimaRigaVisualizzata = Griglia.FirstDisplayedScrollingRowIndex
+        On Error GoTo 0
+    End Sub
+
+    Private Sub Griglia_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Griglia.SelectionChanged
+        If Griglia.SelectedRows.Count > 0 Then
+            Griglia_Click("", AcceptButton)
+        Else
+            IndiceSelezione.Text = ""
+        End If
+    End Sub
+
+    Private Sub Griglia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Griglia.KeyPress
+        ' Esc clears the selection.
+        If Asc(e.KeyChar) = 27 Then
+            IndiceSelezione.Text = ""
+            Griglia.ClearSelection()
+        End If
+    End Sub
+
+    Private Sub Griglia_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Griglia.ColumnHeaderMouseClick
+        SalvaOrdinamentoGriglia(Name, Griglia.Name, e.ColumnIndex)
+    End Sub
+
+    Private Sub Griglia_CellMouseLeave(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Griglia.CellMouseLeave
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub Griglia_CellMouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles Griglia.CellMouseMove
+        ' Rows open the item card on double-click.
+        If e.RowIndex >= 0 Then
+            Me.Cursor = Cursors.Hand
+        Else
+            Me.Cursor = Cursors.Default
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores the clicked column and its direction in TabellaOrdinamentoGriglia (twin of
+    ''' F_Magazzino.SalvaOrdinamentoGriglia); AggiornaGriglia and StampaInventario read it back.
+    ''' </summary>
+    Public Sub SalvaOrdinamentoGriglia(ByVal NomeForm As String, ByVal NomeGriglia As String, ByVal NumeroColonnaCliccata As Integer)
+        Dim Comando As New OleDbCommand
+        Dim Rec As OleDbDataReader
+        Dim Esiste As Boolean
+        Comando.CommandText = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = ? and Griglia = ?"
+        Comando.Parameters.AddWithValue("Form", NomeForm)
+        Comando.Parameters.AddWithValue("Griglia", NomeGriglia)
+        Comando.Connection = ConnessioneDB
+        Rec = Comando.ExecuteReader
+        Esiste = Rec.HasRows
+        Rec.Close()
+        Comando.Parameters.Clear()
+        If Esiste Then
+            Comando.CommandText = "UPDATE TabellaOrdinamentoGriglia SET Colonna = ?, NomeColonnaDB = ?, Ordinamento = ? WHERE Form = ? and Griglia = ?"
+        Else
+            Comando.CommandText = "INSERT INTO TabellaOrdinamentoGriglia (Colonna, NomeColonnaDB, Ordinamento, Form, Griglia) VALUES (?, ?, ?, ?, ?)"
+        End If
+        Comando.Parameters.AddWithValue("Colonna", CInt(Val(Griglia.SortedColumn.Index)))
+        Comando.Parameters.AddWithValue("NomeColonnaDB", Griglia.Columns(NumeroColonnaCliccata).DataPropertyName)
+        Comando.Parameters.AddWithValue("Ordinamento", CInt(Val(Griglia.SortOrder) - 1))
+        Comando.Parameters.AddWithValue("Form", NomeForm)
+        Comando.Parameters.AddWithValue("Griglia", NomeGriglia)
+        Comando.ExecuteNonQuery()
+        Comando.Dispose()
+    End Sub
+
 End Class

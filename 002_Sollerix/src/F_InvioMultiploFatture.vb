@@ -180,13 +180,13 @@ Public Class F_InvioMultiploFatture
         If CodiceAnagrafica.Text <> "" Then
             Comando = Comando + " and CodiceAnagrafica = '" & ConvertiInStringa(CodiceAnagrafica.Text) & "' "
         End If
-        If IsDateBratevia(Dal.Text) = True And IsDateBratevia(Al.Text) = True Then
+        If IsDateCris(Dal.Text) = True And IsDateCris(Al.Text) = True Then
             Comando = Comando + " and DataDocumento >= datevalue( '" & Dal.Text & "') " & " and DataDocumento <= datevalue( '" & Al.Text & "') "
-        ElseIf IsDateBratevia(Dal.Text) = True And IsDateBratevia(Al.Text) = False Then
+        ElseIf IsDateCris(Dal.Text) = True And IsDateCris(Al.Text) = False Then
             Comando = Comando + " and DataDocumento >= datevalue( '" & Dal.Text & "') "
-        ElseIf IsDateBratevia(Dal.Text) = False And IsDateBratevia(Al.Text) = True Then
+        ElseIf IsDateCris(Dal.Text) = False And IsDateCris(Al.Text) = True Then
             Comando = Comando + " and DataDocumento <= datevalue( '" & Al.Text & "') "
-        ElseIf IsDateBratevia(Dal.Text) = False And IsDateBratevia(Al.Text) = False Then
+        ElseIf IsDateCris(Dal.Text) = False And IsDateCris(Al.Text) = False Then
             ' With no valid Dal or Al date, a fixed lower bound still applies, so older documents
             ' never appear. Clearing both dates gives this case, not an unfiltered list.
             Comando = Comando + " and DataDocumento >= datevalue('01/01/2019') "
@@ -558,7 +558,7 @@ Public Class F_InvioMultiploFatture
     ''' query.
     ''' </summary>
     Private Sub Dal_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Dal.KeyUp
-        If IsDateBratevia(Dal.Text) = True Or Dal.Text = "" Then
+        If IsDateCris(Dal.Text) = True Or Dal.Text = "" Then
             AggiornaGriglia()
         End If
     End Sub
@@ -574,7 +574,7 @@ Public Class F_InvioMultiploFatture
         On Error GoTo 0
     End Sub
     Private Sub Al_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Al.KeyUp
-        If IsDateBratevia(Al.Text) = True Or Al.Text = "" Then
+        If IsDateCris(Al.Text) = True Or Al.Text = "" Then
             AggiornaGriglia()
         End If
     End Sub
@@ -796,7 +796,7 @@ Public Class F_InvioMultiploFatture
 
         'correggo datae per inserimento in user interface
         Dal.Text = ConvertiInData(Dal.Text)
-        If IsDateBratevia(Dal.Text) = False Then
+        If IsDateCris(Dal.Text) = False Then
             Dal.Text = ""
         End If
     End Sub
@@ -836,7 +836,7 @@ Public Class F_InvioMultiploFatture
 
         'correggo datae per inserimento in user interface
         Al.Text = ConvertiInData(Al.Text)
-        If IsDateBratevia(Al.Text) = False Then
+        If IsDateCris(Al.Text) = False Then
             Al.Text = ""
         End If
     End Sub
@@ -934,7 +934,12 @@ Public Class F_InvioMultiploFatture
                 ' del " followed by the date.
                 g_DescrizionwFatturaDaEsportareInviare = Griglia.Rows(Indice).Cells(2).FormattedValue & " n° " & Griglia.Rows(Indice).Cells(3).FormattedValue & Griglia.Rows(Indice).Cells(4).FormattedValue & " del " & Griglia.Rows(Indice).Cells(5).FormattedValue
                 F_EsportazioneInvioXML.WindowState = FormWindowState.Minimized
-                F_EsportazioneInvioXML.Show()
+                ' The form does its work in Load and closes itself there; Mono then reports the
+                ' closed form as disposed when Show goes on to create its window.
+                Try
+                    F_EsportazioneInvioXML.Show()
+                Catch ex As ObjectDisposedException
+                End Try
 
                 Application.DoEvents()
                 ProgressBarMenu.Value += 1
@@ -966,5 +971,84 @@ Public Class F_InvioMultiploFatture
         ProgressBarMenu.Value = 0
         TimerProgressBarEsportazione.Stop()
         TimerProgressBarEsportazione.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Sends each ticked invoice to the SdI through the hub, as Esporta_Click exports them: every
+    ''' row goes through F_EsportazioneInvioXML in its "Invia" mode, which writes the file to the
+    ''' temporary send folder and uploads it; failures are collected in the error log.
+    ''' </summary>
+    Private Sub Invia_Click(sender As System.Object, e As System.EventArgs)
+        Dim NumeroDocumentiSelezionati As Integer = 0
+        Dim Indice As Integer
+
+        If g_Attivato = False Then
+            F_Licenza.Close()
+            F_Licenza.ShowDialog()
+            Exit Sub
+        End If
+
+        If g_WebServiceInManutenzione = True Then
+            MsgBox(g_DicituraManutenzioneWebService, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        If UtenteXPlainDaBloccare(g_CodiceCliente2CSolution) = True Then
+            MsgBox("Utente non abilitato al servizio di invio delle fatture elettroniche!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
+        For Indice = 0 To Griglia.RowCount - 1
+            If Griglia.Rows(Indice).Cells(11).Value = 1 Then NumeroDocumentiSelezionati += 1
+        Next
+        If NumeroDocumentiSelezionati = 0 Then
+            MsgBox("Nessun documento selezionato!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
+        If MsgBox("Documenti selezionati: " & NumeroDocumentiSelezionati & vbCrLf & vbCrLf & "Attenzione, operazione irreversibile!" & vbCrLf & vbCrLf & "Eseguire le seguenti operazioni?" & vbCrLf & "- Firma digitale" & vbCrLf & "- Invio allo Sdi" & vbCrLf & "- Conservazione", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
+            Exit Sub
+        End If
+
+        ProgressBarMenu.Maximum = NumeroDocumentiSelezionati
+        ProgressBarMenu.Value = 0
+        Me.Enabled = False
+        PrimoSecondoPerProgressivoInvioEsportazioneMultiplaFatture = 0
+        If File.Exists(g_CartellaCondivisaFileTemporanei & "\Errori FE.txt") = True Then
+            File.Delete(g_CartellaCondivisaFileTemporanei & "\Errori FE.txt")
+        End If
+        For Indice = 0 To Griglia.RowCount - 1
+            If Griglia.Rows(Indice).Cells(11).Value = 1 And Val(Griglia.Rows(Indice).Cells(0).FormattedValue) > 0 Then
+                g_InviaEsportaFattura = "Invia"
+                g_IndiceFatturaDaEsportareInviare = Val(Griglia.Rows(Indice).Cells(0).FormattedValue)
+                g_DescrizionwFatturaDaEsportareInviare = Griglia.Rows(Indice).Cells(2).FormattedValue & " n° " & Griglia.Rows(Indice).Cells(3).FormattedValue & Griglia.Rows(Indice).Cells(4).FormattedValue & " del " & Griglia.Rows(Indice).Cells(5).FormattedValue
+                F_EsportazioneInvioXML.WindowState = FormWindowState.Minimized
+                ' The form does its work in Load and closes itself there; Mono then reports the
+                ' closed form as disposed when Show goes on to create its window.
+                Try
+                    F_EsportazioneInvioXML.Show()
+                Catch ex As ObjectDisposedException
+                End Try
+
+                Application.DoEvents()
+                ProgressBarMenu.Value += 1
+                Application.DoEvents()
+            End If
+        Next
+
+        Me.Enabled = True
+        If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Invio multiplo fatture XML allo Sdi (Fatture selezionate: " & NumeroDocumentiSelezionati & ")", False)
+
+        TimerProgressBarEsportazione.Start()
+        AggiornaGriglia()
+
+        If File.Exists(g_CartellaCondivisaFileTemporanei & "\Errori FE.txt") = True Then
+            MsgBox("Invio concluso con errori!", MsgBoxStyle.Exclamation)
+            If MsgBox("Aprire il log degli errori?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = vbYes Then
+                Process.Start(g_CartellaCondivisaFileTemporanei & "\Errori FE.txt")
+            End If
+        Else
+            MsgBox("Invio concluso!", MsgBoxStyle.Information)
+        End If
     End Sub
 End Class

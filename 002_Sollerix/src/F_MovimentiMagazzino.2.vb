@@ -113,7 +113,7 @@ Partial Public Class F_MovimentiMagazzino
                 End If
 
                 ' The SALDO balance is added only when no date or customer filter is set.
-                If IsDateBratevia(Dal.Text) Or IsDateBratevia(Al.Text) Or CodiceRagioneSociale.Text <> "" Then
+                If IsDateCris(Dal.Text) Or IsDateCris(Al.Text) Or CodiceRagioneSociale.Text <> "" Then
                     Griglia.Rows(Griglia.RowCount - 1).Cells(0).Value = IntestazioneRiga & Space(102 - Len(IntestazioneRiga))
                 Else
                     Griglia.Rows(Griglia.RowCount - 1).Cells(0).Value = IntestazioneRiga & Space(102 - Len(IntestazioneRiga)) & "SALDO:" & Space(IntestazioneRigaPrezzoLunghezzaMassima - Len(Qta)) & Qta

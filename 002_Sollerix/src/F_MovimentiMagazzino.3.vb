@@ -67,16 +67,16 @@ Partial Public Class F_MovimentiMagazzino
             Condizioni = Condizioni & " and TabellaMovimentiArticoli.CodiceAnagrafica = '" & ConvertiInStringa(CodiceRagioneSociale.Text) & "' "
         End If
         'Condizioni di data
-        If IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) Then
-            ' Each bound is used only when IsDateBratevia accepts it, and both bounds are
+        If IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
+            ' Each bound is used only when IsDateCris accepts it, and both bounds are
             ' inclusive. A bound that fails the check is ignored, so two invalid dates give no
             ' date filter at all. For example, a valid Dal with an empty Al keeps every movement
             ' from Dal onward.
             Condizioni = Condizioni & " and TabellaMovimentiArticoli.DataRiferimentoMovimentoArticoli >= datevalue( '" & Dal.Text & "') " &
                                        " and TabellaMovimentiArticoli.DataRiferimentoMovimentoArticoli <= datevalue( '" & Al.Text & "') "
-        ElseIf IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) = False Then
+        ElseIf IsDateCris(Dal.Text) And IsDateCris(Al.Text) = False Then
             Condizioni = Condizioni & " and TabellaMovimentiArticoli.DataRiferimentoMovimentoArticoli >= datevalue( '" & Dal.Text & "') "
-        ElseIf IsDateBratevia(Dal.Text) = False And IsDateBratevia(Al.Text) Then
+        ElseIf IsDateCris(Dal.Text) = False And IsDateCris(Al.Text) Then
             Condizioni = Condizioni & " and TabellaMovimentiArticoli.DataRiferimentoMovimentoArticoli <= datevalue( '" & Al.Text & "') "
         End If
         'Selezione Articolo
@@ -345,7 +345,7 @@ Partial Public Class F_MovimentiMagazzino
 
         GrigliaTemp.ClearSelection()
     End Sub
-    Private Sub VerificaERiallineaGiacenze_Click(sender As Object, e As EventArgs)
+    Private Sub VerificaERiallineaGiacenze_Click(sender As Object, e As EventArgs) Handles VerificaERiallineaGiacenze.Click
         Dim MyCommand As New OleDb.OleDbCommand
 
         ' Answering No leaves everything untouched. From here on the deletes below are not undone.
@@ -541,23 +541,23 @@ Partial Public Class F_MovimentiMagazzino
     ''' The movement grid is kept without a visible selection: both mouse-up and any selection
     ''' change clear it.
     ''' </summary>
-    Private Sub Griglia_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub Griglia_MouseUp(sender As Object, e As MouseEventArgs) Handles Griglia.MouseUp
         Griglia.ClearSelection()
     End Sub
-    Private Sub Griglia_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub Griglia_SelectionChanged(sender As Object, e As EventArgs) Handles Griglia.SelectionChanged
         Griglia.ClearSelection()
     End Sub
     ''' <summary>
     ''' Any filter change makes the shown list stale, so Aggiorna is enabled and the realignment is
     ''' disabled.
     ''' </summary>
-    Private Sub Tutti_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Tutti_CheckedChanged(sender As Object, e As EventArgs) Handles Tutti.CheckedChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
         ColoraCheck()
     End Sub
 
-    Private Sub SoloMovimentati_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub SoloMovimentati_CheckedChanged(sender As Object, e As EventArgs) Handles SoloMovimentati.CheckedChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
         ColoraCheck()
@@ -566,19 +566,19 @@ Partial Public Class F_MovimentiMagazzino
     ''' <summary>
     ''' Same as the radio handlers, for the article fields, but ColoraCheck is not called here.
     ''' </summary>
-    Private Sub Campo1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Campo1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Campo1.SelectedIndexChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub Campo2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Campo2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Campo2.SelectedIndexChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub Campo3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Campo3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Campo3.SelectedIndexChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub Campo4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Campo4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Campo4.SelectedIndexChanged
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub

@@ -86,7 +86,7 @@ Partial Public Class F_MovimentiMagazzino
         End If
         g_Rs.Close()
     End Sub
-    Private Sub RagioneSociale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RagioneSociale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
         ' A SelectedIndex of -1, or one past the end of IndiceAnagrafica, raises an error here.
         ' Errors raised inside CaricaDatiAnagrafica are also resumed, so the steps after it still
         ' run.
@@ -103,7 +103,7 @@ Partial Public Class F_MovimentiMagazzino
 
         On Error GoTo 0
     End Sub
-    Private Sub RagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSociale.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' A key code equal to NumeroColonnaDataRiferimentoMovimenti leaves the partner fields
@@ -118,7 +118,7 @@ Partial Public Class F_MovimentiMagazzino
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub CodiceArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub CodiceArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceArticolo.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' An unknown article code returns an empty description and clears both fields. A known
@@ -137,7 +137,7 @@ Partial Public Class F_MovimentiMagazzino
             DescrizioneArticolo.Text = ""
         End If
     End Sub
-    Private Sub Dal_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Dal_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dal.DoubleClick
         On Error Resume Next
 
         ' The current text seeds the calendar. An empty value after the dialog leaves the field
@@ -151,20 +151,20 @@ Partial Public Class F_MovimentiMagazzino
         VerificaERiallineaGiacenze.Enabled = False
 
         ' Any valid start date ticks SoloMovimentati.
-        If IsDateBratevia(Dal.Text) Then SoloMovimentati.Checked = True
+        If IsDateCris(Dal.Text) Then SoloMovimentati.Checked = True
 
 
         On Error GoTo 0
     End Sub
-    Private Sub Dal_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Dal_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Dal.KeyUp
         ' Typing marks the grid stale only when the text is a full valid date or empty, so partial
         ' dates do not.
-        If IsDateBratevia(Dal.Text) Or Dal.Text = "" Then
+        If IsDateCris(Dal.Text) Or Dal.Text = "" Then
             Aggiorna.Enabled = True
             VerificaERiallineaGiacenze.Enabled = False
         End If
     End Sub
-    Private Sub Al_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Al_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Al.DoubleClick
         On Error Resume Next
 
         g_DataSelezionata = Al.Text
@@ -175,12 +175,12 @@ Partial Public Class F_MovimentiMagazzino
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
 
-        If IsDateBratevia(Al.Text) Then SoloMovimentati.Checked = True
+        If IsDateCris(Al.Text) Then SoloMovimentati.Checked = True
 
         On Error GoTo 0
     End Sub
-    Private Sub Al_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If IsDateBratevia(Al.Text) Or Al.Text = "" Then
+    Private Sub Al_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Al.KeyUp
+        If IsDateCris(Al.Text) Or Al.Text = "" Then
             Aggiorna.Enabled = True
             VerificaERiallineaGiacenze.Enabled = False
         End If
@@ -414,7 +414,7 @@ Partial Public Class F_MovimentiMagazzino
         ProgressBarMenu.Value = 0
 
     End Sub
-    Private Sub Magazzino_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Magazzino_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Magazzino.SelectedIndexChanged
         ' Code and name combos are paired by position, so selecting in one shows the entry at the
         ' same index in the other.
         CodiceMagazzino.Text = CodiceMagazzino.Items.Item(Magazzino.SelectedIndex)
@@ -422,7 +422,7 @@ Partial Public Class F_MovimentiMagazzino
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
 
-    Private Sub CodiceMagazzino_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CodiceMagazzino_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CodiceMagazzino.SelectedIndexChanged
         Magazzino.Text = Magazzino.Items.Item(CodiceMagazzino.SelectedIndex)
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
@@ -433,17 +433,17 @@ Partial Public Class F_MovimentiMagazzino
     ''' The label sits over the empty field as a placeholder. Clicking it hides the label and moves
     ''' focus into the field.
     ''' </summary>
-    Private Sub LabelCodice_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCodice_Click(sender As Object, e As EventArgs) Handles LabelCodice.Click
         LabelCodice.Visible = False
         CodiceArticolo.Focus()
     End Sub
-    Private Sub CodiceArticolo_GotFocus(sender As Object, e As EventArgs)
+    Private Sub CodiceArticolo_GotFocus(sender As Object, e As EventArgs) Handles CodiceArticolo.GotFocus
         LabelCodice.Visible = False
         If CodiceArticolo.Text <> "" Then
             CodiceArticolo.SelectAll()
         End If
     End Sub
-    Private Sub CodiceArticolo_LostFocus(sender As Object, e As EventArgs)
+    Private Sub CodiceArticolo_LostFocus(sender As Object, e As EventArgs) Handles CodiceArticolo.LostFocus
         If CodiceArticolo.Text = "" Then
             LabelCodice.Visible = True
         Else
@@ -464,7 +464,7 @@ Partial Public Class F_MovimentiMagazzino
             End If
         End If
     End Sub
-    Private Sub CodiceArticolo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub CodiceArticolo_TextChanged(sender As Object, e As EventArgs) Handles CodiceArticolo.TextChanged
         ' The Focused check keeps the placeholder hidden while the user empties the field. It
         ' reappears only once focus leaves.
         If CodiceArticolo.Text = "" And CodiceArticolo.Focused = False Then
@@ -476,32 +476,32 @@ Partial Public Class F_MovimentiMagazzino
         VerificaERiallineaGiacenze.Enabled = False
 
     End Sub
-    Private Sub LabelDescrizione_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDescrizione_Click(sender As Object, e As EventArgs) Handles LabelDescrizione.Click
         LabelDescrizione.Visible = False
         DescrizioneArticolo.Focus()
 
     End Sub
-    Private Sub DescrizioneArticolo_GotFocus(sender As Object, e As EventArgs)
+    Private Sub DescrizioneArticolo_GotFocus(sender As Object, e As EventArgs) Handles DescrizioneArticolo.GotFocus
         LabelDescrizione.Visible = False
         If DescrizioneArticolo.Text <> "" Then
             DescrizioneArticolo.SelectAll()
         End If
     End Sub
-    Private Sub DescrizioneArticolo_LostFocus(sender As Object, e As EventArgs)
+    Private Sub DescrizioneArticolo_LostFocus(sender As Object, e As EventArgs) Handles DescrizioneArticolo.LostFocus
         If DescrizioneArticolo.Text = "" Then
             LabelDescrizione.Visible = True
         Else
             LabelDescrizione.Visible = False
         End If
     End Sub
-    Private Sub DescrizioneArticolo_TextChanged(sender As Object, e As EventArgs)
+    Private Sub DescrizioneArticolo_TextChanged(sender As Object, e As EventArgs) Handles DescrizioneArticolo.TextChanged
         If DescrizioneArticolo.Text = "" And DescrizioneArticolo.Focused = False Then
             LabelDescrizione.Visible = True
         Else
             LabelDescrizione.Visible = False
         End If
     End Sub
-    Private Sub LabelDal_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDal_Click(sender As Object, e As EventArgs) Handles LabelDal.Click
         On Error Resume Next
 
         g_DataSelezionata = Dal.Text
@@ -514,13 +514,13 @@ Partial Public Class F_MovimentiMagazzino
 
         On Error GoTo 0
     End Sub
-    Private Sub Dal_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Dal_GotFocus(sender As Object, e As EventArgs) Handles Dal.GotFocus
         LabelDal.Visible = False
         If Dal.Text <> "" Then
             Dal.SelectAll()
         End If
     End Sub
-    Private Sub Dal_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Dal_LostFocus(sender As Object, e As EventArgs) Handles Dal.LostFocus
         If Dal.Text = "" Then
             LabelDal.Visible = True
         Else
@@ -528,14 +528,14 @@ Partial Public Class F_MovimentiMagazzino
         End If
         ' After leaving the field it holds either a normalised valid date or nothing.
         Dal.Text = ConvertiInData(Dal.Text)
-        If IsDateBratevia(Dal.Text) = False Then
+        If IsDateCris(Dal.Text) = False Then
             Dal.Text = ""
         End If
 
-        If IsDateBratevia(Dal.Text) Then SoloMovimentati.Checked = True
+        If IsDateCris(Dal.Text) Then SoloMovimentati.Checked = True
 
     End Sub
-    Private Sub Dal_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Dal_TextChanged(sender As Object, e As EventArgs) Handles Dal.TextChanged
         If Dal.Text = "" And Dal.Focused = False Then
             LabelDal.Visible = True
         Else
@@ -544,7 +544,7 @@ Partial Public Class F_MovimentiMagazzino
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub LabelAl_Click(sender As Object, e As EventArgs)
+    Private Sub LabelAl_Click(sender As Object, e As EventArgs) Handles LabelAl.Click
         On Error Resume Next
 
         g_DataSelezionata = Al.Text
@@ -555,26 +555,26 @@ Partial Public Class F_MovimentiMagazzino
 
         On Error GoTo 0
     End Sub
-    Private Sub Al_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Al_GotFocus(sender As Object, e As EventArgs) Handles Al.GotFocus
         LabelAl.Visible = False
         If Al.Text <> "" Then
             Al.SelectAll()
         End If
     End Sub
-    Private Sub Al_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Al_LostFocus(sender As Object, e As EventArgs) Handles Al.LostFocus
         If Al.Text = "" Then
             LabelAl.Visible = True
         Else
             LabelAl.Visible = False
         End If
         Al.Text = ConvertiInData(Al.Text)
-        If IsDateBratevia(Al.Text) = False Then
+        If IsDateCris(Al.Text) = False Then
             Al.Text = ""
         End If
 
-        If IsDateBratevia(Al.Text) Then SoloMovimentati.Checked = True
+        If IsDateCris(Al.Text) Then SoloMovimentati.Checked = True
     End Sub
-    Private Sub Al_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Al_TextChanged(sender As Object, e As EventArgs) Handles Al.TextChanged
         If Al.Text = "" And Al.Focused = False Then
             LabelAl.Visible = True
         Else
@@ -583,7 +583,7 @@ Partial Public Class F_MovimentiMagazzino
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub CodiceRagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub CodiceRagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceRagioneSociale.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = NumeroColonnaDataRiferimentoMovimenti Then
@@ -595,42 +595,42 @@ Partial Public Class F_MovimentiMagazzino
             RagioneSociale.Focus()
         End If
     End Sub
-    Private Sub LabelCodiceRagioneSociale_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCodiceRagioneSociale_Click(sender As Object, e As EventArgs) Handles LabelCodiceRagioneSociale.Click
         LabelCodiceRagioneSociale.Visible = False
         CodiceRagioneSociale.Focus()
     End Sub
-    Private Sub CodiceRagioneSociale_GotFocus(sender As Object, e As EventArgs)
+    Private Sub CodiceRagioneSociale_GotFocus(sender As Object, e As EventArgs) Handles CodiceRagioneSociale.GotFocus
         LabelCodiceRagioneSociale.Visible = False
         If CodiceRagioneSociale.Text <> "" Then
             CodiceRagioneSociale.SelectAll()
         End If
     End Sub
-    Private Sub CodiceRagioneSociale_LostFocus(sender As Object, e As EventArgs)
+    Private Sub CodiceRagioneSociale_LostFocus(sender As Object, e As EventArgs) Handles CodiceRagioneSociale.LostFocus
         If CodiceRagioneSociale.Text = "" Then
             LabelCodiceRagioneSociale.Visible = True
         Else
             LabelCodiceRagioneSociale.Visible = False
         End If
     End Sub
-    Private Sub CodiceRagioneSociale_TextChanged(sender As Object, e As EventArgs)
+    Private Sub CodiceRagioneSociale_TextChanged(sender As Object, e As EventArgs) Handles CodiceRagioneSociale.TextChanged
         If CodiceRagioneSociale.Text = "" And CodiceRagioneSociale.Focused = False Then
             LabelCodiceRagioneSociale.Visible = True
         Else
             LabelCodiceRagioneSociale.Visible = False
         End If
     End Sub
-    Private Sub LabelRagioneSociale_Click(sender As Object, e As EventArgs)
+    Private Sub LabelRagioneSociale_Click(sender As Object, e As EventArgs) Handles LabelRagioneSociale.Click
         LabelRagioneSociale.Visible = False
         RagioneSociale.Focus()
     End Sub
-    Private Sub RagioneSociale_GotFocus(sender As Object, e As EventArgs)
+    Private Sub RagioneSociale_GotFocus(sender As Object, e As EventArgs) Handles RagioneSociale.GotFocus
         LabelRagioneSociale.Visible = False
         If RagioneSociale.Text <> "" Then
             RagioneSociale.SelectAll()
         End If
 
     End Sub
-    Private Sub RagioneSociale_LostFocus(sender As Object, e As EventArgs)
+    Private Sub RagioneSociale_LostFocus(sender As Object, e As EventArgs) Handles RagioneSociale.LostFocus
         If RagioneSociale.Text = "" Then
             LabelRagioneSociale.Visible = True
         Else
@@ -638,7 +638,7 @@ Partial Public Class F_MovimentiMagazzino
         End If
 
     End Sub
-    Private Sub RagioneSociale_TextChanged(sender As Object, e As EventArgs)
+    Private Sub RagioneSociale_TextChanged(sender As Object, e As EventArgs) Handles RagioneSociale.TextChanged
         If RagioneSociale.Text = "" And RagioneSociale.Focused = False Then
             LabelRagioneSociale.Visible = True
         Else
@@ -647,7 +647,7 @@ Partial Public Class F_MovimentiMagazzino
         Aggiorna.Enabled = True
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
-    Private Sub VerificaERiallineaGiacenze_EnabledChanged(sender As Object, e As EventArgs)
+    Private Sub VerificaERiallineaGiacenze_EnabledChanged(sender As Object, e As EventArgs) Handles VerificaERiallineaGiacenze.EnabledChanged
 
         ' The button's image and text colour follow its enabled state.
         If VerificaERiallineaGiacenze.Enabled = True Then
@@ -658,18 +658,18 @@ Partial Public Class F_MovimentiMagazzino
             VerificaERiallineaGiacenze.ForeColor = Color.White
         End If
     End Sub
-    Private Sub LabelCampo1_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo1_Click(sender As Object, e As EventArgs) Handles LabelCampo1.Click
         LabelCampo1.Visible = False
         Campo1.Focus()
 
     End Sub
-    Private Sub Campo1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo1_GotFocus(sender As Object, e As EventArgs) Handles Campo1.GotFocus
         LabelCampo1.Visible = False
         If Campo1.Text <> "" Then
             Campo1.SelectAll()
         End If
     End Sub
-    Private Sub Campo1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo1_LostFocus(sender As Object, e As EventArgs) Handles Campo1.LostFocus
         If Campo1.Text = "" Then
             LabelCampo1.Visible = True
         Else
@@ -677,7 +677,7 @@ Partial Public Class F_MovimentiMagazzino
         End If
     End Sub
 
-    Private Sub Campo1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Campo1_TextChanged(sender As Object, e As EventArgs) Handles Campo1.TextChanged
         If Campo1.Text = "" And Campo1.Focused = False Then
             LabelCampo1.Visible = True
         Else
@@ -687,17 +687,17 @@ Partial Public Class F_MovimentiMagazzino
         VerificaERiallineaGiacenze.Enabled = False
     End Sub
 
-    Private Sub LabelCampo2_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo2_Click(sender As Object, e As EventArgs) Handles LabelCampo2.Click
         LabelCampo2.Visible = False
         Campo2.Focus()
     End Sub
-    Private Sub Campo2_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo2_GotFocus(sender As Object, e As EventArgs) Handles Campo2.GotFocus
         LabelCampo2.Visible = False
         If Campo2.Text <> "" Then
             Campo2.SelectAll()
         End If
     End Sub
-    Private Sub Campo2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo2_LostFocus(sender As Object, e As EventArgs) Handles Campo2.LostFocus
         If Campo2.Text = "" Then
             LabelCampo2.Visible = True
         Else

@@ -7,7 +7,7 @@ Partial Public Class F_PrimaNota
         Dim Inserimento As Boolean
         Dim DR As OleDb.OleDbDataReader
 
-        If FunzioniGenerali.IsDateBratevia(Data.Text) = False Then
+        If FunzioniGenerali.IsDateCris(Data.Text) = False Then
             MsgBox("Attenzione valorizzare la data in modo corretto!", MsgBoxStyle.Critical)
             Data.Focus()
             Return
@@ -246,7 +246,7 @@ Partial Public Class F_PrimaNota
 
     Private Sub Data_LostFocus(sender As Object, e As System.EventArgs) Handles Data.LostFocus
         Data.Text = FunzioniGenerali.ConvertiInData(Data.Text)
-        If FunzioniGenerali.IsDateBratevia(Data.Text) = False Then Data.Text = ""
+        If FunzioniGenerali.IsDateCris(Data.Text) = False Then Data.Text = ""
     End Sub
 
     Sub PulisciCampiConti()
@@ -404,7 +404,7 @@ Partial Public Class F_PrimaNota
         If NumTasto = 13 Then
 
             DataSaldoConto.Text = FunzioniGenerali.ConvertiInData(DataSaldoConto.Text)
-            If FunzioniGenerali.IsDateBratevia(DataSaldoConto.Text) = False Then DataSaldoConto.Text = ""
+            If FunzioniGenerali.IsDateCris(DataSaldoConto.Text) = False Then DataSaldoConto.Text = ""
             InserisciConto_Click("", AcceptButton)
 
         End If
@@ -442,7 +442,7 @@ Partial Public Class F_PrimaNota
                 g_Comando = g_Comando & "SaldoIniziale = Null, "
             End If
 
-            If FunzioniGenerali.IsDateBratevia(DataSaldoConto.Text) Then
+            If FunzioniGenerali.IsDateCris(DataSaldoConto.Text) Then
                 g_Comando = g_Comando & "DataSaldo = '" & DateValue(DataSaldoConto.Text) & "' "
             Else
                 g_Comando = g_Comando & "DataSaldo = Null "
@@ -464,7 +464,7 @@ Partial Public Class F_PrimaNota
                 g_Comando = g_Comando & "Null, "
             End If
 
-            If FunzioniGenerali.IsDateBratevia(DataSaldoConto.Text) Then
+            If FunzioniGenerali.IsDateCris(DataSaldoConto.Text) Then
                 g_Comando = g_Comando & "'" & DateValue(DataSaldoConto.Text) & "' "
             Else
                 g_Comando = g_Comando & "Null "

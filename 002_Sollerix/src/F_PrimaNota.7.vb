@@ -464,7 +464,7 @@ EsportaIn_errore:
         ' Typed text is first normalised to a date. If it is still not a valid date, the field is
         ' cleared, so a filter field holds either a valid date or nothing.
         Dal.Text = ConvertiInData(Dal.Text)
-        If IsDateBratevia(Dal.Text) = False Then
+        If IsDateCris(Dal.Text) = False Then
             Dal.Text = ""
         End If
     End Sub
@@ -478,7 +478,7 @@ EsportaIn_errore:
         End If
 
         ' GroupBox10 is shown only while the start field holds a valid date.
-        If IsDateBratevia(Dal.Text) Then
+        If IsDateCris(Dal.Text) Then
             GroupBox10.Visible = True
         Else
             GroupBox10.Visible = False
@@ -518,7 +518,7 @@ EsportaIn_errore:
         ' keeps a malformed end date.
         Al.Text = ConvertiInData(Al.Text)
 
-        If IsDateBratevia(Al.Text) = False Then
+        If IsDateCris(Al.Text) = False Then
             Al.Text = ""
         End If
     End Sub
@@ -533,7 +533,7 @@ EsportaIn_errore:
 
         ' A valid end date turns the totals caption into "Totali al:" followed by that date.
         ' Otherwise the caption reads plain "Totali".
-        If IsDateBratevia(Al.Text) Then
+        If IsDateCris(Al.Text) Then
             LabelDataAl.Text = Al.Text
             LabelTotaliGenerali.Text = "Totali al:"
         Else

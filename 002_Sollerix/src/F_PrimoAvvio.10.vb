@@ -50,13 +50,13 @@ Partial Public Class F_PrimoAvvio
 
     End Function
 
-    Private Sub GrigliaStart_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub GrigliaStart_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GrigliaStart.MouseUp
 
         GrigliaStart.ClearSelection()
 
     End Sub
 
-    Private Sub GrigliaStart_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub GrigliaStart_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaStart.SelectionChanged
 
         GrigliaStart.ClearSelection()
 
@@ -309,6 +309,89 @@ Partial Public Class F_PrimoAvvio
             System.IO.File.Delete(g_CartellaCondivisa & "\ResizeFormIniziale.ini")
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills the main window when it opens: permissions, document menus, sections and their
+    ''' grids, notice boxes, reseller area, today's appointments, and starts the timers. The
+    ''' window size was already set by F_SelezioneUtente.CaricaDimensioniFormPrimoAvvio.
+    ''' </summary>
+    Private Sub F_PrimoAvvio_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
+        Me.Text = "Sollerix " & g_Versione & "    -    " & g_DBNome & "    -    " & g_Utente
+        LabelVersioneDemo.Visible = Not g_Attivato
+
+        SettaPermessiUtente()
+        CaricaDocumentiInMenu()
+        CaricaDocumentiIngressoInMenu()
+
+        ' The sections grid builds the tab pages (AggiornaSituazioneSezioni), then every shown
+        ' page is filled.
+        DimensionaGrigliaSezioni()
+        AggiornareContenutiGroupBoxInfoAvvio = True
+        CaricaContenutiGroupBoxInfo()
+        If PanelInfo.TabPages.Contains(TabPageAndamento) And Grafico.ChartAreas.Count > 0 Then
+            ValorizzaValoriAndamento()
+            DimensionaGriglia()
+            DimensionaGrigliaAnniMesi()
+            CaricaGrigliaConfrontoAnniMesi()
+            AggiornaGraficoConfrontoAnniMesi()
+        End If
+
+        AggiornaAreaDatiRivenditore()
+        AggiornaSezioneInformazioniSoftwareRivenditore()
+        If g_Attivato Then ScriviUltimaPartitaIvaAttivata()
+
+        AggiornaSituazioneGroupBoxMenu()
+        DisegnaForm()
+        ControllaEsistenzaAppuntamentoOdierno()
+
+        ' TimerNews reads the downloaded settings and applies the update/expiry check once.
+        TimerNews.Enabled = True
+        TimerWF.Enabled = True
+        If g_ArchivioinCloud And Not g_ArchivioSQLLocale Then
+            TimerConnessioneDBCloudAttiva.Enabled = True
+            ' An empty cloud archive gets the hint to import the local data.
+            If DatabaseinCloudVuoto() Then TimerTooltipCloud.Enabled = True
+        End If
+        ' The welcome window is shown once per archive.
+        If LeggiVarString("F_PrimoAvvio_BenvenutoVisualizzato") <> "si" Then
+            ScriviVarString("F_PrimoAvvio_BenvenutoVisualizzato", "si")
+            TimerFormBenvenuto.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Coming back from another window refreshes what that window asked for through the flags.
+    ''' </summary>
+    Private Sub F_PrimoAvvio_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If NonEseguireActivatePerAzzeramentoArchivio Then Exit Sub
+
+        If EseguiAggiornaSituazioneGroupBoxMenuInActivated Then
+            EseguiAggiornaSituazioneGroupBoxMenuInActivated = False
+            AggiornaSituazioneGroupBoxMenu()
+        End If
+        If EseguiControlloPresenzaAppuntamentoOdiernoInActivated Then
+            EseguiControlloPresenzaAppuntamentoOdiernoInActivated = False
+            ControllaEsistenzaAppuntamentoOdierno()
+        End If
+        If AggiornareContenutiGroupBoxInfoAvvio Then
+            CaricaContenutiGroupBoxInfo()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The window closes only through the session-ending paths, which set
+    ''' g_PuoiChiudereFormPrimoAvvio. The X button ends the session like "Termina sessione".
+    ''' </summary>
+    Private Sub F_PrimoAvvio_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        SalvaDimensioniForm()
+        If g_PuoiChiudereFormPrimoAvvio Then Exit Sub
+
+        e.Cancel = True
+        If CliccatoSuX Then Exit Sub
+        CliccatoSuX = True
+        TerminaSessione_Click(Me, EventArgs.Empty)
     End Sub
 
 End Class

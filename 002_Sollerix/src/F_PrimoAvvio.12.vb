@@ -355,7 +355,7 @@ Partial Public Class F_PrimoAvvio
         End If
 
         If g_Attivato Then
-            If g_CodiceClientezalvoVo <> "" Then
+            If g_CodiceCliente2CSolution <> "" Then
                 If File.Exists(My.Application.Info.DirectoryPath & "\AggiornaSituazioneLocaleFE.exe") Then
                     ' The local FE update and the notification timer start only when the helper
                     ' exists and is not already running, so a second instance is never launched.
@@ -371,11 +371,11 @@ Partial Public Class F_PrimoAvvio
         End If
 
         If g_Attivato Then
-            If g_CodiceClientezalvoVo <> "" Then
+            If g_CodiceCliente2CSolution <> "" Then
                 ' The NSO credentials are rewritten to the shared FE INI on every activated pass,
                 ' even when NSO.exe is missing or already running.
-                ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "CodiceClientezalvoVo", g_CodiceClientezalvoVo, False)
-                ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "PasswordCifratazalvoVo", g_PasswordCifratazalvoVo, False)
+                ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "CodiceClientezalvoVo", g_CodiceCliente2CSolution, False)
+                ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "PasswordCifratazalvoVo", g_PasswordCifrata2CSolution, False)
                 If File.Exists(My.Application.Info.DirectoryPath & "\NSO.exe") Then
                     If Not EseguibileInEsecuzione("NSO.exe") Then
                         ' The integer 1 is passed as the argument string "1".

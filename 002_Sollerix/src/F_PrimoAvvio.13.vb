@@ -600,5 +600,19 @@ Partial Public Class F_PrimoAvvio
         Cursor = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' Clicking the Eseguita check box (column 4) marks the memo as done or to do, then the grid is
+    ''' reloaded.
+    ''' </summary>
+    Private Sub GrigliaMemo_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GrigliaMemo.CellContentClick
+        If e.RowIndex < 0 Or e.ColumnIndex <> 4 Then Exit Sub
+        If Val(GrigliaMemo.Rows(e.RowIndex).Cells(0).Value) = 0 Then Exit Sub
+
+        ImpostaMemo(Val(GrigliaMemo.Rows(e.RowIndex).Cells(0).Value), IIf(ConvertiTrueFalse(GrigliaMemo.Rows(e.RowIndex).Cells(4).Value) = 1, 0, 1))
+
+        AggiornareContenutiGroupBoxInfoAvvio = True
+        InserisciMemo()
+        AggiornareContenutiGroupBoxInfoAvvio = False
+    End Sub
 
 End Class

@@ -46,13 +46,13 @@ Partial Public Class F_PrimoAvvio
             End If
         Next
 Rinnova:
-        If IsDateBratevia(DataScadenzaLicenzaServerPHP) = False Then
+        If IsDateCris(DataScadenzaLicenzaServerPHP) = False Then
             MsgBox("Attenzione, si sono verificati problemi durante la procedura di aggiornamento della licenza, ritentare in un secondo momento!", vbOKOnly + vbCritical)
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Exit Sub
         End If
         Dim DatAamgumento As String = ""
-        If IsDateBratevia(DataScadenzaLicenzaAttualeClienteDaSistemare) = True Then
+        If IsDateCris(DataScadenzaLicenzaAttualeClienteDaSistemare) = True Then
             If DateAdd(DateInterval.Year, 1, DateValue(DataScadenzaLicenzaAttualeClienteDaSistemare)) > DateValue(DataScadenzaLicenzaServerPHP) Then
                 Dim DifferenzaGiorni As Integer = DateDiff(DateInterval.Day, DateValue(DataScadenzaLicenzaServerPHP), DateAdd(DateInterval.Year, 1, DateValue(DataScadenzaLicenzaAttualeClienteDaSistemare)))
                 DatAamgumento = DateAdd(DateInterval.Day, DifferenzaGiorni, DateAdd(DateInterval.Year, 1, DateValue(DataScadenzaLicenzaServerPHP)))
@@ -62,7 +62,7 @@ Rinnova:
         Else
             DatAamgumento = DateAdd(DateInterval.Year, 1, DateValue(DataScadenzaLicenzaServerPHP))
         End If
-        If IsDateBratevia(DatAamgumento) = False Then
+        If IsDateCris(DatAamgumento) = False Then
             MsgBox("Attenzione, si sono verificati problemi durante la procedura di aggiornamento della licenza, ritentare in un secondo momento!", vbOKOnly + vbCritical)
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Exit Sub

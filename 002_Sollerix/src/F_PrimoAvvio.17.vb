@@ -385,7 +385,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub DiarioPresenze_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DiarioPresenze_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiarioPresenze.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -405,7 +405,7 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub SchedaAutomezzo_Click(sender As Object, e As EventArgs)
+    Private Sub SchedaAutomezzo_Click(sender As Object, e As EventArgs) Handles SchedaAutomezzo.Click
 
         Me.Cursor = Cursors.WaitCursor
         F_SchedaAutomezzo.Show()
@@ -415,7 +415,7 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub ElencoAutomezzi_Click(sender As Object, e As EventArgs)
+    Private Sub ElencoAutomezzi_Click(sender As Object, e As EventArgs) Handles ElencoAutomezzi.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         F_ElencoAutomezziAziendali.Show()
@@ -484,7 +484,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub StampaEtichette_Click(sender As Object, e As EventArgs)
+    Private Sub StampaEtichette_Click(sender As Object, e As EventArgs) Handles StampaEtichette.Click
         ' Without a license, Cancel aborts and OK opens the form in limited mode.
         If g_Attivato = False Then
             If MsgBox("Attenzione! Licenza necessaria per utilizzare questa funzionalità." & vbNewLine & "Non essendo presente una licenza d'uso, verrà aperta in modalità limitata.", MsgBoxStyle.OkCancel + MsgBoxStyle.Exclamation, Nothing) = MsgBoxResult.Cancel Then

@@ -296,7 +296,7 @@ Partial Public Class F_PrimoAvvio
     ''' Refused while the local FE update is running; the cursor and CliccatoSuX are reset so a
     ''' later try starts clean.
     ''' </summary>
-    Private Sub TerminaSessione_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TerminaSessione_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TerminaSessione.Click
         If g_AggiornamentoSituazioneLocaleFEInCorso Then
             MsgBox("Aggiornamento situazione locale FE in corso, riprovare più tardi ...", vbExclamation)
             Cursor = Cursors.Default

@@ -80,7 +80,7 @@ Partial Public Class F_PrimoAvvio
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub PictureBox5_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox5_Click(sender As Object, e As EventArgs) Handles PictureBox5.Click
         Cursor = Cursors.WaitCursor
         EseguiAggiornaSituazioneGroupBoxMenuInActivated = True
         F_Configurazioni.Show()
@@ -130,7 +130,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub NuovoAnnuncioESollerix_Click(sender As Object, e As EventArgs)
+    Private Sub NuovoAnnuncioESollerix_Click(sender As Object, e As EventArgs) Handles NuovoAnnuncioESollerix.Click
         On Error Resume Next
 
         ' Without a licence the user may cancel here. That exit comes before the wait cursor is
@@ -179,7 +179,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub IMieiAnnunciESollerix_Click(sender As Object, e As EventArgs)
+    Private Sub IMieiAnnunciESollerix_Click(sender As Object, e As EventArgs) Handles IMieiAnnunciESollerix.Click
         On Error Resume Next
 
         ' The licence window is opened instead only when there is no licence, the archive is local
@@ -229,7 +229,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub AnnunciWebESollerix_Click(sender As Object, e As EventArgs)
+    Private Sub AnnunciWebESollerix_Click(sender As Object, e As EventArgs) Handles AnnunciWebESollerix.Click
         On Error Resume Next
 
         If ChromeInstallato() <> "" Then
@@ -241,7 +241,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub InformazioniESollerix_Click(sender As Object, e As EventArgs)
+    Private Sub InformazioniESollerix_Click(sender As Object, e As EventArgs) Handles InformazioniESollerix.Click
         On Error Resume Next
 
         If ChromeInstallato() <> "" Then
@@ -431,7 +431,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub Enasarco_Click(sender As Object, e As EventArgs)
+    Private Sub Enasarco_Click(sender As Object, e As EventArgs) Handles Enasarco.Click
         On Error Resume Next
         F_Enasarco.Show()
         F_Enasarco.WindowState = FormWindowState.Normal

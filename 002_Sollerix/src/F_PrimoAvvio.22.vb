@@ -254,7 +254,7 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub LogOperazioni_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LogOperazioni_Click(sender As System.Object, e As System.EventArgs) Handles LogOperazioni.Click
         On Error Resume Next
 
         Me.Cursor = Cursors.WaitCursor
@@ -288,7 +288,7 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub InviateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub InviateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InviateToolStripMenuItem.Click
 
         ' Only one electronic invoice check runs at a time; a second click while the form is
         ' visible does nothing.
@@ -312,7 +312,7 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub RicevuteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub RicevuteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RicevuteToolStripMenuItem.Click
 
         If F_AggiornamentoFEInCorso.Visible = True Then
             Exit Sub

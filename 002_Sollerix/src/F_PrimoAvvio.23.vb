@@ -6,7 +6,7 @@ Imports System.Security.Cryptography
 Partial Public Class F_PrimoAvvio
     Inherits System.Windows.Forms.Form
 
-    Private Sub EsportDatiInXMLToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub EsportDatiInXMLToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EsportDatiInXMLToolStripMenuItem.Click
         Dim AdapterDati As OleDb.OleDbDataAdapter
         Dim DataSetDati As New DataSet
         Dim pathXML As String = ""
@@ -72,13 +72,13 @@ Partial Public Class F_PrimoAvvio
     ''' <summary>
     ''' This is a one-shot timer: it stops itself on the first tick.
     ''' </summary>
-    Private Sub TimerProgressBarEsportazione_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub TimerProgressBarEsportazione_Tick(sender As System.Object, e As System.EventArgs) Handles TimerProgressBarEsportazione.Tick
         ProgressBarMenu.Value = 0
         TimerProgressBarEsportazione.Stop()
         TimerProgressBarEsportazione.Enabled = False
     End Sub
 
-    Private Sub CalendarioAppuntamenti_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CalendarioAppuntamenti_Click(sender As System.Object, e As System.EventArgs) Handles CalendarioAppuntamenti.Click
         If g_Attivato = False Then
             If MsgBox("Attenzione! Licenza necessaria per utilizzare questa funzionalità." & vbNewLine & "Non essendo presente una licenza d'uso, verrà aperta in modalità limitata.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
                 Exit Sub
@@ -92,7 +92,7 @@ Partial Public Class F_PrimoAvvio
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ContatoreFEToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ContatoreFEToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ContatoreFEToolStripMenuItem.Click
         If g_Attivato = False Then
             ' Closing first means the licence dialog never reuses an instance that is already
             ' open.
@@ -119,7 +119,7 @@ Partial Public Class F_PrimoAvvio
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub ReimpostaSezioniPredefinite_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ReimpostaSezioniPredefinite_Click(sender As System.Object, e As System.EventArgs) Handles ReimpostaSezioniPredefinite.Click
         If MsgBox("Reimpostare la situazione predefinita delle sezioni?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
             Exit Sub
         End If
@@ -139,7 +139,7 @@ Partial Public Class F_PrimoAvvio
         GroupBoxSezioni.Visible = False
     End Sub
 
-    Private Sub CondizioniAllegate_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CondizioniAllegate_Click(sender As System.Object, e As System.EventArgs) Handles CondizioniAllegate.Click
         ' Any error while opening the form is ignored, and the remaining lines still run.
         On Error Resume Next
         Cursor = Cursors.WaitCursor
@@ -150,13 +150,13 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub TimerFormBenvenuto_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub TimerFormBenvenuto_Tick(sender As System.Object, e As System.EventArgs) Handles TimerFormBenvenuto.Tick
         TimerFormBenvenuto.Stop()
         TimerFormBenvenuto.Enabled = False
         F_Benvenuto.ShowDialog()
     End Sub
 
-    Private Sub LabelTestoBannerGenerico_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LabelTestoBannerGenerico_Click(sender As System.Object, e As System.EventArgs) Handles LabelTestoBannerGenerico.Click
         ' A blank or whitespace-only link makes the banner do nothing.
         If Trim(g_LinkBannerGenerico) = "" Then
             Exit Sub
@@ -172,7 +172,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub ImportazioneFE_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ImportazioneFE_Click(sender As System.Object, e As System.EventArgs) Handles ImportazioneFE.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         ' Disposing the default instance makes the next access create a new one, so the import
@@ -185,7 +185,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub AttivazioneServizioFE_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AttivazioneServizioFE_Click(sender As System.Object, e As System.EventArgs) Handles AttivazioneServizioFE.Click
         If EsistenzaConnessioneInternet() = False Then
             MsgBox("Attenzione, connessione ad internet non presente, impossibile continuare!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Exit Sub
@@ -232,7 +232,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub IlPortaleDelCommercialista_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub IlPortaleDelCommercialista_Click(sender As System.Object, e As System.EventArgs) Handles IlPortaleDelCommercialista.Click
         If EsistenzaConnessioneInternet() Then
             If g_WebServiceInManutenzione = True Then
                 MsgBox(g_DicituraManutenzioneWebService, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
@@ -251,7 +251,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub LabelNewsBannerGenerico_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub LabelNewsBannerGenerico_Click(sender As System.Object, e As System.EventArgs) Handles LabelNewsBannerGenerico.Click
         If LinkLabelNewsBannerGenerico <> "" Then
             On Error Resume Next
             If ChromeInstallato() <> "" Then

@@ -14,7 +14,7 @@ Imports Sollerix.StyleManager
 Partial Public Class F_PrimoAvvio
     Inherits System.Windows.Forms.Form
 
-    Private Sub OriginaleToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OriginaleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OriginaleToolStripMenuItem.Click
         ' The name carries a timestamp to the second, so each preview works on its own temporary
         ' copy of the raw file. The cleaned file is written later under the original name.
         Dim NomeFileTemp As String = "XMLTemp-" & Format(Now, "ddMMyyyyHHmmss") & ".xml"
@@ -76,7 +76,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub CompattaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CompattaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompattaToolStripMenuItem.Click
         Dim NomeFileTemp As String = "XMLTemp-" & Format(Now, "ddMMyyyyHHmmss") & ".xml"
 
         AggiornaCSSPerVisualizzazioneXML(g_CartellaCondivisaFileTemporanei, "Tutti")
@@ -142,10 +142,10 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub VisualizzaFileXMLFatturaElettronicaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VisualizzaFileXMLFatturaElettronicaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisualizzaFileXMLFatturaElettronicaToolStripMenuItem.Click
     End Sub
 
-    Private Sub TerminaSessione2_Click(sender As Object, e As EventArgs)
+    Private Sub TerminaSessione2_Click(sender As Object, e As EventArgs) Handles TerminaSessione2.Click
         Me.Cursor = Cursors.WaitCursor
         ' The session cannot end while the local FE update is running.
         If g_AggiornamentoSituazioneLocaleFEInCorso Then
@@ -249,7 +249,7 @@ Err_Deb:
 
         EseguiBackupManuale = False
     End Function
-    Private Sub TerminaSessioneConBackup_Click(sender As Object, e As EventArgs)
+    Private Sub TerminaSessioneConBackup_Click(sender As Object, e As EventArgs) Handles TerminaSessioneConBackup.Click
         ' The handlers are called directly. TerminaSessione2_Click does not use its sender or e
         ' arguments.
         If MsgBox("Eseguire un backup del database?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -259,7 +259,7 @@ Err_Deb:
         End If
     End Sub
 
-    Private Sub AcquistaAssistenzaTelefonica_Click(sender As Object, e As EventArgs)
+    Private Sub AcquistaAssistenzaTelefonica_Click(sender As Object, e As EventArgs) Handles AcquistaAssistenzaTelefonica.Click
         On Error Resume Next
         If Not g_Attivato Then
             MsgBox("Attenzione, l'assistenza telefonica può esser acquistata solo se si è in possesso di una licenza valida", MsgBoxStyle.Critical)
@@ -277,7 +277,7 @@ Err_Deb:
         On Error GoTo 0
     End Sub
 
-    Private Sub InformazioniAssistenza_Click(sender As Object, e As EventArgs)
+    Private Sub InformazioniAssistenza_Click(sender As Object, e As EventArgs) Handles InformazioniAssistenza.Click
         On Error Resume Next
         If ChromeInstallato() <> "" Then
             Process.Start(ChromeInstallato(), LinkInformazioniAssistenza)
@@ -360,7 +360,7 @@ Err_Deb:
         On Error GoTo 0
     End Sub
 
-    Private Sub ConservaDocumentiXML_Click(sender As Object, e As EventArgs)
+    Private Sub ConservaDocumentiXML_Click(sender As Object, e As EventArgs) Handles ConservaDocumentiXML.Click
         On Error Resume Next
         If Not EsistenzaConnessioneInternet() Then
             MsgBox("Attenzione, connessione ad internet non presente, impossibile continuare!", MsgBoxStyle.Critical)
@@ -380,7 +380,7 @@ Err_Deb:
         On Error GoTo 0
     End Sub
 
-    Private Sub InviaSuggerimenti_Click(sender As Object, e As EventArgs)
+    Private Sub InviaSuggerimenti_Click(sender As Object, e As EventArgs) Handles InviaSuggerimenti.Click
         Me.Cursor = Cursors.WaitCursor
         F_Suggerimenti.Show()
         F_Suggerimenti.WindowState = FormWindowState.Normal
@@ -395,7 +395,7 @@ Err_Deb:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub EstrattoContoClientiFornitori_Click(sender As Object, e As EventArgs)
+    Private Sub EstrattoContoClientiFornitori_Click(sender As Object, e As EventArgs) Handles EstrattoContoClientiFornitori.Click
         On Error Resume Next
         F_SituazioneCompletaPagamentiAnagrafiche.Show()
         F_SituazioneCompletaPagamentiAnagrafiche.WindowState = FormWindowState.Normal
@@ -403,12 +403,12 @@ Err_Deb:
         On Error GoTo 0
     End Sub
 
-    Private Sub CompattazioneDatabase_Click(sender As Object, e As EventArgs)
+    Private Sub CompattazioneDatabase_Click(sender As Object, e As EventArgs) Handles CompattazioneDatabase.Click
         F_CompattazioneDatabase.Show()
     End Sub
 
 
-    Private Sub NotificheFEAutomatiche_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub NotificheFEAutomatiche_MouseUp(sender As Object, e As MouseEventArgs) Handles NotificheFEAutomatiche.MouseUp
         ' Without a customer code, notifications cannot be toggled and nothing is saved.
         If g_CodiceCliente2CSolution = "" Then
             MsgBox("Nessun codice cliente trovato, impossibile attivare le notifiche!", MsgBoxStyle.Exclamation)

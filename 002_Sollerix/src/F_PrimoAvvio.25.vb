@@ -12,10 +12,10 @@ Partial Public Class F_PrimoAvvio
     ''' missing.
     ''' </summary>
     Sub AggiornaNotificheFE()
-        Dim NewConnessioneDBFESollerix As New System.Data.OleDb.OleDbConnection
-        Dim NewComandoConnessioneDBFESollerix As New System.Data.OleDb.OleDbCommand
+        Dim NewConnessioneDBFESollerix As New OleDb.OleDbConnection
+        Dim NewComandoConnessioneDBFESollerix As New OleDb.OleDbCommand
         Dim I As Integer, Comando As String
-        Dim TabellaArticoliTemp As System.Data.OleDb.OleDbDataReader
+        Dim TabellaArticoliTemp As OleDb.OleDbDataReader
 
         If File.Exists(g_PercorsoDBFESollerix) = False Then
             Exit Sub
@@ -94,11 +94,11 @@ Partial Public Class F_PrimoAvvio
 
     End Sub
 
-    Private Sub GrigliaNotificheFE_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub GrigliaNotificheFE_MouseUp(sender As Object, e As MouseEventArgs) Handles GrigliaNotificheFE.MouseUp
         GrigliaNotificheFE.ClearSelection()
     End Sub
 
-    Private Sub GrigliaNotificheFE_SelectionChanged(sender As Object, e As EventArgs)
+    Private Sub GrigliaNotificheFE_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaNotificheFE.SelectionChanged
         GrigliaNotificheFE.ClearSelection()
     End Sub
 
@@ -107,7 +107,7 @@ Partial Public Class F_PrimoAvvio
     ''' once and stops. Independently the timer stops after 30 ticks, so notices written later are
     ''' not shown until it is started again.
     ''' </summary>
-    Private Sub TimerNotificheFE_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerNotificheFE_Tick(sender As Object, e As EventArgs) Handles TimerNotificheFE.Tick
         If LeggiSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "Parametri", "StatoAggiornamento", "", False) = "Eseguito" Then
             AggiornaNotificheFE()
             TimerNotificheFE.Stop()
@@ -142,7 +142,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub SchedaInterventoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SchedaInterventoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SchedaInterventoToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         F_SchedaAssistenza.Show()
         F_SchedaAssistenza.WindowState = FormWindowState.Normal
@@ -152,7 +152,7 @@ Partial Public Class F_PrimoAvvio
         F_SchedaAssistenza.TipoSchedaAssistenza.Text = "Intervento Esterno"
     End Sub
 
-    Private Sub SchedaRiparazioneToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SchedaRiparazioneToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SchedaRiparazioneToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         F_SchedaAssistenza.Show()
         F_SchedaAssistenza.WindowState = FormWindowState.Normal
@@ -160,14 +160,14 @@ Partial Public Class F_PrimoAvvio
         F_SchedaAssistenza.TipoSchedaAssistenza.Text = "Riparazione"
     End Sub
 
-    Private Sub StoricoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StoricoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StoricoToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         F_ElencoInterventiRiparazioni.Show()
         F_ElencoInterventiRiparazioni.WindowState = FormWindowState.Normal
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ProgrammazioneInterventiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ProgrammazioneInterventiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProgrammazioneInterventiToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         F_InterventiProgrammati.Show()
         F_InterventiProgrammati.WindowState = FormWindowState.Normal
@@ -178,7 +178,7 @@ Partial Public Class F_PrimoAvvio
     ''' Checks run in order: orders database present, no download already in progress, internet
     ''' reachable, service active for the partita IVA. The download form opens only when all pass.
     ''' </summary>
-    Private Sub RicevutiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RicevutiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RicevutiToolStripMenuItem.Click
         If System.IO.File.Exists(g_PercorsoDBNSOSollerix) = False Then
             Exit Sub
         End If
@@ -214,9 +214,9 @@ Partial Public Class F_PrimoAvvio
     Sub AggiornaNotificheOrdiniNSO()
         On Error Resume Next
 
-        Dim NewConnessioneDBNSOSollerix As New System.Data.OleDb.OleDbConnection
-        Dim NewComandoConnessioneDBNSOSollerix As New System.Data.OleDb.OleDbCommand
-        Dim I As Integer, Comando As String, TabellaTemp As System.Data.OleDb.OleDbDataReader, OrdineEsistente As Boolean, NumeroNuoviOrdini As Integer
+        Dim NewConnessioneDBNSOSollerix As New OleDb.OleDbConnection
+        Dim NewComandoConnessioneDBNSOSollerix As New OleDb.OleDbCommand
+        Dim I As Integer, Comando As String, TabellaTemp As OleDb.OleDbDataReader, OrdineEsistente As Boolean, NumeroNuoviOrdini As Integer
 
         If File.Exists(g_PercorsoDBNSOSollerix) = False Then
             Exit Sub
@@ -311,7 +311,7 @@ Partial Public Class F_PrimoAvvio
         ' as AggiornaNotificheOrdiniNSO expects.
         GrigliaOrdiniNSOTemp.AutoGenerateColumns = False
 
-        Dim NewDataAdapter As System.Data.OleDb.OleDbDataAdapter
+        Dim NewDataAdapter As OleDb.OleDbDataAdapter
         Dim NewDataSet As New System.Data.DataSet
         Dim Comando = "Select * From TabellaOrdiniNSO Where Indice > 0 "
         Dim TastoIndice As New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -319,7 +319,7 @@ Partial Public Class F_PrimoAvvio
         Dim TastoDescrizione As New System.Windows.Forms.DataGridViewTextBoxColumn
 
         Try
-            NewDataAdapter = New System.Data.OleDb.OleDbDataAdapter(Comando, ConnessioneDB)
+            NewDataAdapter = New OleDb.OleDbDataAdapter(Comando, ConnessioneDB)
             NewDataAdapter.Fill(NewDataSet, "TabellaOrdiniNSO")
 
             TastoIndice.DataPropertyName = "Indice"
@@ -346,7 +346,7 @@ Partial Public Class F_PrimoAvvio
         End Try
     End Sub
 
-    Private Sub AttivaServizioToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AttivaServizioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AttivaServizioToolStripMenuItem.Click
         ' A Nothing user code compares equal to "" in Visual Basic, so it is rejected here too.
         ' Both conditions are always evaluated, since Or does not short-circuit.
         If g_CodiceCliente2CSolution = "" Or g_Attivato = False Then
@@ -365,7 +365,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub InformazioniSulServizioToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub InformazioniSulServizioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InformazioniSulServizioToolStripMenuItem.Click
         If ChromeInstallato() <> "" Then
             Process.Start(ChromeInstallato(), "https://www.vendor.example/it/nso")
         Else
@@ -443,7 +443,7 @@ Errore:
 
     End Function
 
-    Private Sub ManualeFatturazioneElettronicaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ManualeFatturazioneElettronicaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManualeFatturazioneElettronicaToolStripMenuItem.Click
         ' Errors from Process.Start, such as no program able to open the link, are ignored.
         On Error Resume Next
         If ChromeInstallato() <> "" Then
@@ -454,7 +454,7 @@ Errore:
         On Error GoTo 0
     End Sub
 
-    Private Sub StatisticheOrioraToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StatisticheOrioraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StatisticheOrioraToolStripMenuItem.Click
         F_OrioraStatistiche.Show()
     End Sub
 
@@ -462,13 +462,13 @@ Errore:
     ''' The label lies over its field as a placeholder: it shows only while the field is empty and
     ''' unfocused. The same four handlers repeat for Campo2, Campo3, Campo4, Codice and Descrizione.
     ''' </summary>
-    Private Sub LabelCampo1_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo1_Click(sender As Object, e As EventArgs) Handles LabelCampo1.Click
         ' Nasconde LabelCampo1 e passa il focus sul campo di testo (nuovo giro)
         LabelCampo1.Visible = False
         Campo1.Focus()
     End Sub
 
-    Private Sub Campo1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo1_GotFocus(sender As Object, e As EventArgs) Handles Campo1.GotFocus
         LabelCampo1.Visible = False ' Nasconde LabelCampo1 se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -477,7 +477,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo1_LostFocus(sender As Object, e As EventArgs) Handles Campo1.LostFocus
         ' Se il campo di testo è vuoto mostra LabelCampo1, altrimenti la nasconde (nuovo giro)
         If Campo1.Text = "" Then
             LabelCampo1.Visible = True
@@ -490,7 +490,7 @@ Errore:
     ''' TextChanged also covers text set by code while the field is unfocused, such as the restore
     ''' in CaricaCampo1.
     ''' </summary>
-    Private Sub Campo1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Campo1_TextChanged(sender As Object, e As EventArgs) Handles Campo1.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelCampo1, altrimenti la nasconde (nuovo giro)
         If Campo1.Text = "" And Campo1.Focused = False Then
             LabelCampo1.Visible = True
@@ -499,13 +499,13 @@ Errore:
         End If
     End Sub
 
-    Private Sub LabelCampo2_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo2_Click(sender As Object, e As EventArgs) Handles LabelCampo2.Click
         ' Nasconde LabelCampo2 e passa il focus sul campo di testo (nuovo giro)
         LabelCampo2.Visible = False
         Campo2.Focus()
     End Sub
 
-    Private Sub Campo2_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo2_GotFocus(sender As Object, e As EventArgs) Handles Campo2.GotFocus
         LabelCampo2.Visible = False ' Nasconde LabelCampo2 se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -514,7 +514,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo2_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo2_LostFocus(sender As Object, e As EventArgs) Handles Campo2.LostFocus
         ' Se il campo di testo è vuoto mostra LabelCampo2, altrimenti la nasconde (nuovo giro)
         If Campo2.Text = "" Then
             LabelCampo2.Visible = True
@@ -523,7 +523,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Campo2_TextChanged(sender As Object, e As EventArgs) Handles Campo2.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelCampo2, altrimenti la nasconde (nuovo giro)
         If Campo2.Text = "" And Campo2.Focused = False Then
             LabelCampo2.Visible = True
@@ -532,13 +532,13 @@ Errore:
         End If
     End Sub
 
-    Private Sub LabelCampo3_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo3_Click(sender As Object, e As EventArgs) Handles LabelCampo3.Click
         ' Nasconde LabelCampo3 e passa il focus sul campo di testo (nuovo giro)
         LabelCampo3.Visible = False
         Campo3.Focus()
     End Sub
 
-    Private Sub Campo3_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo3_GotFocus(sender As Object, e As EventArgs) Handles Campo3.GotFocus
         LabelCampo3.Visible = False ' Nasconde LabelCampo3 se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -547,7 +547,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo3_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo3_LostFocus(sender As Object, e As EventArgs) Handles Campo3.LostFocus
         ' Se il campo di testo è vuoto mostra LabelCampo3, altrimenti la nasconde (nuovo giro)
         If Campo3.Text = "" Then
             LabelCampo3.Visible = True
@@ -556,7 +556,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Campo3_TextChanged(sender As Object, e As EventArgs) Handles Campo3.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelCampo3, altrimenti la nasconde (nuovo giro)
         If Campo3.Text = "" And Campo3.Focused = False Then
             LabelCampo3.Visible = True
@@ -565,13 +565,13 @@ Errore:
         End If
     End Sub
 
-    Private Sub LabelCampo4_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCampo4_Click(sender As Object, e As EventArgs) Handles LabelCampo4.Click
         ' Nasconde LabelCampo4 e passa il focus sul campo di testo (nuovo giro)
         LabelCampo4.Visible = False
         Campo4.Focus()
     End Sub
 
-    Private Sub Campo4_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Campo4_GotFocus(sender As Object, e As EventArgs) Handles Campo4.GotFocus
         LabelCampo4.Visible = False ' Nasconde LabelCampo4 se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -580,7 +580,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo4_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Campo4_LostFocus(sender As Object, e As EventArgs) Handles Campo4.LostFocus
         ' Se il campo di testo è vuoto mostra LabelCampo4, altrimenti la nasconde (nuovo giro)
         If Campo4.Text = "" Then
             LabelCampo4.Visible = True
@@ -589,7 +589,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Campo4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Campo4_TextChanged(sender As Object, e As EventArgs) Handles Campo4.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelCampo4, altrimenti la nasconde (nuovo giro)
         If Campo4.Text = "" And Campo4.Focused = False Then
             LabelCampo4.Visible = True
@@ -598,13 +598,13 @@ Errore:
         End If
     End Sub
 
-    Private Sub LabelCodice_Click(sender As Object, e As EventArgs)
+    Private Sub LabelCodice_Click(sender As Object, e As EventArgs) Handles LabelCodice.Click
         ' Nasconde LabelCodice e passa il focus sul campo di testo (nuovo giro)
         LabelCodice.Visible = False
         Codice.Focus()
     End Sub
 
-    Private Sub Codice_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Codice_GotFocus(sender As Object, e As EventArgs) Handles Codice.GotFocus
         LabelCodice.Visible = False ' Nasconde LabelCodice se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -613,7 +613,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Codice_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Codice_LostFocus(sender As Object, e As EventArgs) Handles Codice.LostFocus
         ' Se il campo di testo è vuoto mostra LabelCodice, altrimenti la nasconde (nuovo giro)
         If Codice.Text = "" Then
             LabelCodice.Visible = True
@@ -622,7 +622,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Codice_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Codice_TextChanged(sender As Object, e As EventArgs) Handles Codice.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelCodice, altrimenti la nasconde (nuovo giro)
         If Codice.Text = "" And Codice.Focused = False Then
             LabelCodice.Visible = True
@@ -631,13 +631,13 @@ Errore:
         End If
     End Sub
 
-    Private Sub LabelDescrizione_Click(sender As Object, e As EventArgs)
+    Private Sub LabelDescrizione_Click(sender As Object, e As EventArgs) Handles LabelDescrizione.Click
         ' Nasconde LabelDescrizione e passa il focus sul campo di testo (nuovo giro)
         LabelDescrizione.Visible = False
         Descrizione.Focus()
     End Sub
 
-    Private Sub Descrizione_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Descrizione_GotFocus(sender As Object, e As EventArgs) Handles Descrizione.GotFocus
         LabelDescrizione.Visible = False ' Nasconde LabelDescrizione se preme all'interno del campo di testo (nuovo giro)
 
         ' Se il campo di testo non è vuoto seleziona tutto il testo all'interno (nuovo giro)
@@ -646,7 +646,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Descrizione_LostFocus(sender As Object, e As EventArgs)
+    Private Sub Descrizione_LostFocus(sender As Object, e As EventArgs) Handles Descrizione.LostFocus
         ' Se il campo di testo è vuoto mostra LabelDescrizione, altrimenti la nasconde (nuovo giro)
         If Descrizione.Text = "" Then
             LabelDescrizione.Visible = True
@@ -655,7 +655,7 @@ Errore:
         End If
     End Sub
 
-    Private Sub Descrizione_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Descrizione_TextChanged(sender As Object, e As EventArgs) Handles Descrizione.TextChanged
         ' Se il campo di testo è vuoto e l'utente non vi ha il focus mostra LabelDescrizione, altrimenti la nasconde (nuovo giro)
         If Descrizione.Text = "" And Descrizione.Focused = False Then
             LabelDescrizione.Visible = True
@@ -668,22 +668,22 @@ Errore:
     ''' Character keys, Backspace included, are swallowed, so the text changes only by choosing a
     ''' list item or from code.
     ''' </summary>
-    Private Sub Campo1_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Campo1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Campo1.KeyPress
         ' Disabilita la pressione di tutti i tasti all'interno del campo di testo (nuovo giro)
         e.Handled = True
     End Sub
 
-    Private Sub Campo2_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Campo2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Campo2.KeyPress
         ' Disabilita la pressione di tutti i tasti all'interno del campo di testo (nuovo giro)
         e.Handled = True
     End Sub
 
-    Private Sub Campo3_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Campo3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Campo3.KeyPress
         ' Disabilita la pressione di tutti i tasti all'interno del campo di testo (nuovo giro)
         e.Handled = True
     End Sub
 
-    Private Sub Campo4_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Campo4_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Campo4.KeyPress
         ' Disabilita la pressione di tutti i tasti all'interno del campo di testo (nuovo giro)
         e.Handled = True
     End Sub
@@ -693,7 +693,7 @@ Errore:
     ''' check states; the same block repeats in the other two handlers. MouseUp fires only on mouse
     ''' clicks, so a change made with the keyboard is neither saved nor applied.
     ''' </summary>
-    Private Sub CercaIniziali_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CercaIniziali_MouseUp(sender As Object, e As MouseEventArgs) Handles CercaIniziali.MouseUp
 
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaIniziali", ConvertiTrueFalse(CercaIniziali.Checked))
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaInQualunqueParte", ConvertiTrueFalse(CercaInQualunqueParte.Checked))
@@ -705,7 +705,7 @@ Errore:
 
     End Sub
 
-    Private Sub CercaInQualunqueParte_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CercaInQualunqueParte_MouseUp(sender As Object, e As MouseEventArgs) Handles CercaInQualunqueParte.MouseUp
 
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaInQualunqueParte", ConvertiTrueFalse(CercaInQualunqueParte.Checked))
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaIniziali", ConvertiTrueFalse(CercaIniziali.Checked))
@@ -716,7 +716,7 @@ Errore:
 
     End Sub
 
-    Private Sub CercaEsatta_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub CercaEsatta_MouseUp(sender As Object, e As MouseEventArgs) Handles CercaEsatta.MouseUp
 
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaEsatta", ConvertiTrueFalse(CercaEsatta.Checked))
         ScriviVarInteger("F_PrimoAvvioSottoScorta_CercaInQualunqueParte", ConvertiTrueFalse(CercaInQualunqueParte.Checked))
@@ -735,8 +735,8 @@ Errore:
         ' empty and the typed text is kept.
         On Error Resume Next
 
-        Dim NewComandoConnessioneDB As New System.Data.OleDb.OleDbCommand
-        Dim TabellaTemp As System.Data.OleDb.OleDbDataReader, Testo As String
+        Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
+        Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
 
         ' Salva momentaneamente il testo inserito all'interno di Campo1 ed elimina tutte le voci all'interno di Campo1
         Testo = Campo1.Text
@@ -773,8 +773,8 @@ Errore:
     Sub CaricaCampo2()
         On Error Resume Next
 
-        Dim NewComandoConnessioneDB As New System.Data.OleDb.OleDbCommand
-        Dim TabellaTemp As System.Data.OleDb.OleDbDataReader, Testo As String
+        Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
+        Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
 
         Testo = Campo2.Text
         Campo2.Text = ""
@@ -808,8 +808,8 @@ Errore:
     Sub CaricaCampo3()
         On Error Resume Next
 
-        Dim NewComandoConnessioneDB As New System.Data.OleDb.OleDbCommand
-        Dim TabellaTemp As System.Data.OleDb.OleDbDataReader, Testo As String
+        Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
+        Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
 
         Testo = Campo3.Text
         Campo3.Text = ""

@@ -34,7 +34,7 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
 
-    Private Sub Campo1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Campo1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Campo1.KeyDown
         ' Back or Delete clears the whole filter at once, not one character, then refreshes the
         ' low-stock list.
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
@@ -48,7 +48,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub Campo2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Campo2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Campo2.KeyDown
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo2.Text = ""
             AggiornareContenutiGroupBoxInfoAvvio = True
@@ -59,7 +59,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub Campo3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Campo3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Campo3.KeyDown
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo3.Text = ""
             AggiornareContenutiGroupBoxInfoAvvio = True
@@ -70,7 +70,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub Campo4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Campo4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Campo4.KeyDown
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo4.Text = ""
             AggiornareContenutiGroupBoxInfoAvvio = True
@@ -81,31 +81,31 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub Campo1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Campo1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Campo1.SelectedIndexChanged
         AggiornareContenutiGroupBoxInfoAvvio = True
         GrigliaSottoScorta.RowCount = 0
         InserisciArticoliSottoScorta()
     End Sub
 
-    Private Sub Campo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Campo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Campo2.SelectedIndexChanged
         AggiornareContenutiGroupBoxInfoAvvio = True
         GrigliaSottoScorta.RowCount = 0
         InserisciArticoliSottoScorta()
     End Sub
 
-    Private Sub Campo3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Campo3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Campo3.SelectedIndexChanged
         AggiornareContenutiGroupBoxInfoAvvio = True
         GrigliaSottoScorta.RowCount = 0
         InserisciArticoliSottoScorta()
     End Sub
 
-    Private Sub Campo4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Campo4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Campo4.SelectedIndexChanged
         AggiornareContenutiGroupBoxInfoAvvio = True
         GrigliaSottoScorta.RowCount = 0
         InserisciArticoliSottoScorta()
     End Sub
 
-    Private Sub Codice_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Codice_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Codice.KeyUp
         ' Tab only moves focus, so it does not trigger a refresh. Every other released key reruns
         ' the low-stock search.
         If Not e.KeyCode = Keys.Tab Then
@@ -115,7 +115,7 @@ Partial Public Class F_PrimoAvvio
         End If
     End Sub
 
-    Private Sub Descrizione_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Descrizione_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Descrizione.KeyUp
         If Not e.KeyCode = Keys.Tab Then
             AggiornareContenutiGroupBoxInfoAvvio = True
             GrigliaSottoScorta.RowCount = 0
@@ -124,7 +124,7 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
 
-    Private Sub CreazioneMultiplaDocumenti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CreazioneMultiplaDocumenti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreazioneMultiplaDocumenti.Click
 
         ' Any error while closing or opening the windows is ignored.
         On Error Resume Next
@@ -142,7 +142,7 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub InvioMultiploFattureXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InvioMultiploFattureXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvioMultiploFattureXML.Click
         ' Same steps as bulk creation: close F_Documenti if visible, then show, restore and focus
         ' RagioneSociale.
         On Error Resume Next
@@ -158,11 +158,11 @@ Partial Public Class F_PrimoAvvio
         On Error GoTo 0
     End Sub
 
-    Private Sub DuplicazioneDocumentiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DuplicazioneDocumentiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DuplicazioneDocumentiToolStripMenuItem.Click
         F_DraneBexDuplicazioneDocumenti.Show()
     End Sub
 
-    Private Sub LucidatriceLPL80108ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LucidatriceLPL80108ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LucidatriceLPL80108ToolStripMenuItem.Click
         ' The wait cursor stays until Show returns, then reverts to the default.
         Cursor = Cursors.WaitCursor
         F_LorvoTiaLPL80107.Show()
@@ -170,7 +170,7 @@ Partial Public Class F_PrimoAvvio
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub LucidatriceLPL80108StoricoToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LucidatriceLPL80108StoricoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LucidatriceLPL80108StoricoToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         F_LorvoTiaLPL80107_Storico.Show()
         F_LorvoTiaLPL80107_Storico.WindowState = FormWindowState.Normal

@@ -7,7 +7,7 @@ Imports ActiveReports
 Imports ActiveReports.Document
 Imports System.Drawing.Printing
 
-Imports System.Data.OleDb.OleDbDataReader
+Imports OleDb.OleDbDataReader
 Imports System.Security.Cryptography
 Imports System.CodeDom.Compiler
 
@@ -92,7 +92,7 @@ Uscita:
         ' The warning is updated only when the expiry text is a date; otherwise it keeps its
         ' current visibility. Example: today 1 March and expiry 20 March gives 19, which is under
         ' 30, so the warning shows. A date already past gives a negative number and also shows it.
-        If IsDateBratevia(g_ScadenzaLicenzaSoftwareRivenditore) Then
+        If IsDateCris(g_ScadenzaLicenzaSoftwareRivenditore) Then
             If DateDiff(DateInterval.Day, DateValue(Now.Date), DateValue(g_ScadenzaLicenzaSoftwareRivenditore)) < 30 Then
                 LabelLicenzaInScadenzaSoftwareRivenditore.Visible = True
             Else
@@ -104,7 +104,7 @@ Uscita:
         PictureBox9.Visible = GroupBoxMessaggi.Visible
     End Sub
 
-    Private Sub VersioneSoftwareRivenditore_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub VersioneSoftwareRivenditore_SelectedIndexChanged(sender As Object, e As EventArgs) Handles VersioneSoftwareRivenditore.SelectedIndexChanged
         If False Then
             g_VersioneWinvoice = VersioneSoftwareRivenditore.Text
             ImpostaFormWinvoiceInBaseAllaVersione()
@@ -116,7 +116,7 @@ Uscita:
         End If
     End Sub
 
-    Private Sub LicenzaVersioniRivenditori_Click(sender As Object, e As EventArgs)
+    Private Sub LicenzaVersioniRivenditori_Click(sender As Object, e As EventArgs) Handles LicenzaVersioniRivenditori.Click
 
         On Error Resume Next
         ' The flag is set before the dialog opens, so it is already True while the dialog runs.
@@ -167,7 +167,7 @@ Uscita:
         ' "not empty". A NULL count is treated as empty.
         If g_DataReader1.HasRows Then
             g_DataReader1.Read()
-            If Not IsDBNull(g_DataReader1.Item("NumeroArticoli")) Then
+            If Not Information.IsDBNull(g_DataReader1.Item("NumeroArticoli")) Then
                 If g_DataReader1.Item("NumeroArticoli") = 0 Then
                     g_DatabaseinCloudVuoto = True
                 Else
@@ -192,7 +192,7 @@ Uscita:
 
         If g_DataReader2.HasRows Then
             g_DataReader2.Read()
-            If Not IsDBNull(g_DataReader2.Item("NumeroAnagrafiche")) Then
+            If Not Information.IsDBNull(g_DataReader2.Item("NumeroAnagrafiche")) Then
                 If g_DataReader2.Item("NumeroAnagrafiche") = 0 Then
                     g_DatabaseinCloudVuoto = True
                 Else
@@ -216,7 +216,7 @@ Uscita:
 
         If g_DataReader3.HasRows Then
             g_DataReader3.Read()
-            If Not IsDBNull(g_DataReader3.Item("NumeroDocumenti")) Then
+            If Not Information.IsDBNull(g_DataReader3.Item("NumeroDocumenti")) Then
                 If g_DataReader3.Item("NumeroDocumenti") = 0 Then
                     g_DatabaseinCloudVuoto = True
                 Else
@@ -547,4 +547,15 @@ Uscita:
         GrigliaInfoSoftware.ClearSelection()
 
     End Sub
+
+    ''' <summary>
+    ''' The reseller editions adapt the main window to their licensed version. This edition has no
+    ''' such versions: the only calls sit inside If False in VersioneSoftwareRivenditore_SelectedIndexChanged.
+    ''' </summary>
+    Private Sub ImpostaFormWinvoiceInBaseAllaVersione()
+    End Sub
+
+    Private Sub ImpostaFormXBillInBaseAllaVersione()
+    End Sub
+
 End Class

@@ -190,7 +190,7 @@ Partial Class F_PrimoAvvio
         GrigliaSottoScorta.Visible = False
 
         ColumnIndice.HeaderText = "IndiceArticolo"
-        ColumnIndice.Width = 0
+        ColumnIndice.Width = ColumnIndice.MinimumWidth ' Mono refuses a width under MinimumWidth; .NET clamps 0 to it.
         GrigliaSottoScorta.Columns.Insert(0, ColumnIndice)
 
         ColumnCodice = New DataGridViewTextBoxColumn
@@ -283,7 +283,7 @@ Partial Class F_PrimoAvvio
         GrigliaMemo.Visible = False
 
         ColumnIndice.HeaderText = "Indice"
-        ColumnIndice.Width = 0
+        ColumnIndice.Width = ColumnIndice.MinimumWidth ' Mono refuses a width under MinimumWidth; .NET clamps 0 to it.
         GrigliaMemo.Columns.Insert(0, ColumnIndice)
 
         ColumnData = New DataGridViewTextBoxColumn
@@ -477,7 +477,7 @@ Partial Class F_PrimoAvvio
         GrigliaScadenzeAutomezziAziendali.Visible = False
 
         ColumnIndice.HeaderText = "IndiceAutomezzo"
-        ColumnIndice.Width = 0
+        ColumnIndice.Width = ColumnIndice.MinimumWidth ' Mono refuses a width under MinimumWidth; .NET clamps 0 to it.
         GrigliaScadenzeAutomezziAziendali.Columns.Insert(0, ColumnIndice)
 
         ColumnScadenza = New DataGridViewTextBoxColumn

@@ -11,10 +11,10 @@ Partial Public Class F_PrimoAvvio
     Inherits System.Windows.Forms.Form
 
     Sub InserisciScadenzeInGriglia()
-        Dim CmdRd As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim CmdRd As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim DrReader As OleDb.OleDbDataReader
 
-        Dim CmdReadCR As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim CmdReadCR As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim DRC As OleDb.OleDbDataReader
 
         ' When AggiornareContenutiGroupBoxInfoAvvio is False, the grid keeps its current contents
@@ -121,7 +121,7 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
     Sub InserisciArticoliSottoScorta()
-        Dim CmdRd As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim CmdRd As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim DrReader As OleDb.OleDbDataReader
         Dim Riga = 0
         Dim Qta, ProdottoOcc, Quantita, ProdottoAcquis, Scortamin, QtaRiord, Arrivo As Double
@@ -289,7 +289,7 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
     Sub InserisciMemo()
-        Dim CmdRd As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim CmdRd As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim DrReader As OleDb.OleDbDataReader
         Dim Riga = 0
 
@@ -390,8 +390,8 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
     Sub InserisciUltimiDocumentiInGriglia()
-        Dim CmdReadCR As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
-        Dim CmdRd As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand
+        Dim CmdReadCR As OleDb.OleDbCommand = New OleDb.OleDbCommand
+        Dim CmdRd As OleDb.OleDbCommand = New OleDb.OleDbCommand
 
         Dim DrReader As OleDb.OleDbDataReader
 

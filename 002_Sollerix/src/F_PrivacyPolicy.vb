@@ -46,7 +46,7 @@ Public Class F_PrivacyPolicy
 
 	Public Sub ScriviDatiAccettazioneDB()
 
-		Dim Comando As New System.Data.OleDb.OleDbCommand
+		Dim Comando As New OleDb.OleDbCommand
 
 		g_Comando = "UPDATE TabellaConfigurazioni SET "
 		' No WHERE clause, so every row of TabellaConfigurazioni gets the flag.
@@ -60,8 +60,8 @@ Public Class F_PrivacyPolicy
 	End Sub
 
 	Public Sub ScriviDatiAccettazioneServer()
-		Dim Comando As New System.Data.OleDb.OleDbCommand
-		Dim Connessione As New System.Data.OleDb.OleDbConnection
+		Dim Comando As New OleDb.OleDbCommand
+		Dim Connessione As New OleDb.OleDbConnection
 
 		Connessione.ConnectionString = "provider=sqloledb;Data Source=" & IPServerPrincipaleSQL & ";Initial Catalog=DBUtenti;User Id=YOUR_DB_USER;Password=YOUR_DB_PASSWORD;"
 		Connessione.Open()

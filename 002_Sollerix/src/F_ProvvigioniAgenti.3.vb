@@ -177,7 +177,7 @@ Partial Public Class F_ProvvigioniAgenti
     Private Sub Dal_KeyUp(sender As Object, e As KeyEventArgs) Handles Dal.KeyUp
         ' The grid refreshes on each keystroke only when the text is a full date or empty, so
         ' partly typed dates do not filter.
-        If IsDateBratevia(Dal.Text) = True Or Dal.Text = "" Then
+        If IsDateCris(Dal.Text) = True Or Dal.Text = "" Then
             AggiornaGriglia()
         End If
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class F_ProvvigioniAgenti
     End Sub
 
     Private Sub Al_KeyUp(sender As Object, e As KeyEventArgs) Handles Al.KeyUp
-        If IsDateBratevia(Al.Text) = True Or Al.Text = "" Then
+        If IsDateCris(Al.Text) = True Or Al.Text = "" Then
             AggiornaGriglia()
         End If
     End Sub

@@ -33,16 +33,16 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         ' Three cases: both dates valid gives a closed range, only Dal gives a lower bound, only
         ' Al gives an upper bound. If neither is valid, no date condition is added.
-        If IsDateBratevia(Me.Dal.Text) And IsDateBratevia(Me.Al.Text) Then
+        If IsDateCris(Me.Dal.Text) And IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataDocumento >= datevalue( '" & Me.Dal.Text & "') " & _
                 " and DataDocumento <= datevalue( '" & Me.Al.Text & "') "
         End If
 
-        If IsDateBratevia(Me.Dal.Text) And Not IsDateBratevia(Me.Al.Text) Then
+        If IsDateCris(Me.Dal.Text) And Not IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataDocumento >= datevalue( '" & Me.Dal.Text & "') "
         End If
 
-        If Not IsDateBratevia(Me.Dal.Text) And IsDateBratevia(Me.Al.Text) Then
+        If Not IsDateCris(Me.Dal.Text) And IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataDocumento <= datevalue( '" & Me.Al.Text & "') "
         End If
 
@@ -403,16 +403,16 @@ Partial Public Class F_RaggruppamentoDocumenti
         Dim SqlString As String = "Select * From TabellaSchedaAssistenza WHERE CodiceSchedaAssistenza = '" & ConvertiInStringa(CodiceDocumentoPartenza.Text) & "' "
 
 
-        If IsDateBratevia(Me.Dal.Text) And IsDateBratevia(Me.Al.Text) Then
+        If IsDateCris(Me.Dal.Text) And IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataSchedaAssistenza >= datevalue( '" & Me.Dal.Text & "') " & _
                 " and DataSchedaAssistenza <= datevalue( '" & Me.Al.Text & "') "
         End If
 
-        If IsDateBratevia(Me.Dal.Text) And Not IsDateBratevia(Me.Al.Text) Then
+        If IsDateCris(Me.Dal.Text) And Not IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataSchedaAssistenza >= datevalue( '" & Me.Dal.Text & "') "
         End If
 
-        If Not IsDateBratevia(Me.Dal.Text) And IsDateBratevia(Me.Al.Text) Then
+        If Not IsDateCris(Me.Dal.Text) And IsDateCris(Me.Al.Text) Then
             SqlString = SqlString & " and DataSchedaAssistenza <= datevalue( '" & Me.Al.Text & "') "
         End If
 

@@ -51,15 +51,15 @@ Partial Public Class F_Scadenzario
         ' A valid pair gives a closed range, and a single valid date gives a one-sided bound. Text
         ' that is not a date is ignored, not rejected. The dates go into datevalue() as typed, so
         ' the database parses them.
-        If IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) Then
+        If IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
             QuerySelezioneGenerale = QuerySelezioneGenerale & " and TabellaScadenze.data >= datevalue( '" & Dal.Text & "')  and TabellaScadenze.data <= datevalue( '" & Al.Text & "') "
         End If
 
-        If IsDateBratevia(Dal.Text) And Not IsDateBratevia(Al.Text) Then
+        If IsDateCris(Dal.Text) And Not IsDateCris(Al.Text) Then
             QuerySelezioneGenerale = QuerySelezioneGenerale & " and TabellaScadenze.data >= datevalue( '" & Dal.Text & "') "
         End If
 
-        If Not IsDateBratevia(Dal.Text) And IsDateBratevia(Al.Text) Then
+        If Not IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
             QuerySelezioneGenerale = QuerySelezioneGenerale & " and TabellaScadenze.data <= datevalue( '" & Al.Text & "') "
         End If
 

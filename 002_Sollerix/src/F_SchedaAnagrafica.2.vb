@@ -34,7 +34,7 @@ Partial Public Class F_SchedaAnagrafica
     ''' Runs every time the form regains focus, including on return from other forms, so each reload
     ''' below is guarded by a one-shot flag.
     ''' </summary>
-    Private Sub F_SchedaAnagrafica_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_SchedaAnagrafica_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' With automatic codes the code is already filled in, so focus goes straight to the name
         ' field.
         If ProponiCodiceAutomaticamente.Checked = True Then

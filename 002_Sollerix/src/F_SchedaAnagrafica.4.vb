@@ -459,7 +459,7 @@ Partial Public Class F_SchedaAnagrafica
     End Sub
 
 
-    Private Sub F_SchedaAnagrafica_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub F_SchedaAnagrafica_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Every error in this handler is skipped, so closing is never interrupted. That covers a
         ' preview form that cannot be closed or a missing selected tab.

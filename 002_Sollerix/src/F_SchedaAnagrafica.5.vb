@@ -8,10 +8,18 @@ Partial Public Class F_SchedaAnagrafica
     ''' Applies permissions, loads the lookup lists and, when another form left an index in
     ''' g_IndiceAnagrafica, opens that record.
     ''' </summary>
-    Private Sub F_SchedaAnagrafica_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_SchedaAnagrafica_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If DichiarazioniGenerali.g_IconaFormImposta = True Then
             Me.Icon = DichiarazioniGenerali.g_IconaForm
+        End If
+
+        ' Towns archive used by the fiscal code, town and postcode lookups (as F_Documenti does).
+        ConnessioneDBCOMUNI = New OleDb.OleDbConnection
+        If System.IO.File.Exists(g_PercorsoArchivioComuniASShared) Then
+            g_StringaConnessioneDBCOMUNI = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoArchivioComuniASShared
+        Else
+            g_StringaConnessioneDBCOMUNI = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoArchivioComuniOLD
         End If
 
         If 1 = 0 Then

@@ -44,7 +44,7 @@ Partial Public Class F_SchedaAnagrafica
   ''' it must be created and opened before any command uses it. It must be closed or disposed by the
   ''' form's own code, because it is not added to components.
   ''' </summary>
-  Dim ConnessioneDBCOMUNI As System.Data.OleDb.OleDbConnection
+  Dim ConnessioneDBCOMUNI As OleDb.OleDbConnection
   ''' <summary>
   ''' This field has no As clause, so it is typed Object and every use of it is late-bound.
   ''' Assigning a value of another type will not fail here; a mismatch shows up only at run time,

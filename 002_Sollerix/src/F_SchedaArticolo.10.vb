@@ -35,7 +35,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub RicaricoVendita5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RicaricoVendita5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RicaricoVendita5.TextChanged
         Dim toolTip1 As New ToolTip
 
         toolTip1.SetToolTip(ApplicaRicaricoVendita5, "Calcola il prezzo di vendita 5 ricaricando il prezzo d'acquisto del " & RicaricoVendita5.Text & " %")
@@ -50,7 +50,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Acquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Acquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Acquisto.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' 46 is the ASCII code for '.'. It is replaced with the comma used as the decimal
@@ -61,7 +61,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Vendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Vendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Vendita1.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -70,7 +70,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Vendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Vendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Vendita2.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -79,7 +79,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Vendita3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Vendita3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Vendita3.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -88,7 +88,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Vendita4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Vendita4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Vendita4.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -97,7 +97,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto1Vendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto1Vendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto1Vendita5.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -106,7 +106,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Acquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Acquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Acquisto.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -115,7 +115,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Vendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Vendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Vendita1.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -124,7 +124,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Vendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Vendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Vendita2.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -133,7 +133,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Vendita3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Vendita3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Vendita3.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -142,7 +142,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Vendita4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Vendita4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Vendita4.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -151,7 +151,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub Sconto2Vendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Sconto2Vendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Sconto2Vendita5.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         If KeyAscii = 46 Then
@@ -672,15 +672,15 @@ Partial Public Class F_SchedaArticolo
     ''' <summary>
     ''' Recalculating on every key release keeps the paired field in step while the user types.
     ''' </summary>
-    Private Sub PrezzoAcquisto_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PrezzoAcquisto_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoAcquisto.KeyUp
         CalcolaPrezzoAcquisto()
     End Sub
 
-    Private Sub PrezzoVendita1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PrezzoVendita1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoVendita1.KeyUp
         CalcolaPrezzoVendita1()
     End Sub
 
-    Private Sub PrezzoVendita2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PrezzoVendita2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoVendita2.KeyUp
         CalcolaPrezzoVendita2()
     End Sub
 
@@ -692,7 +692,7 @@ Partial Public Class F_SchedaArticolo
         CalcolaPrezzoVendita4()
     End Sub
 
-    Private Sub PrezzoVendita5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub PrezzoVendita5_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoVendita5.KeyUp
         CalcolaPrezzoVendita5()
     End Sub
 

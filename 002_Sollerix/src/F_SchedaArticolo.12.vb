@@ -418,7 +418,7 @@ Partial Public Class F_SchedaArticolo
             Exit Sub
         End If
 
-        If IsDateBratevia(DataSpostamento.Text) = False Then
+        If IsDateCris(DataSpostamento.Text) = False Then
             MsgBox("Attenzione, la data di riferimento dello spostamento non è corretta!", MsgBoxStyle.Critical)
             DataSpostamento.Focus()
             Exit Sub
@@ -674,7 +674,7 @@ Partial Public Class F_SchedaArticolo
     Private Sub ScadenzaLotto_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles ScadenzaLotto.LostFocus
         ' An expiry that is still not a valid date after conversion is cleared without a message.
         ScadenzaLotto.Text = ConvertiInDataSenzaMsgbox(ScadenzaLotto.Text)
-        If IsDateBratevia(ScadenzaLotto.Text) = False Then : ScadenzaLotto.Text = ""
+        If IsDateCris(ScadenzaLotto.Text) = False Then : ScadenzaLotto.Text = ""
         End If
     End Sub
 
@@ -704,5 +704,50 @@ Partial Public Class F_SchedaArticolo
         End If
         myReader.Close()
     End Function
+
+    ''' <summary>
+    ''' Adds the lot typed in NumeroLotto/ScadenzaLotto to this item, or updates the lot selected
+    ''' in the grid (IndiceSelezione). A lot number must be unique across all items (EsistenzaLotto).
+    ''' </summary>
+    Private Sub InserisciLotto_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InserisciLotto.Click
+        Dim Comando As New OleDb.OleDbCommand
+
+        If Val(Indice.Text) = 0 Then Exit Sub
+
+        If Trim(NumeroLotto.Text) = "" Then
+            MsgBox("Attenzione, inserire il numero di lotto!", MsgBoxStyle.Exclamation)
+            NumeroLotto.Focus()
+            Exit Sub
+        End If
+
+        If EsistenzaLotto(Val(IndiceSelezione.Text), Trim(NumeroLotto.Text)) = True Then
+            Exit Sub
+        End If
+
+        If Val(IndiceSelezione.Text) = 0 Then
+            Comando.CommandText = "INSERT INTO TabellaLotti (IndiceArticoloAssociato, CodiceArticoloAssociato, NumeroLotto, ScadenzaLotto, Attivo) VALUES (?, ?, ?, ?, ?)"
+            Comando.Parameters.AddWithValue("IndiceArticoloAssociato", CLng(Val(Indice.Text)))
+            Comando.Parameters.AddWithValue("CodiceArticoloAssociato", Trim(Codice.Text))
+        Else
+            Comando.CommandText = "UPDATE TabellaLotti SET NumeroLotto = ?, ScadenzaLotto = ?, Attivo = ? WHERE Indice = ?"
+        End If
+        Comando.Parameters.AddWithValue("NumeroLotto", Trim(NumeroLotto.Text))
+        If IsDateCris(ScadenzaLotto.Text) = True Then
+            Comando.Parameters.AddWithValue("ScadenzaLotto", DateValue(ScadenzaLotto.Text))
+        Else
+            Comando.Parameters.AddWithValue("ScadenzaLotto", DBNull.Value)
+        End If
+        Comando.Parameters.AddWithValue("Attivo", CInt(LottoAttivo.CheckState.GetHashCode))
+        If Val(IndiceSelezione.Text) <> 0 Then
+            Comando.Parameters.AddWithValue("Indice", CLng(Val(IndiceSelezione.Text)))
+        End If
+        Comando.Connection = ConnessioneDB
+        Comando.ExecuteNonQuery()
+        Comando.Dispose()
+
+        AggiornaGrigliaLotti()
+        PulisciCampiLotti()
+        NumeroLotto.Focus()
+    End Sub
 
 End Class

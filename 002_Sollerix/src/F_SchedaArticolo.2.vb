@@ -262,7 +262,7 @@ Partial Public Class F_SchedaArticolo
     ''' Shows the placeholder at once. The stored row is deleted only later, when SalvaImmagine sees
     ''' the marker text.
     ''' </summary>
-    Private Sub CancellaImmagineArticolo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CancellaImmagineArticolo_Click(sender As System.Object, e As System.EventArgs) Handles CancellaImmagineArticolo.Click
         ImmagineArticolo.Image = ImmagineNoImage.Image
         ' Marker value read by SalvaImmagine. An empty text means the picture is unchanged, and
         ' any other text means a new picture to store.
@@ -270,7 +270,7 @@ Partial Public Class F_SchedaArticolo
         Modificato = True
     End Sub
 
-    Private Sub SelezionaImmagineArticolo_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SelezionaImmagineArticolo_Click(sender As System.Object, e As System.EventArgs) Handles SelezionaImmagineArticolo.Click
         OpenFileDialog1.Filter = "File immagine|*.bmp;*.jpg;*.png|Tutti i file|*.*"
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.Title = "Seleziona immagine per Articolo..."
@@ -417,4 +417,17 @@ Partial Public Class F_SchedaArticolo
         ImmagineArticolo.Image.Save(g_CartellaCondivisa & "\immagineTMP.bmp", Imaging.ImageFormat.Bmp)
         On Error GoTo 0
     End Sub
+
+    ''' <summary>
+    ''' Clears the lot edit fields. A new lot starts as active.
+    ''' </summary>
+    Public Sub PulisciCampiLotti()
+        IndiceSelezione.Text = ""
+        NumeroLotto.Text = ""
+        ScadenzaLotto.Text = ""
+        LottoAttivo.Checked = True
+
+        GrigliaLotti.ClearSelection()
+    End Sub
+
 End Class

@@ -501,7 +501,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub CodiceIva_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CodiceIva_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CodiceIva.SelectedIndexChanged
 
         On Error Resume Next
 
@@ -660,14 +660,14 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Private Sub CodiceIva_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub CodiceIva_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CodiceIva.KeyDown
         ' Only the arrow keys get through, so a VAT code can only be chosen from the list.
         If e.KeyCode <> Keys.Down And e.KeyCode <> Keys.Up Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub CodiceIva_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub CodiceIva_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles CodiceIva.KeyPress
         e.Handled = True
     End Sub
 

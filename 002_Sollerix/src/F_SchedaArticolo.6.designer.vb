@@ -41,5 +41,20 @@ Partial Class F_SchedaArticolo
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents PrezzoVendita3 As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ApplicaRicaricoVendita5 As System.Windows.Forms.Button
+    Friend WithEvents CancellaImmagineArticolo As System.Windows.Forms.Button
+    Friend WithEvents SelezionaImmagineArticolo As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents LabelCampo4 As System.Windows.Forms.Label
 
 End Class

@@ -146,7 +146,7 @@ Partial Public Class F_SchedaArticolo
         Dim Quantita As Double
 
         '------------------------ MAGAZZINI
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim ComandoTesto As String
         Dim CmdRs As OleDbDataReader
 
@@ -303,8 +303,8 @@ Partial Public Class F_SchedaArticolo
     Private Sub CancellaArticolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancellaArticolo.Click
 
         '------------------------------cancello articolo
-        Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim ComandoNet As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
+        Dim ComandoNet As New OleDb.OleDbCommand
         Dim ComandoTesto As String
 
         If Val(Indice.Text) = 0 Then
@@ -485,19 +485,19 @@ Partial Public Class F_SchedaArticolo
     ''' <summary>
     ''' A dot typed in a price, discount or markup box is turned into the decimal comma.
     ''' </summary>
-    Private Sub PrezzoAcquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub PrezzoAcquisto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoAcquisto.KeyPress
         If Asc(e.KeyChar) = 46 Then
             e.KeyChar = ","
         End If
     End Sub
 
-    Private Sub PrezzoVendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub PrezzoVendita1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoVendita1.KeyPress
         If Asc(e.KeyChar) = 46 Then
             e.KeyChar = ","
         End If
     End Sub
 
-    Private Sub PrezzoVendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub PrezzoVendita2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoVendita2.KeyPress
         If Asc(e.KeyChar) = 46 Then
             e.KeyChar = ","
         End If
@@ -515,7 +515,7 @@ Partial Public Class F_SchedaArticolo
         End If
     End Sub
 
-    Private Sub PrezzoVendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub PrezzoVendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoVendita5.KeyPress
         If Asc(e.KeyChar) = 46 Then
             e.KeyChar = ","
         End If
@@ -551,7 +551,7 @@ Partial Public Class F_SchedaArticolo
         End If
     End Sub
 
-    Private Sub RicaricoVendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RicaricoVendita5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RicaricoVendita5.KeyPress
         If Asc(e.KeyChar) = 46 Then
             e.KeyChar = ","
         End If
@@ -561,19 +561,19 @@ Partial Public Class F_SchedaArticolo
     ''' <summary>
     ''' Any edit marks the record as changed.
     ''' </summary>
-    Private Sub CodiceIva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CodiceIva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodiceIva.TextChanged
         Modificato = True
     End Sub
 
-    Private Sub ValoreIva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ValoreIva_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValoreIva.TextChanged
         Modificato = True
     End Sub
 
-    Private Sub UM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UM.TextChanged
         Modificato = True
     End Sub
 
-    Private Sub Note_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Note_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Note.TextChanged
         Modificato = True
     End Sub
 
@@ -595,5 +595,141 @@ Partial Public Class F_SchedaArticolo
         On Error GoTo 0
     End Sub
 
+    ''' <summary>
+    ''' Removes the item's attachments, with Val(Indice.Text) as the key: the folder or the FTP
+    ''' files first, then the TabellaAllegati rows (twin of F_Magazzino.CancellaAllegati).
+    ''' </summary>
+    Public Sub CancellaAllegati()
+
+        Dim CMD1 As New OleDb.OleDbCommand
+        Dim CMD2 As New OleDb.OleDbCommand
+        Dim Sql As String
+
+        Select Case g_TipoDatabaseUtilizzato
+            Case "Access"
+                If System.IO.Directory.Exists(PercorsoAllegati + "\Articoli\" & Val(Indice.Text)) Then
+                    System.IO.Directory.Delete(PercorsoAllegati + "\Articoli\" & Val(Indice.Text), True)
+                End If
+            Case "SQLServerLocale"
+            Case "inCloud"
+                Sql = " select * from TabellaAllegati where IndiceAssociato = " & Val(Indice.Text) & " and Tipo = 'Articoli'"
+                Sql = TraduciQueryPerSQL(Sql)
+                CMD1.CommandText = Sql
+                CMD1.Connection = ConnessioneDB
+                Dim ReadAllegati As OleDb.OleDbDataReader = CMD1.ExecuteReader
+                If ReadAllegati.HasRows Then
+                    Do While ReadAllegati.Read
+                        DeleteFileFTP(URLGeneraleFTP & "/" & g_CloudCode & "/Articoli/" & Val(Indice.Text) & "/" & ReadAllegati("Nome"), UserFTP, PasswordFTP)
+                    Loop
+                End If
+                ReadAllegati.Close()
+                DeleteCartellaFTP(URLGeneraleFTP & "/" & g_CloudCode & "/Articoli/" & Val(Indice.Text), UserFTP, PasswordFTP)
+        End Select
+
+        g_Comando = "DELETE from TabellaAllegati where IndiceAssociato = " & Val(Indice.Text) & " and Tipo = 'Articoli'"
+
+        CMD2.CommandText = g_Comando
+        CMD2.Connection = ConnessioneDB
+        CMD2.ExecuteNonQuery()
+        CMD2.Dispose()
+
+    End Sub
+
+    Public Sub DeleteFileFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+
+        Dim RichiestaFTP As System.Net.FtpWebRequest = Nothing
+        Dim ResponseFTP As System.Net.FtpWebResponse = Nothing
+
+        ' A file that is already missing must not stop the loop in CancellaAllegati.
+        Try
+            RichiestaFTP = System.Net.WebRequest.Create(URL)
+            RichiestaFTP.Credentials = New System.Net.NetworkCredential(bk, pw)
+            RichiestaFTP.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
+            ResponseFTP = DirectCast(RichiestaFTP.GetResponse(), System.Net.FtpWebResponse)
+        Catch ex As UriFormatException
+        Catch ex As System.Net.WebException
+        Finally
+            If ResponseFTP IsNot Nothing Then ResponseFTP.Close()
+        End Try
+
+    End Sub
+
+    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+
+        Dim RichiestaFTP As System.Net.FtpWebRequest = Nothing
+        Dim ResponseFTP As System.Net.FtpWebResponse = Nothing
+
+        Try
+            RichiestaFTP = System.Net.WebRequest.Create(URL)
+            RichiestaFTP.Credentials = New System.Net.NetworkCredential(bk, pw)
+            RichiestaFTP.Method = System.Net.WebRequestMethods.Ftp.RemoveDirectory
+            ResponseFTP = DirectCast(RichiestaFTP.GetResponse(), System.Net.FtpWebResponse)
+        Catch ex As UriFormatException
+        Catch ex As System.Net.WebException
+        Finally
+            If ResponseFTP IsNot Nothing Then ResponseFTP.Close()
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows the number of the item's attachments on the Allegati menu (twin of F_SchedaAnagrafica).
+    ''' </summary>
+    Public Sub AggiornaLabelAllegati()
+
+        Dim NumeroFiles As Integer = 0
+
+        NumeroFiles = ContaNumeroAllegati(Val(Indice.Text))
+        If NumeroFiles > 0 Then
+            Allegati.Text = "Allegati (" & NumeroFiles & ")"
+            Allegati.Image = ImmagineAllegati.Image
+        Else
+            Allegati.Text = "Allegati ..."
+            Allegati.Image = ImmagineAllegati1.Image
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Counts the TabellaAllegati rows of this item (Tipo 'Articoli'). No row gives 0.
+    ''' </summary>
+    Public Function ContaNumeroAllegati(ByVal IndiceDocumentoTMP As Long) As Integer
+
+        Dim Comando As New OleDb.OleDbCommand
+        Dim reader As OleDb.OleDbDataReader
+        Dim QueryAllegati As String
+
+        QueryAllegati = " select count(*) as SommaFile from TabellaAllegati where IndiceAssociato = " & IndiceDocumentoTMP & " and Tipo = 'Articoli'"
+
+        If g_ArchivioinCloud = True Then
+            QueryAllegati = TraduciQueryPerSQL(QueryAllegati)
+        End If
+
+        Comando.CommandText = QueryAllegati
+        Comando.Connection = ConnessioneDB
+        reader = Comando.ExecuteReader
+        ContaNumeroAllegati = 0
+        If reader.HasRows Then
+            reader.Read()
+            If IsDBNull(reader.Item("SommaFile")) = False Then
+                ContaNumeroAllegati = reader.Item("SommaFile")
+            End If
+        End If
+        reader.Close()
+
+    End Function
+
+    ''' <summary>
+    ''' Opens the attachments of this item, then refreshes the count.
+    ''' </summary>
+    Private Sub Allegati_Click(sender As Object, e As EventArgs) Handles Allegati.Click
+
+        NoAggiornaActivate = True
+        g_ChiChiamaFinestraAllegati = "Articoli"
+        F_Allegati.ShowDialog()
+        AggiornaLabelAllegati()
+        NoAggiornaActivate = False
+
+    End Sub
 
 End Class

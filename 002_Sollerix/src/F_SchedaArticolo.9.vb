@@ -211,7 +211,7 @@ Partial Public Class F_SchedaArticolo
         On Error GoTo 0
     End Sub
 
-    Private Sub LabelCampo4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LabelCampo4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelCampo4.Click
         On Error Resume Next
         NoAggiornaActivate = True
         F_Password.Titolo.Text = "Nome campo 4:"
@@ -325,7 +325,7 @@ Partial Public Class F_SchedaArticolo
         Modificato = True
     End Sub
 
-    Private Sub Campo4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Campo4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Campo4.TextChanged
         Modificato = True
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class F_SchedaArticolo
         CalcolaPrezzoVendita4()
     End Sub
 
-    Private Sub ApplicaRicaricoVendita5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplicaRicaricoVendita5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplicaRicaricoVendita5.Click
 
         If ConvertiInNumero(RicaricoVendita5.Text) = 0 Then Exit Sub
 

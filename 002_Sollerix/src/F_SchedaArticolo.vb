@@ -1,7 +1,12 @@
 Imports System.IO
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class F_SchedaArticolo
     Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
 
     Friend WithEvents ScontoVendita3TEXT As System.Windows.Forms.TextBox
     Friend WithEvents LabelListinoVendita2ScontoTEXT As System.Windows.Forms.Label
@@ -479,5 +484,188 @@ Partial Public Class F_SchedaArticolo
     End Sub
 
 #End Region
+
+    ' Set by SalvaArticolo_Click: which branch the last save took, and whether it went through.
+    Private ArticoloCreato As Boolean
+    Private ArticoloModificato As Boolean
+    Private RegistrazioneCompletata As Boolean
+    ' True while VerificaModificato saves, so the save does not ask for confirmation again.
+    Private NoMSGConfermaOperazione As Boolean
+
+    ''' <summary>
+    ''' Loads one item of TabellaArticoli into the card, looked up by Indice.Text (CercaPer =
+    ''' "Indice") or by Codice.Text ("Codice"). When no row matches, the fields stay as they are.
+    ''' The writing twin is SalvaArticolo_Click: every column it stores is shown here again.
+    ''' </summary>
+    Public Sub CaricaArticolo(ByVal CercaPer As String)
+
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Reader As OleDb.OleDbDataReader
+
+        If CercaPer = "Codice" Then
+            If Trim(Codice.Text) = "" Then Exit Sub
+            Comando.CommandText = "Select * from TabellaArticoli where Codice = ?"
+            Comando.Parameters.AddWithValue("Codice", Codice.Text)
+        Else
+            If Val(Indice.Text) = 0 Then Exit Sub
+            Comando.CommandText = "Select * from TabellaArticoli where Indice = ?"
+            Comando.Parameters.AddWithValue("Indice", CLng(Val(Indice.Text)))
+        End If
+        Comando.Connection = ConnessioneDB
+
+        Reader = Comando.ExecuteReader
+
+        If Reader.HasRows = False Then
+            Reader.Close()
+            Exit Sub
+        End If
+
+        Reader.Read()
+
+        Me.Cursor = Cursors.WaitCursor
+
+        ' The type radio buttons go first: Indice_TextChanged and AbilitaArticoloComposto read them.
+        Select Case LeggiTesto(Reader("Tipologia"))
+            Case "ArticoloCompostoKit"
+                ArticoloComposto.Checked = True
+                ArticoloCompostoKit.Checked = True
+            Case "ArticoloCompostoProduzione"
+                ArticoloComposto.Checked = True
+                ArticoloCompostoProduzione.Checked = True
+            Case Else
+                Articolo.Checked = True
+        End Select
+        NonMovimentaMagazzino.Checked = LeggiNumero(Reader("NonMovimentaMagazzino")) <> 0
+
+        Indice.Text = Reader("Indice")
+        Codice.Text = LeggiTesto(Reader("Codice"))
+        Descrizione.Text = LeggiTesto(Reader("Descrizione"))
+        UM.Text = LeggiTesto(Reader("UM"))
+        CodiceIva.Text = LeggiTesto(Reader("CodiceIva"))
+        If IsDBNull(Reader("ValoreIva")) Then
+            ValoreIva.Text = ""
+        Else
+            ValoreIva.Text = Reader("ValoreIva")
+        End If
+        Note.Text = LeggiTesto(Reader("Note"))
+
+        PrezzoAcquisto.Text = TestoPrezzo(Reader("PrezzoAcquisto"))
+        PrezzoVendita1.Text = TestoPrezzo(Reader("PrezzoVendita1"))
+        PrezzoVendita2.Text = TestoPrezzo(Reader("PrezzoVendita2"))
+        PrezzoVendita3.Text = TestoPrezzo(Reader("PrezzoVendita3"))
+        PrezzoVendita4.Text = TestoPrezzo(Reader("PrezzoVendita4"))
+        PrezzoVendita5.Text = TestoPrezzo(Reader("PrezzoVendita5"))
+        PrezzoAcquistoIvaInclusa.Text = TestoPrezzo(Reader("PrezzoAcquistoIvaInclusa"))
+        PrezzoVendita1IvaInclusa.Text = TestoPrezzo(Reader("PrezzoVendita1IvaInclusa"))
+        PrezzoVendita2IvaInclusa.Text = TestoPrezzo(Reader("PrezzoVendita2IvaInclusa"))
+        PrezzoVendita3IvaInclusa.Text = TestoPrezzo(Reader("PrezzoVendita3IvaInclusa"))
+        PrezzoVendita4IvaInclusa.Text = TestoPrezzo(Reader("PrezzoVendita4IvaInclusa"))
+        PrezzoVendita5IvaInclusa.Text = TestoPrezzo(Reader("PrezzoVendita5IvaInclusa"))
+
+        Campo1.Text = LeggiTesto(Reader("Campo1"))
+        Campo2.Text = LeggiTesto(Reader("Campo2"))
+        Campo3.Text = LeggiTesto(Reader("Campo3"))
+        Campo4.Text = LeggiTesto(Reader("Campo4"))
+        Campo5.Text = LeggiTesto(Reader("Campo5"))
+
+        RicaricoVendita1.Text = TestoNumero(Reader("RicaricoVendita1"))
+        RicaricoVendita2.Text = TestoNumero(Reader("RicaricoVendita2"))
+        RicaricoVendita3.Text = TestoNumero(Reader("RicaricoVendita3"))
+        RicaricoVendita4.Text = TestoNumero(Reader("RicaricoVendita4"))
+        RicaricoVendita5.Text = TestoNumero(Reader("RicaricoVendita5"))
+
+        Sconto1Acquisto.Text = TestoNumero(Reader("Sconto1Acquisto"))
+        Sconto2Acquisto.Text = TestoNumero(Reader("Sconto2Acquisto"))
+        Sconto1Vendita1.Text = TestoNumero(Reader("Sconto1Vendita1"))
+        Sconto1Vendita2.Text = TestoNumero(Reader("Sconto1Vendita2"))
+        Sconto1Vendita3.Text = TestoNumero(Reader("Sconto1Vendita3"))
+        Sconto1Vendita4.Text = TestoNumero(Reader("Sconto1Vendita4"))
+        Sconto1Vendita5.Text = TestoNumero(Reader("Sconto1Vendita5"))
+        Sconto2Vendita1.Text = TestoNumero(Reader("Sconto2Vendita1"))
+        Sconto2Vendita2.Text = TestoNumero(Reader("Sconto2Vendita2"))
+        Sconto2Vendita3.Text = TestoNumero(Reader("Sconto2Vendita3"))
+        Sconto2Vendita4.Text = TestoNumero(Reader("Sconto2Vendita4"))
+        Sconto2Vendita5.Text = TestoNumero(Reader("Sconto2Vendita5"))
+        ScontoAcquistoTEXT.Text = LeggiTesto(Reader("ScontoAcquistoTEXT"))
+        ScontoVendita1TEXT.Text = LeggiTesto(Reader("ScontoVendita1TEXT"))
+        ScontoVendita2TEXT.Text = LeggiTesto(Reader("ScontoVendita2TEXT"))
+        ScontoVendita3TEXT.Text = LeggiTesto(Reader("ScontoVendita3TEXT"))
+        ScontoVendita4TEXT.Text = LeggiTesto(Reader("ScontoVendita4TEXT"))
+        ScontoVendita5TEXT.Text = LeggiTesto(Reader("ScontoVendita5TEXT"))
+
+        ScortaMinima.Text = TestoNumero(Reader("ScortaMinima"))
+        QuantitaRiordino.Text = TestoNumero(Reader("QuantitaRiordino"))
+
+        ArticoloAttivo.Checked = LeggiNumero(Reader("ArticoloAttivo")) <> 0
+        AggiornaSoloPrezzoFornitore.Checked = LeggiNumero(Reader("AggiornaSoloPrezzoFornitore")) <> 0
+        InTuttiIMagazzini.Checked = LeggiNumero(Reader("InTuttiIMagazzini")) <> 0
+        EscludiDaStampaListino.Checked = LeggiNumero(Reader("EscludiDaStampaListino")) <> 0
+
+        ' Radio buttons of one container exclude each other, so only the True ones are set.
+        If LeggiNumero(Reader("PredefinitoAcquisto")) <> 0 Then PredefinitoAcquisto.Checked = True
+        If LeggiNumero(Reader("PredefinitoAcquistoIvato")) <> 0 Then PredefinitoAcquistoIvato.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita1")) <> 0 Then PredefinitoVendita1.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita1Ivato")) <> 0 Then PredefinitoVendita1Ivato.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita2")) <> 0 Then PredefinitoVendita2.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita2Ivato")) <> 0 Then PredefinitoVendita2Ivato.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita3")) <> 0 Then PredefinitoVendita3.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita3Ivato")) <> 0 Then PredefinitoVendita3Ivato.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita4")) <> 0 Then PredefinitoVendita4.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita4Ivato")) <> 0 Then PredefinitoVendita4Ivato.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita5")) <> 0 Then PredefinitoVendita5.Checked = True
+        If LeggiNumero(Reader("PredefinitoVendita5Ivato")) <> 0 Then PredefinitoVendita5Ivato.Checked = True
+
+        UMCampoCalcolato.Text = LeggiTesto(Reader("UMCampoCalcolato"))
+        ValoreCampoCalcolato.Text = TestoNumero(Reader("ValoreCampoCalcolato"))
+        DicituraAggiuntivaCampoCalcolato.Text = LeggiTesto(Reader("DicituraAggiuntivaCampoCalcolato"))
+
+        Reader.Close()
+        Comando.Dispose()
+
+        ' Stock, picture, grids and the other views of the loaded item.
+        CalcolaSaldiArticolo()
+        CaricaImmagine(Val(Indice.Text))
+        CaricaImmaginiPrezziPredefiniti()
+        ColoraTipologiaArticolo()
+        CaricaUltimoPrezzo()
+        AggiornaGrigliaCodiciABarre()
+        AggiornaGrigliaCodiciFatturaPA()
+        AggiornaGrigliaFornitori()
+        AggiornaGrigliaMagazzini()
+        AggiornaGrigliaLotti()
+        CaricaSerialiDisponibili()
+        AggiornaLabelAllegati()
+
+        Me.Cursor = Cursors.Default
+
+        ' Filling the boxes fires their TextChanged handlers; a freshly loaded item is unchanged.
+        Modificato = False
+
+    End Sub
+
+    ' A NULL text column reads as an empty string.
+    Private Function LeggiTesto(ByVal Valore As Object) As String
+        If IsDBNull(Valore) Then Return ""
+        Return CStr(Valore)
+    End Function
+
+    ' A NULL numeric column reads as 0.
+    Private Function LeggiNumero(ByVal Valore As Object) As Double
+        If IsDBNull(Valore) Then Return 0
+        Return CDbl(Valore)
+    End Function
+
+    ' Prices are stored as NULL when zero and shown empty; otherwise with g_DecimaliPrezzo decimals.
+    Private Function TestoPrezzo(ByVal Valore As Object) As String
+        If IsDBNull(Valore) Then Return ""
+        Return FormatNumber(Valore, g_DecimaliPrezzo)
+    End Function
+
+    ' Discounts, markups and quantities: NULL or zero shows empty.
+    Private Function TestoNumero(ByVal Valore As Object) As String
+        If IsDBNull(Valore) Then Return ""
+        If CDbl(Valore) = 0 Then Return ""
+        Return CStr(Valore)
+    End Function
 
 End Class

@@ -9,7 +9,6 @@ Partial Public Class F_SchedaAssistenza
     'Riferimento al campo per controllare gli aggiornamenti a video
     ' ----------------------------------
 
-    Public Const NumColArticolo As Int32 = 13
 
     '=== e-mail ===================================================================================================================================
     Private Sub Email_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Email.GotFocus

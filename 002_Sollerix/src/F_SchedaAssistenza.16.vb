@@ -277,7 +277,7 @@ Partial Public Class F_SchedaAssistenza
     ''' Form-level key handling: Enter and decimal-point rules per column, and marking the cell
     ''' modified.
     ''' </summary>
-    Private Sub F_SchedaAssistenza_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub F_SchedaAssistenza_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If RigheAssistenza.CurrentCell Is Nothing Then
             Exit Sub
         End If
@@ -328,7 +328,7 @@ Partial Public Class F_SchedaAssistenza
     ''' F4 opens or closes the article list in columns 0 and 1 and takes VAT out of the price in
     ''' column 4. F7, F8 and F9 insert, add and delete rows in any column.
     ''' </summary>
-    Private Sub F_SchedaAssistenza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub F_SchedaAssistenza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If RigheAssistenza.CurrentCell Is Nothing Then
             Exit Sub
         End If

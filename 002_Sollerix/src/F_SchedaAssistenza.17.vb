@@ -3,40 +3,40 @@ Partial Public Class F_SchedaAssistenza
 
 #Region "Tasti"
 
-    Private Sub F_SchedaAssistenza_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub F_SchedaAssistenza_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' With no current cell or row, every statement fails and is skipped, so the handler does
         ' nothing.
         On Error Resume Next
         Select Case RigheAssistenza.CurrentCell.ColumnIndex
-            Case ColQuantita
+            Case NumColQta
                 ' GetEditedFormattedValue reads the text still being typed, so the line total
                 ' follows each key before the cell is committed.
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColQuantita).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColQuantita).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColQta).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColQta).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
                 ' A zero total is shown as a blank cell.
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = ""
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
                 ' Sheet totals are recalculated only for rows that have a row type.
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTipoRiga).Value <> "" Then CalcolaTotali()
-            Case ColPrezzoUnitario
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColPrezzoUnitario).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColPrezzoUnitario).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = ""
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTipoRiga).Value <> "" Then CalcolaTotali()
-            Case ColSconto
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColSconto).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColSconto).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = ""
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTipoRiga).Value <> "" Then CalcolaTotali()
-            Case ColMaggiorazione
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColMaggiorazione).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColMaggiorazione).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = ""
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTipoRiga).Value <> "" Then CalcolaTotali()
-            Case ColAliquota
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).Value <> "" Then CalcolaTotali()
+            Case NumColPrezzoUnitario
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoUnitario).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoUnitario).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).Value <> "" Then CalcolaTotali()
+            Case NumColSconto1
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColSconto1).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColSconto1).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).Value <> "" Then CalcolaTotali()
+            Case NumColSconto2
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColSconto2).Value = ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColSconto2).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange))
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).Value <> "" Then CalcolaTotali()
+            Case NumColCodiceIva
                 ' The tax code is kept as typed text, not converted to a number.
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColAliquota).Value = RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColAliquota).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange)
-                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
-                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(ColTotaleRiga).Value = ""
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).Value = RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColCodiceIva).GetEditedFormattedValue(RigheAssistenza.CurrentRow.Index, DataGridViewDataErrorContexts.CurrentCellChange)
+                RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
+                If RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
                 ' A tax code change always recalculates the totals, whatever the row type.
                 CalcolaTotali()
         End Select
@@ -67,18 +67,18 @@ Partial Public Class F_SchedaAssistenza
         Dim prezzo, qta As Double
         ' RowCount - 2 stops before the grid's last row.
         For i = 0 To RigheAssistenza.RowCount - 2
-            qta = ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColQuantita).Value)
-            codiceIva = RigheAssistenza.Rows(i).Cells(ColAliquota).FormattedValue
-            prezzo = ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColPrezzoUnitario).Value)
+            qta = ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColQta).Value)
+            codiceIva = RigheAssistenza.Rows(i).Cells(NumColCodiceIva).FormattedValue
+            prezzo = ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColPrezzoUnitario).Value)
             If IvaInclusa.Checked = False Then
-                RigheAssistenza.Rows(i).Cells(NumColImponibile).Value = CalcolaSconto((prezzo * qta), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColSconto).Value), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColMaggiorazione).Value))
+                RigheAssistenza.Rows(i).Cells(NumColImponibile).Value = CalcolaSconto((prezzo * qta), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColSconto1).Value), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColSconto2).Value))
                 ' In VAT-excluded mode the net is kept unrounded, but VAT is added to the net
                 ' rounded to g_DecimaliValuta digits.
                 RigheAssistenza.Rows(i).Cells(NumColIvato).Value = AggiungiIva(FormatNumber(ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColImponibile).Value), g_DecimaliValuta), TrovaValoreCodiceIva(codiceIva))
             Else
                 ' In VAT-included mode the discounted price is the gross, rounded to
                 ' g_DecimaliValuta digits, and the net is derived from it.
-                RigheAssistenza.Rows(i).Cells(NumColIvato).Value = FormatNumber(CalcolaSconto((prezzo * qta), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColSconto).Value), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(ColMaggiorazione).Value)), g_DecimaliValuta)
+                RigheAssistenza.Rows(i).Cells(NumColIvato).Value = FormatNumber(CalcolaSconto((prezzo * qta), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColSconto1).Value), ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColSconto2).Value)), g_DecimaliValuta)
                 RigheAssistenza.Rows(i).Cells(NumColImponibile).Value = SottraiIva(FormatNumber(ConvertiInNumero(RigheAssistenza.Rows(i).Cells(NumColIvato).Value), g_DecimaliValuta), TrovaValoreCodiceIva(codiceIva))
             End If
             ' Column 16 lies between the net (15) and gross (17) columns and holds their

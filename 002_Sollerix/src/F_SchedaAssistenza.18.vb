@@ -623,4 +623,144 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
 
+    ''' <summary>
+    ''' Fills the catalogue grid (GrigliaArticoli) from TabellaArticoli with the search fields, the
+    ''' price list in use and the stock of the warehouse chosen. Cell 1 is the code that the other
+    ''' handlers read; the saved header sort of TabellaOrdinamentoGriglia is applied after binding.
+    ''' </summary>
+    Public Sub AggiornaGrigliaArticoli()
+
+        GrigliaArticoli.Visible = False
+        GrigliaArticoli.DataSource = Nothing
+        GrigliaArticoli.RowCount = 1
+        GrigliaArticoli.ColumnCount = 0
+        GrigliaArticoli.Refresh()
+        GrigliaArticoli.AutoGenerateColumns = False
+
+        Dim i As Integer
+        Dim Comando As New OleDbCommand
+        Dim CampoPrezzo As String = "PrezzoVendita1"
+
+        Select Case Listino.Text
+            Case "Acquisto" : CampoPrezzo = "PrezzoAcquisto"
+            Case "Vendita 2" : CampoPrezzo = "PrezzoVendita2"
+            Case "Vendita 3" : CampoPrezzo = "PrezzoVendita3"
+            Case "Vendita 4" : CampoPrezzo = "PrezzoVendita4"
+            Case "Vendita 5" : CampoPrezzo = "PrezzoVendita5"
+        End Select
+
+        Dim Sql As String = "Select TabellaArticoli.Indice, TabellaArticoli.Codice, TabellaArticoli.Descrizione, TabellaArticoli.UM, " & _
+            "TabellaArticoli.Qta, TabellaArticoli.PrezzoAcquisto, TabellaArticoli." & CampoPrezzo & " as PrezzoListino " & _
+            "From TabellaArticoli Where TabellaArticoli.Indice > 0 and (TabellaArticoli.ArticoloAttivo = 1 or isnull(TabellaArticoli.ArticoloAttivo)) "
+        If CercaIniziali.Checked = True Then
+            If CodiceRic.Text <> "" Then
+                Sql = Sql & " and TabellaArticoli.Codice like ? "
+                Comando.Parameters.AddWithValue("?", CodiceRic.Text & "%")
+            End If
+            If DescrizioneRic.Text <> "" Then
+                Sql = Sql & " and TabellaArticoli.Descrizione like ? "
+                Comando.Parameters.AddWithValue("?", DescrizioneRic.Text & "%")
+            End If
+        Else
+            If CodiceRic.Text <> "" Then
+                Sql = Sql & " and TabellaArticoli.Codice like ? "
+                Comando.Parameters.AddWithValue("?", "%" & CodiceRic.Text & "%")
+            End If
+            If DescrizioneRic.Text <> "" Then
+                Sql = Sql & " and TabellaArticoli.Descrizione like ? "
+                Comando.Parameters.AddWithValue("?", "%" & DescrizioneRic.Text & "%")
+            End If
+        End If
+        If Campo1.Text <> "" Then
+            Sql = Sql & " and TabellaArticoli.Campo1 = ? "
+            Comando.Parameters.AddWithValue("?", Campo1.Text)
+        End If
+        If Campo2.Text <> "" Then
+            Sql = Sql & " and TabellaArticoli.Campo2 = ? "
+            Comando.Parameters.AddWithValue("?", Campo2.Text)
+        End If
+        If Campo3.Text <> "" Then
+            Sql = Sql & " and TabellaArticoli.Campo3 = ? "
+            Comando.Parameters.AddWithValue("?", Campo3.Text)
+        End If
+        If Campo4.Text <> "" Then
+            Sql = Sql & " and TabellaArticoli.Campo4 = ? "
+            Comando.Parameters.AddWithValue("?", Campo4.Text)
+        End If
+        Sql = Sql & " ORDER BY TabellaArticoli.Codice "
+
+        If g_ArchivioinCloud = True Then
+            Sql = FunzioniGenerali.TraduciQueryPerSQL(Sql)
+        End If
+
+        Try
+            Comando.CommandText = Sql
+            Comando.Connection = ConnessioneDB
+            Dim ds As New DataSet
+            Dim da As New OleDbDataAdapter(Comando)
+            da.Fill(ds, "TabellaArticoli")
+
+            ' With a warehouse chosen, the stock shown is that warehouse's one.
+            If CodiceMagazzino.Text <> "" Then
+                For Each Riga As DataRow In ds.Tables("TabellaArticoli").Rows
+                    Dim ComandoQta As New OleDbCommand("Select Qta from TabellaMagazziniAssociataArticoli where CodiceArticoloAssociato = ? and CodiceMagazzino = ?", ConnessioneDB)
+                    ComandoQta.Parameters.AddWithValue("?", CStr(Riga("Codice")))
+                    ComandoQta.Parameters.AddWithValue("?", CodiceMagazzino.Text)
+                    Dim Qta As Object = ComandoQta.ExecuteScalar()
+                    If Not IsNothing(Qta) AndAlso Not IsDBNull(Qta) Then Riga("Qta") = Qta
+                Next
+            End If
+
+            Dim ColumnIndice As New DataGridViewTextBoxColumn
+            ColumnIndice.DataPropertyName = "Indice" : ColumnIndice.Name = "Indice" : ColumnIndice.HeaderText = "Indice"
+            Dim ColumnCodice As New DataGridViewTextBoxColumn
+            ColumnCodice.DataPropertyName = "Codice" : ColumnCodice.Name = "Codice" : ColumnCodice.HeaderText = "Codice" : ColumnCodice.Width = 120
+            Dim ColumnDescrizione As New DataGridViewTextBoxColumn
+            ColumnDescrizione.DataPropertyName = "Descrizione" : ColumnDescrizione.Name = "Descrizione" : ColumnDescrizione.HeaderText = "Descrizione"
+            ColumnDescrizione.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            Dim ColumnUM As New DataGridViewTextBoxColumn
+            ColumnUM.DataPropertyName = "UM" : ColumnUM.Name = "UM" : ColumnUM.HeaderText = "UM" : ColumnUM.Width = 50
+            Dim ColumnQta As New DataGridViewTextBoxColumn
+            ColumnQta.DataPropertyName = "Qta" : ColumnQta.Name = "Qta" : ColumnQta.HeaderText = "Giacenza" : ColumnQta.Width = 90
+            ColumnQta.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            ColumnQta.DefaultCellStyle.Format = g_FormatoQta
+            Dim ColumnAcquisto As New DataGridViewTextBoxColumn
+            ColumnAcquisto.DataPropertyName = "PrezzoAcquisto" : ColumnAcquisto.Name = "PrezzoAcquisto" : ColumnAcquisto.HeaderText = "Acquisto" : ColumnAcquisto.Width = 100
+            ColumnAcquisto.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            ColumnAcquisto.DefaultCellStyle.Format = g_FormatoNumeri
+            Dim ColumnPrezzo As New DataGridViewTextBoxColumn
+            ColumnPrezzo.DataPropertyName = "PrezzoListino" : ColumnPrezzo.Name = "PrezzoListino" : ColumnPrezzo.HeaderText = IIf(Listino.Text = "", "Vendita 1", Listino.Text) : ColumnPrezzo.Width = 100
+            ColumnPrezzo.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            ColumnPrezzo.DefaultCellStyle.Format = g_FormatoNumeri
+
+            GrigliaArticoli.Columns.Insert(0, ColumnIndice)
+            GrigliaArticoli.Columns.Insert(1, ColumnCodice)
+            GrigliaArticoli.Columns.Insert(2, ColumnDescrizione)
+            GrigliaArticoli.Columns.Insert(3, ColumnUM)
+            GrigliaArticoli.Columns.Insert(4, ColumnQta)
+            GrigliaArticoli.Columns.Insert(5, ColumnAcquisto)
+            GrigliaArticoli.Columns.Insert(6, ColumnPrezzo)
+
+            GrigliaArticoli.DataSource = ds.Tables("TabellaArticoli").DefaultView
+
+            GrigliaArticoli.Columns(0).Visible = False
+            GrigliaArticoli.Columns(5).Visible = Not NascondiPrezzoDiAcquisto.Checked
+
+            i = CaricaOrdinamentoGriglia(Me.Name, GrigliaArticoli.Name, "Colonna")
+            If i > 0 And i < GrigliaArticoli.ColumnCount Then
+                If CaricaOrdinamentoGriglia(Me.Name, GrigliaArticoli.Name, "Ordinamento") = 1 Then
+                    GrigliaArticoli.Sort(GrigliaArticoli.Columns(i), System.ComponentModel.ListSortDirection.Descending)
+                Else
+                    GrigliaArticoli.Sort(GrigliaArticoli.Columns(i), System.ComponentModel.ListSortDirection.Ascending)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+
+        GrigliaArticoli.Visible = True
+        GrigliaArticoli.ClearSelection()
+
+    End Sub
+
 End Class

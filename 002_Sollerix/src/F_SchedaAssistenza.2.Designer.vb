@@ -929,4 +929,381 @@ Partial Class F_SchedaAssistenza
         Me.LabelCapDestinazione.Text = "Cap"
     End Sub
 
+
+    ''' <summary>
+    ''' Third part of the layout: the delivery fields, notes and status, the requested and done
+    ''' work, the lines grid with its warehouse and price list, the catalogue search box and the
+    ''' hidden colour swatches. Labels named Label* over a field are the grey hints that hide on focus.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponentPart3()
+        Dim FontArial9 As New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Dim FontSuggerimento As New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        '
+        'Destination fields (GroupBoxDestinazione)
+        '
+        Me.ImpostaSuggerimento(Me.LabelRagioneSocialeDestinazione, "Ragione Sociale ...", 62, 35, 286, 18, FontSuggerimento)
+        Me.RagioneSocialeDestinazione.Font = FontArial9
+        Me.RagioneSocialeDestinazione.FormattingEnabled = True
+        Me.RagioneSocialeDestinazione.Location = New System.Drawing.Point(60, 32)
+        Me.RagioneSocialeDestinazione.Name = "RagioneSocialeDestinazione"
+        Me.RagioneSocialeDestinazione.Size = New System.Drawing.Size(290, 23)
+        Me.ResetCampiDestinazione.Location = New System.Drawing.Point(352, 31)
+        Me.ResetCampiDestinazione.Name = "ResetCampiDestinazione"
+        Me.ResetCampiDestinazione.Size = New System.Drawing.Size(25, 25)
+        Me.ResetCampiDestinazione.Text = "X"
+        Me.ResetCampiDestinazione.UseVisualStyleBackColor = True
+        Me.ImpostaSuggerimento(Me.LabelIndirizzoDestinazione, "Indirizzo ...", 5, 58, 370, 18, FontSuggerimento)
+        Me.ImpostaCasella(Me.IndirizzoDestinazione, "IndirizzoDestinazione", 3, 56, 375, FontArial9)
+        Me.ImpostaCasella(Me.CapDestinazione, "CapDestinazione", 3, 78, 56, FontArial9)
+        Me.ImpostaCasella(Me.ComuneDestinazione, "ComuneDestinazione", 60, 78, 277, FontArial9)
+        Me.ImpostaCasella(Me.ProvinciaDestinazione, "ProvinciaDestinazione", 338, 78, 40, FontArial9)
+        Me.ImpostaCasella(Me.StatoDestinazione, "StatoDestinazione", 3, 100, 193, FontArial9)
+        Me.ImpostaCasella(Me.TelefonoDestinazione, "TelefonoDestinazione", 197, 100, 181, FontArial9)
+        Me.ImpostaCasella(Me.CapTrovato2, "CapTrovato2", 3, 100, 56, FontArial9)
+        Me.ImpostaCasella(Me.ComuneTrovato2, "ComuneTrovato2", 60, 100, 277, FontArial9)
+        Me.ImpostaCasella(Me.ProvinciaTrovata2, "ProvinciaTrovata2", 338, 100, 40, FontArial9)
+        Me.CapTrovato2.Visible = False
+        Me.ComuneTrovato2.Visible = False
+        Me.ProvinciaTrovata2.Visible = False
+        Me.ImpostaCasella(Me.NoteDestinazione, "NoteDestinazione", 3, 146, 375, FontArial9)
+        Me.NoteDestinazione.Multiline = True
+        Me.NoteDestinazione.Size = New System.Drawing.Size(375, 32)
+        Me.StampaFoglioAdesivoPerPacchi.Font = FontArial9
+        Me.StampaFoglioAdesivoPerPacchi.Location = New System.Drawing.Point(3, 181)
+        Me.StampaFoglioAdesivoPerPacchi.Name = "StampaFoglioAdesivoPerPacchi"
+        Me.StampaFoglioAdesivoPerPacchi.Size = New System.Drawing.Size(230, 26)
+        Me.StampaFoglioAdesivoPerPacchi.Text = "Stampa etichetta per pacchi"
+        Me.StampaFoglioAdesivoPerPacchi.UseVisualStyleBackColor = True
+        '
+        'TimerAggiornamentoAnagraficaTramiteWebService
+        '
+        Me.TimerAggiornamentoAnagraficaTramiteWebService.Interval = 500
+        '
+        'GroupBoxStatoIntervento
+        '
+        Me.GroupBoxStatoIntervento.Controls.Add(Me.Label8)
+        Me.GroupBoxStatoIntervento.Controls.Add(Me.StatoIntervento)
+        Me.GroupBoxStatoIntervento.Controls.Add(Me.ConfiguraStatiInterventi)
+        Me.GroupBoxStatoIntervento.Font = FontArial9
+        Me.GroupBoxStatoIntervento.Location = New System.Drawing.Point(1010, 54)
+        Me.GroupBoxStatoIntervento.Name = "GroupBoxStatoIntervento"
+        Me.GroupBoxStatoIntervento.Size = New System.Drawing.Size(250, 56)
+        Me.GroupBoxStatoIntervento.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.GroupBoxStatoIntervento.TabStop = False
+        Me.GroupBoxStatoIntervento.Text = "Stato"
+        Me.ImpostaSuggerimento(Me.Label8, "Stato intervento ...", 8, 24, 200, 18, FontSuggerimento)
+        Me.StatoIntervento.Font = FontArial9
+        Me.StatoIntervento.FormattingEnabled = True
+        Me.StatoIntervento.Location = New System.Drawing.Point(6, 21)
+        Me.StatoIntervento.Name = "StatoIntervento"
+        Me.StatoIntervento.Size = New System.Drawing.Size(206, 23)
+        Me.ConfiguraStatiInterventi.Location = New System.Drawing.Point(215, 20)
+        Me.ConfiguraStatiInterventi.Name = "ConfiguraStatiInterventi"
+        Me.ConfiguraStatiInterventi.Size = New System.Drawing.Size(28, 25)
+        Me.ConfiguraStatiInterventi.Text = "..."
+        Me.ConfiguraStatiInterventi.UseVisualStyleBackColor = True
+        '
+        'GroupBoxAnnotazioni
+        '
+        Me.GroupBoxAnnotazioni.Controls.Add(Me.Label7)
+        Me.GroupBoxAnnotazioni.Controls.Add(Me.Annotazioni)
+        Me.GroupBoxAnnotazioni.Controls.Add(Me.IdWeb)
+        Me.GroupBoxAnnotazioni.Font = FontArial9
+        Me.GroupBoxAnnotazioni.Location = New System.Drawing.Point(1010, 110)
+        Me.GroupBoxAnnotazioni.Name = "GroupBoxAnnotazioni"
+        Me.GroupBoxAnnotazioni.Size = New System.Drawing.Size(250, 158)
+        Me.GroupBoxAnnotazioni.TabStop = False
+        Me.GroupBoxAnnotazioni.Text = "Annotazioni"
+        Me.ImpostaSuggerimento(Me.Label7, "Annotazioni ...", 8, 22, 200, 18, FontSuggerimento)
+        Me.Annotazioni.Font = FontArial9
+        Me.Annotazioni.Location = New System.Drawing.Point(6, 19)
+        Me.Annotazioni.Multiline = True
+        Me.Annotazioni.Name = "Annotazioni"
+        Me.Annotazioni.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.Annotazioni.Size = New System.Drawing.Size(238, 132)
+        Me.IdWeb.Location = New System.Drawing.Point(150, 0)
+        Me.IdWeb.Name = "IdWeb"
+        Me.IdWeb.Size = New System.Drawing.Size(90, 20)
+        Me.IdWeb.Visible = False
+        '
+        'GroupBoxInterventoRiparazioneRichiesta / Effettuata
+        '
+        Me.GroupBoxInterventoRiparazioneRichiesta.Controls.Add(Me.LabelInterventoRiparazioneRichiesta)
+        Me.GroupBoxInterventoRiparazioneRichiesta.Controls.Add(Me.InterventoRiparazioneRichiesta)
+        Me.GroupBoxInterventoRiparazioneRichiesta.Font = FontArial9
+        Me.GroupBoxInterventoRiparazioneRichiesta.Location = New System.Drawing.Point(238, 266)
+        Me.GroupBoxInterventoRiparazioneRichiesta.Name = "GroupBoxInterventoRiparazioneRichiesta"
+        Me.GroupBoxInterventoRiparazioneRichiesta.Size = New System.Drawing.Size(511, 92)
+        Me.GroupBoxInterventoRiparazioneRichiesta.TabStop = False
+        Me.GroupBoxInterventoRiparazioneRichiesta.Text = "Richiesta"
+        Me.ImpostaSuggerimento(Me.LabelInterventoRiparazioneRichiesta, "Intervento / riparazione richiesta ...", 8, 22, 480, 18, FontSuggerimento)
+        Me.InterventoRiparazioneRichiesta.Font = FontArial9
+        Me.InterventoRiparazioneRichiesta.Location = New System.Drawing.Point(6, 19)
+        Me.InterventoRiparazioneRichiesta.Multiline = True
+        Me.InterventoRiparazioneRichiesta.Name = "InterventoRiparazioneRichiesta"
+        Me.InterventoRiparazioneRichiesta.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.InterventoRiparazioneRichiesta.Size = New System.Drawing.Size(499, 66)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.LabelInterventoRiparazioneEffettuata)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.InterventoRiparazioneEffettuata)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Font = FontArial9
+        Me.GroupBoxInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(752, 266)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Name = "GroupBoxInterventoRiparazioneEffettuata"
+        Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(508, 92)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.GroupBoxInterventoRiparazioneEffettuata.TabStop = False
+        Me.GroupBoxInterventoRiparazioneEffettuata.Text = "Effettuata"
+        Me.ImpostaSuggerimento(Me.LabelInterventoRiparazioneEffettuata, "Intervento / riparazione effettuata ...", 8, 22, 480, 18, FontSuggerimento)
+        Me.InterventoRiparazioneEffettuata.Font = FontArial9
+        Me.InterventoRiparazioneEffettuata.Location = New System.Drawing.Point(6, 19)
+        Me.InterventoRiparazioneEffettuata.Multiline = True
+        Me.InterventoRiparazioneEffettuata.Name = "InterventoRiparazioneEffettuata"
+        Me.InterventoRiparazioneEffettuata.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.InterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.InterventoRiparazioneEffettuata.Size = New System.Drawing.Size(496, 66)
+        '
+        'GroupBox5: the lines of the ticket
+        '
+        Me.GroupBox5.Controls.Add(Me.GroupBoxProblemiDiCalcoloSuScheda)
+        Me.GroupBox5.Controls.Add(Me.InfoArticoloNonDisponibile)
+        Me.GroupBox5.Controls.Add(Me.RigheAssistenza)
+        Me.GroupBox5.Controls.Add(Me.GrigliaRigheApp)
+        Me.GroupBox5.Controls.Add(Me.InfoRighe)
+        Me.GroupBox5.Controls.Add(Me.ComboPrezziIvaInclusa)
+        Me.GroupBox5.Controls.Add(Me.PulsantePerImmagine)
+        Me.GroupBox5.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.GroupBox5.Font = FontArial9
+        Me.GroupBox5.Location = New System.Drawing.Point(238, 358)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(1022, 288)
+        Me.GroupBox5.TabStop = False
+        Me.GroupBox5.Text = "Righe"
+        Me.ComboPrezziIvaInclusa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboPrezziIvaInclusa.Items.AddRange(New Object() {"Imponibile €", "Iva Inclusa €"})
+        Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(6, 16)
+        Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
+        Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(130, 23)
+        Me.InfoRighe.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.InfoRighe.ForeColor = System.Drawing.Color.DimGray
+        Me.InfoRighe.Location = New System.Drawing.Point(140, 19)
+        Me.InfoRighe.Name = "InfoRighe"
+        Me.InfoRighe.Size = New System.Drawing.Size(840, 18)
+        Me.PulsantePerImmagine.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PulsantePerImmagine.Location = New System.Drawing.Point(990, 14)
+        Me.PulsantePerImmagine.Name = "PulsantePerImmagine"
+        Me.PulsantePerImmagine.Size = New System.Drawing.Size(26, 25)
+        Me.PulsantePerImmagine.UseVisualStyleBackColor = True
+        Me.PulsantePerImmagine.Visible = False
+        Me.RigheAssistenza.AllowUserToAddRows = False
+        Me.RigheAssistenza.AllowUserToResizeRows = False
+        Me.RigheAssistenza.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.RigheAssistenza.BackgroundColor = System.Drawing.Color.White
+        Me.RigheAssistenza.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.RigheAssistenza.Location = New System.Drawing.Point(6, 42)
+        Me.RigheAssistenza.Name = "RigheAssistenza"
+        Me.RigheAssistenza.RowHeadersWidth = 24
+        Me.RigheAssistenza.Size = New System.Drawing.Size(1010, 240)
+        Me.RigheAssistenza.TabIndex = 30
+        Me.GrigliaRigheApp.AllowUserToAddRows = False
+        Me.GrigliaRigheApp.Location = New System.Drawing.Point(6, 42)
+        Me.GrigliaRigheApp.Name = "GrigliaRigheApp"
+        Me.GrigliaRigheApp.Size = New System.Drawing.Size(300, 100)
+        Me.GrigliaRigheApp.Visible = False
+        Me.InfoArticoloNonDisponibile.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(189, Byte), Integer))
+        Me.InfoArticoloNonDisponibile.Location = New System.Drawing.Point(300, 140)
+        Me.InfoArticoloNonDisponibile.Name = "InfoArticoloNonDisponibile"
+        Me.InfoArticoloNonDisponibile.Size = New System.Drawing.Size(420, 40)
+        Me.InfoArticoloNonDisponibile.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.InfoArticoloNonDisponibile.Visible = False
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Controls.Add(Me.PictureBox2)
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Controls.Add(Me.Label18)
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Location = New System.Drawing.Point(300, 120)
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Name = "GroupBoxProblemiDiCalcoloSuScheda"
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Size = New System.Drawing.Size(420, 60)
+        Me.GroupBoxProblemiDiCalcoloSuScheda.TabStop = False
+        Me.GroupBoxProblemiDiCalcoloSuScheda.Visible = False
+        Me.PictureBox2.Location = New System.Drawing.Point(6, 18)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(32, 32)
+        Me.Label18.ForeColor = System.Drawing.Color.DarkRed
+        Me.Label18.Location = New System.Drawing.Point(44, 18)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(370, 36)
+        Me.Label18.Text = "Attenzione: problemi di calcolo sulla scheda, ricontrollare le righe."
+        '
+        'Row timers
+        '
+        Me.TimerColonnaDescrizione.Interval = 10
+        Me.TimerColonnaQta.Interval = 10
+        Me.TimerGrigliaArticoli.Interval = 200
+        Me.TimerArticoloNonDisponibile.Interval = 3000
+        '
+        'IvaInclusa: hidden flag, shown through ComboPrezziIvaInclusa
+        '
+        Me.IvaInclusa.Location = New System.Drawing.Point(1150, 30)
+        Me.IvaInclusa.Name = "IvaInclusa"
+        Me.IvaInclusa.Size = New System.Drawing.Size(90, 20)
+        Me.IvaInclusa.Text = "Iva Inclusa"
+        Me.IvaInclusa.Visible = False
+        '
+        'ApriMagazzino (GroupBox6)
+        '
+        Me.ApriMagazzino.Font = FontArial9
+        Me.ApriMagazzino.Location = New System.Drawing.Point(6, 13)
+        Me.ApriMagazzino.Name = "ApriMagazzino"
+        Me.ApriMagazzino.Size = New System.Drawing.Size(216, 26)
+        Me.ApriMagazzino.Text = "Apri Elenco Articoli"
+        Me.ApriMagazzino.UseVisualStyleBackColor = True
+        '
+        'GroupBoxMagazzino
+        '
+        Me.GroupBoxMagazzino.Controls.Add(Me.LabelMagazzino)
+        Me.GroupBoxMagazzino.Controls.Add(Me.CodiceMagazzino)
+        Me.GroupBoxMagazzino.Controls.Add(Me.Magazzino)
+        Me.GroupBoxMagazzino.Controls.Add(Me.VisualizzaMagazziniInRighe)
+        Me.GroupBoxMagazzino.Font = FontArial9
+        Me.GroupBoxMagazzino.Location = New System.Drawing.Point(4, 412)
+        Me.GroupBoxMagazzino.Name = "GroupBoxMagazzino"
+        Me.GroupBoxMagazzino.Size = New System.Drawing.Size(228, 64)
+        Me.GroupBoxMagazzino.TabStop = False
+        Me.LabelMagazzino.Location = New System.Drawing.Point(6, 0)
+        Me.LabelMagazzino.Name = "LabelMagazzino"
+        Me.LabelMagazzino.Size = New System.Drawing.Size(80, 16)
+        Me.LabelMagazzino.Text = "Magazzino"
+        Me.CodiceMagazzino.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CodiceMagazzino.Location = New System.Drawing.Point(6, 17)
+        Me.CodiceMagazzino.Name = "CodiceMagazzino"
+        Me.CodiceMagazzino.Size = New System.Drawing.Size(50, 23)
+        Me.Magazzino.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Magazzino.Location = New System.Drawing.Point(58, 17)
+        Me.Magazzino.Name = "Magazzino"
+        Me.Magazzino.Size = New System.Drawing.Size(164, 23)
+        Me.VisualizzaMagazziniInRighe.Location = New System.Drawing.Point(6, 42)
+        Me.VisualizzaMagazziniInRighe.Name = "VisualizzaMagazziniInRighe"
+        Me.VisualizzaMagazziniInRighe.Size = New System.Drawing.Size(216, 19)
+        Me.VisualizzaMagazziniInRighe.Text = "Visualizza magazzini nelle righe"
+        '
+        'GroupBox28: price list
+        '
+        Me.GroupBox28.Controls.Add(Me.Label3)
+        Me.GroupBox28.Controls.Add(Me.Listino)
+        Me.GroupBox28.Font = FontArial9
+        Me.GroupBox28.Location = New System.Drawing.Point(4, 474)
+        Me.GroupBox28.Name = "GroupBox28"
+        Me.GroupBox28.Size = New System.Drawing.Size(228, 46)
+        Me.GroupBox28.TabStop = False
+        Me.Label3.Location = New System.Drawing.Point(6, 19)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(50, 18)
+        Me.Label3.Text = "Listino"
+        Me.Listino.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Listino.Items.AddRange(New Object() {"Acquisto", "Vendita 1", "Vendita 2", "Vendita 3", "Vendita 4", "Vendita 5"})
+        Me.Listino.Location = New System.Drawing.Point(58, 16)
+        Me.Listino.Name = "Listino"
+        Me.Listino.Size = New System.Drawing.Size(164, 23)
+        '
+        'GroupBoxArticoli: catalogue search, shown over the work boxes by ApriMagazzino
+        '
+        Me.GroupBoxArticoli.Controls.Add(Me.GrigliaArticoli)
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBoxCampiRinominabili)
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox14)
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox29)
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox32)
+        Me.GroupBoxArticoli.Controls.Add(Me.Label68)
+        Me.GroupBoxArticoli.Controls.Add(Me.CodiceRic)
+        Me.GroupBoxArticoli.Controls.Add(Me.Label99)
+        Me.GroupBoxArticoli.Controls.Add(Me.DescrizioneRic)
+        Me.GroupBoxArticoli.Controls.Add(Me.CodiceArticolo)
+        Me.GroupBoxArticoli.Controls.Add(Me.NascondiPrezzoDiAcquisto)
+        Me.GroupBoxArticoli.Controls.Add(Me.Combo4)
+        Me.GroupBoxArticoli.Controls.Add(Me.Combo5)
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBoxColori)
+        Me.GroupBoxArticoli.Font = FontArial9
+        Me.GroupBoxArticoli.Location = New System.Drawing.Point(238, 265)
+        Me.GroupBoxArticoli.Name = "GroupBoxArticoli"
+        Me.GroupBoxArticoli.Size = New System.Drawing.Size(1022, 201)
+        Me.GroupBoxArticoli.TabStop = False
+        Me.GroupBoxArticoli.Text = "Elenco articoli"
+        Me.GroupBoxArticoli.Visible = False
+        Me.ImpostaSuggerimento(Me.Label68, "Codice ...", 10, 173, 116, 18, FontSuggerimento)
+        Me.ImpostaCasella(Me.CodiceRic, "CodiceRic", 6, 170, 124, FontArial9)
+        Me.ImpostaSuggerimento(Me.Label99, "Descrizione ...", 136, 173, 300, 18, FontSuggerimento)
+        Me.ImpostaCasella(Me.DescrizioneRic, "DescrizioneRic", 132, 170, 320, FontArial9)
+        Me.ImpostaCasella(Me.CodiceArticolo, "CodiceArticolo", 700, 170, 100, FontArial9)
+        Me.CodiceArticolo.Visible = False
+        Me.NascondiPrezzoDiAcquisto.Location = New System.Drawing.Point(660, 172)
+        Me.NascondiPrezzoDiAcquisto.Name = "NascondiPrezzoDiAcquisto"
+        Me.NascondiPrezzoDiAcquisto.Size = New System.Drawing.Size(150, 19)
+        Me.NascondiPrezzoDiAcquisto.Text = "Nascondi prezzo acq."
+        Me.Combo4.Location = New System.Drawing.Point(700, 170)
+        Me.Combo4.Name = "Combo4"
+        Me.Combo4.Size = New System.Drawing.Size(40, 23)
+        Me.Combo4.Visible = False
+        Me.Combo5.Location = New System.Drawing.Point(740, 170)
+        Me.Combo5.Name = "Combo5"
+        Me.Combo5.Size = New System.Drawing.Size(40, 23)
+        Me.Combo5.Visible = False
+        Me.GroupBox32.Controls.Add(Me.CercaIniziali)
+        Me.GroupBox32.Controls.Add(Me.CercaInQualunqueParte)
+        Me.GroupBox32.Location = New System.Drawing.Point(456, 160)
+        Me.GroupBox32.Name = "GroupBox32"
+        Me.GroupBox32.Size = New System.Drawing.Size(200, 36)
+        Me.GroupBox32.TabStop = False
+        Me.CercaIniziali.Location = New System.Drawing.Point(6, 13)
+        Me.CercaIniziali.Name = "CercaIniziali"
+        Me.CercaIniziali.Size = New System.Drawing.Size(70, 19)
+        Me.CercaIniziali.Text = "Iniziali"
+        Me.CercaInQualunqueParte.Checked = True
+        Me.CercaInQualunqueParte.Location = New System.Drawing.Point(80, 13)
+        Me.CercaInQualunqueParte.Name = "CercaInQualunqueParte"
+        Me.CercaInQualunqueParte.Size = New System.Drawing.Size(115, 19)
+        Me.CercaInQualunqueParte.Text = "Qualunque parte"
+        '
+        'GroupBoxColori: colours read by the code, never shown
+        '
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSoldi)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSelezioneSezione)
+        Me.GroupBoxColori.Controls.Add(Me.ColorePIvaErrata)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreRossoRitenuta)
+        Me.GroupBoxColori.Controls.Add(Me.ColorePagatoParzialmente)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreInfo)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreIva)
+        Me.GroupBoxColori.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBoxColori.Name = "GroupBoxColori"
+        Me.GroupBoxColori.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Visible = False
+        Me.ColoreSoldi.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(230, Byte), Integer))
+        Me.ColoreSelezioneSezione.BackColor = System.Drawing.Color.FromArgb(CType(CType(1, Byte), Integer), CType(CType(120, Byte), Integer), CType(CType(200, Byte), Integer))
+        Me.ColorePIvaErrata.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(189, Byte), Integer))
+        Me.ColoreRossoRitenuta.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.ColorePagatoParzialmente.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(200, Byte), Integer))
+        Me.ColoreInfo.BackColor = System.Drawing.SystemColors.Info
+        Me.ColoreIva.BackColor = System.Drawing.Color.WhiteSmoke
+        '
+        'Calendar hours boxes (hidden, inside the appointments grid box)
+        '
+        Me.GroupBoxGrigliaCalendarioAppuntamenti.Controls.Add(Me.Label2)
+        Me.GroupBoxGrigliaCalendarioAppuntamenti.Controls.Add(Me.GroupBox3)
+        Me.GroupBoxGrigliaCalendarioAppuntamenti.Controls.Add(Me.GroupBox4)
+    End Sub
+
+    ''' <summary>Grey hint label placed over its field (hidden by the field's GotFocus handler).</summary>
+    Private Sub ImpostaSuggerimento(ByVal Etichetta As System.Windows.Forms.Label, ByVal Testo As String, ByVal X As Integer, ByVal Y As Integer, ByVal Larghezza As Integer, ByVal Altezza As Integer, ByVal Carattere As System.Drawing.Font)
+        Etichetta.BackColor = System.Drawing.Color.White
+        Etichetta.Cursor = System.Windows.Forms.Cursors.IBeam
+        Etichetta.Font = Carattere
+        Etichetta.ForeColor = System.Drawing.Color.Silver
+        Etichetta.Location = New System.Drawing.Point(X, Y)
+        Etichetta.Size = New System.Drawing.Size(Larghezza, Altezza)
+        Etichetta.Text = Testo
+        Etichetta.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+    End Sub
+
+    Private Sub ImpostaCasella(ByVal Casella As System.Windows.Forms.TextBox, ByVal Nome As String, ByVal X As Integer, ByVal Y As Integer, ByVal Larghezza As Integer, ByVal Carattere As System.Drawing.Font)
+        Casella.Font = Carattere
+        Casella.Location = New System.Drawing.Point(X, Y)
+        Casella.Name = Nome
+        Casella.Size = New System.Drawing.Size(Larghezza, 21)
+    End Sub
+
 End Class

@@ -16,7 +16,7 @@ Imports zxing
 Partial Public Class F_SchedaAssistenza
     Inherits System.Windows.Forms.Form
 
-    Private Sub F_SchedaAssistenza_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_SchedaAssistenza_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Each list is reloaded only when its flag is set. The flag is then cleared, so later
         ' activations skip the reload.
         If AggiornaComboStati = True Then
@@ -66,7 +66,7 @@ Partial Public Class F_SchedaAssistenza
     ''' Imposto le dimensioni del form
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub F_SchedaAssistenza_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub F_SchedaAssistenza_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If System.IO.File.Exists(g_CartellaCondivisa & "\ResizeForm.ini") Then
             ' Only "No" restores the saved size and "Si" maximizes. Any other value keeps the
             ' designer size.
@@ -112,7 +112,7 @@ Partial Public Class F_SchedaAssistenza
     ''' Pulisco i campi aggiuntivi ed il db temporaneo alla chiusura del form
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub F_SchedaAssistenza_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub F_SchedaAssistenza_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Each value is saved on its own. A failing step does not stop the rest or block closing.
         On Error Resume Next
@@ -139,7 +139,7 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
 
-    Private Sub F_SchedaAssistenza_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub F_SchedaAssistenza_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         If g_IconaFormImposta = True Then
             Me.Icon = g_IconaForm

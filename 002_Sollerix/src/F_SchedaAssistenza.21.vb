@@ -328,7 +328,7 @@ Partial Public Class F_SchedaAssistenza
     Private Sub DataDocumentoTrasforma_LostFocus(sender As Object, e As System.EventArgs) Handles DataDocumentoTrasforma.LostFocus
         DataDocumentoTrasforma.Text = ConvertiInData(DataDocumentoTrasforma.Text)
         ' Text that does not convert to a date is replaced with today's date.
-        If Not IsDateBratevia(DataDocumentoTrasforma.Text) Then DataDocumentoTrasforma.Text = Now.Date
+        If Not IsDateCris(DataDocumentoTrasforma.Text) Then DataDocumentoTrasforma.Text = Now.Date
     End Sub
 
     Private Sub CodiceDocumentoTrasforma_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles CodiceDocumentoTrasforma.SelectedIndexChanged

@@ -53,7 +53,7 @@ Partial Public Class F_SchedaAssistenza
             CancellaStatoRiparazioneOnLine()
         End If
 
-        Dim MovimentiArticoli As Data.OleDb.OleDbDataReader
+        Dim MovimentiArticoli As OleDb.OleDbDataReader
 
         Sql1 = New OleDbCommand
 

@@ -38,7 +38,7 @@ Partial Public Class F_SchedaAssistenza
     Private FareSelectionChangeTipoDocumento As Boolean
     Private NonEseguireSelectIndexChangedIncaricato As Boolean
 
-    Private ConnessioneDBCOMUNI As System.Data.OleDb.OleDbConnection
+    Private ConnessioneDBCOMUNI As OleDb.OleDbConnection
     ''' <summary>
     ''' This field has no As clause, so its type is Object, and the class compiles only with Option
     ''' Strict Off. Whatever is stored here is late-bound, and any use as a String depends on a

@@ -11,7 +11,7 @@ Partial Public Class F_SchedaAutomezzo
 
         DataImmatricolazione.Text = ConvertiInDataSenzaMsgbox(DataImmatricolazione.Text)
 
-        If Not IsDateBratevia(DataImmatricolazione.Text) Then
+        If Not IsDateCris(DataImmatricolazione.Text) Then
             DataImmatricolazione.Text = ""
         End If
 
@@ -292,7 +292,7 @@ Partial Public Class F_SchedaAutomezzo
 
 
         If DataImmatricolazione.Text <> "" Then
-            If Not IsDateBratevia(DataImmatricolazione.Text) Then
+            If Not IsDateCris(DataImmatricolazione.Text) Then
 
                 MsgBox("Formato data immatricolazione non corretta!", vbCritical)
                 DataImmatricolazione.Focus()
@@ -337,7 +337,7 @@ Partial Public Class F_SchedaAutomezzo
             g_Comando = g_Comando & "Descrizione = ?, "
             g_Comando = g_Comando & "Targa = ?, "
             g_Comando = g_Comando & "NumeroTelaio = ?, "
-            If IsDateBratevia(DataImmatricolazione.Text) Then
+            If IsDateCris(DataImmatricolazione.Text) Then
                 g_Comando = g_Comando & "DataImmatricolazione = '" & DateValue(DataImmatricolazione.Text) & "', "
             Else
                 g_Comando = g_Comando & "DataImmatricolazione = NULL, "
@@ -379,7 +379,7 @@ Partial Public Class F_SchedaAutomezzo
             g_Comando = g_Comando & "?, "
             g_Comando = g_Comando & "?, "
             g_Comando = g_Comando & "?, "
-            If IsDateBratevia(DataImmatricolazione.Text) Then
+            If IsDateCris(DataImmatricolazione.Text) Then
                 g_Comando = g_Comando & "'" & DateValue(DataImmatricolazione.Text) & "', "
             Else
                 g_Comando = g_Comando & "NULL, "

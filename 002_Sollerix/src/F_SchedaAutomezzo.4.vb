@@ -55,7 +55,7 @@ Partial Public Class F_SchedaAutomezzo
             ' Column 4 is TipoManutenzione and column 5 is Data, by the insert order in
             ' AggiornaGriglia.
             If Griglia.Rows(appoggio).Cells(4).FormattedValue = "Revisione" Then
-                If IsDateBratevia(Griglia.Rows(appoggio).Cells(5).FormattedValue) Then
+                If IsDateCris(Griglia.Rows(appoggio).Cells(5).FormattedValue) Then
                     ' Rows are sorted by date, so the last matching row leaves the most recent
                     ' revision date.
                     DataRiferimento = DateValue(Griglia.Rows(appoggio).Cells(5).FormattedValue)
@@ -535,7 +535,7 @@ Partial Public Class F_SchedaAutomezzo
     Private Sub Data_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Data.LostFocus
         Data.Text = ConvertiInDataSenzaMsgbox((Data.Text))
         ' Text that still is not a date after conversion is cleared.
-        If Not IsDateBratevia(Data.Text) Then
+        If Not IsDateCris(Data.Text) Then
             Data.Text = ""
         End If
     End Sub

@@ -19,7 +19,7 @@ Partial Public Class F_SchedaAutomezzo
             Exit Sub
         End If
 
-        If IsDateBratevia(Data.Text) = False Then
+        If IsDateCris(Data.Text) = False Then
             MsgBox("Attenzione inserire la data!", MsgBoxStyle.Critical)
             Data.Focus()
             Exit Sub

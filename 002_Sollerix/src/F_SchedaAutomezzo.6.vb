@@ -147,10 +147,10 @@ Partial Public Class F_SchedaAutomezzo
     End Sub
 
     Private Sub DataAssicurazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataAssicurazione.LostFocus
-        ' Text that IsDateBratevia rejects is blanked, so the save step's date check sees an empty
+        ' Text that IsDateCris rejects is blanked, so the save step's date check sees an empty
         ' field instead of a malformed one.
         DataAssicurazione.Text = ConvertiInDataSenzaMsgbox(DataAssicurazione.Text)
-        If IsDateBratevia(DataAssicurazione.Text) = False Then
+        If IsDateCris(DataAssicurazione.Text) = False Then
             DataAssicurazione.Text = ""
         End If
     End Sub
@@ -218,7 +218,7 @@ Partial Public Class F_SchedaAutomezzo
         e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
 
     End Sub
-    Private Sub ImportoAssicurazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ImportoAssicurazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImportoAssicurazione.LostFocus
 
         ImportoAssicurazione.Text = FormatNumber(ConvertiInNumero(ImportoAssicurazione.Text), g_DecimaliValuta)
 
@@ -250,7 +250,7 @@ Partial Public Class F_SchedaAutomezzo
         End If
 
         'CONTROLLO DATA VUOTA
-        If IsDateBratevia(DataAssicurazione.Text) = False Then
+        If IsDateCris(DataAssicurazione.Text) = False Then
             MsgBox("Attenzione inserire la data!", MsgBoxStyle.Critical)
             DataAssicurazione.Focus()
             Exit Sub
@@ -562,7 +562,7 @@ Partial Public Class F_SchedaAutomezzo
     Private Sub DataBollo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataBollo.LostFocus
         ' Dates that can't be read are blanked here, just as for the insurance date.
         DataBollo.Text = ConvertiInDataSenzaMsgbox(DataBollo.Text)
-        If IsDateBratevia(DataBollo.Text) = False Then
+        If IsDateCris(DataBollo.Text) = False Then
             DataBollo.Text = ""
         End If
     End Sub

@@ -352,7 +352,7 @@ Partial Public Class F_SchedaProduzione
             ComandoLocale.Parameters.AddWithValue("?", NumeroLotto.Text)
             ' With no valid expiry date, a literal Null is written and no parameter is added. This
             ' keeps the placeholder count equal to the parameter count.
-            Conferma = IsDateBratevia(ScadenzaLotto.Text)
+            Conferma = IsDateCris(ScadenzaLotto.Text)
             If Conferma = True Then
                 g_Comando = g_Comando & "ScadenzaLotto = ? "
                 ComandoLocale.Parameters.Add("?", OleDbType.Date).Value = DateValue(ScadenzaLotto.Text)
@@ -393,7 +393,7 @@ Partial Public Class F_SchedaProduzione
             ComandoLocale.Parameters.AddWithValue("?", CodiceMagazzino.Text)
             g_Comando = g_Comando & "?, "
             ComandoLocale.Parameters.AddWithValue("?", NumeroLotto.Text)
-            Conferma = IsDateBratevia(ScadenzaLotto.Text)
+            Conferma = IsDateCris(ScadenzaLotto.Text)
             If Conferma = True Then
                 g_Comando = g_Comando & "? "
                 ComandoLocale.Parameters.Add("?", OleDbType.Date).Value = DateValue(ScadenzaLotto.Text)

@@ -170,7 +170,7 @@ Partial Public Class F_SchedaProduzione
 
             g_Comando = g_Comando & "'" & ConvertiInStringa(GrigliaComponenti.Rows(indice).Cells(12).FormattedValue) & "', "
 
-            If IsDateBratevia(GrigliaComponenti.Rows(indice).Cells(13).FormattedValue) = True Then
+            If IsDateCris(GrigliaComponenti.Rows(indice).Cells(13).FormattedValue) = True Then
                 g_Comando = g_Comando & "'" & DateValue(GrigliaComponenti.Rows(indice).Cells(13).FormattedValue) & "', "
             Else
                 g_Comando = g_Comando & "Null, "

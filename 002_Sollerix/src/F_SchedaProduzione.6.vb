@@ -109,7 +109,7 @@ Partial Public Class F_SchedaProduzione
         DataSchedaProduzione.Text = ConvertiInData(DataSchedaProduzione.Text)
         ' An invalid sheet date falls back to today, while an invalid reference date is left
         ' empty.
-        If IsDateBratevia(DataSchedaProduzione.Text) = False Then DataSchedaProduzione.Text = Date.Now.Date
+        If IsDateCris(DataSchedaProduzione.Text) = False Then DataSchedaProduzione.Text = Date.Now.Date
     End Sub
 
     Private Sub DataRiferimento_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataRiferimento.DoubleClick
@@ -141,7 +141,7 @@ Partial Public Class F_SchedaProduzione
         DataRiferimento.Text = ConvertiInData(DataRiferimento.Text)
         ' The reference date may stay empty; an entry that is not a valid date is cleared instead
         ' of replaced.
-        If IsDateBratevia(DataRiferimento.Text) = False Then DataRiferimento.Text = ""
+        If IsDateCris(DataRiferimento.Text) = False Then DataRiferimento.Text = ""
     End Sub
 
     Private Sub Annotazioni_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Annotazioni.TextChanged

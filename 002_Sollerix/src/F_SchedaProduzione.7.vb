@@ -46,7 +46,7 @@ Partial Public Class F_SchedaProduzione
                         NumeroLottoTMP = DichiarazioniGenerali.g_NumeroLottoSelezionato
                     End If
 
-                    If FunzioniGenerali.IsDateBratevia(DichiarazioniGenerali.g_ScadenzaLottoSelezionato) = True Then
+                    If FunzioniGenerali.IsDateCris(DichiarazioniGenerali.g_ScadenzaLottoSelezionato) = True Then
                         ScadenzaLottoTMP = DichiarazioniGenerali.g_ScadenzaLottoSelezionato
                     End If
 
@@ -76,7 +76,7 @@ Partial Public Class F_SchedaProduzione
                 ' placeholder added to this text needs a matching AddWithValue in the same order.
                 DichiarazioniGenerali.g_Comando = "UPDATE TabellaAssociataSchedaProduzione SET "
                 DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "NumeroLottoOK = ?, "
-                If FunzioniGenerali.IsDateBratevia(ScadenzaLottoTMP) = True Then
+                If FunzioniGenerali.IsDateCris(ScadenzaLottoTMP) = True Then
                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ScadenzaLottoOK = '" & CStr(DateValue(ScadenzaLottoTMP)) & "' "
                 Else
                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ScadenzaLottoOK = Null "
@@ -393,7 +393,7 @@ Partial Public Class F_SchedaProduzione
         ' holds either a date or nothing.
         ScadenzaLotto.Text = FunzioniGenerali.ConvertiInData(ScadenzaLotto.Text)
 
-        If FunzioniGenerali.IsDateBratevia(ScadenzaLotto.Text) = False Then
+        If FunzioniGenerali.IsDateCris(ScadenzaLotto.Text) = False Then
             ScadenzaLotto.Text = ""
         End If
 

@@ -124,7 +124,7 @@ Partial Public Class F_SelezioneDatabase
             ' The JetEngine is created through COM from its CLSID. This works only if that class
             ' is registered on the machine.
             Dim ClassType = Type.GetTypeFromCLSID(New Guid("DE88C160-FF2C-11D1-BB6F-00C04FAE22DA"))
-            JetEngine = CType(Activator.CreateInstance(ClassType), JRO.JetEngine)
+            JetEngine = CType(CreateObject("JRO.JetEngine"), JRO.JetEngine)
             ' Under On Error Resume Next a failed compaction does not stop the method. The only
             ' copy of the data is then the timestamped file in ArchiviTMP, and the steps below
             ' still run against a path that may hold no file.
@@ -172,7 +172,7 @@ Partial Public Class F_SelezioneDatabase
         Rename(PercorsoArchivi, ArchivioTemporaneo)
 
         Dim ClassType = Type.GetTypeFromCLSID(New Guid("DE88C160-FF2C-11D1-BB6F-00C04FAE22DA"))
-        JetEngine = CType(Activator.CreateInstance(ClassType), JRO.JetEngine)
+        JetEngine = CType(CreateObject("JRO.JetEngine"), JRO.JetEngine)
         JetEngine.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArchivioTemporaneo & ";Jet OLEDB:Database Password=<PASSWORD_DATABASE>", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text & "\" & NomeArchivio & ".mdb;Jet OLEDB:Database Password=<PASSWORD_DATABASE>")
 
         ''Installazione e modifiche

@@ -363,15 +363,15 @@ Partial Public Class F_SpostamentoArticoli
         TimerProgressBarEsportazione.Start()
     End Sub
 
-    Private Sub NumeroSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub NumeroSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs) Handles NumeroSpostamentoArticoli.TextChanged
         Modificato = True
     End Sub
 
-    Private Sub DataSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub DataSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs) Handles DataSpostamentoArticoli.TextChanged
         Modificato = True
     End Sub
 
-    Private Sub DataRiferimentoSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub DataRiferimentoSpostamentoArticoli_TextChanged(sender As System.Object, e As System.EventArgs) Handles DataRiferimentoSpostamentoArticoli.TextChanged
         Modificato = True
     End Sub
 
@@ -397,7 +397,7 @@ Partial Public Class F_SpostamentoArticoli
 
     Private Sub DataSpostamentoArticoli_LostFocus(sender As System.Object, e As System.EventArgs) Handles DataSpostamentoArticoli.LostFocus
         DataSpostamentoArticoli.Text = ConvertiInData(DataSpostamentoArticoli.Text)
-        If IsDateBratevia(DataSpostamentoArticoli.Text) = False Then DataSpostamentoArticoli.Text = Now.Date
+        If IsDateCris(DataSpostamentoArticoli.Text) = False Then DataSpostamentoArticoli.Text = Now.Date
     End Sub
 
     Private Sub DataRiferimentoSpostamentoArticoli_DoubleClick(sender As System.Object, e As System.EventArgs) Handles DataRiferimentoSpostamentoArticoli.DoubleClick

@@ -25,8 +25,8 @@ Partial Public Class F_StampaEtichetteNEW
     Public Sub CaricaNomiEtichette()
         ' Any database error is skipped, leaving the lists holding only the empty item.
         On Error Resume Next
-        Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim Rs As System.Data.OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
+        Dim Rs As OleDb.OleDbDataReader
         Dim Appoggio As String
 
         Appoggio = Indice.Text

@@ -448,4 +448,306 @@ Partial Public Class F_StatisticheNEW
 
 #End Region
 
+#Region "Griglie e totali (ingresso, iva, articoli)"
+
+    ''' <summary>
+    ''' Appends to Sql the filters shown on screen, as "?" conditions whose values go into Comando in
+    ''' the same order. Ingresso picks the incoming side (date field DataRiferimento and the incoming
+    ''' document code); Articoli adds the article fields and the warehouse.
+    ''' </summary>
+    Private Function AggiungiFiltriStatistiche(ByVal Sql As String, ByVal Comando As OleDbCommand, ByVal Ingresso As Boolean, ByVal Articoli As Boolean, ByVal ConAgente As Boolean) As String
+        Dim CampoData As String = IIf(Ingresso, "TabellaDocumenti.DataRiferimento", "TabellaDocumenti.DataDocumento")
+        If CodiceAnagrafica.Text <> "" Then
+            Sql &= " and TabellaDocumenti.CodiceAnagrafica = ? "
+            Comando.Parameters.AddWithValue("?", CodiceAnagrafica.Text)
+        End If
+        If IsDateCris(Dal.Text) Then
+            Sql &= " and " & CampoData & " >= ? "
+            Comando.Parameters.Add("?", OleDbType.Date).Value = CDate(Dal.Text)
+        End If
+        If IsDateCris(Al.Text) Then
+            Sql &= " and " & CampoData & " <= ? "
+            Comando.Parameters.Add("?", OleDbType.Date).Value = CDate(Al.Text)
+        End If
+        Dim CampiAnagrafiche() As ComboBox = {Campo1Anagrafiche, Campo2Anagrafiche, Campo3Anagrafiche, Campo4Anagrafiche, Campo5Anagrafiche, Campo6Anagrafiche, Campo7Anagrafiche, Campo8Anagrafiche, Campo9Anagrafiche}
+        For c As Integer = 0 To CampiAnagrafiche.Length - 1
+            If CampiAnagrafiche(c).Text <> "" Then
+                Sql &= " and TabellaAnagrafiche.Campo" & (c + 1) & " = ? "
+                Comando.Parameters.AddWithValue("?", CampiAnagrafiche(c).Text)
+            End If
+        Next
+        If ConAgente And CodiceAgente.Text <> "" Then
+            Sql &= " and TabellaDocumenti.CodiceAgente = ? "
+            Comando.Parameters.AddWithValue("?", CodiceAgente.Text)
+        End If
+        If Ingresso Then
+            If CodiceDocumentoIngresso.Text <> "" Then
+                Sql &= " and TabellaDocumenti.CodiceDocumento = ? "
+                Comando.Parameters.AddWithValue("?", CodiceDocumentoIngresso.Text)
+            End If
+        Else
+            If CodiceDocumentoUscita.Text <> "" Then
+                Sql &= " and TabellaDocumenti.CodiceDocumento = ? "
+                Comando.Parameters.AddWithValue("?", CodiceDocumentoUscita.Text)
+            End If
+        End If
+        If Articoli Then
+            Dim CampiArticoli() As ComboBox = {Campo1, Campo2, Campo3, Campo4, Campo5}
+            For c As Integer = 0 To CampiArticoli.Length - 1
+                If CampiArticoli(c).Text <> "" Then
+                    Sql &= " and TabellaArticoli.Campo" & (c + 1) & " = ? "
+                    Comando.Parameters.AddWithValue("?", CampiArticoli(c).Text)
+                End If
+            Next
+            If CodiceMagazzino.Text <> "Tutti" And CodiceMagazzino.Text <> "" Then
+                Sql &= " and TabellaRighe.CodiceMagazzino = ? "
+                Comando.Parameters.AddWithValue("?", CodiceMagazzino.Text)
+            End If
+        End If
+        Return Sql
+    End Function
+
+    ''' <summary>
+    ''' Runs Sql with the parameters of Comando and shows the result in Griglia with the given
+    ''' columns (field, header, format, width); the first column is 0 and may be hidden.
+    ''' </summary>
+    Private Sub RiempiGrigliaStatistiche(ByVal Griglia As DataGridView, ByVal Sql As String, ByVal Comando As OleDbCommand, ByVal Colonne(,) As String, ByVal NascondiPrima As Boolean)
+        Griglia.DataSource = Nothing
+        Griglia.RowCount = 1
+        Griglia.ColumnCount = 0
+        Griglia.Refresh()
+        Griglia.AutoGenerateColumns = False
+
+        If g_ArchivioinCloud = True Then Sql = TraduciQueryPerSQL(Sql)
+
+        Try
+            Comando.CommandText = Sql
+            Comando.Connection = ConnessioneDB
+            Dim dtsSource As New DataSet
+            Dim dtaSource As New OleDbDataAdapter(Comando)
+            dtaSource.Fill(dtsSource, "Statistiche")
+
+            For c As Integer = 0 To Colonne.GetLength(0) - 1
+                Dim Colonna As New DataGridViewTextBoxColumn
+                Colonna.DataPropertyName = Colonne(c, 0)
+                Colonna.Name = Colonne(c, 0)
+                Colonna.HeaderText = Colonne(c, 1)
+                If Colonne(c, 2) <> "" Then
+                    Colonna.DefaultCellStyle.Format = Colonne(c, 2)
+                    Colonna.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    Colonna.DefaultCellStyle.BackColor = Color.WhiteSmoke
+                End If
+                If Val(Colonne(c, 3)) = 0 Then
+                    Colonna.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                Else
+                    Colonna.Width = Val(Colonne(c, 3))
+                End If
+                Colonna.SortMode = DataGridViewColumnSortMode.NotSortable
+                Griglia.Columns.Insert(c, Colonna)
+            Next
+
+            Griglia.DataSource = dtsSource.Tables("Statistiche").DefaultView
+        Catch es As Exception
+            MessageBox.Show(es.Message)
+        End Try
+
+        If NascondiPrima And Griglia.ColumnCount > 0 Then Griglia.Columns(0).Visible = False
+        Griglia.Visible = True
+        Griglia.ClearSelection()
+    End Sub
+
+    ''' <summary>
+    ''' Adds up one column of a grid (its numbers as shown).
+    ''' </summary>
+    Private Function SommaColonnaStatistiche(ByVal Griglia As DataGridView, ByVal Colonna As Integer) As Double
+        Dim Somma As Double = 0
+        If Colonna >= Griglia.ColumnCount Then Return 0
+        For r As Integer = 0 To Griglia.RowCount - 1
+            If Not IsNothing(Griglia.Rows(r).Cells(Colonna).Value) AndAlso Not IsDBNull(Griglia.Rows(r).Cells(Colonna).Value) Then
+                Somma += ConvertiInNumero(CStr(Griglia.Rows(r).Cells(Colonna).Value))
+            End If
+        Next
+        Return Somma
+    End Function
+
+    ''' <summary>
+    ''' Shows a total in its box, blank when zero.
+    ''' </summary>
+    Private Sub ScriviTotaleStatistiche(ByVal Casella As Control, ByVal Valore As Double, ByVal Decimali As Integer)
+        If Valore = 0 Then Casella.Text = "" Else Casella.Text = FormatNumber(Valore, Decimali)
+    End Sub
+
+    ''' <summary>
+    ''' Sign applied to credit notes when the view keeps only the documents that create a credit or
+    ''' a debit, as in AggiornaGrigliaDocumentiUscita.
+    ''' </summary>
+    Private Function SegnoStatistiche() As String
+        If TipoVisualizzazione.Text.Contains("credito/debito") Then Return "-1" Else Return "1"
+    End Function
+
+    Sub CalcolaTotaliDocumentiUscita()
+        ' Cells 8 to 11 of the outgoing grid: taxable amount, VAT, total, withholding.
+        ScriviTotaleStatistiche(TotaleImponibileUscita, SommaColonnaStatistiche(GrigliaUscita, 8), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIvaUscita, SommaColonnaStatistiche(GrigliaUscita, 9), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleUscita, SommaColonnaStatistiche(GrigliaUscita, 10), g_DecimaliValuta)
+        If EsistenzaDocumentiConRitenutaTMP Then
+            ScriviTotaleStatistiche(TotaleRitenutaUscita, SommaColonnaStatistiche(GrigliaUscita, 11), g_DecimaliValuta)
+        Else
+            TotaleRitenutaUscita.Text = ""
+        End If
+        TotaleQuantitaArticoliUscita.Text = ""
+    End Sub
+
+    Sub AggiornaGrigliaDocumentiIngresso()
+        Dim Comando As New OleDbCommand
+        Dim Segno As String = SegnoStatistiche()
+        Dim TotDocumento As String = IIf(VisualizzaTotaleDocumento.Checked, "TotaleDocumento", "TotaleDaVisualizzareInCercaDocumenti")
+
+        Dim Sql As String = "Select TabellaDocumenti.Indice, TabellaDocumenti.TipoDocumento, " &
+            "TabellaDocumenti.NumeroDocumento & TabellaDocumenti.SerieDocumento as NumeroSerie, TabellaDocumenti.DataRiferimento, " &
+            "TabellaDocumenti.CodiceAnagrafica, TabellaDocumenti.RagioneSociale, " &
+            "IIF(TabellaParametriDocumenti.CreaCredito = 1, TabellaDocumenti.TotaleImponibile * " & Segno & ", TabellaDocumenti.TotaleImponibile) as TotaleImponibileTMP, " &
+            "IIF(TabellaParametriDocumenti.CreaCredito = 1, TabellaDocumenti.TotaleIva * " & Segno & ", TabellaDocumenti.TotaleIva) as TotaleIvaTMP, " &
+            "IIF(TabellaParametriDocumenti.CreaCredito = 1, TabellaDocumenti." & TotDocumento & " * " & Segno & ", TabellaDocumenti." & TotDocumento & ") as TotaleDocumentoTMP, " &
+            "TabellaDocumenti.TotaleRitenuta * -1 as TotaleRitenutaTMP " &
+            "From (TabellaDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaDocumenti.CodiceDocumento) " &
+            "LEFT JOIN TabellaAnagrafiche ON TabellaAnagrafiche.Codice = TabellaDocumenti.CodiceAnagrafica " &
+            "WHERE TabellaParametriDocumenti.DocumentoDaTerzi = 1 "
+        Sql = AggiungiFiltriStatistiche(Sql, Comando, True, False, True)
+        If ComboRiferimentoDocumento.Text <> "" Then
+            Sql &= " and TabellaDocumenti.ComboRiferimentoDocumento = ? "
+            Comando.Parameters.AddWithValue("?", ComboRiferimentoDocumento.Text)
+        End If
+        If TipoVisualizzazione.Text = "Documenti (che creano credito/debito)" Then
+            Sql &= " and (TabellaParametriDocumenti.CreaCredito = 1 or TabellaParametriDocumenti.CreaDebito = 1) "
+        End If
+        Sql &= " order by TabellaDocumenti.DataRiferimento, TabellaDocumenti.NumeroDocumento "
+
+        ' Cells 1 to 5 make the description of the print, 6 to 9 are the amounts (PreparaStampaIngresso).
+        Dim Colonne(,) As String = {{"Indice", "Indice", "", "40"}, {"TipoDocumento", "Documento", "", "150"}, {"NumeroSerie", "N°", "", "60"},
+            {"DataRiferimento", "Data", "", "80"}, {"CodiceAnagrafica", "Codice", "", "60"}, {"RagioneSociale", "Ragione Sociale", "", "0"},
+            {"TotaleImponibileTMP", "Imponibile", g_FormatoValuta, "100"}, {"TotaleIvaTMP", "Iva", g_FormatoValuta, "70"},
+            {"TotaleDocumentoTMP", "Totale", g_FormatoValuta, "100"}, {"TotaleRitenutaTMP", "Ritenuta", g_FormatoValuta, "60"}}
+        RiempiGrigliaStatistiche(GrigliaIngresso, Sql, Comando, Colonne, True)
+        If Not EsistenzaDocumentiConRitenutaTMP And GrigliaIngresso.ColumnCount > 9 Then GrigliaIngresso.Columns(9).Visible = False
+
+        CalcolaTotaliDocumentiIngresso()
+        TotaleRecordIngresso.Visible = True
+        TotaleRecordIngresso.Text = "... visualizzati: " & GrigliaIngresso.RowCount
+    End Sub
+
+    Sub CalcolaTotaliDocumentiIngresso()
+        ScriviTotaleStatistiche(TotaleImponibileIngresso, SommaColonnaStatistiche(GrigliaIngresso, 6), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIvaIngresso, SommaColonnaStatistiche(GrigliaIngresso, 7), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIngresso, SommaColonnaStatistiche(GrigliaIngresso, 8), g_DecimaliValuta)
+        If EsistenzaDocumentiConRitenutaTMP Then
+            ScriviTotaleStatistiche(TotaleRitenutaIngresso, SommaColonnaStatistiche(GrigliaIngresso, 9), g_DecimaliValuta)
+        Else
+            TotaleRitenutaIngresso.Text = ""
+        End If
+        TotaleQuantitaArticoliIngresso.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' VAT summary of one side: one row per VAT code with rate, taxable amount, VAT and total, from
+    ''' TabellaIvaDelDocumento of the documents that pass the filters.
+    ''' </summary>
+    Private Sub AggiornaGrigliaIva(ByVal Griglia As DataGridView, ByVal Ingresso As Boolean)
+        Dim Comando As New OleDbCommand
+        Dim Segno As String = SegnoStatistiche()
+        ' Credit notes: outgoing ones create a debit, incoming ones a credit.
+        Dim CampoNota As String = IIf(Ingresso, "TabellaParametriDocumenti.CreaCredito", "TabellaParametriDocumenti.CreaDebito")
+        Dim Sql As String = "Select TabellaIvaDelDocumento.Codice, TabellaIvaDelDocumento.Valore, " &
+            "Sum(IIF(" & CampoNota & " = 1, TabellaIvaDelDocumento.Imponibile * " & Segno & ", TabellaIvaDelDocumento.Imponibile)) as SommaImponibile, " &
+            "Sum(IIF(" & CampoNota & " = 1, TabellaIvaDelDocumento.Importo * " & Segno & ", TabellaIvaDelDocumento.Importo)) as SommaIva, " &
+            "Sum(IIF(" & CampoNota & " = 1, (TabellaIvaDelDocumento.Imponibile + TabellaIvaDelDocumento.Importo) * " & Segno & ", TabellaIvaDelDocumento.Imponibile + TabellaIvaDelDocumento.Importo)) as SommaTotale " &
+            "From ((TabellaIvaDelDocumento INNER JOIN TabellaDocumenti ON TabellaDocumenti.Indice = TabellaIvaDelDocumento.IndiceDocumento) " &
+            "INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaDocumenti.CodiceDocumento) " &
+            "LEFT JOIN TabellaAnagrafiche ON TabellaAnagrafiche.Codice = TabellaDocumenti.CodiceAnagrafica " &
+            "WHERE TabellaParametriDocumenti.DocumentoDaTerzi = " & IIf(Ingresso, "1", "0") & " "
+        Sql = AggiungiFiltriStatistiche(Sql, Comando, Ingresso, False, False)
+        If TipoVisualizzazione.Text.Contains("credito/debito") Then
+            Sql &= " and (TabellaParametriDocumenti.CreaCredito = 1 or TabellaParametriDocumenti.CreaDebito = 1) "
+        End If
+        Sql &= " group by TabellaIvaDelDocumento.Codice, TabellaIvaDelDocumento.Valore order by TabellaIvaDelDocumento.Valore, TabellaIvaDelDocumento.Codice "
+
+        Dim Colonne(,) As String = {{"Codice", "Codice Iva", "", "90"}, {"Valore", "Aliquota %", "", "90"},
+            {"SommaImponibile", "Imponibile", g_FormatoValuta, "0"}, {"SommaIva", "Iva", g_FormatoValuta, "0"}, {"SommaTotale", "Totale", g_FormatoValuta, "0"}}
+        RiempiGrigliaStatistiche(Griglia, Sql, Comando, Colonne, False)
+    End Sub
+
+    Sub AggiornaGrigliaIvaUscita()
+        AggiornaGrigliaIva(GrigliaUscita, False)
+    End Sub
+
+    Sub AggiornaGrigliaIvaIngresso()
+        AggiornaGrigliaIva(GrigliaIngresso, True)
+    End Sub
+
+    Sub CalcolaTotaliIvaUscita()
+        ScriviTotaleStatistiche(TotaleImponibileUscita, SommaColonnaStatistiche(GrigliaUscita, 2), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIvaUscita, SommaColonnaStatistiche(GrigliaUscita, 3), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleUscita, SommaColonnaStatistiche(GrigliaUscita, 4), g_DecimaliValuta)
+        TotaleRitenutaUscita.Text = ""
+        TotaleQuantitaArticoliUscita.Text = ""
+    End Sub
+
+    Sub CalcolaTotaliIvaIngresso()
+        ScriviTotaleStatistiche(TotaleImponibileIngresso, SommaColonnaStatistiche(GrigliaIngresso, 2), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIvaIngresso, SommaColonnaStatistiche(GrigliaIngresso, 3), g_DecimaliValuta)
+        ScriviTotaleStatistiche(TotaleIngresso, SommaColonnaStatistiche(GrigliaIngresso, 4), g_DecimaliValuta)
+        TotaleRitenutaIngresso.Text = ""
+        TotaleQuantitaArticoliIngresso.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Articles of one side: code, description, quantity and taxable amount of the article rows,
+    ''' with the same row rules as CalcolaTotaliArticoliIngresso; "solo movimentati" keeps the
+    ''' document types that move the warehouse.
+    ''' </summary>
+    Private Sub AggiornaGrigliaArticoli(ByVal Griglia As DataGridView, ByVal Ingresso As Boolean)
+        Dim Comando As New OleDbCommand
+        Dim Sql As String = "Select TabellaRighe.Codice, TabellaArticoli.Descrizione, Sum(TabellaRighe.Qta) as SommaDiQta, Sum(TabellaRighe.Imponibile) as SommaDiTotale " &
+            "From (((TabellaRighe INNER JOIN TabellaArticoli ON TabellaArticoli.Codice = TabellaRighe.Codice) " &
+            "INNER JOIN TabellaDocumenti ON TabellaDocumenti.Indice = TabellaRighe.IndiceDocumento) " &
+            "INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaRighe.CodiceDocumento) " &
+            "LEFT JOIN TabellaAnagrafiche ON TabellaAnagrafiche.Codice = TabellaRighe.CodiceAnagrafica " &
+            "WHERE TabellaParametriDocumenti.DocumentoDaTerzi = " & IIf(Ingresso, "1", "0") & " and TabellaRighe.Articolo = 1 and TabellaRighe.PrezzoUnitario >= 0 "
+        If TipoVisualizzazione.Text <> "Articoli (tutti)" Then
+            Sql &= IIf(Ingresso, " and TabellaParametriDocumenti.CaricaMagazzino = 1 ", " and TabellaParametriDocumenti.ScaricaMagazzino = 1 ")
+        End If
+        Sql = AggiungiFiltriStatistiche(Sql, Comando, Ingresso, True, True)
+        Sql &= " group by TabellaRighe.Codice, TabellaArticoli.Descrizione "
+        Select Case OrdinamentoArticoli.Text
+            Case "Ordina per descrizione" : Sql &= " order by TabellaArticoli.Descrizione "
+            Case "Ordina per prezzo crescente" : Sql &= " order by Sum(TabellaRighe.Imponibile) "
+            Case "Ordina per prezzo decrescente" : Sql &= " order by Sum(TabellaRighe.Imponibile) DESC "
+            Case "Ordina per quantità crescente" : Sql &= " order by Sum(TabellaRighe.Qta) "
+            Case "Ordina per quantità decrescente" : Sql &= " order by Sum(TabellaRighe.Qta) DESC "
+            Case Else : Sql &= " order by TabellaRighe.Codice "
+        End Select
+
+        Dim Colonne(,) As String = {{"Codice", "Codice", "", "120"}, {"Descrizione", "Descrizione", "", "0"},
+            {"SommaDiQta", "Quantità", g_FormatoQta, "100"}, {"SommaDiTotale", "Imponibile", g_FormatoValuta, "110"}}
+        RiempiGrigliaStatistiche(Griglia, Sql, Comando, Colonne, False)
+    End Sub
+
+    Sub AggiornaGrigliaArticoliUscita()
+        AggiornaGrigliaArticoli(GrigliaUscita, False)
+    End Sub
+
+    Sub AggiornaGrigliaArticoliIngresso()
+        AggiornaGrigliaArticoli(GrigliaIngresso, True)
+    End Sub
+
+    Sub CalcolaTotaliArticoliUscita()
+        ScriviTotaleStatistiche(TotaleQuantitaArticoliUscita, SommaColonnaStatistiche(GrigliaUscita, 2), g_DecimaliQta)
+        ScriviTotaleStatistiche(TotaleImponibileUscita, SommaColonnaStatistiche(GrigliaUscita, 3), g_DecimaliValuta)
+        TotaleIvaUscita.Text = ""
+        TotaleUscita.Text = ""
+        TotaleRitenutaUscita.Text = ""
+    End Sub
+
+#End Region
+
 End Class

@@ -37,7 +37,7 @@ Partial Module FunzioniGenerali
     Function FormattaData(Data As Date, Simbolo As String) As String
 
         On Error Resume Next
-        FormattaData = CStr(Day(Data)) & Simbolo & CStr(Month(Data)) & Simbolo & CStr(Year(Data))
+        FormattaData = CStr(DateAndTime.Day(Data)) & Simbolo & CStr(Month(Data)) & Simbolo & CStr(Year(Data))
         On Error GoTo 0
 
     End Function
@@ -125,9 +125,9 @@ Partial Module FunzioniGenerali
         Dim data2 As Date
         Dim x As Random
 
-        ' Only Tra goes through IsDateBratevia. When it fails, the function returns the default
+        ' Only Tra goes through IsDateCris. When it fails, the function returns the default
         ' Date value. E is converted with CDate and is not pre-checked.
-        If IsDateBratevia(Tra) = False Then
+        If IsDateCris(Tra) = False Then
         Else
             data1 = CDate(Tra)
             data2 = CDate(E)

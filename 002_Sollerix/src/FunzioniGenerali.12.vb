@@ -24,7 +24,7 @@ Partial Module FunzioniGenerali
 
     Public Function TrovaParametriDocumento(ByVal CodiceDocumento As String, ByVal Cosa As String) As String
 
-        Dim cmd As New System.Data.OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand
         Dim Condizione As String
         Dim dtr1 As OleDbDataReader
 
@@ -161,9 +161,9 @@ Partial Module FunzioniGenerali
 
     Public Function TrovaSerialeArticoloInRigaDocumento(ByVal IndiceDocumentoTMP As Long, ByVal CodiceDocumentoTMP As String, ByVal CodiceArticoloTMP As String) As String
 
-        Dim cmd As New System.Data.OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand
         Dim Condizione As String
-        Dim dtr1 As System.Data.OleDb.OleDbDataReader
+        Dim dtr1 As OleDb.OleDbDataReader
 
         TrovaSerialeArticoloInRigaDocumento = ""
         Condizione = ""
@@ -240,9 +240,9 @@ Partial Module FunzioniGenerali
 
     Public Function TrovaDatiScadenzaDaIndice(ByVal Indice As Long, ByVal CosaTMP As String) As String
 
-        Dim cmd As New System.Data.OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand
         Dim Condizione As String
-        Dim dtr1 As System.Data.OleDb.OleDbDataReader
+        Dim dtr1 As OleDb.OleDbDataReader
 
         TrovaDatiScadenzaDaIndice = ""
         Condizione = ""

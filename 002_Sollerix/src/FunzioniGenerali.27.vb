@@ -15,8 +15,8 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function CalcolaDebitiDebitiVersoAnagrafica(ByVal IndiceDocumentoTMP As String, ByVal IndiceAnagraficaTMP As Long) As Double
 
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Tabella As System.Data.OleDb.OleDbDataReader
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Tabella As OleDb.OleDbDataReader
         Dim ComandoSql As String
         Dim TotaleDebiti As Double = 0
 
@@ -53,10 +53,10 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function EsistenzaIncongruenzeUM() As Boolean
 
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Comando2 As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim TabellaG As System.Data.OleDb.OleDbDataReader
-        Dim Tabella2 As System.Data.OleDb.OleDbDataReader
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Comando2 As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim TabellaG As OleDb.OleDbDataReader
+        Dim Tabella2 As OleDb.OleDbDataReader
         Dim ComandoSql As String
         Dim Errore As Boolean = False
 
@@ -102,10 +102,10 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function EsistenzaIncongruenzeIva() As Boolean
 
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Comando2 As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim TabellaG As System.Data.OleDb.OleDbDataReader
-        Dim Tabella2 As System.Data.OleDb.OleDbDataReader
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Comando2 As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim TabellaG As OleDb.OleDbDataReader
+        Dim Tabella2 As OleDb.OleDbDataReader
         Dim ComandoSql As String
         Dim Errore As Boolean = False
 
@@ -151,8 +151,8 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function EsistenzaCodiciArticoloFatturaPA(ByVal CodiceArticoloTMP As String) As Boolean
 
-        Dim Comando3 As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Tabella2 As System.Data.OleDb.OleDbDataReader
+        Dim Comando3 As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Tabella2 As OleDb.OleDbDataReader
         Dim Esistenza As Boolean
 
         Dim NumeroElementoCodiceFatturaPA As Integer = 1
@@ -199,11 +199,11 @@ Partial Module FunzioniGenerali
 
     Public Function TrovaPrezzoMedioArticolo(ByVal CodiceArticoloTMP As String, ByVal TipoCalcolo As String, ByVal Al As DateTime) As Double
 
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Tabella As System.Data.OleDb.OleDbDataReader
-        Dim TabellaComandi As System.Data.OleDb.OleDbDataReader
-        Dim TabellaComandi2 As System.Data.OleDb.OleDbDataReader
-        Dim TabellaComandi3 As System.Data.OleDb.OleDbDataReader
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Tabella As OleDb.OleDbDataReader
+        Dim TabellaComandi As OleDb.OleDbDataReader
+        Dim TabellaComandi2 As OleDb.OleDbDataReader
+        Dim TabellaComandi3 As OleDb.OleDbDataReader
         Dim TotaleCarichi, TotaleScarichi As Double
         Dim QtaC As Double
         Dim ComandoSql As String
@@ -430,8 +430,8 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function TrovaPrezzoPerBancoArticoloCompostoKIT(ByVal CodiceArticoloTMP As String) As Double
 
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Tabella As System.Data.OleDb.OleDbDataReader
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Tabella As OleDb.OleDbDataReader
         Dim TotaleArticolo As Double = 0
         Dim PrezzoTMPArticolo As Double = 0
         Dim PrezzoIvatoArticolo As Double
@@ -477,7 +477,7 @@ Partial Module FunzioniGenerali
 
     End Function
 
-    Private Sub ImpostaParametroCodice(ByVal ComandoTMP As System.Data.OleDb.OleDbCommand, ByVal Valore As Object)
+    Private Sub ImpostaParametroCodice(ByVal ComandoTMP As OleDb.OleDbCommand, ByVal Valore As Object)
 
         ' Clearing first lets the same command be reused in a loop without piling up positional
         ' "?" parameters.
@@ -521,11 +521,11 @@ Partial Module FunzioniGenerali
         ' DELETE, the local table is left empty and no error reaches the caller.
         On Error Resume Next
 
-        Dim ComandoCrea As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Comando As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
-        Dim Tabella As System.Data.OleDb.OleDbDataReader
+        Dim ComandoCrea As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Comando As OleDb.OleDbCommand = New OleDb.OleDbCommand()
+        Dim Tabella As OleDb.OleDbDataReader
         Dim ComandoSql As String
-        Dim ComandoInserimento As System.Data.OleDb.OleDbCommand = New System.Data.OleDb.OleDbCommand()
+        Dim ComandoInserimento As OleDb.OleDbCommand = New OleDb.OleDbCommand()
 
         ConnessioneDBLSollerix.Open()
 

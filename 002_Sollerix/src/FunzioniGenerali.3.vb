@@ -15,7 +15,7 @@ Partial Module FunzioniGenerali
 
         'start19-05-2021 
         ''aggiornamento corretto
-        Select Case NomeApplicazione
+        Select Case g_NomeSoftware
             Case "Sollerix"
                 ' The stored and server-side password is the product prefix plus what the user
                 ' typed. For example, under Winvoice the entry "abc" becomes "WinvoicePWD0_abc".
@@ -54,7 +54,7 @@ Partial Module FunzioniGenerali
 
         'start19-05-2021 
         ''aggiornamento corretto
-        Select Case NomeApplicazione
+        Select Case g_NomeSoftware
             Case "Sollerix"
                 ValorePasswordNEW = "SollerixPWD0_" & PasswordNEW
                 ' The login name is a product prefix plus the cloud code. For example, code "C01"
@@ -98,7 +98,7 @@ Partial Module FunzioniGenerali
 
         'start19-05-2021 
         ''aggiornamento corretto
-        Select Case NomeApplicazione
+        Select Case g_NomeSoftware
             Case "Sollerix"
                 ' If the login does not exist, the statement does nothing and raises no error.
                 ' OLD_PASSWORD makes SQL Server check the current password before changing it.

@@ -98,7 +98,7 @@ Partial Module FunzioniGenerali
         ' Any failing step is skipped silently and the caller is never told. The same holds in the
         ' other logging routines in this module.
         On Error Resume Next
-        Dim ScriviLog As New System.Data.OleDb.OleDbCommand
+        Dim ScriviLog As New OleDb.OleDbCommand
         Dim DescrizioneTMP As String
         Dim NomeDatabaseAppoggio As String
         NomeDatabaseAppoggio = ""
@@ -138,12 +138,12 @@ Partial Module FunzioniGenerali
     ''' <summary>
     ''' Records one log event both in TabellaLog and in the text log file.
     ''' </summary>
-    Sub ScriviLog(ByVal Utente As String, ByVal NomeComputer As String, ByVal DataEdOra As String, ByVal Descrizione As String, ByVal ChiusuraApplicazione As Boolean)
+    Sub ScriviLog(ByVal Utente As String, ByVal NomeComputer As String, ByVal DataEdOra As String, ByVal Descrizione As String, Optional ByVal ChiusuraApplicazione As Boolean = False)
         On Error Resume Next
 
-        Dim scrivilog As New System.Data.OleDb.OleDbCommand
-        Dim scrivilog1 As New System.Data.OleDb.OleDbCommand
-        Dim letturalog As System.Data.OleDb.OleDbDataReader
+        Dim scrivilog As New OleDb.OleDbCommand
+        Dim scrivilog1 As New OleDb.OleDbCommand
+        Dim letturalog As OleDb.OleDbDataReader
         Dim NomeDatabaseAppoggio As String
         NomeDatabaseAppoggio = ""
         Dim SuffissoNomeDatabase As String
@@ -245,10 +245,10 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Sub ScriviLogSuDatabase()
         On Error Resume Next
-        Dim scrivilogAccess As New System.Data.OleDb.OleDbCommand
-        Dim scrivilogonline As New System.Data.OleDb.OleDbCommand
-        Dim scrivilogonline1 As New System.Data.OleDb.OleDbCommand
-        Dim letturalog As System.Data.OleDb.OleDbDataReader
+        Dim scrivilogAccess As New OleDb.OleDbCommand
+        Dim scrivilogonline As New OleDb.OleDbCommand
+        Dim scrivilogonline1 As New OleDb.OleDbCommand
+        Dim letturalog As OleDb.OleDbDataReader
         Dim NomeDatabaseAppoggio As String
         NomeDatabaseAppoggio = ""
         Dim SqlCloud As String
@@ -314,9 +314,9 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Sub CancellareRecordVecchiLog()
         On Error Resume Next
-        Dim scrivilogAccess As New System.Data.OleDb.OleDbCommand
-        Dim scrivilogAccess1 As New System.Data.OleDb.OleDbCommand
-        Dim letturalog As System.Data.OleDb.OleDbDataReader
+        Dim scrivilogAccess As New OleDb.OleDbCommand
+        Dim scrivilogAccess1 As New OleDb.OleDbCommand
+        Dim letturalog As OleDb.OleDbDataReader
         Dim NumeroRecordTOT As Long
         Dim NumeroRecordDaEliminare As Long
         Dim Contatore As Integer

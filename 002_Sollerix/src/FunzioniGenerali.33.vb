@@ -53,9 +53,9 @@ Partial Module FunzioniGenerali
         ' Tipo matches only the exact case-sensitive "Inizio" or "Fine".
         Select Case Tipo
             Case "Inizio"
-                TrasformaDataPerFE2CSol = Year(DataTMP) & "-" & Format(Month(DataTMP), "00") & "-" & Format(Day(DataTMP), "00") & "T00:00:00"
+                TrasformaDataPerFE2CSol = Year(DataTMP) & "-" & Format(Month(DataTMP), "00") & "-" & Format(DateAndTime.Day(DataTMP), "00") & "T00:00:00"
             Case "Fine"
-                TrasformaDataPerFE2CSol = Year(DataTMP) & "-" & Format(Month(DataTMP), "00") & "-" & Format(Day(DataTMP), "00") & "T23:59:59"
+                TrasformaDataPerFE2CSol = Year(DataTMP) & "-" & Format(Month(DataTMP), "00") & "-" & Format(DateAndTime.Day(DataTMP), "00") & "T23:59:59"
             Case Else
                 TrasformaDataPerFE2CSol = DataTMP
         End Select
@@ -101,8 +101,8 @@ Partial Module FunzioniGenerali
     End Function
 
     Public Function EsistenzaDocumentiAcquistatiFE() As Boolean
-        Dim CDB1 As New Data.OleDb.OleDbConnection
-        Dim cmd As New Data.OleDb.OleDbCommand
+        Dim CDB1 As New OleDb.OleDbConnection
+        Dim cmd As New OleDb.OleDbCommand
         CDB1.ConnectionString = "provider=sqloledb;" & _
                                 "Data Source=" & IPServerPrincipaleSQL & ";" & _
                                 "Initial Catalog=DBUtenti;" & _
@@ -118,7 +118,7 @@ Partial Module FunzioniGenerali
         ' "" so a value is always bound.
         cmd.Parameters.AddWithValue("@PartitaIva", If(g_PartitaIvaInseritaInConfigurazioni, ""))
         cmd.Connection = CDB1
-        Dim DR1 As Data.OleDb.OleDbDataReader
+        Dim DR1 As OleDb.OleDbDataReader
         DR1 = cmd.ExecuteReader
         ' Only whether any row exists matters.
         If DR1.HasRows = True Then

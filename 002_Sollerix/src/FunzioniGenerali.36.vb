@@ -434,7 +434,7 @@ Partial Module FunzioniGenerali
                 Query = Query & "'" & ConvertiInStringa(StatoLicenza) & "',"
                 ' The licence expiry is sent only when it parses as a date; otherwise the column
                 ' is set to Null.
-                If IsDateBratevia(g_DataScadenzaLicenzaInDB) = True Then
+                If IsDateCris(g_DataScadenzaLicenzaInDB) = True Then
                     Query = Query & "'" & DateValue(g_DataScadenzaLicenzaInDB) & "'"
                 Else
                     Query += "Null"
@@ -490,7 +490,7 @@ Partial Module FunzioniGenerali
                 Query = Query & "NroMagazzini = " & NroMagazzini & ", "
                 Query = Query & "NroUtenti = " & NroUtenti & ", "
                 Query = Query & "StatoLicenza = '" & ConvertiInStringa(StatoLicenza) & "',"
-                If IsDateBratevia(g_DataScadenzaLicenzaInDB) = True Then
+                If IsDateCris(g_DataScadenzaLicenzaInDB) = True Then
                     Query = Query & "ScadenzaLicenza = '" & DateValue(g_DataScadenzaLicenzaInDB) & "'"
                 Else
                     Query += "ScadenzaLicenza = Null"

@@ -1448,7 +1448,6 @@ Partial Module FunzioniGenerali
             L_Comando = L_Comando & "0, "
             L_Comando = L_Comando & "0, "
             L_Comando = L_Comando & "0, "
-            L_Comando = L_Comando & "0, "
             L_Comando = L_Comando & "1, "
             L_Comando = L_Comando & "0, "
             L_Comando = L_Comando & "'Standard', "

@@ -65,7 +65,6 @@ Partial Module FunzioniGenerali
             g_Comando += "'', "
             g_Comando += "'', "
             g_Comando += "'', "
-            g_Comando += "'', "
             g_Comando += "1, "
             g_Comando += "'', "
             g_Comando += "0, "

@@ -494,19 +494,19 @@ Partial Module FunzioniGenerali
 
             If IsDBNull(Lettore("UtenteFE")) = False Then
                 ' The user code is stored uppercased, so comparisons elsewhere see one case only.
-                g_CodiceClientezalvoVo = UCase(Lettore("UtenteFE"))
+                g_CodiceCliente2CSolution = UCase(Lettore("UtenteFE"))
             Else
                 ' A missing e-invoicing user or password only raises a flag here. The copy into
                 ' the configuration runs at the very end, after all other settings are loaded.
                 SalvaCodiceCliente = True
-                g_CodiceClientezalvoVo = ""
+                g_CodiceCliente2CSolution = ""
             End If
 
             If IsDBNull(Lettore("PasswordFE")) = False Then
-                g_PasswordCifratazalvoVo = Lettore("PasswordFE")
+                g_PasswordCifrata2CSolution = Lettore("PasswordFE")
             Else
                 SalvaCodiceCliente = True
-                g_PasswordCifratazalvoVo = ""
+                g_PasswordCifrata2CSolution = ""
             End If
 
             If IsDBNull(Lettore("ClausoleRiparazioni")) = False Then

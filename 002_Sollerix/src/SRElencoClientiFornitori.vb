@@ -355,15 +355,15 @@ Public Class SRElencoClientiFornitori
 
         ' The three branches cover both bounds, only the start, or only the end; with neither date
         ' valid no date filter is added. The dates go to datevalue exactly as typed.
-        If IsDateBratevia(F_ElencoClientiFornitori.Dal.Text) And IsDateBratevia(F_ElencoClientiFornitori.Al.Text) Then
+        If IsDateCris(F_ElencoClientiFornitori.Dal.Text) And IsDateCris(F_ElencoClientiFornitori.Al.Text) Then
             Me.sqlString = sqlString & " and TabellaDocumenti.DataDocumento >= datevalue( '" & F_ElencoClientiFornitori.Dal.Text & "')  and TabellaDocumenti.DataDocumento <= datevalue( '" & F_ElencoClientiFornitori.Al.Text & "') "
         End If
 
-        If IsDateBratevia(F_ElencoClientiFornitori.Dal.Text) And Not IsDateBratevia(F_ElencoClientiFornitori.Al.Text) Then
+        If IsDateCris(F_ElencoClientiFornitori.Dal.Text) And Not IsDateCris(F_ElencoClientiFornitori.Al.Text) Then
             Me.sqlString = sqlString & " and TabellaDocumenti.DataDocumento >= datevalue( '" & F_ElencoClientiFornitori.Dal.Text & "') "
         End If
 
-        If Not IsDateBratevia(F_ElencoClientiFornitori.Dal.Text) And IsDateBratevia(F_ElencoClientiFornitori.Al.Text) Then
+        If Not IsDateCris(F_ElencoClientiFornitori.Dal.Text) And IsDateCris(F_ElencoClientiFornitori.Al.Text) Then
             Me.sqlString = sqlString & " and TabellaDocumenti.DataDocumento <= datevalue( '" & F_ElencoClientiFornitori.Al.Text & "') "
         End If
         ' ORDER BY must come last, after every WHERE condition has been appended.
@@ -379,7 +379,7 @@ Public Class SRElencoClientiFornitori
         Me.DataSource = reader
     End Sub
 
-    Dim reader As System.Data.OleDb.OleDbDataReader
+    Dim reader As OleDb.OleDbDataReader
     Dim i As Integer
     Private TotaleDareTMP As Double
     Private TotalePagatoTMP As Double
@@ -408,7 +408,7 @@ Public Class SRElencoClientiFornitori
         End If
         ' Documents from third parties that have a reference and a valid reference date show the
         ' sender's own number and date.
-        If Me.Riferimento.Text <> "" And ControllaSeDocumentoDaTerzi(Me.CodiceDocumento.Text) And IsDateBratevia(Me.DataRiferimento.Text) Then
+        If Me.Riferimento.Text <> "" And ControllaSeDocumentoDaTerzi(Me.CodiceDocumento.Text) And IsDateCris(Me.DataRiferimento.Text) Then
             Me.Descrizione.Text = Me.Riferimento.Text & " N° " & Me.NumeroRiferimento.Text & " del " & FormatDateTime(DateValue(Me.DataRiferimento.Text), DateFormat.ShortDate)
         Else
             ' The series is appended straight after the number with no separator, e.g. 12 and A

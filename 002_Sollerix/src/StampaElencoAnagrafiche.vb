@@ -158,8 +158,8 @@ Public Class StampaElencoAnagrafiche
             Intestazione_RagioneSociale.Font = New Font(ReaderCO("FontRagioneSociale").ToString, ReaderCO("DimensioneCarattereRagioneSocialeInStampa"), FontStyle.Bold)
         End If
         If ReaderCO("RagioneSocialeInCorsivo") = 1 And ReaderCO("RagioneSocialeGrassetto") = 1 Then
-            ' Bold (1) + Italic (2) gives style 3, which sets both.
-            Intestazione_RagioneSociale.Font = New Font(ReaderCO("FontRagioneSociale").ToString, ReaderCO("DimensioneCarattereRagioneSocialeInStampa"), FontStyle.Bold + FontStyle.Italic)
+            ' Bold (1) Or Italic (2) gives style 3, which sets both.
+            Intestazione_RagioneSociale.Font = New Font(ReaderCO("FontRagioneSociale").ToString, ReaderCO("DimensioneCarattereRagioneSocialeInStampa"), FontStyle.Bold Or FontStyle.Italic)
         End If
 
         'COLORE
@@ -195,11 +195,11 @@ Public Class StampaElencoAnagrafiche
             Intestazione_Riga5.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold)
         End If
         If ReaderCO("RigheInCorsivo") = 1 And ReaderCO("RigheGrassetto") = 1 Then
-            Intestazione_Riga1.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold + FontStyle.Italic)
-            Intestazione_Riga2.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold + FontStyle.Italic)
-            Intestazione_Riga3.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold + FontStyle.Italic)
-            Intestazione_Riga4.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold + FontStyle.Italic)
-            Intestazione_Riga5.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold + FontStyle.Italic)
+            Intestazione_Riga1.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold Or FontStyle.Italic)
+            Intestazione_Riga2.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold Or FontStyle.Italic)
+            Intestazione_Riga3.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold Or FontStyle.Italic)
+            Intestazione_Riga4.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold Or FontStyle.Italic)
+            Intestazione_Riga5.Font = New Font(ReaderCO("FontRighe").ToString, ReaderCO("DimensioneCarattereRigheInStampa"), FontStyle.Bold Or FontStyle.Italic)
         End If
         'COlore righe
         Intestazione_Riga1.ForeColor = Color.FromArgb(ReaderCO("ColoreRigheR"), ReaderCO("ColoreRigheG"), ReaderCO("ColoreRigheB"))

@@ -9,7 +9,7 @@ Imports System.Drawing.Printing
 ''' </summary>
 Public Class StampaEstrattoContoClientiFornitori
     Dim sqlString As String
-    Dim reader As System.Data.OleDb.OleDbDataReader
+    Dim reader As OleDb.OleDbDataReader
     ''' <summary>
     ''' Clears and disposes both logo pictures once the run ends, releasing the images loaded in
     ''' ReportStart.
@@ -21,7 +21,7 @@ Public Class StampaEstrattoContoClientiFornitori
         LogoFull.Dispose()
     End Sub
     Private Sub StampaSituazionePagamenti_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         ' A missing or unreadable logo file leaves the picture empty instead of stopping the
         ' report. The next lines restore normal error handling so a failing query still raises.
         On Error Resume Next
@@ -42,7 +42,7 @@ Public Class StampaEstrattoContoClientiFornitori
         On Error GoTo 0
         sqlString = "Select * FROM TabellaStampa ORDER BY TabellaStampa.Indice"
         ' Create the DataReader
-        Dim MyCommand As New System.Data.OleDb.OleDbCommand(sqlString, ConnessioneDBLSollerix)
+        Dim MyCommand As New OleDb.OleDbCommand(sqlString, ConnessioneDBLSollerix)
         ' The open reader becomes the data source for the whole run. It feeds the bound fields
         ' Descrizione1 to Descrizione6, Descrizione10 and Grassetto.
         reader = MyCommand.ExecuteReader
@@ -68,11 +68,11 @@ Public Class StampaEstrattoContoClientiFornitori
     ''' Runs for every page, so the configuration query is repeated on each page.
     ''' </summary>
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         g_Comando = "Select * from TabellaConfigurazioni where indice > 0"
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
-        Dim Reader As System.Data.OleDb.OleDbDataReader = Comando.ExecuteReader
+        Dim Reader As OleDb.OleDbDataReader = Comando.ExecuteReader
         If Reader.HasRows Then
             Reader.Read()
             ' With the logo off, the heading lines move to 0.1 inch from the left to take its

@@ -35,7 +35,7 @@ Public Class StampaMovimentiSeriale
 
         sqlString = "Select * FROM TabellaRighe, TabellaConfigurazioni Where TabellaRighe.Seriale = ?"
         sqlString = sqlString & " ORDER BY TabellaRighe.DataDocumento "
-        Dim objCommand As New System.Data.OleDb.OleDbCommand(sqlString, ConnessioneDB)
+        Dim objCommand As New OleDb.OleDbCommand(sqlString, ConnessioneDB)
         ' OleDb binds "?" placeholders by position, so the parameter name is ignored. Nothing is
         ' sent as an empty string, which matches only rows whose Seriale is empty.
         objCommand.Parameters.AddWithValue("@Seriale", If(g_SerialeDaCercare, ""))

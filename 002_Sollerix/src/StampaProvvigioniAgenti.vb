@@ -4,7 +4,7 @@ Imports DataDynamics.ActiveReports.Document
 Imports System.Data.OleDb
 Public Class StampaProvvigioniAgenti
     Private sqlString As String
-    Private reader As System.Data.OleDb.OleDbDataReader
+    Private reader As OleDb.OleDbDataReader
 
     ''' <summary>
     ''' When the run ends, the images are cleared and both picture controls are disposed.
@@ -142,12 +142,12 @@ Public Class StampaProvvigioniAgenti
     ''' </summary>
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
 
-        Dim Comando As New System.Data.OleDb.OleDbCommand()
+        Dim Comando As New OleDb.OleDbCommand()
 
         g_Comando = "Select * from TabellaConfigurazioni where indice > 0"
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
-        Dim ReaderConfigurazioni As System.Data.OleDb.OleDbDataReader = Comando.ExecuteReader()
+        Dim ReaderConfigurazioni As OleDb.OleDbDataReader = Comando.ExecuteReader()
 
         If ReaderConfigurazioni.HasRows Then
             ReaderConfigurazioni.Read()

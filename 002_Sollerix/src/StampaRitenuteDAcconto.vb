@@ -23,7 +23,7 @@ Public Class StampaRitenuteDAcconto
     ''' before any section is formatted.
     ''' </summary>
     Private Sub StampaSituazionePagamenti_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
-        Dim comando As New System.Data.OleDb.OleDbCommand
+        Dim comando As New OleDb.OleDbCommand
         '------------------------------------------------------------------------------------
         ' Controlli prima della partenza
         '------------------------------------------------------------------------------------
@@ -104,7 +104,7 @@ Public Class StampaRitenuteDAcconto
     ''' row with indice &gt; 0 is used.
     ''' </summary>
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         g_Comando = "Select * from TabellaConfigurazioni where indice > 0"
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB

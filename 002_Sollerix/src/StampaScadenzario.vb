@@ -234,7 +234,7 @@ Public Class StampaScadenzario
   Private Sub Detail1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
 
     ' Only values that pass the date check are shortened. Others print as read.
-    If IsDateBratevia(Me.Data.Text) Then
+    If IsDateCris(Me.Data.Text) Then
       Me.Data.Text = FormatDateTime(Me.Data.Text, vbShortDate)
     End If
 

@@ -6,7 +6,7 @@ Public Class StampaSituazionePagamenti
 
 
     Dim sqlString As String
-    Dim reader As System.Data.OleDb.OleDbDataReader
+    Dim reader As OleDb.OleDbDataReader
     Dim PrimaRiga As Boolean
 
     ''' <summary>
@@ -22,7 +22,7 @@ Public Class StampaSituazionePagamenti
     End Sub
 
     Private Sub StampaSituazionePagamenti_ReportStart(sender As Object, e As System.EventArgs) Handles Me.ReportStart
-        Dim Comando As New System.Data.OleDb.OleDbCommand
+        Dim Comando As New OleDb.OleDbCommand
         Dim LogoPath As String
 
         ' A missing or unreadable logo file must not stop the report: both images were cleared
@@ -49,7 +49,7 @@ Public Class StampaSituazionePagamenti
 
         sqlString = "Select * FROM TabellaStampa ORDER BY TabellaStampa.Indice"
 
-        Dim Command As New System.Data.OleDb.OleDbCommand(sqlString, ConnessioneDBLSollerix)
+        Dim Command As New OleDb.OleDbCommand(sqlString, ConnessioneDBLSollerix)
         reader = Command.ExecuteReader()
 
 
@@ -96,8 +96,8 @@ Public Class StampaSituazionePagamenti
     ''' ConnessioneDB, while the rows come from ConnessioneDBLSollerix.
     ''' </summary>
     Private Sub PageHeader1_Format(sender As Object, e As EventArgs) Handles PageHeader1.Format
-        Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim reader As System.Data.OleDb.OleDbDataReader
+        Dim Comando As New OleDb.OleDbCommand
+        Dim reader As OleDb.OleDbDataReader
 
 
         g_Comando = "Select * from TabellaConfigurazioni where indice > 0"

@@ -50,15 +50,15 @@ Public Class StampaStatistiche
 
         ' Only Dal gives "dal X", only Al gives "al Y", and both give "dal X al Y". With neither,
         ' Info1 keeps its designer text.
-        If IsDateBratevia(F_StatisticheNEW.Dal.Text) And Not (IsDateBratevia(F_StatisticheNEW.Al.Text)) Then
+        If IsDateCris(F_StatisticheNEW.Dal.Text) And Not (IsDateCris(F_StatisticheNEW.Al.Text)) Then
             Info1.Text = "Periodo: dal " & FormatDateTime(DateValue(F_StatisticheNEW.Dal.Text), DateFormat.ShortDate)
         End If
 
-        If Not (IsDateBratevia(F_StatisticheNEW.Dal.Text)) And IsDateBratevia(F_StatisticheNEW.Al.Text) Then
+        If Not (IsDateCris(F_StatisticheNEW.Dal.Text)) And IsDateCris(F_StatisticheNEW.Al.Text) Then
             Info1.Text = "Periodo: al " & FormatDateTime(DateValue(F_StatisticheNEW.Al.Text), DateFormat.ShortDate)
         End If
 
-        If IsDateBratevia(F_StatisticheNEW.Dal.Text) And IsDateBratevia(F_StatisticheNEW.Al.Text) Then
+        If IsDateCris(F_StatisticheNEW.Dal.Text) And IsDateCris(F_StatisticheNEW.Al.Text) Then
             Info1.Text = "Periodo: dal " & FormatDateTime(DateValue(F_StatisticheNEW.Dal.Text), DateFormat.ShortDate) & " al " & FormatDateTime(DateValue(F_StatisticheNEW.Al.Text), DateFormat.ShortDate)
         End If
 

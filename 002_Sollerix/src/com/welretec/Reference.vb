@@ -10,6 +10,400 @@ Imports System.Xml.Serialization
 
 Namespace com.welretec
     
+    '''<summary>
+    ''' Client of the hub service (solutiondoc_hub.asmx), SOAP 1.1 document/literal. When the
+    ''' environment variable FE_HUB_URL holds a base address (for example http://127.0.0.1:8731),
+    ''' every call goes to that address with the path of Url; otherwise Url is used as written.
+    '''</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3190.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="SolutionDOC_HubSoap", [Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class SolutionDOC_Hub
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+            Me.Url = "https://testfe.welretec.com/solutiondoc_hub.asmx"
+        End Sub
+        
+        '''<remarks/>
+        Protected Overrides Function GetWebRequest(ByVal uri As System.Uri) As System.Net.WebRequest
+            Return MyBase.GetWebRequest(IndirizzoServizioFE(uri))
+        End Function
+        
+        '''<summary>Returns "0" when the customer code and password are accepted, else the reason.</summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/CheckClienteFatturaPA", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function CheckClienteFatturaPA(ByVal customerCode As String, <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")> ByVal password() As Byte) As String
+            Dim results() As Object = Me.Invoke("CheckClienteFatturaPA", New Object() {customerCode, password})
+            Return CType(results(0),String)
+        End Function
+        
+        '''<summary>Sent invoices whose send date falls in the filter's range.</summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetElectronicInvoices", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetElectronicInvoices(ByVal auth As Auth, ByVal filter As ElectronicInvoiceFilter) As ElectronicInvoiceResponse
+            Dim results() As Object = Me.Invoke("GetElectronicInvoices", New Object() {auth, filter})
+            Return CType(results(0),ElectronicInvoiceResponse)
+        End Function
+        
+        '''<summary>Uploads one invoice file (FatturaPA XML) for signing and sending to the SdI.</summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/SendElectronicInvoice", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function SendElectronicInvoice(ByVal auth As Auth, ByVal fileName As String, <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")> ByVal file() As Byte) As SendInvoiceResponse
+            Dim results() As Object = Me.Invoke("SendElectronicInvoice", New Object() {auth, fileName, file})
+            Return CType(results(0),SendInvoiceResponse)
+        End Function
+        
+        ''' <summary>
+        ''' The address a call goes to: Url itself, or, when FE_HUB_URL is set, that base address
+        ''' followed by Url's path (the query, such as ?wsdl, is dropped).
+        ''' </summary>
+        Friend Shared Function IndirizzoServizioFE(ByVal indirizzo As System.Uri) As System.Uri
+            Dim Base As String = Environment.GetEnvironmentVariable("FE_HUB_URL")
+            If String.IsNullOrEmpty(Base) Then Return indirizzo
+            Return New System.Uri(Base.TrimEnd("/"c) & indirizzo.AbsolutePath)
+        End Function
+    End Class
+    
+    '''<summary>Credentials of every hub call: the customer code and the stored (encrypted) password.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class Auth
+        Private customerCodeField As String
+        Private passwordField() As Byte
+        
+        '''<remarks/>
+        Public Property CustomerCode() As String
+            Get
+                Return Me.customerCodeField
+            End Get
+            Set
+                Me.customerCodeField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")>  _
+        Public Property Password() As Byte()
+            Get
+                Return Me.passwordField
+            End Get
+            Set
+                Me.passwordField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>Date range ("yyyy-MM-ddTHH:mm:ss") of GetElectronicInvoices; DataFullInvoices asks for the files too.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceFilter
+        Private dateStartField As String
+        Private dateEndField As String
+        Private dataFullInvoicesField As Boolean
+        
+        '''<remarks/>
+        Public Property DateStart() As String
+            Get
+                Return Me.dateStartField
+            End Get
+            Set
+                Me.dateStartField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property DateEnd() As String
+            Get
+                Return Me.dateEndField
+            End Get
+            Set
+                Me.dateEndField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property DataFullInvoices() As Boolean
+            Get
+                Return Me.dataFullInvoicesField
+            End Get
+            Set
+                Me.dataFullInvoicesField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>One invoice held by the hub. File is filled only when the filter asks for full data.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoice
+        Private idField As String
+        Private idSdiField As String
+        Private fileNameField As String
+        Private dateSendField As String
+        Private stateField As String
+        Private stateMessageField As String
+        Private fileField() As Byte
+        
+        '''<remarks/>
+        Public Property Id() As String
+            Get
+                Return Me.idField
+            End Get
+            Set
+                Me.idField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property IdSdi() As String
+            Get
+                Return Me.idSdiField
+            End Get
+            Set
+                Me.idSdiField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property FileName() As String
+            Get
+                Return Me.fileNameField
+            End Get
+            Set
+                Me.fileNameField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property DateSend() As String
+            Get
+                Return Me.dateSendField
+            End Get
+            Set
+                Me.dateSendField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property State() As String
+            Get
+                Return Me.stateField
+            End Get
+            Set
+                Me.stateField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property StateMessage() As String
+            Get
+                Return Me.stateMessageField
+            End Get
+            Set
+                Me.stateMessageField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")>  _
+        Public Property File() As Byte()
+            Get
+                Return Me.fileField
+            End Get
+            Set
+                Me.fileField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>ResultMessage is empty on success, else the reason of the refusal.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceResponse
+        Private resultMessageField As String
+        Private electronicInvoicesField() As ElectronicInvoice
+        
+        '''<remarks/>
+        Public Property ResultMessage() As String
+            Get
+                Return Me.resultMessageField
+            End Get
+            Set
+                Me.resultMessageField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property ElectronicInvoices() As ElectronicInvoice()
+            Get
+                Return Me.electronicInvoicesField
+            End Get
+            Set
+                Me.electronicInvoicesField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>Answer to SendElectronicInvoice: ResultMessage empty on success, with the hub's id and state.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class SendInvoiceResponse
+        Private resultMessageField As String
+        Private idField As String
+        Private stateField As String
+        
+        '''<remarks/>
+        Public Property ResultMessage() As String
+            Get
+                Return Me.resultMessageField
+            End Get
+            Set
+                Me.resultMessageField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property Id() As String
+            Get
+                Return Me.idField
+            End Get
+            Set
+                Me.idField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property State() As String
+            Get
+                Return Me.stateField
+            End Get
+            Set
+                Me.stateField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class StandardResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class UploadElectronicInvoiceResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class FileResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class FileResponseInvoiceEmail
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceState
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceStateDataProcessing
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class RecipientCodeChecklistsResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class AuthorizationResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class TemplateResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class TemplateViewerResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceCountersResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceCounterAnomaliesResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ElectronicInvoiceStateCountersResponse
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ResultImporta
+    End Class
+    
+    '''<remarks>Result type of operations the program does not call.</remarks>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ResultInvio
+    End Class
+    
     ''' <summary>
     ''' The classes below all follow this one shape. The constructor stores the raw array, and
     ''' Result unwraps element 0 only after the failure and cancellation checks. DebuggerStepThrough
@@ -1047,4 +1441,173 @@ Namespace com.welretec
         End Property
     End Class
     
+End Namespace
+
+Namespace com.welretec.testfppa
+    
+    '''<summary>
+    ''' Client of the passive-invoice service (FatturaPassivaPA.svc), SOAP 1.1 document/literal.
+    ''' FE_HUB_URL redirects it as it does SolutionDOC_Hub.
+    '''</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3190.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="BasicHttpBinding_IFatturaPassivaPA", [Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class FatturaPassivaPA
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+            Me.Url = "https://testfppa.welretec.com/CustomerTest/FatturaPassivaPA.svc"
+        End Sub
+        
+        '''<remarks/>
+        Protected Overrides Function GetWebRequest(ByVal uri As System.Uri) As System.Net.WebRequest
+            Return MyBase.GetWebRequest(SolutionDOC_Hub.IndirizzoServizioFE(uri))
+        End Function
+        
+        '''<summary>The IPA codes the customer may read; a SOAP fault when the credentials are refused.</summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/IFatturaPassivaPA/GetAutorizzazioni", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetAutorizzazioni(ByVal codiceCliente As String, <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")> ByVal password() As Byte) As Autorizzazione
+            Dim results() As Object = Me.Invoke("GetAutorizzazioni", New Object() {codiceCliente, password})
+            Return CType(results(0),Autorizzazione)
+        End Function
+        
+        '''<summary>Received invoices in the request's date range (codiceIpa "" = every code).</summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/IFatturaPassivaPA/GetFattureParam", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetFattureParam(ByVal codiceCliente As String, <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")> ByVal password() As Byte, ByVal codiceIpa As String, ByVal request As GetFattureRequest) As Fattura()
+            Dim results() As Object = Me.Invoke("GetFattureParam", New Object() {codiceCliente, password, codiceIpa, request})
+            Return CType(results(0),Fattura())
+        End Function
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class Autorizzazione
+        Private codiciIpaAutorizzatiLetturaField() As String
+        
+        '''<remarks/>
+        Public Property CodiciIpaAutorizzatiLettura() As String()
+            Get
+                Return Me.codiciIpaAutorizzatiLetturaField
+            End Get
+            Set
+                Me.codiciIpaAutorizzatiLetturaField = value
+            End Set
+        End Property
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class GetFattureRequest
+        Private dataInizioField As Date
+        Private dataInizioFieldSpecified As Boolean
+        Private dataFineField As Date
+        Private dataFineFieldSpecified As Boolean
+        
+        '''<remarks/>
+        Public Property DataInizio() As Date
+            Get
+                Return Me.dataInizioField
+            End Get
+            Set
+                Me.dataInizioField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
+        Public Property DataInizioSpecified() As Boolean
+            Get
+                Return Me.dataInizioFieldSpecified
+            End Get
+            Set
+                Me.dataInizioFieldSpecified = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property DataFine() As Date
+            Get
+                Return Me.dataFineField
+            End Get
+            Set
+                Me.dataFineField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
+        Public Property DataFineSpecified() As Boolean
+            Get
+                Return Me.dataFineFieldSpecified
+            End Get
+            Set
+                Me.dataFineFieldSpecified = value
+            End Set
+        End Property
+    End Class
+    
+    '''<summary>One received invoice: the SdI id, file name, reception date and the file.</summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.3190.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class Fattura
+        Private identificativoSdiField As String
+        Private nomeFileField As String
+        Private dataRicezioneField As String
+        Private fileField() As Byte
+        
+        '''<remarks/>
+        Public Property IdentificativoSdi() As String
+            Get
+                Return Me.identificativoSdiField
+            End Get
+            Set
+                Me.identificativoSdiField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property NomeFile() As String
+            Get
+                Return Me.nomeFileField
+            End Get
+            Set
+                Me.nomeFileField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        Public Property DataRicezione() As String
+            Get
+                Return Me.dataRicezioneField
+            End Get
+            Set
+                Me.dataRicezioneField = value
+            End Set
+        End Property
+        
+        '''<remarks/>
+        <System.Xml.Serialization.XmlElementAttribute(DataType:="base64Binary")>  _
+        Public Property File() As Byte()
+            Get
+                Return Me.fileField
+            End Get
+            Set
+                Me.fileField = value
+            End Set
+        End Property
+    End Class
 End Namespace

@@ -1,0 +1,14 @@
+''' <summary>
+''' Notice shown by the main window's BackgroundWorkerCaricaDati after the configuration saved the
+''' company images, while they are loaded again: it stays up for a moment, then closes itself.
+''' </summary>
+Public Class F_CaricaDati
+
+    Private Sub F_CaricaDati_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Me.Refresh()
+        ' Shown from a worker thread that has no message loop: the pause runs on that thread only.
+        System.Threading.Thread.Sleep(1500)
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,285 @@
+' Layout of F_Enasarco: pension contributions of the documents (TabellaDocumenti.TotaleEnasarco, EnasarcoPagato).
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class F_Enasarco
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.LabelDal = New System.Windows.Forms.Label()
+        Me.Dal = New System.Windows.Forms.TextBox()
+        Me.LabelAl = New System.Windows.Forms.Label()
+        Me.Al = New System.Windows.Forms.TextBox()
+        Me.LabelAnagrafica = New System.Windows.Forms.Label()
+        Me.Anagrafica = New System.Windows.Forms.ComboBox()
+        Me.Aggiorna = New System.Windows.Forms.Button()
+        Me.Stampa = New System.Windows.Forms.Button()
+        Me.LabelUscita = New System.Windows.Forms.Label()
+        Me.GrigliaUscita = New System.Windows.Forms.DataGridView()
+        Me.LabelTotaliUscita = New System.Windows.Forms.Label()
+        Me.TotaleUscita = New System.Windows.Forms.TextBox()
+        Me.TotaleUscitaSaldato = New System.Windows.Forms.TextBox()
+        Me.TotaleUscitaDaSaldare = New System.Windows.Forms.TextBox()
+        Me.LabelIngresso = New System.Windows.Forms.Label()
+        Me.GrigliaIngresso = New System.Windows.Forms.DataGridView()
+        Me.LabelTotaliIngresso = New System.Windows.Forms.Label()
+        Me.TotaleIngresso = New System.Windows.Forms.TextBox()
+        Me.TotaleIngressoSaldato = New System.Windows.Forms.TextBox()
+        Me.TotaleIngressoDaSaldare = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'LabelDal
+        '
+        Me.LabelDal.Location = New System.Drawing.Point(8, 10)
+        Me.LabelDal.Size = New System.Drawing.Size(30, 18)
+        Me.LabelDal.TabIndex = 0
+        Me.LabelDal.Name = "LabelDal"
+        Me.LabelDal.Text = "Dal"
+        Me.Controls.Add(Me.LabelDal)
+        '
+        'Dal
+        '
+        Me.Dal.Location = New System.Drawing.Point(40, 7)
+        Me.Dal.Size = New System.Drawing.Size(90, 21)
+        Me.Dal.TabIndex = 1
+        Me.Dal.Name = "Dal"
+        Me.Dal.Text = ""
+        Me.Controls.Add(Me.Dal)
+        '
+        'LabelAl
+        '
+        Me.LabelAl.Location = New System.Drawing.Point(136, 10)
+        Me.LabelAl.Size = New System.Drawing.Size(20, 18)
+        Me.LabelAl.TabIndex = 2
+        Me.LabelAl.Name = "LabelAl"
+        Me.LabelAl.Text = "Al"
+        Me.Controls.Add(Me.LabelAl)
+        '
+        'Al
+        '
+        Me.Al.Location = New System.Drawing.Point(158, 7)
+        Me.Al.Size = New System.Drawing.Size(90, 21)
+        Me.Al.TabIndex = 3
+        Me.Al.Name = "Al"
+        Me.Al.Text = ""
+        Me.Controls.Add(Me.Al)
+        '
+        'LabelAnagrafica
+        '
+        Me.LabelAnagrafica.Location = New System.Drawing.Point(256, 10)
+        Me.LabelAnagrafica.Size = New System.Drawing.Size(120, 18)
+        Me.LabelAnagrafica.TabIndex = 4
+        Me.LabelAnagrafica.Name = "LabelAnagrafica"
+        Me.LabelAnagrafica.Text = "Cliente / Fornitore"
+        Me.Controls.Add(Me.LabelAnagrafica)
+        '
+        'Anagrafica
+        '
+        Me.Anagrafica.Location = New System.Drawing.Point(378, 7)
+        Me.Anagrafica.Size = New System.Drawing.Size(260, 23)
+        Me.Anagrafica.TabIndex = 5
+        Me.Anagrafica.Name = "Anagrafica"
+        Me.Controls.Add(Me.Anagrafica)
+        '
+        'Aggiorna
+        '
+        Me.Aggiorna.Location = New System.Drawing.Point(646, 5)
+        Me.Aggiorna.Size = New System.Drawing.Size(100, 26)
+        Me.Aggiorna.TabIndex = 6
+        Me.Aggiorna.Name = "Aggiorna"
+        Me.Aggiorna.Text = "Aggiorna"
+        Me.Aggiorna.UseVisualStyleBackColor = True
+        Me.Controls.Add(Me.Aggiorna)
+        '
+        'Stampa
+        '
+        Me.Stampa.Location = New System.Drawing.Point(752, 5)
+        Me.Stampa.Size = New System.Drawing.Size(100, 26)
+        Me.Stampa.TabIndex = 7
+        Me.Stampa.Name = "Stampa"
+        Me.Stampa.Text = "Stampa"
+        Me.Stampa.UseVisualStyleBackColor = True
+        Me.Controls.Add(Me.Stampa)
+        '
+        'LabelUscita
+        '
+        Me.LabelUscita.Location = New System.Drawing.Point(8, 36)
+        Me.LabelUscita.Size = New System.Drawing.Size(400, 18)
+        Me.LabelUscita.TabIndex = 8
+        Me.LabelUscita.Name = "LabelUscita"
+        Me.LabelUscita.Text = "Documenti emessi (clic su ""Pagata"" per cambiare lo stato)"
+        Me.Controls.Add(Me.LabelUscita)
+        '
+        'GrigliaUscita
+        '
+        Me.GrigliaUscita.Location = New System.Drawing.Point(8, 56)
+        Me.GrigliaUscita.Size = New System.Drawing.Size(844, 170)
+        Me.GrigliaUscita.TabIndex = 9
+        Me.GrigliaUscita.Name = "GrigliaUscita"
+        Me.GrigliaUscita.AllowUserToAddRows = False
+        Me.GrigliaUscita.AllowUserToDeleteRows = False
+        Me.GrigliaUscita.RowHeadersVisible = False
+        Me.GrigliaUscita.BackgroundColor = System.Drawing.Color.White
+        Me.GrigliaUscita.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.GrigliaUscita.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.GrigliaUscita.MultiSelect = False
+        Me.Controls.Add(Me.GrigliaUscita)
+        '
+        'LabelTotaliUscita
+        '
+        Me.LabelTotaliUscita.Location = New System.Drawing.Point(8, 232)
+        Me.LabelTotaliUscita.Size = New System.Drawing.Size(250, 18)
+        Me.LabelTotaliUscita.TabIndex = 10
+        Me.LabelTotaliUscita.Name = "LabelTotaliUscita"
+        Me.LabelTotaliUscita.Text = "Totale / saldato / da saldare"
+        Me.Controls.Add(Me.LabelTotaliUscita)
+        '
+        'TotaleUscita
+        '
+        Me.TotaleUscita.Location = New System.Drawing.Point(260, 230)
+        Me.TotaleUscita.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleUscita.TabIndex = 11
+        Me.TotaleUscita.Name = "TotaleUscita"
+        Me.TotaleUscita.Text = ""
+        Me.TotaleUscita.ReadOnly = True
+        Me.TotaleUscita.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Controls.Add(Me.TotaleUscita)
+        '
+        'TotaleUscitaSaldato
+        '
+        Me.TotaleUscitaSaldato.Location = New System.Drawing.Point(386, 230)
+        Me.TotaleUscitaSaldato.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleUscitaSaldato.TabIndex = 12
+        Me.TotaleUscitaSaldato.Name = "TotaleUscitaSaldato"
+        Me.TotaleUscitaSaldato.Text = ""
+        Me.TotaleUscitaSaldato.ReadOnly = True
+        Me.TotaleUscitaSaldato.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TotaleUscitaSaldato.ForeColor = System.Drawing.Color.Green
+        Me.Controls.Add(Me.TotaleUscitaSaldato)
+        '
+        'TotaleUscitaDaSaldare
+        '
+        Me.TotaleUscitaDaSaldare.Location = New System.Drawing.Point(512, 230)
+        Me.TotaleUscitaDaSaldare.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleUscitaDaSaldare.TabIndex = 13
+        Me.TotaleUscitaDaSaldare.Name = "TotaleUscitaDaSaldare"
+        Me.TotaleUscitaDaSaldare.Text = ""
+        Me.TotaleUscitaDaSaldare.ReadOnly = True
+        Me.TotaleUscitaDaSaldare.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TotaleUscitaDaSaldare.ForeColor = System.Drawing.Color.Red
+        Me.Controls.Add(Me.TotaleUscitaDaSaldare)
+        '
+        'LabelIngresso
+        '
+        Me.LabelIngresso.Location = New System.Drawing.Point(8, 260)
+        Me.LabelIngresso.Size = New System.Drawing.Size(400, 18)
+        Me.LabelIngresso.TabIndex = 14
+        Me.LabelIngresso.Name = "LabelIngresso"
+        Me.LabelIngresso.Text = "Documenti ricevuti"
+        Me.Controls.Add(Me.LabelIngresso)
+        '
+        'GrigliaIngresso
+        '
+        Me.GrigliaIngresso.Location = New System.Drawing.Point(8, 280)
+        Me.GrigliaIngresso.Size = New System.Drawing.Size(844, 170)
+        Me.GrigliaIngresso.TabIndex = 15
+        Me.GrigliaIngresso.Name = "GrigliaIngresso"
+        Me.GrigliaIngresso.AllowUserToAddRows = False
+        Me.GrigliaIngresso.AllowUserToDeleteRows = False
+        Me.GrigliaIngresso.RowHeadersVisible = False
+        Me.GrigliaIngresso.BackgroundColor = System.Drawing.Color.White
+        Me.GrigliaIngresso.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.GrigliaIngresso.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.GrigliaIngresso.MultiSelect = False
+        Me.Controls.Add(Me.GrigliaIngresso)
+        '
+        'LabelTotaliIngresso
+        '
+        Me.LabelTotaliIngresso.Location = New System.Drawing.Point(8, 456)
+        Me.LabelTotaliIngresso.Size = New System.Drawing.Size(250, 18)
+        Me.LabelTotaliIngresso.TabIndex = 16
+        Me.LabelTotaliIngresso.Name = "LabelTotaliIngresso"
+        Me.LabelTotaliIngresso.Text = "Totale / saldato / da saldare"
+        Me.Controls.Add(Me.LabelTotaliIngresso)
+        '
+        'TotaleIngresso
+        '
+        Me.TotaleIngresso.Location = New System.Drawing.Point(260, 454)
+        Me.TotaleIngresso.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleIngresso.TabIndex = 17
+        Me.TotaleIngresso.Name = "TotaleIngresso"
+        Me.TotaleIngresso.Text = ""
+        Me.TotaleIngresso.ReadOnly = True
+        Me.TotaleIngresso.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Controls.Add(Me.TotaleIngresso)
+        '
+        'TotaleIngressoSaldato
+        '
+        Me.TotaleIngressoSaldato.Location = New System.Drawing.Point(386, 454)
+        Me.TotaleIngressoSaldato.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleIngressoSaldato.TabIndex = 18
+        Me.TotaleIngressoSaldato.Name = "TotaleIngressoSaldato"
+        Me.TotaleIngressoSaldato.Text = ""
+        Me.TotaleIngressoSaldato.ReadOnly = True
+        Me.TotaleIngressoSaldato.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TotaleIngressoSaldato.ForeColor = System.Drawing.Color.Green
+        Me.Controls.Add(Me.TotaleIngressoSaldato)
+        '
+        'TotaleIngressoDaSaldare
+        '
+        Me.TotaleIngressoDaSaldare.Location = New System.Drawing.Point(512, 454)
+        Me.TotaleIngressoDaSaldare.Size = New System.Drawing.Size(120, 21)
+        Me.TotaleIngressoDaSaldare.TabIndex = 19
+        Me.TotaleIngressoDaSaldare.Name = "TotaleIngressoDaSaldare"
+        Me.TotaleIngressoDaSaldare.Text = ""
+        Me.TotaleIngressoDaSaldare.ReadOnly = True
+        Me.TotaleIngressoDaSaldare.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.TotaleIngressoDaSaldare.ForeColor = System.Drawing.Color.Red
+        Me.Controls.Add(Me.TotaleIngressoDaSaldare)
+        '
+        'F_Enasarco
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(860, 484)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Name = "F_Enasarco"
+        Me.Text = "Sollerix    -    Enasarco"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents LabelDal As System.Windows.Forms.Label
+    Friend WithEvents Dal As System.Windows.Forms.TextBox
+    Friend WithEvents LabelAl As System.Windows.Forms.Label
+    Friend WithEvents Al As System.Windows.Forms.TextBox
+    Friend WithEvents LabelAnagrafica As System.Windows.Forms.Label
+    Friend WithEvents Anagrafica As System.Windows.Forms.ComboBox
+    Friend WithEvents Aggiorna As System.Windows.Forms.Button
+    Friend WithEvents Stampa As System.Windows.Forms.Button
+    Friend WithEvents LabelUscita As System.Windows.Forms.Label
+    Friend WithEvents GrigliaUscita As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelTotaliUscita As System.Windows.Forms.Label
+    Friend WithEvents TotaleUscita As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleUscitaSaldato As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleUscitaDaSaldare As System.Windows.Forms.TextBox
+    Friend WithEvents LabelIngresso As System.Windows.Forms.Label
+    Friend WithEvents GrigliaIngresso As System.Windows.Forms.DataGridView
+    Friend WithEvents LabelTotaliIngresso As System.Windows.Forms.Label
+    Friend WithEvents TotaleIngresso As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleIngressoSaldato As System.Windows.Forms.TextBox
+    Friend WithEvents TotaleIngressoDaSaldare As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,23 @@
+''' <summary>
+''' Lists what the program refuses while no licence is active (g_Attivato = False).
+''' </summary>
+Public Class F_LimitiDemo
+
+    Private Sub F_LimitiDemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
+        Testo.Text = "La versione DEMO ha le seguenti limitazioni:" & vbCrLf & vbCrLf &
+                     "- stampa, PDF ed invio e-mail disponibili solo per i primi " & F_Documenti.NumColPrezzoTotale & " documenti creati;" & vbCrLf &
+                     "- non è possibile impostare la password dell'amministratore;" & vbCrLf &
+                     "- fatturazione elettronica, ordini NSO, contatore FE e visualizzatori XML non disponibili;" & vbCrLf &
+                     "- calendario, stampa etichette ed esportazioni in modalità limitata;" & vbCrLf &
+                     "- assistenza telefonica non disponibile." & vbCrLf & vbCrLf &
+                     "Per rimuovere le limitazioni attivare una licenza."
+        If g_Attivato = True Then Testo.Text = "Licenza attiva: nessuna limitazione." & vbCrLf & vbCrLf & Testo.Text
+        Testo.SelectionLength = 0
+    End Sub
+
+    Private Sub Chiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chiudi.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Form of a customer-specific entry of the main window that the designer keeps hidden; it only
+''' gives its caller something to open.
+''' </summary>
+Public Class F_OrioraStatistiche
+
+End Class

@@ -1,0 +1,11 @@
+''' <summary>
+''' Notice shown by F_SelezioneDatabase (from its BackgroundWorker1) while it tests the connection
+''' to a SQL Server; F_SelezioneDatabase closes it when the test ends.
+''' </summary>
+Public Class F_TestConnessioneSQL
+
+    Private Sub F_TestConnessioneSQL_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Me.Refresh()
+    End Sub
+
+End Class

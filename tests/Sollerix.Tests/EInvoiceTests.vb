@@ -1,0 +1,386 @@
+' Tests of the e-invoice jobs (E1 export, E2 send, E5 view, E6 import). Each makes a new archive
+' with the program's own schema code and then runs the program's own forms and routines past the
+' demo gate, as the menus and buttons run them.
+
+Public Class EInvoiceTests
+
+    Private ReadOnly Moduli As Sollerix.My.MyProject.MyForms = Sollerix.My.MyProject.Forms
+
+    ''' <summary>
+    ''' A new archive in a temporary folder, with the company's data in the configuration and the VAT
+    ''' codes loaded, as after logging in. Returns the folder.
+    ''' </summary>
+    Private Function NuovoArchivio() As String
+        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "EInvoiceTests_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Cartella)
+        TipoDB = "Access"
+        g_TipoDatabaseUtilizzato = "Access"
+        Moduli.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
+        InserisciParametriDefaultArchivio("Tutti", Path.Combine(Cartella, "dbms.mdb"), "Temporanea", False)
+        g_DBNome = Path.Combine(Cartella, "dbms.mdb")
+        If ConnessioneDB.State <> System.Data.ConnectionState.Open Then
+            ConnessioneDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
+            ConnessioneDB.Open()
+        End If
+        ' The VAT rates and payments the first start gives an archive (sections of the same routine).
+        For Each Sezione In {"Aliquote", "Pagamenti"}
+            Dim Tabella As String = If(Sezione = "Aliquote", "TabellaIva", "TabellaPagamenti")
+            If CInt(Scalare("SELECT count(*) FROM " & Tabella)) = 0 Then InserisciParametriDefaultArchivio(Sezione, g_DBNome, "Temporanea", False)
+        Next
+        Esegui("UPDATE TabellaConfigurazioni SET RagioneSociale = ?, PIva = ?, CodiceFiscale = ?, Indirizzo = ?, Cap = ?, Comune = ?, Provincia = ?",
+               "Officina Verdi Srl", "01234567897", "01234567897", "Via Roma 1", "20100", "Milano", "MI")
+        CaricaParametri()
+        If ConnessioneDB.State <> System.Data.ConnectionState.Open Then ConnessioneDB.Open()
+        g_DecimaliValuta = 2
+        g_CartellaCondivisaFileTemporanei = Path.Combine(Cartella, "Temp")
+        Directory.CreateDirectory(g_CartellaCondivisaFileTemporanei)
+        Return Cartella
+    End Function
+
+    Private Shared Sub Esegui(Sql As String, ParamArray Valori() As Object)
+        Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
+        For Each Valore In Valori
+            Comando.Parameters.AddWithValue("?", Valore)
+        Next
+        Comando.ExecuteNonQuery()
+    End Sub
+
+    Private Shared Function Scalare(Sql As String, ParamArray Valori() As Object) As Object
+        Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
+        For Each Valore In Valori
+            Comando.Parameters.AddWithValue("?", Valore)
+        Next
+        Return Comando.ExecuteScalar()
+    End Function
+
+    Private Shared Sub InserisciRiga(Tabella As String, Valori As Dictionary(Of String, Object))
+        Esegui("INSERT INTO " & Tabella & " (" & String.Join(", ", Valori.Keys) & ") VALUES (" & String.Join(", ", Valori.Keys.Select(Function(k) "?")) & ")", Valori.Values.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' A sales invoice to a company, as F_Documenti saves it: two lines at 22% (3 x 100,00 and
+    ''' 1 x 50,00), its VAT summary and one due date. Returns its Indice.
+    ''' </summary>
+    Private Function NuovaFattura() As Long
+        Dim Codice As String = CStr(Scalare("SELECT T.Codice FROM TabellaTipiDiDocumenti T INNER JOIN TabellaParametriDocumenti P ON P.CodiceDocumentoAssociato = T.Codice WHERE T.TipoDocumentoFatturaElettronica LIKE 'TD01%' AND P.DocumentoACliente = 1 AND P.Tipologia = 'Fattura'"))
+        Dim Tipo As String = CStr(Scalare("SELECT Documento FROM TabellaTipiDiDocumenti WHERE Codice = ?", Codice))
+        Dim Testata As New Dictionary(Of String, Object)
+        For Each Campo In {"SerieDocumento", "Riferimento", "NumeroRiferimento", "CodiceAnagrafica", "CodiceBanca", "Banca", "Agenzia", "Iban", "Bic", "CodicePagamento", "Pagamento",
+                           "RagioneSocialeDestinazione", "IndirizzoDestinazione", "CapDestinazione", "ComuneDestinazione", "ProvinciaDestinazione", "StatoDestinazione",
+                           "DescrizioneSpese", "IvaSpese", "DescrizioneAcconto", "DescrizioneBollo", "DescrizioneSottraiAggiungi", "TrasportoAMezzoDi", "OraInizioTrasporto", "Causale", "Aspetto",
+                           "CodiceAutomezzo", "DescrizioneAutomezzo", "Modello", "Targa", "Proprietario", "CodiceVettore", "RagioneSocialeVettore", "IndirizzoVettore", "CapVettore",
+                           "ComuneVettore", "ProvinciaVettore", "PartitaIvaVettore", "NumeroIscrizioneAlboVettore", "PEC", "Cognome", "Nome"}
+            Testata(Campo) = ""
+        Next
+        For Each Campo In {"IndiceAnagrafica", "ScadenzeAutomatiche", "ImportoSpese", "ImportoBollo", "ImportoSottraiAggiungi", "ImportoAcconto", "PercentualeRitenuta", "TotaleRitenuta",
+                           "AbilitaRitenuta", "IndiceVettore", "Colli", "Peso", "IvaInclusa", "SplitPayment", "AbilitaEnasarco", "AbilitaScontoNettoDaPagare"}
+            Testata(Campo) = 0
+        Next
+        Testata("CodiceDocumento") = Codice
+        Testata("TipoDocumento") = Tipo
+        Testata("NumeroDocumento") = 7
+        Testata("DataDocumento") = New Date(2024, 3, 15)
+        Testata("RagioneSociale") = "Bianchi Spa"
+        Testata("Indirizzo") = "Corso Italia 10"
+        Testata("Cap") = "10121"
+        Testata("Comune") = "Torino"
+        Testata("Provincia") = "TO"
+        Testata("PartitaIva") = "07643520567"
+        Testata("CodiceFiscale") = "07643520567"
+        Testata("Stato") = "IT"
+        Testata("CodiceUfficio") = "ABC1234"
+        Testata("TipoAnagrafica") = "AziendaPrivata"
+        Testata("ScadenzeManuali") = 1
+        Testata("BonificoPagamentoManuale") = 1
+        Testata("CodicePagamento") = CStr(Scalare("SELECT Codice FROM TabellaPagamenti WHERE CodicePerFatturaPA LIKE 'MP05%' ORDER BY Indice"))
+        Testata("Pagamento") = CStr(Scalare("SELECT Descrizione FROM TabellaPagamenti WHERE Codice = ?", Testata("CodicePagamento")))
+        Testata("PercentualeCalcoloRitenuta") = 100
+        Testata("EsigibilitaIva") = "Immediata"
+        Testata("TotaleImponibile") = 350.0
+        Testata("TotaleIva") = 77.0
+        Testata("TotaleDocumento") = 427.0
+        Testata("NettoDaPagare") = 427.0
+        InserisciRiga("TabellaDocumenti", Testata)
+        Dim Indice As Long = CLng(Scalare("SELECT max(Indice) FROM TabellaDocumenti"))
+
+        For Each Linea In {New Object() {"ART1", "Revisione impianto", "pz", 3.0, 100.0}, New Object() {"ART2", "Materiale di consumo", "pz", 1.0, 50.0}}
+            Dim Totale As Double = CDbl(Linea(3)) * CDbl(Linea(4))
+            InserisciRiga("TabellaRighe", New Dictionary(Of String, Object) From {
+                {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataDocumento", New Date(2024, 3, 15)},
+                {"Codice", Linea(0)}, {"Descrizione", Linea(1)}, {"UM", Linea(2)}, {"Qta", Linea(3)}, {"PrezzoUnitario", Linea(4)}, {"ScontoTEXT", ""}, {"Sconto1", 0}, {"Sconto2", 0},
+                {"CodiceIva", "22"}, {"ValoreIva", 22}, {"Totale", Totale}, {"Ritenuta", 0}, {"Enasarco", 0}, {"Articolo", 0}, {"Scarica", 0}, {"Seriale", ""},
+                {"Imponibile", Totale}, {"Iva", Totale * 0.22}, {"Ivato", Totale * 1.22}, {"NumeroLotto", ""}, {"CodiceMagazzino", ""}})
+        Next
+        InserisciRiga("TabellaIvaDelDocumento", New Dictionary(Of String, Object) From {
+            {"IndiceDocumento", Indice}, {"Codice", "22"}, {"Valore", 22}, {"Imponibile", 350.0}, {"Importo", 77.0}, {"TotaleIvato", 427.0}, {"CodiceDocumento", Codice},
+            {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataDocumento", New Date(2024, 3, 15)}, {"EsigibilitaIva", "Immediata"}})
+        InserisciRiga("TabellaScadenzeDocumenti", New Dictionary(Of String, Object) From {
+            {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataScadenza", New Date(2024, 4, 30)}, {"ImportoScadenza", 427.0}})
+        Return Indice
+    End Function
+
+
+    ''' <summary>
+    ''' Closes every message box the program opens while Azione runs (a modal dialog would stop the
+    ''' run under Xvfb) and returns their texts, so a test can check that none appeared.
+    ''' </summary>
+    Private Shared Function MessaggiDurante(Azione As Action) As List(Of String)
+        Dim Testi As New List(Of String)
+        Dim Orologio As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Orologio.Tick, Sub()
+                                      For Each Finestra In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                          If Finestra.GetType().Name = "MessageBoxForm" Then
+                                              Dim Campo = Finestra.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                              Testi.Add(If(Campo Is Nothing, Finestra.Text, CStr(Campo.GetValue(Finestra))))
+                                              Finestra.Close()
+                                          End If
+                                      Next
+                                  End Sub
+        Orologio.Start()
+        Try
+            Azione()
+        Finally
+            Orologio.Stop()
+        End Try
+        Return Testi
+    End Function
+
+    ''' <summary>Numbers of an e-invoice element list (XML decimal points).</summary>
+    Private Shared Function Somma(Radice As System.Xml.Linq.XElement, Nome As String) As Decimal
+        Return Radice.Descendants().Where(Function(e) e.Name.LocalName = Nome).Sum(Function(e) Decimal.Parse(e.Value, Globalization.CultureInfo.InvariantCulture))
+    End Function
+
+    Private Shared Function Testo(Radice As System.Xml.Linq.XElement, Nome As String) As String
+        Return Radice.Descendants().First(Function(e) e.Name.LocalName = Nome).Value
+    End Function
+
+    ''' <summary>
+    ''' Runs F_EsportazioneInvioXML unattended for one invoice, as F_InvioMultiploFatture does for each
+    ''' ticked row (Modo "Esporta" or "Invia"): the form loads the document, writes the file and closes.
+    ''' </summary>
+    Private Function EsportazioneInvioAutomatica(Indice As Long, Modo As String, Cartella As String) As List(Of String)
+        g_InviaEsportaFattura = Modo
+        g_IndiceFatturaDaEsportareInviare = Indice
+        g_DescrizionwFatturaDaEsportareInviare = "Fattura n° 7 del 15/03/2024"
+        g_PercorsoDiEsportazioneFattura = Cartella
+        Return MessaggiDurante(Sub()
+                                   Moduli.F_EsportazioneInvioXML.WindowState = System.Windows.Forms.FormWindowState.Minimized
+                                   Try
+                                       Moduli.F_EsportazioneInvioXML.Show()
+                                   Catch ex As ObjectDisposedException
+                                       ' Closed in Load once the work is done, as F_InvioMultiploFatture expects.
+                                   End Try
+                                   System.Windows.Forms.Application.DoEvents()
+                               End Sub)
+    End Function
+
+    ''' <summary>The errors the export wrote for the invoice, "" when none.</summary>
+    Private Shared Function ErroriFE() As String
+        Dim Errori As String = Path.Combine(g_CartellaCondivisaFileTemporanei, "Errori FE.txt")
+        Return If(File.Exists(Errori), File.ReadAllText(Errori), "")
+    End Function
+
+    ''' <summary>
+    ''' E1: the invoice goes through F_EsportazioneInvioXML in its export mode. The file is an ordinary
+    ''' e-invoice for a private company whose lines, VAT summary, payment and total agree with the
+    ''' document, and the progressive in it is the one recorded on the document.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaEsportataInXmlConTotaliCoerenti()
+        Dim Cartella As String = NuovoArchivio()
+        Dim Indice As Long = NuovaFattura()
+        Dim Uscita As String = Path.Combine(Cartella, "Esportate")
+        Directory.CreateDirectory(Uscita)
+
+        Dim Messaggi = EsportazioneInvioAutomatica(Indice, "Esporta", Uscita)
+
+        Assert.Empty(Messaggi)
+        Assert.Equal("", ErroriFE())
+        Dim Files = Directory.GetFiles(Uscita, "*.xml")
+        Assert.Single(Files)
+        Dim Fattura As System.Xml.Linq.XElement = System.Xml.Linq.XDocument.Load(Files(0)).Root
+        Assert.Equal("FatturaElettronica", Fattura.Name.LocalName)
+        Assert.Equal("FPR12", CStr(Fattura.Attribute("versione")))
+        Assert.Equal("ABC1234", Testo(Fattura, "CodiceDestinatario"))
+        Assert.Equal("01234567897", Testo(Fattura, "IdCodice"))
+        Assert.Equal("TD01", Testo(Fattura, "TipoDocumento"))
+        Assert.Equal("2024-03-15", Testo(Fattura, "Data"))
+        Assert.Equal(2, Fattura.Descendants().Count(Function(e) e.Name.LocalName = "DettaglioLinee"))
+        Assert.Equal(350D, Somma(Fattura, "PrezzoTotale"))
+        Assert.All(Fattura.Descendants().Where(Function(e) e.Name.LocalName = "DettaglioLinee"), Sub(l) Assert.Equal("22.00", Testo(l, "AliquotaIVA")))
+        Assert.Equal(350D, Somma(Fattura, "ImponibileImporto"))
+        Assert.Equal(77D, Somma(Fattura, "Imposta"))
+        Assert.Equal(427D, Decimal.Parse(Testo(Fattura, "ImportoTotaleDocumento"), Globalization.CultureInfo.InvariantCulture))
+        Assert.Equal(427D, Somma(Fattura, "ImportoPagamento"))
+        Assert.Equal("MP05", Testo(Fattura, "ModalitaPagamento"))
+        Assert.Equal(CStr(Scalare("SELECT ProgressivoInvioFatturaPA FROM TabellaDocumenti WHERE Indice = ?", Indice)), Testo(Fattura, "ProgressivoInvio"))
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>The hub stand-in (stubs/Hub) built next to this solution, started on a free port.</summary>
+    Private Shared Function AvviaHub(CartellaDati As String, ByRef Indirizzo As String) As Process
+        Dim Cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim Hub As String = ""
+        While Cartella IsNot Nothing AndAlso Hub = ""
+            Dim Prova As String = Path.Combine(Cartella.FullName, "stubs", "Hub", "bin", "Debug", "net48", "Hub.exe")
+            If File.Exists(Prova) Then Hub = Prova
+            Cartella = Cartella.Parent
+        End While
+        Assert.True(Hub <> "", "Hub.exe not built (stubs/Hub)")
+        Dim Libero As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Libero.Start()
+        Dim Porta As Integer = CType(Libero.LocalEndpoint, Net.IPEndPoint).Port
+        Libero.Stop()
+        Dim Avvio As New ProcessStartInfo("mono", """" & Hub & """ """ & CartellaDati & """ " & Porta) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim Processo As Process = Process.Start(Avvio)
+        Processo.StandardOutput.ReadLine()
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Return Processo
+    End Function
+
+    ''' <summary>
+    ''' E2: the invoice is sent in F_EsportazioneInvioXML's send mode (as F_InvioMultiploFatture.Invia
+    ''' runs it) to the hub stand-in, which keeps the uploaded file; the document records the sent
+    ''' progressive, and the sent-invoices list of F_InviaFatturaXML2CSolution shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaInviataAlHub()
+        Dim Cartella As String = NuovoArchivio()
+        Dim Indice As Long = NuovaFattura()
+        Dim DatiHub As String = Path.Combine(Cartella, "Hub")
+        Dim Indirizzo As String = ""
+        Dim Hub As Process = AvviaHub(DatiHub, Indirizzo)
+        Try
+            Environment.SetEnvironmentVariable("FE_HUB_URL", Indirizzo)
+            g_CodiceCliente2CSolution = "C000123"
+            g_PasswordCifrata2CSolution = "Pw0rdCifrata"
+            g_IdentificativoAziendaleFatturaElettronica = "KRRH6B9"
+            g_PercorsoCartella2CSolFileDaInviareTemp = Path.Combine(Cartella, "DaInviare") & "\"
+            Directory.CreateDirectory(g_PercorsoCartella2CSolFileDaInviareTemp)
+
+            Dim Messaggi = EsportazioneInvioAutomatica(Indice, "Invia", g_PercorsoCartella2CSolFileDaInviareTemp)
+
+            Assert.Empty(Messaggi)
+            Assert.Equal("", ErroriFE())
+            Dim Inviate As String = Path.Combine(DatiHub, "C000123", "inviate")
+            Assert.True(File.Exists(Path.Combine(Inviate, "1.xml")))
+            Dim Fattura As System.Xml.Linq.XElement = System.Xml.Linq.XDocument.Load(Path.Combine(Inviate, "1.xml")).Root
+            Assert.Equal(427D, Decimal.Parse(Testo(Fattura, "ImportoTotaleDocumento"), Globalization.CultureInfo.InvariantCulture))
+            Dim Progressivo As String = Testo(Fattura, "ProgressivoInvio")
+            Assert.Contains("NomeFile=IT01234567897_" & Progressivo & ".xml", File.ReadAllText(Path.Combine(Inviate, "1.txt")))
+            Assert.Equal(Progressivo, CStr(Scalare("SELECT ProgressivoInvioFEInviato FROM TabellaDocumenti WHERE Indice = ?", Indice)))
+
+            ' Fatture elettroniche, Inviate: the list read back from the hub.
+            g_ChiChiamaFormInvio = "Inviate"
+            Dim Elenco As System.Windows.Forms.DataGridView = Nothing
+            Messaggi = MessaggiDurante(Sub()
+                                           Moduli.F_InviaFatturaXML2CSolution.Show()
+                                           System.Windows.Forms.Application.DoEvents()
+                                           Elenco = Moduli.F_InviaFatturaXML2CSolution.Griglia
+                                       End Sub)
+            Assert.Empty(Messaggi)
+            Assert.Equal(1, Elenco.RowCount)
+            Assert.Equal("IT01234567897_" & Progressivo & ".xml", CStr(Elenco.Rows(0).Cells(2).Value))
+            Moduli.F_InviaFatturaXML2CSolution.Close()
+        Finally
+            Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
+            Hub.Kill()
+            ConnessioneDB.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E5: an exported invoice opened in the compact viewer the way the main window's "view e-invoice"
+    ''' command opens it (cleaned with PulisciTestoFatturaXML, then F_AnteprimaDiSTampaVisualizzatoreXML):
+    ''' the parties, the lines and the total are shown.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaVisualizzata()
+        Dim Cartella As String = NuovoArchivio()
+        Dim Indice As Long = NuovaFattura()
+        Dim Uscita As String = Path.Combine(Cartella, "Esportate")
+        Directory.CreateDirectory(Uscita)
+        Assert.Empty(EsportazioneInvioAutomatica(Indice, "Esporta", Uscita))
+        Dim Esportata As String = Directory.GetFiles(Uscita, "*.xml").Single()
+        Dim DaVedere As String = Path.Combine(g_CartellaCondivisaFileTemporanei, Path.GetFileName(Esportata))
+        File.WriteAllText(DaVedere, PulisciTestoFatturaXML(File.ReadAllText(Esportata)))
+
+        Dim Righe As New List(Of String)
+        Dim Messaggi = MessaggiDurante(Sub()
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.Dispose()
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.PercorsoFile.Text = DaVedere
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.AggiornaTreeview()
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.CaricaDatiInDatabaseTemp()
+                                           Assert.False(Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.ErroreVisualizzazione)
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.Show()
+                                           System.Windows.Forms.Application.DoEvents()
+                                           For Each Riga As System.Windows.Forms.DataGridViewRow In Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.Riepilogo.Rows
+                                               Righe.Add(String.Join(" | ", Riga.Cells.Cast(Of System.Windows.Forms.DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                                           Next
+                                           Moduli.F_AnteprimaDiSTampaVisualizzatoreXML.Close()
+                                       End Sub)
+        Assert.Empty(Messaggi)
+        Dim Tutto As String = String.Join(vbLf, Righe)
+        Assert.Contains("Cedente / prestatore | Denominazione | Officina Verdi Srl", Tutto)
+        Assert.Contains("Cessionario / committente | Denominazione | Bianchi Spa", Tutto)
+        Assert.Contains("Revisione impianto | 3.00 x 100.00 = 300.00 (IVA 22.00%)", Tutto)
+        Assert.Contains("Documento | Importo totale | 427.00", Tutto)
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML as a supplier document of
+    ''' the archive: header, lines, VAT summary and due date are written, and a second import of the
+    ''' same file is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaFornitoreImportata()
+        Dim Cartella As String = NuovoArchivio()
+        Dim NomeFile As String = Path.Combine(Cartella, "IT09876543217_00A1B.xml")
+        File.WriteAllText(NomeFile,
+            "<?xml version=""1.0"" encoding=""UTF-8""?>" &
+            "<p:FatturaElettronica versione=""FPR12"" xmlns:p=""http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2"">" &
+            "<FatturaElettronicaHeader><DatiTrasmissione><IdTrasmittente><IdPaese>IT</IdPaese><IdCodice>09876543217</IdCodice></IdTrasmittente><ProgressivoInvio>00A1B</ProgressivoInvio><FormatoTrasmissione>FPR12</FormatoTrasmissione><CodiceDestinatario>KRRH6B9</CodiceDestinatario></DatiTrasmissione>" &
+            "<CedentePrestatore><DatiAnagrafici><IdFiscaleIVA><IdPaese>IT</IdPaese><IdCodice>09876543217</IdCodice></IdFiscaleIVA><CodiceFiscale>09876543217</CodiceFiscale><Anagrafica><Denominazione>Ferramenta Neri Snc</Denominazione></Anagrafica><RegimeFiscale>RF01</RegimeFiscale></DatiAnagrafici>" &
+            "<Sede><Indirizzo>Via Po</Indirizzo><NumeroCivico>5</NumeroCivico><CAP>40121</CAP><Comune>Bologna</Comune><Provincia>BO</Provincia><Nazione>IT</Nazione></Sede></CedentePrestatore>" &
+            "<CessionarioCommittente><DatiAnagrafici><IdFiscaleIVA><IdPaese>IT</IdPaese><IdCodice>01234567897</IdCodice></IdFiscaleIVA><Anagrafica><Denominazione>Officina Verdi Srl</Denominazione></Anagrafica></DatiAnagrafici>" &
+            "<Sede><Indirizzo>Via Roma 1</Indirizzo><CAP>20100</CAP><Comune>Milano</Comune><Provincia>MI</Provincia><Nazione>IT</Nazione></Sede></CessionarioCommittente></FatturaElettronicaHeader>" &
+            "<FatturaElettronicaBody><DatiGenerali><DatiGeneraliDocumento><TipoDocumento>TD01</TipoDocumento><Divisa>EUR</Divisa><Data>2024-02-20</Data><Numero>118/B</Numero><ImportoTotaleDocumento>183.00</ImportoTotaleDocumento></DatiGeneraliDocumento></DatiGenerali>" &
+            "<DatiBeniServizi><DettaglioLinee><NumeroLinea>1</NumeroLinea><CodiceArticolo><CodiceTipo>CodArt</CodiceTipo><CodiceValore>VT-10</CodiceValore></CodiceArticolo><Descrizione>Viti M6</Descrizione><Quantita>100.00</Quantita><UnitaMisura>pz</UnitaMisura><PrezzoUnitario>1.00</PrezzoUnitario><PrezzoTotale>100.00</PrezzoTotale><AliquotaIVA>22.00</AliquotaIVA></DettaglioLinee>" &
+            "<DettaglioLinee><NumeroLinea>2</NumeroLinea><Descrizione>Trapano</Descrizione><Quantita>1.00</Quantita><PrezzoUnitario>50.00</PrezzoUnitario><PrezzoTotale>50.00</PrezzoTotale><AliquotaIVA>22.00</AliquotaIVA></DettaglioLinee>" &
+            "<DatiRiepilogo><AliquotaIVA>22.00</AliquotaIVA><ImponibileImporto>150.00</ImponibileImporto><Imposta>33.00</Imposta><EsigibilitaIVA>I</EsigibilitaIVA></DatiRiepilogo></DatiBeniServizi>" &
+            "<DatiPagamento><CondizioniPagamento>TP02</CondizioniPagamento><DettaglioPagamento><ModalitaPagamento>MP05</ModalitaPagamento><DataScadenzaPagamento>2024-03-31</DataScadenzaPagamento><ImportoPagamento>183.00</ImportoPagamento></DettaglioPagamento></DatiPagamento>" &
+            "</FatturaElettronicaBody></p:FatturaElettronica>")
+
+        ' Fatture elettroniche, Importazione: the window loads the file and offers the supplier document types.
+        Dim Codice As String = ""
+        Dim Indice As Long
+        Dim Motivo As String = ""
+        Dim Messaggi = MessaggiDurante(Sub()
+                                           Moduli.F_ImportazioneDocumentiXML.Dispose()
+                                           Moduli.F_ImportazioneDocumentiXML.FileDaImportare = NomeFile
+                                           Moduli.F_ImportazioneDocumentiXML.Show()
+                                           System.Windows.Forms.Application.DoEvents()
+                                           Assert.Equal(2, Moduli.F_ImportazioneDocumentiXML.Griglia.RowCount)
+                                           Codice = Trim(Moduli.F_ImportazioneDocumentiXML.TipoDocumento.Text.Split("-"c)(0))
+                                           Indice = F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo)
+                                           Moduli.F_ImportazioneDocumentiXML.Close()
+                                       End Sub)
+        Assert.Empty(Messaggi)
+        Assert.True(Indice > 0, Motivo)
+        Assert.Equal(Codice, CStr(Scalare("SELECT CodiceDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
+        Assert.Equal("Ferramenta Neri Snc", CStr(Scalare("SELECT RagioneSociale FROM TabellaDocumenti WHERE Indice = ?", Indice)))
+        Assert.Equal("118/B", CStr(Scalare("SELECT NumeroRiferimento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
+        Assert.Equal(183.0, CDbl(Scalare("SELECT TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
+        Assert.Equal(2, CInt(Scalare("SELECT count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(150.0, CDbl(Scalare("SELECT sum(Totale) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal("22", CStr(Scalare("SELECT CodiceIva FROM TabellaRighe WHERE IndiceDocumento = ? AND Codice = 'VT-10'", Indice)))
+        Assert.Equal(33.0, CDbl(Scalare("SELECT Importo FROM TabellaIvaDelDocumento WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(183.0, CDbl(Scalare("SELECT ImportoScadenza FROM TabellaScadenzeDocumenti WHERE IndiceDocumento = ?", Indice)))
+        ' The same supplier document is not registered twice.
+        Assert.Equal(0L, F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo))
+        Assert.Contains("già importato", Motivo)
+        ConnessioneDB.Close()
+    End Sub
+
+End Class
