@@ -978,7 +978,10 @@ Namespace OleDb
                     Rebuild(c, table, Nothing, Nothing, cd.Name)
                 Else
                     Exec(c, "ALTER TABLE " & Q(table) & " ADD COLUMN " & Q(cd.Name) & " " & cd.Decl)
-                    If cols.Exists(Function(x) x(0) = Placeholder) Then Exec(c, "ALTER TABLE " & Q(table) & " DROP COLUMN " & Q(Placeholder))
+                    If cols.Exists(Function(x) x(0) = Placeholder) Then
+                        DropTriggers(c, table)
+                        Exec(c, "ALTER TABLE " & Q(table) & " DROP COLUMN " & Q(Placeholder))
+                    End If
                     RefreshTriggers(c, table)
                 End If
                 Return 0

@@ -26,6 +26,12 @@ Public Class StartTests
         Assert.Equal("Amministratore", g_Utente)
         Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
         Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
+        Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
+
+        ' Only the session-ending paths may close the main window; closing it stops its timers.
+        g_PuoiChiudereFormPrimoAvvio = True
+        Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
+        g_PuoiChiudereFormPrimoAvvio = False
     End Sub
 
 End Class

@@ -2,6 +2,19 @@
 ' program keeps its state in modules, so the tests run one after the other.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 <Assembly: TestFramework("Sollerix.Tests.AmbienteDiProva", "Sollerix.Tests")>
+<Assembly: TestCollectionOrderer("Sollerix.Tests.PrimaLAvvio", "Sollerix.Tests")>
+
+''' <summary>
+''' The start tests run first, on the new machine that AmbienteDiProva makes; the others follow in
+''' name order.
+''' </summary>
+Public Class PrimaLAvvio
+    Implements ITestCollectionOrderer
+
+    Public Function OrderTestCollections(testCollections As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return testCollections.OrderBy(Function(c) If(c.DisplayName.Contains("StartTests"), "", c.DisplayName))
+    End Function
+End Class
 
 ''' <summary>
 ''' Made before any test runs: the home that Sollerix.runsettings gives the test host (the user's
