@@ -168,9 +168,6 @@ Partial Public Class F_PrimoAvvio
             ColumnDescrizioneLinkStart.DefaultCellStyle.Font =
             New Font("Arial", 9, FontStyle.Underline)
             ColumnDescrizioneLinkStart.Width = 250
-            ColumnDescrizioneLinkStart.ActiveLinkColor = Color.Red
-            ColumnDescrizioneLinkStart.LinkColor = Color.FromArgb(1, 103, 186)
-            ColumnDescrizioneLinkStart.VisitedLinkColor = Color.FromArgb(1, 103, 186)
 
             Dim ColumnLinkStart As New DataGridViewTextBoxColumn
             ColumnLinkStart.DataPropertyName = "Link"
@@ -183,6 +180,10 @@ Partial Public Class F_PrimoAvvio
             GrigliaStart.Columns.Insert(0, ColumnIndiceLinkStart)
             GrigliaStart.Columns.Insert(1, ColumnPallinoLinkStart)
             GrigliaStart.Columns.Insert(2, ColumnDescrizioneLinkStart)
+            ' The link colours are set once the column is in the grid: Mono's column needs its grid for them.
+            ColumnDescrizioneLinkStart.ActiveLinkColor = Color.Red
+            ColumnDescrizioneLinkStart.LinkColor = Color.FromArgb(1, 103, 186)
+            ColumnDescrizioneLinkStart.VisitedLinkColor = Color.FromArgb(1, 103, 186)
             GrigliaStart.Columns.Insert(3, ColumnLinkStart)
 
             GrigliaStart.DataSource = ds.Tables("TabellaLinkStart").DefaultView
@@ -330,7 +331,7 @@ Partial Public Class F_PrimoAvvio
         DimensionaGrigliaSezioni()
         AggiornareContenutiGroupBoxInfoAvvio = True
         CaricaContenutiGroupBoxInfo()
-        If PanelInfo.TabPages.Contains(TabPageAndamento) And Grafico.ChartAreas.Count > 0 Then
+        If PanelInfo.TabPages.Contains(TabPageAndamento) Then
             ValorizzaValoriAndamento()
             DimensionaGriglia()
             DimensionaGrigliaAnniMesi()

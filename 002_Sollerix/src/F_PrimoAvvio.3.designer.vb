@@ -265,33 +265,27 @@ Partial Class F_PrimoAvvio
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Grafico.BorderlineColor = System.Drawing.Color.DarkGray
-        ' Mono's chart has no border skin (BorderSkin is Nothing there).
-        If Me.Grafico.BorderSkin IsNot Nothing Then
-            Me.Grafico.BorderSkin.BackColor = System.Drawing.Color.WhiteSmoke
-            Me.Grafico.BorderSkin.BorderColor = System.Drawing.Color.Transparent
-        End If
-        ' Mono's chart leaves the axes Nothing; the area and the series are set up where the chart has them.
-        If ChartArea1.AxisY IsNot Nothing Then
-            ChartArea1.AxisY.Enabled = System.Windows.Forms.DataVisualization.Charting.AxisEnabled.[False]
-            ChartArea1.AxisY.IsLabelAutoFit = False
-            ChartArea1.AxisY.LabelStyle.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            ChartArea1.AxisY.LabelStyle.Format = "###,###,##0 €"
-            ChartArea1.AxisY.TitleFont = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            ChartArea1.BorderColor = System.Drawing.Color.WhiteSmoke
-            ChartArea1.BorderWidth = 5
-            ChartArea1.Name = "ChartArea1"
-            Me.Grafico.ChartAreas.Add(ChartArea1)
-            Me.Grafico.Location = New System.Drawing.Point(5, 47)
-            Me.Grafico.Name = "Grafico"
-            Series1.ChartArea = "ChartArea1"
-            Series1.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.SplineArea
-            Series1.Color = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
-            Series1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            Series1.Label = "#VALX{N2}"
-            Series1.Name = "Vendite"
-            Series1.YValuesPerPoint = 6
-            Me.Grafico.Series.Add(Series1)
-        End If
+        Me.Grafico.BorderSkin.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Grafico.BorderSkin.BorderColor = System.Drawing.Color.Transparent
+        ChartArea1.AxisY.Enabled = System.Windows.Forms.DataVisualization.Charting.AxisEnabled.[False]
+        ChartArea1.AxisY.IsLabelAutoFit = False
+        ChartArea1.AxisY.LabelStyle.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartArea1.AxisY.LabelStyle.Format = "###,###,##0 €"
+        ChartArea1.AxisY.TitleFont = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ChartArea1.BorderColor = System.Drawing.Color.WhiteSmoke
+        ChartArea1.BorderWidth = 5
+        ChartArea1.Name = "ChartArea1"
+        Me.Grafico.ChartAreas.Add(ChartArea1)
+        Me.Grafico.Location = New System.Drawing.Point(5, 47)
+        Me.Grafico.Name = "Grafico"
+        Series1.ChartArea = "ChartArea1"
+        Series1.ChartType = System.Windows.Forms.DataVisualization.Charting.SeriesChartType.SplineArea
+        Series1.Color = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
+        Series1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Series1.Label = "#VALX{N2}"
+        Series1.Name = "Vendite"
+        Series1.YValuesPerPoint = 6
+        Me.Grafico.Series.Add(Series1)
         Me.Grafico.Size = New System.Drawing.Size(1081, 221)
         Me.Grafico.TabIndex = 151
         Me.Grafico.Text = "Chart1"

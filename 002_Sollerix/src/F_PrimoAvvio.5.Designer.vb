@@ -657,7 +657,7 @@ Partial Class F_PrimoAvvio
         Me.GroupBox14.PerformLayout()
         CType(Me.GrigliaAnniMesi, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GrigliaPerGrafico, System.ComponentModel.ISupportInitialize).EndInit()
-        If Me.Grafico.BorderSkin IsNot Nothing Then CType(Me.Grafico, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Grafico, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox13.ResumeLayout(False)
         Me.GroupBox13.PerformLayout()
         CType(Me.ImmagineAndamentoAcquisti, System.ComponentModel.ISupportInitialize).EndInit()

@@ -525,7 +525,7 @@ Partial Class F_PrimoAvvio
         CType(Me.GrigliaScadenzeAutomezziAziendali, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GrigliaAnniMesi, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GrigliaPerGrafico, System.ComponentModel.ISupportInitialize).BeginInit()
-        If Me.Grafico.BorderSkin IsNot Nothing Then CType(Me.Grafico, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Grafico, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ImmagineAndamentoAcquisti, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox8, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ImmagineAndamentoVendite, System.ComponentModel.ISupportInitialize).BeginInit()
