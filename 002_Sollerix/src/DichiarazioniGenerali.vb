@@ -65,17 +65,6 @@ Module DichiarazioniGenerali
     ''' query unless they are URL-encoded first.
     ''' </summary>
     Public PaginaHtmlAttivazione As String = "https://www.gestionale.example/services/attivazione2015.php?k="
-    ''' <summary>
-    ''' Declare looks for msldbusr.dll only on the first call, so a missing DLL shows up as an
-    ''' exception at that call and not at startup. Without Unicode or Auto, Declare passes strings
-    ''' as ANSI.
-    ''' </summary>
-    Public Declare Function LDBUser_GetUsers Lib "msldbusr.dll" (ByRef lpszUserBuffer() As String, ByRef lpszFilename As String, ByVal nOptions As Integer) As Short
-    ''' <summary>
-    ''' Uses the same DLL and the same ANSI string passing as LDBUser_GetUsers, so it fails the same
-    ''' way if the DLL is missing.
-    ''' </summary>
-    Public Declare Function LDBUser_GetError Lib "msldbusr.dll" (ByVal nErrorNo As Integer) As String
     Public g_PercorsoFileIniElencoCloudCode As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Sollerix\ElencoCloudCode.ini"
 
 

@@ -79,6 +79,7 @@ Namespace OleDb
         Public Overrides Sub Open()
             If _state = ConnectionState.Open Then Throw New InvalidOperationException("The connection was not closed. The connection's current state is open.")
             JetSql.OpenConnection(Me)
+            If Not SqlServer Then LockFile.Entra(FilePath)
             _state = ConnectionState.Open
             OnStateChange(New StateChangeEventArgs(ConnectionState.Closed, ConnectionState.Open))
         End Sub
@@ -91,6 +92,7 @@ Namespace OleDb
             End If
             CurrentTx = Nothing
             If _state = ConnectionState.Open Then
+                If Not SqlServer Then LockFile.Esce(FilePath)
                 _state = ConnectionState.Closed
                 OnStateChange(New StateChangeEventArgs(ConnectionState.Open, ConnectionState.Closed))
             End If
