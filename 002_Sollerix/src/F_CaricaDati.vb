@@ -3,6 +3,13 @@
 ''' company images, while they are loaded again: it stays up for a moment, then closes itself.
 ''' </summary>
 Public Class F_CaricaDati
+    Inherits F_Attesa
+
+    Public Sub New()
+        MyBase.New()
+        Me.Name = "F_CaricaDati"
+        Me.Messaggio.Text = "Caricamento dati in corso, attendere..."
+    End Sub
 
     Private Sub F_CaricaDati_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Refresh()

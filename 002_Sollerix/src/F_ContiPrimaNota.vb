@@ -7,13 +7,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class F_ContiPrimaNota
 
-    Private Sub F_ContiPrimaNota_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
-        AggiornaGriglia()
-        PulisciCampi()
-    End Sub
-
-    Sub AggiornaGriglia()
+    Public Overrides Sub AggiornaGriglia()
         Dim Comando As New OleDbCommand("Select Indice, Conto, SaldoIniziale, DataSaldo FROM TabellaContiPrimaNota ORDER BY Conto", ConnessioneDB)
         Dim ds As New DataSet
         Dim da As New OleDbDataAdapter(Comando)
@@ -29,7 +23,7 @@ Public Class F_ContiPrimaNota
         Griglia.ClearSelection()
     End Sub
 
-    Sub PulisciCampi()
+    Public Overrides Sub PulisciCampi()
         IndiceConto.Text = ""
         NomeConto.Text = ""
         SaldoInizialeConto.Text = ""
@@ -134,15 +128,5 @@ Public Class F_ContiPrimaNota
         AggiornaGriglia()
         PulisciCampi()
     End Sub
-
-    Private Sub Chiudi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chiudi.Click
-        Me.Close()
-    End Sub
-
-    ''' <summary>A database or grid value as text: "" for Nothing and DBNull.</summary>
-    Private Function Testo(ByVal Valore As Object) As String
-        If IsNothing(Valore) OrElse IsDBNull(Valore) Then Return ""
-        Return CStr(Valore)
-    End Function
 
 End Class

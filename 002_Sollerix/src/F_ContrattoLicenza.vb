@@ -3,6 +3,14 @@
 ''' program's folder when that file is there.
 ''' </summary>
 Public Class F_ContrattoLicenza
+    Inherits F_FinestraTesto
+
+    Public Sub New()
+        MyBase.New()
+        DimensioniTesto(600, 400)
+        Me.Name = "F_ContrattoLicenza"
+        Me.Text = "Sollerix    -    Termini e condizioni"
+    End Sub
 
     Private Sub F_ContrattoLicenza_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
@@ -16,10 +24,6 @@ Public Class F_ContrattoLicenza
                          "Il programma è fornito ""così com'è"", senza garanzie di alcun tipo, esplicite o implicite."
         End If
         Testo.SelectionLength = 0
-    End Sub
-
-    Private Sub Chiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chiudi.Click
-        Me.Close()
     End Sub
 
 End Class

@@ -2,6 +2,13 @@
 ''' Lists what the program refuses while no licence is active (g_Attivato = False).
 ''' </summary>
 Public Class F_LimitiDemo
+    Inherits F_FinestraTesto
+
+    Public Sub New()
+        MyBase.New()
+        Me.Name = "F_LimitiDemo"
+        Me.Text = "Sollerix    -    Limiti versione DEMO"
+    End Sub
 
     Private Sub F_LimitiDemo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
@@ -14,10 +21,6 @@ Public Class F_LimitiDemo
                      "Per rimuovere le limitazioni attivare una licenza."
         If g_Attivato = True Then Testo.Text = "Licenza attiva: nessuna limitazione." & vbCrLf & vbCrLf & Testo.Text
         Testo.SelectionLength = 0
-    End Sub
-
-    Private Sub Chiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Chiudi.Click
-        Me.Close()
     End Sub
 
 End Class

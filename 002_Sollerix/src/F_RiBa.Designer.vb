@@ -1,28 +1,10 @@
 ' Layout of F_RiBa: bank receipts to collect (TabellaRiba).
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class F_RiBa
-    Inherits System.Windows.Forms.Form
-
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
-    Private components As System.ComponentModel.IContainer
+    Inherits F_ElencoPeriodo
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container()
-        Me.LabelDal = New System.Windows.Forms.Label()
-        Me.Dal = New System.Windows.Forms.TextBox()
-        Me.LabelAl = New System.Windows.Forms.Label()
-        Me.Al = New System.Windows.Forms.TextBox()
         Me.LabelBanca = New System.Windows.Forms.Label()
         Me.CodiceBanca = New System.Windows.Forms.ComboBox()
         Me.Banca = New System.Windows.Forms.TextBox()
@@ -30,48 +12,17 @@ Partial Class F_RiBa
         Me.NascondiEsportateStampate = New System.Windows.Forms.CheckBox()
         Me.LabelData = New System.Windows.Forms.Label()
         Me.Data = New System.Windows.Forms.TextBox()
-        Me.Aggiorna = New System.Windows.Forms.Button()
         Me.SelezionaTutte = New System.Windows.Forms.Button()
-        Me.Stampa = New System.Windows.Forms.Button()
         Me.Griglia = New System.Windows.Forms.DataGridView()
         Me.TotaleSelezionate = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
-        'LabelDal
+        'Aggiorna, Stampa (of F_ElencoPeriodo) on the second row
         '
-        Me.LabelDal.Location = New System.Drawing.Point(8, 10)
-        Me.LabelDal.Size = New System.Drawing.Size(30, 18)
-        Me.LabelDal.TabIndex = 0
-        Me.LabelDal.Name = "LabelDal"
-        Me.LabelDal.Text = "Dal"
-        Me.Controls.Add(Me.LabelDal)
-        '
-        'Dal
-        '
-        Me.Dal.Location = New System.Drawing.Point(40, 7)
-        Me.Dal.Size = New System.Drawing.Size(90, 21)
-        Me.Dal.TabIndex = 1
-        Me.Dal.Name = "Dal"
-        Me.Dal.Text = ""
-        Me.Controls.Add(Me.Dal)
-        '
-        'LabelAl
-        '
-        Me.LabelAl.Location = New System.Drawing.Point(136, 10)
-        Me.LabelAl.Size = New System.Drawing.Size(20, 18)
-        Me.LabelAl.TabIndex = 2
-        Me.LabelAl.Name = "LabelAl"
-        Me.LabelAl.Text = "Al"
-        Me.Controls.Add(Me.LabelAl)
-        '
-        'Al
-        '
-        Me.Al.Location = New System.Drawing.Point(158, 7)
-        Me.Al.Size = New System.Drawing.Size(90, 21)
-        Me.Al.TabIndex = 3
-        Me.Al.Name = "Al"
-        Me.Al.Text = ""
-        Me.Controls.Add(Me.Al)
+        Me.Aggiorna.Location = New System.Drawing.Point(452, 32)
+        Me.Aggiorna.TabIndex = 11
+        Me.Stampa.Location = New System.Drawing.Point(756, 32)
+        Me.Stampa.TabIndex = 13
         '
         'LabelBanca
         '
@@ -139,16 +90,6 @@ Partial Class F_RiBa
         Me.Data.Text = ""
         Me.Controls.Add(Me.Data)
         '
-        'Aggiorna
-        '
-        Me.Aggiorna.Location = New System.Drawing.Point(452, 32)
-        Me.Aggiorna.Size = New System.Drawing.Size(100, 26)
-        Me.Aggiorna.TabIndex = 11
-        Me.Aggiorna.Name = "Aggiorna"
-        Me.Aggiorna.Text = "Aggiorna"
-        Me.Aggiorna.UseVisualStyleBackColor = True
-        Me.Controls.Add(Me.Aggiorna)
-        '
         'SelezionaTutte
         '
         Me.SelezionaTutte.Location = New System.Drawing.Point(558, 32)
@@ -158,16 +99,6 @@ Partial Class F_RiBa
         Me.SelezionaTutte.Text = "Seleziona tutte"
         Me.SelezionaTutte.UseVisualStyleBackColor = True
         Me.Controls.Add(Me.SelezionaTutte)
-        '
-        'Stampa
-        '
-        Me.Stampa.Location = New System.Drawing.Point(756, 32)
-        Me.Stampa.Size = New System.Drawing.Size(100, 26)
-        Me.Stampa.TabIndex = 13
-        Me.Stampa.Name = "Stampa"
-        Me.Stampa.Text = "Stampa"
-        Me.Stampa.UseVisualStyleBackColor = True
-        Me.Controls.Add(Me.Stampa)
         '
         'Griglia
         '
@@ -197,20 +128,13 @@ Partial Class F_RiBa
         '
         'F_RiBa
         '
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(864, 452)
-        Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "F_RiBa"
         Me.Text = "Sollerix    -    Ricevute Bancarie (RiBa)"
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
 
-    Friend WithEvents LabelDal As System.Windows.Forms.Label
-    Friend WithEvents Dal As System.Windows.Forms.TextBox
-    Friend WithEvents LabelAl As System.Windows.Forms.Label
-    Friend WithEvents Al As System.Windows.Forms.TextBox
     Friend WithEvents LabelBanca As System.Windows.Forms.Label
     Friend WithEvents CodiceBanca As System.Windows.Forms.ComboBox
     Friend WithEvents Banca As System.Windows.Forms.TextBox
@@ -218,9 +142,7 @@ Partial Class F_RiBa
     Friend WithEvents NascondiEsportateStampate As System.Windows.Forms.CheckBox
     Friend WithEvents LabelData As System.Windows.Forms.Label
     Friend WithEvents Data As System.Windows.Forms.TextBox
-    Friend WithEvents Aggiorna As System.Windows.Forms.Button
     Friend WithEvents SelezionaTutte As System.Windows.Forms.Button
-    Friend WithEvents Stampa As System.Windows.Forms.Button
     Friend WithEvents Griglia As System.Windows.Forms.DataGridView
     Friend WithEvents TotaleSelezionate As System.Windows.Forms.Label
 End Class

@@ -24,35 +24,23 @@ Public Class F_RiBa
         Lettore.Close()
         Data.Text = Today.ToShortDateString
         Caricamento = False
-        AggiornaGriglia()
+        AggiornaElenco()
     End Sub
 
     Private Sub CodiceBanca_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceBanca.SelectedIndexChanged
         Banca.Text = TrovaDatiBancaPropriaDaCodice(CodiceBanca.Text, "Banca")
         Iban.Text = TrovaDatiBancaPropriaDaCodice(CodiceBanca.Text, "Iban")
-        AggiornaGriglia()
+        AggiornaElenco()
     End Sub
 
     Private Sub NascondiEsportateStampate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NascondiEsportateStampate.CheckedChanged
-        AggiornaGriglia()
-    End Sub
-
-    Private Sub Aggiorna_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Aggiorna.Click
-        Dal.Text = ConvertiInData(Dal.Text) : If IsDateCris(Dal.Text) = False Then Dal.Text = ""
-        Al.Text = ConvertiInData(Al.Text) : If IsDateCris(Al.Text) = False Then Al.Text = ""
-        If IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
-            If CDate(Al.Text) < CDate(Dal.Text) Then
-                MsgBox("Attenzione la data finale è precedente alla data iniziale!", MsgBoxStyle.Exclamation)
-                Exit Sub
-            End If
-        End If
-        AggiornaGriglia()
+        AggiornaElenco()
     End Sub
 
     ''' <summary>
     ''' Lists the receipts with the same filters the print uses, with RibaSelezionata as a tick.
     ''' </summary>
-    Sub AggiornaGriglia()
+    Public Overrides Sub AggiornaElenco()
         If Caricamento Then Exit Sub
         Dim Comando As New OleDbCommand
         Dim Sql As String = "Select Indice, RibaSelezionata, DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, BancaCliente, IbanBancaCliente, CodiceBancaPropria, EsportataStampata FROM TabellaRiba WHERE Indice > 0 "
@@ -157,13 +145,7 @@ Public Class F_RiBa
         Dim Segna As New OleDbCommand("UPDATE TabellaRiba SET EsportataStampata = 1, RibaSelezionata = 0 WHERE RibaSelezionata = 1", ConnessioneDB)
         Segna.ExecuteNonQuery()
         If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Stampa RiBa", False)
-        AggiornaGriglia()
+        AggiornaElenco()
     End Sub
-
-    ''' <summary>A database or grid value as text: "" for Nothing and DBNull.</summary>
-    Private Function Testo(ByVal Valore As Object) As String
-        If IsNothing(Valore) OrElse IsDBNull(Valore) Then Return ""
-        Return CStr(Valore)
-    End Function
 
 End Class

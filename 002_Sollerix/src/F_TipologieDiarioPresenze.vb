@@ -8,17 +8,11 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class F_TipologieDiarioPresenze
 
-    Private Sub F_TipologieDiarioPresenze_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        If g_IconaFormImposta = True Then : Me.Icon = g_IconaForm : End If
-        AggiornaGriglia()
-        PulisciCampi()
-    End Sub
-
     Private Sub F_TipologieDiarioPresenze_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         CaricaVettoriTipologieDiarioPresenze()
     End Sub
 
-    Sub AggiornaGriglia()
+    Public Overrides Sub AggiornaGriglia()
         Dim Comando As New OleDbCommand("Select Indice, Ordinamento, Tipologia, Attiva FROM TabellaTipologieDiarioPresenze ORDER BY Ordinamento", ConnessioneDB)
         Dim ds As New DataSet
         Dim da As New OleDbDataAdapter(Comando)
@@ -32,7 +26,7 @@ Public Class F_TipologieDiarioPresenze
         Griglia.ClearSelection()
     End Sub
 
-    Sub PulisciCampi()
+    Public Overrides Sub PulisciCampi()
         IndiceTipologia.Text = ""
         Dim Prossimo As New OleDbCommand("Select max(Ordinamento) FROM TabellaTipologieDiarioPresenze", ConnessioneDB)
         Ordinamento.Text = CStr(Val(Testo(Prossimo.ExecuteScalar())) + 1)
@@ -132,15 +126,5 @@ Public Class F_TipologieDiarioPresenze
         AggiornaGriglia()
         PulisciCampi()
     End Sub
-
-    Private Sub Chiudi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chiudi.Click
-        Me.Close()
-    End Sub
-
-    ''' <summary>A database or grid value as text: "" for Nothing and DBNull.</summary>
-    Private Function Testo(ByVal Valore As Object) As String
-        If IsNothing(Valore) OrElse IsDBNull(Valore) Then Return ""
-        Return CStr(Valore)
-    End Function
 
 End Class

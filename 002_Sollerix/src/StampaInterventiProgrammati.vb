@@ -4,73 +4,11 @@
 ''' Descrizione3 description, Descrizione4 year - month.
 ''' </summary>
 Public Class StampaInterventiProgrammati
-    Inherits DataDynamics.ActiveReports.ActiveReport
-
-    Private WithEvents PageHeader1 As DataDynamics.ActiveReports.PageHeader
-    Private WithEvents Detail1 As DataDynamics.ActiveReports.Detail
-    Private WithEvents PageFooter1 As DataDynamics.ActiveReports.PageFooter
-    Private Intestazione_RagioneSociale As DataDynamics.ActiveReports.TextBox
-    Private Intestazione_Righe As DataDynamics.ActiveReports.TextBox
-    Dim reader As OleDb.OleDbDataReader
+    Inherits StampaColonneTabellaStampa
 
     Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-    End Sub
-
-    Private Sub InitializeComponent()
-        Me.PageHeader1 = New DataDynamics.ActiveReports.PageHeader
-        Me.Detail1 = New DataDynamics.ActiveReports.Detail
-        Me.PageFooter1 = New DataDynamics.ActiveReports.PageFooter
-        Me.PageHeader1.Name = "PageHeader1"
-        Me.PageHeader1.Height = 1.1!
-        Me.Detail1.Name = "Detail1"
-        Me.Detail1.Height = 0.2!
-        Me.PageFooter1.Name = "PageFooter1"
-        Me.PageFooter1.Height = 0.25!
-
-        Me.Intestazione_RagioneSociale = CampoStampa("Intestazione_RagioneSociale", "", 0, 0, 5.0!, "font-size: 12pt; font-weight: bold")
-        Me.Intestazione_Righe = CampoStampa("Intestazione_Righe", "", 0, 0.25!, 5.0!)
-        Me.PageHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Intestazione_RagioneSociale, Me.Intestazione_Righe, _
-            EtichettaStampa("Titolo", "Interventi programmati", 0, 0.62!, 4.0!, "font-size: 11pt; font-weight: bold"), _
-            EtichettaStampa("LabelRagioneSociale", "Ragione sociale", 0, 0.88!, 2.4!), EtichettaStampa("LabelPresso", "c/o", 2.4!, 0.88!, 1.4!), _
-            EtichettaStampa("LabelDescrizione", "Descrizione", 3.8!, 0.88!, 2.5!), EtichettaStampa("LabelPeriodo", "Anno - Mese", 6.3!, 0.88!, 0.97!), LineaStampa("LineaColonne", 1.08!, 7.27!)})
-
-        Me.Detail1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {CampoStampa("Descrizione1", "Descrizione1", 0, 0, 2.4!), CampoStampa("Descrizione2", "Descrizione2", 2.4!, 0, 1.4!), _
-            CampoStampa("Descrizione3", "Descrizione3", 3.8!, 0, 2.5!), CampoStampa("Descrizione4", "Descrizione4", 6.3!, 0, 0.97!)})
-
-        Dim Pagine As New DataDynamics.ActiveReports.ReportInfo
-        Pagine.Name = "Pagine"
-        Pagine.FormatString = "Pagina {PageNumber} di {PageCount}"
-        Pagine.Left = 5.27!
-        Pagine.Width = 2.0!
-        Pagine.Style = "font-size: 7pt; text-align: right"
-        Me.PageFooter1.Controls.Add(Pagine)
-
-        Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.A4
-        Me.PageSettings.PaperWidth = 8.27!
-        Me.PageSettings.PaperHeight = 11.69!
-        Me.PageSettings.Margins.Left = 0.5!
-        Me.PageSettings.Margins.Right = 0.5!
-        Me.PageSettings.Margins.Top = 0.4!
-        Me.PageSettings.Margins.Bottom = 0.4!
-        Me.PrintWidth = 7.27!
-        Me.Sections.Add(Me.PageHeader1)
-        Me.Sections.Add(Me.Detail1)
-        Me.Sections.Add(Me.PageFooter1)
-    End Sub
-
-    Private Sub StampaInterventiProgrammati_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
-        reader = LettoreStampa("Select * FROM TabellaStampa ORDER BY Indice", ConnessioneDBLSollerix)
-        Me.DataSource = reader
-    End Sub
-
-    Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
-        IntestazioneAziendaStampa(Intestazione_RagioneSociale, Intestazione_Righe)
-    End Sub
-
-    Private Sub StampaInterventiProgrammati_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
-        If reader IsNot Nothing Then reader.Close()
+        MyBase.New("Interventi programmati", New String() {"Ragione sociale", "c/o", "Descrizione", "Anno - Mese"}, _
+            New Single() {2.4!, 1.4!, 2.5!, 0.97!}, 4, False)
     End Sub
 
 End Class

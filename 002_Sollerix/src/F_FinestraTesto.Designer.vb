@@ -1,5 +1,7 @@
+' Layout shared by the read-only text windows F_Benvenuto, F_LimitiDemo, F_ContrattoLicenza and
+' F_VersioneDatabasePiuRecente (each sets its Name, Text and size in its Sub New).
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class F_VersioneDatabasePiuRecente
+Partial MustInherit Class F_FinestraTesto
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -30,31 +32,29 @@ Partial Class F_VersioneDatabasePiuRecente
         Me.Testo.Name = "Testo"
         Me.Testo.ReadOnly = True
         Me.Testo.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.Testo.Size = New System.Drawing.Size(440, 120)
+        Me.Testo.Size = New System.Drawing.Size(440, 180)
         Me.Testo.TabStop = False
         '
         'Chiudi
         '
         Me.Chiudi.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Chiudi.Location = New System.Drawing.Point(365, 138)
+        Me.Chiudi.Location = New System.Drawing.Point(365, 198)
         Me.Chiudi.Name = "Chiudi"
         Me.Chiudi.Size = New System.Drawing.Size(85, 27)
         Me.Chiudi.TabIndex = 0
         Me.Chiudi.Text = "Chiudi"
         '
-        'F_VersioneDatabasePiuRecente
+        'F_FinestraTesto
         '
         Me.AcceptButton = Me.Chiudi
         Me.CancelButton = Me.Chiudi
-        Me.ClientSize = New System.Drawing.Size(460, 175)
+        Me.ClientSize = New System.Drawing.Size(460, 235)
         Me.Controls.Add(Me.Testo)
         Me.Controls.Add(Me.Chiudi)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "F_VersioneDatabasePiuRecente"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Sollerix    -    Versione archivio"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

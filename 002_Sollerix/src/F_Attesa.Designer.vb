@@ -1,5 +1,7 @@
+' Layout shared by the "please wait" notices F_CaricaDati, F_ComunicazioneDataBaseWeb and
+' F_TestConnessioneSQL (each sets its Name and Messaggio in its Sub New).
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class F_TestConnessioneSQL
+Partial Public MustInherit Class F_Attesa
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -27,21 +29,19 @@ Partial Class F_TestConnessioneSQL
         Me.Messaggio.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Messaggio.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Bold)
         Me.Messaggio.Name = "Messaggio"
-        Me.Messaggio.Text = "Test di connessione al server in corso, attendere..."
         Me.Messaggio.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'TimerControllo
         '
         Me.TimerControllo.Interval = 250
         '
-        'F_TestConnessioneSQL
+        'F_Attesa
         '
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(340, 80)
         Me.ControlBox = False
         Me.Controls.Add(Me.Messaggio)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.Name = "F_TestConnessioneSQL"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Sollerix"
