@@ -349,7 +349,8 @@ Partial Public Class F_EsportazioneInvioXML
         If TipoDiPulsanteCliccato = "Invio" Or g_InviaEsportaFattura = "Invia" Then
             If ProgressivoInvioTrasmissione.Text = "" Then
 
-                ProgressivoInvioTrasmissione.Text = TrovaNuovoProgressivoFE()
+                ' Several invoices sent in one run (F_InvioMultiploFatture) must not share a second.
+                ProgressivoInvioTrasmissione.Text = If(g_InviaEsportaFattura <> "", TrovaNuovoProgressivoFEPerInvioMultiplo(), TrovaNuovoProgressivoFE())
 
                 'Tabella di Supporto
                 InserisciModificaCancellaProgressivo("Inserisci", ProgressivoInvioTrasmissione.Text, g_IndiceFatturaDaEsportareInviare, ProgressivoInvioTrasmissione.Text, TipoDocumento.Text & " n° " & NumeroDocumento.Text & SerieDocumento.Text & " del " & DataDocumento.Text)

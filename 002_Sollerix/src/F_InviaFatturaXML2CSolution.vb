@@ -107,7 +107,7 @@ Public Class F_InviaFatturaXML2CSolution
                 Dim Richiesta As New com.welretec.testfppa.GetFattureRequest()
                 Richiesta.DataInizio = Today.AddYears(-1)
                 Richiesta.DataInizioSpecified = True
-                Richiesta.DataFine = Today
+                Richiesta.DataFine = Today.AddDays(1).AddSeconds(-1)
                 Richiesta.DataFineSpecified = True
                 Dim Fatture() As com.welretec.testfppa.Fattura = Servizio.GetFattureParam(g_CodiceCliente2CSolution & "", System.Text.Encoding.ASCII.GetBytes(g_PasswordCifrata2CSolution & ""), "", Richiesta)
                 Tabella.Columns.Add("Identificativo SdI")

@@ -171,6 +171,8 @@ Public Class F_InvioMultiploFatture
         Griglia.Visible = False
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        ' Mono moves a current cell of the shown grid into a column being removed: none is kept.
+        Griglia.CurrentCell = Nothing
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         Griglia.AutoGenerateColumns = False
@@ -1010,6 +1012,15 @@ Public Class F_InvioMultiploFatture
             Exit Sub
         End If
 
+        InviaFattureSelezionate(NumeroDocumentiSelezionati)
+    End Sub
+
+    ''' <summary>
+    ''' The send itself, once Invia_Click's checks and confirmation have passed: every ticked row
+    ''' goes through F_EsportazioneInvioXML in its "Invia" mode, then the outcome is reported.
+    ''' </summary>
+    Public Sub InviaFattureSelezionate(ByVal NumeroDocumentiSelezionati As Integer)
+        Dim Indice As Integer
         ProgressBarMenu.Maximum = NumeroDocumentiSelezionati
         ProgressBarMenu.Value = 0
         Me.Enabled = False

@@ -1,4 +1,4 @@
-' Tests of the e-invoice jobs (E1 export, E2 send, E5 view, E6 import). Each makes a new archive
+' Tests of the e-invoice jobs (E1 export, E2 send, E3 several sent at once, E4 counter, E5 view, E6 import). Each makes a new archive
 ' with the program's own schema code and then runs the program's own forms and routines past the
 ' demo gate, as the menus and buttons run them.
 
@@ -61,7 +61,7 @@ Public Class EInvoiceTests
     ''' A sales invoice to a company, as F_Documenti saves it: two lines at 22% (3 x 100,00 and
     ''' 1 x 50,00), its VAT summary and one due date. Returns its Indice.
     ''' </summary>
-    Private Function NuovaFattura() As Long
+    Private Function NuovaFattura(Optional Numero As Integer = 7) As Long
         Dim Codice As String = CStr(Scalare("SELECT T.Codice FROM TabellaTipiDiDocumenti T INNER JOIN TabellaParametriDocumenti P ON P.CodiceDocumentoAssociato = T.Codice WHERE T.TipoDocumentoFatturaElettronica LIKE 'TD01%' AND P.DocumentoACliente = 1 AND P.Tipologia = 'Fattura'"))
         Dim Tipo As String = CStr(Scalare("SELECT Documento FROM TabellaTipiDiDocumenti WHERE Codice = ?", Codice))
         Dim Testata As New Dictionary(Of String, Object)
@@ -78,7 +78,7 @@ Public Class EInvoiceTests
         Next
         Testata("CodiceDocumento") = Codice
         Testata("TipoDocumento") = Tipo
-        Testata("NumeroDocumento") = 7
+        Testata("NumeroDocumento") = Numero
         Testata("DataDocumento") = New Date(2024, 3, 15)
         Testata("RagioneSociale") = "Bianchi Spa"
         Testata("Indirizzo") = "Corso Italia 10"
@@ -106,43 +106,29 @@ Public Class EInvoiceTests
         For Each Linea In {New Object() {"ART1", "Revisione impianto", "pz", 3.0, 100.0}, New Object() {"ART2", "Materiale di consumo", "pz", 1.0, 50.0}}
             Dim Totale As Double = CDbl(Linea(3)) * CDbl(Linea(4))
             InserisciRiga("TabellaRighe", New Dictionary(Of String, Object) From {
-                {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataDocumento", New Date(2024, 3, 15)},
+                {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", Numero}, {"DataDocumento", New Date(2024, 3, 15)},
                 {"Codice", Linea(0)}, {"Descrizione", Linea(1)}, {"UM", Linea(2)}, {"Qta", Linea(3)}, {"PrezzoUnitario", Linea(4)}, {"ScontoTEXT", ""}, {"Sconto1", 0}, {"Sconto2", 0},
                 {"CodiceIva", "22"}, {"ValoreIva", 22}, {"Totale", Totale}, {"Ritenuta", 0}, {"Enasarco", 0}, {"Articolo", 0}, {"Scarica", 0}, {"Seriale", ""},
                 {"Imponibile", Totale}, {"Iva", Totale * 0.22}, {"Ivato", Totale * 1.22}, {"NumeroLotto", ""}, {"CodiceMagazzino", ""}})
         Next
         InserisciRiga("TabellaIvaDelDocumento", New Dictionary(Of String, Object) From {
             {"IndiceDocumento", Indice}, {"Codice", "22"}, {"Valore", 22}, {"Imponibile", 350.0}, {"Importo", 77.0}, {"TotaleIvato", 427.0}, {"CodiceDocumento", Codice},
-            {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataDocumento", New Date(2024, 3, 15)}, {"EsigibilitaIva", "Immediata"}})
+            {"TipoDocumento", Tipo}, {"NumeroDocumento", Numero}, {"DataDocumento", New Date(2024, 3, 15)}, {"EsigibilitaIva", "Immediata"}})
         InserisciRiga("TabellaScadenzeDocumenti", New Dictionary(Of String, Object) From {
-            {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", 7}, {"DataScadenza", New Date(2024, 4, 30)}, {"ImportoScadenza", 427.0}})
+            {"IndiceDocumento", Indice}, {"CodiceDocumento", Codice}, {"TipoDocumento", Tipo}, {"NumeroDocumento", Numero}, {"DataScadenza", New Date(2024, 4, 30)}, {"ImportoScadenza", 427.0}})
         Return Indice
     End Function
 
 
     ''' <summary>
-    ''' Closes every message box the program opens while Azione runs (a modal dialog would stop the
-    ''' run under Xvfb) and returns their texts, so a test can check that none appeared.
+    ''' Answers every message box the program opens while Azione runs (a modal dialog would stop the
+    ''' run under Xvfb) and returns what they showed, so a test can check that none appeared.
     ''' </summary>
     Private Shared Function MessaggiDurante(Azione As Action) As List(Of String)
-        Dim Testi As New List(Of String)
-        Dim Orologio As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler Orologio.Tick, Sub()
-                                      For Each Finestra In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-                                          If Finestra.GetType().Name = "MessageBoxForm" Then
-                                              Dim Campo = Finestra.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                              Testi.Add(If(Campo Is Nothing, Finestra.Text, CStr(Campo.GetValue(Finestra))))
-                                              Finestra.Close()
-                                          End If
-                                      Next
-                                  End Sub
-        Orologio.Start()
-        Try
+        Using Risposta As New RispostaAutomatica()
             Azione()
-        Finally
-            Orologio.Stop()
-        End Try
-        Return Testi
+            Return Risposta.Titoli.Concat(Risposta.Testi).ToList()
+        End Using
     End Function
 
     ''' <summary>Numbers of an e-invoice element list (XML decimal points).</summary>
@@ -381,6 +367,138 @@ Public Class EInvoiceTests
         Assert.Equal(0L, F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo))
         Assert.Contains("già importato", Motivo)
         ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The hub stand-in started on a data folder inside Cartella, with the company's e-invoice
+    ''' account as the login stores it and FE_HUB_URL pointing the program's clients at it.
+    ''' </summary>
+    Private Shared Function HubConAccount(Cartella As String, ByRef DatiHub As String) As Process
+        Dim Indirizzo As String = ""
+        DatiHub = Path.Combine(Cartella, "Hub")
+        Dim Hub As Process = AvviaHub(DatiHub, Indirizzo)
+        Environment.SetEnvironmentVariable("FE_HUB_URL", Indirizzo)
+        g_CodiceCliente2CSolution = "C000123"
+        g_PasswordCifrata2CSolution = "Pw0rdCifrata"
+        g_IdentificativoAziendaleFatturaElettronica = "KRRH6B9"
+        g_PercorsoCartella2CSolFileDaInviareTemp = Path.Combine(Cartella, "DaInviare") & "\"
+        Directory.CreateDirectory(g_PercorsoCartella2CSolFileDaInviareTemp)
+        Return Hub
+    End Function
+
+    ''' <summary>
+    ''' E3: two invoices ticked in F_InvioMultiploFatture (Fatture elettroniche, Invio multiplo) and
+    ''' sent at once, as its Invia button does once confirmed: the hub holds both files, each with
+    ''' its own progressive, and each document records the progressive it was sent with.
+    ''' </summary>
+    <Fact>
+    Public Sub FattureInviateInBlocco()
+        Dim Cartella As String = NuovoArchivio()
+        Dim Indici As Long() = {NuovaFattura(7), NuovaFattura(8)}
+        Dim DatiHub As String = ""
+        Dim Hub As Process = HubConAccount(Cartella, DatiHub)
+        Try
+            Dim Righe As Integer
+            ' The closing question "open the error log?" is answered No, as nothing is to be opened here.
+            Using Risposta As New RispostaAutomatica(DialogResult.No)
+                Moduli.F_InvioMultiploFatture.Show()
+                System.Windows.Forms.Application.DoEvents()
+                Moduli.F_InvioMultiploFatture.Dal.Text = "01/01/2024"
+                Moduli.F_InvioMultiploFatture.AggiornaGriglia()
+                Righe = Moduli.F_InvioMultiploFatture.Griglia.RowCount
+                For Each Riga As System.Windows.Forms.DataGridViewRow In Moduli.F_InvioMultiploFatture.Griglia.Rows
+                    Riga.Cells(11).Value = 1
+                Next
+                Moduli.F_InvioMultiploFatture.InviaFattureSelezionate(Righe)
+                Moduli.F_InvioMultiploFatture.Close()
+            End Using
+            Assert.Equal(2, Righe)
+            Assert.True(ErroriFE() = "", ErroriFE())
+            Dim Inviate As String = Path.Combine(DatiHub, "C000123", "inviate")
+            Assert.Equal(2, Directory.GetFiles(Inviate, "*.xml").Length)
+            Dim Progressivi As New List(Of String)
+            For Each Indice In Indici
+                Dim Progressivo As String = CStr(Scalare("SELECT ProgressivoInvioFEInviato FROM TabellaDocumenti WHERE Indice = ?", Indice))
+                Assert.False(String.IsNullOrEmpty(Progressivo))
+                Progressivi.Add(Progressivo)
+            Next
+            Assert.NotEqual(Progressivi(0), Progressivi(1))
+            Dim Registrati As String = String.Join(vbLf, Directory.GetFiles(Inviate, "*.txt").Select(Function(f) File.ReadAllText(f)))
+            Assert.All(Progressivi, Sub(p) Assert.Contains("NomeFile=IT01234567897_" & p & ".xml", Registrati))
+        Finally
+            Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
+            Hub.Kill()
+            ConnessioneDB.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E4: the counter (F_InviaFatturaXML2CSolution in its "Contatore" mode opens F_ContatoreFE) takes
+    ''' the documents bought from the vendor's package list and subtracts what the hub holds in the
+    ''' interval: one invoice sent by the program and one received; the "Ricevute" mode lists the
+    ''' received one.
+    ''' </summary>
+    <Fact>
+    Public Sub ContatoreDaQuantoTieneIlHub()
+        Dim Cartella As String = NuovoArchivio()
+        Dim DatiHub As String = ""
+        Dim Hub As Process = HubConAccount(Cartella, DatiHub)
+        Try
+            ' The vendor's package list (SQL Server DBUtenti.PacchettiFE): 500 documents bought a month ago.
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Path.Combine(Cartella, "SQLServer"))
+            Using Server As New OleDb.OleDbConnection("Provider=sqloledb;Data Source=server;Initial Catalog=DBUtenti;User Id=u;Password=p;")
+                Server.Open()
+                Dim Comando As New OleDb.OleDbCommand("CREATE TABLE PacchettiFE (Indice int IDENTITY(1,1) PRIMARY KEY, IDOrdineAssociato nvarchar(50), PartitaIva nvarchar(20), CodiceLicenza nvarchar(50), DataAcquisto datetime, TipoAcquisto nvarchar(50), DataInizioLicenza datetime, DataFineLicenza datetime, DocumentiAcquistati int, Attivo int)", Server)
+                Comando.ExecuteNonQuery()
+                Comando = New OleDb.OleDbCommand("INSERT INTO PacchettiFE (IDOrdineAssociato, PartitaIva, CodiceLicenza, DataAcquisto, TipoAcquisto, DataInizioLicenza, DataFineLicenza, DocumentiAcquistati, Attivo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", Server)
+                For Each Valore In New Object() {"ORD1", g_PartitaIvaInseritaInConfigurazioni, "LIC1", Today.AddMonths(-1), "Pacchetto", Today.AddMonths(-1), Today.AddMonths(11), 500, 1}
+                    Comando.Parameters.AddWithValue("?", Valore)
+                Next
+                Comando.ExecuteNonQuery()
+            End Using
+            ' The NSO orders file that the NSO downloader keeps (none received).
+            g_PercorsoDBNSOSollerix = Path.Combine(Cartella, "DBNSO.mdb")
+            Dim Stringa As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoDBNSOSollerix & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
+            Dim Catalogo As New ADOX.Catalog()
+            Catalogo.Create(Stringa)
+            Using Ordini As New OleDb.OleDbConnection(Stringa)
+                Ordini.Open()
+                Dim Tabella As New OleDb.OleDbCommand("CREATE TABLE TabellaOrdiniRicevuti (Indice COUNTER PRIMARY KEY, CodiceUtente2C TEXT(50), Id TEXT(50), DataOrdine DATETIME)", Ordini)
+                Tabella.ExecuteNonQuery()
+            End Using
+
+            ' One invoice sent by the program, one received invoice waiting at the hub.
+            Assert.Empty(EsportazioneInvioAutomatica(NuovaFattura(), "Invia", g_PercorsoCartella2CSolFileDaInviareTemp))
+            Dim Ricevute As String = Path.Combine(DatiHub, "C000123", "ricevute")
+            Directory.CreateDirectory(Ricevute)
+            File.WriteAllText(Path.Combine(Ricevute, "IT09876543217_00A1B.xml"), "<?xml version=""1.0"" encoding=""UTF-8""?><p:FatturaElettronica versione=""FPR12"" xmlns:p=""http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2""/>")
+
+            Dim Residui As String = "", Utilizzati As String = "", RigheRicevute As Integer, NomeRicevuta As String = ""
+            Dim Messaggi = MessaggiDurante(Sub()
+                                               g_ChiChiamaFormInvio = "Contatore"
+                                               Moduli.F_InviaFatturaXML2CSolution.Show()
+                                               System.Windows.Forms.Application.DoEvents()
+                                               Residui = Moduli.F_ContatoreFE.DocumentiResidui.Text
+                                               Utilizzati = Moduli.F_ContatoreFE.DocumentiUtilizzati.Text
+                                               Moduli.F_ContatoreFE.Close()
+                                               g_ChiChiamaFormInvio = "Ricevute"
+                                               Moduli.F_InviaFatturaXML2CSolution.Show()
+                                               System.Windows.Forms.Application.DoEvents()
+                                               RigheRicevute = Moduli.F_InviaFatturaXML2CSolution.Griglia.RowCount
+                                               If RigheRicevute > 0 Then NomeRicevuta = CStr(Moduli.F_InviaFatturaXML2CSolution.Griglia.Rows(0).Cells(1).Value)
+                                               Moduli.F_InviaFatturaXML2CSolution.Close()
+                                           End Sub)
+            Assert.Empty(Messaggi)
+            Assert.Equal("498", Trim(Residui))
+            Assert.Equal("2", Trim(Utilizzati))
+            Assert.Equal(1, RigheRicevute)
+            Assert.Equal("IT09876543217_00A1B.xml", NomeRicevuta)
+        Finally
+            Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Nothing)
+            Hub.Kill()
+            ConnessioneDB.Close()
+        End Try
     End Sub
 
 End Class
