@@ -255,7 +255,7 @@ Partial Public Class F_Configurazioni
 
         Griglia.Visible = False
         Griglia.DataSource = Nothing
-        Griglia.RowCount = 1
+        Griglia.RowCount = 1 : Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
 

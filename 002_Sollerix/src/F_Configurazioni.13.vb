@@ -146,7 +146,7 @@ Partial Public Class F_Configurazioni
         ' refresh would add six more columns.
         GrigliaEnasarco.Visible = False
         GrigliaEnasarco.DataSource = Nothing
-        GrigliaEnasarco.RowCount = 1
+        GrigliaEnasarco.RowCount = 1 : GrigliaEnasarco.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaEnasarco.ColumnCount = 0
         GrigliaEnasarco.Refresh()
 

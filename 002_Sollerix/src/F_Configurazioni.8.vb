@@ -243,7 +243,7 @@ Partial Public Class F_Configurazioni
 
         GrigliaUtenti.Visible = False
         GrigliaUtenti.DataSource = Nothing
-        GrigliaUtenti.RowCount = 1
+        GrigliaUtenti.RowCount = 1 : GrigliaUtenti.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaUtenti.ColumnCount = 0
         GrigliaUtenti.Refresh()
         GrigliaUtenti.AutoGenerateColumns = False

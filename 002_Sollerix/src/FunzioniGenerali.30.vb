@@ -473,12 +473,14 @@ Partial Module FunzioniGenerali
     End Sub
 
     Sub ASZip(PercorsoDaComprimere As String, PercorsoDestinazioneFileZip As String)
-        ' Only files directly inside the folder are taken, not subfolders. Every entry goes to the
-        ' archive root.
+        ' The files of the folder go to the archive root, each subfolder under its own name.
         Dim fileList As String() = System.IO.Directory.GetFiles(PercorsoDaComprimere)
         Using zip As Ionic.Zip.ZipFile = New Ionic.Zip.ZipFile()
             For Each Elemento As String In fileList
                 zip.AddItem(Elemento, "")
+            Next
+            For Each Sottocartella As String In System.IO.Directory.GetDirectories(PercorsoDaComprimere)
+                zip.AddDirectory(Sottocartella, System.IO.Path.GetFileName(Sottocartella))
             Next
 
             zip.Save(PercorsoDestinazioneFileZip)

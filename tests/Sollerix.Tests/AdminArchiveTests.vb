@@ -1,0 +1,410 @@
+' Tests of the archive administration jobs (S2-S11): upgrade, new archive, configuration, users,
+' backup, compaction, archive maintenance, XML export, licence and SQL Server copy. Each makes a
+' new archive with the program's own schema code (Archivio.Nuovo), then runs the program's code as
+' its form or Accedi runs it.
+Public Class AdminArchiveTests
+
+    Private Shared Sub Esegui(Sql As String, ParamArray Valori() As Object)
+        Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
+        For Each Valore In Valori
+            Comando.Parameters.AddWithValue("?", Valore)
+        Next
+        Comando.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>The program's version, as F_SelezioneDatabase's Load sets it before any login.</summary>
+    Private Shared Sub VersioneDelProgramma()
+        If g_Versione = "" Then
+            Sollerix.My.MyProject.Forms.F_SelezioneDatabase.Show()
+            Application.DoEvents()
+            Sollerix.My.MyProject.Forms.F_SelezioneDatabase.Hide()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' S4: an archive stamped with an older version and lacking a column is brought to the
+    ''' current version at login (ControllaVersione, as Accedi calls it): the column is back.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioVecchioAggiornatoAllAccesso()
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        g_DBPercorso = Path.GetDirectoryName(Cartella)
+        g_DBNome = Path.GetFileName(Cartella)
+        Esegui("DELETE FROM TabellaVersione")
+        Esegui("INSERT INTO TabellaVersione (Versione) VALUES (?)", "5.0.0")
+        Esegui("ALTER TABLE TabellaAnagrafiche DROP COLUMN Bic")
+        Assert.ThrowsAny(Of Exception)(Function() Leggi("SELECT COUNT(Bic) FROM TabellaAnagrafiche"))
+
+        Using Risposte As New RispostaAutomatica()
+            Assert.True(ControllaVersione())
+        End Using
+
+        Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+        Assert.Equal(0, CInt(Leggi("SELECT COUNT(Bic) FROM TabellaAnagrafiche")))
+        Assert.True(g_EseguitoAggiornamentoDatabase)
+    End Sub
+
+    ''' <summary>
+    ''' S2: the maintenance menu's new archive. An archive "Sorgente" is made with its schema and
+    ''' listed; then "Copia" is made from it with its customers copied (INSERT ... IN '').
+    ''' </summary>
+    <Fact>
+    Public Sub NuovoArchivioConAnagraficheCopiate()
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Dim Sorgente As String = "Sorgente" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Copia As String = "Copia" & Guid.NewGuid().ToString("N").Substring(0, 6)
+
+        Using Risposte As New RispostaAutomatica()
+            Dim Crea As F_CreaNuovoArchivio = Sollerix.My.MyProject.Forms.F_CreaNuovoArchivio
+            Crea.Show()
+            Crea.NomeArchivio.Text = Sorgente
+            Crea.CreaArchivio.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(Risposte.Testi)
+        End Using
+        Dim FileSorgente As String = Path.Combine(Selezione.CartellaArchivi.Text, Sorgente, "dbms.mdb")
+        Assert.True(File.Exists(FileSorgente))
+        Assert.Contains(Sorgente, Selezione.DatabaseAccessSelezionato.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FileSorgente)
+            Connessione.Open()
+            Dim Comando As New OleDb.OleDbCommand("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", Connessione)
+            Comando.Parameters.AddWithValue("?", "C0001")
+            Comando.Parameters.AddWithValue("?", "Rossi Srl")
+            Comando.ExecuteNonQuery()
+        End Using
+
+        Using Risposte As New RispostaAutomatica()
+            Dim Crea As F_CreaNuovoArchivio = Sollerix.My.MyProject.Forms.F_CreaNuovoArchivio
+            Crea.Show()
+            Crea.NomeArchivio.Text = Copia
+            Crea.ImportaDatiDaArchivioEsistente.Checked = True
+            Crea.ListaArchiviOpzioniCreazioneNuovoArchivio.Text = Sorgente
+            Crea.ImportaAnagrafiche.Checked = True
+            Crea.CreaArchivio.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(Risposte.Testi)
+        End Using
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Selezione.CartellaArchivi.Text, Copia, "dbms.mdb"))
+            Connessione.Open()
+            Dim Comando As New OleDb.OleDbCommand("SELECT RagioneSociale FROM TabellaAnagrafiche WHERE Codice = ?", Connessione)
+            Comando.Parameters.AddWithValue("?", "C0001")
+            Assert.Equal("Rossi Srl", Comando.ExecuteScalar())
+            Comando = New OleDb.OleDbCommand("SELECT COUNT(*) FROM TabellaMagazzini", Connessione)
+            Assert.True(CInt(Comando.ExecuteScalar()) > 0)
+        End Using
+        Assert.Equal(Copia, Selezione.DatabaseAccessSelezionato.Text)
+    End Sub
+
+    ''' <summary>
+    ''' S6: Opzioni, Configurazioni. The company header, the price decimals and the withholding
+    ''' rate are saved to TabellaConfigurazioni row 1 and shown again when the form is reopened.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfigurazioniSalvateERilette()
+        Archivio.Nuovo()
+        Dim Configurazioni As F_Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+        Configurazioni.Show()
+        Application.DoEvents()
+        Configurazioni.RagioneSociale.Text = "Rossi Srl"
+        Configurazioni.Indirizzo.Text = "Via Roma 1"
+        Configurazioni.Cap.Text = "40100"
+        Configurazioni.Comune.Text = "Bologna"
+        Configurazioni.Provincia.Text = "BO"
+        Configurazioni.PIva.Text = "01234567890"
+        Configurazioni.DecimaliPrezzo.Text = "3"
+        Configurazioni.RitenutaAccontoProposta.Text = "20"
+        Using Risposte As New RispostaAutomatica()
+            Configurazioni.SalvaConfigurazione.PerformClick()
+            Application.DoEvents()
+            Assert.Empty(Risposte.Testi)
+        End Using
+        Assert.Equal("Rossi Srl", Leggi("SELECT RagioneSociale FROM TabellaConfigurazioni WHERE Indice = 1"))
+        Assert.Equal(3, CInt(Leggi("SELECT DecimaliPrezzo FROM TabellaConfigurazioni WHERE Indice = 1")))
+        Assert.Equal(20.0, CDbl(Leggi("SELECT RitenutaAccontoProposta FROM TabellaConfigurazioni WHERE Indice = 1")))
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            Configurazioni.Close()
+            Application.DoEvents()
+        End Using
+
+        Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+        Configurazioni.Show()
+        Application.DoEvents()
+        Assert.Equal("Rossi Srl", Configurazioni.RagioneSociale.Text)
+        Assert.Equal("Via Roma 1", Configurazioni.Indirizzo.Text)
+        Assert.Equal("Bologna", Configurazioni.Comune.Text)
+        Assert.Equal("3", Configurazioni.DecimaliPrezzo.Text)
+        Assert.Equal(20.0, ConvertiInNumero(Configurazioni.RitenutaAccontoProposta.Text))
+        Configurazioni.Close()
+    End Sub
+
+    ''' <summary>
+    ''' S5: a user "Mario" with a password and no stock permission is made in F_Configurazioni; in
+    ''' F_SelezioneUtente a wrong password is refused, the right one logs in, and the main window
+    ''' disables the stock menu (SettaPermessiUtente) while documents stay enabled.
+    ''' </summary>
+    <Fact>
+    Public Sub UtenteConPasswordEPermessi()
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        DBPath = g_DBNome
+        Dim Configurazioni As F_Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+        Configurazioni.Show()
+        Configurazioni.TabControl1.SelectedTab = Configurazioni.TabUtenti
+        Application.DoEvents()
+        Configurazioni.NomeUtente.Text = "Mario"
+        Configurazioni.PasswordUtente.Text = "abcd"
+        Configurazioni.ConfermaPasswordUtente.Text = "abcd"
+        Configurazioni.Attivo.Checked = True
+        Configurazioni.PermessiDocumenti.Checked = True
+        Configurazioni.PermessiMagazzino.Checked = False
+        Using Risposte As New RispostaAutomatica()
+            Configurazioni.InserisciUtente.PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal("abcd", Leggi("SELECT PasswordUtente FROM TabellaUtenti WHERE NomeUtente = ?", "Mario"))
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            Configurazioni.Close()
+            Application.DoEvents()
+        End Using
+
+        Dim Selezione As F_SelezioneUtente = Sollerix.My.MyProject.Forms.F_SelezioneUtente
+        Selezione.Show()
+        Application.DoEvents()
+        Assert.Contains("Mario", Selezione.Utente.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+        Selezione.Utente.Text = "Mario"
+        Assert.True(Selezione.PasswordUtente.Visible)
+        g_Utente = ""
+        Selezione.PasswordUtente.Text = "sbagliata"
+        Using Risposte As New RispostaAutomatica()
+            Selezione.CommandAccedi.PerformClick()
+            Application.DoEvents()
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.Equal("", g_Utente)
+
+        Selezione.PasswordUtente.Text = "abcd"
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            Selezione.CommandAccedi.PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal("Mario", g_Utente)
+        Dim Principale = Sollerix.My.MyProject.Forms.F_PrimoAvvio
+        Assert.True(Principale.Visible)
+        Assert.False(Principale.Magazzin.Enabled)
+        Assert.False(g_PermessiMagazzino)
+        Assert.True(g_PermessiDocumenti)
+
+        g_PuoiChiudereFormPrimoAvvio = True
+        Principale.Close()
+        g_PuoiChiudereFormPrimoAvvio = False
+        g_Utente = "Amministratore"
+    End Sub
+
+    ''' <summary>
+    ''' S7: F_Backup copies the archive folder under the name given; the end-of-session backup
+    ''' (EseguiBackupManuale, which TerminaSessione2 runs before it ends the program) zips a copy
+    ''' of the archive into the manual backups folder.
+    ''' </summary>
+    <Fact>
+    Public Sub BackupCopiaEZipDellArchivio()
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        g_DBPercorso = Path.GetDirectoryName(Cartella)
+        g_DBNome = Path.GetFileName(Cartella)
+        Dim Destinazione As String = Path.Combine(Path.GetTempPath(), "SollerixBackup_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Destinazione)
+
+        Dim Backup As F_Backup = Sollerix.My.MyProject.Forms.F_Backup
+        Backup.Show()
+        Backup.FolderBrowserDialog1.SelectedPath = Destinazione
+        Backup.PercorsoDestinazioneBackup.Text = Destinazione
+        Backup.NomeBackup.Text = "Copia"
+        Using Risposte As New RispostaAutomatica()
+            Backup.EseguiBackup.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2, Risposte.Titoli.Count)
+        End Using
+        Backup.Close()
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Cartella, "dbms.mdb")), File.ReadAllBytes(Path.Combine(Destinazione, "Copia", "dbms.mdb")))
+
+        ' The manual backups folder is a fixed "C:\" path, which Mono does not map to one place.
+        g_PercorsoBaseBackupManuali = Path.Combine(Destinazione, "Backup Manuali")
+        Directory.CreateDirectory(g_PercorsoBaseBackupManuali)
+        g_MetodoDiCompressioneFile = ""
+        Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.EseguiBackupManuale())
+        Dim Zip As String = Directory.GetFiles(g_PercorsoBaseBackupManuali, "Bak-*-" & g_DBNome & ".zip").Single()
+        Assert.Contains("dbms.mdb", System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(Zip)))
+    End Sub
+
+    ''' <summary>
+    ''' S8: Utility, Ottimizzazione. The documents dated before the date given are deleted, the
+    ''' later ones stay.
+    ''' </summary>
+    <Fact>
+    Public Sub CompattazioneCancellaDocumentiVecchi()
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        g_DBPercorso = Path.GetDirectoryName(Cartella)
+        g_DBNome = Path.GetFileName(Cartella)
+        Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, NumeroDocumento, DataDocumento) VALUES (?, ?, ?)", "FT", 1, New Date(2020, 1, 10))
+        Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, NumeroDocumento, DataDocumento) VALUES (?, ?, ?)", "FT", 2, New Date(2024, 5, 2))
+
+        Dim Compattazione As F_CompattazioneDatabase = Sollerix.My.MyProject.Forms.F_CompattazioneDatabase
+        Compattazione.Show()
+        Application.DoEvents()
+        Compattazione.Data.Text = "01/01/2023"
+        Using Risposte As New RispostaAutomatica()
+            Compattazione.EseguiCompattazione.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(4, Risposte.Titoli.Count)
+        End Using
+        ' The program asks to be restarted and closed the archive: it is opened again to check.
+        If ConnessioneDB.State = System.Data.ConnectionState.Closed Then ConnessioneDB.Open()
+        Assert.Equal(0, CInt(Leggi("SELECT COUNT(*) FROM TabellaDocumenti WHERE NumeroDocumento = ?", 1)))
+        Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaDocumenti WHERE NumeroDocumento = ?", 2)))
+        Assert.True(g_OttimizzaAlRiavvio)
+        g_OttimizzaAlRiavvio = False
+        Sollerix.My.MyProject.Forms.F_SelezioneDatabase.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' S3: in F_SelezioneDatabase's maintenance menu an archive is renamed (name typed in
+    ''' F_Password) and then compacted (JetEngine): the renamed folder is listed and selected, the
+    ''' compacted archive keeps its rows and its version is reset for the next login's upgrade.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioRinominatoEOttimizzato()
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Dim Nome As String = "Manut" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using Risposte As New RispostaAutomatica()
+            Dim Crea As F_CreaNuovoArchivio = Sollerix.My.MyProject.Forms.F_CreaNuovoArchivio
+            Crea.Show()
+            Crea.NomeArchivio.Text = Nome
+            Crea.CreaArchivio.PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal(Nome, Selezione.DatabaseAccessSelezionato.Text)
+
+        ' The user types the new name in F_Password and confirms.
+        Dim Digitazione As New Timer With {.Interval = 200}
+        AddHandler Digitazione.Tick, Sub()
+                                         Dim Richiesta = Sollerix.My.MyProject.Forms.F_Password
+                                         If Richiesta.Visible Then
+                                             Richiesta.ValoreProposto.Text = Nome & "R"
+                                             Richiesta.Conferma.PerformClick()
+                                         End If
+                                     End Sub
+        Digitazione.Start()
+        Selezione.RinominaToolStripMenuItem.PerformClick()
+        Digitazione.Stop()
+        Dim Cartella As String = Path.Combine(Selezione.CartellaArchivi.Text, Nome & "R")
+        Assert.True(File.Exists(Path.Combine(Cartella, "dbms.mdb")))
+        Assert.False(Directory.Exists(Path.Combine(Selezione.CartellaArchivi.Text, Nome)))
+        Assert.Equal(Nome & "R", Selezione.DatabaseAccessSelezionato.Text)
+
+        ' As after a login: the archive is stamped with the program's version.
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Cartella, "dbms.mdb"))
+            Connessione.Open()
+            Dim Comando As New OleDb.OleDbCommand("INSERT INTO TabellaVersione (Versione) VALUES (?)", Connessione)
+            Comando.Parameters.AddWithValue("?", g_Versione)
+            Comando.ExecuteNonQuery()
+        End Using
+        Using Risposte As New RispostaAutomatica()
+            Selezione.OttimizzaERiparaToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2, Risposte.Titoli.Count)
+        End Using
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Cartella, "dbms.mdb"))
+            Connessione.Open()
+            Assert.Equal("0", New OleDb.OleDbCommand("SELECT Versione FROM TabellaVersione", Connessione).ExecuteScalar())
+            Assert.True(CInt(New OleDb.OleDbCommand("SELECT COUNT(*) FROM TabellaMagazzini", Connessione).ExecuteScalar()) > 0)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' S10: Opzioni, Utility, Esporta Dati in XML. The file named in the save dialog holds the
+    ''' archive's tables, with a customer of the archive, and leaves out the configuration.
+    ''' </summary>
+    <Fact>
+    Public Sub EsportazioneDatiInXML()
+        Dim Cartella As String = Archivio.Nuovo()
+        g_DBNome = Path.GetFileName(Cartella)
+        Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", "C0009", "Bianchi Spa")
+        Dim FileXML As String = Path.Combine(Cartella, "Esportazione.xml")
+
+        ' The user types the file name in the save dialog and clicks Save.
+        Dim Digitazione As New Timer With {.Interval = 300}
+        AddHandler Digitazione.Tick, Sub()
+                                         For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then
+                                                 Dim Controlli As New List(Of Control)
+                                                 Dim Da As New Queue(Of Control)({Finestra})
+                                                 While Da.Count > 0
+                                                     Dim C = Da.Dequeue()
+                                                     Controlli.Add(C)
+                                                     For Each Figlio As Control In C.Controls
+                                                         Da.Enqueue(Figlio)
+                                                     Next
+                                                 End While
+                                                 Dim Nome = Controlli.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                 Dim Salva = Controlli.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+                                                 If Nome Is Nothing OrElse Salva Is Nothing Then Finestra.Close() : Continue For
+                                                 Nome.Text = FileXML
+                                                 Salva.PerformClick()
+                                             End If
+                                         Next
+                                     End Sub
+        Using Risposte As New RispostaAutomatica()
+            Digitazione.Start()
+            Sollerix.My.MyProject.Forms.F_PrimoAvvio.EsportDatiInXMLToolStripMenuItem.PerformClick()
+            Digitazione.Stop()
+            Application.DoEvents()
+        End Using
+        Dim Dati As New System.Data.DataSet
+        Dati.ReadXml(FileXML)
+        Assert.Equal(Path.GetFileName(Cartella), Dati.DataSetName)
+        Assert.Contains("Bianchi Spa", Dati.Tables("TabellaAnagrafiche").Rows.Cast(Of System.Data.DataRow)().Select(Function(r) r("RagioneSociale").ToString()))
+        Assert.Null(Dati.Tables("TabellaConfigurazioni"))
+    End Sub
+
+    ''' <summary>
+    ''' S9: F_Licenza's activation asks the licence server (the SQL Server stand-in, a local file
+    ''' under SOLLERIX_SQLSERVER_DIR, never a network address) for the code: its Licenze table
+    ''' knows no code, so the activation is refused and the archive stays in demo mode.
+    ''' </summary>
+    <Fact>
+    Public Sub LicenzaRifiutata()
+        Archivio.Nuovo()
+        g_Attivato = False
+        Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
+        Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
+        Using Connessione As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=DBUtenti;")
+            Connessione.Open()
+            Call New OleDb.OleDbCommand("CREATE TABLE Licenze (Licenza TEXT(255), RagioneSociale TEXT(255), PartitaIva TEXT(255), DataFattura DATETIME)", Connessione).ExecuteNonQuery()
+        End Using
+        IPServerPrincipaleSQL = "127.0.0.1,1433"
+
+        Dim Licenza As F_Licenza = Sollerix.My.MyProject.Forms.F_Licenza
+        Using Risposte As New RispostaAutomatica()
+            Licenza.Show()
+            Application.DoEvents()
+            Licenza.CodicePerAttivazione.Text = "ABCDEF123456"
+            Licenza.VerificaLicenza2()
+            Application.DoEvents()
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.False(g_Attivato)
+        Assert.Equal("", Licenza.CodicePerAttivazione.Text)
+        Assert.True(File.Exists(Path.Combine(Server, "dbutenti.db")))
+        Licenza.Close()
+        IPServerPrincipaleSQL = ""
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+    End Sub
+
+End Class
