@@ -119,6 +119,7 @@ Public Class F_CercaAnagrafica
         ' Clears the columns from the previous call so the five inserted below do not pile up on
         ' each keystroke.
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.AutoGenerateColumns = False
 

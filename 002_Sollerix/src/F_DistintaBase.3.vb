@@ -17,6 +17,7 @@ Partial Public Class F_DistintaBase
         ' does not allow ColumnCount to be set.
         GrigliaArticoli.DataSource = Nothing
         GrigliaArticoli.RowCount = 1
+        GrigliaArticoli.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaArticoli.ColumnCount = 0
         GrigliaArticoli.Refresh()
         ' Only the columns added below are shown. Without this, binding would add a column for
@@ -383,6 +384,7 @@ Partial Public Class F_DistintaBase
         GrigliaComponenti.DataSource = Nothing
         ' Setting RowCount to 1 drops the existing rows before the columns are removed.
         GrigliaComponenti.RowCount = 1
+        GrigliaComponenti.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaComponenti.ColumnCount = 0
         GrigliaComponenti.Refresh()
 

@@ -136,6 +136,7 @@ Public Class F_E_ElencoArticoli
         Griglia.Visible = False
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' Only the columns defined below are shown, not every field of Inserzioni.

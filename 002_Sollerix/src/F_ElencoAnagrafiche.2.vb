@@ -21,6 +21,7 @@ Partial Public Class F_ElencoAnagrafiche
         ' column, so the inserts below always start from an empty grid.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
 
         Griglia.Refresh()

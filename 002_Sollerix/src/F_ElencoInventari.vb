@@ -100,7 +100,7 @@ Public Class F_ElencoInventari
         ' DataSource must be cleared before RowCount and ColumnCount are set, because a bound grid
         ' does not accept them. Setting ColumnCount to 0 removes the columns from the previous
         ' call, so the Insert calls below do not duplicate them.
-        Griglia.DataSource = Nothing :  Griglia.RowCount = 1 :  Griglia.ColumnCount = 0 : Griglia.Refresh()
+        Griglia.DataSource = Nothing :  Griglia.RowCount = 1 : Griglia.CurrentCell = Nothing : Griglia.ColumnCount = 0 : Griglia.Refresh()
 
         Griglia.AutoGenerateColumns = False
         ' Indice > 0 keeps rows with a zero or negative index out of the list.

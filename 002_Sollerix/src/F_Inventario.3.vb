@@ -544,7 +544,7 @@ Partial Public Class F_Inventario
         Dim Sql As String
 
         Griglia.Visible = False
-        Griglia.DataSource = Nothing : Griglia.RowCount = 1 : Griglia.ColumnCount = 0 : Griglia.Refresh()
+        Griglia.DataSource = Nothing : Griglia.RowCount = 1 : Griglia.CurrentCell = Nothing : Griglia.ColumnCount = 0 : Griglia.Refresh()
         Griglia.AutoGenerateColumns = False
 
         Sql = "Select * FROM TabellaRigheInventario WHERE IndiceInventario = ? "

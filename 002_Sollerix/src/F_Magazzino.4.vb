@@ -30,6 +30,7 @@ Partial Public Class F_Magazzino
         ' call, so the inserts below start from an empty collection.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
 

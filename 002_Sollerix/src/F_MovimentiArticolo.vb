@@ -141,6 +141,7 @@ Public Class F_MovimentiArticolo
         ' ColumnRagioneSociale. A column can belong to only one grid at a time, so it must be
         ' removed before it is inserted again below.
         Me.GrigliaMovimentiArticolo.RowCount = 1
+        Me.GrigliaMovimentiArticolo.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Me.GrigliaMovimentiArticolo.ColumnCount = 0
         Me.GrigliaMovimentiArticolo.Refresh()
         ' Without this setting, binding the Select * result would add a column for every field of

@@ -32,6 +32,7 @@ Partial Public Class F_MovimentiMagazzino
         ' an empty column list. AutoGenerateColumns stays off so only those columns appear.
         GrigliaTemp.DataSource = Nothing
         GrigliaTemp.RowCount = 1
+        GrigliaTemp.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaTemp.ColumnCount = 0
         GrigliaTemp.Refresh()
         GrigliaTemp.AutoGenerateColumns = False
@@ -281,6 +282,7 @@ Partial Public Class F_MovimentiMagazzino
 
         GrigliaTemp.DataSource = Nothing
         GrigliaTemp.RowCount = 1
+        GrigliaTemp.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaTemp.ColumnCount = 0
         GrigliaTemp.Refresh()
         GrigliaTemp.AutoGenerateColumns = False

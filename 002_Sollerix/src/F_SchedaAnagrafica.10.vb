@@ -136,6 +136,7 @@ Partial Public Class F_SchedaAnagrafica
 
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         ' Removing all columns first means calling this again rebuilds the grid instead of adding
         ' duplicate columns.
         Griglia.ColumnCount = 0

@@ -398,6 +398,7 @@ Partial Public Class F_SchedaAnagrafica
         ' Unbinding and clearing the columns leaves a single manually filled "Codice" column.
         GrigliaCodiciDestinazioni.DataSource = Nothing
         GrigliaCodiciDestinazioni.RowCount = 1
+        GrigliaCodiciDestinazioni.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaCodiciDestinazioni.ColumnCount = 0
         GrigliaCodiciDestinazioni.Refresh()
         GrigliaCodiciDestinazioni.AutoGenerateColumns = False

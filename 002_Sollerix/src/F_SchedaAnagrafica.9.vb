@@ -723,6 +723,7 @@ Partial Public Class F_SchedaAnagrafica
     Public Sub CaricaGrigliaTipologieAnagrafiche()
         GrigliaTipologiaAnagrafica.DataSource = Nothing
         GrigliaTipologiaAnagrafica.RowCount = 1
+        GrigliaTipologiaAnagrafica.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaTipologiaAnagrafica.ColumnCount = 0
         GrigliaTipologiaAnagrafica.Refresh()
         Dim NuovaColonnaTesto As New DataGridViewTextBoxColumn

@@ -235,6 +235,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaSerialiDisponibili.ColumnHeadersVisible = False
         GrigliaSerialiDisponibili.DataSource = Nothing
         GrigliaSerialiDisponibili.RowCount = 1
+        GrigliaSerialiDisponibili.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaSerialiDisponibili.ColumnCount = 0
         GrigliaSerialiDisponibili.Refresh()
         Dim column As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn()

@@ -64,6 +64,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaUltimiAcquisti.Visible = False
         GrigliaUltimiAcquisti.DataSource = Nothing
         GrigliaUltimiAcquisti.RowCount = 1
+        GrigliaUltimiAcquisti.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaUltimiAcquisti.ColumnCount = 0
         GrigliaUltimiAcquisti.Refresh()
         ' With AutoGenerateColumns off only the columns built below are shown, each matched to a
@@ -495,6 +496,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaLotti.Visible = False
         GrigliaLotti.DataSource = Nothing
         GrigliaLotti.RowCount = 1
+        GrigliaLotti.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaLotti.ColumnCount = 0
         GrigliaLotti.Refresh()
         GrigliaLotti.AutoGenerateColumns = False

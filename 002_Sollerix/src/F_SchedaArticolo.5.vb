@@ -143,6 +143,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaCodiciABarre.Visible = False
         GrigliaCodiciABarre.DataSource = Nothing
         GrigliaCodiciABarre.RowCount = 1
+        GrigliaCodiciABarre.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaCodiciABarre.ColumnCount = 0
         GrigliaCodiciABarre.Refresh()
 

@@ -175,6 +175,7 @@ Partial Public Class F_SchedaArticolo
         ' Setting RowCount and then ColumnCount to 0 clears the columns left by the previous call,
         ' so Insert starts again from index 0.
         GrigliaCodiciFatturaPA.RowCount = 1
+        GrigliaCodiciFatturaPA.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaCodiciFatturaPA.ColumnCount = 0
         GrigliaCodiciFatturaPA.Refresh()
         ' With automatic columns off, only the five columns added below appear, whatever the table

@@ -19,6 +19,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaFornitori.Visible = False
         GrigliaFornitori.DataSource = Nothing
         GrigliaFornitori.RowCount = 1
+        GrigliaFornitori.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         ' Dropping every column lets the inserts below land exactly at positions 0 to 10. The
         ' click, cursor, visibility and sort code all address columns by these numbers.
         GrigliaFornitori.ColumnCount = 0

@@ -7,7 +7,7 @@ Partial Public Class F_SchedaArticolo
 
     Dim NoGrigliaMagazziniClick As Boolean
     Dim ArticoloCancellato As Boolean
-    Private ColumnDescrizioneMagazzino As DataGridViewTextBoxColumn
+    Private ColumnDescrizioneMagazzino As New DataGridViewTextBoxColumn
 
     ''' <summary>
     ''' Enter moves on to the second discount and is not passed to the box. A typed dot becomes a
@@ -66,6 +66,7 @@ Partial Public Class F_SchedaArticolo
         GrigliaMagazzini.Visible = False
         GrigliaMagazzini.DataSource = Nothing
         GrigliaMagazzini.RowCount = 1
+        GrigliaMagazzini.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaMagazzini.ColumnCount = 0
         GrigliaMagazzini.Refresh()
 

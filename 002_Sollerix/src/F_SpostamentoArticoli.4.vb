@@ -153,6 +153,7 @@ Partial Public Class F_SpostamentoArticoli
         GrigliaSpostamento.Visible = False
         GrigliaSpostamento.DataSource = Nothing
         GrigliaSpostamento.RowCount = 1
+        GrigliaSpostamento.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaSpostamento.ColumnCount = 0
         GrigliaSpostamento.Refresh()
 

@@ -20,6 +20,7 @@ Partial Public Class F_SpostamentoArticoli
         GrigliaTotaleArticoli.Visible = False
         GrigliaTotaleArticoli.DataSource = Nothing
         GrigliaTotaleArticoli.RowCount = 1
+        GrigliaTotaleArticoli.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaTotaleArticoli.ColumnCount = 0
         GrigliaTotaleArticoli.Refresh()
 

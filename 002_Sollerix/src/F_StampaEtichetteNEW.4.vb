@@ -74,6 +74,7 @@ Partial Public Class F_StampaEtichetteNEW
         ' The grid is emptied before columns are rebuilt. Hiding it first avoids repainting at
         ' each step.
         GrigliaEtichette.RowCount = 1
+        GrigliaEtichette.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaEtichette.ColumnCount = 0
         GrigliaEtichette.Refresh()
 

@@ -15,6 +15,7 @@ Partial Public Class F_StampaEtichetteNEW
         ' Insert calls below start from an empty grid at index 0.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' With auto-generation off, only the 35 columns inserted below are shown. Query fields

@@ -17,6 +17,7 @@ Partial Public Class F_StampaEtichetteNEW
         Griglia.DataSource = Nothing
 
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         ' Setting ColumnCount to 0 also drops every row, so each call starts from an empty grid.
         ' Without this, every refresh would add another 34 columns.
         Griglia.ColumnCount = 0

@@ -20,6 +20,7 @@ Partial Public Class F_StampaEtichetteNEW
         ' DataSource is bound.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         ' Dropping every column lets the inserts below start at position 0 on an empty collection,
         ' so nothing is left over from the set shown before.
         Griglia.ColumnCount = 0
@@ -144,6 +145,7 @@ Partial Public Class F_StampaEtichetteNEW
 
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         Griglia.AutoGenerateColumns = False
@@ -241,6 +243,7 @@ Partial Public Class F_StampaEtichetteNEW
 
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         Griglia.AutoGenerateColumns = False

@@ -103,6 +103,7 @@ Public Class F_TabellaLotti
         ' Columns are added again on every reload. Setting ColumnCount to zero removes the
         ' previous ones so they don't pile up.
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
 
@@ -241,6 +242,7 @@ Public Class F_TabellaLotti
 
         GrigliaMovimentiLottoTemp.DataSource = Nothing
         GrigliaMovimentiLottoTemp.RowCount = 1
+        GrigliaMovimentiLottoTemp.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaMovimentiLottoTemp.ColumnCount = 0
         GrigliaMovimentiLottoTemp.Refresh()
 
@@ -407,6 +409,7 @@ Public Class F_TabellaLotti
         GrigliaMovimentiLotto.Visible = False
         GrigliaMovimentiLotto.DataSource = Nothing
         GrigliaMovimentiLotto.RowCount = 1
+        GrigliaMovimentiLotto.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaMovimentiLotto.ColumnCount = 0
         GrigliaMovimentiLotto.Refresh()
 

@@ -284,9 +284,10 @@ Namespace OleDb
             End If
             If dup AndAlso innerSchema IsNot Nothing Then
                 ' Jet names a repeated column "Table.Column".
+                Dim originali As String() = CType(names.Clone(), String())
                 For i As Integer = 0 To n - 1
                     Dim name As String = names(i)
-                    If Array.FindAll(names, Function(x) String.Equals(x, name, StringComparison.OrdinalIgnoreCase)).Length > 1 Then
+                    If Array.FindAll(originali, Function(x) String.Equals(x, name, StringComparison.OrdinalIgnoreCase)).Length > 1 Then
                         Dim bt As Object = innerSchema.Rows(i)("BaseTableName")
                         If Not TypeOf bt Is DBNull AndAlso CStr(bt) <> "" Then names(i) = CStr(bt) & "." & names(i)
                     End If

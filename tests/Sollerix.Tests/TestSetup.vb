@@ -87,9 +87,9 @@ Public Class RispostaAutomatica
         For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Finestra.GetType().Name = "MessageBoxForm" Then
                 Titoli.Add(Finestra.Text)
-                For Each Etichetta As Control In Finestra.Controls
-                    If Etichetta.Text <> "" Then Testi.Add(Etichetta.Text)
-                Next
+                ' Mono's message box keeps its text in a field of its own.
+                Dim Testo = Finestra.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If Testo IsNot Nothing Then Testi.Add(CStr(Testo.GetValue(Finestra)))
                 Finestra.DialogResult = Risposta
             End If
         Next

@@ -1,0 +1,455 @@
+' Tests of the registry jobs (customers, items, warehouse): each one makes a new archive with the
+' program's own schema code, then drives the program's forms as a user would, and reads the
+' result back from the archive and from the forms.
+Public Class RegistryTests
+
+    ''' <summary>
+    ''' A new archive (Archivio.Nuovo) with its parameters loaded as the main window loads them at
+    ''' login (warehouses, VAT codes, decimals), the first warehouse in use.
+    ''' </summary>
+    Private Shared Sub NuovoArchivioConParametri()
+        g_CartellaCondivisa = Archivio.Nuovo()
+        CaricaParametri()
+        g_CodiceMagazzino = VMagazzini(1, 1)
+        g_DescrizioneMagazzino = VMagazzini(1, 2)
+    End Sub
+
+    ''' <summary>
+    ''' R1: a customer card with no name is refused; two customers are created through the card's
+    ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
+    ''' and the IBAN checked with the card's own helpers.
+    ''' </summary>
+    <Fact>
+    Public Sub R1_SchedaAnagrafica_CreaSalvaRilegge()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            Dim F = Moduli.F_SchedaAnagrafica
+            F.Show()
+            System.Windows.Forms.Application.DoEvents()
+
+            ' The harmless mistake: a code without a name is not saved.
+            F.Codice.Text = "CLI001"
+            F.RagioneSociale.Text = ""
+            F.Salva.PerformClick()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaAnagrafiche where Codice = ?", "CLI001")))
+
+            F.RagioneSociale.Text = "Rossi Mario Srl"
+            F.Indirizzo.Text = "Via Roma 1"
+            F.Comune.Text = "Milano"
+            F.PartitaIva.Text = "01234567890"
+            F.Salva.PerformClick()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Equal("Rossi Mario Srl", CStr(Leggi("select RagioneSociale from TabellaAnagrafiche where Codice = ?", "CLI001")))
+            Assert.Equal("Via Roma 1", CStr(Leggi("select Indirizzo from TabellaAnagrafiche where Codice = ?", "CLI001")))
+            Assert.NotEqual("", F.Indice.Text)
+            F.Close()
+
+            Dim G = Moduli.F_SchedaAnagrafica
+            G.Show()
+            System.Windows.Forms.Application.DoEvents()
+            G.Codice.Text = "CLI002"
+            G.RagioneSociale.Text = "Mario Rossi"
+            ' The fiscal code from the card: the birthplace's cadastral code comes from the towns
+            ' archive (Comuni.mdb beside the program).
+            G.Cognome.Text = "Rossi"
+            G.Nome.Text = "Mario"
+            G.Maschio.Checked = True
+            G.DataNascita.Text = "01/01/1980"
+            G.LuogoNascita.Text = "Roma"
+            G.CalcolaCF.PerformClick()
+            Assert.Equal("RSSMRA80A01H501U", G.CodiceFiscale.Text)
+            G.Salva.PerformClick()
+            G.Close()
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaAnagrafiche where Codice = ? and Cliente = 1", "CLI002")))
+            Assert.Equal("RSSMRA80A01H501U", CStr(Leggi("select CodiceFiscale from TabellaAnagrafiche where Codice = ?", "CLI002")))
+        End Using
+
+        Assert.True(ControllaCF(New CodiceFiscale("Bianchi", "Anna", New Date(1975, 12, 24), "F205", "F").calcolaCF("Bianchi", "Anna", New Date(1975, 12, 24), "F", "F205")))
+        Assert.True(CheckIban.ValidateIBAN("IT60 X054 2811 1010 0000 0123 456"))
+        Assert.False(CheckIban.ValidateIBAN("IT60 X054 2811 1010 0000 0123 457"))
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R3: an item without description is refused; an item with opening stock is created through
+    ''' the card's Crea, gets its warehouse row and its first movement, and CaricaArticolo shows it
+    ''' again by code.
+    ''' </summary>
+    <Fact>
+    Public Sub R3_SchedaArticolo_CreaERicarica()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            Dim F = Moduli.F_SchedaArticolo
+            F.Show()
+            System.Windows.Forms.Application.DoEvents()
+
+            F.Codice.Text = "ART001"
+            F.Descrizione.Text = ""
+            F.SalvaArticolo.PerformClick()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaArticoli where Codice = ?", "ART001")))
+
+            F.Descrizione.Text = "Vite 4x20"
+            F.UM.Text = "PZ"
+            F.PrezzoAcquisto.Text = "0,50"
+            F.PrezzoVendita1.Text = "1,20"
+            F.Giacenza.Text = "100"
+            F.SalvaArticolo.PerformClick()
+            System.Windows.Forms.Application.DoEvents()
+
+            Assert.Equal("Vite 4x20", CStr(Leggi("select Descrizione from TabellaArticoli where Codice = ?", "ART001")))
+            Assert.Equal(1.2, CDbl(Leggi("select PrezzoVendita1 from TabellaArticoli where Codice = ?", "ART001")), 3)
+            Assert.Equal(100.0, CDbl(Leggi("select sum(Carica) from TabellaMovimentiArticoli where Codice = ? and CodiceMagazzino = ?", "ART001", g_CodiceMagazzino)), 3)
+
+            ' Loaded again by code into an empty card.
+            F.PulisciCampi()
+            F.Codice.Text = "ART001"
+            F.CaricaArticolo("Codice")
+            Assert.Equal("Vite 4x20", F.Descrizione.Text)
+            Assert.Equal("1,20", F.PrezzoVendita1.Text)
+            Assert.Equal(100.0, ConvertiInNumero(F.Giacenza.Text), 3)
+            F.Close()
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R5: two items with stock; the warehouse movements window lists, per item, a header with the
+    ''' balance and the load lines.
+    ''' </summary>
+    <Fact>
+    Public Sub R5_MovimentiMagazzino_Partitario()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "100"}, New String() {"ART002", "Dado M4", "40"}}
+                Dim S = Moduli.F_SchedaArticolo
+                S.Show()
+                System.Windows.Forms.Application.DoEvents()
+                S.Codice.Text = Articolo(0)
+                S.Descrizione.Text = Articolo(1)
+                S.Giacenza.Text = Articolo(2)
+                S.SalvaArticolo.PerformClick()
+                S.Close()
+            Next
+
+            Dim F = Moduli.F_MovimentiMagazzino
+            F.Show()
+            System.Windows.Forms.Application.DoEvents()
+            F.Aggiorna.PerformClick()
+            Dim Righe As New List(Of String)
+            For Each Riga As System.Windows.Forms.DataGridViewRow In F.Griglia.Rows
+                Righe.Add(CStr(Riga.Cells(0).FormattedValue))
+            Next
+            F.Close()
+            Dim Testo As String = String.Join(vbLf, Righe)
+            Assert.Contains("ART001 - Vite 4x20", Testo)
+            Assert.Contains("ART002 - Dado M4", Testo)
+            ' Without a date or customer filter each header shows the item's balance.
+            Assert.Contains("SALDO:      100,00", Testo)
+            Assert.Contains("SALDO:       40,00", Testo)
+            Assert.Contains("   CARICO   »              100,00   Prz. Un.", Testo)
+            Assert.Contains("   CARICO   »               40,00   Prz. Un.", Testo)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R7: an inventory of the warehouse lists both items with their stock; an actual quantity is
+    ''' typed for one, and the realignment writes an 'Inventario' movement that brings its stock
+    ''' to the counted quantity. The inventory list shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub R7_Inventario_CreaContaRiallinea()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "100"}, New String() {"ART002", "Dado M4", "40"}}
+                Dim S = Moduli.F_SchedaArticolo
+                S.Show()
+                System.Windows.Forms.Application.DoEvents()
+                S.Codice.Text = Articolo(0)
+                S.Descrizione.Text = Articolo(1)
+                S.Giacenza.Text = Articolo(2)
+                S.SalvaArticolo.PerformClick()
+                S.Close()
+            Next
+
+            Dim F = Moduli.F_Inventario
+            F.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Equal("1", F.NumeroInventario.Text)
+            F.SalvaInventario_Click("", EventArgs.Empty)
+            Assert.NotEqual("", F.Indice.Text)
+            Assert.Equal(2, F.Griglia.RowCount)
+
+            ' Counted 95 screws instead of 100.
+            Dim RigaViti As Integer = If(CStr(F.Griglia.Rows(0).Cells(1).Value) = "ART001", 0, 1)
+            Assert.Equal(100.0, ConvertiInNumero(F.Griglia.Rows(RigaViti).Cells(10).FormattedValue), 3)
+            F.InserisciQtaEffettiva(CLng(F.Griglia.Rows(RigaViti).Cells(0).Value), "95")
+            F.AggiornaGriglia()
+            g_NonVisualizzareMessaggioConfermaRiallineamentoInventario = True
+            F.RiallineaMagazzino_Click("", EventArgs.Empty)
+            F.Close()
+
+            Assert.Equal(5.0, CDbl(Leggi("select sum(Scarica) from TabellaMovimentiArticoli where Codice = ? and TipoMovimento = 'Inventario'", "ART001")), 3)
+            Assert.Equal(95.0, CDbl(Leggi("select Qta from TabellaMagazziniAssociataArticoli where CodiceArticoloAssociato = ? and CodiceMagazzino = ?", "ART001", g_CodiceMagazzino)), 3)
+
+            Dim Elenco = Moduli.F_ElencoInventari
+            Elenco.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Equal(1, Elenco.Griglia.RowCount)
+            Elenco.Close()
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R2: two customers made through the card; the customer list shows both, its name filter
+    ''' (as typed: AggiornaGriglia on KeyUp) keeps one, a name nobody has empties it, and Stampa
+    ''' sends the filtered list through TabellaStampa to the preview.
+    ''' </summary>
+    <Fact>
+    Public Sub R2_ElencoAnagrafiche_FiltraEStampa()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        ' The local print archive, as the login makes and points it.
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            For Each Cliente In {New String() {"CLI001", "Rossi Mario Srl", "Milano"}, New String() {"CLI002", "Bianchi Srl", "Torino"}}
+                Dim S = Moduli.F_SchedaAnagrafica
+                S.Show()
+                Application.DoEvents()
+                S.Codice.Text = Cliente(0)
+                S.RagioneSociale.Text = Cliente(1)
+                S.Comune.Text = Cliente(2)
+                S.Salva.PerformClick()
+                S.Close()
+            Next
+
+            Dim F = Moduli.F_ElencoAnagrafiche
+            F.Show()
+            Application.DoEvents()
+            Dim Codici = Function() F.Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("Codice").FormattedValue)).ToList()
+            Assert.Contains("CLI001", Codici())
+            Assert.Contains("CLI002", Codici())
+
+            F.RagioneSociale.Text = "Nessuno"
+            F.AggiornaGriglia()
+            Assert.Equal(0, F.Griglia.RowCount)
+
+            F.RagioneSociale.Text = "Ros"
+            F.AggiornaGriglia()
+            Assert.Equal({"CLI001"}, Codici())
+
+            F.Stampa.PerformClick()
+            Dim Fine As Date = Now.AddSeconds(10)
+            Do While Not Moduli.F_AnteprimaDiStampa.Visible And Now < Fine
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.Equal("StampaElencoAnagrafiche", g_ReportStampa)
+            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
+            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "ElencoAnagrafiche.pdf")
+            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+            Moduli.F_AnteprimaDiStampa.Close()
+            F.Close()
+            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+            Assert.Contains("(CLI001 - Rossi) Tj", Testo)
+            Assert.DoesNotContain("Bianchi Srl", Testo)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R4: two items with stock and sale price made through the card; the item list shows both,
+    ''' its description filter keeps one, and "Calcola valore magazzino" of both reports their
+    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00).
+    ''' </summary>
+    <Fact>
+    Public Sub R4_Magazzino_FiltroEValore()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "100", "1,20"}, New String() {"ART002", "Dado M4", "40", "2,00"}}
+                Dim S = Moduli.F_SchedaArticolo
+                S.Show()
+                Application.DoEvents()
+                S.Codice.Text = Articolo(0)
+                S.Descrizione.Text = Articolo(1)
+                S.Giacenza.Text = Articolo(2)
+                S.PrezzoVendita1.Text = Articolo(3)
+                S.SalvaArticolo.PerformClick()
+                S.Close()
+            Next
+
+            Dim F = Moduli.F_Magazzino
+            F.Show()
+            Application.DoEvents()
+            Assert.Equal(2, F.Griglia.RowCount)
+
+            F.Descrizione.Text = "Vite"
+            F.AggiornaGrigliaArticoli()
+            Assert.Equal(1, F.Griglia.RowCount)
+
+            ' The value is the sum over the rows shown of price (column 4) times stock (column 10),
+            ' reported in a message box after the "calculate?" question.
+            F.Descrizione.Text = ""
+            F.AggiornaGrigliaArticoli()
+            Dim Valore As Double = F.Griglia.Rows.Cast(Of DataGridViewRow)().Sum(Function(R) ConvertiInNumero(R.Cells(4).FormattedValue) * ConvertiInNumero(R.Cells(10).FormattedValue))
+            Assert.Equal(200.0, Valore, 3)
+            Dim Messaggi As Integer = Risposte.Titoli.Count
+            F.CalcolaValoreMagazzinoToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            F.Close()
+            Assert.Equal(Messaggi + 2, Risposte.Titoli.Count)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R8: with a second warehouse, two items stocked in the first; a move to the same warehouse
+    ''' is refused; the move of all their stock to the second is saved, the balances follow, and
+    ''' the move sheet prints to the preview.
+    ''' </summary>
+    <Fact>
+    Public Sub R8_SpostamentoArticoli_TraMagazzini()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Leggi("INSERT INTO TabellaMagazzini (Codice, Descrizione, Denominazione, Indirizzo, Cap, Comune, Provincia, Referente, Telefono, [Note], Attivo, Nazione, Riga1, Riga2, Riga3) VALUES ('02', 'Magazzino 02', 'Magazzino 02', '', '', '', '', '', '', '', 1, '', '', '', '')")
+        CaricaParametri()
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "100"}, New String() {"ART002", "Dado M4", "40"}}
+                Dim S = Moduli.F_SchedaArticolo
+                S.Show()
+                Application.DoEvents()
+                S.Codice.Text = Articolo(0)
+                S.Descrizione.Text = Articolo(1)
+                S.Giacenza.Text = Articolo(2)
+                S.SalvaArticolo.PerformClick()
+                S.Close()
+            Next
+
+            Dim F = Moduli.F_SpostamentoArticoli
+            F.Show()
+            Application.DoEvents()
+            F.InserisciArticoliInGriglia.PerformClick()
+            Assert.Equal(1, F.GrigliaSpostamento.RowCount)
+
+            F.MagazzinoArrivo.SelectedIndex = 1
+            Assert.Equal("02", F.CodiceMagazzinoArrivo.Text)
+            F.InserisciArticoliInGriglia.PerformClick()
+            Assert.Equal(3, F.GrigliaSpostamento.RowCount)
+            F.DataRiferimentoSpostamentoArticoli.Text = F.DataSpostamentoArticoli.Text
+            F.SalvaSpostamentoArticoli.PerformClick()
+            Application.DoEvents()
+            Assert.NotEqual("", F.Indice.Text)
+
+            ' The program stores a zero balance as Null.
+            Dim Qta = Function(Codice As String, Magazzino As String)
+                          Dim Valore = Leggi("select Qta from TabellaMagazziniAssociataArticoli where CodiceArticoloAssociato = ? and CodiceMagazzino = ?", Codice, Magazzino)
+                          Return If(TypeOf Valore Is DBNull, 0.0, CDbl(Valore))
+                      End Function
+            Assert.Equal(0.0, Qta("ART001", "01"), 3)
+            Assert.Equal(100.0, Qta("ART001", "02"), 3)
+            Assert.Equal(0.0, Qta("ART002", "01"), 3)
+            Assert.Equal(40.0, Qta("ART002", "02"), 3)
+
+            F.StampaSpostamentoArticoli.PerformClick()
+            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
+            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "Spostamento.pdf")
+            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+            Moduli.F_AnteprimaDiStampa.Close()
+            F.Close()
+            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+            Assert.Contains("ART001", Testo)
+            Assert.Contains("ART002", Testo)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R9: an item gets two lots in its card (a lot without number is refused; the second is
+    ''' entered as not active); a delivery note unloads 10 pieces of the first. The lots table
+    ''' lists both, finds one by number, refuses to delete the used lot, deletes the unused one,
+    ''' shows the used lot's movement and prints it to the preview.
+    ''' </summary>
+    <Fact>
+    Public Sub R9_TabellaLotti_CercaCancellaStampa()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        ' The item card offers lots once a document type manages them (Tabelle, Documenti).
+        Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
+        CaricaParametri()
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            Dim S = Moduli.F_SchedaArticolo
+            S.Show()
+            Application.DoEvents()
+            S.Codice.Text = "ART001"
+            S.Descrizione.Text = "Vite 4x20"
+            S.Giacenza.Text = "100"
+            S.SalvaArticolo.PerformClick()
+            S.NumeroLotto.Text = ""
+            S.InserisciLotto.PerformClick()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaLotti")))
+            S.NumeroLotto.Text = "L001"
+            S.ScadenzaLotto.Text = "31/12/2030"
+            S.InserisciLotto.PerformClick()
+            S.NumeroLotto.Text = "L002"
+            S.LottoAttivo.Checked = False
+            S.InserisciLotto.PerformClick()
+            S.Close()
+            Assert.Equal(2, CInt(Leggi("select count(*) from TabellaLotti")))
+            Assert.Equal(0, CInt(Leggi("select Attivo from TabellaLotti where NumeroLotto = 'L002'")))
+
+            ' A delivery note's line unloading 10 pieces of lot L001, as a document writes it.
+            Leggi("INSERT INTO TabellaMovimentiArticoli (IndiceDocumento, CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, Codice, Descrizione, Qta, Scarica, DataRiferimentoMovimentoArticoli, CodiceMagazzino, NumeroLotto, TipoMovimento) VALUES (1, 'DDT', 'Documento di trasporto', 7, '', ?, 'Rossi Mario Srl', 'ART001', 'Vite 4x20', 10, 10, ?, ?, 'L001', 'Documento')", Today, Today, g_CodiceMagazzino)
+
+            Dim F = Moduli.F_TabellaLotti
+            F.Show()
+            Application.DoEvents()
+            Assert.Equal(2, F.Griglia.RowCount)
+
+            F.NumeroLottoRic.Text = "L001"
+            F.CercaLotto.PerformClick()
+            Assert.Equal(1, F.Griglia.RowCount)
+            Assert.Equal("L001", F.NumeroLotto.Text)
+            F.Cancella()
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L001'")))
+            Assert.Equal(1, F.GrigliaMovimentiLotto.Rows.Cast(Of DataGridViewRow)().Count(Function(R) R.Cells.Cast(Of DataGridViewCell)().Any(Function(C) ("" & CStr(C.FormattedValue)).Contains("Rossi Mario Srl"))))
+
+            F.NumeroLottoRic.Text = "L002"
+            F.CercaLotto.PerformClick()
+            F.Cancella()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L002'")))
+
+            F.NumeroLottoRic.Text = ""
+            F.AggiornaGriglia()
+            Assert.Equal(1, F.Griglia.RowCount)
+            F.Stampa.PerformClick()
+            Assert.Equal("StampaDettaglioLotti", g_ReportStampa)
+            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
+            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "Lotti.pdf")
+            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+            Moduli.F_AnteprimaDiStampa.Close()
+            Application.DoEvents()
+            F.Close()
+            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+            Assert.Contains("Lotto: L001", Testo)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+End Class
