@@ -251,6 +251,7 @@ Partial Public Class F_Documenti
         Viewer1.Visible = False
         LinkLabelChiudiAnteprimaDocumento.Visible = False
         GroupBoxArticoli.Visible = False
+        GroupBoxTrasformaIn.Visible = False
 
         LabelCampo1.Text = g_NomeCampo1Articolo
         LabelCampo2.Text = g_NomeCampo2Articolo

@@ -148,6 +148,8 @@ Partial Public Class F_Documenti
             VisualizzaOpzioniDocumento.Visible = True
         Else
             ChiudiGeneraDocumento.Text = "Annulla"
+            ' The new document's date starts as today, as the date box does when left invalid.
+            If IsDateCris(DataDocumentoTrasforma.Text) = False Then DataDocumentoTrasforma.Text = Now.Date
             ProponiNumeroDocumentoTrasforma()
             GroupBoxTrasformaIn.Location = New System.Drawing.Point(497, 54)
             ' The width follows the form: 558 at a form width of 1280, 678 at 1400. The Left and

@@ -186,6 +186,8 @@ Partial Public Class F_Documenti
             LabelCalcoloEnasarcoImporto.Text = FormatNumber(TotaleEnasarcoAnnoAnagrafica, g_DecimaliValuta) & " €"
         Else
             'Applico il dato in archivio
+            ' A document without Enasarco has no reference date: nothing to add up.
+            If Not IsDateCris(DataRiferimentoEnasarco.Text) Then Exit Sub
             AnnoApplicazione = Year(DateValue(DataRiferimentoEnasarco.Text))
             g_Comando = "Select SUM(IIF(TabellaParametriDocumenti.CreaCredito = 1, (TotaleImponibileEnasarco / 100) * PercentualeCalcoloEnasarco, ((TotaleImponibileEnasarco / 100) * PercentualeCalcoloEnasarco) * -1)) as SommaDiTotaleImponibileEnasarco From TabellaDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaDocumenti.CodiceDocumento where AbilitaEnasarco = 1 and (DataDocumento < datevalue('" & ConvertiInStringa(DataDocumento.Text) & "') or (DataDocumento = datevalue('" & ConvertiInStringa(DataDocumento.Text) & "') and NumeroDocumento < " & Val(NumeroDocumento.Text) & ")) and year(DataRiferimentoEnasarco) = Year(datevalue('" & ConvertiInStringa(DataRiferimentoEnasarco.Text) & "')) and CodiceAnagrafica = '" & ConvertiInStringa(CodiceAnagrafica.Text) & "' "
             If g_ArchivioinCloud Then g_Comando = TraduciQueryPerSQL(g_Comando)

@@ -5699,6 +5699,13 @@ Partial Public Class F_Documenti
         Me.TabControl1.Controls.Add(Me.TabPage2)
         Me.Controls.Add(Me.MenuStrip2)
         Me.MainMenuStrip = Me.MenuStrip2
+        RaggruppaOpzioni(Me.ScadenzeAutomatiche, Me.ScadenzeManuali)
+        RaggruppaOpzioni(Me.Intestatario, Me.Destinazione, Me.Commessa)
+        RaggruppaOpzioni(Me.AziendaPrivata, Me.UtentePrivato, Me.PubblicaAmministrazione)
+        RaggruppaOpzioni(Me.PredefinitoPartitaIva, Me.PredefinitoCodiceFiscale)
+        RaggruppaOpzioni(Me.AggiornaAnagraficaNo, Me.AggiornaAnagraficaSi)
+        RaggruppaOpzioni(Me.CercaIniziali, Me.CercaInQualunqueParte)
+        RaggruppaOpzioni(Me.StampaTuttiRiferimenti, Me.StampaUltimoRiferimento, Me.NonStampareRiferimenti)
         '
         'F_Documenti
         '
@@ -5710,6 +5717,22 @@ Partial Public Class F_Documenti
         Me.Text = "Documenti"
         Me.ResumeLayout(False)
         Me.PerformLayout()
+    End Sub
+
+    ''' <summary>
+    ''' Puts the option buttons of one choice side by side in a panel of their own, where the first
+    ''' stood, so that they exclude only each other; the first one is the choice made at start.
+    ''' </summary>
+    Private Sub RaggruppaOpzioni(ByVal ParamArray Opzioni() As System.Windows.Forms.RadioButton)
+        Dim Gruppo As New System.Windows.Forms.Panel
+        Gruppo.Location = Opzioni(0).Location
+        Opzioni(0).Parent.Controls.Add(Gruppo)
+        For Each Opzione In Opzioni
+            Opzione.Location = New System.Drawing.Point(If(Gruppo.Controls.Count = 0, 0, Gruppo.Width), 0)
+            Gruppo.Controls.Add(Opzione)
+            Gruppo.Size = New System.Drawing.Size(Opzione.Right + 4, Opzione.Height)
+        Next
+        Opzioni(0).Checked = True
     End Sub
 
 End Class

@@ -17,6 +17,7 @@ Partial Public Class F_ElencoDocumenti
         ' column list at index 0.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' Without this the grid would add a column for every query field on binding, next to the

@@ -1,0 +1,227 @@
+' Tests of the documents jobs (D1-D13). Each builds a new archive with the program's own schema
+' code, then drives the document editor F_Documenti (and the forms around it) as the user does.
+Public Class DocumentsTests
+
+    ''' <summary>
+    ''' A new Access archive with every table and the default rows, its parameters loaded, and two
+    ''' items with different VAT rates (22% and 10%) stocked in the default warehouse.
+    ''' </summary>
+    Private Shared Sub NuovoArchivio()
+        Archivio.Nuovo()
+        CaricaParametri()
+        ' The main window takes the first warehouse as the one in use.
+        g_CodiceMagazzino = VMagazzini(1, 1)
+        g_DescrizioneMagazzino = VMagazzini(1, 2)
+        g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
+
+        For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0},
+                              New Object() {"ART10", "Libro tecnico", "10", 20.0}}
+            Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta) VALUES (?, ?, ?, 'pz', ?, ?, ?, 1, 'Articolo', 50)",
+                  Articolo(0), Articolo(1), Articolo(1), Articolo(2), Articolo(3), CDbl(Articolo(3)) / 2)
+            Leggi("INSERT INTO TabellaMagazziniAssociataArticoli (CodiceArticoloAssociato, CodiceMagazzino, Qta, Attivo) VALUES (?, ?, 50, 1)", Articolo(0), g_CodiceMagazzino)
+            ' The stock is the sum of the item's movements: a load of 50.
+            Leggi("INSERT INTO TabellaMovimentiArticoli (Codice, CodiceMagazzino, Carica) VALUES (?, ?, 50)", Articolo(0), g_CodiceMagazzino)
+        Next
+    End Sub
+
+    ''' <summary>The code of an active sales document type that creates a credit and unloads stock (an invoice).</summary>
+    Private Shared Function CodiceFattura() As String
+        Return CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 0 and CreaCredito = 1 and ScaricaMagazzino = 1 ORDER BY Ordinamento"))
+    End Function
+
+    ''' <summary>
+    ''' A new document (an invoice unless another type is given) open in F_Documenti, as from the
+    ''' main window's new document: two lines typed by item code (2 x 100 at 22%, 3 x 20 at 10%), the
+    ''' totals computed, no customer yet.
+    ''' </summary>
+    Private Shared Function FatturaCompilata(Optional Codice As String = "") As F_Documenti
+        NuovoArchivio()
+        If Codice = "" Then Codice = CodiceFattura()
+        Dim F = Sollerix.My.MyProject.Forms.F_Documenti
+        g_CodiceDocumentoSelezionatoInGrigliaAvvio = Codice
+        F.Show()
+        Assert.Equal(Codice, F.CodiceDocumento.Text)
+
+        For Each Riga In {New Object() {"ART22", 2.0, 100.0, "22"}, New Object() {"ART10", 3.0, 20.0, "10"}}
+            F.Righe.Rows.Add(1)
+            Dim R As Integer = F.Righe.RowCount - 2
+            ' The user types the item code: the lookup fills description, price and VAT code.
+            F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
+            Assert.Equal(CDbl(Riga(2)), ConvertiInNumero(F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoUnitario).FormattedValue))
+            Assert.Equal(Riga(3), F.Righe.Rows(R).Cells(F_Documenti.NumColCodiceIva).FormattedValue)
+            ' Then the quantity.
+            F.Righe.Rows(R).Cells(F_Documenti.NumColQta).Value = FormatNumber(Riga(1), 2)
+            F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
+        Next
+        F.CalcolaTotali()
+        Return F
+    End Function
+
+    ''' <summary>The customer typed in the header (a new one), then Salva: the index of the saved document.</summary>
+    Private Shared Function SalvaConCliente(F As F_Documenti) As Integer
+        F.RagioneSociale.Text = "Rossi Mario Srl"
+        F.Indirizzo.Text = "Via Roma 1"
+        F.Cap.Text = "00100"
+        F.Comune.Text = "Roma"
+        F.Provincia.Text = "RM"
+        F.PartitaIva.Text = "01234567890"
+        F.CodiceAnagrafica.Text = "C00001"
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+            Assert.Empty(Risposte.Titoli)
+        End Using
+        Return CInt(Val(F.Indice.Text))
+    End Function
+
+    ''' <summary>
+    ''' D1: the invoice is refused while it has no customer; with one it is saved: document, lines,
+    ''' VAT summary, due dates in the schedule, stock movements and the new customer are in the tables.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaConDueAliquoteSalvata()
+        Dim F = FatturaCompilata()
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+            ' One warning ("valorizzare l'intestatario") and nothing written.
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.Equal(0, CInt(Val(F.Indice.Text)))
+        Assert.Equal(0, CInt(Leggi("Select count(*) FROM TabellaDocumenti")))
+
+        Dim Indice As Integer = SalvaConCliente(F)
+        Assert.True(Indice > 0, "the document was not saved")
+        ' 2 x 100 at 22% and 3 x 20 at 10%: 260 taxable, 44 + 6 VAT, 310 total.
+        Assert.Equal(310.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)), 2)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaIvaDelDocumento WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(310.0, CDbl(Leggi("Select sum(Avere) FROM TabellaScadenze WHERE IndiceDocumentoAssociato = ?", Indice)), 2)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaMovimentiArticoli WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(48.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
+        Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl'")))
+        F.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D5: the saved invoice is listed in F_ElencoDocumenti, the item filter keeps or drops it, and a
+    ''' double click opens it again in F_Documenti.
+    ''' </summary>
+    <Fact>
+    Public Sub ElencoDocumentiFiltraEApre()
+        Dim F = FatturaCompilata()
+        Dim Indice As Integer = SalvaConCliente(F)
+        F.Close()
+
+        Dim Elenco = Sollerix.My.MyProject.Forms.F_ElencoDocumenti
+        Elenco.Show()
+        Assert.Equal(Indice, CInt(Elenco.Griglia.Rows(0).Cells(0).Value))
+        Elenco.CodiceArticolo.Text = "ART10"
+        Elenco.AggiornaGriglia()
+        Assert.Equal(Indice, CInt(Elenco.Griglia.Rows(0).Cells(0).Value))
+        Elenco.CodiceArticolo.Text = "ART99"
+        Elenco.AggiornaGriglia()
+        Assert.Equal(0, Elenco.Griglia.Rows.Cast(Of DataGridViewRow).Count(Function(R) Val(R.Cells(0).FormattedValue) > 0))
+
+        Elenco.CodiceArticolo.Text = ""
+        Elenco.AggiornaGriglia()
+        ' The user clicks the row, then double clicks it.
+        Elenco.Griglia.CurrentCell = Elenco.Griglia.Rows(0).Cells(1)
+        Assert.Equal(CStr(Indice), Elenco.Indice.Text)
+        GetType(F_ElencoDocumenti).GetMethod("Griglia_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Elenco, {Nothing, EventArgs.Empty})
+        F = Sollerix.My.MyProject.Forms.F_Documenti
+        Assert.Equal(Indice, CInt(Val(F.Indice.Text)))
+        Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
+        Assert.Equal(310.0, ConvertiInNumero(F.TotaleDocumento.Text), 2)
+        F.Close()
+        Elenco.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D6: a saved quote (which leaves the stock alone) turned into an invoice with Trasforma: the invoice is
+    ''' a new document with the same lines and total, refers to the quote, unloads the stock and has
+    ''' its due dates; the quote stays.
+    ''' </summary>
+    <Fact>
+    Public Sub PreventivoTrasformatoInFattura()
+        Dim F = FatturaCompilata("PR")
+        Dim Preventivo As Integer = SalvaConCliente(F)
+        Assert.Equal(50.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+
+        ' Utility, Trasforma: the panel proposes today's date and the next invoice number.
+        F.TrasformaDocumento.PerformClick()
+        Assert.True(F.GroupBoxTrasformaIn.Visible)
+        F.CodiceDocumentoTrasforma.SelectedIndex = F.CodiceDocumentoTrasforma.Items.IndexOf(CodiceFattura())
+        Assert.Equal(FormatDateTime(Now.Date, DateFormat.ShortDate), F.DataDocumentoTrasforma.Text)
+        Assert.Equal("1", F.NumeroDocumentoTrasforma.Text)
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            F.Trasforma_Click(Nothing, EventArgs.Empty)
+        End Using
+
+        Dim Fattura As Integer = CInt(Val(F.Indice.Text))
+        Assert.NotEqual(Preventivo, Fattura)
+        Assert.Equal(CodiceFattura(), Leggi("Select CodiceDocumento FROM TabellaDocumenti WHERE Indice = ?", Fattura))
+        Assert.Equal("PR", Leggi("Select CodiceDocumento FROM TabellaDocumenti WHERE Indice = ?", Preventivo))
+        Assert.Equal(310.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Fattura)), 2)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Fattura)))
+        Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaRiferimentiDocumenti WHERE IndiceDocumentoAssociato = ?", Fattura)))
+        Assert.Equal(48.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        Assert.Equal(310.0, CDbl(Leggi("Select sum(Avere) FROM TabellaScadenze WHERE IndiceDocumentoAssociato = ?", Fattura)), 2)
+        F.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D2: a supplier's invoice registered as an incoming document: its reference (the supplier's
+    ''' number and date) is asked for, then it is saved as a debt with the stock loaded and the
+    ''' supplier created.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaFornitoreRegistrata()
+        Dim F = FatturaCompilata("FAF")
+        Assert.True(F.DaTerzi.Checked)
+        F.Riferimento.Text = "Fattura"
+        F.NumeroRiferimento.Text = "A/123"
+        F.DataRiferimento.Text = FormatDateTime(Now.Date.AddDays(-2), DateFormat.ShortDate)
+        Dim Indice As Integer = SalvaConCliente(F)
+
+        Assert.True(Indice > 0, "the document was not saved")
+        ' The purchase VAT register holds the supplier's number.
+        Assert.Equal("A/123", Leggi("Select Numero FROM TabellaLiquidazioneIva WHERE IndiceDocumento = ? and Tipo = 'Acquisto'", Indice))
+        Assert.Equal(310.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)), 2)
+        Assert.Equal(310.0, CDbl(Leggi("Select sum(Dare) FROM TabellaScadenze WHERE IndiceDocumentoAssociato = ?", Indice)), 2)
+        Assert.Equal(52.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl' and Fornitore = 1")))
+        F.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D3: the saved invoice's Stampa opens the print preview (the demo allows it for the first
+    ''' documents) with StampaDocumento; its PDF export carries the customer, the lines and the total.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaInAnteprimaEPdf()
+        Dim F = FatturaCompilata()
+        Dim Indice As Integer = SalvaConCliente(F)
+        ' The configuration's standard logo, as F_Configurazioni saves it.
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.StampaDocumento.PerformClick()
+            Assert.Empty(Risposte.Titoli)
+        End Using
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.Equal("StampaDocumento", g_ReportStampa)
+        Assert.True(Anteprima.Visible)
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Fattura.pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        F.Close()
+
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.StartsWith("%PDF", Testo)
+        Assert.Contains("Rossi Mario Srl", Testo)
+        Assert.Contains("Trapano a percussione", Testo)
+        Assert.Contains("Libro tecnico", Testo)
+        Assert.Contains("310,00", Testo)
+    End Sub
+
+End Class
