@@ -149,6 +149,8 @@ Public Class F_DiarioPresenze
         Griglia.AllowUserToDeleteRows = False
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        Griglia.CurrentCell = Nothing
         Griglia.ColumnCount = 0
         Griglia.Refresh()
 
@@ -890,6 +892,7 @@ Public Class F_DiarioPresenze
         GrigliaRiepilogo.AllowUserToDeleteRows = False
         GrigliaRiepilogo.DataSource = Nothing
         GrigliaRiepilogo.RowCount = 1
+        GrigliaRiepilogo.CurrentCell = Nothing
         GrigliaRiepilogo.ColumnCount = 0
         GrigliaRiepilogo.Refresh()
 
@@ -1062,6 +1065,7 @@ Public Class F_DiarioPresenze
     Public Sub AggiornaGrigliaRiepilogoTMP()
         GrigliaRiepilogoTMP.DataSource = Nothing
         GrigliaRiepilogoTMP.RowCount = 1
+        GrigliaRiepilogoTMP.CurrentCell = Nothing
         GrigliaRiepilogoTMP.ColumnCount = 0
         GrigliaRiepilogoTMP.Refresh()
         GrigliaRiepilogoTMP.AutoGenerateColumns = False

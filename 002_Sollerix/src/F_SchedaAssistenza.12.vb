@@ -16,6 +16,8 @@ Partial Public Class F_SchedaAssistenza
         ' The grid is reset to a single row before the columns are dropped and rebuilt from
         ' scratch.
         RigheAssistenza.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        RigheAssistenza.CurrentCell = Nothing
         RigheAssistenza.ColumnCount = 0
         RigheAssistenza.Refresh()
         Dim A1 As New DataGridViewTextBoxColumn

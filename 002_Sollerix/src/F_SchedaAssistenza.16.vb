@@ -12,6 +12,8 @@ Partial Public Class F_SchedaAssistenza
     ''' fills defaults, recomputes the total and shows column help.
     ''' </summary>
     Private Sub RigheAssistenza_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles RigheAssistenza.CellEnter
+        ' While PulisciGrigliaRighe rebuilds the grid it has fewer columns than the cells read below.
+        If RigheAssistenza.ColumnCount <= NumColCodiceMagazzino Then Exit Sub
 
         ' KeyPreview lets the form see key presses before the focused control, so the form's F-key
         ' and Enter handling applies while a cell has focus.

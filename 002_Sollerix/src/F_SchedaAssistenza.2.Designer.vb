@@ -1094,7 +1094,6 @@ Partial Class F_SchedaAssistenza
         Me.PulsantePerImmagine.Size = New System.Drawing.Size(26, 25)
         Me.PulsantePerImmagine.UseVisualStyleBackColor = True
         Me.PulsantePerImmagine.Visible = False
-        Me.RigheAssistenza.AllowUserToAddRows = False
         Me.RigheAssistenza.AllowUserToResizeRows = False
         Me.RigheAssistenza.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.RigheAssistenza.BackgroundColor = System.Drawing.Color.White

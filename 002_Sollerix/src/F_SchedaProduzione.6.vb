@@ -235,6 +235,9 @@ Partial Public Class F_SchedaProduzione
         ' 0 on every reload.
         GrigliaComponenti.DataSource = Nothing
         GrigliaComponenti.RowCount = 1
+        ' No current cell while the columns go: under Mono removing the column of the current cell
+        ' moves it and reads the removed cell.
+        GrigliaComponenti.CurrentCell = Nothing
         GrigliaComponenti.ColumnCount = 0
         GrigliaComponenti.Refresh()
 
