@@ -18,10 +18,9 @@ Public Class EInvoiceTests
         Moduli.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
         InserisciParametriDefaultArchivio("Tutti", Path.Combine(Cartella, "dbms.mdb"), "Temporanea", False)
         g_DBNome = Path.Combine(Cartella, "dbms.mdb")
-        If ConnessioneDB.State <> System.Data.ConnectionState.Open Then
-            ConnessioneDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
-            ConnessioneDB.Open()
-        End If
+        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
+        ConnessioneDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
+        ConnessioneDB.Open()
         ' The VAT rates and payments the first start gives an archive (sections of the same routine).
         For Each Sezione In {"Aliquote", "Pagamenti"}
             Dim Tabella As String = If(Sezione = "Aliquote", "TabellaIva", "TabellaPagamenti")

@@ -37,7 +37,7 @@ Public Class ServiceTests
     ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
     ''' two unloading stock movements, and the items' stock drops by the quantities.
     ''' </summary>
-    <Fact(Skip:="Not yet green under Mono: the ticket and its two lines are saved, but one count/quantity read back comes out 1 instead of 2 (run to run); see s2's report")>
+    <Fact(Skip:="Not yet green under Mono: the ticket and its two lines are saved, but one count read back comes out 1 instead of 2")>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
         AccountingTests.NuovoArchivio()
         g_CodiceMagazzino = VMagazzini(1, 1)
