@@ -4,9 +4,9 @@ Imports System.IO
 ''' The e-invoice service window (also called F_InviaFatturaXMLzalvoVo by older callers). What it
 ''' does depends on g_ChiChiamaFormInvio, set by the caller before Show:
 ''' "Invio" sends g_NomeFileFatturaElettronicaPADaEsportare through the hub and closes;
-''' "Contatore" opens the counter F_ContatoreFE; "Inviate" and "IlPortaleDelCommercialista" list the
-''' invoices sent through the hub; "Ricevute" lists the received ones, which can be viewed and
-''' imported; "UploadDocumenti" lists the sent invoices that the hub keeps in conservation.
+''' "Contatore" opens the counter F_ContatoreFE; "Inviate" lists the invoices sent and "Ricevute" the
+''' received ones (which can be imported) as DBFE.mdb holds them; "IlPortaleDelCommercialista" lists
+''' the invoices sent through the hub and "UploadDocumenti" those the hub keeps in conservation.
 ''' </summary>
 Public Class F_InviaFatturaXML2CSolution
 
@@ -95,72 +95,128 @@ Public Class F_InviaFatturaXML2CSolution
         End Select
     End Sub
 
-    ''' <summary>Fills the grid from the hub: sent invoices, or received ones in "Ricevute".</summary>
+    ''' <summary>
+    ''' Fills the grid. "Inviate" and "Ricevute", which F_AggiornamentoFEInCorso opens once DBFE.mdb is
+    ''' free, show the local situation that AggiornaSituazioneLocaleFE.exe keeps there; the other modes
+    ''' list the sent invoices the hub holds.
+    ''' </summary>
     Public Sub AggiornaElenco()
         Dim Tabella As New DataTable
+        Dim Errore As String = ""
         FileRighe.Clear()
         NomiFileRighe.Clear()
         Cursor = Cursors.WaitCursor
         Try
-            If g_ChiChiamaFormInvio = "Ricevute" Then
-                Dim Servizio As New com.welretec.testfppa.FatturaPassivaPA()
-                Dim Richiesta As New com.welretec.testfppa.GetFattureRequest()
-                Richiesta.DataInizio = Today.AddYears(-1)
-                Richiesta.DataInizioSpecified = True
-                Richiesta.DataFine = Today.AddDays(1).AddSeconds(-1)
-                Richiesta.DataFineSpecified = True
-                Dim Fatture() As com.welretec.testfppa.Fattura = Servizio.GetFattureParam(g_CodiceCliente2CSolution & "", System.Text.Encoding.ASCII.GetBytes(g_PasswordCifrata2CSolution & ""), "", Richiesta)
-                Tabella.Columns.Add("Identificativo SdI")
-                Tabella.Columns.Add("Nome file")
-                Tabella.Columns.Add("Data ricezione")
-                If Fatture IsNot Nothing Then
-                    For Each Fattura In Fatture
-                        Tabella.Rows.Add(Fattura.IdentificativoSdi, Fattura.NomeFile, Fattura.DataRicezione)
-                        FileRighe.Add(Fattura.File)
-                        NomiFileRighe.Add(Fattura.NomeFile)
-                    Next
-                End If
+            If g_ChiChiamaFormInvio = "Inviate" Or g_ChiChiamaFormInvio = "Ricevute" Then
+                ElencoLocale(Tabella)
             Else
-                Dim Hub As New com.welretec.SolutionDOC_Hub()
-                Dim Filtro As New com.welretec.ElectronicInvoiceFilter()
-                Filtro.DateStart = Format(Today.AddYears(-1), "yyyy-MM-dd") & "T00:00:00"
-                Filtro.DateEnd = Format(Today, "yyyy-MM-dd") & "T23:59:59"
-                Filtro.DataFullInvoices = True
-                Dim Risposta As com.welretec.ElectronicInvoiceResponse = Hub.GetElectronicInvoices(Autenticazione(), Filtro)
-                If Trim(Risposta.ResultMessage & "") <> "" Then
-                    Cursor = Cursors.Default
-                    MsgBox(Risposta.ResultMessage, MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
-                Tabella.Columns.Add("Id")
-                Tabella.Columns.Add("Identificativo SdI")
-                Tabella.Columns.Add("Nome file")
-                Tabella.Columns.Add("Data invio")
-                Tabella.Columns.Add("Stato")
-                Tabella.Columns.Add("Messaggio")
-                If Risposta.ElectronicInvoices IsNot Nothing Then
-                    For Each Fattura In Risposta.ElectronicInvoices
-                        Tabella.Rows.Add(Fattura.Id, Fattura.IdSdi, Fattura.FileName, Fattura.DateSend, Fattura.State, Fattura.StateMessage)
-                        FileRighe.Add(Fattura.File)
-                        NomiFileRighe.Add(Fattura.FileName)
-                    Next
-                End If
+                Errore = ElencoDalHub(Tabella, FileRighe, NomiFileRighe)
             End If
         Catch ex As Exception
             Cursor = Cursors.Default
             MsgBox("Servizio di fatturazione elettronica non raggiungibile:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         End Try
+        If Errore <> "" Then
+            Cursor = Cursors.Default
+            MsgBox(Errore, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         Griglia.DataSource = Tabella
         Griglia.ClearSelection()
         Cursor = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' The account's rows of DBFE.mdb, newest first: TabellaFERicevute in "Ricevute", else
+    ''' TabellaFEInviate. Their files are taken from the hub when a row is viewed or imported.
+    ''' </summary>
+    Private Sub ElencoLocale(ByVal Tabella As DataTable)
+        Dim Sql As String
+        If g_ChiChiamaFormInvio = "Ricevute" Then
+            Sql = "SELECT IdSdi AS [Identificativo SdI], NomeFile AS [Nome file], DataSdi AS [Data ricezione], RagioneSociale AS Mittente, NumeroDocumento AS Numero, DataDocumento AS [Data documento] FROM TabellaFERicevute WHERE CodiceUtente2C = ? ORDER BY DataSdi DESC"
+        Else
+            Sql = "SELECT Id2CSol AS Id, IdSdi AS [Identificativo SdI], NomeFileOriginaleFatturaPA AS [Nome file], DataSdi AS [Data invio], Esito AS Stato, MessaggioEsito AS Messaggio, AnagraficaDestinatario AS Destinatario, NumeroDocumento AS Numero, DataDocumento AS [Data documento] FROM TabellaFEInviate WHERE CodiceUtente2C = ? ORDER BY DataSdi DESC"
+        End If
+        Dim Connessione As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoDBFESollerix & ";Jet OLEDB:Database Password=DB_PASSWORD")
+        Try
+            Dim Comando As New OleDbCommand(Sql, Connessione)
+            Comando.Parameters.AddWithValue("CodiceUtente2C", g_CodiceCliente2CSolution & "")
+            Dim Adattatore As New OleDbDataAdapter(Comando)
+            Adattatore.Fill(Tabella)
+        Finally
+            Connessione.Close()
+        End Try
+        For Each Riga As DataRow In Tabella.Rows
+            FileRighe.Add(Nothing)
+            NomiFileRighe.Add(Riga("Nome file") & "")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The invoices the hub holds for the account in the last 12 months, with their files: received
+    ''' ones in "Ricevute", else sent ones. Returns "" or the hub's refusal.
+    ''' </summary>
+    Private Function ElencoDalHub(ByVal Tabella As DataTable, ByVal Files As List(Of Byte()), ByVal Nomi As List(Of String)) As String
+        If g_ChiChiamaFormInvio = "Ricevute" Then
+            Dim Servizio As New com.welretec.testfppa.FatturaPassivaPA()
+            Dim Richiesta As New com.welretec.testfppa.GetFattureRequest()
+            Richiesta.DataInizio = Today.AddYears(-1)
+            Richiesta.DataInizioSpecified = True
+            Richiesta.DataFine = Today.AddDays(1).AddSeconds(-1)
+            Richiesta.DataFineSpecified = True
+            Dim Fatture() As com.welretec.testfppa.Fattura = Servizio.GetFattureParam(g_CodiceCliente2CSolution & "", System.Text.Encoding.ASCII.GetBytes(g_PasswordCifrata2CSolution & ""), "", Richiesta)
+            Tabella.Columns.Add("Identificativo SdI")
+            Tabella.Columns.Add("Nome file")
+            Tabella.Columns.Add("Data ricezione")
+            If Fatture IsNot Nothing Then
+                For Each Fattura In Fatture
+                    Tabella.Rows.Add(Fattura.IdentificativoSdi, Fattura.NomeFile, Fattura.DataRicezione)
+                    Files.Add(Fattura.File)
+                    Nomi.Add(Fattura.NomeFile)
+                Next
+            End If
+        Else
+            Dim Hub As New com.welretec.SolutionDOC_Hub()
+            Dim Filtro As New com.welretec.ElectronicInvoiceFilter()
+            Filtro.DateStart = Format(Today.AddYears(-1), "yyyy-MM-dd") & "T00:00:00"
+            Filtro.DateEnd = Format(Today, "yyyy-MM-dd") & "T23:59:59"
+            Filtro.DataFullInvoices = True
+            Dim Risposta As com.welretec.ElectronicInvoiceResponse = Hub.GetElectronicInvoices(Autenticazione(), Filtro)
+            If Trim(Risposta.ResultMessage & "") <> "" Then Return Risposta.ResultMessage
+            Tabella.Columns.Add("Id")
+            Tabella.Columns.Add("Identificativo SdI")
+            Tabella.Columns.Add("Nome file")
+            Tabella.Columns.Add("Data invio")
+            Tabella.Columns.Add("Stato")
+            Tabella.Columns.Add("Messaggio")
+            If Risposta.ElectronicInvoices IsNot Nothing Then
+                For Each Fattura In Risposta.ElectronicInvoices
+                    Tabella.Rows.Add(Fattura.Id, Fattura.IdSdi, Fattura.FileName, Fattura.DateSend, Fattura.State, Fattura.StateMessage)
+                    Files.Add(Fattura.File)
+                    Nomi.Add(Fattura.FileName)
+                Next
+            End If
+        End If
+        Return ""
+    End Function
+
     ''' <summary>Writes the file of the selected row to the temporary folder and returns its path ("" if none).</summary>
     Private Function FileRigaSelezionata() As String
         If Griglia.CurrentRow Is Nothing Then Return ""
         Dim Riga As Integer = Griglia.CurrentRow.Index
-        If Riga < 0 Or Riga >= FileRighe.Count OrElse FileRighe(Riga) Is Nothing Then Return ""
+        If Riga < 0 Or Riga >= FileRighe.Count Then Return ""
+        ' A row of DBFE.mdb: its file is the one the hub holds under the same name.
+        If FileRighe(Riga) Is Nothing Then
+            Dim Files As New List(Of Byte()), Nomi As New List(Of String)
+            Try
+                ElencoDalHub(New DataTable, Files, Nomi)
+            Catch ex As Exception
+                MsgBox("Servizio di fatturazione elettronica non raggiungibile:" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            End Try
+            If Nomi.IndexOf(NomiFileRighe(Riga)) >= 0 Then FileRighe(Riga) = Files(Nomi.IndexOf(NomiFileRighe(Riga)))
+        End If
+        If FileRighe(Riga) Is Nothing Then Return ""
         Directory.CreateDirectory(g_CartellaCondivisaFileTemporanei)
         Dim Percorso As String = Path.Combine(g_CartellaCondivisaFileTemporanei, Path.GetFileName(NomiFileRighe(Riga) & ""))
         If Path.GetExtension(Percorso).ToLower <> ".xml" Then Percorso &= ".xml"

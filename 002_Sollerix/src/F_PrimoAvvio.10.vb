@@ -322,7 +322,8 @@ Partial Public Class F_PrimoAvvio
         Me.Text = "Sollerix " & g_Versione & "    -    " & g_DBNome & "    -    " & g_Utente
         LabelVersioneDemo.Visible = Not g_Attivato
 
-        SettaPermessiUtente()
+        ' The administrator has no row in TabellaUtenti and bypasses the permissions.
+        If g_Utente <> "Amministratore" Then SettaPermessiUtente()
         CaricaDocumentiInMenu()
         CaricaDocumentiIngressoInMenu()
 

@@ -13,6 +13,7 @@ Partial Class F_RiBa
         Me.LabelData = New System.Windows.Forms.Label()
         Me.Data = New System.Windows.Forms.TextBox()
         Me.SelezionaTutte = New System.Windows.Forms.Button()
+        Me.Esporta = New System.Windows.Forms.Button()
         Me.Griglia = New System.Windows.Forms.DataGridView()
         Me.TotaleSelezionate = New System.Windows.Forms.Label()
         Me.SuspendLayout()
@@ -100,6 +101,16 @@ Partial Class F_RiBa
         Me.SelezionaTutte.UseVisualStyleBackColor = True
         Me.Controls.Add(Me.SelezionaTutte)
         '
+        'Esporta
+        '
+        Me.Esporta.Location = New System.Drawing.Point(662, 32)
+        Me.Esporta.Size = New System.Drawing.Size(90, 26)
+        Me.Esporta.TabIndex = 16
+        Me.Esporta.Name = "Esporta"
+        Me.Esporta.Text = "Esporta CBI"
+        Me.Esporta.UseVisualStyleBackColor = True
+        Me.Controls.Add(Me.Esporta)
+        '
         'Griglia
         '
         Me.Griglia.Location = New System.Drawing.Point(8, 62)
@@ -143,6 +154,7 @@ Partial Class F_RiBa
     Friend WithEvents LabelData As System.Windows.Forms.Label
     Friend WithEvents Data As System.Windows.Forms.TextBox
     Friend WithEvents SelezionaTutte As System.Windows.Forms.Button
+    Friend WithEvents Esporta As System.Windows.Forms.Button
     Friend WithEvents Griglia As System.Windows.Forms.DataGridView
     Friend WithEvents TotaleSelezionate As System.Windows.Forms.Label
 End Class

@@ -31,6 +31,7 @@ Partial Public Class F_Scadenzario
         ' DataGridView rejects setting either while it is bound.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
 
         Griglia.Refresh()

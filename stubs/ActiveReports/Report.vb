@@ -84,8 +84,9 @@ Namespace DataDynamics.ActiveReports
         Public Sub RunMaster()
             master.PageNumber = 0
             master.RaiseReportStart()
-            NewPage()
+            page = Nothing
             RunBody(master, master.PageSettings.Margins.Left)
+            If page Is Nothing Then NewPage()
             EndPage()
             Dim count = master.Document.Pages.Count.ToString()
             For Each p In master.Document.Pages
@@ -99,13 +100,20 @@ Namespace DataDynamics.ActiveReports
             master.RaiseReportEnd()
         End Sub
 
-        Private Sub NewPage()
+        ''' <summary>A new page; the first one starts with the report header, above the page header.</summary>
+        Private Sub NewPage(Optional reportHeader As Section = Nothing)
             pageNo += 1
             master.PageNumber = pageNo
             page = New Page(pageW, pageH)
             master.Document.Pages.Add(page)
             y = master.PageSettings.Margins.Top
             master.RaisePageStart()
+            If reportHeader IsNot Nothing AndAlso reportHeader.Visible Then
+                Dim items = BuildItems(reportHeader, master.PageSettings.Margins.Left)
+                Dim h = Measure(reportHeader, items)
+                Place(items, y)
+                y += h
+            End If
             If pageHeader IsNot Nothing Then
                 pageHeader.RaiseFormat()
                 If pageHeader.Visible Then
@@ -249,6 +257,11 @@ Namespace DataDynamics.ActiveReports
         ''' <summary>Raises Format, lays the section out (breaking the page when it does not fit), then runs its subreports.</summary>
         Private Sub DoSection(s As Section, xOff As Single)
             s.RaiseFormat()
+            If page Is Nothing Then
+                ' The master's first section starts the first page; its report header is formatted and printed before the page header.
+                NewPage(If(TypeOf s Is ReportHeader, s, Nothing))
+                If TypeOf s Is ReportHeader Then Return
+            End If
             If Not s.Visible Then Return
             Dim items = BuildItems(s, xOff)
             Dim h = Measure(s, items)

@@ -1,13 +1,15 @@
 ' Stand-in for the vendor's e-invoicing servers that the client in
 ' 002_Sollerix/src/com/welretec/Reference.vb calls: the hub (solutiondoc_hub.asmx: CheckClienteFatturaPA,
 ' GetElectronicInvoices, SendElectronicInvoice) and the passive-invoice service (FatturaPassivaPA.svc:
-' GetAutorizzazioni, GetFattureParam). SOAP 1.1 document/literal on 127.0.0.1; the operation is the
-' element in the SOAP Body, whatever the path. What it holds lives in the data folder:
+' GetAutorizzazioni, GetFattureParam) and the NSO order service (GetOrdiniNSO). SOAP 1.1
+' document/literal on 127.0.0.1; the operation is the element in the SOAP Body, whatever the path. What it holds lives in the data folder:
 '   clienti.txt               optional, lines "codice=password" (the password as the program stores it);
 '                             without it any non-empty code with a non-empty password is accepted
 '   <codice>\inviate\<id>.xml  each invoice uploaded by SendElectronicInvoice, and <id>.txt its record
 '                             (NomeFile, DataInvio, IdSdi, Stato, MessaggioStato)
 '   <codice>\ricevute\*.xml   received invoices (put there by hand); received at the file's write time
+'   <codice>\ordini\*.xml     NSO orders received (UBL Order, put there by hand), which GetOrdiniNSO
+'                             lists for the NSO downloader (stubs/NSO); received at the file's write time
 ' Start: mono Hub.exe <data folder> [port]   (port 8731 when not given)
 
 Public Class HubFE
@@ -154,6 +156,23 @@ Public Class HubFE
                     Next
                 End If
                 Return Fatture
+
+            Case "GetOrdiniNSO"
+                Dim Codice As String = Testo(Chiamata, "codiceCliente")
+                Dim Errore As String = ControllaCliente(Codice, Password(Chiamata, "password"))
+                If Errore <> "" Then Throw New ErroreServizio(Errore)
+                Dim Ordini As New List(Of XElement)
+                Dim CartellaOrdini As String = Path.Combine(Cartella, NomeCartella(Codice), "ordini")
+                If Directory.Exists(CartellaOrdini) Then
+                    For Each NomeFile In Directory.GetFiles(CartellaOrdini, "*.xml").OrderBy(Function(f) f)
+                        Ordini.Add(New XElement(Ns + "Ordine",
+                            New XElement(Ns + "Id", IdRicevuta(Path.GetFileName(NomeFile))),
+                            New XElement(Ns + "NomeFile", Path.GetFileName(NomeFile)),
+                            New XElement(Ns + "DataRicezione", File.GetLastWriteTime(NomeFile).ToString(FormatoData, Invariante)),
+                            New XElement(Ns + "File", Convert.ToBase64String(File.ReadAllBytes(NomeFile)))))
+                    Next
+                End If
+                Return Ordini
 
             Case Else
                 Throw New ErroreServizio("Operazione non prevista: " & Operazione)

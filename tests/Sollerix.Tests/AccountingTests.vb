@@ -1,4 +1,4 @@
-' Tests of the accounting jobs (due dates, cash book, VAT register, payments, commissions, turnover). Each builds a new archive with the
+' Tests of the accounting jobs (due dates, cash book, VAT register, payments, bank receipts, withholding taxes, reminders, commissions, turnover). Each builds a new archive with the
 ' program's own schema code and runs the program's own code on it.
 <Collection("Archivio")>
 Public Class AccountingTests
@@ -195,6 +195,269 @@ Public Class AccountingTests
             Assert.Equal(2, Elenco.Griglia.RowCount)
             Elenco.Close()
         End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>The local print archive (DBLSollerix), as the login makes and points it, and the standard logo.</summary>
+    Private Shared Sub ArchivioDiStampa()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+    End Sub
+
+    ''' <summary>The preview's pages exported to a PDF beside the archive, as text; the preview closed.</summary>
+    Private Shared Function TestoStampato(Nome As String) As String
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.True(Anteprima.Visible)
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), Nome & ".pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Return System.Text.Encoding.GetEncoding(1252).GetString(File.ReadAllBytes(Pdf))
+    End Function
+
+    ''' <summary>
+    ''' A4: three RiBa due dates on the own bank BP (two in March, one in May). F_RiBa refuses a
+    ''' period that ends before it starts; March on BP lists two, both are ticked (RibaSelezionata),
+    ''' exported as a CBI file, printed (StampaRiba with both customers and the 250,00 total), then marked EsportataStampata
+    ''' and hidden from the list.
+    ''' </summary>
+    <Fact>
+    Public Sub RiBaSelezionateStampateEMarcate()
+        NuovoArchivio()
+        ArchivioDiStampa()
+        Leggi("INSERT INTO TabellaBanche (Codice, Banca, Agenzia, Iban, Bic, Attiva) VALUES ('BP', 'Banca Prova', 'Roma', 'IT60X0542811101000000123456', '', 1)")
+        CaricaParametri()
+        For Each Ricevuta In {New Object() {New Date(2024, 3, 10), "Rossi Mario", 150.0}, New Object() {New Date(2024, 3, 20), "Bianchi Srl", 100.0}, New Object() {New Date(2024, 5, 10), "Verdi Snc", 70.0}}
+            Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', '1', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
+        Next
+
+        Dim RiBa = Sollerix.My.MyProject.Forms.F_RiBa
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            RiBa.Show()
+            Assert.Equal(3, RiBa.Griglia.RowCount)
+            RiBa.Dal.Text = "31/03/2024"
+            RiBa.Al.Text = "01/03/2024"
+            RiBa.Aggiorna.PerformClick()
+            Assert.Single(Risposte.Titoli)
+            Assert.Equal(3, RiBa.Griglia.RowCount)
+            RiBa.Dal.Text = "01/03/2024"
+            RiBa.Al.Text = "31/03/2024"
+            RiBa.Aggiorna.PerformClick()
+            RiBa.CodiceBanca.SelectedItem = "BP"
+            Assert.Equal("Banca Prova", RiBa.Banca.Text)
+            Assert.Equal(2, RiBa.Griglia.RowCount)
+            RiBa.SelezionaTutte.PerformClick()
+            Assert.Contains("250,00", RiBa.TotaleSelezionate.Text)
+            Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRiba WHERE RibaSelezionata = 1")))
+            ' The CBI file (past the demo gate of Esporta): header, 7 records per receipt, footer.
+            Dim Cbi As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "RiBa.txt")
+            Assert.Equal(2, RiBa.EsportaRiba(Cbi))
+            Dim Record As String() = File.ReadAllLines(Cbi)
+            Assert.Equal(16, Record.Length)
+            Assert.All(Record, Sub(R) Assert.Equal(120, R.Length))
+            Assert.StartsWith(" 14000000" & "1" & Space(12) & "10032430000" & "0000000015000-0542811101", Record(1))
+            Assert.Contains("Bianchi Srl", Record(10))
+            Assert.StartsWith(" EF", Record(15))
+            Assert.Contains("0000002" & "000000000025000", Record(15))
+            RiBa.Stampa.PerformClick()
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.Equal("StampaRiba", g_ReportStampa)
+        Dim Testo As String = TestoStampato("RiBa")
+        Assert.Contains("Rossi Mario", Testo)
+        Assert.Contains("Bianchi Srl", Testo)
+        Assert.DoesNotContain("Verdi Snc", Testo)
+        Assert.Contains("250,00", Testo)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRiba WHERE EsportataStampata = 1 and RibaSelezionata = 0")))
+        Assert.Equal(0, RiBa.Griglia.RowCount)
+        RiBa.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A5: withholding taxes of two issued invoices (20 and 10) and one received (5), and the
+    ''' Enasarco of one issued invoice (8,50). F_Ritenute totals them by side; "Pagata" on the first
+    ''' writes RitenutaPagata and moves 20 to paid; the print lists the three documents. F_Enasarco
+    ''' prints its own.
+    ''' </summary>
+    <Fact>
+    Public Sub RitenuteEEnasarcoPagateEStampate()
+        NuovoArchivio()
+        ArchivioDiStampa()
+        Dim Emessa As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 0 and CreaCredito = 1 ORDER BY Ordinamento"))
+        Dim Ricevuta As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 1 and CreaDebito = 1 ORDER BY Ordinamento"))
+        For Each Documento In {New Object() {Emessa, 1, New Date(2024, 2, 1), "Rossi Mario", 20.0, 8.5}, New Object() {Emessa, 2, New Date(2024, 2, 5), "Bianchi Srl", 10.0, 0.0}, New Object() {Ricevuta, 7, New Date(2024, 2, 9), "Avv. Neri", 5.0, 0.0}}
+            Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, TotaleRitenuta, RitenutaPagata, TotaleEnasarco, EnasarcoPagato) VALUES (?, 'Fattura', ?, '', ?, ?, 100, ?, 0, ?, 0)", Documento(0), Documento(1), Documento(2), Documento(3), Documento(4), Documento(5))
+        Next
+
+        Dim Ritenute = Sollerix.My.MyProject.Forms.F_Ritenute
+        Ritenute.Show()
+        Assert.Equal(2, Ritenute.GrigliaUscita.RowCount)
+        Assert.Equal("30,00", Ritenute.TotaleUscita.Text)
+        Assert.Equal("5,00", Ritenute.TotaleIngressoDaSaldare.Text)
+        ' The user ticks "Pagata" on Rossi Mario's invoice.
+        Ritenute.GrigliaUscita.Rows(0).Cells("Pagato").Value = True
+        GetType(F_ImportiDocumentiDaPagare).GetMethod("Griglia_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ritenute, {Ritenute.GrigliaUscita, New DataGridViewCellEventArgs(Ritenute.GrigliaUscita.Columns("Pagato").Index, 0)})
+        Assert.Equal(1, CInt(Leggi("Select RitenutaPagata FROM TabellaDocumenti WHERE RagioneSociale = 'Rossi Mario'")))
+        Assert.Equal("20,00", Ritenute.TotaleUscitaSaldato.Text)
+        Assert.Equal("10,00", Ritenute.TotaleUscitaDaSaldare.Text)
+        Ritenute.Stampa.PerformClick()
+        Assert.Equal("StampaRitenuteDAcconto", g_ReportStampa)
+        Dim Testo As String = TestoStampato("Ritenute")
+        Assert.Contains("Rossi Mario", Testo)
+        Assert.Contains("Bianchi Srl", Testo)
+        Assert.Contains("Avv. Neri", Testo)
+        Ritenute.Close()
+
+        Dim Enasarco = Sollerix.My.MyProject.Forms.F_Enasarco
+        Enasarco.Show()
+        Assert.Equal(1, Enasarco.GrigliaUscita.RowCount)
+        Assert.Equal("8,50", Enasarco.TotaleUscitaDaSaldare.Text)
+        Enasarco.Stampa.PerformClick()
+        Assert.Equal("StampaEnasarco", g_ReportStampa)
+        Testo = TestoStampato("Enasarco")
+        Assert.Contains("Rossi Mario", Testo)
+        Assert.Contains("8,50", Testo)
+        Enasarco.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A6: Rossi Mario has two overdue open due dates, Bianchi Srl one, and one of Rossi is not yet
+    ''' due. A template is saved; ticking due dates of two customers is refused; Rossi's two are
+    ''' printed as one reminder (StampaSollecitoPagamento with the letter, both due dates and their
+    ''' total) and each is logged once in TabellaSollecitiPagamenti.
+    ''' </summary>
+    <Fact>
+    Public Sub SollecitoStampatoERegistrato()
+        NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Leggi("INSERT INTO TabellaAnagrafiche (RagioneSociale, Indirizzo, Cap, Comune, Provincia, Stato, Cliente, Attiva) VALUES ('Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 'Italia', 1, 1)")
+        Dim Rossi As Integer = CInt(Leggi("Select Indice FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario'"))
+        For Each Scadenza In {New Object() {Today.AddDays(-40), Rossi, "Rossi Mario", "FT 7/2024", 150.0}, New Object() {Today.AddDays(-10), Rossi, "Rossi Mario", "FT 9/2024", 99.5},
+                              New Object() {Today.AddDays(-20), 0, "Bianchi Srl", "FT 8/2024", 40.0}, New Object() {Today.AddDays(30), Rossi, "Rossi Mario", "FT 10/2024", 70.0}}
+            Leggi("INSERT INTO TabellaScadenze (Data, IndiceAnagrafica, Anagrafica, Riferimento, Avere, ResiduoDaPagare, Aperta, Saldata, Insoluta) VALUES (?, ?, ?, ?, ?, ?, 1, 0, 0)", Scadenza(0), Scadenza(1), Scadenza(2), Scadenza(3), Scadenza(4), Scadenza(4))
+        Next
+
+        Dim Solleciti = Sollerix.My.MyProject.Forms.F_SollecitiPagamenti
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            Solleciti.Show()
+            Assert.Equal(3, Solleciti.Griglia.RowCount)
+            Solleciti.Nome.Text = "Primo sollecito"
+            Solleciti.CorpoDaInviare.Text = "Gentile cliente, risultano scadute le seguenti fatture."
+            Solleciti.InserisciTotale.Checked = True
+            Solleciti.SalvaModello.PerformClick()
+            Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaModelliSollecitoPagamento WHERE Nome = 'Primo sollecito'")))
+            For Each Riga As DataGridViewRow In Solleciti.Griglia.Rows
+                Riga.Cells("Seleziona").Value = True
+            Next
+            Solleciti.Stampa.PerformClick()
+            Assert.Single(Risposte.Titoli)
+            Solleciti.Anagrafica.SelectedItem = "Rossi Mario"
+            Assert.Equal(2, Solleciti.Griglia.RowCount)
+            For Each Riga As DataGridViewRow In Solleciti.Griglia.Rows
+                Riga.Cells("Seleziona").Value = True
+            Next
+            Solleciti.Stampa.PerformClick()
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.Equal("StampaSollecitoPagamento", g_ReportStampa)
+        Dim Testo As String = TestoStampato("Sollecito")
+        Assert.Contains("risultano scadute", Testo)
+        Assert.Contains("Via Roma 1", Testo)
+        Assert.Contains("FT 7/2024", Testo)
+        Assert.Contains("FT 9/2024", Testo)
+        Assert.Contains("249,50", Testo)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaSollecitiPagamenti")))
+        Assert.Equal(1, CInt(Solleciti.Griglia.Rows(0).Cells("Solleciti").Value))
+        Solleciti.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A1: the cash book refuses a movement without amount, then takes an income of 100 and an
+    ''' expense of 30,50 typed in F_PrimaNota; the totals shown give 69,50 and the print lists both.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimaNotaMovimentiTotaliEStampa()
+        NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Dim PrimaNota = Sollerix.My.MyProject.Forms.F_PrimaNota
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            PrimaNota.Show()
+            ' Mono clicks a button only once its window has been drawn.
+            Application.DoEvents()
+            For Each Movimento In {New Object() {"Incasso fattura 7", "Rossi Mario", "", ""}, New Object() {"Incasso fattura 7", "Rossi Mario", "100", ""}, New Object() {"Carta per stampante", "Cartoleria Bianchi", "", "30,50"}}
+                PrimaNota.Data.Text = FormatDateTime(Today, DateFormat.ShortDate)
+                PrimaNota.Descrizione.Text = CStr(Movimento(0))
+                PrimaNota.Soggetto.Text = CStr(Movimento(1))
+                PrimaNota.Entrate.Text = CStr(Movimento(2))
+                PrimaNota.Uscite.Text = CStr(Movimento(3))
+                PrimaNota.Inserisci.PerformClick()
+            Next
+            Assert.Single(Risposte.Titoli)
+        End Using
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaPrimaNota")))
+        Assert.Equal(2, PrimaNota.Griglia.RowCount)
+        Assert.Equal(69.5, ConvertiInNumero(PrimaNota.TotaleSaldoVisualizzati.Text), 2)
+        PrimaNota.Stampa.PerformClick()
+        Assert.Equal("StampaPrimaNota", g_ReportStampa)
+        Dim Testo As String = TestoStampato("PrimaNota")
+        Assert.Contains("Incasso fattura 7", Testo)
+        Assert.Contains("Carta per stampante", Testo)
+        Assert.Contains("69,50", Testo)
+        PrimaNota.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A3: two due dates typed in F_InserimentoScadenza (a first try without amount is refused); the
+    ''' schedule lists both, and the first is settled from its "Saldata" menu: it has its payment
+    ''' row and its receipt in the cash book, the other stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub ScadenzeInseriteESaldateDalloScadenzario()
+        NuovoArchivio()
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            For Each Scadenza In {New Object() {"10/03/2024", "Rossi Mario", ""}, New Object() {"10/03/2024", "Rossi Mario", "150"}, New Object() {"10/04/2024", "Bianchi Srl", "99,50"}}
+                g_IndiceScadenza = 0
+                Dim Inserimento = Sollerix.My.MyProject.Forms.F_InserimentoScadenza
+                Inserimento.Show()
+                Inserimento.Data.Text = CStr(Scadenza(0))
+                Inserimento.Anagrafica.Text = CStr(Scadenza(1))
+                Inserimento.Riferimento.Text = "FT 7/2024"
+                Inserimento.AbilitaAvere.Checked = True
+                Inserimento.Avere.Text = CStr(Scadenza(2))
+                Inserimento.AggiornaResiduoETotalePagato()
+                Inserimento.Inserisci.PerformClick()
+            Next
+            Assert.Single(Risposte.Titoli)
+            Sollerix.My.MyProject.Forms.F_InserimentoScadenza.Close()
+        End Using
+        Assert.Equal(249.5, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
+
+        Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
+        Scadenzario.Show()
+        Assert.Equal(2, Scadenzario.Griglia.RowCount)
+        Scadenzario.Griglia.Rows(0).Cells(15).Value = True
+        ' The settlement date asked: today, as proposed.
+        Dim DataSaldo As New Timer With {.Interval = 200}
+        AddHandler DataSaldo.Tick, Sub()
+                                       For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If Finestra.GetType() Is GetType(Form) AndAlso Finestra.Text = "Data saldo" Then Finestra.DialogResult = DialogResult.OK
+                                       Next
+                                   End Sub
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            DataSaldo.Start()
+            Scadenzario.SaldataToolStripMenuItem.PerformClick()
+            DataSaldo.Stop()
+        End Using
+        Assert.Equal(1, CInt(Leggi("Select Saldata FROM TabellaScadenze WHERE Anagrafica = 'Rossi Mario'")))
+        Assert.Equal(1, CInt(Leggi("Select Aperta FROM TabellaScadenze WHERE Anagrafica = 'Bianchi Srl'")))
+        Assert.Equal(150.0, CDbl(Leggi("Select sum(ImportoPagamento) FROM TabellaPagamentiScadenza")), 2)
+        Assert.Equal(150.0, CDbl(Leggi("Select sum(Entrate) FROM TabellaPrimaNota")), 2)
+        Scadenzario.Close()
         ConnessioneDB.Close()
     End Sub
 

@@ -224,9 +224,35 @@ Public Class EInvoiceTests
     End Function
 
     ''' <summary>
+    ''' The local e-invoice situation brought up to date as the program does after a send: DBFE.mdb
+    ''' made anew by the program's schema code, then EseguiAggiornamentoFESuDBLocale, which starts
+    ''' AggiornaSituazioneLocaleFE.exe from the program's folder with the account of a production
+    ''' user. Returns the state the main window's notice timer waits for.
+    ''' </summary>
+    Private Function AggiornamentoFE() As String
+        If File.Exists(g_PercorsoDBFESollerix) Then File.Delete(g_PercorsoDBFESollerix)
+        Directory.CreateDirectory(g_CartellaCondivisa)
+        Moduli.F_CreazioneAggiornamentoDB.CreaDBFESollerix()
+        g_UtilizzaWebService2CSolProduzione = True
+        Try
+            EseguiAggiornamentoFESuDBLocale()
+        Finally
+            g_UtilizzaWebService2CSolProduzione = False
+        End Try
+        Dim Stato As String = ""
+        For Prova = 1 To 120
+            Stato = LeggiSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "Parametri", "StatoAggiornamento", "", False)
+            If Stato <> "" Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return Stato
+    End Function
+
+    ''' <summary>
     ''' E2: the invoice is sent in F_EsportazioneInvioXML's send mode (as F_InvioMultiploFatture.Invia
     ''' runs it) to the hub stand-in, which keeps the uploaded file; the document records the sent
-    ''' progressive, and the sent-invoices list of F_InviaFatturaXML2CSolution shows it.
+    ''' progressive; once the program has brought the local situation up to date from the hub, the
+    ''' sent-invoices list of F_InviaFatturaXML2CSolution shows it as sent.
     ''' </summary>
     <Fact>
     Public Sub FatturaInviataAlHub()
@@ -255,7 +281,8 @@ Public Class EInvoiceTests
             Assert.Contains("NomeFile=IT01234567897_" & Progressivo & ".xml", File.ReadAllText(Path.Combine(Inviate, "1.txt")))
             Assert.Equal(Progressivo, CStr(Scalare("SELECT ProgressivoInvioFEInviato FROM TabellaDocumenti WHERE Indice = ?", Indice)))
 
-            ' Fatture elettroniche, Inviate: the list read back from the hub.
+            ' Fatture elettroniche, Inviate: the list read back from DBFE.mdb.
+            Assert.Equal("Eseguito", AggiornamentoFE())
             g_ChiChiamaFormInvio = "Inviate"
             Dim Elenco As System.Windows.Forms.DataGridView = Nothing
             Messaggi = MessaggiDurante(Sub()
@@ -265,7 +292,9 @@ Public Class EInvoiceTests
                                        End Sub)
             Assert.Empty(Messaggi)
             Assert.Equal(1, Elenco.RowCount)
-            Assert.Equal("IT01234567897_" & Progressivo & ".xml", CStr(Elenco.Rows(0).Cells(2).Value))
+            Assert.Equal("IT01234567897_" & Progressivo & ".xml", CStr(Elenco.Rows(0).Cells("Nome file").Value))
+            Assert.Equal("Inviata", CStr(Elenco.Rows(0).Cells("Stato").Value))
+            Assert.Equal("Bianchi Spa", CStr(Elenco.Rows(0).Cells("Destinatario").Value))
             Moduli.F_InviaFatturaXML2CSolution.Close()
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
@@ -434,8 +463,8 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' E4: the counter (F_InviaFatturaXML2CSolution in its "Contatore" mode opens F_ContatoreFE) takes
     ''' the documents bought from the vendor's package list and subtracts what the hub holds in the
-    ''' interval: one invoice sent by the program and one received; the "Ricevute" mode lists the
-    ''' received one.
+    ''' interval: one invoice sent by the program and one received; once the program has brought the
+    ''' local situation up to date, the "Ricevute" mode lists the received one.
     ''' </summary>
     <Fact>
     Public Sub ContatoreDaQuantoTieneIlHub()
@@ -480,6 +509,7 @@ Public Class EInvoiceTests
                                                Residui = Moduli.F_ContatoreFE.DocumentiResidui.Text
                                                Utilizzati = Moduli.F_ContatoreFE.DocumentiUtilizzati.Text
                                                Moduli.F_ContatoreFE.Close()
+                                               Assert.Equal("Eseguito", AggiornamentoFE())
                                                g_ChiChiamaFormInvio = "Ricevute"
                                                Moduli.F_InviaFatturaXML2CSolution.Show()
                                                System.Windows.Forms.Application.DoEvents()
@@ -495,6 +525,56 @@ Public Class EInvoiceTests
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
             Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Nothing)
+            Hub.Kill()
+            ConnessioneDB.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E4, NSO orders: an order the hub holds is fetched into DBNSO.mdb by NSO.exe, which the program
+    ''' starts from its folder at the start of a licensed account; Ordini NSO, Ricevuti then opens
+    ''' F_AggiornamentoOrdiniNSOInCorso, which waits for the file and opens F_OrdiniNSO listing it.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineNSORicevuto()
+        Dim Cartella As String = NuovoArchivio()
+        Dim DatiHub As String = ""
+        Dim Hub As Process = HubConAccount(Cartella, DatiHub)
+        Try
+            Dim Ordini As String = Path.Combine(DatiHub, "C000123", "ordini")
+            Directory.CreateDirectory(Ordini)
+            File.WriteAllText(Path.Combine(Ordini, "ORD-15.xml"),
+                "<Order xmlns=""urn:oasis:names:specification:ubl:schema:xsd:Order-2"" xmlns:cbc=""urn:oasis:names:specification:ubl:schema:xsd:CommonBasicComponents-2"" xmlns:cac=""urn:oasis:names:specification:ubl:schema:xsd:CommonAggregateComponents-2"">" &
+                "<cbc:ID>ORD-15</cbc:ID><cbc:IssueDate>2024-03-10</cbc:IssueDate><cac:BuyerCustomerParty><cac:Party><cac:PartyLegalEntity><cbc:RegistrationName>ASL Torino 3</cbc:RegistrationName></cac:PartyLegalEntity></cac:Party></cac:BuyerCustomerParty></Order>")
+            g_PercorsoDBNSOSollerix = g_CartellaCondivisa & "\DBNSO.mdb"
+            If File.Exists(g_PercorsoDBNSOSollerix) Then File.Delete(g_PercorsoDBNSOSollerix)
+            Directory.CreateDirectory(g_CartellaCondivisa)
+            ' What the start does for a licensed account with an e-invoice account (F_PrimoAvvio.12).
+            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "CodiceClientezalvoVo", g_CodiceCliente2CSolution, False)
+            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "PasswordCifratazalvoVo", g_PasswordCifrata2CSolution, False)
+            Assert.True(Process.Start(Sollerix.My.MyProject.Application.Info.DirectoryPath & "\NSO.exe", 1).WaitForExit(60000))
+
+            Dim Righe As Integer, Acquirente As String = "", Numero As String = ""
+            Dim Messaggi = MessaggiDurante(Sub()
+                                               Moduli.F_AggiornamentoOrdiniNSOInCorso.Show()
+                                               For Prova = 1 To 50
+                                                   System.Windows.Forms.Application.DoEvents()
+                                                   If Not Moduli.F_AggiornamentoOrdiniNSOInCorso.Visible Then Exit For
+                                                   Threading.Thread.Sleep(100)
+                                               Next
+                                               Righe = Moduli.F_OrdiniNSO.Griglia.RowCount
+                                               If Righe > 0 Then
+                                                   Acquirente = CStr(Moduli.F_OrdiniNSO.Griglia.Rows(0).Cells("MittenteAcquirente").Value)
+                                                   Numero = CStr(Moduli.F_OrdiniNSO.Griglia.Rows(0).Cells("NumeroOrdine").Value)
+                                               End If
+                                               Moduli.F_OrdiniNSO.Close()
+                                           End Sub)
+            Assert.Empty(Messaggi)
+            Assert.Equal(1, Righe)
+            Assert.Equal("ASL Torino 3", Acquirente)
+            Assert.Equal("ORD-15", Numero)
+        Finally
+            Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
             Hub.Kill()
             ConnessioneDB.Close()
         End Try
