@@ -17,6 +17,10 @@ Public Class F_Banco
         Griglia.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         If LeggiVarString("F_Banco_Listino") = "" Then ScriviVarString("F_Banco_Listino", "Vendita 1")
         If g_CodiceDocumentoDaCreareBanco = "" Then g_CodiceDocumentoDaCreareBanco = TrovaCodiceDocumentoVenditaAlBanco()
+        ' Until one is chosen the sale goes to the generic customer, as in F_Banco_Configurazioni.
+        IndiceCliente.Text = g_IndiceClienteGenerico
+        CodiceCliente.Text = g_CodiceClienteGenerico
+        Cliente.Text = g_NomeClienteGenerico
         AggiornaEtichette()
     End Sub
 

@@ -47,7 +47,7 @@ Public Class F_CalendarioAppuntamenti
     End Sub
 
     Sub CaricaRiferimenti()
-        Dim Testo As String = Riferimento.Text
+        Dim Scelto As String = Riferimento.Text
         Riferimento.Items.Clear()
         ZonaDestinazione.Items.Clear()
         Dim Comando As New OleDbCommand("Select Riferimento FROM TabellaAppuntamenti where Riferimento <> '' group by Riferimento order by Riferimento", ConnessioneDB)
@@ -63,7 +63,7 @@ Public Class F_CalendarioAppuntamenti
             ZonaDestinazione.Items.Add(Testo(Lettore("ZonaDestinazione")))
         End While
         Lettore.Close()
-        Riferimento.Text = Testo
+        Riferimento.Text = Scelto
     End Sub
 
     ''' <summary>

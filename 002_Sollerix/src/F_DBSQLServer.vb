@@ -286,6 +286,15 @@ Public Class F_DBSQLServer
     End Function
 
     Private Sub EsportainSQLServer_Click(sender As Object, e As EventArgs) Handles EsportainSQLServer.Click
+        If EsportaArchivioInSQLServer() Then End
+    End Sub
+
+    ''' <summary>
+    ''' Copies the selected Access archive into the SQL Server database. Returns True once the copy
+    ''' has run, well or with an error, and the handler then ends the program; False when it stops
+    ''' before touching the server.
+    ''' </summary>
+    Public Function EsportaArchivioInSQLServer() As Boolean
         Dim Comando As New OleDbCommand
         Dim StringaSql As String
         Dim LoggerTMP As OleDb.OleDbDataReader
@@ -298,18 +307,18 @@ Public Class F_DBSQLServer
         ' case. The check runs before anything is changed.
         If UCase(VersioneSQLServer) Like UCase("*Express*") Then
             MsgBox("La funzione di importazione dati non è compatibile con" & Chr(10) & Chr(13) & Chr(34) & "SQL Server Express Edition" & Chr(34), vbExclamation)
-            Exit Sub
+            Exit Function
         End If
 
         If DatabaseAccessSelezionato.Text = "" Then
             MsgBox("Selezionare il database locale.", vbCritical)
-            Exit Sub
+            Exit Function
         End If
 
         MsgBox("Attenzione, questa funzione potrebbe richiedere diversi minuti.", vbInformation)
 
         If MsgBox("Attenzione questa operazione cancellerà in modo IRREVERSIBILE tutti i dati presenti nel database SQL Server ed inserirà i dati contenuti nel database locale " & Chr(34) & DatabaseAccessSelezionato.Text & Chr(34) & ", continuare?", vbQuestion + vbDefaultButton2 + vbYesNo) = vbNo Then
-            Exit Sub
+            Exit Function
         End If
 
         ' Chiude la connessione al archivio SQL Server aperto all'avvio di Sollerix è necessario perchè su 
@@ -351,7 +360,7 @@ Public Class F_DBSQLServer
             Me.Cursor = Cursors.Default
             DatabaseAccessSelezionato.Enabled = True
             Me.Enabled = True
-            Exit Sub
+            Exit Function
         End If
 
         Application.DoEvents()
@@ -504,16 +513,16 @@ Public Class F_DBSQLServer
         ProgressBar1.Value = 0
         ProgressBar1.Maximum = Val(RecordTotaliDaEsportare.Text)
 
-        ' After this message End stops the whole program at once, without running Dispose or any
-        ' FormClosing code. The main connection closed above is not reopened in this session, so
-        ' the user has to start Sollerix again.
+        ' After this message the caller's End stops the whole program at once, without running
+        ' Dispose or any FormClosing code. The main connection closed above is not reopened in this
+        ' session, so the user has to start Sollerix again.
         MsgBox("Importazione dati effettuata, Sollerix verrà chiuso automaticamente!", vbInformation)
         Application.DoEvents()
 
-        End
+        Return True
 
         On Error GoTo 0
-        Exit Sub
+        Exit Function
 
 ' Any error after the handler is set, including errors raised inside copy helpers without a
 ' handler of their own, lands here. Both connections are closed and the program ends, just as on
@@ -526,8 +535,8 @@ Errore:
         Application.DoEvents()
         MsgBox("Si è verificato un errore durante l'importazione!" & vbCr & "I dati fin ora importati potrebbero non essere completi, pertanto si consiglia di ripetere l'operazione.", vbExclamation)
         Me.Cursor = Cursors.Default
-        End
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' Sums the counts over every table in the grid. Each listed table, image tables included, must
@@ -660,8 +669,8 @@ Errore:
         ' on the server. SQL Server allows it on only one table per session, so the OFF at the end
         ' must run before the next table starts. It also requires an explicit column list, which
         ' is why the INSERT names every field. If a table has no identity column, this statement
-        ' fails and the error reaches the Errore handler of EsportainSQLServer_Click, which ends
-        ' the program.
+        ' fails and the error reaches the Errore handler of EsportaArchivioInSQLServer, after which
+        ' the program ends.
         StringaSql = "SET IDENTITY_INSERT dbo." & NomeTabella & " ON"
         ComandoTMP.CommandText = StringaSql
         ComandoTMP.Connection = ConnessioneDBSQLServerLocale

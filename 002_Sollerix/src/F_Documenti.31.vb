@@ -574,8 +574,9 @@ Partial Public Class F_Documenti
         Righe.Columns(NumColIvato).Width = 80
         Righe.Columns(NumColScadenzaLotto).Visible = False
         Righe.Columns(NumColScadenzaLotto).Width = 80
-        ' The Altri Dati button column appears only when the e-invoice menu item is visible.
-        Righe.Columns(NumColAltriDati).Visible = InviaFatturaElettronica.Visible
+        ' The Altri Dati button column appears only when the e-invoice menu item is set visible
+        ' (Available: Visible is False while its drop-down is closed).
+        Righe.Columns(NumColAltriDati).Visible = InviaFatturaElettronica.Available
         Righe.Columns(NumColAltriDati).Width = 70
 
         ' Showing or hiding columns does not raise ColumnWidthChanged, so the combo is positioned

@@ -238,6 +238,8 @@ Partial Public Class F_ElencoInterventiRiparazioni
         Griglia.DataSource = Nothing
         ' Columns are emptied so the Insert calls below can use fixed positions from 0.
         Griglia.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        Griglia.CurrentCell = Nothing
         Griglia.ColumnCount = 0
         Call Griglia.Refresh()
 

@@ -161,6 +161,8 @@ Public Class F_InterventiProgrammati
 
         'Pulizia Griglia
         GrigliaInterventi.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaInterventi.CurrentCell = Nothing
         GrigliaInterventi.ColumnCount = 0
         GrigliaInterventi.Refresh()
 

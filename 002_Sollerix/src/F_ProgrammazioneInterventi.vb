@@ -729,6 +729,8 @@ Public Class F_ProgrammazioneInterventi
         GrigliaProgrammazioni.DataSource = Nothing
         GrigliaProgrammazioni.RowCount = 1
         ' Dropping the old columns keeps them from piling up on each refresh.
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaProgrammazioni.CurrentCell = Nothing
         GrigliaProgrammazioni.ColumnCount = 0
         GrigliaProgrammazioni.Refresh()
         ' Only the 18 columns defined below are shown, not every field of the table.

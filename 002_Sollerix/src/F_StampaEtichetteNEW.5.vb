@@ -42,6 +42,10 @@ Partial Public Class F_StampaEtichetteNEW
         End If
 
         Me.Cursor = Cursors.WaitCursor
+        ' Mono makes a cell of the first added row current and, the grid editing on enter, writes
+        ' its empty edit back over the imported text when the import moves on: the import starts
+        ' from the button column, which has no edit.
+        GrigliaEtichette.CurrentCell = GrigliaEtichette.Item(NumColCreaBarcode, GrigliaEtichette.RowCount - 1)
         ' A caller name not listed here imports nothing.
         Select Case g_ChiChiamaStampaEtichetteNEW
             Case "F_SchedaArticolo", "F_Magazzino" : InserisciArticoli()

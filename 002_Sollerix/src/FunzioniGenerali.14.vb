@@ -206,7 +206,8 @@ Partial Module FunzioniGenerali
 
         Dim WebReq As System.Net.WebRequest
         Dim WebResp As System.Net.WebResponse
-        Dim uri As Uri = New Uri("http://www.google.com/")
+        ' SOLLERIX_INTERNET_URL, when set, names the page asked instead (a stand-in on this machine).
+        Dim uri As Uri = New Uri(If(Environment.GetEnvironmentVariable("SOLLERIX_INTERNET_URL"), "http://www.google.com/"))
 
 
         WebReq = System.Net.WebRequest.Create(uri)

@@ -407,4 +407,222 @@ Public Class AdminArchiveTests
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
     End Sub
 
+    ''' <summary>
+    ''' S11: F_SelezioneDatabase opens a SQL Server archive. With the server's address, port,
+    ''' catalogue, user and password typed in, Connetti finds the (empty) catalogue; Accedi creates its
+    ''' tables and default rows, stamps the version and opens the main window on it. The server is the
+    ''' stand-in: a local file per catalogue under SOLLERIX_SQLSERVER_DIR.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioSQLServerApertoDallaSelezione()
+        Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
+        Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
+        ' As at the program's start, no archive is open yet.
+        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Try
+            Selezione.TipoDatabase.Text = "MS SQL Server"
+            Selezione.IndirizzoSQLLocale.Text = "127.0.0.1"
+            Selezione.PortaSQLLocale.Text = "1433"
+            Selezione.NomeDatabaseSQLLocale.Text = "Ditta"
+            Selezione.UtenteSQLLocale.Text = "sa"
+            Selezione.PasswordSQLLocale.Text = "segreta"
+            Selezione.ConnettiSQLLocale.PerformClick()
+            Assert.Equal("CONNESSO", Selezione.StatoDataBaseSQLLocale.Text)
+
+            Using Risposte As New RispostaAutomatica(DialogResult.No)
+                Selezione.CommandAccedi.PerformClick()
+                Application.DoEvents()
+            End Using
+            Assert.Equal("SQLServerLocale", g_TipoDatabaseUtilizzato)
+            Assert.Equal(Path.Combine(Server, "ditta.db"), ConnessioneDB.DataSource)
+            Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
+            Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
+        Finally
+            g_PuoiChiudereFormPrimoAvvio = True
+            Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
+            g_PuoiChiudereFormPrimoAvvio = False
+            ConnessioneDB.Close()
+            ' The next start opens Access again, as the other tests expect.
+            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "TipoDBUltimoAccesso", "MS Access", False)
+            If Not Selezione.IsDisposed Then Selezione.TipoDatabase.Text = "MS Access" : Selezione.Hide()
+            g_ArchivioinCloud = False
+            g_ArchivioSQLLocale = False
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' S11: the main window's SQL Server entry (F_DBSQLServer). An Access archive with a customer
+    ''' is copied into the SQL Server database (the copy the button runs before it ends the
+    ''' program), the customer is changed on the server, and the server's data are copied back
+    ''' into a new Access archive, which holds the change.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioCopiatoInSQLServerERiportatoInAccess()
+        Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N")))
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", "C0007", "Rossi Srl")
+        Esegui("INSERT INTO TabellaLogoAziendale (Immagine, NomeDatabase) VALUES (?, ?)", New Byte() {1, 2, 3}, "Ditta")
+        ScriviSuIni(Path.Combine(Cartella, "Configurazioni.ini"), "UtenteAvvio", "UtenteAvvio", "Amministratore", False)
+        ' As Accedi opens a SQL Server archive: the empty catalogue gets its tables.
+        ConnessioneDB.Close()
+        g_IndirizzoSQLLocale = "127.0.0.1" : g_PortaSQLLocale = "1433" : g_NomeDatabaseSQLLocale = "Ditta"
+        g_UtenteSQLLocale = "sa" : g_PasswordSQLLocale = "segreta"
+        g_StringaConnessioneDB = "provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=Ditta;User Id=sa;Password=segreta;"
+        TipoDB = "SQLLocale"
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDatabase("", "", "Creazione", False)
+        ConnessioneDB.Open()
+
+        Dim Copia As F_DBSQLServer = Sollerix.My.MyProject.Forms.F_DBSQLServer
+        Try
+            Copia.Show()
+            Application.DoEvents()
+            Copia.CartellaArchivi.Text = Path.GetDirectoryName(Cartella)
+            Copia.CaricaDataBaseLocali()
+            Copia.DatabaseAccessSelezionato.Text = Path.GetFileName(Cartella)
+            Using Risposte As New RispostaAutomatica()
+                Assert.True(Copia.EsportaArchivioInSQLServer())
+                Assert.Equal(3, Risposte.Titoli.Count)
+            End Using
+            ConnessioneDB.ConnectionString = g_StringaConnessioneDB
+            ConnessioneDB.Open()
+            Assert.Equal("Rossi Srl", Leggi("SELECT RagioneSociale FROM TabellaAnagrafiche WHERE Codice = ?", "C0007"))
+            Esegui("UPDATE TabellaAnagrafiche SET RagioneSociale = ? WHERE Codice = ?", "Rossi e Figli Srl", "C0007")
+
+            Dim Destinazione As String = Path.Combine(Path.GetTempPath(), "SollerixDaSQL_" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(Destinazione)
+            Copia.PercorsoDestinazioneBackup.Text = Destinazione
+            Copia.NomeBackup.Text = "DaSQL"
+            Using Risposte As New RispostaAutomatica()
+                Copia.ImportaInLocale.PerformClick()
+                Application.DoEvents()
+                Assert.Equal({"Esportazione dati effettuata!"}, Risposte.Testi)
+            End Using
+            Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Destinazione, "DaSQL", "dbms.mdb"))
+                Connessione.Open()
+                Dim Comando As New OleDb.OleDbCommand("SELECT RagioneSociale FROM TabellaAnagrafiche WHERE Codice = ?", Connessione)
+                Comando.Parameters.AddWithValue("?", "C0007")
+                Assert.Equal("Rossi e Figli Srl", Comando.ExecuteScalar())
+                ' The image tables go through SqlClient both ways.
+                Assert.Equal(New Byte() {1, 2, 3}, New OleDb.OleDbCommand("SELECT Immagine FROM TabellaLogoAziendale", Connessione).ExecuteScalar())
+            End Using
+        Finally
+            Copia.Close()
+            ConnessioneDB.Close()
+            TipoDB = "Access"
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' S3: F_SelezioneDatabase's maintenance menu exports the selected archive folder into the
+    ''' folder chosen in the folder dialog, and imports that copy back under a new name typed in
+    ''' F_Password: the imported archive is listed.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioEsportatoEReimportato()
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Dim Nome As String = Selezione.DatabaseAccessSelezionato.Text
+        Dim Nuovo As String = "Importato" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Destinazione As String = Path.Combine(Path.GetTempPath(), "SollerixEsportazione_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Destinazione)
+
+        ' The user picks the folder in the folder dialog (the code reads its SelectedPath) and
+        ' types the new name in F_Password.
+        Dim Digitazione As New Timer With {.Interval = 200}
+        AddHandler Digitazione.Tick, Sub()
+                                         For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then Finestra.Close()
+                                         Next
+                                         Dim Richiesta = Sollerix.My.MyProject.Forms.F_Password
+                                         If Richiesta.Visible Then
+                                             Richiesta.ValoreProposto.Text = Nuovo
+                                             Richiesta.Conferma.PerformClick()
+                                         End If
+                                     End Sub
+        Digitazione.Start()
+        Using Risposte As New RispostaAutomatica()
+            Selezione.FolderBrowserDialog1.SelectedPath = Destinazione
+            Selezione.EsportaToolStripMenuItem.PerformClick()
+            Assert.True(File.Exists(Path.Combine(Destinazione, Nome, "dbms.mdb")))
+
+            Selezione.FolderBrowserDialog1.SelectedPath = Path.Combine(Destinazione, Nome)
+            Selezione.ImportaArchivioToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            Assert.Equal({"Esportazione effettuata!", "Importazione effettuata!"}, Risposte.Testi)
+        End Using
+        Digitazione.Stop()
+        Assert.True(File.Exists(Path.Combine(Selezione.CartellaArchivi.Text, Nuovo, "dbms.mdb")))
+        Assert.Contains(Nuovo, Selezione.DatabaseAccessSelezionato.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+        Selezione.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' S11: F_SelezioneDatabase opens a cloud archive. The vendor's users server (the stand-in's
+    ''' DBUtenti catalogue) knows the Cloud Code as the vendor records it on activation; Connetti
+    ''' tests the server and the code, Accedi creates the cloud archive's tables and opens the main
+    ''' window on it, and the main window's inCloud entry (F_DBinCloud) shows the archive in use.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioInCloudApertoConIlCloudCode()
+        Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
+        Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
+        Using Connessione As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=DBUtenti;")
+            Connessione.Open()
+            Call New OleDb.OleDbCommand("CREATE TABLE Attivazioni (WF_Login TEXT(50), IP TEXT(50), NomeDB TEXT(50), Scadenza TEXT(20), Email TEXT(100))", Connessione).ExecuteNonQuery()
+            Call New OleDb.OleDbCommand("CREATE TABLE Server (IP TEXT(50), InManutenzione INTEGER)", Connessione).ExecuteNonQuery()
+            Call New OleDb.OleDbCommand("CREATE TABLE UtentiBloccati (WF_Login TEXT(50), CausaBlocco TEXT(255))", Connessione).ExecuteNonQuery()
+            Dim Attivazione As New OleDb.OleDbCommand("INSERT INTO Attivazioni VALUES ('WFLG_ROSSI01', '127.0.0.1', 'CloudRossi', ?, 'info@rossi.example')", Connessione)
+            Attivazione.Parameters.AddWithValue("?", Date.Today.AddYears(1).ToString("dd/MM/yyyy"))
+            Attivazione.ExecuteNonQuery()
+        End Using
+
+        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Try
+            Selezione.TipoDatabase.Text = "inCloud"
+            Selezione.CloudCode.Text = "ROSSI01"
+            Selezione.PasswordAccessoCloud.Text = "password1"
+            Selezione.Connetti.PerformClick()
+            Assert.Equal("CONNESSO", Selezione.StatoDataBaseInCloud.Text)
+
+            Using Risposte As New RispostaAutomatica(DialogResult.No)
+                Selezione.CommandAccedi.PerformClick()
+                Application.DoEvents()
+            End Using
+            Assert.Equal("inCloud", g_TipoDatabaseUtilizzato)
+            Assert.Equal(Path.Combine(Server, "cloudrossi.db"), ConnessioneDB.DataSource)
+            Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
+
+            Dim Cloud As F_DBinCloud = Sollerix.My.MyProject.Forms.F_DBinCloud
+            Cloud.Show()
+            Assert.Contains("CloudRossi", Cloud.LabelStato.Text)
+            Assert.True(Cloud.ImportaDatiInCloud.Enabled)
+            Cloud.Close()
+        Finally
+            g_PuoiChiudereFormPrimoAvvio = True
+            Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
+            g_PuoiChiudereFormPrimoAvvio = False
+            ConnessioneDB.Close()
+            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "TipoDBUltimoAccesso", "MS Access", False)
+            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "CloudCode", "UltimoAccesso", "", False)
+            If Not Selezione.IsDisposed Then Selezione.TipoDatabase.Text = "MS Access" : Selezione.Hide()
+            g_ArchivioinCloud = False
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+        End Try
+    End Sub
+
 End Class

@@ -15,6 +15,8 @@ Public Class EInvoiceTests
         Directory.CreateDirectory(Cartella)
         TipoDB = "Access"
         g_TipoDatabaseUtilizzato = "Access"
+        ' The program's shared folder, where the updater stand-ins read their INI (other tests move it).
+        g_CartellaCondivisa = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Sollerix"
         Moduli.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
         InserisciParametriDefaultArchivio("Tutti", Path.Combine(Cartella, "dbms.mdb"), "Temporanea", False)
         g_DBNome = Path.Combine(Cartella, "dbms.mdb")

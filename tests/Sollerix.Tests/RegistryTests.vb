@@ -452,4 +452,229 @@ Public Class RegistryTests
         ConnessioneDB.Close()
     End Sub
 
+    ''' <summary>
+    ''' R6: an item with opening stock of 100 is counted 95 in an inventory; its card's Movimenti
+    ''' lists the load and the inventory's unload with their totals, a double-click on the
+    ''' inventory's row opens that inventory, and Stampa prints the list to the preview.
+    ''' </summary>
+    <Fact>
+    Public Sub R6_MovimentiArticolo_ElencoDocumentoStampa()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Using Risposte As New RispostaAutomatica()
+            Dim S = Moduli.F_SchedaArticolo
+            S.Show()
+            Application.DoEvents()
+            S.Codice.Text = "ART001"
+            S.Descrizione.Text = "Vite 4x20"
+            S.Giacenza.Text = "100"
+            S.SalvaArticolo.PerformClick()
+
+            Dim Inventario = Moduli.F_Inventario
+            Inventario.Show()
+            Application.DoEvents()
+            Inventario.SalvaInventario_Click("", EventArgs.Empty)
+            Dim IndiceInventario As String = Inventario.Indice.Text
+            Inventario.InserisciQtaEffettiva(CLng(Inventario.Griglia.Rows(0).Cells(0).Value), "95")
+            Inventario.AggiornaGriglia()
+            g_NonVisualizzareMessaggioConfermaRiallineamentoInventario = True
+            Inventario.RiallineaMagazzino_Click("", EventArgs.Empty)
+            Inventario.Close()
+
+            Dim F = Moduli.F_MovimentiArticolo
+            S.Movimenti.PerformClick()
+            ' Mono raises Activated only through a window manager, which Xvfb has not: the test
+            ' activates the window as the user's click on it would.
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
+            Assert.Equal(2, F.GrigliaMovimentiArticolo.RowCount)
+            Assert.Equal(100.0, ConvertiInNumero(F.TotaleCarica.Text), 3)
+            Assert.Equal(5.0, ConvertiInNumero(F.TotaleScarica.Text), 3)
+
+            ' The newest row is the inventory's: a double-click opens its source document.
+            Assert.Equal("INV", CStr(F.GrigliaMovimentiArticolo.Rows(0).Cells(2).Value))
+            F.GrigliaMovimentiArticolo.CurrentCell = F.GrigliaMovimentiArticolo.Rows(0).Cells(3)
+            GetType(F_MovimentiArticolo).GetMethod("GrigliaMovimentiArticolo_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Nothing, EventArgs.Empty})
+            Application.DoEvents()
+            Assert.True(Moduli.F_Inventario.Visible)
+            Assert.Equal(IndiceInventario, Moduli.F_Inventario.Indice.Text)
+            Moduli.F_Inventario.Close()
+
+            F.Stampa.PerformClick()
+            Assert.Equal("StampaGenericaO", g_ReportStampa)
+            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
+            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "MovimentiArticolo.pdf")
+            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+            Moduli.F_AnteprimaDiStampa.Close()
+            F.Close()
+            S.Close()
+            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+            Assert.Contains("Movimenti articolo: ART001 - Vite 4x20", Testo)
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R11: a production item's card opens its bill of materials; two components are added from the
+    ''' item grid (the second twice, so quantity 2), the total follows their list prices; with
+    ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
+    ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
+    ''' total into the chosen price list.
+    ''' </summary>
+    <Fact>
+    Public Sub R11_DistintaBase_ComponentiPrezziSalvaStampa()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        For Each Articolo In {New Object() {"PROD", "Quadro elettrico", "ArticoloCompostoProduzione", 0},
+                              New Object() {"C1", "Interruttore", "Articolo", 1.2},
+                              New Object() {"C2", "Cassetta", "Articolo", 2}}
+            Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, ArticoloAttivo, Tipologia) VALUES (?, ?, ?, 'pz', '22', ?, 1, ?)",
+                  Articolo(0), Articolo(1), Articolo(1), Articolo(3), Articolo(2))
+        Next
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Dim Totali As New List(Of String)
+        Dim Distinta As New Timer With {.Interval = 300}
+        AddHandler Distinta.Tick, Sub()
+                                      Dim D = Moduli.F_DistintaBase
+                                      If Not D.Visible Then Exit Sub
+                                      Distinta.Stop()
+                                      Dim Aggiungi = GetType(F_DistintaBase).GetMethod("GrigliaArticoli_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                      For Each Codice In {"C1", "C2", "C2"}
+                                          Dim Riga = D.GrigliaArticoli.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells("Codice").Value) = Codice)
+                                          D.GrigliaArticoli.CurrentCell = Riga.Cells(9)
+                                          Aggiungi.Invoke(D, {Nothing, Nothing})
+                                      Next
+                                      Totali.Add(D.TotaleDistinta.Text)
+                                      D.TipologiaPrezziDistinta.Text = "Da Listino"
+                                      Leggi("UPDATE TabellaArticoli SET PrezzoVendita1 = 1.5 WHERE Codice = 'C1'")
+                                      D.AggiornaPrezziComponentiDaListino.PerformClick()
+                                      Totali.Add(D.TotaleDistinta.Text)
+                                      D.ListinoDaAggiornare.Text = "Imposta come: Vendita 1"
+                                      D.Stampa.PerformClick()
+                                      Moduli.F_AnteprimaDiStampa.EsportaInPDF(Path.Combine(g_CartellaCondivisa, "Distinta.pdf"))
+                                      Moduli.F_AnteprimaDiStampa.Close()
+                                      D.Chiudi.PerformClick()
+                                  End Sub
+        Using Risposte As New RispostaAutomatica()
+            Dim S = Moduli.F_SchedaArticolo
+            S.Show()
+            Application.DoEvents()
+            S.Codice.Text = "PROD"
+            S.CaricaArticolo("Codice")
+            Distinta.Start()
+            S.DistintaBase.PerformClick()
+            Distinta.Stop()
+            S.Close()
+        End Using
+        Assert.Equal({"5,20 €", "5,50 €"}, Totali)
+        Assert.Equal(2, CInt(Leggi("select count(*) from TabellaDistintaBase where CodiceArticoloComposto = 'PROD'")))
+        Assert.Equal(2.0, CDbl(Leggi("select QuantitaArticolo from TabellaDistintaBase where CodiceArticolo = 'C2'")), 3)
+        Assert.Equal(1.5, CDbl(Leggi("select PrezzoArticolo from TabellaDistintaBase where CodiceArticolo = 'C1'")), 3)
+        Assert.Equal("Da Listino", CStr(Leggi("select TipologiaPrezziDistinta from TabellaArticoli where Codice = 'PROD'")))
+        Assert.Equal(5.5, CDbl(Leggi("select PrezzoVendita1 from TabellaArticoli where Codice = 'PROD'")), 3)
+        Dim Testo As String = File.ReadAllText(Path.Combine(g_CartellaCondivisa, "Distinta.pdf"), System.Text.Encoding.GetEncoding(1252))
+        ' The report wraps its lines at the spaces.
+        Assert.Contains("(|Interruttore", Testo)
+        Assert.Contains("(|Cassetta", Testo)
+        Assert.Contains("(5,50 \200) Tj", Testo)
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' R10: from the item list, Etichette opens the label window with both items; their code,
+    ''' description and price become label rows; a label size is saved in the configuration form;
+    ''' printing without a printer is refused, and with one the demo gate refuses it (the licence
+    ''' window opens). The customer card's parcel label shows the destination's lines.
+    ''' </summary>
+    <Fact>
+    Public Sub R10_StampaEtichetteNEW_ImportaConfiguraStampa()
+        NuovoArchivioConParametri()
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Dim Righe As New List(Of String)
+        Dim Etichette As New Timer With {.Interval = 300}
+        AddHandler Etichette.Tick, Sub()
+                                       Dim E = Moduli.F_StampaEtichetteNEW
+                                       If Not E.Visible Then Exit Sub
+                                       Etichette.Stop()
+                                       E.TipoColonnaRiga1.Text = "Codice"
+                                       E.TipoColonnaRiga2.Text = "Descrizione"
+                                       E.TipoColonnaRiga3.Text = "PrezzoVendita1"
+                                       E.ImportaDati.PerformClick()
+                                       For r = 0 To E.GrigliaEtichette.RowCount - 2
+                                           Righe.Add(String.Join("|", Enumerable.Range(0, 3).Select(Function(c) CStr(E.GrigliaEtichette.Rows(r).Cells(c).FormattedValue))))
+                                       Next
+                                       Righe.Add(String.Join("|", E.NomeEtichetta.Items.Cast(Of Object)()))
+                                       E.NomeEtichetta.Text = "Scaffale 50x30"
+                                       E.Stampa.PerformClick()
+                                       E.Stampante.Items.Add("Etichettatrice")
+                                       E.Stampante.Text = "Etichettatrice"
+                                       E.Stampa.PerformClick()
+                                       E.Chiudi.PerformClick()
+                                   End Sub
+        Using Risposte As New RispostaAutomatica()
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "1,20"}, New String() {"ART002", "Dado M4", "2,00"}}
+                Dim S = Moduli.F_SchedaArticolo
+                S.Show()
+                Application.DoEvents()
+                S.Codice.Text = Articolo(0)
+                S.Descrizione.Text = Articolo(1)
+                S.PrezzoVendita1.Text = Articolo(2)
+                S.SalvaArticolo.PerformClick()
+                S.Close()
+            Next
+            ' A label size saved in the configuration form (menu Configurazione of the label window).
+            Dim C = Moduli.F_StampaEtichetteNEWConfigurazione
+            C.Show()
+            C.NomeEtichetta.Text = "Scaffale 50x30"
+            C.Larghezza.Text = "50"
+            C.Altezza.Text = "30"
+            C.Salva.PerformClick()
+            C.Close()
+            Dim F = Moduli.F_Magazzino
+            F.Show()
+            Application.DoEvents()
+            Dim Messaggi As Integer = Risposte.Testi.Count
+            Etichette.Start()
+            F.Etichette.PerformClick()
+            Etichette.Stop()
+            F.Close()
+            Dim Testi = Risposte.Testi.Skip(Messaggi).ToList()
+            Assert.Contains("Selezionare la stampante da utilizzare per la stampa!", Testi)
+            Assert.Contains("Impossibile comunicare con il server, riprovare più tardi!", Testi)
+            Assert.DoesNotContain("Procedere con la stampa?", Testi)
+
+            ' The parcel label of a destination typed in the customer card (F_Etichette): a label
+            ' without recipient name is refused.
+            Dim Pacco As New List(Of String)
+            Dim Etichetta As New Timer With {.Interval = 300}
+            AddHandler Etichetta.Tick, Sub()
+                                           Dim P = Moduli.F_Etichette
+                                           If Not P.Visible Then Exit Sub
+                                           Etichetta.Stop()
+                                           Pacco.AddRange(P.RigheEtichetta())
+                                           P.RagioneSociale.Text = ""
+                                           P.Stampa.PerformClick()
+                                           P.Chiudi.PerformClick()
+                                       End Sub
+            Dim A = Moduli.F_SchedaAnagrafica
+            A.Show()
+            Application.DoEvents()
+            A.RagioneSocialeDestinazione.Text = "Rossi Mario Srl"
+            A.IndirizzoDestinazione.Text = "Via Roma 1"
+            A.CapDestinazione.Text = "20100"
+            A.ComuneDestinazione.Text = "Milano"
+            A.ProvinciaDestinazione.Text = "MI"
+            Etichetta.Start()
+            A.StampaFoglioAdesivoPerPacchi.PerformClick()
+            Etichetta.Stop()
+            A.Close()
+            Assert.Equal({"Rossi Mario Srl", "Via Roma 1", "20100 Milano (MI)"}, Pacco)
+            Assert.Contains("Attenzione la ragione sociale del destinatario dev'essere valorizzata!", Risposte.Testi)
+        End Using
+        Assert.Equal({"ART001|Vite 4x20|1,20", "ART002|Dado M4|2,00"}, Righe.Take(2))
+        Assert.EndsWith("|Scaffale 50x30", Righe(2))
+        Assert.Equal(50.0, CDbl(Leggi("select ValoreDouble from TabellaVariabiliNEW where NomeVariabile = 'F_StampaEtichetteNEW_Larghezza' and IndiceTEXT = (select IndiceTEXT from TabellaVariabiliNEW where ValoreString = 'Scaffale 50x30')")), 3)
+        ConnessioneDB.Close()
+    End Sub
+
 End Class

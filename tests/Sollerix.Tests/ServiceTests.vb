@@ -1,5 +1,5 @@
-' Tests of the service jobs (tickets, production, diary, vehicles). Each builds a new archive with the program's own schema
-' code (Archivio.Nuovo) and runs the program's own forms on it.
+' Tests of the service jobs (tickets, ticket history, programmed maintenance, production, diary, vehicles, calendar, job
+' orders). Each builds a new archive with the program's own schema code (Archivio.Nuovo) and runs the program's own forms on it.
 <Collection("Archivio")>
 Public Class ServiceTests
 
@@ -37,7 +37,7 @@ Public Class ServiceTests
     ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
     ''' two unloading stock movements, and the items' stock drops by the quantities.
     ''' </summary>
-    <Fact(Skip:="Not yet green under Mono: the ticket and its two lines are saved, but one count read back comes out 1 instead of 2")>
+    <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
         AccountingTests.NuovoArchivio()
         g_CodiceMagazzino = VMagazzini(1, 1)
@@ -58,15 +58,20 @@ Public Class ServiceTests
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
             Scheda.DescrizioneArticolo.Text = "Notebook"
+            ' Each code and quantity typed in its cell, as a user does: leaving the code cell fills
+            ' the line from the item (on the grid's blank new row Mono ends the edit before the typed
+            ' code reaches the row, so the line is added first).
+            Dim Righe = Scheda.RigheAssistenza
             For Each Riga In {New Object() {0, "ART22", "2"}, New Object() {1, "ART10", "3"}}
-                If Scheda.RigheAssistenza.RowCount <= Riga(0) + 1 Then Scheda.RigheAssistenza.Rows.Add()
-                Assert.True(Scheda.InserisciArticoloInRiga(Riga(1), Riga(0), "Articolo"))
-                Scheda.RigheAssistenza.Rows(Riga(0)).Cells(F_SchedaAssistenza.NumColQta).Value = Riga(2)
-                Scheda.TotaleRiga(Riga(0))
+                If Righe.RowCount <= Riga(0) + 1 Then Righe.Rows.Add()
+                Righe.CurrentCell = Righe(0, Riga(0))
+                Righe.BeginEdit(True)
+                Righe.EditingControl.Text = Riga(1)
+                Righe.CurrentCell = Righe(F_SchedaAssistenza.NumColQta, Riga(0))
+                Righe.BeginEdit(True)
+                Righe.EditingControl.Text = Riga(2)
+                Righe.CurrentCell = Righe(0, Riga(0) + 1)
             Next
-            ' The lines were written by the program's code, as after a code typed in a cell: the
-            ' cell editor left open on the grid takes the values it shows now.
-            Scheda.RigheAssistenza.RefreshEdit()
             Scheda.SalvaSchedaAssistenza.PerformClick()
         End Using
 
@@ -160,6 +165,180 @@ Public Class ServiceTests
         Assert.Equal(6.0, CDbl(Leggi("Select Totale FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D02' and Tipologia = 'Ordinario'")))
         Assert.Equal(8.0, CDbl(Leggi("Select G01 FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D01' and Tipologia = 'Ordinario'")))
         ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' V2: two repair tickets, one invoiced; the ticket history lists both, with "Solo non
+    ''' fatturati" only the other, and its Stampa prints the listed one through the preview.
+    ''' </summary>
+    <Fact>
+    Public Sub StoricoRiparazioniFiltratoEStampato()
+        AccountingTests.NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        For Each Scheda In {New Object() {1, "Rossi Mario", 0}, New Object() {2, "Bianchi Srl", 1}}
+            Leggi("INSERT INTO TabellaSchedaAssistenza (CodiceSchedaAssistenza, TipoSchedaAssistenza, NumeroSchedaAssistenza, DataSchedaAssistenza, RagioneSociale, Fatturato) VALUES ('RIP', 'Riparazione', ?, ?, ?, ?)",
+                  Scheda(0), Today, Scheda(1), Scheda(2))
+        Next
+
+        Dim Elenco = Sollerix.My.MyProject.Forms.F_ElencoInterventiRiparazioni
+        Using Risposte As New RispostaAutomatica()
+            Elenco.Show()
+            Elenco.TipoSchedaAssistenza.Text = "Riparazione"
+            Assert.Equal(2, Elenco.Griglia.RowCount)
+            ' The option's click refreshes the list.
+            Elenco.SoloNonFatturati.Checked = True
+            Elenco.AggiornaGriglia()
+            Assert.Equal(1, Elenco.Griglia.RowCount)
+            Assert.Equal("Rossi Mario", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
+            Elenco.Stampa.PerformClick()
+        End Using
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.Equal("StampaGenericaO", g_ReportStampa)
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Storico.pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Elenco.Close()
+        ConnessioneDB.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Rossi Mario", Testo)
+        Assert.DoesNotContain("Bianchi Srl", Testo)
+    End Sub
+
+    ''' <summary>
+    ''' V3: a yearly maintenance programme for a customer, made in F_ProgrammazioneInterventi (the
+    ''' form the Programmazioni button opens) for next month; "Aggiorna interventi" creates its
+    ''' visit to be booked, listed in F_InterventiProgrammati, whose Stampa prints it.
+    ''' </summary>
+    <Fact>
+    Public Sub InterventoProgrammatoCreatoEStampato()
+        AccountingTests.NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Indirizzo, Cap, Comune, Provincia, Attiva) VALUES ('C01', 'Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 1)")
+        ' The visits' descriptions list, as its Configura dialog (F_DatiCombo) saves it.
+        Leggi("INSERT INTO TabellaDatiCombo (RiferimentoCombo, NumeroRiga, Descrizione) VALUES ('F_ProgrammazioneInterventi_DescrizioneInterventoProgrammato', 1, 'Manutenzione caldaia')")
+        Dim Mese As Date = Today.AddMonths(1)
+
+        Dim Interventi = Sollerix.My.MyProject.Forms.F_InterventiProgrammati
+        Dim Programmazione = Sollerix.My.MyProject.Forms.F_ProgrammazioneInterventi
+        Using Risposte As New RispostaAutomatica()
+            Interventi.Show()
+            Programmazione.Show()
+            Programmazione.CodiceAnagrafica.Text = "C01"
+            Programmazione.CaricaDatiAnagrafica("Codice")
+            Programmazione.Mese.Text = StrConv(MonthName(Mese.Month), VbStrConv.ProperCase)
+            Programmazione.DescrizioneInterventoProgrammato.Text = "Manutenzione caldaia"
+            Programmazione.Cadenza.Text = "Annuale"
+            Programmazione.SalvaProgrammazione.PerformClick()
+            Programmazione.Close()
+            Interventi.AggiornaSituazioneInterventi.PerformClick()
+            Assert.Equal(1, Interventi.GrigliaInterventi.RowCount)
+            Interventi.Stampa.PerformClick()
+            Dim Fine As Date = Now.AddSeconds(10)
+            Do While Not Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Visible And Now < Fine
+                Application.DoEvents()
+            Loop
+        End Using
+        Assert.Equal(Mese.Year, CInt(Leggi("Select Anno FROM TabellaInterventiProgrammati WHERE CodiceAnagrafica = 'C01' and Stato = 'Da Fissare' and DescrizioneInterventoProgrammato = 'Manutenzione caldaia'")))
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.Equal("StampaInterventiProgrammati", g_ReportStampa)
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Interventi.pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Interventi.Close()
+        ConnessioneDB.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Rossi Mario", Testo)
+        Assert.Contains("Manutenzione caldaia", Testo)
+    End Sub
+
+    ''' <summary>
+    ''' V7: two appointments of today for one person, entered and saved in the calendar as the main
+    ''' window opens it, are listed in time order; without a licence (limited mode) its Stampa is
+    ''' refused, and the print past that gate lists both.
+    ''' </summary>
+    <Fact>
+    Public Sub CalendarioDueAppuntamentiStampati()
+        AccountingTests.NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Dim Calendario = Sollerix.My.MyProject.Forms.F_CalendarioAppuntamenti
+        Using Risposte As New RispostaAutomatica()
+            NonEseguireCaricaAppuntamenti = True
+            Calendario.Show()
+            Calendario.TipoCalendario.Text = "Appuntamenti"
+            For Each Appuntamento In {New Object() {"15:00", "Bianchi Srl", "Consegna stampante"}, New Object() {"09:30", "Rossi Mario", "Sopralluogo"}}
+                Calendario.Nuovo.PerformClick()
+                Calendario.Riferimento.Text = "Luca"
+                Calendario.DataAppuntamento.Text = Today.ToString("dd/MM/yyyy")
+                Calendario.OraAppuntamento.Text = Appuntamento(0)
+                Calendario.Durata.Text = "60"
+                Calendario.RagioneSociale.Text = Appuntamento(1)
+                Calendario.Descrizione.Text = Appuntamento(2)
+                Calendario.Salva.PerformClick()
+            Next
+            Assert.Equal(2, Calendario.Griglia.RowCount)
+            Assert.Equal("Rossi Mario", CStr(Calendario.Griglia.Rows(0).Cells("RagioneSociale").Value))
+            Calendario.Stampa.PerformClick()
+            Assert.Contains("modalità limitata", String.Join(" ", Risposte.Testi))
+        End Using
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.False(Anteprima.Visible)
+        ' The print past the gate, as a licensed user's Stampa runs it.
+        g_ReportStampa = "StampaCalendarioAppuntamenti"
+        Anteprima.Show()
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Calendario.pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Calendario.Close()
+        ConnessioneDB.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Sopralluogo", Testo)
+        Assert.Contains("Bianchi Srl", Testo)
+    End Sub
+
+    ''' <summary>
+    ''' V8: a job order with two documents (one with an item line) and an open due date, consulted
+    ''' in F_Commessa as the main window opens it: its grids list them, and its Stampa prints the
+    ''' job order with its documents and items.
+    ''' </summary>
+    <Fact>
+    Public Sub CommessaConDocumentiConsultataEStampata()
+        AccountingTests.NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Leggi("INSERT INTO TabellaCommesse (Codice, Descrizione, Attiva) VALUES ('CM01', 'Impianto Rossi', 1)")
+        Dim IndiceCommessa As Long = CLng(Leggi("Select Indice FROM TabellaCommesse WHERE Codice = 'CM01'"))
+        For Each Documento In {New Object() {"Preventivo", 4, 500.0}, New Object() {"Fattura", 9, 610.0}}
+            Leggi("INSERT INTO TabellaDocumenti (TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, IndiceCommessa, CodiceCommessa) VALUES (?, ?, '', ?, 'Rossi Mario', ?, ?, 'CM01')",
+                  Documento(0), Documento(1), Today, Documento(2), IndiceCommessa)
+        Next
+        Dim IndiceFattura As Long = CLng(Leggi("Select Indice FROM TabellaDocumenti WHERE TipoDocumento = 'Fattura'"))
+        Leggi("INSERT INTO TabellaRighe (IndiceDocumento, TipoDocumento, NumeroDocumento, DataDocumento, Codice, Descrizione, Descrizione255, UM, Qta, Totale) VALUES (?, 'Fattura', 9, ?, 'CALD', 'Caldaia', 'Caldaia', 'pz', 1, 500)", IndiceFattura, Today)
+        Leggi("INSERT INTO TabellaScadenze (Data, Anagrafica, Dare, Avere, ResiduoDaPagare, Saldata, IndiceCommessa, CodiceCommessa) VALUES (?, 'Rossi Mario', 610, 0, 610, 0, ?, 'CM01')", Today.AddDays(30), IndiceCommessa)
+
+        Dim Commessa = Sollerix.My.MyProject.Forms.F_Commessa
+        Using Risposte As New RispostaAutomatica()
+            Commessa.Show()
+            Commessa.CodiceCommessa.Text = "CM01"
+            Assert.Equal("Impianto Rossi", Commessa.DescrizioneCommessa.Text)
+            Assert.Equal(2, Commessa.GrigliaDocumenti.RowCount)
+            Assert.Equal(1, Commessa.GrigliaScadenzeDaSaldare.RowCount)
+            Assert.Equal(0, Commessa.GrigliaScadenzeSaldate.RowCount)
+            Assert.Equal(1, Commessa.GrigliaArticoli.RowCount)
+            Commessa.Stampa.PerformClick()
+        End Using
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Assert.Equal("StampaCommessa", g_ReportStampa)
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Commessa.pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Commessa.Close()
+        ConnessioneDB.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Impianto Rossi", Testo)
+        Assert.Contains("Preventivo", Testo)
+        Assert.Contains("Caldaia", Testo)
     End Sub
 
 End Class
