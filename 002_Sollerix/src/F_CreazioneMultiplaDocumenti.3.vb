@@ -181,7 +181,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         g_Comando = "Select * FROM TabellaTipiDiDocumenti WHERE attivo = " & True & " order by Ordinamento "
         ' Own documents (DocumentoDaTerzi = 0) are listed first in Ordinamento order, then
         ' third-party documents in OrdinamentoIngresso order.
-        g_Comando = "Select * FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice where Attivo = " & True & " ORDER BY DocumentoDaTerzi, IIF(DocumentoDaTerzi = 0, Ordinamento, OrdinamentoIngresso) "
+        g_Comando = "Select * FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice where Attivo = 1 ORDER BY DocumentoDaTerzi, IIF(DocumentoDaTerzi = 0, Ordinamento, OrdinamentoIngresso) "
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         DBTMP = Comando.ExecuteReader

@@ -7,6 +7,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 #End Region
 
     Private Sub RigheCreazioneMultiplaDocumenti_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles RigheCreazioneMultiplaDocumenti.CellEnter
+        ' The grid raises CellEnter while PulisciGrigliaRighe is still building its columns.
+        If RigheCreazioneMultiplaDocumenti.ColumnCount <= NumColCodiceMagazzino Then Exit Sub
 
         ' Needed so the form's KeyPress and KeyDown handlers see keys typed inside the grid cells.
         Me.KeyPreview = True

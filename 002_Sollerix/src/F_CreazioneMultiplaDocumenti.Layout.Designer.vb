@@ -572,7 +572,6 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Me.RigheCreazioneMultiplaDocumenti.Name = "RigheCreazioneMultiplaDocumenti"
         Me.RigheCreazioneMultiplaDocumenti.Location = New System.Drawing.Point(5, 30)
         Me.RigheCreazioneMultiplaDocumenti.Size = New System.Drawing.Size(1180, 250)
-        Me.RigheCreazioneMultiplaDocumenti.AllowUserToAddRows = False
         Me.RigheCreazioneMultiplaDocumenti.RowHeadersWidth = 24
         Me.Controls.Add(Me.RigheCreazioneMultiplaDocumenti)
         '

@@ -17,6 +17,8 @@ Partial Public Class F_RaggruppamentoDocumenti
         ' RowCount or ColumnCount to be set.
         GrigliaDocumenti.DataSource = Nothing
         GrigliaDocumenti.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaDocumenti.CurrentCell = Nothing
         ' Dropping every column removes the previous layout, so the Insert calls below start from
         ' position 0 instead of adding beside old columns.
         GrigliaDocumenti.ColumnCount = 0
@@ -393,6 +395,8 @@ Partial Public Class F_RaggruppamentoDocumenti
         GrigliaDocumenti.Visible = False
         GrigliaDocumenti.DataSource = Nothing
         GrigliaDocumenti.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaDocumenti.CurrentCell = Nothing
         GrigliaDocumenti.ColumnCount = 0
         GrigliaDocumenti.Refresh()
 

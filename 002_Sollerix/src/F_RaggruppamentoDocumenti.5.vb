@@ -8,6 +8,8 @@ Partial Public Class F_RaggruppamentoDocumenti
         GrigliaDocumentiDaRaggruppare.Visible = False
         GrigliaDocumentiDaRaggruppare.DataSource = Nothing
         GrigliaDocumentiDaRaggruppare.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaDocumentiDaRaggruppare.CurrentCell = Nothing
         GrigliaDocumentiDaRaggruppare.ColumnCount = 0
         GrigliaDocumentiDaRaggruppare.Refresh()
 

@@ -471,6 +471,8 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         GrigliaTEMP.DataSource = Nothing
         GrigliaTEMP.RowCount = 1
+        ' No current cell while the columns go (Mono reads the removed cell otherwise).
+        GrigliaTEMP.CurrentCell = Nothing
         GrigliaTEMP.ColumnCount = 0
         GrigliaTEMP.Refresh()
 

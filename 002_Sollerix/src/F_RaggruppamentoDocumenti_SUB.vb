@@ -71,6 +71,87 @@ Partial Public Class F_RaggruppamentoDocumenti
 
     End Sub
 
+    ''' <summary>
+    ''' Groups the documents listed in GrigliaDocumentiDaRaggruppare into one new document of the
+    ''' chosen type, number and date: a reference line for each source (unless OmettiRiferimenti),
+    ''' then its lines, collected in GrigliaTEMP and copied into F_Documenti, which saves it.
+    ''' </summary>
+    Private Sub Raggruppa_Click(sender As Object, e As EventArgs) Handles Raggruppa.Click
+
+        If GrigliaDocumentiDaRaggruppare.RowCount = 0 Then
+            MsgBox("Attenzione nessun documento inserito in elenco!", MsgBoxStyle.Critical)
+            Exit Sub
+        ElseIf CodiceDocumentoArrivo.Text = "" Then
+            MsgBox("Attenzione selezionare il codice documento da creare!", MsgBoxStyle.Critical)
+            CodiceDocumentoArrivo.Focus()
+            Exit Sub
+        ElseIf EsistenzaDocumentoDaCreareInTrasformazione() Or EsistenzaDataDocumentoAntecedente() Then
+            Exit Sub
+        End If
+
+        If MsgBox("Raggruppare i " & GrigliaDocumentiDaRaggruppare.RowCount & " documenti in: " & TipoDocumentoArrivo.Text & " N° " & NumeroDocumentoArrivo.Text & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+
+        Cursor = Cursors.WaitCursor
+        DimensionaGrigliaTEMP()
+
+        Dim Comando As New OleDb.OleDbCommand("Select * FROM TabellaRighe WHERE IndiceDocumento = ? ORDER BY Indice", ConnessioneDB)
+        For Each Documento As DataGridViewRow In GrigliaDocumentiDaRaggruppare.Rows
+            Dim IndiceDocumento As Long = Val(Documento.Cells(0).FormattedValue)
+            If Not OmettiRiferimenti.Checked Then
+                InserisciRigaDocumento(IndiceDocumento, "", "Rif. " & Documento.Cells(2).FormattedValue & " N° " & Documento.Cells(3).FormattedValue & Documento.Cells(4).FormattedValue & " del " & Documento.Cells(5).FormattedValue, "", 0, 0, "", 0, 0, "", 0, 0, 0, "", "", "")
+            End If
+            Comando.Parameters.Clear()
+            Comando.Parameters.AddWithValue("@IndiceDocumento", IndiceDocumento)
+            Dim Righe As OleDb.OleDbDataReader = Comando.ExecuteReader
+            Do While Righe.Read
+                If SoloRigheConPrezzo.Checked And Val(Righe("PrezzoUnitario") & "") = 0 Then Continue Do
+                InserisciRigaDocumento(IndiceDocumento, Righe("Codice") & "", Righe("Descrizione255") & "", Righe("UM") & "", Val(Righe("Qta") & ""), Val(Righe("PrezzoUnitario") & ""), Righe("ScontoTEXT") & "", Val(Righe("Sconto1") & ""), Val(Righe("Sconto2") & ""), Righe("CodiceIva") & "", Val(Righe("Totale") & ""), Val(Righe("Ritenuta") & ""), Val(Righe("Articolo") & ""), Righe("Seriale") & "", Righe("NumeroLotto") & "", Righe("ScadenzaLotto") & "")
+            Loop
+            Righe.Close()
+            If Not NonInserireRigaVuota.Checked Then InserisciRigaDocumento(IndiceDocumento, "", "", "", 0, 0, "", 0, 0, "", 0, 0, 0, "", "", "")
+        Next
+
+        g_RaggruppamentoDocumentiInCorso = True
+        If VerificaFormAperto("F_Documenti") = True Then F_Documenti.Close()
+        F_Documenti.WindowState = FormWindowState.Minimized
+        F_Documenti.Show()
+        F_Documenti.CodiceDocumento.Text = CodiceDocumentoArrivo.Text
+        F_Documenti.NuovoDocumento_Click("", AcceptButton)
+        F_Documenti.DataDocumento.Text = DataDocumentoArrivo.Text
+        F_Documenti.NumeroDocumento.Text = NumeroDocumentoArrivo.Text
+        ' The customer of the first document listed.
+        Comando.CommandText = "Select IndiceAnagrafica FROM TabellaDocumenti WHERE Indice = ?"
+        Comando.Parameters.Clear()
+        Comando.Parameters.AddWithValue("@Indice", CLng(Val(GrigliaDocumentiDaRaggruppare.Rows(0).Cells(0).FormattedValue)))
+        F_Documenti.IndiceAnagrafica.Text = Comando.ExecuteScalar() & ""
+        F_Documenti.CaricaDatiAnagrafica("Indice")
+        If CodicePagamento.Text <> "" Then
+            F_Documenti.Pagamento.Text = Pagamento.Text
+            F_Documenti.Pagamento_SelectedIndexChanged("", AcceptButton)
+        End If
+        InserisciRigheInDocumento()
+        g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
+        F_Documenti.SalvaDocumento_Click("", AcceptButton)
+        g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = False
+        g_RaggruppamentoDocumentiInCorso = False
+
+        If ImpostaFatturato.Checked Then
+            Dim Fatturato As New OleDb.OleDbCommand("UPDATE TabellaDocumenti SET Fatturato = 1 WHERE Indice = ?", ConnessioneDB)
+            For Each Documento As DataGridViewRow In GrigliaDocumentiDaRaggruppare.Rows
+                Fatturato.Parameters.Clear()
+                Fatturato.Parameters.AddWithValue("@Indice", CLng(Val(Documento.Cells(0).FormattedValue)))
+                Fatturato.ExecuteNonQuery()
+            Next
+        End If
+
+        F_Documenti.WindowState = FormWindowState.Normal
+        AggiornaGrigliaDocumentiDaRaggruppare()
+        AggiornaGriglia()
+        CodiceDocumentoArrivo_SelectedIndexChanged(Nothing, EventArgs.Empty)
+        Cursor = Cursors.Default
+
+    End Sub
+
 #Region "Codice Documento"
 
     ''' <summary>

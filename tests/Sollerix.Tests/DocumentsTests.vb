@@ -224,4 +224,159 @@ Public Class DocumentsTests
         Assert.Contains("310,00", Testo)
     End Sub
 
+    ''' <summary>Customers made with the customer card F_SchedaAnagrafica (name and code), as the user makes them.</summary>
+    Private Shared Sub ClientiDallaScheda(ParamArray Nomi() As String)
+        Using Risposte As New RispostaAutomatica()
+            For Each Nome In Nomi
+                Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAnagrafica
+                Scheda.Show()
+                Scheda.Codice.Text = Left(Nome, 5)
+                Scheda.RagioneSociale.Text = Nome
+                Scheda.Salva.PerformClick()
+                Scheda.Close()
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' D8: F_CreazioneMultiplaDocumenti makes one invoice for each of the two customers listed, with
+    ''' the same two lines (22% and 10%), each saved with its total and its stock movements.
+    ''' </summary>
+    <Fact>
+    Public Sub CreazioneMultiplaFatture()
+        NuovoArchivio()
+        ClientiDallaScheda("Rossi Mario Srl", "Bianchi Spa")
+        Dim F = Sollerix.My.MyProject.Forms.F_CreazioneMultiplaDocumenti
+        F.Show()
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            ' Nothing listed yet: refused.
+            F.CreaDocumenti.PerformClick()
+            Assert.Single(Risposte.Titoli)
+            For Each Cliente In {"Rossi Mario Srl", "Bianchi Spa"}
+                F.RagioneSociale.SelectedIndex = F.RagioneSociale.Items.IndexOf(Cliente)
+                F.AggiungiCliente.PerformClick()
+            Next
+            Assert.Equal(2, F.GrigliaClienti.RowCount)
+            For Each Riga In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
+                F.RigheCreazioneMultiplaDocumenti.Rows.Add(1)
+                Dim R As Integer = F.RigheCreazioneMultiplaDocumenti.RowCount - 2
+                F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
+                F.RigheCreazioneMultiplaDocumenti.Rows(R).Cells(F_CreazioneMultiplaDocumenti.NumColQta).Value = FormatNumber(Riga(1), 2)
+                F.RigheCreazioneMultiplaDocumenti.Rows(R).Cells(F_CreazioneMultiplaDocumenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
+            Next
+            F.CodicePrimoDocumento.SelectedIndex = F.CodicePrimoDocumento.Items.IndexOf(CodiceFattura())
+            F.CreaDocumenti.PerformClick()
+        End Using
+
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaDocumenti WHERE CodiceDocumento = ?", CodiceFattura())))
+        For Each Cliente In {"Rossi Mario Srl", "Bianchi Spa"}
+            Dim Indice As Integer = CInt(Leggi("Select Indice FROM TabellaDocumenti WHERE RagioneSociale = ?", Cliente))
+            Assert.Equal(310.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)), 2)
+            Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
+        Next
+        Assert.Equal(46.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        F.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D9: a customer order (OC) with two lines is listed in F_GestioneEvasi with its open
+    ''' quantities; 2 of its 3 ART10 are delivered with Evadi: the order line's TotaleEvasi is 2,
+    ''' the list shows 1 still open, and Stampa shows the list in StampaEvasioneArticoli.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineClienteEvasoInParte()
+        Dim F = FatturaCompilata("OC")
+        Dim Ordine As Integer = SalvaConCliente(F)
+        F.Close()
+        ' The configuration's standard logo and the local print archive, as the login makes them.
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+
+        Dim G = Sollerix.My.MyProject.Forms.F_GestioneEvasi
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            G.Show()
+            Assert.True(Risposte.Testi.Count = 0, String.Join("|", Risposte.Testi))
+        End Using
+        Dim RigaArt10 = Function() G.GrigliaEvasioneArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(4).FormattedValue) = "ART10")
+        Assert.Equal("3,00", RigaArt10().Cells(8).FormattedValue)
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            ' Nothing typed in Evadi: refused.
+            G.EvadiArticoli.PerformClick()
+            Assert.Single(Risposte.Titoli)
+            RigaArt10().Cells(9).Value = "2"
+            G.EvadiArticoli.PerformClick()
+        End Using
+        Assert.Equal(2.0, CDbl(Leggi("Select TotaleEvasi FROM TabellaRighe WHERE IndiceDocumento = ? and Codice = 'ART10'", Ordine)), 2)
+        Assert.Equal("1,00", RigaArt10().Cells(8).FormattedValue)
+
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            G.Stampa.PerformClick()
+            Dim Fine As Date = Now.AddSeconds(10)
+            Do While Not Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Visible And Now < Fine
+                Application.DoEvents()
+            Loop
+            Assert.True(Risposte.Testi.Count = 0, String.Join("|", Risposte.Testi))
+        End Using
+        Assert.Equal("StampaEvasioneArticoli", g_ReportStampa)
+        Assert.True(Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Visible)
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Close()
+        G.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
+    ''' D7: two delivery notes to one customer (310 and 122) grouped with F_RaggruppamentoDocumenti
+    ''' into one invoice: its three item lines and 432 total are saved, and both notes are marked
+    ''' invoiced.
+    ''' </summary>
+    <Fact>
+    Public Sub DueDdtRaggruppatiInFattura()
+        Dim F = FatturaCompilata("DDT")
+        Dim Ddt1 As Integer = SalvaConCliente(F)
+        ' A second note to the same customer: 1 x 100 at 22%.
+        F.NuovoDocumento_Click(Nothing, EventArgs.Empty)
+        F.IndiceAnagrafica.Text = CStr(Leggi("Select IndiceAnagrafica FROM TabellaDocumenti WHERE Indice = ?", Ddt1))
+        F.CaricaDatiAnagrafica("Indice")
+        F.Righe.Rows.Add(1)
+        Dim R As Integer = F.Righe.RowCount - 2
+        F.InserisciArticoloInRiga("ART22", R, "Articolo")
+        F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
+        F.CalcolaTotali()
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+        End Using
+        Dim Ddt2 As Integer = CInt(Val(F.Indice.Text))
+        Assert.Equal(122.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Ddt2)), 2)
+        F.Close()
+
+        Dim G = Sollerix.My.MyProject.Forms.F_RaggruppamentoDocumenti
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            G.Show()
+            G.CodiceDocumentoPartenza.Text = "DDT"
+            G.Al.Text = ""
+            G.AggiornaGriglia()
+            ' Inserisci on each note.
+            For Each Riga As DataGridViewRow In G.GrigliaDocumenti.Rows
+                G.GrigliaDocumenti.CurrentCell = Riga.Cells(11)
+                GetType(F_RaggruppamentoDocumenti).GetMethod("GrigliaDocumenti_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {Nothing, EventArgs.Empty})
+            Next
+            Assert.Equal(2, G.GrigliaDocumentiDaRaggruppare.RowCount)
+            G.CodiceDocumentoArrivo.SelectedIndex = G.CodiceDocumentoArrivo.Items.IndexOf(CodiceFattura())
+            G.ImpostaFatturato.Checked = True
+            G.Raggruppa.PerformClick()
+            Assert.True(Risposte.Testi.Count = 1, String.Join("|", Risposte.Testi))
+        End Using
+
+        Dim Fattura As Integer = CInt(Leggi("Select Indice FROM TabellaDocumenti WHERE CodiceDocumento = ?", CodiceFattura()))
+        Assert.Equal(432.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Fattura)), 2)
+        Assert.Equal(3, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ? and Articolo = 1", Fattura)))
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaDocumenti WHERE CodiceDocumento = 'DDT' and Fatturato = 1")))
+        Sollerix.My.MyProject.Forms.F_Documenti.Close()
+        G.Close()
+        ConnessioneDB.Close()
+    End Sub
+
 End Class
