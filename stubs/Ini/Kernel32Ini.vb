@@ -3,6 +3,7 @@
 ' which do not exist under Mono. A managed INI reader and writer with the same signatures:
 ' sections and keys are found without regard to case, and writing creates the file, the section
 ' and the key as needed. Paths written with "\" are turned into "/" where that is the separator.
+' Files are read and written in the Windows ANSI code page of Western Europe (1252), as kernel32 does there.
 
 Module Kernel32Ini
 
@@ -74,7 +75,7 @@ Module Kernel32Ini
                         Righe.Insert(Dopo, lpKeyName & "=" & lpString)
                     End If
                 End If
-                System.IO.File.WriteAllText(PercorsoIni(lpFileName), String.Join(vbCrLf, Righe) & vbCrLf, System.Text.Encoding.Default)
+                System.IO.File.WriteAllText(PercorsoIni(lpFileName), String.Join(vbCrLf, Righe) & vbCrLf, System.Text.Encoding.GetEncoding(1252))
             End SyncLock
             Return 1
         Catch
@@ -92,7 +93,7 @@ Module Kernel32Ini
         If NomeFile Is Nothing Then Return Righe
         Try
             If System.IO.File.Exists(PercorsoIni(NomeFile)) Then
-                Righe.AddRange(System.IO.File.ReadAllLines(PercorsoIni(NomeFile), System.Text.Encoding.Default))
+                Righe.AddRange(System.IO.File.ReadAllLines(PercorsoIni(NomeFile), System.Text.Encoding.GetEncoding(1252)))
             End If
         Catch
         End Try

@@ -183,6 +183,46 @@ Public Class DocumentsDialogTests
 
 
     ''' <summary>
+    ''' D4: with the mail program of the configuration, the editor's e-mail stops at the licence gate of
+    ''' the demo and hands nothing on; behind the gate it makes the invoice's PDF and hands it, with the
+    ''' customer's address and the subject, to Email.exe through Email.ini.
+    ''' </summary>
+    <Fact>
+    Public Sub EmailDocumentoConPdfAlProgrammaDiPosta()
+        Dim F = FatturaSalvata()
+        Leggi("UPDATE TabellaAnagrafiche SET Email1 = 'rossi@example.com', PredefinitoEmail1 = 1, PredefinitoEmail2 = 0 WHERE Codice = 'C00001'")
+        g_CartellaCondivisa = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Sollerix"
+        g_CartellaCondivisaFileTemporanei = Path.GetDirectoryName(g_DBNome)
+        g_ClientDiPostaPredefinito = "Outlook 2003 / Windows Live Mail / Outlook Express"
+        Dim Registro As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Sollerix", "EmailInviate.txt")
+        If File.Exists(Registro) Then File.Delete(Registro)
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            NelDialogo(Of F_Licenza)(Sub() F.InviaEmail.PerformClick(), Sub(Licenza) Assert.True(Licenza.Visible))
+            Assert.Contains("funzione non disponibile in versione DEMO!", String.Join(" ", Risposte.Testi))
+        End Using
+        Threading.Thread.Sleep(1000)
+        Assert.False(File.Exists(Registro))
+
+        ' Behind the gate, as a licensed copy runs it.
+        g_Attivato = True
+        Try
+            F.InviaEmail.PerformClick()
+        Finally
+            g_Attivato = False
+        End Try
+        For Prova = 1 To 40
+            If File.Exists(Registro) Then Exit For
+            Threading.Thread.Sleep(250)
+        Next
+        Dim Testo As String = File.ReadAllText(Registro)
+        Assert.Contains("Email=rossi@example.com", Testo)
+        Assert.Contains("OggettoEmail=Fattura n° 1 del " & FormatDateTime(Today, DateFormat.ShortDate), Testo)
+        Assert.Contains("AllegatoPresente=True", Testo)
+        F.Close()
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
     ''' D12: Stampa/Esportazione multipla lists the invoices of the period and ticks them; its PDF
     ''' export stops at the licence gate of the demo (message, then the licence window) and writes
     ''' nothing.

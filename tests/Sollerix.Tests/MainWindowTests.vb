@@ -3,7 +3,8 @@ Public Class MainWindowTests
 
     ''' <summary>
     ''' The main window opening on a new archive (S1, S12): its Load builds the "new document" menu
-    ''' from the document types, the sections, and the memo grid with the memo written to the archive.
+    ''' from the document types, the sections, the memo grid with the memo written to the archive, the
+    ''' last documents and the due dates.
     ''' </summary>
     <Fact>
     Public Sub FinestraPrincipaleCaricaMenuDocumentiEMemo()
@@ -30,6 +31,9 @@ Public Class MainWindowTests
         Memo.Parameters.AddWithValue("?", "Telefonare al fornitore")
         Memo.ExecuteNonQuery()
 
+        Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, IndiceAnagrafica, RagioneSociale, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti) VALUES ('FA', 'Fattura', 1, '', ?, 0, 'Rossi Mario', 122, 122)", Date.Today)
+        Leggi("INSERT INTO TabellaScadenze (Data, IndiceAnagrafica, Anagrafica, Riferimento, Dare, ResiduoDaPagare, Aperta, Saldata, Insoluta, Visibile) VALUES (?, 0, 'Bianchi Srl', 'FT 3', 50, 50, 1, 0, 0, 1)", Date.Today)
+
         ' F_SelezioneUtente's last step.
         Dim Finestra = Moduli.F_PrimoAvvio
         Finestra.Show()
@@ -46,6 +50,10 @@ Public Class MainWindowTests
             Assert.True(Finestra.PanelInfo.TabPages.Contains(Finestra.TabPageMemo))
             Assert.Equal(1, Finestra.GrigliaMemo.RowCount)
             Assert.Equal("Telefonare al fornitore", Finestra.GrigliaMemo.Rows(0).Cells(2).Value)
+            ' The last documents and the due dates of the coming week.
+            Assert.Equal(1, Finestra.GrigliaUltimiDocumenti.RowCount)
+            Assert.Equal("Rossi Mario", Finestra.GrigliaUltimiDocumenti.Rows(0).Cells(6).Value)
+            Assert.Equal(1, Finestra.GrigliaScadenze.RowCount)
         Finally
             ' Only the session-ending paths may close the main window.
             g_PuoiChiudereFormPrimoAvvio = True
