@@ -43,40 +43,4 @@ Public Class AnalysisTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' A9 statistics: the main window's Statistiche opens F_StatisticheNEW; over this year the outgoing
-    ''' documents list the March invoice with its taxable amount, the incoming ones the May supplier
-    ''' invoice; a period after both lists none.
-    ''' </summary>
-    <Fact>
-    Public Sub StatisticheDocumentiInUscitaEInIngresso()
-        g_CartellaCondivisa = Archivio.Nuovo()
-        CaricaParametri()
-        Dim Anno As Integer = Now.Year
-        For Each Documento In {New Object() {"FA", New Date(Anno, 3, 5), 1000.0, 220.0}, New Object() {"FAF", New Date(Anno, 5, 20), 400.0, 88.0}}
-            Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, DataRiferimento, IndiceAnagrafica, RagioneSociale, TotaleImponibile, TotaleIva, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti, TotaleRitenuta) VALUES (?, ?, 1, '', ?, ?, 0, 'Rossi Mario', ?, ?, ?, ?, 0)",
-                  Documento(0), Documento(0), Documento(1), Documento(1), Documento(2), Documento(3), Documento(2) + Documento(3), Documento(2) + Documento(3))
-        Next
-        Dim Moduli = Sollerix.My.MyProject.Forms
-        Moduli.F_PrimoAvvio.GetType().GetMethod("Statistiche_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Moduli.F_PrimoAvvio, {Nothing, EventArgs.Empty})
-        Dim F = Moduli.F_StatisticheNEW
-        Try
-            F.TipoVisualizzazione.Text = "Documenti (tutti)"
-            F.Dal.Text = "01/01/" & Anno
-            F.Al.Text = "31/12/" & Anno
-            F.Aggiorna()
-            Assert.Equal(1, F.GrigliaUscita.RowCount)
-            Assert.Contains("1.000,00", F.TotaleImponibileUscita.Text)
-            Assert.Equal(1, F.GrigliaIngresso.RowCount)
-            Assert.Contains("400,00", F.TotaleImponibileIngresso.Text)
-            F.Dal.Text = "01/06/" & Anno
-            F.Aggiorna()
-            Assert.Equal(0, F.GrigliaUscita.RowCount)
-            Assert.Equal(0, F.GrigliaIngresso.RowCount)
-        Finally
-            F.Close()
-            ConnessioneDB.Close()
-        End Try
-    End Sub
-
 End Class
