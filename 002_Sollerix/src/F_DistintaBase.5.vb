@@ -6,88 +6,25 @@ Partial Public Class F_DistintaBase
     ' Every filter box follows the same hint rule as F_Magazzino: the label sits over the box and
     ' shows only while the box is empty and unfocused; clicking the label or entering the box
     ' hides it.
-    Private Sub LabelCampo1_Click(sender As Object, e As EventArgs) Handles LabelCampo1.Click
-        LabelCampo1.Visible = False
-        Campo1.Focus()
+    Private Function EtichettaDi(Casella As Object) As Label
+        Dim Caselle() As Control = {Campo1, Campo2, Campo3, Campo4, CodiceRic, DescrizioneRic}
+        Dim Etichette() As Label = {LabelCampo1, LabelCampo2, LabelCampo3, LabelCampo4, LabelCodice, LabelDescrizione}
+        Return Etichette(Array.IndexOf(Caselle, Casella))
+    End Function
+    Private Sub Etichetta_Click(sender As Object, e As EventArgs) Handles LabelCampo1.Click, LabelCampo2.Click, LabelCampo3.Click, LabelCampo4.Click, LabelCodice.Click, LabelDescrizione.Click
+        Dim Caselle() As Control = {Campo1, Campo2, Campo3, Campo4, CodiceRic, DescrizioneRic}
+        Dim Etichette() As Label = {LabelCampo1, LabelCampo2, LabelCampo3, LabelCampo4, LabelCodice, LabelDescrizione}
+        sender.Visible = False
+        Caselle(Array.IndexOf(Etichette, sender)).Focus()
     End Sub
-    Private Sub Campo1_GotFocus(sender As Object, e As EventArgs) Handles Campo1.GotFocus
-        LabelCampo1.Visible = False
+    Private Sub Casella_GotFocus(sender As Object, e As EventArgs) Handles Campo1.GotFocus, Campo2.GotFocus, Campo3.GotFocus, Campo4.GotFocus, CodiceRic.GotFocus, DescrizioneRic.GotFocus
+        EtichettaDi(sender).Visible = False
     End Sub
-    Private Sub Campo1_LostFocus(sender As Object, e As EventArgs) Handles Campo1.LostFocus
-        LabelCampo1.Visible = (Campo1.Text = "")
+    Private Sub Casella_LostFocus(sender As Object, e As EventArgs) Handles Campo1.LostFocus, Campo2.LostFocus, Campo3.LostFocus, Campo4.LostFocus, CodiceRic.LostFocus, DescrizioneRic.LostFocus
+        EtichettaDi(sender).Visible = (sender.Text = "")
     End Sub
-    Private Sub Campo1_TextChanged(sender As Object, e As EventArgs) Handles Campo1.TextChanged
-        LabelCampo1.Visible = (Campo1.Text = "" And Not Campo1.Focused)
-    End Sub
-
-    Private Sub LabelCampo2_Click(sender As Object, e As EventArgs) Handles LabelCampo2.Click
-        LabelCampo2.Visible = False
-        Campo2.Focus()
-    End Sub
-    Private Sub Campo2_GotFocus(sender As Object, e As EventArgs) Handles Campo2.GotFocus
-        LabelCampo2.Visible = False
-    End Sub
-    Private Sub Campo2_LostFocus(sender As Object, e As EventArgs) Handles Campo2.LostFocus
-        LabelCampo2.Visible = (Campo2.Text = "")
-    End Sub
-    Private Sub Campo2_TextChanged(sender As Object, e As EventArgs) Handles Campo2.TextChanged
-        LabelCampo2.Visible = (Campo2.Text = "" And Not Campo2.Focused)
-    End Sub
-
-    Private Sub LabelCampo3_Click(sender As Object, e As EventArgs) Handles LabelCampo3.Click
-        LabelCampo3.Visible = False
-        Campo3.Focus()
-    End Sub
-    Private Sub Campo3_GotFocus(sender As Object, e As EventArgs) Handles Campo3.GotFocus
-        LabelCampo3.Visible = False
-    End Sub
-    Private Sub Campo3_LostFocus(sender As Object, e As EventArgs) Handles Campo3.LostFocus
-        LabelCampo3.Visible = (Campo3.Text = "")
-    End Sub
-    Private Sub Campo3_TextChanged(sender As Object, e As EventArgs) Handles Campo3.TextChanged
-        LabelCampo3.Visible = (Campo3.Text = "" And Not Campo3.Focused)
-    End Sub
-
-    Private Sub LabelCampo4_Click(sender As Object, e As EventArgs) Handles LabelCampo4.Click
-        LabelCampo4.Visible = False
-        Campo4.Focus()
-    End Sub
-    Private Sub Campo4_GotFocus(sender As Object, e As EventArgs) Handles Campo4.GotFocus
-        LabelCampo4.Visible = False
-    End Sub
-    Private Sub Campo4_LostFocus(sender As Object, e As EventArgs) Handles Campo4.LostFocus
-        LabelCampo4.Visible = (Campo4.Text = "")
-    End Sub
-    Private Sub Campo4_TextChanged(sender As Object, e As EventArgs) Handles Campo4.TextChanged
-        LabelCampo4.Visible = (Campo4.Text = "" And Not Campo4.Focused)
-    End Sub
-
-    Private Sub LabelCodice_Click(sender As Object, e As EventArgs) Handles LabelCodice.Click
-        LabelCodice.Visible = False
-        CodiceRic.Focus()
-    End Sub
-    Private Sub CodiceRic_GotFocus(sender As Object, e As EventArgs) Handles CodiceRic.GotFocus
-        LabelCodice.Visible = False
-    End Sub
-    Private Sub CodiceRic_LostFocus(sender As Object, e As EventArgs) Handles CodiceRic.LostFocus
-        LabelCodice.Visible = (CodiceRic.Text = "")
-    End Sub
-    Private Sub CodiceRic_TextChanged(sender As Object, e As EventArgs) Handles CodiceRic.TextChanged
-        LabelCodice.Visible = (CodiceRic.Text = "" And Not CodiceRic.Focused)
-    End Sub
-
-    Private Sub LabelDescrizione_Click(sender As Object, e As EventArgs) Handles LabelDescrizione.Click
-        LabelDescrizione.Visible = False
-        DescrizioneRic.Focus()
-    End Sub
-    Private Sub DescrizioneRic_GotFocus(sender As Object, e As EventArgs) Handles DescrizioneRic.GotFocus
-        LabelDescrizione.Visible = False
-    End Sub
-    Private Sub DescrizioneRic_LostFocus(sender As Object, e As EventArgs) Handles DescrizioneRic.LostFocus
-        LabelDescrizione.Visible = (DescrizioneRic.Text = "")
-    End Sub
-    Private Sub DescrizioneRic_TextChanged(sender As Object, e As EventArgs) Handles DescrizioneRic.TextChanged
-        LabelDescrizione.Visible = (DescrizioneRic.Text = "" And Not DescrizioneRic.Focused)
+    Private Sub Casella_TextChanged(sender As Object, e As EventArgs) Handles Campo1.TextChanged, Campo2.TextChanged, Campo3.TextChanged, Campo4.TextChanged, CodiceRic.TextChanged, DescrizioneRic.TextChanged
+        EtichettaDi(sender).Visible = (sender.Text = "" And Not sender.Focused)
     End Sub
 
 #End Region
