@@ -457,7 +457,7 @@ Module DichiarazioniGenerali
     Public g_CodiceCliente2CSolution As String
     Public g_PasswordCifrata2CSolution As String
     Public g_IdentificativoAziendaleFatturaElettronica As String
-    Public g_UtilizzaWebService2CSolProduzione As Boolean
+    Public g_UtilizzaWebService2CSolProduzione As Boolean = True
 
     Public g_DocumentiResidui2CSol As Integer
     Public Const g_NumeroDocumentiInPacchetto As Integer = 500

@@ -385,7 +385,7 @@ Partial Public Class F_PrimoAvvio
         Dim strJson As String
         Dim byteArray As Array
 
-        request = System.Net.WebRequest.Create("http://www.vendor.example/services/attivazionenso")
+        request = System.Net.WebRequest.Create(If(Environment.GetEnvironmentVariable("SOLLERIX_NSO_URL"), "http://www.vendor.example/services/attivazionenso"))
 
         strJson = "{""PartitaIva"": """ & g_PartitaIvaInseritaInConfigurazioni & """}"
 

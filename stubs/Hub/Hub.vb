@@ -10,6 +10,12 @@
 '   <codice>\ricevute\*.xml   received invoices (put there by hand); received at the file's write time
 '   <codice>\ordini\*.xml     NSO orders received (UBL Order, put there by hand), which GetOrdiniNSO
 '                             lists for the NSO downloader (stubs/NSO); received at the file's write time
+'   nso_attivi.txt            VAT numbers, one a line, for which the vendor has activated the paid NSO
+'                             service (written only by a test, as the vendor would on a purchase)
+' It also stands in for the vendor's NSO activation service (www.vendor.example/services/attivazionenso,
+' reached through SOLLERIX_NSO_URL): any request to the path /services/attivazionenso, JSON
+' {"PartitaIva": "..."}, is answered {"status":true} for a VAT number in nso_attivi.txt, else
+' {"status":false}.
 ' Start: mono Hub.exe <data folder> [port]   (port 8731 when not given)
 
 Public Class HubFE
@@ -66,6 +72,10 @@ Public Class HubFE
     End Sub
 
     Private Sub Rispondi(ByVal Contesto As HttpListenerContext)
+        If Contesto.Request.Url.AbsolutePath.EndsWith("/services/attivazionenso", StringComparison.OrdinalIgnoreCase) Then
+            AttivazioneNSO(Contesto)
+            Return
+        End If
         If Contesto.Request.HttpMethod <> "POST" Then
             Console.WriteLine(Contesto.Request.HttpMethod & " " & Contesto.Request.RawUrl & " -> 404")
             Contesto.Response.StatusCode = 404
@@ -88,6 +98,19 @@ Public Class HubFE
         Dim Busta As New XElement(Soap + "Envelope", New XAttribute(XNamespace.Xmlns + "soap", Soap.NamespaceName), New XElement(Soap + "Body", Contenuto))
         Dim Dati As Byte() = New Text.UTF8Encoding(False).GetBytes("<?xml version=""1.0"" encoding=""utf-8""?>" & Busta.ToString(SaveOptions.DisableFormatting))
         Contesto.Response.ContentType = "text/xml; charset=utf-8"
+        Contesto.Response.ContentLength64 = Dati.Length
+        Contesto.Response.OutputStream.Write(Dati, 0, Dati.Length)
+    End Sub
+
+    ' The vendor's answer whether the NSO service is active for the VAT number posted as JSON.
+    Private Sub AttivazioneNSO(ByVal Contesto As HttpListenerContext)
+        Dim Json As String = New StreamReader(Contesto.Request.InputStream).ReadToEnd()
+        Dim PartitaIva As String = Text.RegularExpressions.Regex.Match(Json, """PartitaIva""\s*:\s*""([^""]*)""").Groups(1).Value.Trim()
+        Dim FileAttivi As String = Path.Combine(Cartella, "nso_attivi.txt")
+        Dim Attivo As Boolean = PartitaIva <> "" AndAlso File.Exists(FileAttivi) AndAlso File.ReadAllLines(FileAttivi).Any(Function(r) r.Trim() = PartitaIva)
+        Console.WriteLine(Contesto.Request.HttpMethod & " " & Contesto.Request.RawUrl & " " & PartitaIva & " -> " & If(Attivo, "attivo", "non attivo"))
+        Dim Dati As Byte() = New Text.UTF8Encoding(False).GetBytes("{""status"":" & If(Attivo, "true", "false") & "}")
+        Contesto.Response.ContentType = "application/json"
         Contesto.Response.ContentLength64 = Dati.Length
         Contesto.Response.OutputStream.Write(Dati, 0, Dati.Length)
     End Sub

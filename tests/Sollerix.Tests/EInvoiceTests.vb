@@ -170,12 +170,14 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' E1: the invoice goes through F_EsportazioneInvioXML in its export mode. The file is an ordinary
     ''' e-invoice for a private company whose lines, VAT summary, payment and total agree with the
-    ''' document, and the progressive in it is the one recorded on the document.
+    ''' document, and the progressive in it is the one recorded on the document. The customer is
+    ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
         Dim Cartella As String = NuovoArchivio()
         Dim Indice As Long = NuovaFattura()
+        Esegui("UPDATE TabellaDocumenti SET CodiceUfficio = '0000000', PEC = ? WHERE Indice = ?", "amministrazione@bianchispa.it", Indice)
         Dim Uscita As String = Path.Combine(Cartella, "Esportate")
         Directory.CreateDirectory(Uscita)
 
@@ -188,7 +190,8 @@ Public Class EInvoiceTests
         Dim Fattura As System.Xml.Linq.XElement = System.Xml.Linq.XDocument.Load(Files(0)).Root
         Assert.Equal("FatturaElettronica", Fattura.Name.LocalName)
         Assert.Equal("FPR12", CStr(Fattura.Attribute("versione")))
-        Assert.Equal("ABC1234", Testo(Fattura, "CodiceDestinatario"))
+        Assert.Equal("0000000", Testo(Fattura, "CodiceDestinatario"))
+        Assert.Equal("amministrazione@bianchispa.it", Testo(Fattura, "PECDestinatario"))
         Assert.Equal("01234567897", Testo(Fattura, "IdCodice"))
         Assert.Equal("TD01", Testo(Fattura, "TipoDocumento"))
         Assert.Equal("2024-03-15", Testo(Fattura, "Data"))
@@ -228,19 +231,14 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' The local e-invoice situation brought up to date as the program does after a send: DBFE.mdb
     ''' made anew by the program's schema code, then EseguiAggiornamentoFESuDBLocale, which starts
-    ''' AggiornaSituazioneLocaleFE.exe from the program's folder with the account of a production
-    ''' user. Returns the state the main window's notice timer waits for.
+    ''' AggiornaSituazioneLocaleFE.exe from the program's folder with the stored account (the program
+    ''' uses the production service). Returns the state the main window's notice timer waits for.
     ''' </summary>
     Private Function AggiornamentoFE() As String
         If File.Exists(g_PercorsoDBFESollerix) Then File.Delete(g_PercorsoDBFESollerix)
         Directory.CreateDirectory(g_CartellaCondivisa)
         Moduli.F_CreazioneAggiornamentoDB.CreaDBFESollerix()
-        g_UtilizzaWebService2CSolProduzione = True
-        Try
-            EseguiAggiornamentoFESuDBLocale()
-        Finally
-            g_UtilizzaWebService2CSolProduzione = False
-        End Try
+        EseguiAggiornamentoFESuDBLocale()
         Dim Stato As String = ""
         For Prova = 1 To 120
             Stato = LeggiSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "Parametri", "StatoAggiornamento", "", False)
@@ -534,8 +532,10 @@ Public Class EInvoiceTests
 
     ''' <summary>
     ''' E4, NSO orders: an order the hub holds is fetched into DBNSO.mdb by NSO.exe, which the program
-    ''' starts from its folder at the start of a licensed account; Ordini NSO, Ricevuti then opens
-    ''' F_AggiornamentoOrdiniNSOInCorso, which waits for the file and opens F_OrdiniNSO listing it.
+    ''' starts from its folder at the start of a licensed account. The main window's Ordini NSO, Ricevuti
+    ''' refuses while the vendor has not activated the paid service for the company's VAT number; once
+    ''' activated it opens F_AggiornamentoOrdiniNSOInCorso, which waits for the file and opens
+    ''' F_OrdiniNSO listing it.
     ''' </summary>
     <Fact>
     Public Sub OrdineNSORicevuto()
@@ -556,9 +556,19 @@ Public Class EInvoiceTests
             ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "PasswordCifratazalvoVo", g_PasswordCifrata2CSolution, False)
             Assert.True(Process.Start(Sollerix.My.MyProject.Application.Info.DirectoryPath & "\NSO.exe", 1).WaitForExit(60000))
 
+            ' The vendor's activation service and the internet check answered by the hub stand-in.
+            Dim Attivazione As String = Environment.GetEnvironmentVariable("FE_HUB_URL") & "/services/attivazionenso"
+            Environment.SetEnvironmentVariable("SOLLERIX_NSO_URL", Attivazione)
+            Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", Attivazione)
+            Dim Rifiuto = MessaggiDurante(Sub() Moduli.F_PrimoAvvio.RicevutiToolStripMenuItem.PerformClick())
+            Assert.Contains("Servizio non attivo per la partita iva: 01234567897", Rifiuto)
+            Assert.False(Moduli.F_AggiornamentoOrdiniNSOInCorso.Visible)
+            ' The vendor activates the service bought for the company's VAT number.
+            File.WriteAllText(Path.Combine(DatiHub, "nso_attivi.txt"), g_PartitaIvaInseritaInConfigurazioni)
+
             Dim Righe As Integer, Acquirente As String = "", Numero As String = ""
             Dim Messaggi = MessaggiDurante(Sub()
-                                               Moduli.F_AggiornamentoOrdiniNSOInCorso.Show()
+                                               Moduli.F_PrimoAvvio.RicevutiToolStripMenuItem.PerformClick()
                                                For Prova = 1 To 50
                                                    System.Windows.Forms.Application.DoEvents()
                                                    If Not Moduli.F_AggiornamentoOrdiniNSOInCorso.Visible Then Exit For
@@ -571,12 +581,14 @@ Public Class EInvoiceTests
                                                End If
                                                Moduli.F_OrdiniNSO.Close()
                                            End Sub)
-            Assert.Empty(Messaggi)
+            Assert.DoesNotContain("Servizio non attivo per la partita iva: 01234567897", Messaggi)
             Assert.Equal(1, Righe)
             Assert.Equal("ASL Torino 3", Acquirente)
             Assert.Equal("ORD-15", Numero)
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
+            Environment.SetEnvironmentVariable("SOLLERIX_NSO_URL", Nothing)
+            Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", Nothing)
             Hub.Kill()
             ConnessioneDB.Close()
         End Try
