@@ -156,6 +156,7 @@ Partial Public Class F_PrimaNota
         ' instance. It is inserted again on every refresh, and a column cannot be in the grid
         ' twice.
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' With automatic columns off, only the columns inserted below are shown, even though the

@@ -217,6 +217,7 @@ Partial Public Class F_StatisticheNEW
 
         GrigliaUscita.DataSource = Nothing
         GrigliaUscita.RowCount = 1
+        GrigliaUscita.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaUscita.ColumnCount = 0
         GrigliaUscita.Refresh()
         GrigliaUscita.AutoGenerateColumns = False
@@ -513,7 +514,7 @@ Partial Public Class F_StatisticheNEW
     ''' </summary>
     Private Sub RiempiGrigliaStatistiche(ByVal Griglia As DataGridView, ByVal Sql As String, ByVal Comando As OleDbCommand, ByVal Colonne(,) As String, ByVal NascondiPrima As Boolean)
         Griglia.DataSource = Nothing
-        Griglia.RowCount = 1
+        Griglia.RowCount = 1 : Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         Griglia.AutoGenerateColumns = False

@@ -43,4 +43,67 @@ Public Class AnalysisTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A9 statistics: a sales invoice in March and a supplier invoice in May of this year, written as
+    ''' F_Documenti writes them (an incoming document counts by its DataRiferimento). The main window's
+    ''' Statistiche opens F_StatisticheNEW: over this year the outgoing grid lists the invoice and the
+    ''' incoming one the supplier invoice, each with its totals; Stampa puts the outgoing ones in the
+    ''' preview; a period whose end comes before its start lists nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub StatisticheDocumentiInUscitaEInIngressoEStampa()
+        AccountingTests.NuovoArchivio()
+        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
+        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
+        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        Dim Anno As Integer = Now.Year
+        For Each Documento In {New Object() {"FA", New Date(Anno, 3, 5), "Rossi Mario", 1000.0, 220.0}, New Object() {"FAF", New Date(Anno, 5, 20), "Bianchi Srl", 400.0, 88.0}}
+            Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, DataRiferimento, IndiceAnagrafica, RagioneSociale, TotaleImponibile, TotaleIva, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti, TotaleRitenuta) VALUES (?, ?, 1, '', ?, ?, 0, ?, ?, ?, ?, ?, 0)",
+                  Documento(0), Documento(0), Documento(1), Documento(1), Documento(2), Documento(3), Documento(4), Documento(3) + Documento(4), Documento(3) + Documento(4))
+        Next
+
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Moduli.F_PrimoAvvio.GetType().GetMethod("Statistiche_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Moduli.F_PrimoAvvio, {Nothing, EventArgs.Empty})
+        Dim F = Moduli.F_StatisticheNEW
+        Try
+            Assert.True(F.Visible)
+            Assert.Equal("Documenti (tutti)", F.TipoVisualizzazione.Text)
+            F.Dal.Text = "01/01/" & Anno
+            F.Al.Text = "31/12/" & Anno
+            F.Aggiorna()
+            Assert.Equal(1, F.GrigliaUscita.RowCount)
+            Assert.Equal("Rossi Mario", F.GrigliaUscita.Rows(0).Cells(7).Value)
+            Assert.Equal("1.000,00", F.TotaleImponibileUscita.Text)
+            Assert.Equal("1.220,00", F.TotaleUscita.Text)
+            Assert.Equal(1, F.GrigliaIngresso.RowCount)
+            Assert.Equal("Bianchi Srl", F.GrigliaIngresso.Rows(0).Cells(5).Value)
+            Assert.Equal("488,00", F.TotaleIngresso.Text)
+
+            F.Stampa.PerformClick()
+            Dim Fine As Date = Now.AddSeconds(10)
+            Do While Not Moduli.F_AnteprimaDiStampa.Visible And Now < Fine
+                Application.DoEvents()
+            Loop
+            Assert.Equal("StampaStatistiche", g_ReportStampa)
+            Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Statistiche.pdf")
+            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+            Moduli.F_AnteprimaDiStampa.Close()
+            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+            Assert.Contains("Rossi Mario", Testo)
+            Assert.Contains("1.220,00", Testo)
+            Assert.DoesNotContain("Bianchi Srl", Testo)
+
+            F.Dal.Text = "31/12/" & Anno
+            F.Al.Text = "01/01/" & Anno
+            F.Aggiorna()
+            Assert.Equal(0, F.GrigliaUscita.RowCount)
+            Assert.Equal(0, F.GrigliaIngresso.RowCount)
+            Assert.Equal("", F.TotaleUscita.Text)
+        Finally
+            F.Close()
+            ConnessioneDB.Close()
+        End Try
+    End Sub
+
 End Class
