@@ -210,7 +210,9 @@ Partial Public Class F_E_SchedaArticolo
         Ivato.TabStop = False
         CaricaComboCodiceIva()
         AggiornaAnteprimaAnnuncio()
-        ConnessioneDBeSollerix.ConnectionString = "provider=sqloledb;" & "Data Source=" & IPServerPrincipaleSQL & ";" & "Initial Catalog=eSollerix;User Id=<DB_USER>;Password=<DB_PASSWORD>;"
+        ' Opened from the ads list, the shared connection is already open, and the string of an
+        ' open connection cannot change.
+        If ConnessioneDBeSollerix.State = ConnectionState.Closed Then ConnessioneDBeSollerix.ConnectionString = "provider=sqloledb;" & "Data Source=" & IPServerPrincipaleSQL & ";" & "Initial Catalog=eSollerix;User Id=<DB_USER>;Password=<DB_PASSWORD>;"
         If ConnessioneDBeSollerix.State = ConnectionState.Closed Then ConnessioneDBeSollerix.Open()
 
         ' The connection is closed before the form, because FormClosing also closes it.

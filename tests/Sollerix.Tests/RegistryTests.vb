@@ -677,4 +677,97 @@ Public Class RegistryTests
         ConnessioneDB.Close()
     End Sub
 
+    ''' <summary>
+    ''' R12: an online ad is created from the main window's Nuovo annuncio (the card F_E_SchedaArticolo)
+    ''' for an item code, refused without a description, saved into the ads catalogue (the SQL Server
+    ''' stand-in's eSollerix), listed in I miei annunci (F_E_ElencoArticoli) and deleted from the card
+    ''' that the list's double-click opens. In demo mode the save stops at the licence window. The
+    ''' internet check asks a file of this machine.
+    ''' </summary>
+    <Fact>
+    Public Sub R12_Annunci_CreaElencaCancella()
+        NuovoArchivioConParametri()
+        Leggi("UPDATE TabellaConfigurazioni SET PIva = '01234567897', PIvaUltimaAttivazione = '01234567897', TipoAttivita = 'Commercio', TipoVendita = 'Dettaglio'")
+        CaricaParametri()
+        Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
+        Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", New Uri(g_DBNome).AbsoluteUri)
+        IPServerPrincipaleSQL = "127.0.0.1,1433"
+        g_UrleSollerix = "http://127.0.0.1/"
+        Directory.CreateDirectory(g_CartellaImmaginieSollerix)
+        Dim Moduli = Sollerix.My.MyProject.Forms
+        Try
+            Using Risposte As New RispostaAutomatica()
+                ' In demo mode the card opens limited, and its save stops at the licence window.
+                Moduli.F_PrimoAvvio.NuovoAnnuncioESollerix.PerformClick()
+                Dim F = Moduli.F_E_SchedaArticolo
+                F.CodiceArticolo.Text = "ART001"
+                F.ContinuaConLaCreazioneAnnuncio.PerformClick()
+                F.Condizioni.Text = "Nuovo"
+                F.Categoria.Text = "0602 - Ferramenta"
+                F.Telefono.Text = "011 123456"
+                F.Prezzo.Text = "10,00"
+                F.CodiceIva.Text = VCodiciIva(1, 1)
+                Dim Licenza As Boolean = False
+                Dim Orologio As New Timer With {.Interval = 300}
+                AddHandler Orologio.Tick, Sub()
+                                              If Not Moduli.F_Licenza.Visible Then Exit Sub
+                                              Orologio.Stop()
+                                              Licenza = True
+                                              Moduli.F_Licenza.DialogResult = DialogResult.Cancel
+                                          End Sub
+                Orologio.Start()
+                F.Salva.PerformClick()
+                Orologio.Stop()
+                Assert.True(Licenza)
+                Assert.DoesNotContain("Valorizzare la descrizione dell'oggetto.", Risposte.Testi)
+
+                ' Behind the gate, as a licensed copy runs it.
+                g_Attivato = True
+                F.Salva.PerformClick()
+                Assert.Contains("Valorizzare la descrizione dell'oggetto.", Risposte.Testi)
+                F.DescrizioneArticolo255.Text = "Trapano a percussione"
+                F.Salva.PerformClick()
+                Application.DoEvents()
+                Using Catalogo As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=eSollerix;")
+                    Catalogo.Open()
+                    Assert.Equal("ONLINE", CStr(New OleDb.OleDbCommand("SELECT Stato FROM Inserzioni WHERE CodiceArticolo = 'ART001' AND PartitaIva = '01234567897'", Catalogo).ExecuteScalar()))
+                    Assert.Equal(10.0, CDbl(New OleDb.OleDbCommand("SELECT PrezzoImponibile FROM Inserzioni", Catalogo).ExecuteScalar()), 3)
+                    Assert.Equal(1, CInt(New OleDb.OleDbCommand("SELECT NumeroAnnunciInseriti FROM ConfigurazionieSollerix", Catalogo).ExecuteScalar()))
+                End Using
+                F.Close()
+                ' The "saved" notice closes itself on its timer.
+                Dim Avviso = Moduli.F_MsgBox
+                For Prova = 1 To 30
+                    If Avviso.IsDisposed Then Exit For
+                    Threading.Thread.Sleep(100)
+                    Application.DoEvents()
+                Next
+
+                Moduli.F_PrimoAvvio.IMieiAnnunciESollerix.PerformClick()
+                Dim L = Moduli.F_E_ElencoArticoli
+                Application.DoEvents()
+                Assert.Equal(1, L.Griglia.RowCount)
+                Assert.Equal("Trapano a percussione", CStr(L.Griglia.Rows(0).Cells("DescrizioneArticolo255").Value))
+                Assert.Equal("ONLINE", CStr(L.Griglia.Rows(0).Cells("Stato").Value))
+                L.Griglia.CurrentCell = L.Griglia.Rows(0).Cells(2)
+                GetType(F_E_ElencoArticoli).GetMethod("Griglia_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(L, {Nothing, EventArgs.Empty})
+                Dim G = Moduli.F_E_SchedaArticolo
+                Assert.Equal("ART001", G.CodiceArticolo.Text)
+                G.Cancella.PerformClick()
+                ' Closing the card refreshes the list.
+                G.Close()
+                Assert.Equal(0, L.Griglia.RowCount)
+                L.Close()
+            End Using
+        Finally
+            g_Attivato = False
+            IPServerPrincipaleSQL = ""
+            g_UrleSollerix = ""
+            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Nothing)
+            Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", Nothing)
+        End Try
+        ConnessioneDB.Close()
+    End Sub
+
 End Class
