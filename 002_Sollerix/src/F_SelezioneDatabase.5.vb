@@ -294,7 +294,7 @@ Failure:
         Return False
     End Function
     Public Sub VerificaConnessioneCloud()
-        IPServerPrincipaleSQL = "203.0.113.10"
+        IPServerPrincipaleSQL = If(Environment.GetEnvironmentVariable("SOLLERIX_CLOUD_HOST"), "203.0.113.10")
         StatoDataBaseInCloud.ForeColor = Color.DimGray
         TestConnessioneTMP = False
         OttieniCloudCode.Visible = False

@@ -577,6 +577,7 @@ Public Class AdminArchiveTests
         Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
         Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
+        Environment.SetEnvironmentVariable("SOLLERIX_CLOUD_HOST", "127.0.0.01") ' 127.0.0.1 in the 10 characters at least that Connetti's address check asks for
         Using Connessione As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=DBUtenti;")
             Connessione.Open()
             Call New OleDb.OleDbCommand("CREATE TABLE Attivazioni (WF_Login TEXT(50), IP TEXT(50), NomeDB TEXT(50), Scadenza TEXT(20), Email TEXT(100))", Connessione).ExecuteNonQuery()
