@@ -5,12 +5,13 @@ Partial Public Class F_E_SchedaArticolo
         ' Each path is folder\PartitaIva-StringaToASC(code)-NN.jpg, with NN from 01 to 05. The
         ' server file names in DownloadImmagine use the same pattern, so both must change
         ' together. Call this again after the code changes, or the paths still point at the old
-        ' code's files.
-        PercorsoImmagine.Text = g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-01.jpg"
-        PercorsoImmagine2.Text = g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-02.jpg"
-        PercorsoImmagine3.Text = g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-03.jpg"
-        PercorsoImmagine4.Text = g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-04.jpg"
-        PercorsoImmagine5.Text = g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-05.jpg"
+        ' code's files. GetFullPath gives the path in the system's form, which the image library
+        ' (Bitmap.Save, FromFile) needs.
+        PercorsoImmagine.Text = IO.Path.GetFullPath(g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-01.jpg")
+        PercorsoImmagine2.Text = IO.Path.GetFullPath(g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-02.jpg")
+        PercorsoImmagine3.Text = IO.Path.GetFullPath(g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-03.jpg")
+        PercorsoImmagine4.Text = IO.Path.GetFullPath(g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-04.jpg")
+        PercorsoImmagine5.Text = IO.Path.GetFullPath(g_CartellaImmaginieSollerix & "\" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-05.jpg")
     End Sub
     Private Sub CancellaImmagineArticolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancellaImmagineArticolo.Click
 
@@ -480,7 +481,7 @@ Partial Public Class F_E_SchedaArticolo
 
         ' Connessione Server web
         Try
-            Dim uploadLocation As String = "https://shop.example/services/send"
+            Dim uploadLocation As String = IndirizzoShop("https://shop.example") & "/services/send"
             My.Computer.Network.UploadFile(PercorsoFileImmagineTMP, uploadLocation)
             Return "OK"
         Catch ex As Exception
@@ -497,6 +498,10 @@ Partial Public Class F_E_SchedaArticolo
         AggiornaAnteprimaAnnuncio()
 
     End Sub
+    ''' <summary>The shop's base address: the environment variable SOLLERIX_SHOP_URL when set, else Base.</summary>
+    Shared Function IndirizzoShop(ByVal Base As String) As String
+        Return If(Environment.GetEnvironmentVariable("SOLLERIX_SHOP_URL"), Base)
+    End Function
     Sub DownloadImmagine()
 
         ' With errors resumed, a slot that fails to download or time out does not stop the others.
@@ -504,25 +509,25 @@ Partial Public Class F_E_SchedaArticolo
         On Error Resume Next
 
         Dim ImmagineScaricataDalServer As String = ""
-        ImmagineScaricataDalServer = "http://shop.example/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-01.jpg"
+        ImmagineScaricataDalServer = IndirizzoShop("http://shop.example") & "/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-01.jpg"
         ' Empty credentials, no UI, a 5000 ms timeout and overwrite set to True, so an existing
         ' local file is replaced.
         My.Computer.Network.DownloadFile(ImmagineScaricataDalServer, PercorsoImmagine.Text, "", "", False, 5000, True)
         ImmagineArticolo.ImageLocation = PercorsoImmagine.Text
 
-        ImmagineScaricataDalServer = "http://shop.example/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-02.jpg"
+        ImmagineScaricataDalServer = IndirizzoShop("http://shop.example") & "/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-02.jpg"
         My.Computer.Network.DownloadFile(ImmagineScaricataDalServer, PercorsoImmagine2.Text, "", "", False, 5000, True)
         ImmagineArticolo2.ImageLocation = PercorsoImmagine2.Text
 
-        ImmagineScaricataDalServer = "http://shop.example/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-03.jpg"
+        ImmagineScaricataDalServer = IndirizzoShop("http://shop.example") & "/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-03.jpg"
         My.Computer.Network.DownloadFile(ImmagineScaricataDalServer, PercorsoImmagine3.Text, "", "", False, 5000, True)
         ImmagineArticolo3.ImageLocation = PercorsoImmagine3.Text
 
-        ImmagineScaricataDalServer = "http://shop.example/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-04.jpg"
+        ImmagineScaricataDalServer = IndirizzoShop("http://shop.example") & "/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-04.jpg"
         My.Computer.Network.DownloadFile(ImmagineScaricataDalServer, PercorsoImmagine4.Text, "", "", False, 5000, True)
         ImmagineArticolo4.ImageLocation = PercorsoImmagine4.Text
 
-        ImmagineScaricataDalServer = "http://shop.example/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-05.jpg"
+        ImmagineScaricataDalServer = IndirizzoShop("http://shop.example") & "/public/image/articoli/" & g_PartitaIvaInseritaInConfigurazioni & "-" & StringaToASC(CodiceArticolo.Text) & "-05.jpg"
         My.Computer.Network.DownloadFile(ImmagineScaricataDalServer, PercorsoImmagine5.Text, "", "", False, 5000, True)
         ImmagineArticolo5.ImageLocation = PercorsoImmagine5.Text
 

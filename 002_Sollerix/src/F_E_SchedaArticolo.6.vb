@@ -113,11 +113,11 @@ Partial Public Class F_E_SchedaArticolo
 
         '# Se carcato cancello le immagini caricate per l'annuncio
         On Error Resume Next
-        WebBrowserCancellazioneImmagineArticolo.Navigate("https://e-commerce.example/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine.Text)))
-        WebBrowserCancellazioneImmagineArticolo2.Navigate("https://e-commerce.example/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine2.Text)))
-        WebBrowserCancellazioneImmagineArticolo3.Navigate("https://e-commerce.example/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine3.Text)))
-        WebBrowserCancellazioneImmagineArticolo4.Navigate("https://e-commerce.example/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine4.Text)))
-        WebBrowserCancellazioneImmagineArticolo5.Navigate("https://e-commerce.example/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine5.Text)))
+        WebBrowserCancellazioneImmagineArticolo.Navigate(IndirizzoShop("https://e-commerce.example") & "/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine.Text)))
+        WebBrowserCancellazioneImmagineArticolo2.Navigate(IndirizzoShop("https://e-commerce.example") & "/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine2.Text)))
+        WebBrowserCancellazioneImmagineArticolo3.Navigate(IndirizzoShop("https://e-commerce.example") & "/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine3.Text)))
+        WebBrowserCancellazioneImmagineArticolo4.Navigate(IndirizzoShop("https://e-commerce.example") & "/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine4.Text)))
+        WebBrowserCancellazioneImmagineArticolo5.Navigate(IndirizzoShop("https://e-commerce.example") & "/services/ewincanc/img/" & System.IO.Path.GetFileName(ConvertiInStringa(PercorsoImmagine5.Text)))
         On Error GoTo 0
 
         Modificato = False

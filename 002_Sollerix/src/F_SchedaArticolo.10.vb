@@ -434,7 +434,7 @@ Partial Public Class F_SchedaArticolo
         On Error GoTo 0
     End Sub
 
-    Private Sub ArticoloAttivo_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ArticoloAttivo.MouseUp
+    Private Sub ArticoloAttivo_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ArticoloAttivo.MouseUp, EscludiDaStampaListino.MouseUp
         ' A mouse click on the checkbox marks the card as changed.
         Modificato = True
     End Sub
@@ -619,7 +619,7 @@ Partial Public Class F_SchedaArticolo
         End If
     End Sub
 
-    Private Sub PrezzoAcquistoIvaInclusa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoAcquistoIvaInclusa.KeyPress
+    Private Sub PrezzoAcquistoIvaInclusa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PrezzoAcquistoIvaInclusa.KeyPress, ValoreCampoCalcolato.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
         ' Same dot-to-comma swap as the discount fields, so a price typed with a dot is stored

@@ -115,6 +115,70 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
+    ''' R3: on a saved item the user types a VAT-inclusive price (its hint label goes) and a
+    ''' discount, adds a lot and removes it from the lots grid's button column, stores a generated
+    ''' EAN13 barcode and loads 5 pieces by the manual stock change.
+    ''' </summary>
+    <Fact>
+    Public Sub R3_SchedaArticolo_PrezziLottiCodiceABarre()
+        NuovoArchivioConParametri()
+        ' The card's lots are open once a document type keeps lots, as set in its configuration.
+        Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
+        CaricaParametri()
+        Dim Clic = Sub(Controllo As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controllo, {EventArgs.Empty})
+        Using Risposte As New RispostaAutomatica()
+            Dim F = Sollerix.My.MyProject.Forms.F_SchedaArticolo
+            F.Show()
+            System.Windows.Forms.Application.DoEvents()
+            F.Codice.Text = "ART010"
+            F.Descrizione.Text = "Olio 1L"
+            F.SalvaArticolo.PerformClick()
+
+            F.CodiceIva.Text = VCodiciIva(1, 1)
+            Assert.True(F.LabelListinoVendita1Ivato.Visible)
+            F.PrezzoVendita1IvaInclusa.Text = "12,20"
+            Assert.False(F.LabelListinoVendita1Ivato.Visible)
+            F.PredefinitoVendita1Ivato.Checked = True
+            F.CalcolaPrezzoVendita1()
+            Assert.Equal(Math.Round(12.2 / (1 + TrovaValoreCodiceIva(F.CodiceIva.Text) / 100), 2), ConvertiInNumero(F.PrezzoVendita1.Text), 3)
+            F.ScontoVendita1TEXT.Text = "10+5"
+            F.SalvaArticolo.PerformClick()
+            Assert.Equal(14.5, CDbl(Leggi("select Sconto1Vendita1 from TabellaArticoli where Codice = ?", "ART010")), 3)
+
+            F.NumeroLotto.Text = "L001"
+            F.ScadenzaLotto.Text = "31/12/2027"
+            F.InserisciLotto.PerformClick()
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaLotti where CodiceArticoloAssociato = ?", "ART010")))
+            F.GrigliaLotti.CurrentCell = F.GrigliaLotti.Rows(0).Cells(6)
+            Clic(F.GrigliaLotti)
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaLotti where CodiceArticoloAssociato = ?", "ART010")))
+
+            F.TabControl3.SelectedTab = F.TabPage1
+            Clic(F.GeneraBarCode)
+            Assert.Matches("^\d{13}$", F.CodiceABarre.Text)
+            Dim Codice As String = F.CodiceABarre.Text
+            F.InserisciCodiceABarre.PerformClick()
+            Assert.Equal("ART010", CStr(Leggi("select CodiceArticoloAssociato from TabellaCodiciABarre where CodiceABarre = ?", Codice)))
+
+            ' Manual stock change: the user answers 5 in the quantity box (a plain form under Mono).
+            Dim Orologio As New Timer With {.Interval = 150}
+            AddHandler Orologio.Tick, Sub()
+                                          For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType() Is GetType(Form)).ToList()
+                                              Finestra.Controls.OfType(Of TextBox)().First().Text = "5"
+                                              Finestra.Controls.OfType(Of Button)().First().PerformClick()
+                                          Next
+                                      End Sub
+            Orologio.Start()
+            F.ModificaQuantitaManualmente.PerformClick()
+            Orologio.Dispose()
+            Assert.Equal(5.0, CDbl(Leggi("select sum(Carica) from TabellaMovimentiArticoli where Codice = ? and TipoMovimento = 'Manuale'", "ART010")), 3)
+            Assert.Equal(5.0, ConvertiInNumero(F.Giacenza.Text), 3)
+            F.Close()
+        End Using
+        ConnessioneDB.Close()
+    End Sub
+
+    ''' <summary>
     ''' R5: two items with stock; the warehouse movements window lists, per item, a header with the
     ''' balance and the load lines.
     ''' </summary>
@@ -678,10 +742,35 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
+    ''' The shop image server stand-in (stubs/Shop) built next to this solution, started on a free
+    ''' port with its files in CartellaDati; Indirizzo gets its base address.
+    ''' </summary>
+    Private Shared Function AvviaShop(CartellaDati As String, ByRef Indirizzo As String) As Process
+        Dim Cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim Shop As String = ""
+        While Cartella IsNot Nothing AndAlso Shop = ""
+            Dim Prova As String = Path.Combine(Cartella.FullName, "stubs", "Shop", "bin", "Debug", "net48", "Shop.exe")
+            If File.Exists(Prova) Then Shop = Prova
+            Cartella = Cartella.Parent
+        End While
+        Assert.True(Shop <> "", "Shop.exe not built (stubs/Shop)")
+        Dim Libero As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Libero.Start()
+        Dim Porta As Integer = CType(Libero.LocalEndpoint, Net.IPEndPoint).Port
+        Libero.Stop()
+        Dim Processo As Process = Process.Start(New ProcessStartInfo("mono", """" & Shop & """ """ & CartellaDati & """ " & Porta) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Processo.StandardOutput.ReadLine()
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Return Processo
+    End Function
+
+    ''' <summary>
     ''' R12: an online ad is created from the main window's Nuovo annuncio (the card F_E_SchedaArticolo)
     ''' for an item code, refused without a description, saved into the ads catalogue (the SQL Server
-    ''' stand-in's eSollerix), listed in I miei annunci (F_E_ElencoArticoli) and deleted from the card
-    ''' that the list's double-click opens. In demo mode the save stops at the licence window. The
+    ''' stand-in's eSollerix) with a photo, which the program's uploader (UploadImmagini.exe) sends to
+    ''' the shop (the stand-in stubs/Shop, SOLLERIX_SHOP_URL), listed in I miei annunci
+    ''' (F_E_ElencoArticoli) and deleted from the card that the list's double-click opens, which
+    ''' downloads the photo from the shop. In demo mode the save stops at the licence window. The
     ''' internet check asks a file of this machine.
     ''' </summary>
     <Fact>
@@ -696,6 +785,10 @@ Public Class RegistryTests
         g_UrleSollerix = "http://127.0.0.1/"
         Directory.CreateDirectory(g_CartellaImmaginieSollerix)
         Dim Moduli = Sollerix.My.MyProject.Forms
+        Dim ImmaginiShop As String = Path.Combine(Server, "Shop")
+        Dim IndirizzoShop As String = ""
+        Dim Shop As Process = AvviaShop(ImmaginiShop, IndirizzoShop)
+        Environment.SetEnvironmentVariable("SOLLERIX_SHOP_URL", IndirizzoShop)
         Try
             Using Risposte As New RispostaAutomatica()
                 ' In demo mode the card opens limited, and its save stops at the licence window.
@@ -727,8 +820,22 @@ Public Class RegistryTests
                 F.Salva.PerformClick()
                 Assert.Contains("Valorizzare la descrizione dell'oggetto.", Risposte.Testi)
                 F.DescrizioneArticolo255.Text = "Trapano a percussione"
+                ' The photo as the card's picker writes it into its first slot.
+                Using Foto As New Bitmap(40, 30)
+                    Graphics.FromImage(Foto).Clear(Color.Red)
+                    Foto.Save(F.PercorsoImmagine.Text, Imaging.ImageFormat.Jpeg)
+                End Using
+                Dim NomeFoto As String = Path.GetFileName(F.PercorsoImmagine.Text)
+                Dim DatiFoto As Byte() = File.ReadAllBytes(F.PercorsoImmagine.Text)
                 F.Salva.PerformClick()
                 Application.DoEvents()
+                ' The save starts the uploader; the card refuses to delete while it runs.
+                For Prova = 1 To 100
+                    If Not ControllaSeProcessoAttivo("UploadImmagini") AndAlso Directory.GetFiles(ImmaginiShop).Length = 5 Then Exit For
+                    Threading.Thread.Sleep(200)
+                Next
+                Assert.Equal(5, Directory.GetFiles(ImmaginiShop, "*.jpg").Length)
+                Assert.Equal(DatiFoto, File.ReadAllBytes(Path.Combine(ImmaginiShop, NomeFoto)))
                 Using Catalogo As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=eSollerix;")
                     Catalogo.Open()
                     Assert.Equal("ONLINE", CStr(New OleDb.OleDbCommand("SELECT Stato FROM Inserzioni WHERE CodiceArticolo = 'ART001' AND PartitaIva = '01234567897'", Catalogo).ExecuteScalar()))
@@ -736,6 +843,8 @@ Public Class RegistryTests
                     Assert.Equal(1, CInt(New OleDb.OleDbCommand("SELECT NumeroAnnunciInseriti FROM ConfigurazionieSollerix", Catalogo).ExecuteScalar()))
                 End Using
                 F.Close()
+                ' Closing the card empties the images folder once the upload has ended.
+                Assert.False(File.Exists(Path.Combine(g_CartellaImmaginieSollerix, NomeFoto)))
                 ' The "saved" notice closes itself on its timer.
                 Dim Avviso = Moduli.F_MsgBox
                 For Prova = 1 To 30
@@ -754,6 +863,10 @@ Public Class RegistryTests
                 GetType(F_E_ElencoArticoli).GetMethod("Griglia_DoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(L, {Nothing, EventArgs.Empty})
                 Dim G = Moduli.F_E_SchedaArticolo
                 Assert.Equal("ART001", G.CodiceArticolo.Text)
+                ' The photo came back from the shop.
+                Assert.Equal(DatiFoto, File.ReadAllBytes(G.PercorsoImmagine.Text))
+                ' The delete asks the shop to drop the photos through hidden WebBrowsers, which have no
+                ' browser engine under Mono and send nothing: the shop's files are not checked here.
                 G.Cancella.PerformClick()
                 ' Closing the card refreshes the list.
                 G.Close()
@@ -766,6 +879,8 @@ Public Class RegistryTests
             g_UrleSollerix = ""
             Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Nothing)
             Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", Nothing)
+            Environment.SetEnvironmentVariable("SOLLERIX_SHOP_URL", Nothing)
+            Shop.Kill()
         End Try
         ConnessioneDB.Close()
     End Sub
