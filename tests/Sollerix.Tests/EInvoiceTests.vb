@@ -207,27 +207,6 @@ Public Class EInvoiceTests
         ConnessioneDB.Close()
     End Sub
 
-    ''' <summary>The hub stand-in (stubs/Hub) built next to this solution, started on a free port.</summary>
-    Private Shared Function AvviaHub(CartellaDati As String, ByRef Indirizzo As String) As Process
-        Dim Cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Dim Hub As String = ""
-        While Cartella IsNot Nothing AndAlso Hub = ""
-            Dim Prova As String = Path.Combine(Cartella.FullName, "stubs", "Hub", "bin", "Debug", "net48", "Hub.exe")
-            If File.Exists(Prova) Then Hub = Prova
-            Cartella = Cartella.Parent
-        End While
-        Assert.True(Hub <> "", "Hub.exe not built (stubs/Hub)")
-        Dim Libero As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Libero.Start()
-        Dim Porta As Integer = CType(Libero.LocalEndpoint, Net.IPEndPoint).Port
-        Libero.Stop()
-        Dim Avvio As New ProcessStartInfo("mono", """" & Hub & """ """ & CartellaDati & """ " & Porta) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim Processo As Process = Process.Start(Avvio)
-        Processo.StandardOutput.ReadLine()
-        Indirizzo = "http://127.0.0.1:" & Porta
-        Return Processo
-    End Function
-
     ''' <summary>
     ''' The local e-invoice situation brought up to date as the program does after a send: DBFE.mdb
     ''' made anew by the program's schema code, then EseguiAggiornamentoFESuDBLocale, which starts
@@ -260,7 +239,7 @@ Public Class EInvoiceTests
         Dim Indice As Long = NuovaFattura()
         Dim DatiHub As String = Path.Combine(Cartella, "Hub")
         Dim Indirizzo As String = ""
-        Dim Hub As Process = AvviaHub(DatiHub, Indirizzo)
+        Dim Hub As Process = AvviaStandIn("Hub", DatiHub, Indirizzo)
         Try
             Environment.SetEnvironmentVariable("FE_HUB_URL", Indirizzo)
             g_CodiceCliente2CSolution = "C000123"
@@ -404,7 +383,7 @@ Public Class EInvoiceTests
     Private Shared Function HubConAccount(Cartella As String, ByRef DatiHub As String) As Process
         Dim Indirizzo As String = ""
         DatiHub = Path.Combine(Cartella, "Hub")
-        Dim Hub As Process = AvviaHub(DatiHub, Indirizzo)
+        Dim Hub As Process = AvviaStandIn("Hub", DatiHub, Indirizzo)
         Environment.SetEnvironmentVariable("FE_HUB_URL", Indirizzo)
         g_CodiceCliente2CSolution = "C000123"
         g_PasswordCifrata2CSolution = "Pw0rdCifrata"

@@ -742,29 +742,6 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
-    ''' The shop image server stand-in (stubs/Shop) built next to this solution, started on a free
-    ''' port with its files in CartellaDati; Indirizzo gets its base address.
-    ''' </summary>
-    Private Shared Function AvviaShop(CartellaDati As String, ByRef Indirizzo As String) As Process
-        Dim Cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Dim Shop As String = ""
-        While Cartella IsNot Nothing AndAlso Shop = ""
-            Dim Prova As String = Path.Combine(Cartella.FullName, "stubs", "Shop", "bin", "Debug", "net48", "Shop.exe")
-            If File.Exists(Prova) Then Shop = Prova
-            Cartella = Cartella.Parent
-        End While
-        Assert.True(Shop <> "", "Shop.exe not built (stubs/Shop)")
-        Dim Libero As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Libero.Start()
-        Dim Porta As Integer = CType(Libero.LocalEndpoint, Net.IPEndPoint).Port
-        Libero.Stop()
-        Dim Processo As Process = Process.Start(New ProcessStartInfo("mono", """" & Shop & """ """ & CartellaDati & """ " & Porta) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Processo.StandardOutput.ReadLine()
-        Indirizzo = "http://127.0.0.1:" & Porta
-        Return Processo
-    End Function
-
-    ''' <summary>
     ''' R12: an online ad is created from the main window's Nuovo annuncio (the card F_E_SchedaArticolo)
     ''' for an item code, refused without a description, saved into the ads catalogue (the SQL Server
     ''' stand-in's eSollerix) with a photo, which the program's uploader (UploadImmagini.exe) sends to
@@ -787,7 +764,7 @@ Public Class RegistryTests
         Dim Moduli = Sollerix.My.MyProject.Forms
         Dim ImmaginiShop As String = Path.Combine(Server, "Shop")
         Dim IndirizzoShop As String = ""
-        Dim Shop As Process = AvviaShop(ImmaginiShop, IndirizzoShop)
+        Dim Shop As Process = AvviaStandIn("Shop", ImmaginiShop, IndirizzoShop)
         Environment.SetEnvironmentVariable("SOLLERIX_SHOP_URL", IndirizzoShop)
         Try
             Using Risposte As New RispostaAutomatica()

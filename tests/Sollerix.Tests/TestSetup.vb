@@ -65,6 +65,29 @@ Public Module Archivio
         Return Comando.ExecuteScalar()
     End Function
 
+    ''' <summary>
+    ''' The stand-in stubs/<Nome> (Hub, Shop) built next to this solution, started on a free port with
+    ''' its files in CartellaDati; Indirizzo gets its base address.
+    ''' </summary>
+    Public Function AvviaStandIn(Nome As String, CartellaDati As String, ByRef Indirizzo As String) As Process
+        Dim Cartella As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Dim Programma As String = ""
+        While Cartella IsNot Nothing AndAlso Programma = ""
+            Dim Prova As String = Path.Combine(Cartella.FullName, "stubs", Nome, "bin", "Debug", "net48", Nome & ".exe")
+            If File.Exists(Prova) Then Programma = Prova
+            Cartella = Cartella.Parent
+        End While
+        Assert.True(Programma <> "", Nome & ".exe not built (stubs/" & Nome & ")")
+        Dim Libero As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Libero.Start()
+        Dim Porta As Integer = CType(Libero.LocalEndpoint, Net.IPEndPoint).Port
+        Libero.Stop()
+        Dim Processo As Process = Process.Start(New ProcessStartInfo("mono", """" & Programma & """ """ & CartellaDati & """ " & Porta) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Processo.StandardOutput.ReadLine()
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Return Processo
+    End Function
+
 End Module
 
 ''' <summary>
