@@ -224,40 +224,9 @@ Partial Public Class F_SchedaArticolo
     End Sub
 
     Private Sub PubblicaInAnnuncio_Click(sender As Object, e As EventArgs) Handles PubblicaInAnnuncio.Click
-        On Error Resume Next
-
-        ' The same gates as the main window's new ad entry (NuovoAnnuncioESollerix).
-        If g_Attivato = False Then
-            If MsgBox("Attenzione! Licenza necessaria per utilizzare questa funzionalità." & vbCrLf & "Non essendo presente una licenza d'uso, verrà aperta in modalità limitata.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then
-                Exit Sub
-            End If
-        End If
-
-        If g_TipoAttivita = "" Then
-            MsgBox("Per poter accedere è necessario configurare la tipologia di attività e di vendita!", MsgBoxStyle.Exclamation)
-            F_Configurazioni.Show()
-            F_Configurazioni.WindowState = FormWindowState.Normal
-            F_Configurazioni.TabControl1.SelectedTab = F_Configurazioni.TabPage1
-            F_Configurazioni.TabControl2.SelectedTab = F_Configurazioni.TabPage5
-            Exit Sub
-        End If
-
-        If EsistenzaConnessioneInternet() = False Then
-            MsgBox("Per poter accedere è necessario essere connessi ad internet!", MsgBoxStyle.Exclamation)
-            Exit Sub
-        End If
-
-        If g_UrleSollerix = "" Then
-            MsgBox("Funzione non disponibile, riprovare più tardi!", MsgBoxStyle.Exclamation)
-            Exit Sub
-        End If
-
-        F_E_SchedaArticolo.Show()
-        F_E_SchedaArticolo.WindowState = FormWindowState.Normal
-        F_E_SchedaArticolo.CodiceArticolo.Text = Codice.Text
-        F_E_SchedaArticolo.CodiceArticolo.Focus()
-
-        On Error GoTo 0
+        ' Through the main window's new ad entry and its gates; the card it opens gets this item's code.
+        F_PrimoAvvio.NuovoAnnuncioESollerix.PerformClick()
+        If F_E_SchedaArticolo.Visible Then F_E_SchedaArticolo.CodiceArticolo.Text = Codice.Text
     End Sub
 
     ''' <summary>
