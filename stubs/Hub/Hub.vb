@@ -19,14 +19,17 @@
 ' Start: mono Hub.exe <data folder> [port]   (port 8731 when not given)
 
 Public Class HubFE
-    Inherits ServerLocale
 
     Private Shared ReadOnly Soap As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
     Private Shared ReadOnly Ns As XNamespace = "http://tempuri.org/"
     Private Shared ReadOnly Invariante As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
     Private Const FormatoData As String = "yyyy-MM-ddTHH:mm:ss"
 
+    Private ReadOnly Ascoltatore As New HttpListener
+    Private ReadOnly Cartella As String
     Private ReadOnly Blocco As New Object
+
+    Public ReadOnly Property Indirizzo As String
 
     ' A refusal that goes back to the caller as a SOAP fault (SoapException on the client).
     Private Class ErroreServizio
@@ -37,10 +40,38 @@ Public Class HubFE
     End Class
 
     Public Sub New(ByVal CartellaDati As String, ByVal Porta As Integer)
-        MyBase.New(CartellaDati, Porta)
+        Cartella = Path.GetFullPath(CartellaDati)
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Ascoltatore.Prefixes.Add(Indirizzo & "/")
     End Sub
 
-    Protected Overrides Sub Rispondi(ByVal Contesto As HttpListenerContext)
+    Public Sub Avvia()
+        Ascoltatore.Start()
+        Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+    End Sub
+
+    Public Sub Ferma()
+        Ascoltatore.Close()
+    End Sub
+
+    Private Sub Richiesta(ByVal Esito As IAsyncResult)
+        Dim Contesto As HttpListenerContext
+        Try
+            Contesto = Ascoltatore.EndGetContext(Esito)
+            Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+        Catch
+            Return
+        End Try
+        Try
+            Rispondi(Contesto)
+        Catch ex As Exception
+            Console.WriteLine("Errore: " & ex.Message)
+        Finally
+            Contesto.Response.Close()
+        End Try
+    End Sub
+
+    Private Sub Rispondi(ByVal Contesto As HttpListenerContext)
         If Contesto.Request.Url.AbsolutePath.EndsWith("/services/attivazionenso", StringComparison.OrdinalIgnoreCase) Then
             AttivazioneNSO(Contesto)
             Return

@@ -5,13 +5,45 @@
 ' Start: mono NewsSite.exe <folder> [port]   (port 8765 when not given)
 
 Public Class SitoNews
-    Inherits ServerLocale
+
+    Private ReadOnly Ascoltatore As New HttpListener
+    Private ReadOnly Cartella As String
+
+    Public ReadOnly Property Indirizzo As String
 
     Public Sub New(ByVal CartellaFile As String, ByVal Porta As Integer)
-        MyBase.New(CartellaFile, Porta)
+        Cartella = Path.GetFullPath(CartellaFile)
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Ascoltatore.Prefixes.Add(Indirizzo & "/")
     End Sub
 
-    Protected Overrides Sub Rispondi(ByVal Contesto As HttpListenerContext)
+    Public Sub Avvia()
+        Ascoltatore.Start()
+        Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+    End Sub
+
+    Public Sub Ferma()
+        Ascoltatore.Close()
+    End Sub
+
+    Private Sub Richiesta(ByVal Esito As IAsyncResult)
+        Dim Contesto As HttpListenerContext
+        Try
+            Contesto = Ascoltatore.EndGetContext(Esito)
+            Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+        Catch
+            Return
+        End Try
+        Try
+            Rispondi(Contesto)
+        Catch ex As Exception
+            Console.WriteLine("Errore: " & ex.Message)
+        Finally
+            Contesto.Response.Close()
+        End Try
+    End Sub
+
+    Private Sub Rispondi(ByVal Contesto As HttpListenerContext)
         Dim Percorso As String = Contesto.Request.Url.AbsolutePath
         Dim Dati As Byte() = Nothing
         If String.Equals(Percorso, "/services/data", StringComparison.OrdinalIgnoreCase) Then

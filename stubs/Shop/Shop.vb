@@ -10,13 +10,42 @@
 ' Start: mono Shop.exe <data folder> [port]   (port 8766 when not given)
 
 Public Class ServerShop
-    Inherits ServerLocale
 
     Private Shared ReadOnly Latino As Text.Encoding = Text.Encoding.GetEncoding(28591)
 
+    Private ReadOnly Ascoltatore As New HttpListener
+    Private ReadOnly Cartella As String
+
+    Public ReadOnly Property Indirizzo As String
+
     Public Sub New(ByVal CartellaDati As String, ByVal Porta As Integer)
-        MyBase.New(CartellaDati, Porta)
+        Cartella = Path.GetFullPath(CartellaDati)
         Directory.CreateDirectory(Cartella)
+        Indirizzo = "http://127.0.0.1:" & Porta
+        Ascoltatore.Prefixes.Add(Indirizzo & "/")
+    End Sub
+
+    Public Sub Avvia()
+        Ascoltatore.Start()
+        Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+    End Sub
+
+    Private Sub Richiesta(ByVal Esito As IAsyncResult)
+        Dim Contesto As HttpListenerContext
+        Try
+            Contesto = Ascoltatore.EndGetContext(Esito)
+            Ascoltatore.BeginGetContext(AddressOf Richiesta, Nothing)
+        Catch
+            Return
+        End Try
+        Try
+            Rispondi(Contesto)
+        Catch ex As Exception
+            Console.WriteLine("Errore: " & ex.Message)
+            Contesto.Response.StatusCode = 500
+        Finally
+            Contesto.Response.Close()
+        End Try
     End Sub
 
     ' The file of the data folder named by the last segment of the path.
@@ -25,7 +54,7 @@ Public Class ServerShop
         Return If(NomeFile = "", "", Path.Combine(Cartella, NomeFile))
     End Function
 
-    Protected Overrides Sub Rispondi(ByVal Contesto As HttpListenerContext)
+    Private Sub Rispondi(ByVal Contesto As HttpListenerContext)
         Dim Percorso As String = Contesto.Request.Url.AbsolutePath
         Dim Dati As Byte() = Nothing
         If Contesto.Request.HttpMethod = "POST" AndAlso String.Equals(Percorso, "/services/send", StringComparison.OrdinalIgnoreCase) Then
