@@ -634,11 +634,17 @@ Namespace OleDb
             {"MONTH", "jet_month"}, {"DAY", "jet_day"}, {"NOW", "jet_now"}, {"DATE", "jet_date"}, {"GETDATE", "jet_now"},
             {"ISNUMERIC", "jet_isnumeric"}, {"SUBSTRING", "substr"}, {"IIF", "iif"}, {"CONVERT", "jet_convert"}}
 
+        ' Text functions whose result SQLite would compare and sort with case (it has no collation);
+        ' Jet and SQL Server do not, as the columns (COLLATE NOCASE) do not: Left(x, 3) = 'ros'.
+        Private ReadOnly TextFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "LEFT", "RIGHT", "MID", "SUBSTRING", "UCASE", "LCASE", "UPPER", "LOWER", "TRIM", "LTRIM", "RTRIM", "REPLACE"}
+
         ''' <summary>Access or SQL Server SQL to SQLite SQL; counts the parameters and collects other archives to attach.</summary>
         Friend Function Translate(toks As List(Of Tok), sqlServer As Boolean, ByRef nParams As Integer, attach As List(Of String)) As String
             Dim out As New List(Of String)
             Dim depth As Integer = 0
             Dim limits As New Dictionary(Of Integer, String)
+            Dim nocase As New HashSet(Of Integer)
             Dim i As Integer = 0
             While i < toks.Count
                 Dim t As Tok = toks(i)
@@ -677,6 +683,7 @@ Namespace OleDb
                                 End If
                                 depth -= 1
                                 out.Add(")")
+                                If nocase.Remove(depth + 1) Then out.Add(" COLLATE NOCASE")
                             Case Else
                                 out.Add(t.T)
                         End Select
@@ -686,6 +693,7 @@ Namespace OleDb
                         Dim nextIsParen As Boolean = nx < toks.Count AndAlso toks(nx).T = "("
                         Dim prev As Integer = PrevSig(toks, i)
                         Dim prevIsDot As Boolean = prev >= 0 AndAlso toks(prev).T = "."
+                        If nextIsParen AndAlso Not prevIsDot AndAlso TextFunctions.Contains(u) AndAlso Not (u = "LEFT" AndAlso prev >= 0 AndAlso toks(prev).K = "b"c) Then nocase.Add(depth + 1)
                         If nextIsParen AndAlso Not prevIsDot AndAlso FunctionNames.ContainsKey(u) AndAlso Not (u = "LEFT" AndAlso prev >= 0 AndAlso toks(prev).K = "b"c) Then
                             out.Add(FunctionNames(u))
                             If u = "CONVERT" Then

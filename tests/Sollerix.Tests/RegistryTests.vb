@@ -306,7 +306,7 @@ Public Class RegistryTests
             F.AggiornaGriglia()
             Assert.Equal(0, F.Griglia.RowCount)
 
-            F.RagioneSociale.Text = "Ros"
+            F.RagioneSociale.Text = "ros"
             F.AggiornaGriglia()
             Assert.Equal({"CLI001"}, Codici())
 
