@@ -892,7 +892,7 @@ Namespace OleDb
             Return cd
         End Function
 
-        Private Function TableExists(c As OleDbConnection, table As String) As Boolean
+        Friend Function TableExists(c As OleDbConnection, table As String) As Boolean
             Using k As SqliteCommand = c.Inner.CreateCommand()
                 k.CommandText = "SELECT count(*) FROM sqlite_master WHERE type='table' AND name = ? COLLATE NOCASE"
                 k.Parameters.Add(New SqliteParameter() With {.Value = table})

@@ -81,7 +81,7 @@ Namespace OleDb
             JetSql.OpenConnection(Me)
             If Not SqlServer Then LockFile.Entra(FilePath)
             _state = ConnectionState.Open
-            If SqlServer Then CatalogoESollerix.Prepara(Me)
+            If SqlServer Then CataloghiFornitore.Prepara(Me)
             OnStateChange(New StateChangeEventArgs(ConnectionState.Closed, ConnectionState.Open))
         End Sub
 

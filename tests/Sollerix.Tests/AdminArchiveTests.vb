@@ -384,10 +384,6 @@ Public Class AdminArchiveTests
         Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
         Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
-        Using Connessione As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=DBUtenti;")
-            Connessione.Open()
-            Call New OleDb.OleDbCommand("CREATE TABLE Licenze (Licenza TEXT(255), RagioneSociale TEXT(255), PartitaIva TEXT(255), DataFattura DATETIME)", Connessione).ExecuteNonQuery()
-        End Using
         IPServerPrincipaleSQL = "127.0.0.1,1433"
 
         Dim Licenza As F_Licenza = Sollerix.My.MyProject.Forms.F_Licenza
@@ -580,10 +576,7 @@ Public Class AdminArchiveTests
         Environment.SetEnvironmentVariable("SOLLERIX_CLOUD_HOST", "127.0.0.01") ' 127.0.0.1 in the 10 characters at least that Connetti's address check asks for
         Using Connessione As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=DBUtenti;")
             Connessione.Open()
-            Call New OleDb.OleDbCommand("CREATE TABLE Attivazioni (WF_Login TEXT(50), IP TEXT(50), NomeDB TEXT(50), Scadenza TEXT(20), Email TEXT(100))", Connessione).ExecuteNonQuery()
-            Call New OleDb.OleDbCommand("CREATE TABLE Server (IP TEXT(50), InManutenzione INTEGER)", Connessione).ExecuteNonQuery()
-            Call New OleDb.OleDbCommand("CREATE TABLE UtentiBloccati (WF_Login TEXT(50), CausaBlocco TEXT(255))", Connessione).ExecuteNonQuery()
-            Dim Attivazione As New OleDb.OleDbCommand("INSERT INTO Attivazioni VALUES ('WFLG_ROSSI01', '127.0.0.1', 'CloudRossi', ?, 'info@rossi.example')", Connessione)
+            Dim Attivazione As New OleDb.OleDbCommand("INSERT INTO Attivazioni (WF_Login, IP, NomeDB, Scadenza, Email) VALUES ('WFLG_ROSSI01', '127.0.0.1', 'CloudRossi', ?, 'info@rossi.example')", Connessione)
             Attivazione.Parameters.AddWithValue("?", Date.Today.AddYears(1).ToString("dd/MM/yyyy"))
             Attivazione.ExecuteNonQuery()
         End Using

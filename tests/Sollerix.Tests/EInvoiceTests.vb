@@ -455,9 +455,7 @@ Public Class EInvoiceTests
             Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Path.Combine(Cartella, "SQLServer"))
             Using Server As New OleDb.OleDbConnection("Provider=sqloledb;Data Source=server;Initial Catalog=DBUtenti;User Id=u;Password=p;")
                 Server.Open()
-                Dim Comando As New OleDb.OleDbCommand("CREATE TABLE PacchettiFE (Indice int IDENTITY(1,1) PRIMARY KEY, IDOrdineAssociato nvarchar(50), PartitaIva nvarchar(20), CodiceLicenza nvarchar(50), DataAcquisto datetime, TipoAcquisto nvarchar(50), DataInizioLicenza datetime, DataFineLicenza datetime, DocumentiAcquistati int, Attivo int)", Server)
-                Comando.ExecuteNonQuery()
-                Comando = New OleDb.OleDbCommand("INSERT INTO PacchettiFE (IDOrdineAssociato, PartitaIva, CodiceLicenza, DataAcquisto, TipoAcquisto, DataInizioLicenza, DataFineLicenza, DocumentiAcquistati, Attivo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", Server)
+                Dim Comando As New OleDb.OleDbCommand("INSERT INTO PacchettiFE (IDOrdineAssociato, PartitaIva, CodiceLicenza, DataAcquisto, TipoAcquisto, DataInizioLicenza, DataFineLicenza, DocumentiAcquistati, Attivo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", Server)
                 For Each Valore In New Object() {"ORD1", g_PartitaIvaInseritaInConfigurazioni, "LIC1", Today.AddMonths(-1), "Pacchetto", Today.AddMonths(-1), Today.AddMonths(11), 500, 1}
                     Comando.Parameters.AddWithValue("?", Valore)
                 Next

@@ -157,12 +157,7 @@ Public Class MainWindowTests
         Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", New Uri(g_DBNome).AbsoluteUri)
         Using Server As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=DBSuggerimenti;")
             Server.Open()
-            Call New OleDb.OleDbCommand("CREATE TABLE Suggerimenti (Data TEXT(20), RagioneSociale TEXT(255), Provincia TEXT(2), PartitaIva TEXT(20), Tipo TEXT(50), Suggerimento TEXT(255))", Server).ExecuteNonQuery()
             Call New OleDb.OleDbCommand("INSERT INTO Suggerimenti (PartitaIva, Tipo, Suggerimento) VALUES ('01234567897', 'TestoLibero', 'Vecchio testo')", Server).ExecuteNonQuery()
-        End Using
-        Using Server As New OleDb.OleDbConnection("provider=sqloledb;Data Source=127.0.0.1;Initial Catalog=DBUtenti;")
-            Server.Open()
-            Call New OleDb.OleDbCommand("CREATE TABLE PrivacyPolicy (PartitaIva TEXT(20), CloudCode TEXT(50), NomeDatabase TEXT(50), AccettazionePrivacyPolicy INTEGER, AccettazioneTerminiECondizioni INTEGER, AccettazioneNominaResponsabile INTEGER, DataEOraAccettazionePrivacyPolicy TEXT(30), DataEOraAccettazioneTerminiECondizioni TEXT(30), DataEOraAccettazioneNominaResponsabile TEXT(30))", Server).ExecuteNonQuery()
         End Using
 
         Dim Moduli = Sollerix.My.MyProject.Forms

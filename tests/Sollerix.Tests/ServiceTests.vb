@@ -73,6 +73,9 @@ Public Class ServiceTests
                 Righe.CurrentCell = Righe(0, Riga(0) + 1)
             Next
             Scheda.SalvaSchedaAssistenza.PerformClick()
+            ' Not publishing its status (the archive's default), the save withdraws it from the
+            ' vendor's repairs catalogue without a word.
+            Assert.Empty(Risposte.Testi)
         End Using
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
