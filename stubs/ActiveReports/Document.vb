@@ -26,6 +26,8 @@ Namespace DataDynamics.ActiveReports.Document
         Public FontName As String = "Arial"
         Public FontSize As Single = 10
         Public Bold, Italic As Boolean
+        ''' <summary>A fixed-pitch face (Courier New, or the monospaced font that stands for it here): every character as wide as the others.</summary>
+        Public Mono As Boolean
         Public Color As Color = Color.Black
         Public Align As StringAlignment = StringAlignment.Near
         Public FillColor As Color = Color.Empty
@@ -144,7 +146,7 @@ Namespace DataDynamics.ActiveReports.Document
         End Sub
     End Class
 
-    ''' <summary>Helvetica/Arial advance widths (per 1000 em), used to wrap and align text.</summary>
+    ''' <summary>Helvetica/Arial advance widths (per 1000 em), used to wrap and align text; Courier's are all 600.</summary>
     Friend Module TextMetrics
         Private ReadOnly Widths As Integer() = {
             278, 278, 355, 556, 556, 889, 667, 191, 333, 333, 389, 584, 278, 333, 278, 278,
@@ -163,7 +165,8 @@ Namespace DataDynamics.ActiveReports.Document
         End Function
 
         ''' <summary>Width of a string in inches.</summary>
-        Public Function TextWidth(s As String, size As Single, bold As Boolean) As Single
+        Public Function TextWidth(s As String, size As Single, bold As Boolean, Optional mono As Boolean = False) As Single
+            If mono Then Return s.Length * 0.6! * size / 72
             Dim t = 0
             For Each c In s
                 t += CharWidth(c)
@@ -172,17 +175,17 @@ Namespace DataDynamics.ActiveReports.Document
         End Function
 
         ''' <summary>Splits the text on its line breaks and wraps each line at word boundaries to the width.</summary>
-        Public Function Wrap(text As String, width As Single, size As Single, bold As Boolean) As List(Of String)
+        Public Function Wrap(text As String, width As Single, size As Single, bold As Boolean, Optional mono As Boolean = False) As List(Of String)
             Dim result As New List(Of String)
             For Each para In text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(vbLf(0))
-                If width <= 0 OrElse TextWidth(para, size, bold) <= width + 0.01 Then
+                If width <= 0 OrElse TextWidth(para, size, bold, mono) <= width + 0.01 Then
                     result.Add(para)
                     Continue For
                 End If
                 Dim line = ""
                 For Each word In para.Split(" "c)
                     Dim candidate = If(line = "", word, line & " " & word)
-                    If line <> "" AndAlso TextWidth(candidate, size, bold) > width + 0.01 Then
+                    If line <> "" AndAlso TextWidth(candidate, size, bold, mono) > width + 0.01 Then
                         result.Add(line)
                         line = word
                     Else
@@ -293,24 +296,24 @@ Namespace DataDynamics.ActiveReports.Viewer
 End Namespace
 
 Namespace DataDynamics.ActiveReports.Export.Pdf
-    ''' <summary>Writes a document as a PDF 1.4 file: Helvetica (WinAnsi) text, lines and boxes, uncompressed.</summary>
+    ''' <summary>Writes a document as a PDF 1.4 file: Helvetica or Courier (WinAnsi) text, lines and boxes, uncompressed.</summary>
     Public Class PdfExport
         Public Sub Export(document As Document.Document, filePath As String)
             Dim objects As New List(Of Byte())
             Dim n = document.Pages.Count
             Dim kids As New Text.StringBuilder
             For i = 0 To n - 1
-                kids.Append(7 + 2 * i).Append(" 0 R ")
+                kids.Append(11 + 2 * i).Append(" 0 R ")
             Next
             objects.Add(Ascii("<< /Type /Catalog /Pages 2 0 R >>"))
             objects.Add(Ascii("<< /Type /Pages /Kids [" & kids.ToString() & "] /Count " & n & " >>"))
-            For Each f In {"Helvetica", "Helvetica-Bold", "Helvetica-Oblique", "Helvetica-BoldOblique"}
+            For Each f In {"Helvetica", "Helvetica-Bold", "Helvetica-Oblique", "Helvetica-BoldOblique", "Courier", "Courier-Bold", "Courier-Oblique", "Courier-BoldOblique"}
                 objects.Add(Ascii("<< /Type /Font /Subtype /Type1 /BaseFont /" & f & " /Encoding /WinAnsiEncoding >>"))
             Next
             For i = 0 To n - 1
                 Dim p = document.Pages(i)
                 Dim content = PageContent(p)
-                objects.Add(Ascii("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & Num(p.Width * 72) & " " & Num(p.Height * 72) & "] /Resources << /Font << /F1 3 0 R /F2 4 0 R /F3 5 0 R /F4 6 0 R >> >> /Contents " & (8 + 2 * i) & " 0 R >>"))
+                objects.Add(Ascii("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & Num(p.Width * 72) & " " & Num(p.Height * 72) & "] /Resources << /Font << /F1 3 0 R /F2 4 0 R /F3 5 0 R /F4 6 0 R /F5 7 0 R /F6 8 0 R /F7 9 0 R /F8 10 0 R >> >> /Contents " & (12 + 2 * i) & " 0 R >>"))
                 objects.Add(Ascii("<< /Length " & content.Length & " >>" & vbLf & "stream" & vbLf & content & vbLf & "endstream"))
             Next
             Using ms As New IO.MemoryStream
@@ -345,12 +348,12 @@ Namespace DataDynamics.ActiveReports.Export.Pdf
                 Select Case it.Kind
                     Case Document.PageItemKind.Text
                         If it.FillColor.A > 0 Then sb.Append(Rgb(it.FillColor, "rg")).Append(Num(x) & " " & Num(y - h) & " " & Num(w) & " " & Num(h) & " re f" & vbLf)
-                        Dim font = If(it.Bold, If(it.Italic, "/F4", "/F2"), If(it.Italic, "/F3", "/F1"))
+                        Dim font = "/F" & (If(it.Bold, If(it.Italic, 4, 2), If(it.Italic, 3, 1)) + If(it.Mono, 4, 0))
                         Dim lineH = it.FontSize * 1.2!
                         For i = 0 To If(it.Lines, {}).Length - 1
                             Dim line = it.Lines(i)
                             If line = "" Then Continue For
-                            Dim tw = Document.TextMetrics.TextWidth(line, it.FontSize, it.Bold) * 72
+                            Dim tw = Document.TextMetrics.TextWidth(line, it.FontSize, it.Bold, it.Mono) * 72
                             Dim tx = x
                             If it.Align = StringAlignment.Far Then tx = x + w - tw
                             If it.Align = StringAlignment.Center Then tx = x + (w - tw) / 2

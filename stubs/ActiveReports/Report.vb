@@ -377,7 +377,8 @@ Namespace DataDynamics.ActiveReports
         Private Shared Function TextItem(c As ARControl, x As Single, text As String, canGrow As Boolean) As PageItem
             Dim f = c.Font
             Dim it As New PageItem With {.Kind = PageItemKind.Text, .X = x, .Y = c.Top, .W = c.Width, .H = c.Height,
-                .FontName = f.Name, .FontSize = f.SizeInPoints, .Bold = f.Bold, .Italic = f.Italic, .Color = c.ForeColor, .Text = If(text, "")}
+                .FontName = f.Name, .FontSize = f.SizeInPoints, .Bold = f.Bold, .Italic = f.Italic, .Color = c.ForeColor, .Text = If(text, ""),
+                .Mono = f.Name.IndexOf("Courier", StringComparison.OrdinalIgnoreCase) >= 0 OrElse f.Name.IndexOf("Mono", StringComparison.OrdinalIgnoreCase) >= 0}
             f.Dispose()
             Select Case If(c.StyleValue("text-align"), "").ToLowerInvariant()
                 Case "right" : it.Align = StringAlignment.Far
@@ -389,7 +390,7 @@ Namespace DataDynamics.ActiveReports
                 it.Lines = it.Text.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
                 Return it
             End If
-            Dim lines = TextMetrics.Wrap(it.Text, it.W, it.FontSize, it.Bold)
+            Dim lines = TextMetrics.Wrap(it.Text, it.W, it.FontSize, it.Bold, it.Mono)
             Dim lineH = it.FontSize * 1.2! / 72
             If canGrow Then
                 it.H = Math.Max(it.H, lines.Count * lineH)
