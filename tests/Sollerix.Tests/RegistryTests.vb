@@ -323,7 +323,7 @@ Public Class RegistryTests
             Moduli.F_AnteprimaDiStampa.Close()
             F.Close()
             Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
-            Assert.Contains("(CLI001 - Rossi) Tj", Testo)
+            Assert.Contains("(CLI001 - Rossi Mario Srl) Tj", Testo)
             Assert.DoesNotContain("Bianchi Srl", Testo)
         End Using
         ConnessioneDB.Close()
@@ -637,10 +637,9 @@ Public Class RegistryTests
         Assert.Equal("Da Listino", CStr(Leggi("select TipologiaPrezziDistinta from TabellaArticoli where Codice = 'PROD'")))
         Assert.Equal(5.5, CDbl(Leggi("select PrezzoVendita1 from TabellaArticoli where Codice = 'PROD'")), 3)
         Dim Testo As String = File.ReadAllText(Path.Combine(g_CartellaCondivisa, "Distinta.pdf"), System.Text.Encoding.GetEncoding(1252))
-        ' The report wraps its lines at the spaces.
-        Assert.Contains("(|Interruttore", Testo)
-        Assert.Contains("(|Cassetta", Testo)
-        Assert.Contains("(5,50 \200) Tj", Testo)
+        Assert.Contains("|Interruttore", Testo)
+        Assert.Contains("|Cassetta", Testo)
+        Assert.Contains("(Totale distinta: 5,50 \200) Tj", Testo)
         ConnessioneDB.Close()
     End Sub
 

@@ -52,6 +52,30 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>
+    ''' The place of each text of a report, which most designers read from the report's .resx
+    ''' (ApplyResources): in every report as the preview makes it, no two texts shown in one section
+    ''' cover each other (edges may touch).
+    ''' </summary>
+    <Fact>
+    Public Sub TestiDeiReportSenzaSovrapposizioni()
+        Dim Sovrapposti As New List(Of String)
+        For Each Tipo In GetType(F_AnteprimaDiStampa).Assembly.GetTypes().Where(Function(T) GetType(DataDynamics.ActiveReports.ActiveReport).IsAssignableFrom(T) AndAlso T.GetConstructor(Type.EmptyTypes) IsNot Nothing)
+            For Each Sezione In F_AnteprimaDiStampa.CreaReport(Tipo.Name).Sections
+                Dim Testi = Sezione.Controls.Where(Function(C) C.Visible AndAlso (TypeOf C Is DataDynamics.ActiveReports.TextBox OrElse TypeOf C Is DataDynamics.ActiveReports.Label OrElse TypeOf C Is DataDynamics.ActiveReports.ReportInfo OrElse TypeOf C Is DataDynamics.ActiveReports.CheckBox)).ToList()
+                For i = 0 To Testi.Count - 1
+                    For j = i + 1 To Testi.Count - 1
+                        Dim A = Testi(i), B = Testi(j)
+                        If A.Left + 0.005 < B.Left + B.Width AndAlso B.Left + 0.005 < A.Left + A.Width AndAlso A.Top + 0.005 < B.Top + B.Height AndAlso B.Top + 0.005 < A.Top + A.Height Then
+                            Sovrapposti.Add(Tipo.Name & "." & Sezione.Name & ": " & A.Name & " / " & B.Name)
+                        End If
+                    Next
+                Next
+            Next
+        Next
+        Assert.Empty(Sovrapposti)
+    End Sub
+
+    ''' <summary>
     ''' The text drawn on the PDF's pages: the text runs ("(...) Tj") in drawing order, escapes decoded,
     ''' joined by spaces, so a value wrapped over two lines of its box reads as one.
     ''' </summary>
