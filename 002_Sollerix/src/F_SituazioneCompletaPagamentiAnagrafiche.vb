@@ -4,7 +4,8 @@ Imports System.Data.OleDb
 ''' Statement of account per customer or supplier: the due dates up to Al (all, or of one agent),
 ''' summed per counterparty into amount, paid and still to pay. The print
 ''' StampaEstrattoContoClientiFornitori reads Al and Agente here and its rows from TabellaStampa
-''' of DBLSollerix: a bold row per counterparty, then its due dates (Descrizione10 = 1 when paid).
+''' of DBLSollerix: a bold row per counterparty (Descrizione10 = 1), then its due dates; Descrizione2-5
+''' are the report's Avere, Dare, Residuo and Pagato columns, Descrizione6 = "si" colours a due date.
 ''' </summary>
 Public Class F_SituazioneCompletaPagamentiAnagrafiche
 
@@ -107,13 +108,13 @@ Public Class F_SituazioneCompletaPagamentiAnagrafiche
             Svuota.ExecuteNonQuery()
             For Each Riga As DataGridViewRow In Griglia.Rows
                 Dim Nome As String = Testo(Riga.Cells("Anagrafica").Value)
-                ScriviRigaStampa(Nome, "", "", FormatNumber(Numero(Riga.Cells("Crediti").Value) + Numero(Riga.Cells("Debiti").Value), g_DecimaliValuta),
-                    FormatNumber(Numero(Riga.Cells("Pagato").Value), g_DecimaliValuta), FormatNumber(Numero(Riga.Cells("DaSaldare").Value), g_DecimaliValuta), "0", 1)
+                ScriviRigaStampa(Nome, FormatNumber(Numero(Riga.Cells("Crediti").Value), g_DecimaliValuta), FormatNumber(Numero(Riga.Cells("Debiti").Value), g_DecimaliValuta),
+                    FormatNumber(Numero(Riga.Cells("DaSaldare").Value), g_DecimaliValuta), FormatNumber(Numero(Riga.Cells("Pagato").Value), g_DecimaliValuta), "", "1", 1)
                 For Each R As DataRow In Dettaglio.Select("Anagrafica = '" & Nome.Replace("'", "''") & "'")
                     Dim Importo As Double = Numero(R("Avere")) + Numero(R("Dare"))
                     Dim Pagato As Double = IIf(Numero(R("Saldata")) = 1, Importo, Numero(R("TotaleImportoPagato")))
-                    ScriviRigaStampa("", CDate(R("Data")).ToShortDateString, Testo(R("Riferimento")), FormatNumber(Importo, g_DecimaliValuta),
-                        FormatNumber(Pagato, g_DecimaliValuta), FormatNumber(Importo - Pagato, g_DecimaliValuta), IIf(Importo - Pagato = 0, "1", "0"), 0)
+                    ScriviRigaStampa(CDate(R("Data")).ToShortDateString & "  " & Testo(R("Riferimento")), FormatNumber(Numero(R("Avere")), g_DecimaliValuta), FormatNumber(Numero(R("Dare")), g_DecimaliValuta),
+                        FormatNumber(Importo - Pagato, g_DecimaliValuta), FormatNumber(Pagato, g_DecimaliValuta), "si", "0", 0)
                 Next
             Next
             g_ReportStampa = "StampaEstrattoContoClientiFornitori"
