@@ -177,6 +177,9 @@ Partial Public Class F_SchedaArticolo
             g_AggiornaF_MagazzinoInActivated = True
         End If
 
+        'Aggiorno la lista dei sotto scorta della finestra principale, che sotto Mono non riceve Activated alla chiusura della scheda.
+        If AggiornareContenutiGroupBoxInfoAvvio And F_PrimoAvvio.Visible Then F_PrimoAvvio.CaricaContenutiGroupBoxInfo()
+
         On Error GoTo 0
 
     End Sub

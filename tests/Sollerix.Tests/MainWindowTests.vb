@@ -67,7 +67,7 @@ Public Class MainWindowTests
     ''' S12: the home page lists the expired insurance of a company vehicle and an item below its
     ''' minimum stock in the under-stock grid; "select all" and "create order" open the supplier order
     ''' (OF) with the quantity to order; saved, it is written to the operations log that the main
-    ''' menu's "Log operazioni" shows.
+    ''' menu's "Log operazioni" shows. An item saved in the item card is listed once the card closes.
     ''' </summary>
     <Fact>
     Public Sub SottoscortaCreaOrdineAFornitoreNelLogOperazioni()
@@ -125,6 +125,19 @@ Public Class MainWindowTests
             Next
             Assert.Contains(Descrizioni, Function(d) d.StartsWith("Creazione documento (Ordine a Fornitore"))
             Log.Close()
+
+            ' A new item below its minimum, saved in the item card of the main menu: once the card
+            ' closes the grid lists it alone (VITE8 is now ordered), with no Activated under Mono.
+            Finestra.NuovoArticolo.PerformClick()
+            Dim Scheda = Moduli.F_SchedaArticolo
+            Scheda.Codice.Text = "DADO6"
+            Scheda.Descrizione.Text = "Dadi 6 mm"
+            Scheda.ScortaMinima.Text = "4"
+            Using Risposte As New RispostaAutomatica()
+                Scheda.SalvaArticolo.PerformClick()
+            End Using
+            Scheda.Close()
+            Assert.Equal({"DADO6"}, Finestra.GrigliaSottoScorta.Rows.Cast(Of DataGridViewRow)().Select(Function(Riga) CStr(Riga.Cells(1).Value)))
         Finally
             g_PuoiChiudereFormPrimoAvvio = True
             Finestra.Close()
