@@ -408,80 +408,95 @@ Public Class AdminArchiveTests
     End Sub
 
     ''' <summary>
-    ''' S11: F_SelezioneDatabase opens a SQL Server archive. With the server's address, port,
-    ''' catalogue, user and password typed in, Connetti finds the (empty) catalogue; Accedi creates its
-    ''' tables and default rows, stamps the version and opens the main window on it. The server is the
-    ''' stand-in: a local file per catalogue under SOLLERIX_SQLSERVER_DIR.
+    ''' The archive selection as a user reaches it from a session: the main window's "Cambia
+    ''' database / utente", which closes the windows and the archive in use.
+    ''' </summary>
+    Private Shared Function CambiaArchivio() As F_SelezioneDatabase
+        Dim Principale As F_PrimoAvvio = Sollerix.My.MyProject.Forms.F_PrimoAvvio
+        Principale.Show()
+        Principale.TimerNews.Stop()
+        Principale.TimerFormBenvenuto.Stop()
+        Principale.Disconnetti.PerformClick()
+        Application.DoEvents()
+        Return Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+    End Function
+
+    ''' <summary>
+    ''' Accedi as the user clicks it, up to the main window (whose forced-update check and welcome
+    ''' timers are then stopped). A login that has not come back within two minutes ends the test
+    ''' run with that reason instead of stalling it.
+    ''' </summary>
+    Private Shared Sub Accedi(Selezione As F_SelezioneDatabase)
+        ' The login runs on this thread, which a hang never gives back: the run ends with the reason.
+        Using Guardia As New Threading.Timer(Sub()
+                                                 Console.Error.WriteLine("AdminArchiveTests: Accedi has not come back in two minutes")
+                                                 Environment.Exit(1)
+                                             End Sub, Nothing, 120000, Threading.Timeout.Infinite)
+            Using Risposte As New RispostaAutomatica(DialogResult.No)
+                Selezione.CommandAccedi.PerformClick()
+                Application.DoEvents()
+            End Using
+        End Using
+        Sollerix.My.MyProject.Forms.F_PrimoAvvio.TimerNews.Stop()
+        Sollerix.My.MyProject.Forms.F_PrimoAvvio.TimerFormBenvenuto.Stop()
+    End Sub
+
+    ''' <summary>Ends a test that logged into a SQL Server or cloud archive: the next start opens Access again.</summary>
+    Private Shared Sub TornaAdAccess(Selezione As F_SelezioneDatabase, ServerPrima As String)
+        g_PuoiChiudereFormPrimoAvvio = True
+        Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
+        g_PuoiChiudereFormPrimoAvvio = False
+        ConnessioneDB.Close()
+        ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "TipoDBUltimoAccesso", "MS Access", False)
+        If Not Selezione.IsDisposed Then Selezione.TipoDatabase.Text = "MS Access" : Selezione.Hide()
+        ' The selection window made along the way goes too: its web boxes, left with a handle, make
+        ' Mono's next message box throw when it disables the open windows.
+        Sollerix.My.MyProject.Forms.F_SelezioneDatabase = Nothing
+        g_ArchivioinCloud = False
+        g_ArchivioSQLLocale = False
+        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+    End Sub
+
+    ''' <summary>
+    ''' S11: from a session on an Access archive with a customer, "Cambia database / utente" leads to
+    ''' F_SelezioneDatabase; with the SQL Server's address, port, new catalogue, user and password
+    ''' typed in, Connetti finds the (empty) catalogue and Accedi creates its tables and default
+    ''' rows, stamps the version and opens the main window on it. Its SQL Server entry
+    ''' (F_DBSQLServer) copies the Access archive into it (the copy the button runs before it ends
+    ''' the program); the customer is changed on the server and the server's data are copied back
+    ''' into a new Access archive, which holds the change. The server is the stand-in: a local file
+    ''' per catalogue under SOLLERIX_SQLSERVER_DIR.
     ''' </summary>
     <Fact>
     Public Sub ArchivioSQLServerApertoDallaSelezione()
         Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
         Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
-        ' As at the program's start, no archive is open yet.
-        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
-        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
-        Selezione.Show()
-        Application.DoEvents()
-        Try
-            Selezione.TipoDatabase.Text = "MS SQL Server"
-            Selezione.IndirizzoSQLLocale.Text = "127.0.0.1"
-            Selezione.PortaSQLLocale.Text = "1433"
-            Selezione.NomeDatabaseSQLLocale.Text = "Ditta"
-            Selezione.UtenteSQLLocale.Text = "sa"
-            Selezione.PasswordSQLLocale.Text = "segreta"
-            Selezione.ConnettiSQLLocale.PerformClick()
-            Assert.Equal("CONNESSO", Selezione.StatoDataBaseSQLLocale.Text)
-
-            Using Risposte As New RispostaAutomatica(DialogResult.No)
-                Selezione.CommandAccedi.PerformClick()
-                Application.DoEvents()
-            End Using
-            Assert.Equal("SQLServerLocale", g_TipoDatabaseUtilizzato)
-            Assert.Equal(Path.Combine(Server, "ditta.db"), ConnessioneDB.DataSource)
-            Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
-            Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
-            Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
-        Finally
-            g_PuoiChiudereFormPrimoAvvio = True
-            Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
-            g_PuoiChiudereFormPrimoAvvio = False
-            ConnessioneDB.Close()
-            ' The next start opens Access again, as the other tests expect.
-            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "TipoDBUltimoAccesso", "MS Access", False)
-            If Not Selezione.IsDisposed Then Selezione.TipoDatabase.Text = "MS Access" : Selezione.Hide()
-            g_ArchivioinCloud = False
-            g_ArchivioSQLLocale = False
-            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' S11: the main window's SQL Server entry (F_DBSQLServer). An Access archive with a customer
-    ''' is copied into the SQL Server database (the copy the button runs before it ends the
-    ''' program), the customer is changed on the server, and the server's data are copied back
-    ''' into a new Access archive, which holds the change.
-    ''' </summary>
-    <Fact>
-    Public Sub ArchivioCopiatoInSQLServerERiportatoInAccess()
-        Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
-        Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N")))
         VersioneDelProgramma()
         Dim Cartella As String = Archivio.Nuovo()
+        CaricaParametri()
         Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", "C0007", "Rossi Srl")
         Esegui("INSERT INTO TabellaLogoAziendale (Immagine, NomeDatabase) VALUES (?, ?)", New Byte() {1, 2, 3}, "Ditta")
         ScriviSuIni(Path.Combine(Cartella, "Configurazioni.ini"), "UtenteAvvio", "UtenteAvvio", "Amministratore", False)
-        ' As Accedi opens a SQL Server archive: the empty catalogue gets its tables.
-        ConnessioneDB.Close()
-        g_IndirizzoSQLLocale = "127.0.0.1" : g_PortaSQLLocale = "1433" : g_NomeDatabaseSQLLocale = "Ditta"
-        g_UtenteSQLLocale = "sa" : g_PasswordSQLLocale = "segreta"
-        g_StringaConnessioneDB = "provider=sqloledb;Data Source=127.0.0.1,1433;Initial Catalog=Ditta;User Id=sa;Password=segreta;"
-        TipoDB = "SQLLocale"
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDatabase("", "", "Creazione", False)
-        ConnessioneDB.Open()
-
+        Dim Selezione As F_SelezioneDatabase = CambiaArchivio()
         Dim Copia As F_DBSQLServer = Sollerix.My.MyProject.Forms.F_DBSQLServer
         Try
+            Selezione.TipoDatabase.Text = "MS SQL Server"
+            Selezione.IndirizzoSQLLocale.Text = "192.168.10.20"
+            Selezione.PortaSQLLocale.Text = "1433"
+            Selezione.NomeDatabaseSQLLocale.Text = "DittaSQL"
+            Selezione.UtenteSQLLocale.Text = "sa"
+            Selezione.PasswordSQLLocale.Text = "Segreta1"
+            Selezione.ConnettiSQLLocale.PerformClick()
+            Assert.Equal("CONNESSO", Selezione.StatoDataBaseSQLLocale.Text)
+
+            Accedi(Selezione)
+            Assert.Equal("SQLServerLocale", g_TipoDatabaseUtilizzato)
+            Assert.Equal(Path.Combine(Server, "dittasql.db"), ConnessioneDB.DataSource)
+            Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
+            Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
+
             Copia.Show()
             Application.DoEvents()
             Copia.CartellaArchivi.Text = Path.GetDirectoryName(Cartella)
@@ -491,6 +506,7 @@ Public Class AdminArchiveTests
                 Assert.True(Copia.EsportaArchivioInSQLServer())
                 Assert.Equal(3, Risposte.Titoli.Count)
             End Using
+            ' As the next start opens the SQL Server archive.
             ConnessioneDB.ConnectionString = g_StringaConnessioneDB
             ConnessioneDB.Open()
             Assert.Equal("Rossi Srl", Leggi("SELECT RagioneSociale FROM TabellaAnagrafiche WHERE Codice = ?", "C0007"))
@@ -515,9 +531,8 @@ Public Class AdminArchiveTests
             End Using
         Finally
             Copia.Close()
-            ConnessioneDB.Close()
+            TornaAdAccess(Selezione, ServerPrima)
             TipoDB = "Access"
-            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
         End Try
     End Sub
 
@@ -567,13 +582,15 @@ Public Class AdminArchiveTests
     End Sub
 
     ''' <summary>
-    ''' S11: F_SelezioneDatabase opens a cloud archive. The vendor's users server (the stand-in's
-    ''' DBUtenti catalogue) knows the Cloud Code as the vendor records it on activation; Connetti
-    ''' tests the server and the code, Accedi creates the cloud archive's tables and opens the main
-    ''' window on it, and the main window's inCloud entry (F_DBinCloud) shows the archive in use.
+    ''' S11: F_SelezioneDatabase, reached from a session by "Cambia database / utente", opens a cloud
+    ''' archive. The vendor's users server (the stand-in's DBUtenti catalogue) knows the Cloud Code as
+    ''' the vendor records it on activation; Connetti tests the server and the code, Accedi creates
+    ''' the cloud archive's tables and opens the main window on it, and the main window's inCloud
+    ''' entry (F_DBinCloud) shows the archive in use and opens F_InformazioniCloud.
     ''' </summary>
     <Fact>
     Public Sub ArchivioInCloudApertoConIlCloudCode()
+        AccountingTests.NuovoArchivio()
         Dim ServerPrima As String = Environment.GetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR")
         Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
@@ -588,10 +605,7 @@ Public Class AdminArchiveTests
             Attivazione.ExecuteNonQuery()
         End Using
 
-        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
-        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
-        Selezione.Show()
-        Application.DoEvents()
+        Dim Selezione As F_SelezioneDatabase = CambiaArchivio()
         Try
             Selezione.TipoDatabase.Text = "inCloud"
             Selezione.CloudCode.Text = "ROSSI01"
@@ -599,10 +613,7 @@ Public Class AdminArchiveTests
             Selezione.Connetti.PerformClick()
             Assert.Equal("CONNESSO", Selezione.StatoDataBaseInCloud.Text)
 
-            Using Risposte As New RispostaAutomatica(DialogResult.No)
-                Selezione.CommandAccedi.PerformClick()
-                Application.DoEvents()
-            End Using
+            Accedi(Selezione)
             Assert.Equal("inCloud", g_TipoDatabaseUtilizzato)
             Assert.Equal(Path.Combine(Server, "cloudrossi.db"), ConnessioneDB.DataSource)
             Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
@@ -612,17 +623,20 @@ Public Class AdminArchiveTests
             Cloud.Show()
             Assert.Contains("CloudRossi", Cloud.LabelStato.Text)
             Assert.True(Cloud.ImportaDatiInCloud.Enabled)
+            Dim InformazioniViste As Boolean
+            Dim Chiusura As New Timer With {.Interval = 200}
+            AddHandler Chiusura.Tick, Sub()
+                                          Dim Informazioni As F_InformazioniCloud = Sollerix.My.MyProject.Forms.F_InformazioniCloud
+                                          If Informazioni.Visible Then InformazioniViste = True : Informazioni.Close()
+                                      End Sub
+            Chiusura.Start()
+            Cloud.Informazioni.PerformClick()
+            Chiusura.Dispose()
+            Assert.True(InformazioniViste)
             Cloud.Close()
         Finally
-            g_PuoiChiudereFormPrimoAvvio = True
-            Sollerix.My.MyProject.Forms.F_PrimoAvvio.Close()
-            g_PuoiChiudereFormPrimoAvvio = False
-            ConnessioneDB.Close()
-            ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "TipoDBUltimoAccesso", "MS Access", False)
             ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "CloudCode", "UltimoAccesso", "", False)
-            If Not Selezione.IsDisposed Then Selezione.TipoDatabase.Text = "MS Access" : Selezione.Hide()
-            g_ArchivioinCloud = False
-            Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", ServerPrima)
+            TornaAdAccess(Selezione, ServerPrima)
         End Try
     End Sub
 
