@@ -804,6 +804,7 @@ Partial Class F_PrimoAvvio
         Me.TimerWF.Interval = 5000
         Me.TimerTooltipCloud.Interval = 2000
         Me.TimerConnessioneDBCloudAttiva.Interval = 3600000
+        Me.BackgroundWorkerCaricaDati.WorkerSupportsCancellation = True
         '
         InitializeComponentPart2()
         InitializeComponentPart3()

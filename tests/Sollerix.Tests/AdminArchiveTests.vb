@@ -100,7 +100,8 @@ Public Class AdminArchiveTests
 
     ''' <summary>
     ''' S6: Opzioni, Configurazioni. The company header, the price decimals and the withholding
-    ''' rate are saved to TabellaConfigurazioni row 1 and shown again when the form is reopened.
+    ''' rate are saved to TabellaConfigurazioni row 1 and shown again when the form is reopened;
+    ''' with a logo the save also restarts the main window's image loader and goes on to the end.
     ''' </summary>
     <Fact>
     Public Sub ConfigurazioniSalvateERilette()
@@ -116,6 +117,7 @@ Public Class AdminArchiveTests
         Configurazioni.PIva.Text = "01234567890"
         Configurazioni.DecimaliPrezzo.Text = "3"
         Configurazioni.RitenutaAccontoProposta.Text = "20"
+        Configurazioni.LogoAzienda.Image = New Bitmap(20, 10)
         Using Risposte As New RispostaAutomatica()
             Configurazioni.SalvaConfigurazione.PerformClick()
             Application.DoEvents()
