@@ -190,15 +190,11 @@ Public Class F_ImportazioneExcel
         Return True
     End Function
 
-    ''' <summary>
-    ''' The first sheet of an xls/xlsx file. ExcelDataReader is loaded by name, so the program
-    ''' still runs (with csv files) where the package is missing.
-    ''' </summary>
+    ''' <summary>The first sheet of an xls/xlsx file, read by the ExcelDataReader package.</summary>
     Function LeggiFoglioExcel(ByVal Percorso As String) As List(Of Object())
         Dim Risultato As New List(Of Object())
-        Dim Fabbrica As Type = Reflection.Assembly.Load("ExcelDataReader").GetType("ExcelDataReader.ExcelReaderFactory", True)
         Using Flusso As FileStream = File.Open(Percorso, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-            Using Lettore As IDataReader = CType(Fabbrica.GetMethod("CreateReader").Invoke(Nothing, New Object() {Flusso, Nothing}), IDataReader)
+            Using Lettore As IDataReader = ExcelDataReader.ExcelReaderFactory.CreateReader(Flusso)
                 Do While Lettore.Read()
                     Dim Valori(Lettore.FieldCount - 1) As Object
                     For Conta As Integer = 0 To Lettore.FieldCount - 1

@@ -77,7 +77,7 @@ Public Class AdminTests
     ''' <summary>
     ''' S14: Opzioni, Utility, Importazione, Articoli. A csv file saved by Excel (";" between
     ''' fields, decimal commas) is read, its columns are paired by name and two items are written,
-    ''' with the VAT-inclusive price and the warehouse link.
+    ''' with the VAT-inclusive price and the warehouse link; an xlsx sheet then updates them.
     ''' </summary>
     <Fact>
     Public Sub ImportazioneArticoliDaFoglio()
@@ -102,9 +102,23 @@ Public Class AdminTests
         Assert.Equal("22", CStr(Leggi("Select CodiceIva From TabellaArticoli Where Codice = ?", "A100")))
         Assert.True(CLng(Leggi("Select Count(*) From TabellaMagazziniAssociataArticoli Where CodiceArticoloAssociato = ?", "A101")) > 0)
 
-        ' A second import of the same file updates the codes already there.
+        ' A second import, from an xlsx sheet (the least Excel writes), updates the codes already there.
+        Foglio = Path.Combine(Cartella, "articoli.xlsx")
+        Dim Spazio As String = " xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
+        Dim Cella As Func(Of String, String) = Function(Valore) If(IsNumeric(Valore), "<c><v>" & Valore & "</v></c>", "<c t=""inlineStr""><is><t>" & Valore & "</t></is></c>")
+        Using Zip As New Ionic.Zip.ZipFile()
+            Zip.AddEntry("xl/workbook.xml", "<workbook" & Spazio & "><sheets><sheet name=""Foglio1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>")
+            Zip.AddEntry("xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>")
+            Zip.AddEntry("xl/worksheets/sheet1.xml", "<worksheet" & Spazio & "><sheetData>" & String.Concat(From Riga In {"Codice|Descrizione|Prezzo vendita 1", "A100|Vite inox|2.5", "A101|Dado M6|0.8"} Select "<row>" & String.Concat(Riga.Split("|"c).Select(Cella)) & "</row>") & "</sheetData></worksheet>")
+            Zip.Save(Foglio)
+        End Using
+        Importazione.FileDaImportare.Text = Foglio
+        Using Risposte As New RispostaAutomatica()
+            Assert.True(Importazione.CaricaFile(), String.Join(" ", Risposte.Testi))
+        End Using
         Assert.Contains("2 aggiornati", Importazione.EseguiImportazione())
         Assert.Equal(1L, CLng(Leggi("Select Count(*) From TabellaArticoli Where Codice = ?", "A100")))
+        Assert.Equal(2.5, CDbl(Leggi("Select PrezzoVendita1 From TabellaArticoli Where Codice = ?", "A100")))
         Importazione.Close()
         ConnessioneDB.Close()
     End Sub
