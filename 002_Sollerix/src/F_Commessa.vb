@@ -124,6 +124,7 @@ Public Class F_Commessa
     Private Sub Allegati_Click(sender As Object, e As EventArgs) Handles Allegati.Click
         If Val(IndiceCommessa.Text) = 0 Then Exit Sub
         g_ChiChiamaFinestraAllegati = "Commesse"
+        PercorsoAllegatiDocumento = PercorsoAllegati & "\Commesse\" & Val(IndiceCommessa.Text)
         F_Allegati.ShowDialog()
     End Sub
 

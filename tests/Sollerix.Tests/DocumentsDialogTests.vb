@@ -146,6 +146,7 @@ Public Class DocumentsDialogTests
     ''' D11: the saved invoice's Allegati opens F_Allegati; a file dropped on it is copied to the
     ''' document's attachments folder, listed and recorded in TabellaAllegati, and the editor counts
     ''' it; selected and deleted with Canc (confirmed), it leaves the folder, the list and the table.
+    ''' A job order's attachment then goes to the job order's folder.
     ''' </summary>
     <Fact>
     Public Sub AllegatoDocumentoAggiuntoECancellato()
@@ -178,6 +179,16 @@ Public Class DocumentsDialogTests
         Assert.Equal(0, CInt(Leggi("Select count(*) FROM TabellaAllegati")))
         Assert.Equal("Allegati ...", F.Allegati.Text)
         F.Close()
+
+        ' A job order's attachment goes to its own folder, not to the card's shown before.
+        Leggi("INSERT INTO TabellaCommesse (Codice, Descrizione, Attiva) VALUES ('CM01', 'Impianto Rossi', 1)")
+        Dim Commessa = Sollerix.My.MyProject.Forms.F_Commessa
+        Commessa.Show()
+        Commessa.CodiceCommessa.Text = "CM01"
+        NelDialogo(Of F_Allegati)(Sub() Commessa.Allegati.PerformClick(),
+            Sub(Dialogo) Esegui(Dialogo, "ListView1_DragDrop", Dialogo.ListView1, New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {Sorgente}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)))
+        Assert.True(File.Exists(Path.Combine(PercorsoAllegati, "Commesse", Commessa.IndiceCommessa.Text, "Preventivo.pdf")))
+        Commessa.Close()
         ConnessioneDB.Close()
     End Sub
 
