@@ -17,7 +17,7 @@ Public Class StampaDocumento
     Private EtichettaAnagrafica As DataDynamics.ActiveReports.Label
     Private DatiAnagrafica As DataDynamics.ActiveReports.TextBox
     Private DatiDocumento As DataDynamics.ActiveReports.TextBox
-    Private LabelCodice, LabelUM, LabelQta, LabelPrezzo, LabelSconto, LabelIva As DataDynamics.ActiveReports.Label
+    Private LabelCodice, LabelUM, LabelQta, LabelPrezzo, LabelSconto, LabelIva, LabelTotale As DataDynamics.ActiveReports.Label
     Private Codice, Descrizione, UM, Qta, PrezzoUnitario, Sconto, CodiceIva, Totale As DataDynamics.ActiveReports.TextBox
     Private Totali As DataDynamics.ActiveReports.TextBox
     Private Note As DataDynamics.ActiveReports.TextBox
@@ -62,8 +62,9 @@ Public Class StampaDocumento
         Me.LabelPrezzo = EtichettaStampa("LabelPrezzo", "Prezzo", 4.95!, 2.1!, 0.85!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.LabelSconto = EtichettaStampa("LabelSconto", "Sconto", 5.8!, 2.1!, 0.5!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.LabelIva = EtichettaStampa("LabelIva", "Iva", 6.3!, 2.1!, 0.4!, "font-size: 8pt; font-weight: bold; text-align: right")
+        Me.LabelTotale = EtichettaStampa("LabelTotale", "Totale", 6.7!, 2.1!, 0.77!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.PageHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.LabelCodice, EtichettaStampa("LabelDescrizione", "Descrizione", 1.0!, 2.1!, 3.0!), Me.LabelUM, Me.LabelQta, Me.LabelPrezzo, Me.LabelSconto, Me.LabelIva, _
-            EtichettaStampa("LabelTotale", "Totale", 6.7!, 2.1!, 0.77!, "font-size: 8pt; font-weight: bold; text-align: right"), LineaStampa("LineaColonne", 2.32!, 7.47!)})
+            Me.LabelTotale, LineaStampa("LineaColonne", 2.32!, 7.47!)})
 
         Me.Codice = CampoStampa("Codice", "Codice", 0, 0, 1.0!)
         Me.Descrizione = CampoStampa("Descrizione", "Descrizione", 1.0!, 0, 3.0!)
@@ -163,6 +164,14 @@ Public Class StampaDocumento
                 Colonna.Visible = False
             Next
         End If
+
+        ' The print options of the document's type, saved by F_OpzioniStampaDocumento.
+        If LeggiVarInteger("F_OpzioniStampaDocumento_NonStamparePrezziSingoli_" & F_Documenti.CodiceDocumento.Text) = 1 Then
+            For Each Colonna As DataDynamics.ActiveReports.ARControl In New DataDynamics.ActiveReports.ARControl() {PrezzoUnitario, Sconto, Totale, LabelPrezzo, LabelSconto, LabelTotale}
+                Colonna.Visible = False
+            Next
+        End If
+        Totali.Visible = LeggiVarInteger("F_OpzioniStampaDocumento_NonStampareTotali_" & F_Documenti.CodiceDocumento.Text) <> 1
 
         reader = LettoreStampa("Select * from TabellaRighe where IndiceDocumento = ? ORDER BY Indice", ConnessioneDB, IndiceDocumento)
         Me.DataSource = reader

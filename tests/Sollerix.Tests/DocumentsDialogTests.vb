@@ -293,8 +293,8 @@ Public Class DocumentsDialogTests
 
     ''' <summary>
     ''' D12 and D13: conditions of sale written in Condizioni allegate (a name is required) are
-    ''' listed; the invoice's print options attach them to the invoice type, with no single prices,
-    ''' and show the same choice when opened again.
+    ''' listed; the invoice's print options attach them to the invoice type, with no single prices
+    ''' and no totals, and show the same choice when opened again; the invoice's print follows them.
     ''' </summary>
     <Fact>
     Public Sub CondizioniAllegateScelteNelleOpzioniDiStampa()
@@ -319,6 +319,7 @@ Public Class DocumentsDialogTests
                 Assert.Contains("Garanzia", Opzioni.CondizioniDaAllegare.Items.Cast(Of Object).Select(Function(V) CStr(V)))
                 Opzioni.CondizioniDaAllegare.Text = "Garanzia"
                 Opzioni.NonStamparePrezziSingoli.Checked = True
+                Opzioni.NonStampareTotali.Checked = True
                 Opzioni.Conferma.PerformClick()
             End Sub)
         Assert.Equal("Garanzia", LeggiVarString("F_OpzioniStampaDocumento_CondizioniDaAllegare_FA"))
@@ -326,8 +327,21 @@ Public Class DocumentsDialogTests
             Sub(Opzioni)
                 Assert.Equal("Garanzia", Opzioni.CondizioniDaAllegare.Text)
                 Assert.True(Opzioni.NonStamparePrezziSingoli.Checked)
-                Assert.False(Opzioni.NonStampareTotali.Checked)
+                Assert.True(Opzioni.NonStampareTotali.Checked)
             End Sub)
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.StampaDocumento.PerformClick()
+        End Using
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Fattura.pdf")
+        Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+        Moduli.F_AnteprimaDiStampa.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Trapano a percussione", Testo)
+        Assert.Contains("Garanzia di 24 mesi.", Testo)
+        ' 100,00 the unit price of ART22, 200,00 its line, 310,00 the invoice's total.
+        Assert.DoesNotContain("100,00", Testo)
+        Assert.DoesNotContain("200,00", Testo)
+        Assert.DoesNotContain("310,00", Testo)
         F.Close()
         ConnessioneDB.Close()
     End Sub
