@@ -135,7 +135,7 @@ Partial Public Class F_RaggruppamentoDocumenti
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = False
         g_RaggruppamentoDocumentiInCorso = False
 
-        If ImpostaFatturato.Checked Then
+        If ImpostaFatturato.Checked And Val(F_Documenti.Indice.Text) <> 0 Then
             Dim Fatturato As New OleDb.OleDbCommand("UPDATE TabellaDocumenti SET Fatturato = 1 WHERE Indice = ?", ConnessioneDB)
             For Each Documento As DataGridViewRow In GrigliaDocumentiDaRaggruppare.Rows
                 Fatturato.Parameters.Clear()

@@ -330,7 +330,7 @@ Public Class DocumentsTests
     ''' <summary>
     ''' D7: two delivery notes to one customer (310 and 122) grouped with F_RaggruppamentoDocumenti
     ''' into one invoice: its three item lines and 432 total are saved, and both notes are marked
-    ''' invoiced.
+    ''' invoiced; while the customer's credit limit refuses the invoice, neither is.
     ''' </summary>
     <Fact>
     Public Sub DueDdtRaggruppatiInFattura()
@@ -353,27 +353,32 @@ Public Class DocumentsTests
         F.Close()
 
         Dim G = Sollerix.My.MyProject.Forms.F_RaggruppamentoDocumenti
-        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
-            G.Show()
-            G.CodiceDocumentoPartenza.Text = "DDT"
-            G.Al.Text = ""
-            G.AggiornaGriglia()
-            ' Inserisci on each note.
-            For Each Riga As DataGridViewRow In G.GrigliaDocumenti.Rows
-                G.GrigliaDocumenti.CurrentCell = Riga.Cells(11)
-                GetType(F_RaggruppamentoDocumenti).GetMethod("GrigliaDocumenti_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {Nothing, EventArgs.Empty})
-            Next
-            Assert.Equal(2, G.GrigliaDocumentiDaRaggruppare.RowCount)
-            G.CodiceDocumentoArrivo.SelectedIndex = G.CodiceDocumentoArrivo.Items.IndexOf(CodiceFattura())
-            G.ImpostaFatturato.Checked = True
-            G.Raggruppa.PerformClick()
-            Assert.True(Risposte.Testi.Count = 1, String.Join("|", Risposte.Testi))
-        End Using
+        ' First with the customer's credit limit (100) blocking: the invoice is refused, no note is marked.
+        Leggi("UPDATE TabellaAnagrafiche SET ImportoFido = 100, BloccaSuperamentoFido = 1")
+        For Each Fido In {"Impossibile salvare il documento, fido superato!", ""}
+            Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+                G.Show()
+                G.CodiceDocumentoPartenza.Text = "DDT"
+                G.Al.Text = ""
+                G.AggiornaGriglia()
+                ' Inserisci on each note.
+                For Each Riga As DataGridViewRow In G.GrigliaDocumenti.Rows
+                    G.GrigliaDocumenti.CurrentCell = Riga.Cells(11)
+                    GetType(F_RaggruppamentoDocumenti).GetMethod("GrigliaDocumenti_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {Nothing, EventArgs.Empty})
+                Next
+                Assert.Equal(2, G.GrigliaDocumentiDaRaggruppare.RowCount)
+                G.CodiceDocumentoArrivo.SelectedIndex = G.CodiceDocumentoArrivo.Items.IndexOf(CodiceFattura())
+                G.ImpostaFatturato.Checked = True
+                G.Raggruppa.PerformClick()
+                Assert.Equal(Fido, String.Join("|", Risposte.Testi.Skip(1)))
+            End Using
+            Assert.Equal(If(Fido = "", 2, 0), CInt(Leggi("Select count(*) FROM TabellaDocumenti WHERE CodiceDocumento = 'DDT' and Fatturato = 1")))
+            Leggi("UPDATE TabellaAnagrafiche SET ImportoFido = 0")
+        Next
 
         Dim Fattura As Integer = CInt(Leggi("Select Indice FROM TabellaDocumenti WHERE CodiceDocumento = ?", CodiceFattura()))
         Assert.Equal(432.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Fattura)), 2)
         Assert.Equal(3, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ? and Articolo = 1", Fattura)))
-        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaDocumenti WHERE CodiceDocumento = 'DDT' and Fatturato = 1")))
         Sollerix.My.MyProject.Forms.F_Documenti.Close()
         G.Close()
         ConnessioneDB.Close()
