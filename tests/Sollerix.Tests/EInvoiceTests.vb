@@ -285,7 +285,7 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' E5: an exported invoice opened in the compact viewer the way the main window's "view e-invoice"
     ''' command opens it (cleaned with PulisciTestoFatturaXML, then F_AnteprimaDiSTampaVisualizzatoreXML):
-    ''' the parties, the lines and the total are shown.
+    ''' the parties, the lines and the total are shown; the "Originale" view's stylesheet shows them too.
     ''' </summary>
     <Fact>
     Public Sub FatturaVisualizzata()
@@ -318,6 +318,15 @@ Public Class EInvoiceTests
         Assert.Contains("Cessionario / committente | Denominazione | Bianchi Spa", Tutto)
         Assert.Contains("Revisione impianto | 3.00 x 100.00 = 300.00 (IVA 22.00%)", Tutto)
         Assert.Contains("Documento | Importo totale | 427.00", Tutto)
+
+        ' Originale: the stylesheet the program picks for the file is shipped beside it and shows the data as HTML.
+        Dim Foglio As New System.Xml.Xsl.XslCompiledTransform()
+        Foglio.Load(Path.Combine(Sollerix.My.MyProject.Application.Info.DirectoryPath, TrovaFileCSSDaUtilizzare(File.ReadAllText(DaVedere))))
+        Dim Html As New StringWriter()
+        Foglio.Transform(DaVedere, Nothing, Html)
+        Assert.Contains("<td>Officina Verdi Srl</td>", Html.ToString())
+        Assert.Contains("<td>Revisione impianto</td>", Html.ToString())
+        Assert.Contains("<td>427.00</td>", Html.ToString())
         ConnessioneDB.Close()
     End Sub
 
