@@ -62,23 +62,38 @@ Public Class DocumentsDialogTests
     ''' <summary>
     ''' Runs Apri (the user's click that opens a modal dialog of type T), does Passi on the dialog
     ''' once it shows, then closes it if Passi left it open; an error in Passi fails the test.
+    ''' Passi is posted, not run inside the Tick: a timer is not raised again while its own handler
+    ''' runs, so a message box opened meanwhile (no one answers it here; Mono's grids show one on a
+    ''' data error) would freeze the wait for good. The timer keeps watching instead, and after a
+    ''' minute it closes every modal window still open and fails the test rather than hang the run.
     ''' </summary>
     Private Shared Sub NelDialogo(Of T As Form)(Apri As Action, Passi As Action(Of T))
         Dim Errore As Exception = Nothing
         Dim Fatto As Boolean = False
+        Dim Trovato As Boolean = False
+        Dim Scadenza As Date = Now.AddMinutes(1)
         Dim Orologio As New Timer With {.Interval = 100}
         AddHandler Orologio.Tick, Sub()
-                                      Dim Dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                      If Dialogo Is Nothing OrElse Not Dialogo.Visible Then Exit Sub
-                                      Orologio.Stop()
-                                      Try
-                                          Passi(Dialogo)
-                                      Catch Ex As Exception
-                                          Errore = Ex
-                                      End Try
-                                      Fatto = True
-                                      ' As a click on its close box: the modal loop ends.
-                                      If Dialogo.Visible Then Dialogo.DialogResult = DialogResult.Cancel
+                                      If Now > Scadenza Then
+                                          Errore = New TimeoutException("still open after a minute")
+                                          For Each Finestra In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.Visible).ToList()
+                                              Finestra.DialogResult = DialogResult.Cancel
+                                          Next
+                                      End If
+                                      Dim Dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
+                                      If Trovato OrElse Dialogo Is Nothing Then Exit Sub
+                                      Trovato = True
+                                      Dialogo.BeginInvoke(Sub()
+                                                              If Not Dialogo.Visible Then Exit Sub
+                                                              Try
+                                                                  Passi(Dialogo)
+                                                              Catch Ex As Exception
+                                                                  Errore = Ex
+                                                              End Try
+                                                              Fatto = True
+                                                              ' As a click on its close box: the modal loop ends.
+                                                              If Dialogo.Visible Then Dialogo.DialogResult = DialogResult.Cancel
+                                                          End Sub)
                                   End Sub
         Orologio.Start()
         Apri()
@@ -146,6 +161,7 @@ Public Class DocumentsDialogTests
     ''' D11: the saved invoice's Allegati opens F_Allegati; a file dropped on it is copied to the
     ''' document's attachments folder, listed and recorded in TabellaAllegati, and the editor counts
     ''' it; selected and deleted with Canc (confirmed), it leaves the folder, the list and the table.
+    ''' A job order's attachment then goes to the job order's folder.
     ''' </summary>
     <Fact>
     Public Sub AllegatoDocumentoAggiuntoECancellato()
@@ -178,6 +194,16 @@ Public Class DocumentsDialogTests
         Assert.Equal(0, CInt(Leggi("Select count(*) FROM TabellaAllegati")))
         Assert.Equal("Allegati ...", F.Allegati.Text)
         F.Close()
+
+        ' A job order's attachment goes to its own folder, not to the card's shown before.
+        Leggi("INSERT INTO TabellaCommesse (Codice, Descrizione, Attiva) VALUES ('CM01', 'Impianto Rossi', 1)")
+        Dim Commessa = Sollerix.My.MyProject.Forms.F_Commessa
+        Commessa.Show()
+        Commessa.CodiceCommessa.Text = "CM01"
+        NelDialogo(Of F_Allegati)(Sub() Commessa.Allegati.PerformClick(),
+            Sub(Dialogo) Esegui(Dialogo, "ListView1_DragDrop", Dialogo.ListView1, New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {Sorgente}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)))
+        Assert.True(File.Exists(Path.Combine(PercorsoAllegati, "Commesse", Commessa.IndiceCommessa.Text, "Preventivo.pdf")))
+        Commessa.Close()
         ConnessioneDB.Close()
     End Sub
 
@@ -282,8 +308,8 @@ Public Class DocumentsDialogTests
 
     ''' <summary>
     ''' D12 and D13: conditions of sale written in Condizioni allegate (a name is required) are
-    ''' listed; the invoice's print options attach them to the invoice type, with no single prices,
-    ''' and show the same choice when opened again.
+    ''' listed; the invoice's print options attach them to the invoice type, with no single prices
+    ''' and no totals, and show the same choice when opened again; the invoice's print follows them.
     ''' </summary>
     <Fact>
     Public Sub CondizioniAllegateScelteNelleOpzioniDiStampa()
@@ -308,6 +334,7 @@ Public Class DocumentsDialogTests
                 Assert.Contains("Garanzia", Opzioni.CondizioniDaAllegare.Items.Cast(Of Object).Select(Function(V) CStr(V)))
                 Opzioni.CondizioniDaAllegare.Text = "Garanzia"
                 Opzioni.NonStamparePrezziSingoli.Checked = True
+                Opzioni.NonStampareTotali.Checked = True
                 Opzioni.Conferma.PerformClick()
             End Sub)
         Assert.Equal("Garanzia", LeggiVarString("F_OpzioniStampaDocumento_CondizioniDaAllegare_FA"))
@@ -315,8 +342,21 @@ Public Class DocumentsDialogTests
             Sub(Opzioni)
                 Assert.Equal("Garanzia", Opzioni.CondizioniDaAllegare.Text)
                 Assert.True(Opzioni.NonStamparePrezziSingoli.Checked)
-                Assert.False(Opzioni.NonStampareTotali.Checked)
+                Assert.True(Opzioni.NonStampareTotali.Checked)
             End Sub)
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.StampaDocumento.PerformClick()
+        End Using
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Fattura.pdf")
+        Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+        Moduli.F_AnteprimaDiStampa.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.Contains("Trapano a percussione", Testo)
+        Assert.Contains("Garanzia di 24 mesi.", Testo)
+        ' 100,00 the unit price of ART22, 200,00 its line, 310,00 the invoice's total.
+        Assert.DoesNotContain("100,00", Testo)
+        Assert.DoesNotContain("200,00", Testo)
+        Assert.DoesNotContain("310,00", Testo)
         F.Close()
         ConnessioneDB.Close()
     End Sub
