@@ -281,6 +281,7 @@ Public Class F_SelezioneUtente
 
         Me.Cursor = Cursors.Default
 
+        CaricaParametri()
         F_PrimoAvvio.Show()
         Me.Close()
 
