@@ -254,6 +254,9 @@ ErroreLoad:
                         F_CreazioneAggiornamentoDB.Label3.Text = "Inserimento dati in corso ..."
                         F_CreazioneAggiornamentoDB.Label3.Refresh()
                         InserisciParametriDefaultArchivio("Tutti", g_PercorsoBaseDataBase & "\" & g_NomeBaseDataBase & "\" & "dbms.mdb", "Temporanea", False)
+                        ' The default rows leave fields empty that only the update fills (LogoFull, which
+                        ' every print compares with 0), so the new archive is updated once.
+                        F_CreazioneAggiornamentoDB.CreaDatabase(g_PercorsoBaseDataBase & "\" & g_NomeBaseDataBase, "dbms.mdb", "Aggiornamento", False)
                         F_CreazioneAggiornamentoDB.Close()
                         'MEM Inserisce il codice magazzino predefinito
                         ScriviSuIni(g_PercorsoBaseDataBase & "\Azienda1\Configurazioni.ini", "Configurazioni", "CodiceMagazzinoPredefinito", "01", False)

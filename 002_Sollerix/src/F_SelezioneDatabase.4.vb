@@ -243,6 +243,7 @@ Partial Public Class F_SelezioneDatabase
 
                     'Creo un'azienda di default per il nuovo database appena creato
                     InserisciParametriDefaultArchivio("Tutti", g_PercorsoBaseDataBase & "\Azienda1\dbms.mdb", "Temporanea", False)
+                    F_CreazioneAggiornamentoDB.CreaDatabase("", "", "Aggiornamento", False)
                     PanelAggiornamentoInCorso.Visible = False
                     Application.DoEvents()
                     Refresh()
@@ -341,6 +342,7 @@ Partial Public Class F_SelezioneDatabase
 
                     'Creo un'azienda di default per il nuovo database appena creato
                     InserisciParametriDefaultArchivio("Tutti", g_PercorsoBaseDataBase & "\Azienda1\dbms.mdb", "Temporanea", False)
+                    F_CreazioneAggiornamentoDB.CreaDatabase("", "", "Aggiornamento", False)
                     PanelAggiornamentoInCorso.Visible = False
                     Application.DoEvents()
                     Refresh()
