@@ -3,11 +3,9 @@
 <Collection("Archivio")>
 Public Class AccountingTests
 
-    ''' <summary>A new archive (Archivio.Nuovo) with its parameters loaded, as Accedi leaves it.</summary>
-    Friend Shared Sub NuovoArchivio()
-        Archivio.Nuovo()
-        CaricaParametri()
-        g_DecimaliValuta = 2
+    ''' <summary>A new archive opened as the login opens it (Archivio.Nuovo).</summary>
+    Friend Shared Sub NuovoArchivio(Optional PrimaDellAccesso As Action = Nothing)
+        Archivio.Nuovo(PrimaDellAccesso)
     End Sub
 
     ''' <summary>
@@ -53,13 +51,6 @@ Public Class AccountingTests
     <Fact>
     Public Sub RegistroIvaVenditeTotaliEStampa()
         Dim Cartella As String = Archivio.Nuovo()
-        CaricaParametri()
-        g_DecimaliValuta = 2
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        ' The local print archive, as the login makes and points it.
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
         Dim Codice As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 0 and RegistroIva = 'Vendite' ORDER BY Ordinamento"))
         For Each Fattura In {New Object() {1, "Rossi Mario", "22", 22.0, 100.0}, New Object() {2, "Bianchi Srl", "10", 10.0, 50.0}}
             Dim Iva As Double = Fattura(4) * Fattura(3) / 100
@@ -198,14 +189,6 @@ Public Class AccountingTests
         ConnessioneDB.Close()
     End Sub
 
-    ''' <summary>The local print archive (DBLSollerix), as the login makes and points it, and the standard logo.</summary>
-    Private Shared Sub ArchivioDiStampa()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
-    End Sub
-
     ''' <summary>The preview's pages exported to a PDF beside the archive, as text; the preview closed.</summary>
     Private Shared Function TestoStampato(Nome As String) As String
         Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
@@ -224,10 +207,7 @@ Public Class AccountingTests
     ''' </summary>
     <Fact>
     Public Sub RiBaSelezionateStampateEMarcate()
-        NuovoArchivio()
-        ArchivioDiStampa()
-        Leggi("INSERT INTO TabellaBanche (Codice, Banca, Agenzia, Iban, Bic, Attiva) VALUES ('BP', 'Banca Prova', 'Roma', 'IT60X0542811101000000123456', '', 1)")
-        CaricaParametri()
+        NuovoArchivio(Sub() Leggi("INSERT INTO TabellaBanche (Codice, Banca, Agenzia, Iban, Bic, Attiva) VALUES ('BP', 'Banca Prova', 'Roma', 'IT60X0542811101000000123456', '', 1)"))
         For Each Ricevuta In {New Object() {New Date(2024, 3, 10), "Rossi Mario", 150.0}, New Object() {New Date(2024, 3, 20), "Bianchi Srl", 100.0}, New Object() {New Date(2024, 5, 10), "Verdi Snc", 70.0}}
             Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', '1', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
         Next
@@ -284,7 +264,6 @@ Public Class AccountingTests
     <Fact>
     Public Sub RitenuteEEnasarcoPagateEStampate()
         NuovoArchivio()
-        ArchivioDiStampa()
         Dim Emessa As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 0 and CreaCredito = 1 ORDER BY Ordinamento"))
         Dim Ricevuta As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 1 and CreaDebito = 1 ORDER BY Ordinamento"))
         For Each Documento In {New Object() {Emessa, 1, New Date(2024, 2, 1), "Rossi Mario", 20.0, 8.5}, New Object() {Emessa, 2, New Date(2024, 2, 5), "Bianchi Srl", 10.0, 0.0}, New Object() {Ricevuta, 7, New Date(2024, 2, 9), "Avv. Neri", 5.0, 0.0}}
@@ -332,7 +311,6 @@ Public Class AccountingTests
     <Fact>
     Public Sub SollecitoStampatoERegistrato()
         NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         Leggi("INSERT INTO TabellaAnagrafiche (RagioneSociale, Indirizzo, Cap, Comune, Provincia, Stato, Cliente, Attiva) VALUES ('Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 'Italia', 1, 1)")
         Dim Rossi As Integer = CInt(Leggi("Select Indice FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario'"))
         For Each Scadenza In {New Object() {Today.AddDays(-40), Rossi, "Rossi Mario", "FT 7/2024", 150.0}, New Object() {Today.AddDays(-10), Rossi, "Rossi Mario", "FT 9/2024", 99.5},
@@ -382,7 +360,6 @@ Public Class AccountingTests
     <Fact>
     Public Sub PrimaNotaMovimentiTotaliEStampa()
         NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         Dim PrimaNota = Sollerix.My.MyProject.Forms.F_PrimaNota
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             PrimaNota.Show()

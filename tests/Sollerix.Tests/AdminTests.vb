@@ -3,30 +3,6 @@
 ' then drives the form as the menu opens it.
 Public Class AdminTests
 
-    ''' <summary>A new Access archive with every table and the default rows, as the first start makes it.</summary>
-    Private Shared Function NuovoArchivio() As String
-        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "AdminTests_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Cartella)
-        TipoDB = "Access"
-        g_TipoDatabaseUtilizzato = "Access"
-        g_DBNome = Path.Combine(Cartella, "dbms.mdb")
-        g_Utente = "Amministratore"
-        g_DisabilitaLogOperazioni = True
-        g_PercorsoFileIniVariabiliString = Path.Combine(Cartella, "VarString.ini")
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
-        InserisciParametriDefaultArchivio("Tutti", g_DBNome, "Temporanea", False)
-        ' Then the archive is opened as F_SelezioneDatabase's Accedi opens it.
-        g_StringaConnessioneDB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
-        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
-        ConnessioneDB.ConnectionString = g_StringaConnessioneDB
-        ConnessioneDB.Open()
-        ' The default VAT rates, payments and warehouse, when the run of "Tutti" left them out.
-        For Each Voce In {New String() {"Aliquote", "TabellaIva"}, New String() {"Pagamenti", "TabellaPagamenti"}, New String() {"Magazzini", "TabellaMagazzini"}}
-            If CLng(Leggi("Select Count(*) From " & Voce(1))) = 0 Then InserisciParametriDefaultArchivio(Voce(0), g_DBNome, "Temporanea", False)
-        Next
-        Return Cartella
-    End Function
-
     Private Shared Function Leggi(Sql As String, ParamArray Valori() As Object) As Object
         Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
         For Each Valore In Valori
@@ -41,7 +17,7 @@ Public Class AdminTests
     ''' </summary>
     <Fact>
     Public Sub TabellaIvaAggiungeModificaCancella()
-        NuovoArchivio()
+        Archivio.Nuovo()
         Dim Tabella = Sollerix.My.MyProject.Forms.F_TabellaIva
         Tabella.Show()
         Dim Righe As Integer = Tabella.Griglia.RowCount
@@ -81,7 +57,7 @@ Public Class AdminTests
     ''' </summary>
     <Fact>
     Public Sub ImportazioneArticoliDaFoglio()
-        Dim Cartella As String = NuovoArchivio()
+        Dim Cartella As String = Archivio.Nuovo()
         Dim Foglio As String = Path.Combine(Cartella, "articoli.csv")
         File.WriteAllText(Foglio, "Codice;Descrizione;Prezzo vendita 1;Codice Iva" & vbCrLf &
                                   "A100;Vite inox;1,50;22" & vbCrLf &
@@ -116,7 +92,7 @@ Public Class AdminTests
     ''' </summary>
     <Fact>
     Public Sub RiallineamentoPrezziArticoli()
-        NuovoArchivio()
+        Archivio.Nuovo()
         Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaArticoli (Codice, Descrizione, CodiceIva, ValoreIva, PrezzoVendita1, PrezzoVendita1IvaInclusa, PrezzoVendita2, PrezzoVendita2IvaInclusa, Tipologia, ArticoloAttivo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, 1)", ConnessioneDB)
         For Each Valore In New Object() {"R1", "Articolo da riallineare", "22", 22.0, 10.0, 0.0, 0.0, 24.4, "Articolo"}
             Inserisci.Parameters.AddWithValue("?", Valore)

@@ -9,7 +9,6 @@ Public Class AnalysisTests
     <Fact>
     Public Sub AnalisiVenditeEAcquistiPerMese()
         g_CartellaCondivisa = Archivio.Nuovo()
-        CaricaParametri()
         Dim Anno As Integer = Now.Year
         For Each Documento In {New Object() {"FA", New Date(Anno, 3, 5), 1000.0, 1220.0, 1},
                                New Object() {"FAF", New Date(Anno, 5, 20), 400.0, 488.0, -1}}
@@ -53,10 +52,6 @@ Public Class AnalysisTests
     <Fact>
     Public Sub StatisticheDocumentiInUscitaEInIngressoEStampa()
         AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
         Dim Anno As Integer = Now.Year
         For Each Documento In {New Object() {"FA", New Date(Anno, 3, 5), "Rossi Mario", 1000.0, 220.0}, New Object() {"FAF", New Date(Anno, 5, 20), "Bianchi Srl", 400.0, 88.0}}
             Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, DataRiferimento, IndiceAnagrafica, RagioneSociale, TotaleImponibile, TotaleIva, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti, TotaleRitenuta) VALUES (?, ?, 1, '', ?, ?, 0, ?, ?, ?, ?, ?, 0)",

@@ -7,16 +7,6 @@ Public Class DocumentsDialogTests
     ''' <summary>A new archive with two items (22% and 10% VAT) stocked 50 each in the warehouse in use.</summary>
     Private Shared Sub NuovoArchivio()
         Archivio.Nuovo()
-        ' The login adds the generic item and customer, then the main window loads the parameters.
-        AggiungiArticoloGenericoPerBanco()
-        AggiungiClienteGenerico()
-        CaricaParametri()
-        g_DecimaliValuta = 2
-        ' As Accedi points it: the archive's own attachments folder.
-        PercorsoAllegati = Path.Combine(Path.GetDirectoryName(g_DBNome), "Allegati")
-        g_PercorsoFileIniVariabiliInteger = Path.Combine(Path.GetDirectoryName(g_DBNome), "VarInteger.ini")
-        g_CodiceMagazzino = VMagazzini(1, 1)
-        g_DescrizioneMagazzino = VMagazzini(1, 2)
         For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0}, New Object() {"ART10", "Libro tecnico", "10", 20.0}}
             Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta) VALUES (?, ?, ?, 'pz', ?, ?, ?, 1, 'Articolo', 50)",
                   Articolo(0), Articolo(1), Articolo(1), Articolo(2), Articolo(3), CDbl(Articolo(3)) / 2)

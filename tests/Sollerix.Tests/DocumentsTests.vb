@@ -3,15 +3,11 @@
 Public Class DocumentsTests
 
     ''' <summary>
-    ''' A new Access archive with every table and the default rows, its parameters loaded, and two
-    ''' items with different VAT rates (22% and 10%) stocked in the default warehouse.
+    ''' A new archive opened as the login opens it (Archivio.Nuovo), with two items with different
+    ''' VAT rates (22% and 10%) stocked in the warehouse in use.
     ''' </summary>
     Private Shared Sub NuovoArchivio()
         Archivio.Nuovo()
-        CaricaParametri()
-        ' The main window takes the first warehouse as the one in use.
-        g_CodiceMagazzino = VMagazzini(1, 1)
-        g_DescrizioneMagazzino = VMagazzini(1, 2)
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
 
         For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0},
@@ -201,8 +197,6 @@ Public Class DocumentsTests
     Public Sub FatturaInAnteprimaEPdf()
         Dim F = FatturaCompilata()
         Dim Indice As Integer = SalvaConCliente(F)
-        ' The configuration's standard logo, as F_Configurazioni saves it.
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
 
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.StampaDocumento.PerformClick()
@@ -289,12 +283,6 @@ Public Class DocumentsTests
         Dim F = FatturaCompilata("OC")
         Dim Ordine As Integer = SalvaConCliente(F)
         F.Close()
-        ' The configuration's standard logo and the local print archive, as the login makes them.
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
-
         Dim G = Sollerix.My.MyProject.Forms.F_GestioneEvasi
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             G.Show()

@@ -7,32 +7,14 @@ Public Class EInvoiceTests
     Private ReadOnly Moduli As Sollerix.My.MyProject.MyForms = Sollerix.My.MyProject.Forms
 
     ''' <summary>
-    ''' A new archive in a temporary folder, with the company's data in the configuration and the VAT
-    ''' codes loaded, as after logging in. Returns the folder.
+    ''' A new archive opened as the login opens it (Archivio.Nuovo), with the company's data in its
+    ''' configuration. Returns the folder.
     ''' </summary>
     Private Function NuovoArchivio() As String
-        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "EInvoiceTests_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Cartella)
-        TipoDB = "Access"
-        g_TipoDatabaseUtilizzato = "Access"
         ' The program's shared folder, where the updater stand-ins read their INI (other tests move it).
         g_CartellaCondivisa = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Sollerix"
-        Moduli.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
-        InserisciParametriDefaultArchivio("Tutti", Path.Combine(Cartella, "dbms.mdb"), "Temporanea", False)
-        g_DBNome = Path.Combine(Cartella, "dbms.mdb")
-        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
-        ConnessioneDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
-        ConnessioneDB.Open()
-        ' The VAT rates and payments the first start gives an archive (sections of the same routine).
-        For Each Sezione In {"Aliquote", "Pagamenti"}
-            Dim Tabella As String = If(Sezione = "Aliquote", "TabellaIva", "TabellaPagamenti")
-            If CInt(Scalare("SELECT count(*) FROM " & Tabella)) = 0 Then InserisciParametriDefaultArchivio(Sezione, g_DBNome, "Temporanea", False)
-        Next
-        Esegui("UPDATE TabellaConfigurazioni SET RagioneSociale = ?, PIva = ?, CodiceFiscale = ?, Indirizzo = ?, Cap = ?, Comune = ?, Provincia = ?",
-               "Officina Verdi Srl", "01234567897", "01234567897", "Via Roma 1", "20100", "Milano", "MI")
-        CaricaParametri()
-        If ConnessioneDB.State <> System.Data.ConnectionState.Open Then ConnessioneDB.Open()
-        g_DecimaliValuta = 2
+        Dim Cartella As String = Archivio.Nuovo(Sub() Esegui("UPDATE TabellaConfigurazioni SET RagioneSociale = ?, PIva = ?, CodiceFiscale = ?, Indirizzo = ?, Cap = ?, Comune = ?, Provincia = ?",
+                                                             "Officina Verdi Srl", "01234567897", "01234567897", "Via Roma 1", "20100", "Milano", "MI"))
         g_CartellaCondivisaFileTemporanei = Path.Combine(Cartella, "Temp")
         Directory.CreateDirectory(g_CartellaCondivisaFileTemporanei)
         Return Cartella

@@ -8,23 +8,8 @@ Public Class MainWindowTests
     ''' </summary>
     <Fact>
     Public Sub FinestraPrincipaleCaricaMenuDocumentiEMemo()
-        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "MainWindowTests_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Cartella)
         Dim Moduli = Sollerix.My.MyProject.Forms
-
-        ' A new Access archive with every table and the default rows, opened as Accedi opens it.
-        TipoDB = "Access"
-        g_TipoDatabaseUtilizzato = "Access"
-        Moduli.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
-        InserisciParametriDefaultArchivio("Tutti", Path.Combine(Cartella, "dbms.mdb"), "Temporanea", False)
-        g_StringaConnessioneDB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Cartella, "dbms.mdb") & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
-        If ConnessioneDB.State = System.Data.ConnectionState.Open Then ConnessioneDB.Close()
-        ConnessioneDB.ConnectionString = g_StringaConnessioneDB
-        ConnessioneDB.Open()
-        g_Utente = "Amministratore"
-        g_DBNome = "Azienda1"
-        g_DBPercorso = Cartella
-        g_CartellaCondivisa = Cartella
+        g_CartellaCondivisa = Archivio.Nuovo()
 
         Dim Memo As New OleDb.OleDbCommand("INSERT INTO TabellaMemo (Data, Descrizione, Eseguita, NumeroAllegati) VALUES (?, ?, 0, 0)", ConnessioneDB)
         Memo.Parameters.AddWithValue("?", Date.Today)
@@ -75,10 +60,6 @@ Public Class MainWindowTests
         Dim Moduli = Sollerix.My.MyProject.Forms
         g_DisabilitaLogOperazioni = False
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
-        ' The local log archive (DBLSollerix), as the login makes and points it.
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Moduli.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
         ' Minimum 10, stock 2, reorder 5: 13 to order.
         Dim CodiceMagazzino As String = CStr(Leggi("Select Codice FROM TabellaMagazzini"))
         Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoAcquisto, ScortaMinima, QuantitaRiordino, ArticoloAttivo, NonMovimentaMagazzino, Tipologia, Qta) VALUES ('VITE8', 'Viti 8 mm', 'Viti 8 mm', 'pz', '22', 0.5, 10, 5, 1, 0, 'Articolo', 2)")
@@ -143,9 +124,7 @@ Public Class MainWindowTests
     ''' </summary>
     <Fact>
     Public Sub SuggerimentiEPrivacyInviatiAlServer()
-        AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET PIva = '01234567897'")
-        CaricaParametri()
+        AccountingTests.NuovoArchivio(Sub() Leggi("UPDATE TabellaConfigurazioni SET PIva = '01234567897'"))
         Dim CartellaPrima As String = g_CartellaCondivisa
         g_CartellaCondivisa = Path.GetDirectoryName(g_DBNome)
         ' infopro.ini as the news program downloads it from the vendor's site.

@@ -4,14 +4,11 @@
 Public Class RegistryTests
 
     ''' <summary>
-    ''' A new archive (Archivio.Nuovo) with its parameters loaded as the main window loads them at
-    ''' login (warehouses, VAT codes, decimals), the first warehouse in use.
+    ''' A new archive opened as the login opens it (Archivio.Nuovo), which loads its parameters
+    ''' (warehouses, VAT codes, decimals) and puts the first warehouse in use.
     ''' </summary>
-    Private Shared Sub NuovoArchivioConParametri()
-        g_CartellaCondivisa = Archivio.Nuovo()
-        CaricaParametri()
-        g_CodiceMagazzino = VMagazzini(1, 1)
-        g_DescrizioneMagazzino = VMagazzini(1, 2)
+    Private Shared Sub NuovoArchivioConParametri(Optional PrimaDellAccesso As Action = Nothing)
+        g_CartellaCondivisa = Archivio.Nuovo(PrimaDellAccesso)
     End Sub
 
     ''' <summary>
@@ -121,10 +118,8 @@ Public Class RegistryTests
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_PrezziLottiCodiceABarre()
-        NuovoArchivioConParametri()
         ' The card's lots are open once a document type keeps lots, as set in its configuration.
-        Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
-        CaricaParametri()
+        NuovoArchivioConParametri(Sub() Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1"))
         Dim Clic = Sub(Controllo As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controllo, {EventArgs.Empty})
         Using Risposte As New RispostaAutomatica()
             Dim F = Sollerix.My.MyProject.Forms.F_SchedaArticolo
@@ -277,11 +272,6 @@ Public Class RegistryTests
     <Fact>
     Public Sub R2_ElencoAnagrafiche_FiltraEStampa()
         NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        ' The local print archive, as the login makes and points it.
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             For Each Cliente In {New String() {"CLI001", "Rossi Mario Srl", "Milano"}, New String() {"CLI002", "Bianchi Srl", "Torino"}}
@@ -354,7 +344,8 @@ Public Class RegistryTests
             Dim F = Moduli.F_Magazzino
             F.Show()
             Application.DoEvents()
-            Assert.Equal(2, F.Griglia.RowCount)
+            ' With the counter's generic item that the login adds.
+            Assert.Equal(3, F.Griglia.RowCount)
 
             F.Descrizione.Text = "Vite"
             F.AggiornaGrigliaArticoli()
@@ -382,13 +373,7 @@ Public Class RegistryTests
     ''' </summary>
     <Fact>
     Public Sub R8_SpostamentoArticoli_TraMagazzini()
-        NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        Leggi("INSERT INTO TabellaMagazzini (Codice, Descrizione, Denominazione, Indirizzo, Cap, Comune, Provincia, Referente, Telefono, [Note], Attivo, Nazione, Riga1, Riga2, Riga3) VALUES ('02', 'Magazzino 02', 'Magazzino 02', '', '', '', '', '', '', '', 1, '', '', '', '')")
-        CaricaParametri()
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        NuovoArchivioConParametri(Sub() Leggi("INSERT INTO TabellaMagazzini (Codice, Descrizione, Denominazione, Indirizzo, Cap, Comune, Provincia, Referente, Telefono, [Note], Attivo, Nazione, Riga1, Riga2, Riga3) VALUES ('02', 'Magazzino 02', 'Magazzino 02', '', '', '', '', '', '', '', 1, '', '', '', '')"))
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             For Each Articolo In {New String() {"ART001", "Vite 4x20", "100"}, New String() {"ART002", "Dado M4", "40"}}
@@ -411,7 +396,8 @@ Public Class RegistryTests
             F.MagazzinoArrivo.SelectedIndex = 1
             Assert.Equal("02", F.CodiceMagazzinoArrivo.Text)
             F.InserisciArticoliInGriglia.PerformClick()
-            Assert.Equal(3, F.GrigliaSpostamento.RowCount)
+            ' The two items and the counter's generic item that the login adds, then the new row.
+            Assert.Equal(4, F.GrigliaSpostamento.RowCount)
             F.DataRiferimentoSpostamentoArticoli.Text = F.DataSpostamentoArticoli.Text
             F.SalvaSpostamentoArticoli.PerformClick()
             Application.DoEvents()
@@ -448,14 +434,8 @@ Public Class RegistryTests
     ''' </summary>
     <Fact>
     Public Sub R9_TabellaLotti_CercaCancellaStampa()
-        NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         ' The item card offers lots once a document type manages them (Tabelle, Documenti).
-        Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
-        CaricaParametri()
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+        NuovoArchivioConParametri(Sub() Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1"))
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             Dim S = Moduli.F_SchedaArticolo
@@ -524,7 +504,6 @@ Public Class RegistryTests
     <Fact>
     Public Sub R6_MovimentiArticolo_ElencoDocumentoStampa()
         NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             Dim S = Moduli.F_SchedaArticolo
@@ -588,7 +567,6 @@ Public Class RegistryTests
     <Fact>
     Public Sub R11_DistintaBase_ComponentiPrezziSalvaStampa()
         NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         For Each Articolo In {New Object() {"PROD", "Quadro elettrico", "ArticoloCompostoProduzione", 0},
                               New Object() {"C1", "Interruttore", "Articolo", 1.2},
                               New Object() {"C2", "Cassetta", "Articolo", 2}}
@@ -752,9 +730,7 @@ Public Class RegistryTests
     ''' </summary>
     <Fact>
     Public Sub R12_Annunci_CreaElencaCancella()
-        NuovoArchivioConParametri()
-        Leggi("UPDATE TabellaConfigurazioni SET PIva = '01234567897', PIvaUltimaAttivazione = '01234567897', TipoAttivita = 'Commercio', TipoVendita = 'Dettaglio'")
-        CaricaParametri()
+        NuovoArchivioConParametri(Sub() Leggi("UPDATE TabellaConfigurazioni SET PIva = '01234567897', PIvaUltimaAttivazione = '01234567897', TipoAttivita = 'Commercio', TipoVendita = 'Dettaglio'"))
         Dim Server As String = Path.Combine(Path.GetTempPath(), "SollerixServer_" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
         Environment.SetEnvironmentVariable("SOLLERIX_INTERNET_URL", New Uri(g_DBNome).AbsoluteUri)

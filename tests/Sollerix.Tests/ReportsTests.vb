@@ -12,11 +12,6 @@ Public Class ReportsTests
         ' A new archive, made and opened as the first start and the login make and open it.
         Dim Cartella As String = Archivio.Nuovo()
         Dim Moduli = Sollerix.My.MyProject.Forms
-        ' The default configuration row leaves LogoFull empty, and every report's letterhead compares it
-        ' with 0: it is set as saving the configuration (F_Configurazioni, standard logo) sets it.
-        Dim Configura As New OleDb.OleDbCommand("UPDATE TabellaConfigurazioni SET LogoFull = 0", ConnessioneDB)
-        Configura.ExecuteNonQuery()
-        g_DecimaliValuta = 2
 
         Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaScadenze (Data, Anagrafica, Descrizione255, Riferimento, Dare, Avere, ResiduoDaPagare, Aperta, Saldata, Insoluta, Visibile, Nascosta) VALUES (?, ?, ?, ?, ?, ?, ?, 1, 0, 0, 1, 0)", ConnessioneDB)
         For Each Scadenza In {New Object() {New Date(2024, 3, 10), "Rossi Mario", "Fattura n. 7", "FT 7/2024", 0.0, 150.0, 150.0},

@@ -40,8 +40,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
         AccountingTests.NuovoArchivio()
-        g_CodiceMagazzino = VMagazzini(1, 1)
-        g_DescrizioneMagazzino = VMagazzini(1, 2)
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
         For Each Articolo In {New Object() {"ART22", "Alimentatore", "22", 40.0}, New Object() {"ART10", "Cavo", "10", 5.0}}
             Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta, NonMovimentaMagazzino) VALUES (?, ?, ?, 'pz', ?, ?, 1, 1, 'Articolo', 10, 0)",
@@ -98,8 +96,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub SchedaProduzioneProduceUnLotto()
         AccountingTests.NuovoArchivio()
-        g_CodiceMagazzino = VMagazzini(1, 1)
-        g_DescrizioneMagazzino = VMagazzini(1, 2)
         For Each Articolo In {New Object() {"PROD", "Quadro elettrico", "ArticoloCompostoProduzione", 0},
                               New Object() {"C1", "Interruttore", "Articolo", 20},
                               New Object() {"C2", "Cassetta", "Articolo", 20}}
@@ -174,7 +170,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub StoricoRiparazioniFiltratoEStampato()
         AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         For Each Scheda In {New Object() {1, "Rossi Mario", 0}, New Object() {2, "Bianchi Srl", 1}}
             Leggi("INSERT INTO TabellaSchedaAssistenza (CodiceSchedaAssistenza, TipoSchedaAssistenza, NumeroSchedaAssistenza, DataSchedaAssistenza, RagioneSociale, Fatturato) VALUES ('RIP', 'Riparazione', ?, ?, ?, ?)",
                   Scheda(0), Today, Scheda(1), Scheda(2))
@@ -212,10 +207,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub InterventoProgrammatoCreatoEStampato()
         AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
-        Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDBLSollerix()
-        If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
         Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Indirizzo, Cap, Comune, Provincia, Attiva) VALUES ('C01', 'Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 1)")
         ' The visits' descriptions list, as its Configura dialog (F_DatiCombo) saves it.
         Leggi("INSERT INTO TabellaDatiCombo (RiferimentoCombo, NumeroRiga, Descrizione) VALUES ('F_ProgrammazioneInterventi_DescrizioneInterventoProgrammato', 1, 'Manutenzione caldaia')")
@@ -262,7 +253,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub CalendarioDueAppuntamentiStampati()
         AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         Dim Calendario = Sollerix.My.MyProject.Forms.F_CalendarioAppuntamenti
         Using Risposte As New RispostaAutomatica()
             NonEseguireCaricaAppuntamenti = True
@@ -306,7 +296,6 @@ Public Class ServiceTests
     <Fact>
     Public Sub CommessaConDocumentiConsultataEStampata()
         AccountingTests.NuovoArchivio()
-        Leggi("UPDATE TabellaConfigurazioni SET LogoFull = 0")
         Leggi("INSERT INTO TabellaCommesse (Codice, Descrizione, Attiva) VALUES ('CM01', 'Impianto Rossi', 1)")
         Dim IndiceCommessa As Long = CLng(Leggi("Select Indice FROM TabellaCommesse WHERE Codice = 'CM01'"))
         For Each Documento In {New Object() {"Preventivo", 4, 500.0}, New Object() {"Fattura", 9, 610.0}}

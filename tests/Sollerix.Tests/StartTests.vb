@@ -27,6 +27,11 @@ Public Class StartTests
         Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
         Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
         Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
+        ' The login loaded the archive's settings and the main window put its warehouse in use; the
+        ' new archive's letterhead setting, which every print compares with 0, is filled.
+        Assert.Equal("01", g_CodiceMagazzino)
+        Assert.Equal(2, g_DecimaliPrezzo)
+        Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
 
         ' Only the session-ending paths may close the main window; closing it stops its timers.
         g_PuoiChiudereFormPrimoAvvio = True

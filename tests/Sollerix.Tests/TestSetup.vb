@@ -33,28 +33,92 @@ Public Class AmbienteDiProva
 End Class
 
 ''' <summary>
-''' The archive the tests work on: a new Access archive with every table and the default rows, made
-''' by the program's own schema code as the first start makes it, and opened as Accedi opens it.
+''' The archive the tests work on, made and opened as a user's program makes and opens it.
 ''' </summary>
 Public Module Archivio
 
-    Public Function Nuovo() As String
-        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "SollerixTests_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Cartella)
-        TipoDB = "Access"
-        g_TipoDatabaseUtilizzato = "Access"
-        g_DBNome = Path.Combine(Cartella, "dbms.mdb")
+    ''' <summary>The folder of the first archive that F_SelezioneDatabase made in this run.</summary>
+    Private Modello As String = ""
+
+    ''' <summary>
+    ''' A new archive: a copy of the one F_SelezioneDatabase makes at the first start on a new
+    ''' machine (Azienda1, with every table and the default rows; made once a run, in an empty
+    ''' folder of archives), opened as its Accedi opens an Access archive, then logged into by
+    ''' F_SelezioneUtente's Accedi, which opens the main window (closed again before its timers
+    ''' tick). PrimaDellAccesso runs on the open archive before the login: what the archive holds
+    ''' when the user logs in. Returns the archive's folder; g_DBNome is its dbms.mdb.
+    ''' </summary>
+    Public Function Nuovo(Optional PrimaDellAccesso As Action = Nothing) As String
+        ChiudiFinestraPrincipale()
+        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
         g_Utente = "Amministratore"
         g_DisabilitaLogOperazioni = True
+        If Modello = "" Then
+            ' The start's folders of a new machine, in a folder of this run (the local print archive
+            ' DBLSollerix among them): F_SelezioneDatabase finds no archive and makes the first one.
+            Dim Condivisa As String = g_CartellaCondivisa
+            Dim Base As String = g_PercorsoBaseDataBase
+            g_CartellaCondivisa = Path.Combine(Path.GetTempPath(), "SollerixTests_" & Guid.NewGuid().ToString("N"))
+            g_PercorsoBaseDataBase = g_CartellaCondivisa
+            Directory.CreateDirectory(g_CartellaCondivisa)
+            Directory.CreateDirectory(Path.GetDirectoryName(g_PercorsoDBLSollerix.Replace("\", "/")))
+            StringaConnessioneDBLSollerix = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoDBLSollerix & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
+            If ConnessioneDBLSollerix.State = System.Data.ConnectionState.Closed Then ConnessioneDBLSollerix.ConnectionString = StringaConnessioneDBLSollerix
+            Using Selezione As New F_SelezioneDatabase
+                Selezione.TipoDatabase.Text = "MS Access"
+            End Using
+            Modello = Path.Combine(g_PercorsoBaseDataBase, g_NomeBaseDataBase)
+            g_CartellaCondivisa = Condivisa
+            g_PercorsoBaseDataBase = Base
+        End If
+        Dim Cartella As String = Path.Combine(Path.GetTempPath(), "SollerixTests_" & Guid.NewGuid().ToString("N"), g_NomeBaseDataBase)
+        Directory.CreateDirectory(Path.Combine(Cartella, "Allegati"))
+        For Each Nome In {"dbms.mdb", "Configurazioni.ini"}
+            File.Copy(Path.Combine(Modello, Nome), Path.Combine(Cartella, Nome))
+        Next
+
+        ' Accedi on an Access archive.
+        TipoDB = "Access"
+        g_TipoDatabaseUtilizzato = "Access"
+        g_ArchivioinCloud = False
+        g_ArchivioSQLLocale = False
+        g_DBPercorso = Path.GetDirectoryName(Cartella)
+        g_DBNome = Path.Combine(Cartella, "dbms.mdb")
+        DBPath = g_DBNome
         g_PercorsoFileIniVariabiliString = Path.Combine(Cartella, "VarString.ini")
-        Sollerix.My.MyProject.Forms.F_CreazioneAggiornamentoDB.CreaDatabase(Cartella, "dbms.mdb", "Creazione", False)
-        InserisciParametriDefaultArchivio("Tutti", g_DBNome, "Temporanea", False)
+        g_PercorsoFileIniVariabiliInteger = Path.Combine(Cartella, "VarInteger.ini")
+        PercorsoAllegati = Path.Combine(Cartella, "Allegati")
         g_StringaConnessioneDB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
-        If ConnessioneDB.State <> System.Data.ConnectionState.Closed Then ConnessioneDB.Close()
         ConnessioneDB.ConnectionString = g_StringaConnessioneDB
         ConnessioneDB.Open()
+        If PrimaDellAccesso IsNot Nothing Then PrimaDellAccesso()
+
+        ' Accedi hands over to F_SelezioneUtente (no password, one user), whose Accedi opens the main window.
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            Sollerix.My.MyProject.Forms.F_SelezioneUtente.Show()
+            Sollerix.My.MyProject.Forms.F_SelezioneUtente.CommandAccedi_Click("", EventArgs.Empty)
+            Assert.Empty(Risposte.Testi)
+        End Using
+        ChiudiFinestraPrincipale()
         Return Cartella
     End Function
+
+    ''' <summary>
+    ''' The main window closed as ending the session closes it, before its news timer first ticks:
+    ''' the tests start behind the expiry gate (the timer's update check ends the program). A test
+    ''' opens the windows it uses.
+    ''' </summary>
+    Private Sub ChiudiFinestraPrincipale()
+        For Each Finestra In Application.OpenForms.OfType(Of F_PrimoAvvio)().ToList()
+            g_PuoiChiudereFormPrimoAvvio = True
+            Finestra.Close()
+            g_PuoiChiudereFormPrimoAvvio = False
+        Next
+        ' So is a notice an earlier test left on screen, which its own timer closes 800 ms after it shows.
+        For Each Avviso In Application.OpenForms.OfType(Of F_MsgBox)().ToList()
+            Avviso.Close()
+        Next
+    End Sub
 
     ''' <summary>The first column of the first row of a query with ? parameters.</summary>
     Public Function Leggi(Sql As String, ParamArray Valori() As Object) As Object
