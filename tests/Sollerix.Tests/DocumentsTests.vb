@@ -41,10 +41,12 @@ Public Class DocumentsTests
         For Each Riga In {New Object() {"ART22", 2.0, 100.0, "22"}, New Object() {"ART10", 3.0, 20.0, "10"}}
             F.Righe.Rows.Add(1)
             Dim R As Integer = F.Righe.RowCount - 2
-            ' The user types the item code: the lookup fills description, price and VAT code.
+            ' The user types the item code: the lookup fills description, price, VAT code and the
+            ' warehouse in use.
             F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
             Assert.Equal(CDbl(Riga(2)), ConvertiInNumero(F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoUnitario).FormattedValue))
             Assert.Equal(Riga(3), F.Righe.Rows(R).Cells(F_Documenti.NumColCodiceIva).FormattedValue)
+            Assert.Equal("01 - Magazzino 01", F.Righe.Rows(R).Cells(F_Documenti.NumColCodiceMagazzino).FormattedValue)
             ' Then the quantity.
             F.Righe.Rows(R).Cells(F_Documenti.NumColQta).Value = FormatNumber(Riga(1), 2)
             F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
