@@ -193,6 +193,10 @@ Public Class F_CreaNuovoArchivio
 
         Call InserisciParametriDefaultArchivio("ConfigurazioniStampaEtichette", F_SelezioneDatabase.CartellaArchivi.Text & "\" & Me.NomeArchivio.Text & "\dbms.mdb", "Temporanea", ImportaConfigurazioni.Checked)
 
+        ' The default rows leave fields empty that only the update fills (LogoFull, which every
+        ' print compares with 0), so the new archive is updated once.
+        F_CreazioneAggiornamentoDB.CreaDatabase(F_SelezioneDatabase.CartellaArchivi.Text & "\" & Me.NomeArchivio.Text, "dbms.mdb", "Aggiornamento", False)
+
         'resetto la versione database in modo da eseguire l'aggiornamento al prossimo avvio
         Call ResettaVersioneDB(F_SelezioneDatabase.CartellaArchivi.Text & "\" & Me.NomeArchivio.Text)
 

@@ -94,6 +94,8 @@ Public Class AdminArchiveTests
             Assert.Equal("Rossi Srl", Comando.ExecuteScalar())
             Comando = New OleDb.OleDbCommand("SELECT COUNT(*) FROM TabellaMagazzini", Connessione)
             Assert.True(CInt(Comando.ExecuteScalar()) > 0)
+            ' Its letterhead setting, which every print compares with 0, is filled.
+            Assert.Equal(0, CInt(New OleDb.OleDbCommand("SELECT LogoFull FROM TabellaConfigurazioni", Connessione).ExecuteScalar()))
         End Using
         Assert.Equal(Copia, Selezione.DatabaseAccessSelezionato.Text)
     End Sub
