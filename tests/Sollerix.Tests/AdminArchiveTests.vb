@@ -442,6 +442,7 @@ Public Class AdminArchiveTests
             Assert.Equal("SQLServerLocale", g_TipoDatabaseUtilizzato)
             Assert.Equal(Path.Combine(Server, "ditta.db"), ConnessioneDB.DataSource)
             Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
             Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
             Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
         Finally
@@ -608,6 +609,7 @@ Public Class AdminArchiveTests
             Assert.Equal("inCloud", g_TipoDatabaseUtilizzato)
             Assert.Equal(Path.Combine(Server, "cloudrossi.db"), ConnessioneDB.DataSource)
             Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
             Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
 
             Dim Cloud As F_DBinCloud = Sollerix.My.MyProject.Forms.F_DBinCloud
