@@ -94,6 +94,8 @@ Public Class AdminArchiveTests
             Assert.Equal("Rossi Srl", Comando.ExecuteScalar())
             Comando = New OleDb.OleDbCommand("SELECT COUNT(*) FROM TabellaMagazzini", Connessione)
             Assert.True(CInt(Comando.ExecuteScalar()) > 0)
+            ' Its letterhead setting, which every print compares with 0, is filled.
+            Assert.Equal(0, CInt(New OleDb.OleDbCommand("SELECT LogoFull FROM TabellaConfigurazioni", Connessione).ExecuteScalar()))
         End Using
         Assert.Equal(Copia, Selezione.DatabaseAccessSelezionato.Text)
     End Sub
@@ -472,7 +474,6 @@ Public Class AdminArchiveTests
         Environment.SetEnvironmentVariable("SOLLERIX_SQLSERVER_DIR", Server)
         VersioneDelProgramma()
         Dim Cartella As String = Archivio.Nuovo()
-        CaricaParametri()
         Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", "C0007", "Rossi Srl")
         Esegui("INSERT INTO TabellaLogoAziendale (Immagine, NomeDatabase) VALUES (?, ?)", New Byte() {1, 2, 3}, "Ditta")
         ScriviSuIni(Path.Combine(Cartella, "Configurazioni.ini"), "UtenteAvvio", "UtenteAvvio", "Amministratore", False)
@@ -492,6 +493,7 @@ Public Class AdminArchiveTests
             Assert.Equal("SQLServerLocale", g_TipoDatabaseUtilizzato)
             Assert.Equal(Path.Combine(Server, "dittasql.db"), ConnessioneDB.DataSource)
             Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
             Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaAnagrafiche WHERE Codice = ?", "CLIGEN")))
             Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
 
@@ -612,6 +614,7 @@ Public Class AdminArchiveTests
             Assert.Equal("inCloud", g_TipoDatabaseUtilizzato)
             Assert.Equal(Path.Combine(Server, "cloudrossi.db"), ConnessioneDB.DataSource)
             Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
+            Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
             Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
 
             Dim Cloud As F_DBinCloud = Sollerix.My.MyProject.Forms.F_DBinCloud
