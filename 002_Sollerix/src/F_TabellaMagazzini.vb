@@ -122,6 +122,7 @@ Public Class F_TabellaMagazzini
         Griglia.Visible = False
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         Griglia.AutoGenerateColumns = False
@@ -184,49 +185,49 @@ Public Class F_TabellaMagazzini
             ColonnaDenominazione.DataPropertyName = ("Denominazione")
             ColonnaDenominazione.HeaderText = ("Denominazione")
             ColonnaDenominazione.Name = ("Denominazione")
-            ColonnaDenominazione.Width = 0
+            ColonnaDenominazione.Width = ColonnaDenominazione.MinimumWidth ' Mono refuses a width under MinimumWidth; .NET clamps 0 to it.
 
             ColonnaIndirizzo = New DataGridViewTextBoxColumn
             ColonnaIndirizzo.DataPropertyName = ("Indirizzo")
             ColonnaIndirizzo.HeaderText = ("Indirizzo")
             ColonnaIndirizzo.Name = ("Indirizzo")
-            ColonnaIndirizzo.Width = 0
+            ColonnaIndirizzo.Width = ColonnaIndirizzo.MinimumWidth
 
             ColonnaCap = New DataGridViewTextBoxColumn
             ColonnaCap.DataPropertyName = ("Cap")
             ColonnaCap.HeaderText = ("Cap")
             ColonnaCap.Name = ("Cap")
-            ColonnaCap.Width = 0
+            ColonnaCap.Width = ColonnaCap.MinimumWidth
 
             ColonnaComune = New DataGridViewTextBoxColumn
             ColonnaComune.DataPropertyName = ("Comune")
             ColonnaComune.HeaderText = ("Comune")
             ColonnaComune.Name = ("Comune")
-            ColonnaComune.Width = 0
+            ColonnaComune.Width = ColonnaComune.MinimumWidth
 
             ColonnaProvincia = New DataGridViewTextBoxColumn
             ColonnaProvincia.DataPropertyName = ("Provincia")
             ColonnaProvincia.HeaderText = ("Provincia")
             ColonnaProvincia.Name = ("Provincia")
-            ColonnaProvincia.Width = 0
+            ColonnaProvincia.Width = ColonnaProvincia.MinimumWidth
 
             ColonnaReferente = New DataGridViewTextBoxColumn
             ColonnaReferente.DataPropertyName = ("Referente")
             ColonnaReferente.HeaderText = ("Referente")
             ColonnaReferente.Name = ("Referente")
-            ColonnaReferente.Width = 0
+            ColonnaReferente.Width = ColonnaReferente.MinimumWidth
 
             ColonnaTelefono = New DataGridViewTextBoxColumn
             ColonnaTelefono.DataPropertyName = ("Telefono")
             ColonnaTelefono.HeaderText = ("Telefono")
             ColonnaTelefono.Name = ("Telefono")
-            ColonnaTelefono.Width = 0
+            ColonnaTelefono.Width = ColonnaTelefono.MinimumWidth
 
             ColonnaNote = New DataGridViewTextBoxColumn
             ColonnaNote.DataPropertyName = ("Note")
             ColonnaNote.HeaderText = ("Note")
             ColonnaNote.Name = ("Note")
-            ColonnaNote.Width = 0
+            ColonnaNote.Width = ColonnaNote.MinimumWidth
 
             ColonnaAttivo = New DataGridViewCheckBoxColumn
             ColonnaAttivo.DataPropertyName = ("Attivo")
@@ -251,25 +252,25 @@ Public Class F_TabellaMagazzini
             ColonnaNazione.DataPropertyName = ("Nazione")
             ColonnaNazione.HeaderText = ("Nazione")
             ColonnaNazione.Name = ("Nazione")
-            ColonnaNazione.Width = 0
+            ColonnaNazione.Width = ColonnaNazione.MinimumWidth
 
             ColonnaRiga1 = New DataGridViewTextBoxColumn
             ColonnaRiga1.DataPropertyName = ("Riga1")
             ColonnaRiga1.HeaderText = ("Riga1")
             ColonnaRiga1.Name = ("Riga1")
-            ColonnaRiga1.Width = 0
+            ColonnaRiga1.Width = ColonnaRiga1.MinimumWidth
 
             ColonnaRiga2 = New DataGridViewTextBoxColumn
             ColonnaRiga2.DataPropertyName = ("Riga2")
             ColonnaRiga2.HeaderText = ("Riga2")
             ColonnaRiga2.Name = ("Riga2")
-            ColonnaRiga2.Width = 0
+            ColonnaRiga2.Width = ColonnaRiga2.MinimumWidth
 
             ColonnaRiga3 = New DataGridViewTextBoxColumn
             ColonnaRiga3.DataPropertyName = ("Riga3")
             ColonnaRiga3.HeaderText = ("Riga3")
             ColonnaRiga3.Name = ("Riga3")
-            ColonnaRiga3.Width = 0
+            ColonnaRiga3.Width = ColonnaRiga3.MinimumWidth
 
 
             ' Documenti creati con il magazzino

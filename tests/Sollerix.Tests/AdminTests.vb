@@ -37,7 +37,8 @@ Public Class AdminTests
 
     ''' <summary>
     ''' S13: Opzioni, Tabelle, Aliquote Iva. A new rate is added as the default one, its value is
-    ''' changed, then it is deleted; the other rates stop being the default.
+    ''' changed, then it is deleted; the other rates stop being the default. Then Magazzini gets a
+    ''' second warehouse.
     ''' </summary>
     <Fact>
     Public Sub TabellaIvaAggiungeModificaCancella()
@@ -71,6 +72,19 @@ Public Class AdminTests
         Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaIva Where Codice = ?", "T5")))
         Assert.Equal(Righe, Tabella.Griglia.RowCount)
         Tabella.Close()
+
+        ' Magazzini opens on the default warehouse; a new one, saved with the code it proposes, is listed.
+        Dim Magazzini = Sollerix.My.MyProject.Forms.F_TabellaMagazzini
+        Using Messaggi As New RispostaAutomatica()
+            Magazzini.Show()
+            Assert.Equal(1, Magazzini.Griglia.RowCount)
+            Magazzini.Descrizione.Text = "Deposito"
+            Magazzini.Inserisci.PerformClick()
+            Assert.Equal({"Associazione Magazzini eseguita correttamente!"}, Messaggi.Testi)
+        End Using
+        Assert.Equal(2, Magazzini.Griglia.RowCount)
+        Assert.Equal("Deposito", CStr(Leggi("Select Descrizione From TabellaMagazzini Where Codice = ?", "02")))
+        Magazzini.Close()
         ConnessioneDB.Close()
     End Sub
 
