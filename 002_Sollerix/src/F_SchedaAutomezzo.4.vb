@@ -295,6 +295,7 @@ Partial Public Class F_SchedaAutomezzo
 
         'Pulizia griglia
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         ' Columns are rebuilt from scratch on every refresh. Their positions must match the
         ' indexes used later in this method.

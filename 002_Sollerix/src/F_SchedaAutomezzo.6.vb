@@ -9,6 +9,7 @@ Partial Public Class F_SchedaAutomezzo
         ' inserts below rebuild exactly positions 0 to 7.
         GrigliaAssicurazione.DataSource = Nothing
         GrigliaAssicurazione.RowCount = 1
+        GrigliaAssicurazione.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaAssicurazione.ColumnCount = 0
         GrigliaAssicurazione.AutoGenerateColumns = False
 

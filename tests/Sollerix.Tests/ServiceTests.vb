@@ -6,12 +6,12 @@ Public Class ServiceTests
     ''' <summary>
     ''' V5: two company vehicles, one with its insurance already expired and one no longer active.
     ''' The vehicle list shows the active one only, the expired deadline in red; with "Solo attivi"
-    ''' off both are listed.
+    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance.
     ''' </summary>
     <Fact>
     Public Sub ElencoAutomezziConScadenze()
         AccountingTests.NuovoArchivio()
-        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", ConnessioneDB)
+        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, NumeroTelaio, [Note]) VALUES (?, ?, ?, ?, ?, ?, ?, ?, '', '')", ConnessioneDB)
         For Each Mezzo In {New Object() {1, "01", "Furgone", "Fiat Ducato", "AB123CD", Today.AddDays(-3), Today.AddMonths(6), Today.AddYears(1)},
                            New Object() {0, "02", "Auto", "Fiat Panda", "EF456GH", Today.AddMonths(2), Today.AddMonths(3), Today.AddYears(2)}}
             Inserisci.Parameters.Clear()
@@ -28,6 +28,25 @@ Public Class ServiceTests
         Assert.Equal(System.Drawing.Color.Red, Elenco.Griglia.Rows(0).Cells("ScadenzaAssicurazione").Style.ForeColor)
         Elenco.SoloAttivi.Checked = False
         Assert.Equal(2, Elenco.Griglia.RowCount)
+
+        ' A double click opens the card on that vehicle; an ordinary maintenance typed there is listed, then
+        ' Nuovo empties the card and its grids.
+        GetType(F_ElencoAutomezziAziendali).GetMethod("Griglia_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Elenco, {Nothing, New DataGridViewCellEventArgs(0, 0)})
+        Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAutomezzo
+        Assert.Equal("AB123CD", Scheda.Targa.Text)
+        g_Attivato = True
+        Try
+            Scheda.TipoManutenzione.Text = "Ordinaria"
+            Scheda.Data.Text = "10/03/2024"
+            Scheda.Inserisci.PerformClick()
+        Finally
+            g_Attivato = False
+        End Try
+        Assert.Equal("Ordinaria", CStr(Scheda.Griglia.Rows(0).Cells("TipoManutenzione").Value))
+        Scheda.Nuovo.PerformClick()
+        Assert.Equal("", Scheda.Targa.Text)
+        Assert.Equal(0, Scheda.Griglia.RowCount)
+        Scheda.Close()
         Elenco.Close()
         ConnessioneDB.Close()
     End Sub
