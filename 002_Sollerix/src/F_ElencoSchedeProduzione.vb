@@ -117,6 +117,7 @@ Public Class F_ElencoSchedeProduzione
         ' would pile up.
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
 

@@ -112,7 +112,7 @@ Public Class ServiceTests
     ''' V4: a product made of two components (2 of C1 and 1 of C2 each) is produced 3 at a time
     ''' under lot L001 from a new production sheet, as from the main window: the sheet is saved, its
     ''' Produci confirmed; the lot is created for the product, the product loads 3 in the lot and
-    ''' the components unload 6 and 3.
+    ''' the components unload 6 and 3. The sheets' list filters it by item code.
     ''' </summary>
     <Fact>
     Public Sub SchedaProduzioneProduceUnLotto()
@@ -149,6 +149,20 @@ Public Class ServiceTests
         Assert.Equal(6.0, CDbl(Leggi("Select Scarica FROM TabellaMovimentiArticoli WHERE Codice = 'C1' and TipoMovimento = 'Produzione'")))
         Assert.Equal(3.0, CDbl(Leggi("Select Scarica FROM TabellaMovimentiArticoli WHERE Codice = 'C2' and TipoMovimento = 'Produzione'")))
         Assert.Equal(14.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'C1'")), 2)
+
+        ' The sheets' list finds it by item code, not by another; Reset lists it again.
+        Dim Elenco = Sollerix.My.MyProject.Forms.F_ElencoSchedeProduzione
+        Elenco.Show()
+        Assert.Equal(1, Elenco.Griglia.RowCount)
+        Dim Filtra = GetType(F_ElencoSchedeProduzione).GetMethod("CodiceArticolo_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Prova In {New Object() {"PRO", 1}, New Object() {"C1", 0}}
+            Elenco.CodiceArticolo.Text = CStr(Prova(0))
+            Filtra.Invoke(Elenco, {Nothing, New KeyEventArgs(Keys.O)})
+            Assert.Equal(CInt(Prova(1)), Elenco.Griglia.RowCount)
+        Next
+        Elenco.ResetArticolo.PerformClick()
+        Assert.Equal(1, Elenco.Griglia.RowCount)
+        Elenco.Close()
         ConnessioneDB.Close()
     End Sub
 
