@@ -120,6 +120,7 @@ Partial Public Class F_ProvvigioniAgenti
         Griglia.Visible = False
         Griglia.DataSource = Nothing
         Griglia.RowCount = 1
+        Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' With auto-generation off, only the eight columns defined here are shown, whatever SELECT

@@ -136,7 +136,8 @@ Public Class AccountingTests
     ''' <summary>
     ''' A8: two invoices of agent 01 this year give 10 and 6 of commission (the second not yet
     ''' matured: 0); one of last year is outside the default period. The commissions window shows
-    ''' the year's totals; paying the matured one moves it from "to pay" to "paid".
+    ''' the year's totals; paying the matured one moves it from "to pay" to "paid" and out of the
+    ''' list of the unpaid.
     ''' </summary>
     <Fact>
     Public Sub ProvvigioniAgentiTotaliEPagamento()
@@ -159,6 +160,10 @@ Public Class AccountingTests
         Provvigioni.CalcolaTotaleProvvigioni()
         Assert.Equal("10,00 €", Provvigioni.TotaleProvvigioniPagate.Text)
         Assert.Equal("0,00 €", Provvigioni.TotaleProvvigioniDaPagare.Text)
+        ' "Nascondi provvigioni pagate" lists only the unpaid one.
+        Provvigioni.NascondiProvvigioniPagate.Checked = True
+        GetType(F_ProvvigioniAgenti).GetMethod("NascondiProvvigioniPagate_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Provvigioni, {Nothing, Nothing})
+        Assert.Equal("Bianchi Srl", CStr(Provvigioni.Griglia.Rows.Cast(Of DataGridViewRow)().Single().Cells("DescrizioneLungaCliente").Value))
         Provvigioni.Close()
         ConnessioneDB.Close()
     End Sub
