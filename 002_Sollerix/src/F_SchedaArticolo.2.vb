@@ -414,7 +414,8 @@ Partial Public Class F_SchedaArticolo
         ' A failed save raises no error, so the caller may read an older or missing temporary
         ' file.
         On Error Resume Next
-        ImmagineArticolo.Image.Save(g_CartellaCondivisa & "\immagineTMP.bmp", Imaging.ImageFormat.Bmp)
+        ' Through a stream: Mono hands a file name to its native drawing library as written, "\" and all.
+        Using Destinazione As New FileStream(g_CartellaCondivisa & "\immagineTMP.bmp", FileMode.Create) : ImmagineArticolo.Image.Save(Destinazione, Imaging.ImageFormat.Bmp) : End Using
         On Error GoTo 0
     End Sub
 

@@ -73,8 +73,8 @@ Public Class RegistryTests
 
     ''' <summary>
     ''' R3: an item without description is refused; an item with opening stock is created through
-    ''' the card's Crea, gets its warehouse row and its first movement, and CaricaArticolo shows it
-    ''' again by code.
+    ''' the card's Crea with a picture, gets its warehouse row and its first movement, and
+    ''' CaricaArticolo shows it again by code, picture included.
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_CreaERicarica()
@@ -95,6 +95,30 @@ Public Class RegistryTests
             F.PrezzoAcquisto.Text = "0,50"
             F.PrezzoVendita1.Text = "1,20"
             F.Giacenza.Text = "100"
+            ' Its picture, a red 40x30 JPEG, typed into the card's file dialog (Mono's own) and opened.
+            Dim Foto As String = Path.Combine(g_CartellaCondivisa, "vite.jpg")
+            Using Immagine As New Bitmap(40, 30)
+                Graphics.FromImage(Immagine).Clear(Color.Red)
+                Immagine.Save(Foto, Imaging.ImageFormat.Jpeg)
+            End Using
+            Dim Campo = Function(Nome As String) GetType(FileDialog).GetField(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F.OpenFileDialog1)
+            Dim Orologio As New Timer With {.Interval = 100}
+            AddHandler Orologio.Tick, Sub()
+                                          If Not CType(Campo("openSaveButton"), Button).Visible Then Exit Sub
+                                          Orologio.Stop()
+                                          CType(Campo("fileNameComboBox"), ComboBox).Text = Foto
+                                          CType(Campo("openSaveButton"), Button).PerformClick()
+                                      End Sub
+            Orologio.Start()
+            F.SelezionaImmagineArticolo.PerformClick()
+            Orologio.Dispose()
+            Assert.Equal(Foto, F.PercorsoImmagine.Text)
+            ' The picture box loads the file in the background, as the user sees it appear.
+            For Prova = 1 To 50
+                System.Windows.Forms.Application.DoEvents()
+                If F.ImmagineArticolo.Image.Width = 40 Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
             F.SalvaArticolo.PerformClick()
             System.Windows.Forms.Application.DoEvents()
 
@@ -109,6 +133,7 @@ Public Class RegistryTests
             Assert.Equal("Vite 4x20", F.Descrizione.Text)
             Assert.Equal("1,20", F.PrezzoVendita1.Text)
             Assert.Equal(100.0, ConvertiInNumero(F.Giacenza.Text), 3)
+            Assert.Equal(40, F.ImmagineArticolo.Image.Width)
             F.Close()
         End Using
         ConnessioneDB.Close()
