@@ -92,10 +92,11 @@ Module DichiarazioniGenerali
     ''' <summary>
     ''' These folders are fixed at the root of drive C. Unlike the paths built from special folders,
     ''' they are the same for every Windows account on the machine, and they can only be used where
-    ''' drive C exists and can be written to.
+    ''' drive C exists and can be written to. Under Mono, GetFullPath places them in the start
+    ''' folder (as "C:/..."), where creating the folder and writing a file in it then meet.
     ''' </summary>
-    Public g_PercorsoBaseBackup As String = "C:\Backup Archivi Sollerix"
-    Public g_PercorsoBaseBackupManuali As String = "C:\Backup Manuali Archivi Sollerix"
+    Public g_PercorsoBaseBackup As String = System.IO.Path.GetFullPath("C:\Backup Archivi Sollerix")
+    Public g_PercorsoBaseBackupManuali As String = System.IO.Path.GetFullPath("C:\Backup Manuali Archivi Sollerix")
 
     ''' <summary>
     ''' My.Application.Info.DirectoryPath is the folder of the running executable, while the path

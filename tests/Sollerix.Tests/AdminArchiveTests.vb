@@ -230,13 +230,12 @@ Public Class AdminArchiveTests
         Backup.Close()
         Assert.Equal(File.ReadAllBytes(Path.Combine(Cartella, "dbms.mdb")), File.ReadAllBytes(Path.Combine(Destinazione, "Copia", "dbms.mdb")))
 
-        ' The manual backups folder is a fixed "C:\" path, which Mono does not map to one place.
-        g_PercorsoBaseBackupManuali = Path.Combine(Destinazione, "Backup Manuali")
-        Directory.CreateDirectory(g_PercorsoBaseBackupManuali)
+        ' Into the manual backups folder that F_SelezioneDatabase made at the start.
         g_MetodoDiCompressioneFile = ""
         Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.EseguiBackupManuale())
         Dim Zip As String = Directory.GetFiles(g_PercorsoBaseBackupManuali, "Bak-*-" & g_DBNome & ".zip").Single()
         Assert.Contains("dbms.mdb", System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(Zip)))
+        File.Delete(Zip)
     End Sub
 
     ''' <summary>
