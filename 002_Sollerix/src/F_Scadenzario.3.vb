@@ -27,6 +27,7 @@ Partial Public Class F_Scadenzario
         ' Disposing the default form instance means the next ShowDialog builds a fresh form, so no
         ' state is carried over from the previous edit.
         F_InserimentoScadenza.Dispose()
+        F_Scadenzario_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
 
         Indice.Text = ""
 
@@ -56,6 +57,7 @@ Partial Public Class F_Scadenzario
             F_InserimentoScadenza.ShowDialog()
             F_InserimentoScadenza.Dispose()
         End If
+        F_Scadenzario_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
 
         On Error GoTo 0
     End Sub

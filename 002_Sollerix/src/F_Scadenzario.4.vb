@@ -453,6 +453,7 @@ GestioneErrori:
         AggiornareGriglia = True
         g_PrimaRigaVisualizzata = Griglia.FirstDisplayedScrollingRowIndex
         F_SaldaPiuScadenze.Show()
+        AddHandler F_SaldaPiuScadenze.FormClosed, AddressOf F_Scadenzario_Activated ' Mono raises no Activated when it closes
         F_SaldaPiuScadenze.WindowState = FormWindowState.Normal
         F_SaldaPiuScadenze.ResetCampiAnagrafica.Focus()
         On Error GoTo 0

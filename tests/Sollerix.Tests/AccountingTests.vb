@@ -11,15 +11,15 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
-    ''' A3: two open customer due dates are settled at once through F_SaldaPiuScadenze's settlement;
-    ''' each becomes Saldata with its payment row, the cash book (A1, which starts the day the
-    ''' archive is made) gets the two receipts of today, and
-    ''' the open one left untouched stays open.
+    ''' A3: two open customer due dates are settled at once in F_SaldaPiuScadenze, opened from the
+    ''' schedule; each becomes Saldata with its payment row, the cash book (A1, which starts the day
+    ''' the archive is made) gets the two receipts of today, the open one left untouched stays open
+    ''' and is the only one the schedule lists once the window closes.
     ''' </summary>
     <Fact>
     Public Sub ScadenzeSaldateInsiemeVannoInPrimaNota()
         NuovoArchivio()
-        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaScadenze (Data, Anagrafica, Descrizione255, Riferimento, Avere, ResiduoDaPagare, TotaleImportoPagato, Aperta, Saldata, Insoluta, CodiceBanca, CodicePagamento, EsigibilitaIva, IndiceDocumentoAssociato) VALUES (?, ?, ?, ?, ?, ?, 0, 1, 0, 0, '', '', 'I', 0)", ConnessioneDB)
+        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaScadenze (Data, Anagrafica, Descrizione255, Riferimento, Avere, ResiduoDaPagare, TotaleImportoPagato, Aperta, Saldata, Insoluta, Visibile, CodiceBanca, CodicePagamento, EsigibilitaIva, IndiceDocumentoAssociato) VALUES (?, ?, ?, ?, ?, ?, 0, 1, 0, 0, 1, '', '', 'I', 0)", ConnessioneDB)
         For Each Scadenza In {New Object() {New Date(2024, 3, 10), "Rossi Mario", "1", "FT 7/2024", 150.0, 150.0},
                               New Object() {New Date(2024, 4, 10), "Rossi Mario", "2", "FT 7/2024", 99.5, 99.5},
                               New Object() {New Date(2024, 5, 10), "Bianchi Srl", "1", "FT 8/2024", 40.0, 40.0}}
@@ -30,10 +30,21 @@ Public Class AccountingTests
             Inserisci.ExecuteNonQuery()
         Next
 
+        ' From the schedule's menu: Rossi Mario's two are ticked and settled; once closed, the
+        ' schedule lists only the open one.
+        Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
+        Scadenzario.Show()
+        Assert.Equal(3, Scadenzario.Griglia.RowCount)
+        Scadenzario.PagaScadenzeClienteToolStripMenuItem.PerformClick()
         Dim Salda = Sollerix.My.MyProject.Forms.F_SaldaPiuScadenze
-        For Each Indice In {1L, 2L}
-            Salda.SaldaScadenza(Indice, CDbl(Leggi("Select Avere FROM TabellaScadenze WHERE Indice = ?", Indice)), Today)
-        Next
+        Salda.Anagrafica.SelectedItem = "Rossi Mario"
+        Salda.SelezionaTutte.PerformClick()
+        Using New RispostaAutomatica(DialogResult.Yes)
+            Salda.Salda.PerformClick()
+        End Using
+        Salda.Close()
+        Assert.Equal("Bianchi Srl", CStr(Scadenzario.Griglia.Rows.Cast(Of DataGridViewRow)().Single().Cells("Anagrafica").Value))
+        Scadenzario.Close()
 
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaScadenze WHERE Saldata = 1 and Aperta = 0")))
         Assert.Equal(249.5, CDbl(Leggi("Select sum(TotaleImportoPagato) FROM TabellaScadenze WHERE Saldata = 1")))
@@ -417,33 +428,43 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>
-    ''' A3: two due dates typed in F_InserimentoScadenza (a first try without amount is refused); the
-    ''' schedule lists both, and the first is settled from its "Saldata" menu: it has its payment
-    ''' row and its receipt in the cash book, the other stays open.
+    ''' A3: two due dates typed in F_InserimentoScadenza, opened from the schedule (a first try
+    ''' without amount is refused); the schedule lists each as the dialog closes, and the first is
+    ''' settled from its "Saldata" menu: it has its payment row and its receipt in the cash book,
+    ''' the other stays open.
     ''' </summary>
     <Fact>
     Public Sub ScadenzeInseriteESaldateDalloScadenzario()
         NuovoArchivio()
-        Using Risposte As New RispostaAutomatica(DialogResult.OK)
-            For Each Scadenza In {New Object() {"10/03/2024", "Rossi Mario", ""}, New Object() {"10/03/2024", "Rossi Mario", "150"}, New Object() {"10/04/2024", "Bianchi Srl", "99,50"}}
-                g_IndiceScadenza = 0
-                Dim Inserimento = Sollerix.My.MyProject.Forms.F_InserimentoScadenza
-                Inserimento.Show()
-                Inserimento.Data.Text = CStr(Scadenza(0))
-                Inserimento.Anagrafica.Text = CStr(Scadenza(1))
-                Inserimento.Riferimento.Text = "FT 7/2024"
-                Inserimento.AbilitaAvere.Checked = True
-                Inserimento.Avere.Text = CStr(Scadenza(2))
-                Inserimento.AggiornaResiduoETotalePagato()
-                Inserimento.Inserisci.PerformClick()
-            Next
-            Assert.Single(Risposte.Titoli)
-            Sollerix.My.MyProject.Forms.F_InserimentoScadenza.Close()
-        End Using
-        Assert.Equal(249.5, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
-
         Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
         Scadenzario.Show()
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            For Each Scadenza In {New Object() {"10/03/2024", "Rossi Mario", "150"}, New Object() {"10/04/2024", "Bianchi Srl", "99,50"}}
+                ' Inserisci scadenza opens the dialog; its save closes it and the schedule lists the new one.
+                Dim Orologio As New Timer With {.Interval = 100}
+                AddHandler Orologio.Tick, Sub()
+                                              Dim Inserimento = Application.OpenForms.OfType(Of F_InserimentoScadenza)().FirstOrDefault()
+                                              If Inserimento Is Nothing OrElse Not Inserimento.Visible Then Exit Sub
+                                              Orologio.Stop()
+                                              Inserimento.Data.Text = CStr(Scadenza(0))
+                                              Inserimento.Anagrafica.Text = CStr(Scadenza(1))
+                                              Inserimento.Riferimento.Text = "FT 7/2024"
+                                              Inserimento.AbilitaAvere.Checked = True
+                                              Inserimento.AggiornaResiduoETotalePagato()
+                                              Inserimento.Inserisci.PerformClick()
+                                              Inserimento.Avere.Text = CStr(Scadenza(2))
+                                              Inserimento.AggiornaResiduoETotalePagato()
+                                              Inserimento.Inserisci.PerformClick()
+                                          End Sub
+                Orologio.Start()
+                Scadenzario.InserisciScadenza.PerformClick()
+                Orologio.Dispose()
+                Assert.Equal(CStr(Scadenza(1)), CStr(Scadenzario.Griglia.Rows.Cast(Of DataGridViewRow)().Last().Cells("Anagrafica").Value))
+            Next
+            ' Each first try, without amount, is refused.
+            Assert.Equal(2, Risposte.Titoli.Count)
+        End Using
+        Assert.Equal(249.5, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
         Assert.Equal(2, Scadenzario.Griglia.RowCount)
         Scadenzario.Griglia.Rows(0).Cells(15).Value = True
         ' The settlement date asked: today, as proposed.
