@@ -151,6 +151,7 @@ Partial Public Class F_Documenti
         ApertoFormQRCode = True
         F_QrCode.Dispose()
         F_QrCode.ShowDialog()
+        F_Documenti_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
     End Sub
 
     Public Sub CaricaDatiQRCodeInCampi()

@@ -441,8 +441,6 @@ Public Class DocumentsDialogTests
                 Qr.QrCodeLetto.Text = Scansione
                 Esegui(Qr, "QrCodeLetto_KeyPress", Qr.QrCodeLetto, New KeyPressEventArgs(Chr(13)))
             End Sub)
-        ' The editor gets the focus back from the closed dialog.
-        Esegui(F, "F_Documenti_Activated", F, EventArgs.Empty)
         Assert.Equal("Bianchi Srl", F.RagioneSociale.Text)
         Assert.Equal("Torino", F.Comune.Text)
         Assert.Equal("01234567897", F.PartitaIva.Text)
