@@ -6,12 +6,12 @@ Public Class ServiceTests
     ''' <summary>
     ''' V5: two company vehicles, one with its insurance already expired and one no longer active.
     ''' The vehicle list shows the active one only, the expired deadline in red; with "Solo attivi"
-    ''' off both are listed.
+    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance.
     ''' </summary>
     <Fact>
     Public Sub ElencoAutomezziConScadenze()
         AccountingTests.NuovoArchivio()
-        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", ConnessioneDB)
+        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, NumeroTelaio, [Note]) VALUES (?, ?, ?, ?, ?, ?, ?, ?, '', '')", ConnessioneDB)
         For Each Mezzo In {New Object() {1, "01", "Furgone", "Fiat Ducato", "AB123CD", Today.AddDays(-3), Today.AddMonths(6), Today.AddYears(1)},
                            New Object() {0, "02", "Auto", "Fiat Panda", "EF456GH", Today.AddMonths(2), Today.AddMonths(3), Today.AddYears(2)}}
             Inserisci.Parameters.Clear()
@@ -28,6 +28,25 @@ Public Class ServiceTests
         Assert.Equal(System.Drawing.Color.Red, Elenco.Griglia.Rows(0).Cells("ScadenzaAssicurazione").Style.ForeColor)
         Elenco.SoloAttivi.Checked = False
         Assert.Equal(2, Elenco.Griglia.RowCount)
+
+        ' A double click opens the card on that vehicle; an ordinary maintenance typed there is listed, then
+        ' Nuovo empties the card and its grids.
+        GetType(F_ElencoAutomezziAziendali).GetMethod("Griglia_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Elenco, {Nothing, New DataGridViewCellEventArgs(0, 0)})
+        Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAutomezzo
+        Assert.Equal("AB123CD", Scheda.Targa.Text)
+        g_Attivato = True
+        Try
+            Scheda.TipoManutenzione.Text = "Ordinaria"
+            Scheda.Data.Text = "10/03/2024"
+            Scheda.Inserisci.PerformClick()
+        Finally
+            g_Attivato = False
+        End Try
+        Assert.Equal("Ordinaria", CStr(Scheda.Griglia.Rows(0).Cells("TipoManutenzione").Value))
+        Scheda.Nuovo.PerformClick()
+        Assert.Equal("", Scheda.Targa.Text)
+        Assert.Equal(0, Scheda.Griglia.RowCount)
+        Scheda.Close()
         Elenco.Close()
         ConnessioneDB.Close()
     End Sub
@@ -94,7 +113,7 @@ Public Class ServiceTests
     ''' V4: a product made of two components (2 of C1 and 1 of C2 each) is produced 3 at a time
     ''' under lot L001 from a new production sheet, as from the main window: the sheet is saved, its
     ''' Produci confirmed; the lot is created for the product, the product loads 3 in the lot and
-    ''' the components unload 6 and 3.
+    ''' the components unload 6 and 3. The sheets' list filters it by item code.
     ''' </summary>
     <Fact>
     Public Sub SchedaProduzioneProduceUnLotto()
@@ -129,6 +148,20 @@ Public Class ServiceTests
         Assert.Equal(6.0, CDbl(Leggi("Select Scarica FROM TabellaMovimentiArticoli WHERE Codice = 'C1' and TipoMovimento = 'Produzione'")))
         Assert.Equal(3.0, CDbl(Leggi("Select Scarica FROM TabellaMovimentiArticoli WHERE Codice = 'C2' and TipoMovimento = 'Produzione'")))
         Assert.Equal(14.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'C1'")), 2)
+
+        ' The sheets' list finds it by item code, not by another; Reset lists it again.
+        Dim Elenco = Sollerix.My.MyProject.Forms.F_ElencoSchedeProduzione
+        Elenco.Show()
+        Assert.Equal(1, Elenco.Griglia.RowCount)
+        Dim Filtra = GetType(F_ElencoSchedeProduzione).GetMethod("CodiceArticolo_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Prova In {New Object() {"PRO", 1}, New Object() {"C1", 0}}
+            Elenco.CodiceArticolo.Text = CStr(Prova(0))
+            Filtra.Invoke(Elenco, {Nothing, New KeyEventArgs(Keys.O)})
+            Assert.Equal(CInt(Prova(1)), Elenco.Griglia.RowCount)
+        Next
+        Elenco.ResetArticolo.PerformClick()
+        Assert.Equal(1, Elenco.Griglia.RowCount)
+        Elenco.Close()
         ConnessioneDB.Close()
     End Sub
 
