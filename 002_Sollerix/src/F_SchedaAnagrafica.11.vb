@@ -785,6 +785,7 @@ Partial Public Class F_SchedaAnagrafica
         ' one already used.
         F_QrCode.Dispose()
         F_QrCode.ShowDialog()
+        F_SchedaAnagrafica_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
 
     End Sub
 

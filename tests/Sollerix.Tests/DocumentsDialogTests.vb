@@ -466,15 +466,22 @@ Public Class DocumentsDialogTests
         Dim Q As String = Chr(34)
         Dim Scansione As String = "{" & Q & "denom" & Q & ":" & Q & "Bianchi Srl" & Q & "," & Q & "ind" & Q & ":" & Q & "Via Po 2" & Q & "," & Q & "cap" & Q & ":" & Q & "10100" & Q & "," &
                                   Q & "com" & Q & ":" & Q & "Torino" & Q & "," & Q & "prov" & Q & ":" & Q & "TO" & Q & "," & Q & "piva" & Q & ":" & Q & "01234567897" & Q & "}"
-        NelDialogo(Of F_QrCode)(Sub() F.QRCode.PerformClick(),
-            Sub(Qr)
-                Qr.QrCodeLetto.Text = Scansione
-                Esegui(Qr, "QrCodeLetto_KeyPress", Qr.QrCodeLetto, New KeyPressEventArgs(Chr(13)))
-            End Sub)
+        Dim Scansiona As Action(Of F_QrCode) = Sub(Qr)
+                                                  Qr.QrCodeLetto.Text = Scansione
+                                                  Esegui(Qr, "QrCodeLetto_KeyPress", Qr.QrCodeLetto, New KeyPressEventArgs(Chr(13)))
+                                              End Sub
+        NelDialogo(Of F_QrCode)(Sub() F.QRCode.PerformClick(), Scansiona)
         Assert.Equal("Bianchi Srl", F.RagioneSociale.Text)
         Assert.Equal("Torino", F.Comune.Text)
         Assert.Equal("01234567897", F.PartitaIva.Text)
         F.Close()
+        ' The customer card's QR code fills the new card the same way.
+        Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAnagrafica
+        Scheda.Show()
+        NelDialogo(Of F_QrCode)(Sub() Scheda.QRCode.PerformClick(), Scansiona)
+        Assert.Equal("Bianchi Srl", Scheda.RagioneSociale.Text)
+        Assert.Equal("01234567897", Scheda.PartitaIva.Text)
+        Scheda.Close()
         ConnessioneDB.Close()
     End Sub
 
