@@ -16,6 +16,49 @@ Public Class DataGridViewEnterChangeCellAndNotRow
 
     End Sub
 
+    ''' <summary>
+    ''' The text typed into the empty new row, as the grid validates it.
+    ''' </summary>
+    Private TestoRigaNuova As String = ""
+
+    Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+        TestoRigaNuova = If(e.RowIndex = NewRowIndex, Convert.ToString(e.FormattedValue), "")
+        MyBase.OnCellValidating(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono adds the new row only after CellEndEdit, and until then its cells read as empty: the
+    ''' code typed there would find no text. When text was typed in it, the event is raised once
+    ''' the row has been added, as Windows raises it with the text in the cell; the cell the grid
+    ''' has moved to meanwhile then shows what the event wrote in it.
+    ''' </summary>
+    Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+        Dim Testo As String = TestoRigaNuova
+        TestoRigaNuova = ""
+        If AllowUserToAddRows AndAlso e.RowIndex = NewRowIndex AndAlso Testo <> "" AndAlso IsHandleCreated Then
+            BeginInvoke(New Action(Sub()
+                                       MyBase.OnCellEndEdit(e)
+                                       RefreshEdit()
+                                   End Sub))
+        Else
+            MyBase.OnCellEndEdit(e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono makes the first row added to a grid with no current cell the current one and opens it
+    ''' for editing: the values the code then writes into that row would be overwritten by the
+    ''' empty editor when the edit ends. That edit, of a row just added and not yet typed in, is
+    ''' dropped.
+    ''' </summary>
+    Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
+        MyBase.OnRowsAdded(e)
+        If IsCurrentCellInEditMode AndAlso Not IsCurrentCellDirty AndAlso CurrentCellAddress.Y <> NewRowIndex _
+            AndAlso CurrentCellAddress.Y >= e.RowIndex AndAlso CurrentCellAddress.Y < e.RowIndex + e.RowCount Then
+            CancelEdit()
+        End If
+    End Sub
+
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
 
         ' Handle the ENTER key as if it were an 

@@ -273,13 +273,15 @@ Partial Public Class F_Documenti
 
         CaricaMagazzini()
 
+        ' The quantity totals get their columns while Righe has none: once Righe has its entry
+        ' row, RowCount 1 leaves them without columns.
+        DimensionaGrigliaTotaliQuantita()
         PulisciGrigliaRighe()
         DimensionaGrigliaRighe()
         DimensionaGrigliaScadenze()
         DimensionaGrigliaRiferimenti()
         DimensionaGrigliaAltriDati()
         DimensionaGrigliaTotaliImporti()
-        DimensionaGrigliaTotaliQuantita()
         AggiornaGrigliaIva()
 
         CaricaCombo()

@@ -2927,7 +2927,6 @@ Partial Public Class F_Documenti
         Me.Righe.Name = "Righe"
         Me.Righe.Location = New System.Drawing.Point(5, 30)
         Me.Righe.Size = New System.Drawing.Size(1265, 300)
-        Me.Righe.AllowUserToAddRows = False
         Me.Righe.RowHeadersWidth = 24
         Me.Controls.Add(Me.Righe)
         '

@@ -40,19 +40,14 @@ Public Class DocumentsDialogTests
         Dim F = Sollerix.My.MyProject.Forms.F_Documenti
         g_CodiceDocumentoSelezionatoInGrigliaAvvio = "FA"
         F.Show()
-        For Each Riga In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
-            F.Righe.Rows.Add(1)
-            Dim R As Integer = F.Righe.RowCount - 2
-            F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
-            F.Righe.Rows(R).Cells(F_Documenti.NumColQta).Value = FormatNumber(Riga(1), 2)
-            F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
-        Next
-        F.CalcolaTotali()
+        DocumentsTests.ScriviRiga(F, "ART22", 2)
+        DocumentsTests.ScriviRiga(F, "ART10", 3)
         F.RagioneSociale.Text = "Rossi Mario Srl"
         F.Comune.Text = "Roma"
         F.CodiceAnagrafica.Text = "C00001"
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+            Assert.True(Risposte.Testi.Count = 0, String.Join("|", Risposte.Testi))
         End Using
         Assert.True(Val(F.Indice.Text) > 0, "the invoice was not saved")
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE Codice = 'C00001'")))
@@ -352,8 +347,7 @@ Public Class DocumentsDialogTests
         F.NuovoDocumento_Click(Nothing, EventArgs.Empty)
         F.IndiceAnagrafica.Text = CStr(Leggi("Select Indice FROM TabellaAnagrafiche WHERE Codice = 'C00001'"))
         F.CaricaDatiAnagrafica("Indice")
-        F.Righe.Rows.Add(1)
-        F.InserisciArticoloInRiga("ART22", 0, "Articolo")
+        DocumentsTests.ScriviRiga(F, "ART22", 1)
         Assert.Equal(120.0, ConvertiInNumero(F.Righe.Rows(0).Cells(F_Documenti.NumColPrezzoUnitario).FormattedValue))
         F.Righe.CurrentCell = F.Righe.Rows(0).Cells(0)
         NelDialogo(Of F_UltimiPrezziCliente)(Sub() Esegui(F, "F_Documenti_KeyDown", F, New KeyEventArgs(Keys.F12)),
@@ -380,16 +374,13 @@ Public Class DocumentsDialogTests
         Dim F = Sollerix.My.MyProject.Forms.F_Documenti
         g_CodiceDocumentoSelezionatoInGrigliaAvvio = "FA"
         F.Show()
-        F.Righe.Rows.Add(1)
-        NelDialogo(Of F_InserimentoNumeroLotto)(Sub() F.InserisciArticoloInRiga("ART22", 0, "Articolo"),
+        NelDialogo(Of F_InserimentoNumeroLotto)(Sub() DocumentsTests.ScriviRiga(F, "ART22", 1),
             Sub(Lotto)
                 Assert.Equal("L2026A", Lotto.GrigliaLotti.Rows(0).Cells(0).Value)
                 Esegui(Lotto, "GrigliaLotti_CellClick", Lotto.GrigliaLotti, New DataGridViewCellEventArgs(0, 0))
                 Lotto.Conferma.PerformClick()
             End Sub)
         Assert.Equal("L2026A", F.Righe.Rows(0).Cells(F_Documenti.NumColNumeroLotto).Value)
-        F.Righe.Rows(0).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(0), 2)
-        F.CalcolaTotali()
         F.RagioneSociale.Text = "Rossi Mario Srl"
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.SalvaDocumento_Click(Nothing, EventArgs.Empty)

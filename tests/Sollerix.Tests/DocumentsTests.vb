@@ -43,32 +43,53 @@ Public Class DocumentsTests
         Assert.Equal(Codice, F.CodiceDocumento.Text)
 
         For Each Riga In {New Object() {"ART22", 2.0, 100.0, "22"}, New Object() {"ART10", 3.0, 20.0, "10"}}
-            F.Righe.Rows.Add(1)
+            ScriviRiga(F, CStr(Riga(0)), CDbl(Riga(1)))
             Dim R As Integer = F.Righe.RowCount - 2
-            ' The user types the item code: the lookup fills description, price and VAT code.
-            F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
             Assert.Equal(CDbl(Riga(2)), ConvertiInNumero(F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoUnitario).FormattedValue))
             Assert.Equal(Riga(3), F.Righe.Rows(R).Cells(F_Documenti.NumColCodiceIva).FormattedValue)
-            ' Then the quantity.
-            F.Righe.Rows(R).Cells(F_Documenti.NumColQta).Value = FormatNumber(Riga(1), 2)
-            F.Righe.Rows(R).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
         Next
-        F.CalcolaTotali()
         Return F
     End Function
 
-    ''' <summary>The customer typed in the header (a new one), then Salva: the index of the saved document.</summary>
-    Private Shared Function SalvaConCliente(F As F_Documenti) As Integer
-        F.RagioneSociale.Text = "Rossi Mario Srl"
+    ''' <summary>
+    ''' A line typed into the grid's empty last row as the user types it: the item code, Invio (the
+    ''' lookup fills description, price and VAT code and moves to the quantity), the quantity, Invio.
+    ''' </summary>
+    Friend Shared Sub ScriviRiga(F As F_Documenti, Codice As String, Quantita As Double)
+        Dim R As Integer = F.Righe.RowCount - 1
+        Assert.True(F.Righe.Rows(R).IsNewRow, "the grid has no empty row to type into")
+        ScriviCella(F, F_Documenti.NumColCodice, R, Codice)
+        Do While F.TimerColonnaQta.Enabled
+            Application.DoEvents()
+        Loop
+        ScriviCella(F, F_Documenti.NumColQta, R, FormatNumber(Quantita, 2))
+    End Sub
+
+    ''' <summary>Text typed into a cell of Righe (the keys make the cell dirty), then confirmed.</summary>
+    Private Shared Sub ScriviCella(F As F_Documenti, Colonna As Integer, Riga As Integer, Testo As String)
+        F.Righe.CurrentCell = F.Righe(Colonna, Riga)
+        F.Righe.BeginEdit(True)
+        F.Righe.EditingControl.Text = Testo
+        F.Righe.NotifyCurrentCellDirty(True)
+        GetType(DataGridViewEnterChangeCellAndNotRow).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Righe, {Keys.Enter})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' A customer typed in the header (a new one, Rossi Mario Srl unless another is given), then
+    ''' Salva: the index of the saved document.
+    ''' </summary>
+    Private Shared Function SalvaConCliente(F As F_Documenti, Optional Codice As String = "C00001", Optional Nome As String = "Rossi Mario Srl") As Integer
+        F.RagioneSociale.Text = Nome
         F.Indirizzo.Text = "Via Roma 1"
         F.Cap.Text = "00100"
         F.Comune.Text = "Roma"
         F.Provincia.Text = "RM"
         F.PartitaIva.Text = "01234567890"
-        F.CodiceAnagrafica.Text = "C00001"
+        F.CodiceAnagrafica.Text = Codice
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
-            Assert.Empty(Risposte.Titoli)
+            Assert.True(Risposte.Titoli.Count = 0, String.Join("|", Risposte.Testi))
         End Using
         Return CInt(Val(F.Indice.Text))
     End Function
@@ -99,6 +120,17 @@ Public Class DocumentsTests
         Assert.Equal(48.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
         Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl'")))
+
+        ' A one-line document: after Nuovo the grid holds only its empty row, and the line typed
+        ' there (the item of the previous document's first line) is saved with its movement.
+        F.NuovoDocumento.PerformClick()
+        Assert.Equal(1, F.Righe.RowCount)
+        ScriviRiga(F, "ART22", 1)
+        Indice = SalvaConCliente(F, "C00002", "Bianchi Spa")
+        Assert.Equal(122.0, CDbl(Leggi("Select TotaleDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)), 2)
+        Assert.Equal("ART22", Leggi("Select Codice FROM TabellaRighe WHERE IndiceDocumento = ?", Indice))
+        Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
+        Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
         F.Close()
     End Sub
 
