@@ -6,9 +6,14 @@ Partial Public Class F_Documenti
     End Sub
 
     ''' <summary>
-    ''' Creates every control the pieces of this form declare, in the plainest layout: the menus
-    ''' and tool strip at the top, the grid of lines, the tab controls with their pages, then the
-    ''' other controls in rows. Generated from the declarations.
+    ''' Creates every control the pieces of this form declare, for a 1280 x 725 form (the size the
+    ''' code's own arithmetic assumes): under the menus, the document data, the holder / destination /
+    ''' job (one shown at a time) and the payment, reference and e-invoice tabs; the lines grid with
+    ''' its tools and totals at the right; VAT summary, expenses and withholdings at the bottom. The
+    ''' panels the code opens (item list, notes, transport, parameters, transformation, simplified
+    ''' body, preview) stand where the code places them, hidden until opened. A hint label sits
+    ''' inside its box, where the code moves it; stores of images and colours and internal indexes
+    ''' are kept out of sight.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -716,101 +721,101 @@ Partial Public Class F_Documenti
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbrLeft, Me.tbrCenter, Me.tbrRight, Me.ToolStripSeparator1, Me.tbrElenchiPuntati, Me.ToolStripSeparator2, Me.tbrColore, Me.ToolStripSeparator4, Me.tbrBold, Me.tbrItalic, Me.tbrUnderline, Me.ToolStripButton2, Me.tbrCopia, Me.tbrTaglia, Me.tbrIncolla, Me.ToolStripSeparator3, Me.ToolStripLabel1, Me.tbrFont, Me.ToolStripSeparator5, Me.tbrOpzioniSelezionate, Me.ToolStripSeparator6})
         Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CopiaToolStripMenuItem, Me.TagliaToolStripMenuItem, Me.IncollaToolStripMenuItem})
         Me.StampaDirettaDocumento.Name = "StampaDirettaDocumento"
-        Me.StampaDirettaDocumento.Text = "StampaDirettaDocumento"
+        Me.StampaDirettaDocumento.Text = "Stampa diretta"
         Me.StampaDocumento.Name = "StampaDocumento"
-        Me.StampaDocumento.Text = "StampaDocumento"
+        Me.StampaDocumento.Text = "Stampa"
         Me.VisualizzaAnteprima.Name = "VisualizzaAnteprima"
-        Me.VisualizzaAnteprima.Text = "VisualizzaAnteprima"
+        Me.VisualizzaAnteprima.Text = "Anteprima"
         Me.VisualizzaAnteprima.CheckOnClick = True
         Me.Esporta.Name = "Esporta"
         Me.Esporta.Text = "Esporta"
         Me.StampaPdf.Name = "StampaPdf"
-        Me.StampaPdf.Text = "StampaPdf"
+        Me.StampaPdf.Text = "PDF"
         Me.InviaEmail.Name = "InviaEmail"
-        Me.InviaEmail.Text = "InviaEmail"
+        Me.InviaEmail.Text = "Invia e-mail"
         Me.UtilityToolStripMenuItem.Name = "UtilityToolStripMenuItem"
         Me.UtilityToolStripMenuItem.Text = "Utility"
         Me.StampaEtichetteToolStripMenuItem.Name = "StampaEtichetteToolStripMenuItem"
-        Me.StampaEtichetteToolStripMenuItem.Text = "StampaEtichetteToolStripMenuItem"
+        Me.StampaEtichetteToolStripMenuItem.Text = "Stampa etichette articoli"
         Me.CalcolaGuadagnoToolStripMenuItem.Name = "CalcolaGuadagnoToolStripMenuItem"
-        Me.CalcolaGuadagnoToolStripMenuItem.Text = "CalcolaGuadagnoToolStripMenuItem"
+        Me.CalcolaGuadagnoToolStripMenuItem.Text = "Calcola guadagno"
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.StampaFoglioAdesivoPerPaccoToolStripMenuItem.Name = "StampaFoglioAdesivoPerPaccoToolStripMenuItem"
-        Me.StampaFoglioAdesivoPerPaccoToolStripMenuItem.Text = "StampaFoglioAdesivoPerPaccoToolStripMenuItem"
+        Me.StampaFoglioAdesivoPerPaccoToolStripMenuItem.Text = "Foglio adesivo per pacco"
         Me.OpzioniStampaDocumentoToolStripMenuItem.Name = "OpzioniStampaDocumentoToolStripMenuItem"
-        Me.OpzioniStampaDocumentoToolStripMenuItem.Text = "OpzioniStampaDocumentoToolStripMenuItem"
+        Me.OpzioniStampaDocumentoToolStripMenuItem.Text = "Opzioni di stampa"
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
         Me.TrasformaDocumento.Name = "TrasformaDocumento"
-        Me.TrasformaDocumento.Text = "TrasformaDocumento"
+        Me.TrasformaDocumento.Text = "Trasforma documento"
         Me.QRCode.Name = "QRCode"
-        Me.QRCode.Text = "QRCode"
+        Me.QRCode.Text = "QR code"
         Me.InviaFatturaElettronica.Name = "InviaFatturaElettronica"
-        Me.InviaFatturaElettronica.Text = "InviaFatturaElettronica"
+        Me.InviaFatturaElettronica.Text = "Invia fattura elettronica"
         Me.ImportaRigheDaExcelXMLToolStripMenuItem.Name = "ImportaRigheDaExcelXMLToolStripMenuItem"
-        Me.ImportaRigheDaExcelXMLToolStripMenuItem.Text = "ImportaRigheDaExcelXMLToolStripMenuItem"
+        Me.ImportaRigheDaExcelXMLToolStripMenuItem.Text = "Importa righe da Excel / XML"
         Me.ScontaRigheDocumentoToolStripMenuItem.Name = "ScontaRigheDocumentoToolStripMenuItem"
-        Me.ScontaRigheDocumentoToolStripMenuItem.Text = "ScontaRigheDocumentoToolStripMenuItem"
+        Me.ScontaRigheDocumentoToolStripMenuItem.Text = "Sconta righe"
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.Etichette.Name = "Etichette"
         Me.Etichette.Text = "Etichette"
         Me.StampaEtichettaIntestatario.Name = "StampaEtichettaIntestatario"
-        Me.StampaEtichettaIntestatario.Text = "StampaEtichettaIntestatario"
+        Me.StampaEtichettaIntestatario.Text = "Etichetta intestatario"
         Me.StampaEtichettaDestinazione.Name = "StampaEtichettaDestinazione"
-        Me.StampaEtichettaDestinazione.Text = "StampaEtichettaDestinazione"
+        Me.StampaEtichettaDestinazione.Text = "Etichetta destinazione"
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
         Me.StampaEtichettaRigheDocumento.Name = "StampaEtichettaRigheDocumento"
-        Me.StampaEtichettaRigheDocumento.Text = "StampaEtichettaRigheDocumento"
+        Me.StampaEtichettaRigheDocumento.Text = "Etichette righe documento"
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.tbrLeft.Name = "tbrLeft"
-        Me.tbrLeft.Text = "tbrLeft"
+        Me.tbrLeft.Text = "Allinea a sinistra"
         Me.tbrCenter.Name = "tbrCenter"
-        Me.tbrCenter.Text = "tbrCenter"
+        Me.tbrCenter.Text = "Centra"
         Me.tbrRight.Name = "tbrRight"
-        Me.tbrRight.Text = "tbrRight"
+        Me.tbrRight.Text = "Allinea a destra"
         Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         Me.tbrElenchiPuntati.Name = "tbrElenchiPuntati"
-        Me.tbrElenchiPuntati.Text = "tbrElenchiPuntati"
+        Me.tbrElenchiPuntati.Text = "Elenco puntato"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
         Me.tbrColore.Name = "tbrColore"
-        Me.tbrColore.Text = "tbrColore"
+        Me.tbrColore.Text = "Colore"
         Me.ToolStripButton2.Name = "ToolStripButton2"
         Me.tbrBold.Name = "tbrBold"
-        Me.tbrBold.Text = "tbrBold"
+        Me.tbrBold.Text = "G"
         Me.tbrItalic.Name = "tbrItalic"
-        Me.tbrItalic.Text = "tbrItalic"
+        Me.tbrItalic.Text = "C"
         Me.tbrUnderline.Name = "tbrUnderline"
-        Me.tbrUnderline.Text = "tbrUnderline"
+        Me.tbrUnderline.Text = "S"
         Me.tbrOpzioniSelezionate.Name = "tbrOpzioniSelezionate"
-        Me.tbrOpzioniSelezionate.Text = "tbrOpzioniSelezionate"
+        Me.tbrOpzioniSelezionate.Text = ""
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.tbrCopia.Name = "tbrCopia"
-        Me.tbrCopia.Text = "tbrCopia"
+        Me.tbrCopia.Text = "Copia"
         Me.tbrTaglia.Name = "tbrTaglia"
-        Me.tbrTaglia.Text = "tbrTaglia"
+        Me.tbrTaglia.Text = "Taglia"
         Me.tbrIncolla.Name = "tbrIncolla"
-        Me.tbrIncolla.Text = "tbrIncolla"
+        Me.tbrIncolla.Text = "Incolla"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
-        Me.ToolStripLabel1.Text = "ToolStripLabel1"
+        Me.ToolStripLabel1.Text = "Carattere:"
         Me.tbrFont.Name = "tbrFont"
-        Me.tbrFont.Text = "tbrFont"
+        Me.tbrFont.Text = "Font"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.CopiaToolStripMenuItem.Name = "CopiaToolStripMenuItem"
-        Me.CopiaToolStripMenuItem.Text = "CopiaToolStripMenuItem"
+        Me.CopiaToolStripMenuItem.Text = "Copia"
         Me.TagliaToolStripMenuItem.Name = "TagliaToolStripMenuItem"
-        Me.TagliaToolStripMenuItem.Text = "TagliaToolStripMenuItem"
+        Me.TagliaToolStripMenuItem.Text = "Taglia"
         Me.IncollaToolStripMenuItem.Name = "IncollaToolStripMenuItem"
-        Me.IncollaToolStripMenuItem.Text = "IncollaToolStripMenuItem"
+        Me.IncollaToolStripMenuItem.Text = "Incolla"
         Me.Chiudi.Name = "Chiudi"
         Me.Chiudi.Text = "Chiudi"
         Me.Allegati.Name = "Allegati"
         Me.Allegati.Text = "Allegati"
         Me.SalvaDocumento.Name = "SalvaDocumento"
-        Me.SalvaDocumento.Text = "SalvaDocumento"
+        Me.SalvaDocumento.Text = "Salva"
         Me.CancellaDocumento.Name = "CancellaDocumento"
-        Me.CancellaDocumento.Text = "CancellaDocumento"
+        Me.CancellaDocumento.Text = "Cancella"
         Me.NuovoDocumento.Name = "NuovoDocumento"
-        Me.NuovoDocumento.Text = "NuovoDocumento"
+        Me.NuovoDocumento.Text = "Nuovo"
         Me.Stampa.Name = "Stampa"
         Me.Stampa.Text = "Stampa"
         Me.Indietro.Name = "Indietro"
@@ -818,4555 +823,2624 @@ Partial Public Class F_Documenti
         Me.Avanti.Name = "Avanti"
         Me.Avanti.Text = "Avanti"
         Me.EsportaArticoliInVenditaAlBancoToolStripMenuItem.Name = "EsportaArticoliInVenditaAlBancoToolStripMenuItem"
-        Me.EsportaArticoliInVenditaAlBancoToolStripMenuItem.Text = "EsportaArticoliInVenditaAlBancoToolStripMenuItem"
+        Me.EsportaArticoliInVenditaAlBancoToolStripMenuItem.Text = "Esporta articoli in vendita al banco"
         Me.InserisciTotaleScontoToolStripMenuItem.Name = "InserisciTotaleScontoToolStripMenuItem"
-        Me.InserisciTotaleScontoToolStripMenuItem.Text = "InserisciTotaleScontoToolStripMenuItem"
+        Me.InserisciTotaleScontoToolStripMenuItem.Text = "Inserisci totale sconto"
         Me.LucidatriceLPL80108ToolStripMenuItem.Name = "LucidatriceLPL80108ToolStripMenuItem"
-        Me.LucidatriceLPL80108ToolStripMenuItem.Text = "LucidatriceLPL80108ToolStripMenuItem"
+        Me.LucidatriceLPL80108ToolStripMenuItem.Text = "Lucidatrice LPL80108"
         Me.LucidatriceLPL80108ToolStripMenuItem.Visible = False
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        '
-        'ImmagineAllegati0
-        '
-        Me.ImmagineAllegati0.Name = "ImmagineAllegati0"
-        Me.ImmagineAllegati0.Location = New System.Drawing.Point(5, 340)
-        Me.ImmagineAllegati0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineAllegati0)
-        '
-        'ImmagineRicerca1
-        '
-        Me.ImmagineRicerca1.Name = "ImmagineRicerca1"
-        Me.ImmagineRicerca1.Location = New System.Drawing.Point(33, 340)
-        Me.ImmagineRicerca1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineRicerca1)
-        '
-        'ImmagineRicerca0
-        '
-        Me.ImmagineRicerca0.Name = "ImmagineRicerca0"
-        Me.ImmagineRicerca0.Location = New System.Drawing.Point(61, 340)
-        Me.ImmagineRicerca0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineRicerca0)
-        '
-        'ImmagineStampa0
-        '
-        Me.ImmagineStampa0.Name = "ImmagineStampa0"
-        Me.ImmagineStampa0.Location = New System.Drawing.Point(89, 340)
-        Me.ImmagineStampa0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineStampa0)
-        '
-        'ImmagineStampa1
-        '
-        Me.ImmagineStampa1.Name = "ImmagineStampa1"
-        Me.ImmagineStampa1.Location = New System.Drawing.Point(117, 340)
-        Me.ImmagineStampa1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineStampa1)
-        '
-        'ImmagineEsporta0
-        '
-        Me.ImmagineEsporta0.Name = "ImmagineEsporta0"
-        Me.ImmagineEsporta0.Location = New System.Drawing.Point(145, 340)
-        Me.ImmagineEsporta0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineEsporta0)
-        '
-        'ImmagineEsporta1
-        '
-        Me.ImmagineEsporta1.Name = "ImmagineEsporta1"
-        Me.ImmagineEsporta1.Location = New System.Drawing.Point(173, 340)
-        Me.ImmagineEsporta1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineEsporta1)
-        '
-        'ProgressBarMenu
-        '
-        Me.ProgressBarMenu.Name = "ProgressBarMenu"
-        Me.ProgressBarMenu.Location = New System.Drawing.Point(201, 340)
-        Me.ProgressBarMenu.Size = New System.Drawing.Size(200, 16)
-        Me.Controls.Add(Me.ProgressBarMenu)
-        '
-        'Label2
-        '
-        Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(405, 340)
-        Me.Label2.Size = New System.Drawing.Size(110, 20)
-        Me.Label2.Text = "Label2"
-        Me.Label2.AutoSize = False
-        Me.Controls.Add(Me.Label2)
-        '
-        'Label1
-        '
-        Me.Label1.Name = "Label1"
-        Me.Label1.Location = New System.Drawing.Point(519, 340)
-        Me.Label1.Size = New System.Drawing.Size(110, 20)
-        Me.Label1.Text = "Label1"
-        Me.Label1.AutoSize = False
-        Me.Controls.Add(Me.Label1)
-        '
-        'GroupBox1
-        '
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Location = New System.Drawing.Point(633, 340)
-        Me.GroupBox1.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox1.Text = "GroupBox1"
-        Me.Controls.Add(Me.GroupBox1)
-        '
-        'GroupBox7
-        '
-        Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Location = New System.Drawing.Point(857, 340)
-        Me.GroupBox7.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox7.Text = "GroupBox7"
-        Me.Controls.Add(Me.GroupBox7)
-        '
-        'Label26
-        '
-        Me.Label26.Name = "Label26"
-        Me.Label26.Location = New System.Drawing.Point(1081, 340)
-        Me.Label26.Size = New System.Drawing.Size(110, 20)
-        Me.Label26.Text = "Label26"
-        Me.Label26.AutoSize = False
-        Me.Controls.Add(Me.Label26)
-        '
-        'GroupBoxBloccaDocumento
-        '
-        Me.GroupBoxBloccaDocumento.Name = "GroupBoxBloccaDocumento"
-        Me.GroupBoxBloccaDocumento.Location = New System.Drawing.Point(5, 384)
-        Me.GroupBoxBloccaDocumento.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxBloccaDocumento.Text = "GroupBoxBloccaDocumento"
-        Me.Controls.Add(Me.GroupBoxBloccaDocumento)
-        '
-        'DocumentoBloccato
-        '
-        Me.DocumentoBloccato.Name = "DocumentoBloccato"
-        Me.DocumentoBloccato.Location = New System.Drawing.Point(229, 384)
-        Me.DocumentoBloccato.Size = New System.Drawing.Size(160, 22)
-        Me.DocumentoBloccato.Text = "DocumentoBloccato"
-        Me.Controls.Add(Me.DocumentoBloccato)
-        '
-        'ImmagineLucchettoAperto
-        '
-        Me.ImmagineLucchettoAperto.Name = "ImmagineLucchettoAperto"
-        Me.ImmagineLucchettoAperto.Location = New System.Drawing.Point(393, 384)
-        Me.ImmagineLucchettoAperto.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineLucchettoAperto)
-        '
-        'ImmagineLucchettoChiuso
-        '
-        Me.ImmagineLucchettoChiuso.Name = "ImmagineLucchettoChiuso"
-        Me.ImmagineLucchettoChiuso.Location = New System.Drawing.Point(421, 384)
-        Me.ImmagineLucchettoChiuso.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineLucchettoChiuso)
-        '
-        'TabControlVarie
-        '
-        Me.TabControlVarie.Name = "TabControlVarie"
-        Me.TabControlVarie.Location = New System.Drawing.Point(449, 384)
-        Me.TabControlVarie.Size = New System.Drawing.Size(620, 230)
-        Me.Controls.Add(Me.TabControlVarie)
-        '
-        'TabPageVarie
-        '
-        Me.TabPageVarie.Name = "TabPageVarie"
-        Me.TabPageVarie.Text = "Varie"
-        Me.TabPageVarie.AutoScroll = True
-        '
-        'TabPageBanca
-        '
-        Me.TabPageBanca.Name = "TabPageBanca"
-        Me.TabPageBanca.Text = "Banca"
-        Me.TabPageBanca.AutoScroll = True
-        '
-        'TabPageBancaCliente
-        '
-        Me.TabPageBancaCliente.Name = "TabPageBancaCliente"
-        Me.TabPageBancaCliente.Text = "BancaCliente"
-        Me.TabPageBancaCliente.AutoScroll = True
-        '
-        'CancellaDatiBanca
-        '
-        Me.CancellaDatiBanca.Name = "CancellaDatiBanca"
-        Me.CancellaDatiBanca.Location = New System.Drawing.Point(5, 5)
-        Me.CancellaDatiBanca.Size = New System.Drawing.Size(90, 25)
-        Me.CancellaDatiBanca.Text = "CancellaDatiBanca"
-        Me.TabPageBanca.Controls.Add(Me.CancellaDatiBanca)
-        '
-        'LabelCodiceBanca
-        '
-        Me.LabelCodiceBanca.Name = "LabelCodiceBanca"
-        Me.LabelCodiceBanca.Location = New System.Drawing.Point(99, 5)
-        Me.LabelCodiceBanca.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceBanca.Text = "CodiceBanca"
-        Me.LabelCodiceBanca.AutoSize = False
-        Me.TabPageBanca.Controls.Add(Me.LabelCodiceBanca)
-        '
-        'LabelBicBanca
-        '
-        Me.LabelBicBanca.Name = "LabelBicBanca"
-        Me.LabelBicBanca.Location = New System.Drawing.Point(213, 5)
-        Me.LabelBicBanca.Size = New System.Drawing.Size(110, 20)
-        Me.LabelBicBanca.Text = "BicBanca"
-        Me.LabelBicBanca.AutoSize = False
-        Me.TabPageBanca.Controls.Add(Me.LabelBicBanca)
-        '
-        'LabelIbanBanca
-        '
-        Me.LabelIbanBanca.Name = "LabelIbanBanca"
-        Me.LabelIbanBanca.Location = New System.Drawing.Point(327, 5)
-        Me.LabelIbanBanca.Size = New System.Drawing.Size(110, 20)
-        Me.LabelIbanBanca.Text = "IbanBanca"
-        Me.LabelIbanBanca.AutoSize = False
-        Me.TabPageBanca.Controls.Add(Me.LabelIbanBanca)
-        '
-        'LabelAgenziaBanca
-        '
-        Me.LabelAgenziaBanca.Name = "LabelAgenziaBanca"
-        Me.LabelAgenziaBanca.Location = New System.Drawing.Point(441, 5)
-        Me.LabelAgenziaBanca.Size = New System.Drawing.Size(110, 20)
-        Me.LabelAgenziaBanca.Text = "AgenziaBanca"
-        Me.LabelAgenziaBanca.AutoSize = False
-        Me.TabPageBanca.Controls.Add(Me.LabelAgenziaBanca)
-        '
-        'LabelBancaBanca
-        '
-        Me.LabelBancaBanca.Name = "LabelBancaBanca"
-        Me.LabelBancaBanca.Location = New System.Drawing.Point(5, 34)
-        Me.LabelBancaBanca.Size = New System.Drawing.Size(110, 20)
-        Me.LabelBancaBanca.Text = "BancaBanca"
-        Me.LabelBancaBanca.AutoSize = False
-        Me.TabPageBanca.Controls.Add(Me.LabelBancaBanca)
-        '
-        'CancellaDatiBancaCliente
-        '
-        Me.CancellaDatiBancaCliente.Name = "CancellaDatiBancaCliente"
-        Me.CancellaDatiBancaCliente.Location = New System.Drawing.Point(5, 5)
-        Me.CancellaDatiBancaCliente.Size = New System.Drawing.Size(90, 25)
-        Me.CancellaDatiBancaCliente.Text = "CancellaDatiBancaCliente"
-        Me.TabPageBancaCliente.Controls.Add(Me.CancellaDatiBancaCliente)
-        '
-        'LabelNoteBancaCliente
-        '
-        Me.LabelNoteBancaCliente.Name = "LabelNoteBancaCliente"
-        Me.LabelNoteBancaCliente.Location = New System.Drawing.Point(99, 5)
-        Me.LabelNoteBancaCliente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNoteBancaCliente.Text = "NoteBancaCliente"
-        Me.LabelNoteBancaCliente.AutoSize = False
-        Me.TabPageBancaCliente.Controls.Add(Me.LabelNoteBancaCliente)
-        '
-        'LabelBicBancaCliente
-        '
-        Me.LabelBicBancaCliente.Name = "LabelBicBancaCliente"
-        Me.LabelBicBancaCliente.Location = New System.Drawing.Point(213, 5)
-        Me.LabelBicBancaCliente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelBicBancaCliente.Text = "BicBancaCliente"
-        Me.LabelBicBancaCliente.AutoSize = False
-        Me.TabPageBancaCliente.Controls.Add(Me.LabelBicBancaCliente)
-        '
-        'LabelIbanBancaCliente
-        '
-        Me.LabelIbanBancaCliente.Name = "LabelIbanBancaCliente"
-        Me.LabelIbanBancaCliente.Location = New System.Drawing.Point(327, 5)
-        Me.LabelIbanBancaCliente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelIbanBancaCliente.Text = "IbanBancaCliente"
-        Me.LabelIbanBancaCliente.AutoSize = False
-        Me.TabPageBancaCliente.Controls.Add(Me.LabelIbanBancaCliente)
-        '
-        'LabelAgenziaBancaCliente
-        '
-        Me.LabelAgenziaBancaCliente.Name = "LabelAgenziaBancaCliente"
-        Me.LabelAgenziaBancaCliente.Location = New System.Drawing.Point(441, 5)
-        Me.LabelAgenziaBancaCliente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelAgenziaBancaCliente.Text = "AgenziaBancaCliente"
-        Me.LabelAgenziaBancaCliente.AutoSize = False
-        Me.TabPageBancaCliente.Controls.Add(Me.LabelAgenziaBancaCliente)
-        '
-        'LabelDescrizioneBancaCliente
-        '
-        Me.LabelDescrizioneBancaCliente.Name = "LabelDescrizioneBancaCliente"
-        Me.LabelDescrizioneBancaCliente.Location = New System.Drawing.Point(5, 34)
-        Me.LabelDescrizioneBancaCliente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneBancaCliente.Text = "DescrizioneBancaCliente"
-        Me.LabelDescrizioneBancaCliente.AutoSize = False
-        Me.TabPageBancaCliente.Controls.Add(Me.LabelDescrizioneBancaCliente)
-        '
-        'Label6
-        '
-        Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(1073, 384)
-        Me.Label6.Size = New System.Drawing.Size(110, 20)
-        Me.Label6.Text = "Label6"
-        Me.Label6.AutoSize = False
-        Me.Controls.Add(Me.Label6)
-        '
-        'GroupBox12
-        '
-        Me.GroupBox12.Name = "GroupBox12"
-        Me.GroupBox12.Location = New System.Drawing.Point(5, 618)
-        Me.GroupBox12.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox12.Text = "GroupBox12"
-        Me.Controls.Add(Me.GroupBox12)
-        '
-        'ScadenzeAutomatiche
-        '
-        Me.ScadenzeAutomatiche.Name = "ScadenzeAutomatiche"
-        Me.ScadenzeAutomatiche.Location = New System.Drawing.Point(5, 5)
-        Me.ScadenzeAutomatiche.Size = New System.Drawing.Size(140, 22)
-        Me.ScadenzeAutomatiche.Text = "ScadenzeAutomatiche"
-        Me.TabPagePagamento.Controls.Add(Me.ScadenzeAutomatiche)
-        '
-        'CreaScadenzeAutomaticamente
-        '
-        Me.CreaScadenzeAutomaticamente.Name = "CreaScadenzeAutomaticamente"
-        Me.CreaScadenzeAutomaticamente.Location = New System.Drawing.Point(149, 5)
-        Me.CreaScadenzeAutomaticamente.Size = New System.Drawing.Size(90, 25)
-        Me.CreaScadenzeAutomaticamente.Text = "CreaScadenzeAutomaticamente"
-        Me.TabPagePagamento.Controls.Add(Me.CreaScadenzeAutomaticamente)
-        '
-        'ScadenzeManuali
-        '
-        Me.ScadenzeManuali.Name = "ScadenzeManuali"
-        Me.ScadenzeManuali.Location = New System.Drawing.Point(243, 5)
-        Me.ScadenzeManuali.Size = New System.Drawing.Size(140, 22)
-        Me.ScadenzeManuali.Text = "ScadenzeManuali"
-        Me.TabPagePagamento.Controls.Add(Me.ScadenzeManuali)
-        '
-        'PulsantePerImmagine
-        '
-        Me.PulsantePerImmagine.Name = "PulsantePerImmagine"
-        Me.PulsantePerImmagine.Location = New System.Drawing.Point(229, 618)
-        Me.PulsantePerImmagine.Size = New System.Drawing.Size(90, 25)
-        Me.PulsantePerImmagine.Text = "PulsantePerImmagine"
-        Me.Controls.Add(Me.PulsantePerImmagine)
-        '
-        'GrigliaScadenze
-        '
-        Me.GrigliaScadenze.Name = "GrigliaScadenze"
-        Me.GrigliaScadenze.Location = New System.Drawing.Point(5, 34)
-        Me.GrigliaScadenze.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaScadenze.AllowUserToAddRows = False
-        Me.GrigliaScadenze.RowHeadersWidth = 24
-        Me.TabPagePagamento.Controls.Add(Me.GrigliaScadenze)
-        '
-        'PulisciCampiRiferimento
-        '
-        Me.PulisciCampiRiferimento.Name = "PulisciCampiRiferimento"
-        Me.PulisciCampiRiferimento.Location = New System.Drawing.Point(5, 5)
-        Me.PulisciCampiRiferimento.Size = New System.Drawing.Size(90, 25)
-        Me.PulisciCampiRiferimento.Text = "PulisciCampiRiferimento"
-        Me.TabPageRiferimenti.Controls.Add(Me.PulisciCampiRiferimento)
-        '
-        'ImmagineGeneraDocumento0
-        '
-        Me.ImmagineGeneraDocumento0.Name = "ImmagineGeneraDocumento0"
-        Me.ImmagineGeneraDocumento0.Location = New System.Drawing.Point(323, 618)
-        Me.ImmagineGeneraDocumento0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineGeneraDocumento0)
-        '
-        'ImmagineGeneraDocumento1
-        '
-        Me.ImmagineGeneraDocumento1.Name = "ImmagineGeneraDocumento1"
-        Me.ImmagineGeneraDocumento1.Location = New System.Drawing.Point(351, 618)
-        Me.ImmagineGeneraDocumento1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineGeneraDocumento1)
-        '
-        'ChiudiGeneraDocumento
-        '
-        Me.ChiudiGeneraDocumento.Name = "ChiudiGeneraDocumento"
-        Me.ChiudiGeneraDocumento.Location = New System.Drawing.Point(379, 618)
-        Me.ChiudiGeneraDocumento.Size = New System.Drawing.Size(90, 25)
-        Me.ChiudiGeneraDocumento.Text = "ChiudiGeneraDocumento"
-        Me.Controls.Add(Me.ChiudiGeneraDocumento)
-        '
-        'Label9
-        '
-        Me.Label9.Name = "Label9"
-        Me.Label9.Location = New System.Drawing.Point(473, 618)
-        Me.Label9.Size = New System.Drawing.Size(110, 20)
-        Me.Label9.Text = "Label9"
-        Me.Label9.AutoSize = False
-        Me.Controls.Add(Me.Label9)
-        '
-        'GroupBox13
-        '
-        Me.GroupBox13.Name = "GroupBox13"
-        Me.GroupBox13.Location = New System.Drawing.Point(587, 618)
-        Me.GroupBox13.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox13.Text = "GroupBox13"
-        Me.Controls.Add(Me.GroupBox13)
-        '
-        'Label11
-        '
-        Me.Label11.Name = "Label11"
-        Me.Label11.Location = New System.Drawing.Point(811, 618)
-        Me.Label11.Size = New System.Drawing.Size(110, 20)
-        Me.Label11.Text = "Label11"
-        Me.Label11.AutoSize = False
-        Me.Controls.Add(Me.Label11)
-        '
-        'GroupBox27
-        '
-        Me.GroupBox27.Name = "GroupBox27"
-        Me.GroupBox27.Location = New System.Drawing.Point(925, 618)
-        Me.GroupBox27.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox27.Text = "GroupBox27"
-        Me.Controls.Add(Me.GroupBox27)
-        '
-        'Label13
-        '
-        Me.Label13.Name = "Label13"
-        Me.Label13.Location = New System.Drawing.Point(1149, 618)
-        Me.Label13.Size = New System.Drawing.Size(110, 20)
-        Me.Label13.Text = "Label13"
-        Me.Label13.AutoSize = False
-        Me.Controls.Add(Me.Label13)
-        '
-        'GroupBoxMagazzino
-        '
-        Me.GroupBoxMagazzino.Name = "GroupBoxMagazzino"
-        Me.GroupBoxMagazzino.Location = New System.Drawing.Point(5, 662)
-        Me.GroupBoxMagazzino.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxMagazzino.Text = "GroupBoxMagazzino"
-        Me.Controls.Add(Me.GroupBoxMagazzino)
-        '
-        'Magazzino
-        '
-        Me.Magazzino.Name = "Magazzino"
-        Me.Magazzino.Location = New System.Drawing.Point(229, 662)
-        Me.Magazzino.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Magazzino)
-        '
-        'CodiceMagazzino
-        '
-        Me.CodiceMagazzino.Name = "CodiceMagazzino"
-        Me.CodiceMagazzino.Location = New System.Drawing.Point(363, 662)
-        Me.CodiceMagazzino.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceMagazzino)
-        '
-        'GroupBox28
-        '
-        Me.GroupBox28.Name = "GroupBox28"
-        Me.GroupBox28.Location = New System.Drawing.Point(497, 662)
-        Me.GroupBox28.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox28.Text = "GroupBox28"
-        Me.Controls.Add(Me.GroupBox28)
-        '
-        'LabelListinoInUso
-        '
-        Me.LabelListinoInUso.Name = "LabelListinoInUso"
-        Me.LabelListinoInUso.Location = New System.Drawing.Point(721, 662)
-        Me.LabelListinoInUso.Size = New System.Drawing.Size(220, 20)
-        Me.LabelListinoInUso.Text = "Listino in uso: "" Vendita 1 """
-        Me.Controls.Add(Me.LabelListinoInUso)
-        '
-        'Label18
-        '
-        Me.Label18.Name = "Label18"
-        Me.Label18.Location = New System.Drawing.Point(945, 662)
-        Me.Label18.Size = New System.Drawing.Size(110, 20)
-        Me.Label18.Text = "Label18"
-        Me.Label18.AutoSize = False
-        Me.Controls.Add(Me.Label18)
-        '
-        'ComboPrezziIvaInclusa
-        '
-        Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
-        Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(1059, 662)
-        Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.ComboPrezziIvaInclusa)
-        '
-        'LabelCampo4
-        '
-        Me.LabelCampo4.Name = "LabelCampo4"
-        Me.LabelCampo4.Location = New System.Drawing.Point(5, 706)
-        Me.LabelCampo4.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo4.Text = "Campo4"
-        Me.LabelCampo4.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo4)
-        '
-        'LabelCampo3
-        '
-        Me.LabelCampo3.Name = "LabelCampo3"
-        Me.LabelCampo3.Location = New System.Drawing.Point(119, 706)
-        Me.LabelCampo3.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo3.Text = "Campo3"
-        Me.LabelCampo3.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo3)
-        '
-        'LabelCampo2
-        '
-        Me.LabelCampo2.Name = "LabelCampo2"
-        Me.LabelCampo2.Location = New System.Drawing.Point(233, 706)
-        Me.LabelCampo2.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo2.Text = "Campo2"
-        Me.LabelCampo2.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo2)
-        '
-        'LabelCampo1
-        '
-        Me.LabelCampo1.Name = "LabelCampo1"
-        Me.LabelCampo1.Location = New System.Drawing.Point(347, 706)
-        Me.LabelCampo1.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo1.Text = "Campo1"
-        Me.LabelCampo1.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo1)
-        '
-        'Campo4
-        '
-        Me.Campo4.Name = "Campo4"
-        Me.Campo4.Location = New System.Drawing.Point(461, 706)
-        Me.Campo4.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo4)
-        '
-        'Campo3
-        '
-        Me.Campo3.Name = "Campo3"
-        Me.Campo3.Location = New System.Drawing.Point(595, 706)
-        Me.Campo3.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo3)
-        '
-        'Campo2
-        '
-        Me.Campo2.Name = "Campo2"
-        Me.Campo2.Location = New System.Drawing.Point(729, 706)
-        Me.Campo2.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo2)
-        '
-        'Campo1
-        '
-        Me.Campo1.Name = "Campo1"
-        Me.Campo1.Location = New System.Drawing.Point(863, 706)
-        Me.Campo1.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo1)
-        '
-        'GroupBox32
-        '
-        Me.GroupBox32.Name = "GroupBox32"
-        Me.GroupBox32.Location = New System.Drawing.Point(997, 706)
-        Me.GroupBox32.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox32.Text = "GroupBox32"
-        Me.Controls.Add(Me.GroupBox32)
-        '
-        'GroupBox29
-        '
-        Me.GroupBox29.Name = "GroupBox29"
-        Me.GroupBox29.Location = New System.Drawing.Point(5, 750)
-        Me.GroupBox29.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox29.Text = "GroupBox29"
-        Me.Controls.Add(Me.GroupBox29)
-        '
-        'FunzioniRighe
-        '
-        Me.FunzioniRighe.Name = "FunzioniRighe"
-        Me.FunzioniRighe.Location = New System.Drawing.Point(229, 750)
-        Me.FunzioniRighe.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.FunzioniRighe)
-        '
-        'GroupBox33
-        '
-        Me.GroupBox33.Name = "GroupBox33"
-        Me.GroupBox33.Location = New System.Drawing.Point(363, 750)
-        Me.GroupBox33.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox33.Text = "GroupBox33"
-        Me.Controls.Add(Me.GroupBox33)
-        '
-        'Label27
-        '
-        Me.Label27.Name = "Label27"
-        Me.Label27.Location = New System.Drawing.Point(587, 750)
-        Me.Label27.Size = New System.Drawing.Size(110, 20)
-        Me.Label27.Text = "Label27"
-        Me.Label27.AutoSize = False
-        Me.Controls.Add(Me.Label27)
-        '
-        'TabControl1
-        '
-        Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Location = New System.Drawing.Point(5, 794)
-        Me.TabControl1.Size = New System.Drawing.Size(620, 230)
-        Me.Controls.Add(Me.TabControl1)
-        '
-        'TabPage1
-        '
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Text = "1"
-        Me.TabPage1.AutoScroll = True
-        '
-        'TabPage2
-        '
-        Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Text = "2"
-        Me.TabPage2.AutoScroll = True
-        '
-        'LabelMagazzino
-        '
-        Me.LabelMagazzino.Name = "LabelMagazzino"
-        Me.LabelMagazzino.Location = New System.Drawing.Point(629, 794)
-        Me.LabelMagazzino.Size = New System.Drawing.Size(110, 20)
-        Me.LabelMagazzino.Text = "Magazzino"
-        Me.LabelMagazzino.AutoSize = False
-        Me.Controls.Add(Me.LabelMagazzino)
-        '
-        'GroupBox34
-        '
-        Me.GroupBox34.Name = "GroupBox34"
-        Me.GroupBox34.Location = New System.Drawing.Point(743, 794)
-        Me.GroupBox34.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox34.Text = "GroupBox34"
-        Me.Controls.Add(Me.GroupBox34)
-        '
-        'GroupBoxDatiAccompagnatori
-        '
-        Me.GroupBoxDatiAccompagnatori.Name = "GroupBoxDatiAccompagnatori"
-        Me.GroupBoxDatiAccompagnatori.Location = New System.Drawing.Point(967, 794)
-        Me.GroupBoxDatiAccompagnatori.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxDatiAccompagnatori.Text = "GroupBoxDatiAccompagnatori"
-        Me.Controls.Add(Me.GroupBoxDatiAccompagnatori)
-        '
-        'Label31
-        '
-        Me.Label31.Name = "Label31"
-        Me.Label31.Location = New System.Drawing.Point(5, 1028)
-        Me.Label31.Size = New System.Drawing.Size(110, 20)
-        Me.Label31.Text = "Label31"
-        Me.Label31.AutoSize = False
-        Me.Controls.Add(Me.Label31)
-        '
-        'GroupBoxNoteDocumento
-        '
-        Me.GroupBoxNoteDocumento.Name = "GroupBoxNoteDocumento"
-        Me.GroupBoxNoteDocumento.Location = New System.Drawing.Point(119, 1028)
-        Me.GroupBoxNoteDocumento.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxNoteDocumento.Text = "GroupBoxNoteDocumento"
-        Me.Controls.Add(Me.GroupBoxNoteDocumento)
-        '
-        'Label67
-        '
-        Me.Label67.Name = "Label67"
-        Me.Label67.Location = New System.Drawing.Point(343, 1028)
-        Me.Label67.Size = New System.Drawing.Size(110, 20)
-        Me.Label67.Text = "Label67"
-        Me.Label67.AutoSize = False
-        Me.Controls.Add(Me.Label67)
-        '
-        'VisualizzaDatiAccompagnatori
-        '
-        Me.VisualizzaDatiAccompagnatori.Name = "VisualizzaDatiAccompagnatori"
-        Me.VisualizzaDatiAccompagnatori.Location = New System.Drawing.Point(457, 1028)
-        Me.VisualizzaDatiAccompagnatori.Size = New System.Drawing.Size(90, 25)
-        Me.VisualizzaDatiAccompagnatori.Text = "VisualizzaDatiAccompagnatori"
-        Me.Controls.Add(Me.VisualizzaDatiAccompagnatori)
-        '
-        'VisualizzaNote
-        '
-        Me.VisualizzaNote.Name = "VisualizzaNote"
-        Me.VisualizzaNote.Location = New System.Drawing.Point(551, 1028)
-        Me.VisualizzaNote.Size = New System.Drawing.Size(90, 25)
-        Me.VisualizzaNote.Text = "VisualizzaNote"
-        Me.Controls.Add(Me.VisualizzaNote)
-        '
-        'GroupBox8
-        '
-        Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.Location = New System.Drawing.Point(645, 1028)
-        Me.GroupBox8.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox8.Text = "GroupBox8"
-        Me.Controls.Add(Me.GroupBox8)
-        '
-        'GroupBox35
-        '
-        Me.GroupBox35.Name = "GroupBox35"
-        Me.GroupBox35.Location = New System.Drawing.Point(869, 1028)
-        Me.GroupBox35.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox35.Text = "GroupBox35"
-        Me.Controls.Add(Me.GroupBox35)
-        '
-        'Label35
-        '
-        Me.Label35.Name = "Label35"
-        Me.Label35.Location = New System.Drawing.Point(1093, 1028)
-        Me.Label35.Size = New System.Drawing.Size(110, 20)
-        Me.Label35.Text = "Label35"
-        Me.Label35.AutoSize = False
-        Me.Controls.Add(Me.Label35)
-        '
-        'Label32
-        '
-        Me.Label32.Name = "Label32"
-        Me.Label32.Location = New System.Drawing.Point(5, 1072)
-        Me.Label32.Size = New System.Drawing.Size(110, 20)
-        Me.Label32.Text = "Label32"
-        Me.Label32.AutoSize = False
-        Me.Controls.Add(Me.Label32)
-        '
-        'Label33
-        '
-        Me.Label33.Name = "Label33"
-        Me.Label33.Location = New System.Drawing.Point(119, 1072)
-        Me.Label33.Size = New System.Drawing.Size(110, 20)
-        Me.Label33.Text = "Label33"
-        Me.Label33.AutoSize = False
-        Me.Controls.Add(Me.Label33)
-        '
-        'GroupBox36
-        '
-        Me.GroupBox36.Name = "GroupBox36"
-        Me.GroupBox36.Location = New System.Drawing.Point(233, 1072)
-        Me.GroupBox36.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox36.Text = "GroupBox36"
-        Me.Controls.Add(Me.GroupBox36)
-        '
-        'ImmagineSalva1
-        '
-        Me.ImmagineSalva1.Name = "ImmagineSalva1"
-        Me.ImmagineSalva1.Location = New System.Drawing.Point(457, 1072)
-        Me.ImmagineSalva1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineSalva1)
-        '
-        'ImmagineSalva0
-        '
-        Me.ImmagineSalva0.Name = "ImmagineSalva0"
-        Me.ImmagineSalva0.Location = New System.Drawing.Point(485, 1072)
-        Me.ImmagineSalva0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineSalva0)
-        '
-        'LabelSplitPayment
-        '
-        Me.LabelSplitPayment.Name = "LabelSplitPayment"
-        Me.LabelSplitPayment.Location = New System.Drawing.Point(513, 1072)
-        Me.LabelSplitPayment.Size = New System.Drawing.Size(110, 20)
-        Me.LabelSplitPayment.Text = "SplitPayment"
-        Me.LabelSplitPayment.AutoSize = False
-        Me.Controls.Add(Me.LabelSplitPayment)
-        '
-        'LinkLabelChiudiAnteprimaDocumento
-        '
-        Me.LinkLabelChiudiAnteprimaDocumento.Name = "LinkLabelChiudiAnteprimaDocumento"
-        Me.LinkLabelChiudiAnteprimaDocumento.Location = New System.Drawing.Point(627, 1072)
-        Me.LinkLabelChiudiAnteprimaDocumento.Size = New System.Drawing.Size(130, 20)
-        Me.LinkLabelChiudiAnteprimaDocumento.Text = "LinkLabelChiudiAnteprimaDocumento"
-        Me.Controls.Add(Me.LinkLabelChiudiAnteprimaDocumento)
-        '
-        'Label43
-        '
-        Me.Label43.Name = "Label43"
-        Me.Label43.Location = New System.Drawing.Point(761, 1072)
-        Me.Label43.Size = New System.Drawing.Size(110, 20)
-        Me.Label43.Text = "Label43"
-        Me.Label43.AutoSize = False
-        Me.Controls.Add(Me.Label43)
-        '
-        'BonificoPagamentoManuale
-        '
-        Me.BonificoPagamentoManuale.Name = "BonificoPagamentoManuale"
-        Me.BonificoPagamentoManuale.Location = New System.Drawing.Point(5, 188)
-        Me.BonificoPagamentoManuale.Size = New System.Drawing.Size(160, 22)
-        Me.BonificoPagamentoManuale.Text = "BonificoPagamentoManuale"
-        Me.TabPagePagamento.Controls.Add(Me.BonificoPagamentoManuale)
-        '
-        'Label44
-        '
-        Me.Label44.Name = "Label44"
-        Me.Label44.Location = New System.Drawing.Point(875, 1072)
-        Me.Label44.Size = New System.Drawing.Size(110, 20)
-        Me.Label44.Text = "Label44"
-        Me.Label44.AutoSize = False
-        Me.Controls.Add(Me.Label44)
-        '
-        'GroupBox37
-        '
-        Me.GroupBox37.Name = "GroupBox37"
-        Me.GroupBox37.Location = New System.Drawing.Point(989, 1072)
-        Me.GroupBox37.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox37.Text = "GroupBox37"
-        Me.Controls.Add(Me.GroupBox37)
-        '
-        'AbilitaEnasarco
-        '
-        Me.AbilitaEnasarco.Name = "AbilitaEnasarco"
-        Me.AbilitaEnasarco.Location = New System.Drawing.Point(5, 1116)
-        Me.AbilitaEnasarco.Size = New System.Drawing.Size(160, 22)
-        Me.AbilitaEnasarco.Text = "AbilitaEnasarco"
-        Me.Controls.Add(Me.AbilitaEnasarco)
-        '
-        'GroupBox38
-        '
-        Me.GroupBox38.Name = "GroupBox38"
-        Me.GroupBox38.Location = New System.Drawing.Point(169, 1116)
-        Me.GroupBox38.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox38.Text = "GroupBox38"
-        Me.Controls.Add(Me.GroupBox38)
-        '
-        'EnasarcoPagato
-        '
-        Me.EnasarcoPagato.Name = "EnasarcoPagato"
-        Me.EnasarcoPagato.Location = New System.Drawing.Point(393, 1116)
-        Me.EnasarcoPagato.Size = New System.Drawing.Size(160, 22)
-        Me.EnasarcoPagato.Text = "EnasarcoPagato"
-        Me.Controls.Add(Me.EnasarcoPagato)
-        '
-        'GroupBoxEnasarco
-        '
-        Me.GroupBoxEnasarco.Name = "GroupBoxEnasarco"
-        Me.GroupBoxEnasarco.Location = New System.Drawing.Point(557, 1116)
-        Me.GroupBoxEnasarco.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxEnasarco.Text = "GroupBoxEnasarco"
-        Me.Controls.Add(Me.GroupBoxEnasarco)
-        '
-        'PercentualeCalcoloEnasarco
-        '
-        Me.PercentualeCalcoloEnasarco.Name = "PercentualeCalcoloEnasarco"
-        Me.PercentualeCalcoloEnasarco.Location = New System.Drawing.Point(781, 1116)
-        Me.PercentualeCalcoloEnasarco.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeCalcoloEnasarco)
-        '
-        'TotaleEnasarco
-        '
-        Me.TotaleEnasarco.Name = "TotaleEnasarco"
-        Me.TotaleEnasarco.Location = New System.Drawing.Point(895, 1116)
-        Me.TotaleEnasarco.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleEnasarco)
-        '
-        'TotaleImponibileEnasarco
-        '
-        Me.TotaleImponibileEnasarco.Name = "TotaleImponibileEnasarco"
-        Me.TotaleImponibileEnasarco.Location = New System.Drawing.Point(1009, 1116)
-        Me.TotaleImponibileEnasarco.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleImponibileEnasarco)
-        '
-        'PercentualeEnasarco
-        '
-        Me.PercentualeEnasarco.Name = "PercentualeEnasarco"
-        Me.PercentualeEnasarco.Location = New System.Drawing.Point(1123, 1116)
-        Me.PercentualeEnasarco.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeEnasarco)
-        '
-        'Label45
-        '
-        Me.Label45.Name = "Label45"
-        Me.Label45.Location = New System.Drawing.Point(5, 1160)
-        Me.Label45.Size = New System.Drawing.Size(110, 20)
-        Me.Label45.Text = "Label45"
-        Me.Label45.AutoSize = False
-        Me.Controls.Add(Me.Label45)
-        '
-        'Label46
-        '
-        Me.Label46.Name = "Label46"
-        Me.Label46.Location = New System.Drawing.Point(119, 1160)
-        Me.Label46.Size = New System.Drawing.Size(110, 20)
-        Me.Label46.Text = "Label46"
-        Me.Label46.AutoSize = False
-        Me.Controls.Add(Me.Label46)
-        '
-        'Label54
-        '
-        Me.Label54.Name = "Label54"
-        Me.Label54.Location = New System.Drawing.Point(233, 1160)
-        Me.Label54.Size = New System.Drawing.Size(110, 20)
-        Me.Label54.Text = "Label54"
-        Me.Label54.AutoSize = False
-        Me.Controls.Add(Me.Label54)
-        '
-        'SelezionaEnasarco
-        '
-        Me.SelezionaEnasarco.Name = "SelezionaEnasarco"
-        Me.SelezionaEnasarco.Location = New System.Drawing.Point(347, 1160)
-        Me.SelezionaEnasarco.Size = New System.Drawing.Size(90, 25)
-        Me.SelezionaEnasarco.Text = "SelezionaEnasarco"
-        Me.Controls.Add(Me.SelezionaEnasarco)
-        '
-        'DeselezionaEnasarco
-        '
-        Me.DeselezionaEnasarco.Name = "DeselezionaEnasarco"
-        Me.DeselezionaEnasarco.Location = New System.Drawing.Point(441, 1160)
-        Me.DeselezionaEnasarco.Size = New System.Drawing.Size(90, 25)
-        Me.DeselezionaEnasarco.Text = "DeselezionaEnasarco"
-        Me.Controls.Add(Me.DeselezionaEnasarco)
-        '
-        'LabelCalcoloRitenuta
-        '
-        Me.LabelCalcoloRitenuta.Name = "LabelCalcoloRitenuta"
-        Me.LabelCalcoloRitenuta.Location = New System.Drawing.Point(535, 1160)
-        Me.LabelCalcoloRitenuta.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCalcoloRitenuta.Text = "CalcoloRitenuta"
-        Me.LabelCalcoloRitenuta.AutoSize = False
-        Me.Controls.Add(Me.LabelCalcoloRitenuta)
-        '
-        'LabelCalcoloEnasarco
-        '
-        Me.LabelCalcoloEnasarco.Name = "LabelCalcoloEnasarco"
-        Me.LabelCalcoloEnasarco.Location = New System.Drawing.Point(649, 1160)
-        Me.LabelCalcoloEnasarco.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCalcoloEnasarco.Text = "CalcoloEnasarco"
-        Me.LabelCalcoloEnasarco.AutoSize = False
-        Me.Controls.Add(Me.LabelCalcoloEnasarco)
-        '
-        'LabelCalcoloRitenutaImporto
-        '
-        Me.LabelCalcoloRitenutaImporto.Name = "LabelCalcoloRitenutaImporto"
-        Me.LabelCalcoloRitenutaImporto.Location = New System.Drawing.Point(763, 1160)
-        Me.LabelCalcoloRitenutaImporto.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCalcoloRitenutaImporto.Text = "CalcoloRitenutaImporto"
-        Me.LabelCalcoloRitenutaImporto.AutoSize = False
-        Me.Controls.Add(Me.LabelCalcoloRitenutaImporto)
-        '
-        'LabelCalcoloEnasarcoImporto
-        '
-        Me.LabelCalcoloEnasarcoImporto.Name = "LabelCalcoloEnasarcoImporto"
-        Me.LabelCalcoloEnasarcoImporto.Location = New System.Drawing.Point(877, 1160)
-        Me.LabelCalcoloEnasarcoImporto.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCalcoloEnasarcoImporto.Text = "CalcoloEnasarcoImporto"
-        Me.LabelCalcoloEnasarcoImporto.AutoSize = False
-        Me.Controls.Add(Me.LabelCalcoloEnasarcoImporto)
-        '
-        'InfoEnasarco
-        '
-        Me.InfoEnasarco.Name = "InfoEnasarco"
-        Me.InfoEnasarco.Location = New System.Drawing.Point(991, 1160)
-        Me.InfoEnasarco.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.InfoEnasarco)
-        '
-        'DataRiferimentoEnasarco
-        '
-        Me.DataRiferimentoEnasarco.Name = "DataRiferimentoEnasarco"
-        Me.DataRiferimentoEnasarco.Location = New System.Drawing.Point(1019, 1160)
-        Me.DataRiferimentoEnasarco.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataRiferimentoEnasarco)
-        '
-        'Commessa
-        '
-        Me.Commessa.Name = "Commessa"
-        Me.Commessa.Location = New System.Drawing.Point(5, 1189)
-        Me.Commessa.Size = New System.Drawing.Size(140, 22)
-        Me.Commessa.Text = "Commessa"
-        Me.Controls.Add(Me.Commessa)
-        '
-        'Destinazione
-        '
-        Me.Destinazione.Name = "Destinazione"
-        Me.Destinazione.Location = New System.Drawing.Point(149, 1189)
-        Me.Destinazione.Size = New System.Drawing.Size(140, 22)
-        Me.Destinazione.Text = "Destinazione"
-        Me.Controls.Add(Me.Destinazione)
-        '
-        'Intestatario
-        '
-        Me.Intestatario.Name = "Intestatario"
-        Me.Intestatario.Location = New System.Drawing.Point(293, 1189)
-        Me.Intestatario.Size = New System.Drawing.Size(140, 22)
-        Me.Intestatario.Text = "Intestatario"
-        Me.Controls.Add(Me.Intestatario)
-        '
-        'CodiceUfficio
-        '
-        Me.CodiceUfficio.Name = "CodiceUfficio"
-        Me.CodiceUfficio.Location = New System.Drawing.Point(437, 1189)
-        Me.CodiceUfficio.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceUfficio)
-        '
-        'PEC
-        '
-        Me.PEC.Name = "PEC"
-        Me.PEC.Location = New System.Drawing.Point(551, 1189)
-        Me.PEC.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PEC)
-        '
-        'LabelCampoAltro
-        '
-        Me.LabelCampoAltro.Name = "LabelCampoAltro"
-        Me.LabelCampoAltro.Location = New System.Drawing.Point(665, 1189)
-        Me.LabelCampoAltro.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampoAltro.Text = "CampoAltro"
-        Me.LabelCampoAltro.AutoSize = False
-        Me.Controls.Add(Me.LabelCampoAltro)
-        '
-        'GroupBox39
-        '
-        Me.GroupBox39.Name = "GroupBox39"
-        Me.GroupBox39.Location = New System.Drawing.Point(779, 1189)
-        Me.GroupBox39.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox39.Text = "GroupBox39"
-        Me.Controls.Add(Me.GroupBox39)
-        '
-        'GroupBoxIntestatario
-        '
-        Me.GroupBoxIntestatario.Name = "GroupBoxIntestatario"
-        Me.GroupBoxIntestatario.Location = New System.Drawing.Point(1003, 1189)
-        Me.GroupBoxIntestatario.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxIntestatario.Text = "GroupBoxIntestatario"
-        Me.Controls.Add(Me.GroupBoxIntestatario)
-        '
-        'LabelCodiceFiscale
-        '
-        Me.LabelCodiceFiscale.Name = "LabelCodiceFiscale"
-        Me.LabelCodiceFiscale.Location = New System.Drawing.Point(5, 1233)
-        Me.LabelCodiceFiscale.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceFiscale.Text = "CodiceFiscale"
-        Me.LabelCodiceFiscale.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceFiscale)
-        '
-        'LabelPartitaIva
-        '
-        Me.LabelPartitaIva.Name = "LabelPartitaIva"
-        Me.LabelPartitaIva.Location = New System.Drawing.Point(119, 1233)
-        Me.LabelPartitaIva.Size = New System.Drawing.Size(110, 20)
-        Me.LabelPartitaIva.Text = "PartitaIva"
-        Me.LabelPartitaIva.AutoSize = False
-        Me.Controls.Add(Me.LabelPartitaIva)
-        '
-        'LabelPEC
-        '
-        Me.LabelPEC.Name = "LabelPEC"
-        Me.LabelPEC.Location = New System.Drawing.Point(233, 1233)
-        Me.LabelPEC.Size = New System.Drawing.Size(110, 20)
-        Me.LabelPEC.Text = "PEC"
-        Me.LabelPEC.AutoSize = False
-        Me.Controls.Add(Me.LabelPEC)
-        '
-        'LabelCodiceUfficio
-        '
-        Me.LabelCodiceUfficio.Name = "LabelCodiceUfficio"
-        Me.LabelCodiceUfficio.Location = New System.Drawing.Point(347, 1233)
-        Me.LabelCodiceUfficio.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceUfficio.Text = "CodiceUfficio"
-        Me.LabelCodiceUfficio.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceUfficio)
-        '
-        'LabelNazione
-        '
-        Me.LabelNazione.Name = "LabelNazione"
-        Me.LabelNazione.Location = New System.Drawing.Point(461, 1233)
-        Me.LabelNazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNazione.Text = "Nazione"
-        Me.LabelNazione.AutoSize = False
-        Me.Controls.Add(Me.LabelNazione)
-        '
-        'LabelProvincia
-        '
-        Me.LabelProvincia.Name = "LabelProvincia"
-        Me.LabelProvincia.Location = New System.Drawing.Point(575, 1233)
-        Me.LabelProvincia.Size = New System.Drawing.Size(110, 20)
-        Me.LabelProvincia.Text = "Provincia"
-        Me.LabelProvincia.AutoSize = False
-        Me.Controls.Add(Me.LabelProvincia)
-        '
-        'LabelComune
-        '
-        Me.LabelComune.Name = "LabelComune"
-        Me.LabelComune.Location = New System.Drawing.Point(689, 1233)
-        Me.LabelComune.Size = New System.Drawing.Size(110, 20)
-        Me.LabelComune.Text = "Comune"
-        Me.LabelComune.AutoSize = False
-        Me.Controls.Add(Me.LabelComune)
-        '
-        'LabelCap
-        '
-        Me.LabelCap.Name = "LabelCap"
-        Me.LabelCap.Location = New System.Drawing.Point(803, 1233)
-        Me.LabelCap.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCap.Text = "Cap"
-        Me.LabelCap.AutoSize = False
-        Me.Controls.Add(Me.LabelCap)
-        '
-        'LabelIndirizzo
-        '
-        Me.LabelIndirizzo.Name = "LabelIndirizzo"
-        Me.LabelIndirizzo.Location = New System.Drawing.Point(917, 1233)
-        Me.LabelIndirizzo.Size = New System.Drawing.Size(110, 20)
-        Me.LabelIndirizzo.Text = "Indirizzo"
-        Me.LabelIndirizzo.AutoSize = False
-        Me.Controls.Add(Me.LabelIndirizzo)
-        '
-        'LabelRagioneSociale
-        '
-        Me.LabelRagioneSociale.Name = "LabelRagioneSociale"
-        Me.LabelRagioneSociale.Location = New System.Drawing.Point(1031, 1233)
-        Me.LabelRagioneSociale.Size = New System.Drawing.Size(110, 20)
-        Me.LabelRagioneSociale.Text = "RagioneSociale"
-        Me.LabelRagioneSociale.AutoSize = False
-        Me.Controls.Add(Me.LabelRagioneSociale)
-        '
-        'LabelCodiceAnagrafica
-        '
-        Me.LabelCodiceAnagrafica.Name = "LabelCodiceAnagrafica"
-        Me.LabelCodiceAnagrafica.Location = New System.Drawing.Point(1145, 1233)
-        Me.LabelCodiceAnagrafica.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceAnagrafica.Text = "CodiceAnagrafica"
-        Me.LabelCodiceAnagrafica.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceAnagrafica)
-        '
-        'GroupBoxDestinazione
-        '
-        Me.GroupBoxDestinazione.Name = "GroupBoxDestinazione"
-        Me.GroupBoxDestinazione.Location = New System.Drawing.Point(5, 1257)
-        Me.GroupBoxDestinazione.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxDestinazione.Text = "GroupBoxDestinazione"
-        Me.Controls.Add(Me.GroupBoxDestinazione)
-        '
-        'LabelNoteDestinazione
-        '
-        Me.LabelNoteDestinazione.Name = "LabelNoteDestinazione"
-        Me.LabelNoteDestinazione.Location = New System.Drawing.Point(229, 1257)
-        Me.LabelNoteDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNoteDestinazione.Text = "NoteDestinazione"
-        Me.LabelNoteDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelNoteDestinazione)
-        '
-        'LabelTelefonoDestinazione
-        '
-        Me.LabelTelefonoDestinazione.Name = "LabelTelefonoDestinazione"
-        Me.LabelTelefonoDestinazione.Location = New System.Drawing.Point(343, 1257)
-        Me.LabelTelefonoDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelTelefonoDestinazione.Text = "TelefonoDestinazione"
-        Me.LabelTelefonoDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelTelefonoDestinazione)
-        '
-        'LabelStatoDestinazione
-        '
-        Me.LabelStatoDestinazione.Name = "LabelStatoDestinazione"
-        Me.LabelStatoDestinazione.Location = New System.Drawing.Point(457, 1257)
-        Me.LabelStatoDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelStatoDestinazione.Text = "StatoDestinazione"
-        Me.LabelStatoDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelStatoDestinazione)
-        '
-        'LabelProvinciaDestinazione
-        '
-        Me.LabelProvinciaDestinazione.Name = "LabelProvinciaDestinazione"
-        Me.LabelProvinciaDestinazione.Location = New System.Drawing.Point(571, 1257)
-        Me.LabelProvinciaDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelProvinciaDestinazione.Text = "ProvinciaDestinazione"
-        Me.LabelProvinciaDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelProvinciaDestinazione)
-        '
-        'LabelComuneDestinazione
-        '
-        Me.LabelComuneDestinazione.Name = "LabelComuneDestinazione"
-        Me.LabelComuneDestinazione.Location = New System.Drawing.Point(685, 1257)
-        Me.LabelComuneDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelComuneDestinazione.Text = "ComuneDestinazione"
-        Me.LabelComuneDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelComuneDestinazione)
-        '
-        'LabelCapDestinazione
-        '
-        Me.LabelCapDestinazione.Name = "LabelCapDestinazione"
-        Me.LabelCapDestinazione.Location = New System.Drawing.Point(799, 1257)
-        Me.LabelCapDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCapDestinazione.Text = "CapDestinazione"
-        Me.LabelCapDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelCapDestinazione)
-        '
-        'LabelRagioneSocialeDestinazione
-        '
-        Me.LabelRagioneSocialeDestinazione.Name = "LabelRagioneSocialeDestinazione"
-        Me.LabelRagioneSocialeDestinazione.Location = New System.Drawing.Point(913, 1257)
-        Me.LabelRagioneSocialeDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelRagioneSocialeDestinazione.Text = "RagioneSocialeDestinazione"
-        Me.LabelRagioneSocialeDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelRagioneSocialeDestinazione)
-        '
-        'LabelIndirizzoDestinazione
-        '
-        Me.LabelIndirizzoDestinazione.Name = "LabelIndirizzoDestinazione"
-        Me.LabelIndirizzoDestinazione.Location = New System.Drawing.Point(1027, 1257)
-        Me.LabelIndirizzoDestinazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelIndirizzoDestinazione.Text = "IndirizzoDestinazione"
-        Me.LabelIndirizzoDestinazione.AutoSize = False
-        Me.Controls.Add(Me.LabelIndirizzoDestinazione)
-        '
-        'GroupBoxCommessa
-        '
-        Me.GroupBoxCommessa.Name = "GroupBoxCommessa"
-        Me.GroupBoxCommessa.Location = New System.Drawing.Point(5, 1301)
-        Me.GroupBoxCommessa.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxCommessa.Text = "GroupBoxCommessa"
-        Me.Controls.Add(Me.GroupBoxCommessa)
-        '
-        'LabelCodiceCommessa
-        '
-        Me.LabelCodiceCommessa.Name = "LabelCodiceCommessa"
-        Me.LabelCodiceCommessa.Location = New System.Drawing.Point(229, 1301)
-        Me.LabelCodiceCommessa.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceCommessa.Text = "CodiceCommessa"
-        Me.LabelCodiceCommessa.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceCommessa)
-        '
-        'LabelAnnotazioniCommessa
-        '
-        Me.LabelAnnotazioniCommessa.Name = "LabelAnnotazioniCommessa"
-        Me.LabelAnnotazioniCommessa.Location = New System.Drawing.Point(343, 1301)
-        Me.LabelAnnotazioniCommessa.Size = New System.Drawing.Size(110, 20)
-        Me.LabelAnnotazioniCommessa.Text = "AnnotazioniCommessa"
-        Me.LabelAnnotazioniCommessa.AutoSize = False
-        Me.Controls.Add(Me.LabelAnnotazioniCommessa)
-        '
-        'ImmagineInviaFatturaElettronica1
-        '
-        Me.ImmagineInviaFatturaElettronica1.Name = "ImmagineInviaFatturaElettronica1"
-        Me.ImmagineInviaFatturaElettronica1.Location = New System.Drawing.Point(457, 1301)
-        Me.ImmagineInviaFatturaElettronica1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineInviaFatturaElettronica1)
-        '
-        'ImmagineInviaFatturaElettronica0
-        '
-        Me.ImmagineInviaFatturaElettronica0.Name = "ImmagineInviaFatturaElettronica0"
-        Me.ImmagineInviaFatturaElettronica0.Location = New System.Drawing.Point(485, 1301)
-        Me.ImmagineInviaFatturaElettronica0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineInviaFatturaElettronica0)
-        '
-        'GroupBoxStatoInvioFE
-        '
-        Me.GroupBoxStatoInvioFE.Name = "GroupBoxStatoInvioFE"
-        Me.GroupBoxStatoInvioFE.Location = New System.Drawing.Point(5, 5)
-        Me.GroupBoxStatoInvioFE.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxStatoInvioFE.Text = "GroupBoxStatoInvioFE"
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxStatoInvioFE)
-        '
-        'LabelStatoFE
-        '
-        Me.LabelStatoFE.Name = "LabelStatoFE"
-        Me.LabelStatoFE.Location = New System.Drawing.Point(513, 1301)
-        Me.LabelStatoFE.Size = New System.Drawing.Size(110, 20)
-        Me.LabelStatoFE.Text = "StatoFE"
-        Me.LabelStatoFE.AutoSize = False
-        Me.Controls.Add(Me.LabelStatoFE)
-        '
-        'LabelProgressivoFE
-        '
-        Me.LabelProgressivoFE.Name = "LabelProgressivoFE"
-        Me.LabelProgressivoFE.Location = New System.Drawing.Point(229, 5)
-        Me.LabelProgressivoFE.Size = New System.Drawing.Size(110, 20)
-        Me.LabelProgressivoFE.Text = "ProgressivoFE"
-        Me.LabelProgressivoFE.AutoSize = False
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.LabelProgressivoFE)
-        '
-        'GroupBox40
-        '
-        Me.GroupBox40.Name = "GroupBox40"
-        Me.GroupBox40.Location = New System.Drawing.Point(627, 1301)
-        Me.GroupBox40.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox40.Text = "GroupBox40"
-        Me.Controls.Add(Me.GroupBox40)
-        '
-        'GroupBox41
-        '
-        Me.GroupBox41.Name = "GroupBox41"
-        Me.GroupBox41.Location = New System.Drawing.Point(851, 1301)
-        Me.GroupBox41.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox41.Text = "GroupBox41"
-        Me.Controls.Add(Me.GroupBox41)
-        '
-        'Panel1
-        '
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Location = New System.Drawing.Point(5, 1345)
-        Me.Panel1.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.Panel1)
-        '
-        'LabelProgressivoInvioFEInviato
-        '
-        Me.LabelProgressivoInvioFEInviato.Name = "LabelProgressivoInvioFEInviato"
-        Me.LabelProgressivoInvioFEInviato.Location = New System.Drawing.Point(343, 5)
-        Me.LabelProgressivoInvioFEInviato.Size = New System.Drawing.Size(110, 20)
-        Me.LabelProgressivoInvioFEInviato.Text = "ProgressivoInvioFEInviato"
-        Me.LabelProgressivoInvioFEInviato.AutoSize = False
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.LabelProgressivoInvioFEInviato)
-        '
-        'GroupBox42
-        '
-        Me.GroupBox42.Name = "GroupBox42"
-        Me.GroupBox42.Location = New System.Drawing.Point(229, 1345)
-        Me.GroupBox42.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox42.Text = "GroupBox42"
-        Me.Controls.Add(Me.GroupBox42)
-        '
-        'Label7
-        '
-        Me.Label7.Name = "Label7"
-        Me.Label7.Location = New System.Drawing.Point(453, 1345)
-        Me.Label7.Size = New System.Drawing.Size(110, 20)
-        Me.Label7.Text = "Label7"
-        Me.Label7.AutoSize = False
-        Me.Controls.Add(Me.Label7)
-        '
-        'ApriRiferimenti
-        '
-        Me.ApriRiferimenti.Name = "ApriRiferimenti"
-        Me.ApriRiferimenti.Location = New System.Drawing.Point(567, 1345)
-        Me.ApriRiferimenti.Size = New System.Drawing.Size(160, 22)
-        Me.ApriRiferimenti.Text = "ApriRiferimenti"
-        Me.Controls.Add(Me.ApriRiferimenti)
-        '
-        'ComboRiferimentoDocumento
-        '
-        Me.ComboRiferimentoDocumento.Name = "ComboRiferimentoDocumento"
-        Me.ComboRiferimentoDocumento.Location = New System.Drawing.Point(731, 1345)
-        Me.ComboRiferimentoDocumento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.ComboRiferimentoDocumento)
-        '
-        'GroupBoxDatiAggiuntiviParametriPagamento
-        '
-        Me.GroupBoxDatiAggiuntiviParametriPagamento.Name = "GroupBoxDatiAggiuntiviParametriPagamento"
-        Me.GroupBoxDatiAggiuntiviParametriPagamento.Location = New System.Drawing.Point(169, 188)
-        Me.GroupBoxDatiAggiuntiviParametriPagamento.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxDatiAggiuntiviParametriPagamento.Text = "GroupBoxDatiAggiuntiviParametriPagamento"
-        Me.TabPagePagamento.Controls.Add(Me.GroupBoxDatiAggiuntiviParametriPagamento)
-        '
-        'GroupBox43
-        '
-        Me.GroupBox43.Name = "GroupBox43"
-        Me.GroupBox43.Location = New System.Drawing.Point(865, 1345)
-        Me.GroupBox43.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox43.Text = "GroupBox43"
-        Me.Controls.Add(Me.GroupBox43)
-        '
-        'Label8
-        '
-        Me.Label8.Name = "Label8"
-        Me.Label8.Location = New System.Drawing.Point(1089, 1345)
-        Me.Label8.Size = New System.Drawing.Size(110, 20)
-        Me.Label8.Text = "Label8"
-        Me.Label8.AutoSize = False
-        Me.Controls.Add(Me.Label8)
-        '
-        'GiorniPosticipaDicembre
-        '
-        Me.GiorniPosticipaDicembre.Name = "GiorniPosticipaDicembre"
-        Me.GiorniPosticipaDicembre.Location = New System.Drawing.Point(5, 1389)
-        Me.GiorniPosticipaDicembre.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.GiorniPosticipaDicembre)
-        '
-        'Label10
-        '
-        Me.Label10.Name = "Label10"
-        Me.Label10.Location = New System.Drawing.Point(119, 1389)
-        Me.Label10.Size = New System.Drawing.Size(110, 20)
-        Me.Label10.Text = "Label10"
-        Me.Label10.AutoSize = False
-        Me.Controls.Add(Me.Label10)
-        '
-        'GroupBox44
-        '
-        Me.GroupBox44.Name = "GroupBox44"
-        Me.GroupBox44.Location = New System.Drawing.Point(233, 1389)
-        Me.GroupBox44.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox44.Text = "GroupBox44"
-        Me.Controls.Add(Me.GroupBox44)
-        '
-        'RateDiDicembre
-        '
-        Me.RateDiDicembre.Name = "RateDiDicembre"
-        Me.RateDiDicembre.Location = New System.Drawing.Point(457, 1389)
-        Me.RateDiDicembre.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.RateDiDicembre)
-        '
-        'GroupBox45
-        '
-        Me.GroupBox45.Name = "GroupBox45"
-        Me.GroupBox45.Location = New System.Drawing.Point(591, 1389)
-        Me.GroupBox45.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox45.Text = "GroupBox45"
-        Me.Controls.Add(Me.GroupBox45)
-        '
-        'Label14
-        '
-        Me.Label14.Name = "Label14"
-        Me.Label14.Location = New System.Drawing.Point(815, 1389)
-        Me.Label14.Size = New System.Drawing.Size(110, 20)
-        Me.Label14.Text = "Label14"
-        Me.Label14.AutoSize = False
-        Me.Controls.Add(Me.Label14)
-        '
-        'GiorniPosticipaAgosto
-        '
-        Me.GiorniPosticipaAgosto.Name = "GiorniPosticipaAgosto"
-        Me.GiorniPosticipaAgosto.Location = New System.Drawing.Point(929, 1389)
-        Me.GiorniPosticipaAgosto.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.GiorniPosticipaAgosto)
-        '
-        'Label16
-        '
-        Me.Label16.Name = "Label16"
-        Me.Label16.Location = New System.Drawing.Point(1043, 1389)
-        Me.Label16.Size = New System.Drawing.Size(110, 20)
-        Me.Label16.Text = "Label16"
-        Me.Label16.AutoSize = False
-        Me.Controls.Add(Me.Label16)
-        '
-        'GroupBox46
-        '
-        Me.GroupBox46.Name = "GroupBox46"
-        Me.GroupBox46.Location = New System.Drawing.Point(5, 1433)
-        Me.GroupBox46.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox46.Text = "GroupBox46"
-        Me.Controls.Add(Me.GroupBox46)
-        '
-        'RateDiAgosto
-        '
-        Me.RateDiAgosto.Name = "RateDiAgosto"
-        Me.RateDiAgosto.Location = New System.Drawing.Point(229, 1433)
-        Me.RateDiAgosto.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.RateDiAgosto)
-        '
-        'CercaAnagrafica
-        '
-        Me.CercaAnagrafica.Name = "CercaAnagrafica"
-        Me.CercaAnagrafica.Location = New System.Drawing.Point(363, 1433)
-        Me.CercaAnagrafica.Size = New System.Drawing.Size(90, 25)
-        Me.CercaAnagrafica.Text = "CercaAnagrafica"
-        Me.Controls.Add(Me.CercaAnagrafica)
-        '
-        'Panel2
-        '
-        Me.Panel2.Name = "Panel2"
-        Me.Panel2.Location = New System.Drawing.Point(457, 1433)
-        Me.Panel2.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.Panel2)
-        '
-        'UtentePrivato
-        '
-        Me.UtentePrivato.Name = "UtentePrivato"
-        Me.UtentePrivato.Location = New System.Drawing.Point(681, 1433)
-        Me.UtentePrivato.Size = New System.Drawing.Size(140, 22)
-        Me.UtentePrivato.Text = "UtentePrivato"
-        Me.Controls.Add(Me.UtentePrivato)
-        '
-        'PubblicaAmministrazione
-        '
-        Me.PubblicaAmministrazione.Name = "PubblicaAmministrazione"
-        Me.PubblicaAmministrazione.Location = New System.Drawing.Point(825, 1433)
-        Me.PubblicaAmministrazione.Size = New System.Drawing.Size(140, 22)
-        Me.PubblicaAmministrazione.Text = "PubblicaAmministrazione"
-        Me.Controls.Add(Me.PubblicaAmministrazione)
-        '
-        'AziendaPrivata
-        '
-        Me.AziendaPrivata.Name = "AziendaPrivata"
-        Me.AziendaPrivata.Location = New System.Drawing.Point(969, 1433)
-        Me.AziendaPrivata.Size = New System.Drawing.Size(140, 22)
-        Me.AziendaPrivata.Text = "AziendaPrivata"
-        Me.Controls.Add(Me.AziendaPrivata)
-        '
-        'Label30
-        '
-        Me.Label30.Name = "Label30"
-        Me.Label30.Location = New System.Drawing.Point(1113, 1433)
-        Me.Label30.Size = New System.Drawing.Size(110, 20)
-        Me.Label30.Text = "Label30"
-        Me.Label30.AutoSize = False
-        Me.Controls.Add(Me.Label30)
-        '
-        'Label17
-        '
-        Me.Label17.Name = "Label17"
-        Me.Label17.Location = New System.Drawing.Point(5, 1477)
-        Me.Label17.Size = New System.Drawing.Size(110, 20)
-        Me.Label17.Text = "Label17"
-        Me.Label17.AutoSize = False
-        Me.Controls.Add(Me.Label17)
-        '
-        'Nome
-        '
-        Me.Nome.Name = "Nome"
-        Me.Nome.Location = New System.Drawing.Point(119, 1477)
-        Me.Nome.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Nome)
-        '
-        'Cognome
-        '
-        Me.Cognome.Name = "Cognome"
-        Me.Cognome.Location = New System.Drawing.Point(233, 1477)
-        Me.Cognome.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Cognome)
-        '
-        'LabelNome
-        '
-        Me.LabelNome.Name = "LabelNome"
-        Me.LabelNome.Location = New System.Drawing.Point(347, 1477)
-        Me.LabelNome.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNome.Text = "Nome"
-        Me.LabelNome.AutoSize = False
-        Me.Controls.Add(Me.LabelNome)
-        '
-        'LabelCognome
-        '
-        Me.LabelCognome.Name = "LabelCognome"
-        Me.LabelCognome.Location = New System.Drawing.Point(461, 1477)
-        Me.LabelCognome.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCognome.Text = "Cognome"
-        Me.LabelCognome.AutoSize = False
-        Me.Controls.Add(Me.LabelCognome)
-        '
-        'CaricaAnagraficaGiaPresente
-        '
-        Me.CaricaAnagraficaGiaPresente.Name = "CaricaAnagraficaGiaPresente"
-        Me.CaricaAnagraficaGiaPresente.Location = New System.Drawing.Point(575, 1477)
-        Me.CaricaAnagraficaGiaPresente.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.CaricaAnagraficaGiaPresente)
-        '
-        'AggiornaAnagraficaWebService
-        '
-        Me.AggiornaAnagraficaWebService.Name = "AggiornaAnagraficaWebService"
-        Me.AggiornaAnagraficaWebService.Location = New System.Drawing.Point(603, 1477)
-        Me.AggiornaAnagraficaWebService.Size = New System.Drawing.Size(90, 25)
-        Me.AggiornaAnagraficaWebService.Text = "AggiornaAnagraficaWebService"
-        Me.Controls.Add(Me.AggiornaAnagraficaWebService)
-        '
-        'GroupBoxIntestatarioFatturaSemplificata
-        '
-        Me.GroupBoxIntestatarioFatturaSemplificata.Name = "GroupBoxIntestatarioFatturaSemplificata"
-        Me.GroupBoxIntestatarioFatturaSemplificata.Location = New System.Drawing.Point(697, 1477)
-        Me.GroupBoxIntestatarioFatturaSemplificata.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxIntestatarioFatturaSemplificata.Text = "GroupBoxIntestatarioFatturaSemplificata"
-        Me.Controls.Add(Me.GroupBoxIntestatarioFatturaSemplificata)
-        '
-        'CodiceClienteFatturaSemplificata
-        '
-        Me.CodiceClienteFatturaSemplificata.Name = "CodiceClienteFatturaSemplificata"
-        Me.CodiceClienteFatturaSemplificata.Location = New System.Drawing.Point(921, 1477)
-        Me.CodiceClienteFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceClienteFatturaSemplificata)
-        '
-        'RagioneSocialeClienteFatturaSemplificata
-        '
-        Me.RagioneSocialeClienteFatturaSemplificata.Name = "RagioneSocialeClienteFatturaSemplificata"
-        Me.RagioneSocialeClienteFatturaSemplificata.Location = New System.Drawing.Point(1035, 1477)
-        Me.RagioneSocialeClienteFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.RagioneSocialeClienteFatturaSemplificata)
-        '
-        'CodiceFiscaleFatturaSemplificata
-        '
-        Me.CodiceFiscaleFatturaSemplificata.Name = "CodiceFiscaleFatturaSemplificata"
-        Me.CodiceFiscaleFatturaSemplificata.Location = New System.Drawing.Point(1149, 1477)
-        Me.CodiceFiscaleFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceFiscaleFatturaSemplificata)
-        '
-        'Label38
-        '
-        Me.Label38.Name = "Label38"
-        Me.Label38.Location = New System.Drawing.Point(5, 1521)
-        Me.Label38.Size = New System.Drawing.Size(110, 20)
-        Me.Label38.Text = "Label38"
-        Me.Label38.AutoSize = False
-        Me.Controls.Add(Me.Label38)
-        '
-        'TipoDocumentoFatturaElettronicaTrasforma
-        '
-        Me.TipoDocumentoFatturaElettronicaTrasforma.Name = "TipoDocumentoFatturaElettronicaTrasforma"
-        Me.TipoDocumentoFatturaElettronicaTrasforma.Location = New System.Drawing.Point(119, 1521)
-        Me.TipoDocumentoFatturaElettronicaTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoDocumentoFatturaElettronicaTrasforma)
-        '
-        'TipoFatturaElettronicaSemplificataTrasforma
-        '
-        Me.TipoFatturaElettronicaSemplificataTrasforma.Name = "TipoFatturaElettronicaSemplificataTrasforma"
-        Me.TipoFatturaElettronicaSemplificataTrasforma.Location = New System.Drawing.Point(233, 1521)
-        Me.TipoFatturaElettronicaSemplificataTrasforma.Size = New System.Drawing.Size(160, 22)
-        Me.TipoFatturaElettronicaSemplificataTrasforma.Text = "TipoFatturaElettronicaSemplificataTrasforma"
-        Me.Controls.Add(Me.TipoFatturaElettronicaSemplificataTrasforma)
-        '
-        'TipoFatturaElettronicaSemplificata
-        '
-        Me.TipoFatturaElettronicaSemplificata.Name = "TipoFatturaElettronicaSemplificata"
-        Me.TipoFatturaElettronicaSemplificata.Location = New System.Drawing.Point(397, 1521)
-        Me.TipoFatturaElettronicaSemplificata.Size = New System.Drawing.Size(160, 22)
-        Me.TipoFatturaElettronicaSemplificata.Text = "TipoFatturaElettronicaSemplificata"
-        Me.Controls.Add(Me.TipoFatturaElettronicaSemplificata)
-        '
-        'Label39
-        '
-        Me.Label39.Name = "Label39"
-        Me.Label39.Location = New System.Drawing.Point(561, 1521)
-        Me.Label39.Size = New System.Drawing.Size(110, 20)
-        Me.Label39.Text = "Label39"
-        Me.Label39.AutoSize = False
-        Me.Controls.Add(Me.Label39)
-        '
-        'PECFatturaSemplificata
-        '
-        Me.PECFatturaSemplificata.Name = "PECFatturaSemplificata"
-        Me.PECFatturaSemplificata.Location = New System.Drawing.Point(675, 1521)
-        Me.PECFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PECFatturaSemplificata)
-        '
-        'CodiceUfficioFatturaSemplificata
-        '
-        Me.CodiceUfficioFatturaSemplificata.Name = "CodiceUfficioFatturaSemplificata"
-        Me.CodiceUfficioFatturaSemplificata.Location = New System.Drawing.Point(789, 1521)
-        Me.CodiceUfficioFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceUfficioFatturaSemplificata)
-        '
-        'PartitaIvaFatturaSemplificata
-        '
-        Me.PartitaIvaFatturaSemplificata.Name = "PartitaIvaFatturaSemplificata"
-        Me.PartitaIvaFatturaSemplificata.Location = New System.Drawing.Point(903, 1521)
-        Me.PartitaIvaFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PartitaIvaFatturaSemplificata)
-        '
-        'PredefinitoCodiceFiscale
-        '
-        Me.PredefinitoCodiceFiscale.Name = "PredefinitoCodiceFiscale"
-        Me.PredefinitoCodiceFiscale.Location = New System.Drawing.Point(1017, 1521)
-        Me.PredefinitoCodiceFiscale.Size = New System.Drawing.Size(140, 22)
-        Me.PredefinitoCodiceFiscale.Text = "PredefinitoCodiceFiscale"
-        Me.Controls.Add(Me.PredefinitoCodiceFiscale)
-        '
-        'PredefinitoPartitaIva
-        '
-        Me.PredefinitoPartitaIva.Name = "PredefinitoPartitaIva"
-        Me.PredefinitoPartitaIva.Location = New System.Drawing.Point(5, 1548)
-        Me.PredefinitoPartitaIva.Size = New System.Drawing.Size(140, 22)
-        Me.PredefinitoPartitaIva.Text = "PredefinitoPartitaIva"
-        Me.Controls.Add(Me.PredefinitoPartitaIva)
-        '
-        'Label40
-        '
-        Me.Label40.Name = "Label40"
-        Me.Label40.Location = New System.Drawing.Point(149, 1548)
-        Me.Label40.Size = New System.Drawing.Size(110, 20)
-        Me.Label40.Text = "Label40"
-        Me.Label40.AutoSize = False
-        Me.Controls.Add(Me.Label40)
-        '
-        'SiglaNazioneFatturaSemplificata
-        '
-        Me.SiglaNazioneFatturaSemplificata.Name = "SiglaNazioneFatturaSemplificata"
-        Me.SiglaNazioneFatturaSemplificata.Location = New System.Drawing.Point(263, 1548)
-        Me.SiglaNazioneFatturaSemplificata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.SiglaNazioneFatturaSemplificata)
-        '
-        'CaricaDatiUltimoDocumento
-        '
-        Me.CaricaDatiUltimoDocumento.Name = "CaricaDatiUltimoDocumento"
-        Me.CaricaDatiUltimoDocumento.Location = New System.Drawing.Point(377, 1548)
-        Me.CaricaDatiUltimoDocumento.Size = New System.Drawing.Size(90, 25)
-        Me.CaricaDatiUltimoDocumento.Text = "CaricaDatiUltimoDocumento"
-        Me.Controls.Add(Me.CaricaDatiUltimoDocumento)
-        '
-        'InformazioniScontoNettoDaPagare
-        '
-        Me.InformazioniScontoNettoDaPagare.Name = "InformazioniScontoNettoDaPagare"
-        Me.InformazioniScontoNettoDaPagare.Location = New System.Drawing.Point(471, 1548)
-        Me.InformazioniScontoNettoDaPagare.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.InformazioniScontoNettoDaPagare)
-        '
-        'LabelNettoDaPagare
-        '
-        Me.LabelNettoDaPagare.Name = "LabelNettoDaPagare"
-        Me.LabelNettoDaPagare.Location = New System.Drawing.Point(499, 1548)
-        Me.LabelNettoDaPagare.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNettoDaPagare.Text = "NettoDaPagare"
-        Me.LabelNettoDaPagare.AutoSize = False
-        Me.Controls.Add(Me.LabelNettoDaPagare)
-        '
-        'PercentualeScontoNettoDaPagare
-        '
-        Me.PercentualeScontoNettoDaPagare.Name = "PercentualeScontoNettoDaPagare"
-        Me.PercentualeScontoNettoDaPagare.Location = New System.Drawing.Point(613, 1548)
-        Me.PercentualeScontoNettoDaPagare.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeScontoNettoDaPagare)
-        '
-        'Label41
-        '
-        Me.Label41.Name = "Label41"
-        Me.Label41.Location = New System.Drawing.Point(727, 1548)
-        Me.Label41.Size = New System.Drawing.Size(110, 20)
-        Me.Label41.Text = "Label41"
-        Me.Label41.AutoSize = False
-        Me.Controls.Add(Me.Label41)
-        '
-        'AbilitaScontoNettoDaPagare
-        '
-        Me.AbilitaScontoNettoDaPagare.Name = "AbilitaScontoNettoDaPagare"
-        Me.AbilitaScontoNettoDaPagare.Location = New System.Drawing.Point(841, 1548)
-        Me.AbilitaScontoNettoDaPagare.Size = New System.Drawing.Size(160, 22)
-        Me.AbilitaScontoNettoDaPagare.Text = "AbilitaScontoNettoDaPagare"
-        Me.Controls.Add(Me.AbilitaScontoNettoDaPagare)
-        '
-        'GroupBoxAltriDati
-        '
-        Me.GroupBoxAltriDati.Name = "GroupBoxAltriDati"
-        Me.GroupBoxAltriDati.Location = New System.Drawing.Point(5, 49)
-        Me.GroupBoxAltriDati.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxAltriDati.Text = "GroupBoxAltriDati"
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxAltriDati)
-        '
-        'Label57
-        '
-        Me.Label57.Name = "Label57"
-        Me.Label57.Location = New System.Drawing.Point(1005, 1548)
-        Me.Label57.Size = New System.Drawing.Size(110, 20)
-        Me.Label57.Text = "Label57"
-        Me.Label57.AutoSize = False
-        Me.Controls.Add(Me.Label57)
-        '
-        'GrigliaAltriDati
-        '
-        Me.GrigliaAltriDati.Name = "GrigliaAltriDati"
-        Me.GrigliaAltriDati.Location = New System.Drawing.Point(5, 93)
-        Me.GrigliaAltriDati.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaAltriDati.AllowUserToAddRows = False
-        Me.GrigliaAltriDati.RowHeadersWidth = 24
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GrigliaAltriDati)
-        '
-        'CodiceDestinazione
-        '
-        Me.CodiceDestinazione.Name = "CodiceDestinazione"
-        Me.CodiceDestinazione.Location = New System.Drawing.Point(1119, 1548)
-        Me.CodiceDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceDestinazione)
-        '
-        'TabPageFatturazioneElettronica
-        '
-        Me.TabPageFatturazioneElettronica.Name = "TabPageFatturazioneElettronica"
-        Me.TabPageFatturazioneElettronica.Text = "FatturazioneElettronica"
-        Me.TabPageFatturazioneElettronica.AutoScroll = True
-        '
-        'GroupBoxAltriDatiGestionali
-        '
-        Me.GroupBoxAltriDatiGestionali.Name = "GroupBoxAltriDatiGestionali"
-        Me.GroupBoxAltriDatiGestionali.Location = New System.Drawing.Point(5, 247)
-        Me.GroupBoxAltriDatiGestionali.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxAltriDatiGestionali.Text = "GroupBoxAltriDatiGestionali"
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxAltriDatiGestionali)
-        '
-        'Label42
-        '
-        Me.Label42.Name = "Label42"
-        Me.Label42.Location = New System.Drawing.Point(5, 1577)
-        Me.Label42.Size = New System.Drawing.Size(110, 20)
-        Me.Label42.Text = "Label42"
-        Me.Label42.AutoSize = False
-        Me.Controls.Add(Me.Label42)
-        '
-        'Label55
-        '
-        Me.Label55.Name = "Label55"
-        Me.Label55.Location = New System.Drawing.Point(119, 1577)
-        Me.Label55.Size = New System.Drawing.Size(110, 20)
-        Me.Label55.Text = "Label55"
-        Me.Label55.AutoSize = False
-        Me.Controls.Add(Me.Label55)
-        '
-        'Label58
-        '
-        Me.Label58.Name = "Label58"
-        Me.Label58.Location = New System.Drawing.Point(233, 1577)
-        Me.Label58.Size = New System.Drawing.Size(110, 20)
-        Me.Label58.Text = "Label58"
-        Me.Label58.AutoSize = False
-        Me.Controls.Add(Me.Label58)
-        '
-        'Label59
-        '
-        Me.Label59.Name = "Label59"
-        Me.Label59.Location = New System.Drawing.Point(347, 1577)
-        Me.Label59.Size = New System.Drawing.Size(110, 20)
-        Me.Label59.Text = "Label59"
-        Me.Label59.AutoSize = False
-        Me.Controls.Add(Me.Label59)
-        '
-        'Label60
-        '
-        Me.Label60.Name = "Label60"
-        Me.Label60.Location = New System.Drawing.Point(461, 1577)
-        Me.Label60.Size = New System.Drawing.Size(110, 20)
-        Me.Label60.Text = "Label60"
-        Me.Label60.AutoSize = False
-        Me.Controls.Add(Me.Label60)
-        '
-        'RiferimentoNumero
-        '
-        Me.RiferimentoNumero.Name = "RiferimentoNumero"
-        Me.RiferimentoNumero.Location = New System.Drawing.Point(229, 247)
-        Me.RiferimentoNumero.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.RiferimentoNumero)
-        '
-        'TipoDato
-        '
-        Me.TipoDato.Name = "TipoDato"
-        Me.TipoDato.Location = New System.Drawing.Point(343, 247)
-        Me.TipoDato.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.TipoDato)
-        '
-        'RiferimentoData
-        '
-        Me.RiferimentoData.Name = "RiferimentoData"
-        Me.RiferimentoData.Location = New System.Drawing.Point(457, 247)
-        Me.RiferimentoData.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.RiferimentoData)
-        '
-        'Stato
-        '
-        Me.Stato.Name = "Stato"
-        Me.Stato.Location = New System.Drawing.Point(575, 1577)
-        Me.Stato.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Stato)
-        '
-        'CodiceAnagrafica
-        '
-        Me.CodiceAnagrafica.Name = "CodiceAnagrafica"
-        Me.CodiceAnagrafica.Location = New System.Drawing.Point(689, 1577)
-        Me.CodiceAnagrafica.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceAnagrafica)
-        '
-        'Label12
-        '
-        Me.Label12.Name = "Label12"
-        Me.Label12.Location = New System.Drawing.Point(803, 1577)
-        Me.Label12.Size = New System.Drawing.Size(110, 20)
-        Me.Label12.Text = "Label12"
-        Me.Label12.AutoSize = False
-        Me.Controls.Add(Me.Label12)
-        '
-        'AggiornaAnagraficaNo
-        '
-        Me.AggiornaAnagraficaNo.Name = "AggiornaAnagraficaNo"
-        Me.AggiornaAnagraficaNo.Location = New System.Drawing.Point(917, 1577)
-        Me.AggiornaAnagraficaNo.Size = New System.Drawing.Size(140, 22)
-        Me.AggiornaAnagraficaNo.Text = "AggiornaAnagraficaNo"
-        Me.Controls.Add(Me.AggiornaAnagraficaNo)
-        '
-        'AggiornaAnagraficaSi
-        '
-        Me.AggiornaAnagraficaSi.Name = "AggiornaAnagraficaSi"
-        Me.AggiornaAnagraficaSi.Location = New System.Drawing.Point(1061, 1577)
-        Me.AggiornaAnagraficaSi.Size = New System.Drawing.Size(140, 22)
-        Me.AggiornaAnagraficaSi.Text = "AggiornaAnagraficaSi"
-        Me.Controls.Add(Me.AggiornaAnagraficaSi)
-        '
-        'InserisciBanca
-        '
-        Me.InserisciBanca.Name = "InserisciBanca"
-        Me.InserisciBanca.Location = New System.Drawing.Point(119, 34)
-        Me.InserisciBanca.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciBanca.Text = "InserisciBanca"
-        Me.TabPageBanca.Controls.Add(Me.InserisciBanca)
-        '
-        'IndiceScadenza
-        '
-        Me.IndiceScadenza.Name = "IndiceScadenza"
-        Me.IndiceScadenza.Location = New System.Drawing.Point(393, 188)
-        Me.IndiceScadenza.Size = New System.Drawing.Size(110, 23)
-        Me.TabPagePagamento.Controls.Add(Me.IndiceScadenza)
-        '
-        'NoteDocumento
-        '
-        Me.NoteDocumento.Name = "NoteDocumento"
-        Me.NoteDocumento.Location = New System.Drawing.Point(5, 1604)
-        Me.NoteDocumento.Size = New System.Drawing.Size(300, 60)
-        Me.NoteDocumento.Multiline = True
-        Me.Controls.Add(Me.NoteDocumento)
-        '
-        'GroupBox6
-        '
-        Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Location = New System.Drawing.Point(309, 1604)
-        Me.GroupBox6.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox6.Text = "GroupBox6"
-        Me.Controls.Add(Me.GroupBox6)
-        '
-        'GroupBox3
-        '
-        Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Location = New System.Drawing.Point(533, 1604)
-        Me.GroupBox3.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox3.Text = "GroupBox3"
-        Me.Controls.Add(Me.GroupBox3)
-        '
-        'Aspetto
-        '
-        Me.Aspetto.Name = "Aspetto"
-        Me.Aspetto.Location = New System.Drawing.Point(5, 5)
-        Me.Aspetto.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.Aspetto)
-        '
-        'Label23
-        '
-        Me.Label23.Name = "Label23"
-        Me.Label23.Location = New System.Drawing.Point(757, 1604)
-        Me.Label23.Size = New System.Drawing.Size(110, 20)
-        Me.Label23.Text = "Label23"
-        Me.Label23.AutoSize = False
-        Me.Controls.Add(Me.Label23)
-        '
-        'Label22
-        '
-        Me.Label22.Name = "Label22"
-        Me.Label22.Location = New System.Drawing.Point(871, 1604)
-        Me.Label22.Size = New System.Drawing.Size(110, 20)
-        Me.Label22.Text = "Label22"
-        Me.Label22.AutoSize = False
-        Me.Controls.Add(Me.Label22)
-        '
-        'Causale
-        '
-        Me.Causale.Name = "Causale"
-        Me.Causale.Location = New System.Drawing.Point(139, 5)
-        Me.Causale.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.Causale)
-        '
-        'OraInizioTrasporto
-        '
-        Me.OraInizioTrasporto.Name = "OraInizioTrasporto"
-        Me.OraInizioTrasporto.Location = New System.Drawing.Point(273, 5)
-        Me.OraInizioTrasporto.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.OraInizioTrasporto)
-        '
-        'Label21
-        '
-        Me.Label21.Name = "Label21"
-        Me.Label21.Location = New System.Drawing.Point(985, 1604)
-        Me.Label21.Size = New System.Drawing.Size(110, 20)
-        Me.Label21.Text = "Label21"
-        Me.Label21.AutoSize = False
-        Me.Controls.Add(Me.Label21)
-        '
-        'Label20
-        '
-        Me.Label20.Name = "Label20"
-        Me.Label20.Location = New System.Drawing.Point(1099, 1604)
-        Me.Label20.Size = New System.Drawing.Size(110, 20)
-        Me.Label20.Text = "Label20"
-        Me.Label20.AutoSize = False
-        Me.Controls.Add(Me.Label20)
-        '
-        'TrasportoAMezzoDi
-        '
-        Me.TrasportoAMezzoDi.Name = "TrasportoAMezzoDi"
-        Me.TrasportoAMezzoDi.Location = New System.Drawing.Point(387, 5)
-        Me.TrasportoAMezzoDi.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.TrasportoAMezzoDi)
-        '
-        'Label19
-        '
-        Me.Label19.Name = "Label19"
-        Me.Label19.Location = New System.Drawing.Point(5, 1668)
-        Me.Label19.Size = New System.Drawing.Size(110, 20)
-        Me.Label19.Text = "Label19"
-        Me.Label19.AutoSize = False
-        Me.Controls.Add(Me.Label19)
-        '
-        'DataInizioTrasporto
-        '
-        Me.DataInizioTrasporto.Name = "DataInizioTrasporto"
-        Me.DataInizioTrasporto.Location = New System.Drawing.Point(5, 32)
-        Me.DataInizioTrasporto.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.DataInizioTrasporto)
-        '
-        'Peso
-        '
-        Me.Peso.Name = "Peso"
-        Me.Peso.Location = New System.Drawing.Point(119, 32)
-        Me.Peso.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.Peso)
-        '
-        'Label24
-        '
-        Me.Label24.Name = "Label24"
-        Me.Label24.Location = New System.Drawing.Point(119, 1668)
-        Me.Label24.Size = New System.Drawing.Size(110, 20)
-        Me.Label24.Text = "Label24"
-        Me.Label24.AutoSize = False
-        Me.Controls.Add(Me.Label24)
-        '
-        'Colli
-        '
-        Me.Colli.Name = "Colli"
-        Me.Colli.Location = New System.Drawing.Point(233, 32)
-        Me.Colli.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.Colli)
-        '
-        'Proprietario
-        '
-        Me.Proprietario.Name = "Proprietario"
-        Me.Proprietario.Location = New System.Drawing.Point(347, 32)
-        Me.Proprietario.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.Proprietario)
-        '
-        'Targa
-        '
-        Me.Targa.Name = "Targa"
-        Me.Targa.Location = New System.Drawing.Point(461, 32)
-        Me.Targa.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.Targa)
-        '
-        'Label37
-        '
-        Me.Label37.Name = "Label37"
-        Me.Label37.Location = New System.Drawing.Point(233, 1668)
-        Me.Label37.Size = New System.Drawing.Size(110, 20)
-        Me.Label37.Text = "Label37"
-        Me.Label37.AutoSize = False
-        Me.Controls.Add(Me.Label37)
-        '
-        'Modello
-        '
-        Me.Modello.Name = "Modello"
-        Me.Modello.Location = New System.Drawing.Point(5, 59)
-        Me.Modello.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.Modello)
-        '
-        'Label36
-        '
-        Me.Label36.Name = "Label36"
-        Me.Label36.Location = New System.Drawing.Point(347, 1668)
-        Me.Label36.Size = New System.Drawing.Size(110, 20)
-        Me.Label36.Text = "Label36"
-        Me.Label36.AutoSize = False
-        Me.Controls.Add(Me.Label36)
-        '
-        'CodiceAutomezzo
-        '
-        Me.CodiceAutomezzo.Name = "CodiceAutomezzo"
-        Me.CodiceAutomezzo.Location = New System.Drawing.Point(119, 59)
-        Me.CodiceAutomezzo.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.CodiceAutomezzo)
-        '
-        'GruppoNumerazione
-        '
-        Me.GruppoNumerazione.Name = "GruppoNumerazione"
-        Me.GruppoNumerazione.Location = New System.Drawing.Point(461, 1668)
-        Me.GruppoNumerazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.GruppoNumerazione)
-        '
-        'ReportDocumento
-        '
-        Me.ReportDocumento.Name = "ReportDocumento"
-        Me.ReportDocumento.Location = New System.Drawing.Point(575, 1668)
-        Me.ReportDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ReportDocumento)
-        '
-        'RagioneSocialeDestinazione
-        '
-        Me.RagioneSocialeDestinazione.Name = "RagioneSocialeDestinazione"
-        Me.RagioneSocialeDestinazione.Location = New System.Drawing.Point(689, 1668)
-        Me.RagioneSocialeDestinazione.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.RagioneSocialeDestinazione)
-        '
-        'NoteDestinazione
-        '
-        Me.NoteDestinazione.Name = "NoteDestinazione"
-        Me.NoteDestinazione.Location = New System.Drawing.Point(823, 1668)
-        Me.NoteDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NoteDestinazione)
-        '
-        'TelefonoDestinazione
-        '
-        Me.TelefonoDestinazione.Name = "TelefonoDestinazione"
-        Me.TelefonoDestinazione.Location = New System.Drawing.Point(937, 1668)
-        Me.TelefonoDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TelefonoDestinazione)
-        '
-        'ProvinciaDestinazione
-        '
-        Me.ProvinciaDestinazione.Name = "ProvinciaDestinazione"
-        Me.ProvinciaDestinazione.Location = New System.Drawing.Point(1051, 1668)
-        Me.ProvinciaDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ProvinciaDestinazione)
-        '
-        'ComuneDestinazione
-        '
-        Me.ComuneDestinazione.Name = "ComuneDestinazione"
-        Me.ComuneDestinazione.Location = New System.Drawing.Point(5, 1695)
-        Me.ComuneDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ComuneDestinazione)
-        '
-        'CapDestinazione
-        '
-        Me.CapDestinazione.Name = "CapDestinazione"
-        Me.CapDestinazione.Location = New System.Drawing.Point(119, 1695)
-        Me.CapDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CapDestinazione)
-        '
-        'DescrizioneBollo
-        '
-        Me.DescrizioneBollo.Name = "DescrizioneBollo"
-        Me.DescrizioneBollo.Location = New System.Drawing.Point(233, 1695)
-        Me.DescrizioneBollo.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DescrizioneBollo)
-        '
-        'ImportoSottraiAggiungi
-        '
-        Me.ImportoSottraiAggiungi.Name = "ImportoSottraiAggiungi"
-        Me.ImportoSottraiAggiungi.Location = New System.Drawing.Point(367, 1695)
-        Me.ImportoSottraiAggiungi.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ImportoSottraiAggiungi)
-        '
-        'DescrizioneSottraiAggiungi
-        '
-        Me.DescrizioneSottraiAggiungi.Name = "DescrizioneSottraiAggiungi"
-        Me.DescrizioneSottraiAggiungi.Location = New System.Drawing.Point(481, 1695)
-        Me.DescrizioneSottraiAggiungi.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DescrizioneSottraiAggiungi)
-        '
-        'IvaSpese
-        '
-        Me.IvaSpese.Name = "IvaSpese"
-        Me.IvaSpese.Location = New System.Drawing.Point(615, 1695)
-        Me.IvaSpese.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IvaSpese)
-        '
-        'ApriPagamento
-        '
-        Me.ApriPagamento.Name = "ApriPagamento"
-        Me.ApriPagamento.Location = New System.Drawing.Point(507, 188)
-        Me.ApriPagamento.Size = New System.Drawing.Size(90, 25)
-        Me.ApriPagamento.Text = "ApriPagamento"
-        Me.TabPagePagamento.Controls.Add(Me.ApriPagamento)
-        '
-        'LabelStatoPagamento
-        '
-        Me.LabelStatoPagamento.Name = "LabelStatoPagamento"
-        Me.LabelStatoPagamento.Location = New System.Drawing.Point(749, 1695)
-        Me.LabelStatoPagamento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelStatoPagamento.Text = "StatoPagamento"
-        Me.LabelStatoPagamento.AutoSize = False
-        Me.Controls.Add(Me.LabelStatoPagamento)
-        '
-        'Righe
-        '
-        Me.Righe.Name = "Righe"
-        Me.Righe.Location = New System.Drawing.Point(5, 30)
-        Me.Righe.Size = New System.Drawing.Size(1265, 300)
-        Me.Righe.RowHeadersWidth = 24
-        Me.Controls.Add(Me.Righe)
-        '
-        'ReimpostaLarghezzaColonne
-        '
-        Me.ReimpostaLarghezzaColonne.Name = "ReimpostaLarghezzaColonne"
-        Me.ReimpostaLarghezzaColonne.Location = New System.Drawing.Point(863, 1695)
-        Me.ReimpostaLarghezzaColonne.Size = New System.Drawing.Size(90, 25)
-        Me.ReimpostaLarghezzaColonne.Text = "ReimpostaLarghezzaColonne"
-        Me.Controls.Add(Me.ReimpostaLarghezzaColonne)
-        '
-        'Label28
-        '
-        Me.Label28.Name = "Label28"
-        Me.Label28.Location = New System.Drawing.Point(957, 1695)
-        Me.Label28.Size = New System.Drawing.Size(110, 20)
-        Me.Label28.Text = "Label28"
-        Me.Label28.AutoSize = False
-        Me.Controls.Add(Me.Label28)
-        '
-        'SelezionaRitenute
-        '
-        Me.SelezionaRitenute.Name = "SelezionaRitenute"
-        Me.SelezionaRitenute.Location = New System.Drawing.Point(1071, 1695)
-        Me.SelezionaRitenute.Size = New System.Drawing.Size(90, 25)
-        Me.SelezionaRitenute.Text = "SelezionaRitenute"
-        Me.Controls.Add(Me.SelezionaRitenute)
-        '
-        'DeselezionaRitenute
-        '
-        Me.DeselezionaRitenute.Name = "DeselezionaRitenute"
-        Me.DeselezionaRitenute.Location = New System.Drawing.Point(1165, 1695)
-        Me.DeselezionaRitenute.Size = New System.Drawing.Size(90, 25)
-        Me.DeselezionaRitenute.Text = "DeselezionaRitenute"
-        Me.Controls.Add(Me.DeselezionaRitenute)
-        '
-        'GroupBoxArticoli
-        '
-        Me.GroupBoxArticoli.Name = "GroupBoxArticoli"
-        Me.GroupBoxArticoli.Location = New System.Drawing.Point(5, 1724)
-        Me.GroupBoxArticoli.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxArticoli.Text = "GroupBoxArticoli"
-        Me.Controls.Add(Me.GroupBoxArticoli)
-        '
-        'InfoRighe
-        '
-        Me.InfoRighe.Name = "InfoRighe"
-        Me.InfoRighe.Location = New System.Drawing.Point(229, 1724)
-        Me.InfoRighe.Size = New System.Drawing.Size(110, 20)
-        Me.InfoRighe.Text = ""
-        Me.InfoRighe.AutoSize = False
-        Me.Controls.Add(Me.InfoRighe)
-        '
-        'GroupBoxListinoInUso
-        '
-        Me.GroupBoxListinoInUso.Name = "GroupBoxListinoInUso"
-        Me.GroupBoxListinoInUso.Location = New System.Drawing.Point(343, 1724)
-        Me.GroupBoxListinoInUso.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxListinoInUso.Text = "GroupBoxListinoInUso"
-        Me.Controls.Add(Me.GroupBoxListinoInUso)
-        '
-        'ListinoVendita5
-        '
-        Me.ListinoVendita5.Name = "ListinoVendita5"
-        Me.ListinoVendita5.Location = New System.Drawing.Point(567, 1724)
-        Me.ListinoVendita5.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoVendita5.Text = "ListinoVendita5"
-        Me.Controls.Add(Me.ListinoVendita5)
-        '
-        'ListinoVendita4
-        '
-        Me.ListinoVendita4.Name = "ListinoVendita4"
-        Me.ListinoVendita4.Location = New System.Drawing.Point(661, 1724)
-        Me.ListinoVendita4.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoVendita4.Text = "ListinoVendita4"
-        Me.Controls.Add(Me.ListinoVendita4)
-        '
-        'ListinoVendita3
-        '
-        Me.ListinoVendita3.Name = "ListinoVendita3"
-        Me.ListinoVendita3.Location = New System.Drawing.Point(755, 1724)
-        Me.ListinoVendita3.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoVendita3.Text = "ListinoVendita3"
-        Me.Controls.Add(Me.ListinoVendita3)
-        '
-        'ListinoVendita2
-        '
-        Me.ListinoVendita2.Name = "ListinoVendita2"
-        Me.ListinoVendita2.Location = New System.Drawing.Point(849, 1724)
-        Me.ListinoVendita2.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoVendita2.Text = "ListinoVendita2"
-        Me.Controls.Add(Me.ListinoVendita2)
-        '
-        'ListinoVendita1
-        '
-        Me.ListinoVendita1.Name = "ListinoVendita1"
-        Me.ListinoVendita1.Location = New System.Drawing.Point(943, 1724)
-        Me.ListinoVendita1.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoVendita1.Text = "ListinoVendita1"
-        Me.Controls.Add(Me.ListinoVendita1)
-        '
-        'ListinoAcquisto
-        '
-        Me.ListinoAcquisto.Name = "ListinoAcquisto"
-        Me.ListinoAcquisto.Location = New System.Drawing.Point(1037, 1724)
-        Me.ListinoAcquisto.Size = New System.Drawing.Size(90, 25)
-        Me.ListinoAcquisto.Text = "ListinoAcquisto"
-        Me.Controls.Add(Me.ListinoAcquisto)
-        '
-        'GrigliaArticoli
-        '
-        Me.GrigliaArticoli.Name = "GrigliaArticoli"
-        Me.GrigliaArticoli.Location = New System.Drawing.Point(5, 1768)
-        Me.GrigliaArticoli.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaArticoli.AllowUserToAddRows = False
-        Me.GrigliaArticoli.RowHeadersWidth = 24
-        Me.Controls.Add(Me.GrigliaArticoli)
-        '
-        'GroupBoxCampiRinominabili
-        '
-        Me.GroupBoxCampiRinominabili.Name = "GroupBoxCampiRinominabili"
-        Me.GroupBoxCampiRinominabili.Location = New System.Drawing.Point(629, 1768)
-        Me.GroupBoxCampiRinominabili.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxCampiRinominabili.Text = "GroupBoxCampiRinominabili"
-        Me.Controls.Add(Me.GroupBoxCampiRinominabili)
-        '
-        'Combo5
-        '
-        Me.Combo5.Name = "Combo5"
-        Me.Combo5.Location = New System.Drawing.Point(853, 1768)
-        Me.Combo5.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Combo5)
-        '
-        'Combo4
-        '
-        Me.Combo4.Name = "Combo4"
-        Me.Combo4.Location = New System.Drawing.Point(987, 1768)
-        Me.Combo4.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Combo4)
-        '
-        'DescrizioneRic
-        '
-        Me.DescrizioneRic.Name = "DescrizioneRic"
-        Me.DescrizioneRic.Location = New System.Drawing.Point(1121, 1768)
-        Me.DescrizioneRic.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DescrizioneRic)
-        '
-        'CodiceRic
-        '
-        Me.CodiceRic.Name = "CodiceRic"
-        Me.CodiceRic.Location = New System.Drawing.Point(5, 1922)
-        Me.CodiceRic.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceRic)
-        '
-        'Label68
-        '
-        Me.Label68.Name = "Label68"
-        Me.Label68.Location = New System.Drawing.Point(119, 1922)
-        Me.Label68.Size = New System.Drawing.Size(110, 20)
-        Me.Label68.Text = "Label68"
-        Me.Label68.AutoSize = False
-        Me.Controls.Add(Me.Label68)
-        '
-        'ApriMagazzino
-        '
-        Me.ApriMagazzino.Name = "ApriMagazzino"
-        Me.ApriMagazzino.Location = New System.Drawing.Point(233, 1922)
-        Me.ApriMagazzino.Size = New System.Drawing.Size(90, 25)
-        Me.ApriMagazzino.Text = "ApriMagazzino"
-        Me.Controls.Add(Me.ApriMagazzino)
-        '
-        'AggiungiArticolo
-        '
-        Me.AggiungiArticolo.Name = "AggiungiArticolo"
-        Me.AggiungiArticolo.Location = New System.Drawing.Point(327, 1922)
-        Me.AggiungiArticolo.Size = New System.Drawing.Size(90, 25)
-        Me.AggiungiArticolo.Text = "AggiungiArticolo"
-        Me.Controls.Add(Me.AggiungiArticolo)
-        '
-        'InserisciArticolo
-        '
-        Me.InserisciArticolo.Name = "InserisciArticolo"
-        Me.InserisciArticolo.Location = New System.Drawing.Point(421, 1922)
-        Me.InserisciArticolo.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciArticolo.Text = "InserisciArticolo"
-        Me.Controls.Add(Me.InserisciArticolo)
-        '
-        'CodiceArticolo
-        '
-        Me.CodiceArticolo.Name = "CodiceArticolo"
-        Me.CodiceArticolo.Location = New System.Drawing.Point(515, 1922)
-        Me.CodiceArticolo.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceArticolo)
-        '
-        'QtaInserimentoArticoloInGriglia
-        '
-        Me.QtaInserimentoArticoloInGriglia.Name = "QtaInserimentoArticoloInGriglia"
-        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(629, 1922)
-        Me.QtaInserimentoArticoloInGriglia.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.QtaInserimentoArticoloInGriglia)
-        '
-        'GroupBox14
-        '
-        Me.GroupBox14.Name = "GroupBox14"
-        Me.GroupBox14.Location = New System.Drawing.Point(743, 1922)
-        Me.GroupBox14.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox14.Text = "GroupBox14"
-        Me.Controls.Add(Me.GroupBox14)
-        '
-        'DeselezionaEvaso
-        '
-        Me.DeselezionaEvaso.Name = "DeselezionaEvaso"
-        Me.DeselezionaEvaso.Location = New System.Drawing.Point(967, 1922)
-        Me.DeselezionaEvaso.Size = New System.Drawing.Size(90, 25)
-        Me.DeselezionaEvaso.Text = "DeselezionaEvaso"
-        Me.Controls.Add(Me.DeselezionaEvaso)
-        '
-        'SelezionaEvaso
-        '
-        Me.SelezionaEvaso.Name = "SelezionaEvaso"
-        Me.SelezionaEvaso.Location = New System.Drawing.Point(1061, 1922)
-        Me.SelezionaEvaso.Size = New System.Drawing.Size(90, 25)
-        Me.SelezionaEvaso.Text = "SelezionaEvaso"
-        Me.Controls.Add(Me.SelezionaEvaso)
-        '
-        'Fatturato
-        '
-        Me.Fatturato.Name = "Fatturato"
-        Me.Fatturato.Location = New System.Drawing.Point(5, 1966)
-        Me.Fatturato.Size = New System.Drawing.Size(160, 22)
-        Me.Fatturato.Text = "Fatturato"
-        Me.Controls.Add(Me.Fatturato)
-        '
-        'ResetCampiAnagrafica
-        '
-        Me.ResetCampiAnagrafica.Name = "ResetCampiAnagrafica"
-        Me.ResetCampiAnagrafica.Location = New System.Drawing.Point(169, 1966)
-        Me.ResetCampiAnagrafica.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiAnagrafica.Text = "ResetCampiAnagrafica"
-        Me.Controls.Add(Me.ResetCampiAnagrafica)
-        '
-        'LabelNumeroDocumentoRiferimento
-        '
-        Me.LabelNumeroDocumentoRiferimento.Name = "LabelNumeroDocumentoRiferimento"
-        Me.LabelNumeroDocumentoRiferimento.Location = New System.Drawing.Point(99, 5)
-        Me.LabelNumeroDocumentoRiferimento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNumeroDocumentoRiferimento.Text = "NumeroDocumentoRiferimento"
-        Me.LabelNumeroDocumentoRiferimento.AutoSize = False
-        Me.TabPageRiferimenti.Controls.Add(Me.LabelNumeroDocumentoRiferimento)
-        '
-        'LabelDataDocumentoRiferimento
-        '
-        Me.LabelDataDocumentoRiferimento.Name = "LabelDataDocumentoRiferimento"
-        Me.LabelDataDocumentoRiferimento.Location = New System.Drawing.Point(213, 5)
-        Me.LabelDataDocumentoRiferimento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDataDocumentoRiferimento.Text = "DataDocumentoRiferimento"
-        Me.LabelDataDocumentoRiferimento.AutoSize = False
-        Me.TabPageRiferimenti.Controls.Add(Me.LabelDataDocumentoRiferimento)
-        '
-        'NumeroRiferimento
-        '
-        Me.NumeroRiferimento.Name = "NumeroRiferimento"
-        Me.NumeroRiferimento.Location = New System.Drawing.Point(263, 1966)
-        Me.NumeroRiferimento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NumeroRiferimento)
-        '
-        'DataRiferimento
-        '
-        Me.DataRiferimento.Name = "DataRiferimento"
-        Me.DataRiferimento.Location = New System.Drawing.Point(377, 1966)
-        Me.DataRiferimento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataRiferimento)
-        '
-        'IvaBollo
-        '
-        Me.IvaBollo.Name = "IvaBollo"
-        Me.IvaBollo.Location = New System.Drawing.Point(491, 1966)
-        Me.IvaBollo.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IvaBollo)
-        '
-        'NascondiScadenzeInStampa
-        '
-        Me.NascondiScadenzeInStampa.Name = "NascondiScadenzeInStampa"
-        Me.NascondiScadenzeInStampa.Location = New System.Drawing.Point(5, 232)
-        Me.NascondiScadenzeInStampa.Size = New System.Drawing.Size(160, 22)
-        Me.NascondiScadenzeInStampa.Text = "NascondiScadenzeInStampa"
-        Me.TabPagePagamento.Controls.Add(Me.NascondiScadenzeInStampa)
-        '
-        'TotaleImponibileRitenuta
-        '
-        Me.TotaleImponibileRitenuta.Name = "TotaleImponibileRitenuta"
-        Me.TotaleImponibileRitenuta.Location = New System.Drawing.Point(625, 1966)
-        Me.TotaleImponibileRitenuta.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleImponibileRitenuta)
-        '
-        'Label78
-        '
-        Me.Label78.Name = "Label78"
-        Me.Label78.Location = New System.Drawing.Point(739, 1966)
-        Me.Label78.Size = New System.Drawing.Size(110, 20)
-        Me.Label78.Text = "Label78"
-        Me.Label78.AutoSize = False
-        Me.Controls.Add(Me.Label78)
-        '
-        'UMPeso
-        '
-        Me.UMPeso.Name = "UMPeso"
-        Me.UMPeso.Location = New System.Drawing.Point(253, 59)
-        Me.UMPeso.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.UMPeso)
-        '
-        'Label79
-        '
-        Me.Label79.Name = "Label79"
-        Me.Label79.Location = New System.Drawing.Point(853, 1966)
-        Me.Label79.Size = New System.Drawing.Size(110, 20)
-        Me.Label79.Text = "Label79"
-        Me.Label79.AutoSize = False
-        Me.Controls.Add(Me.Label79)
-        '
-        'Porto
-        '
-        Me.Porto.Name = "Porto"
-        Me.Porto.Location = New System.Drawing.Point(367, 59)
-        Me.Porto.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.Porto)
-        '
-        'ComuniTrovati2
-        '
-        Me.ComuniTrovati2.Name = "ComuniTrovati2"
-        Me.ComuniTrovati2.Location = New System.Drawing.Point(967, 1966)
-        Me.ComuniTrovati2.Size = New System.Drawing.Size(150, 60)
-        Me.Controls.Add(Me.ComuniTrovati2)
-        '
-        'ComuneTrovato2
-        '
-        Me.ComuneTrovato2.Name = "ComuneTrovato2"
-        Me.ComuneTrovato2.Location = New System.Drawing.Point(1121, 1966)
-        Me.ComuneTrovato2.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ComuneTrovato2)
-        '
-        'ProvinciaTrovata2
-        '
-        Me.ProvinciaTrovata2.Name = "ProvinciaTrovata2"
-        Me.ProvinciaTrovata2.Location = New System.Drawing.Point(5, 2030)
-        Me.ProvinciaTrovata2.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ProvinciaTrovata2)
-        '
-        'CapTrovato2
-        '
-        Me.CapTrovato2.Name = "CapTrovato2"
-        Me.CapTrovato2.Location = New System.Drawing.Point(119, 2030)
-        Me.CapTrovato2.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CapTrovato2)
-        '
-        'Label15
-        '
-        Me.Label15.Name = "Label15"
-        Me.Label15.Location = New System.Drawing.Point(233, 2030)
-        Me.Label15.Size = New System.Drawing.Size(110, 20)
-        Me.Label15.Text = "Label15"
-        Me.Label15.AutoSize = False
-        Me.Controls.Add(Me.Label15)
-        '
-        'CopiaInDestinazione
-        '
-        Me.CopiaInDestinazione.Name = "CopiaInDestinazione"
-        Me.CopiaInDestinazione.Location = New System.Drawing.Point(347, 2030)
-        Me.CopiaInDestinazione.Size = New System.Drawing.Size(90, 25)
-        Me.CopiaInDestinazione.Text = "CopiaInDestinazione"
-        Me.Controls.Add(Me.CopiaInDestinazione)
-        '
-        'GroupBoxAggiornaAnagrafica
-        '
-        Me.GroupBoxAggiornaAnagrafica.Name = "GroupBoxAggiornaAnagrafica"
-        Me.GroupBoxAggiornaAnagrafica.Location = New System.Drawing.Point(441, 2030)
-        Me.GroupBoxAggiornaAnagrafica.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxAggiornaAnagrafica.Text = "GroupBoxAggiornaAnagrafica"
-        Me.Controls.Add(Me.GroupBoxAggiornaAnagrafica)
-        '
-        'StatoDestinazione
-        '
-        Me.StatoDestinazione.Name = "StatoDestinazione"
-        Me.StatoDestinazione.Location = New System.Drawing.Point(665, 2030)
-        Me.StatoDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.StatoDestinazione)
-        '
-        'GroupBox4
-        '
-        Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Location = New System.Drawing.Point(779, 2030)
-        Me.GroupBox4.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox4.Text = "GroupBox4"
-        Me.Controls.Add(Me.GroupBox4)
-        '
-        'GroupBoxColori
-        '
-        Me.GroupBoxColori.Name = "GroupBoxColori"
-        Me.GroupBoxColori.Location = New System.Drawing.Point(1003, 2030)
-        Me.GroupBoxColori.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxColori.Text = "GroupBoxColori"
-        Me.Controls.Add(Me.GroupBoxColori)
-        '
-        'ColoreIva
-        '
-        Me.ColoreIva.Name = "ColoreIva"
-        Me.ColoreIva.Location = New System.Drawing.Point(5, 2074)
-        Me.ColoreIva.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreIva)
-        '
-        'ColoreInfo
-        '
-        Me.ColoreInfo.Name = "ColoreInfo"
-        Me.ColoreInfo.Location = New System.Drawing.Point(229, 2074)
-        Me.ColoreInfo.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreInfo)
-        '
-        'ColorePagatoParzialmente
-        '
-        Me.ColorePagatoParzialmente.Name = "ColorePagatoParzialmente"
-        Me.ColorePagatoParzialmente.Location = New System.Drawing.Point(453, 2074)
-        Me.ColorePagatoParzialmente.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColorePagatoParzialmente)
-        '
-        'ColoreRossoRitenuta
-        '
-        Me.ColoreRossoRitenuta.Name = "ColoreRossoRitenuta"
-        Me.ColoreRossoRitenuta.Location = New System.Drawing.Point(677, 2074)
-        Me.ColoreRossoRitenuta.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreRossoRitenuta)
-        '
-        'PulisciCampiSpese
-        '
-        Me.PulisciCampiSpese.Name = "PulisciCampiSpese"
-        Me.PulisciCampiSpese.Location = New System.Drawing.Point(901, 2074)
-        Me.PulisciCampiSpese.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.PulisciCampiSpese)
-        '
-        'PulisciCampiAcconto
-        '
-        Me.PulisciCampiAcconto.Name = "PulisciCampiAcconto"
-        Me.PulisciCampiAcconto.Location = New System.Drawing.Point(929, 2074)
-        Me.PulisciCampiAcconto.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.PulisciCampiAcconto)
-        '
-        'PulisciCampiBollo
-        '
-        Me.PulisciCampiBollo.Name = "PulisciCampiBollo"
-        Me.PulisciCampiBollo.Location = New System.Drawing.Point(957, 2074)
-        Me.PulisciCampiBollo.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.PulisciCampiBollo)
-        '
-        'GroupBoxRitenuta
-        '
-        Me.GroupBoxRitenuta.Name = "GroupBoxRitenuta"
-        Me.GroupBoxRitenuta.Location = New System.Drawing.Point(985, 2074)
-        Me.GroupBoxRitenuta.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxRitenuta.Text = "GroupBoxRitenuta"
-        Me.Controls.Add(Me.GroupBoxRitenuta)
         '
         'Viewer1
         '
         Me.Viewer1.Name = "Viewer1"
-        Me.Viewer1.Location = New System.Drawing.Point(5, 2118)
-        Me.Viewer1.Size = New System.Drawing.Size(620, 300)
+        Me.Viewer1.Location = New System.Drawing.Point(4, 272)
+        Me.Viewer1.Size = New System.Drawing.Size(1051, 391)
+        Me.Viewer1.Visible = False
+        Me.Viewer1.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.Viewer1)
         '
-        'ColorePIvaErrata
+        'LinkLabelChiudiAnteprimaDocumento
         '
-        Me.ColorePIvaErrata.Name = "ColorePIvaErrata"
-        Me.ColorePIvaErrata.Location = New System.Drawing.Point(629, 2118)
-        Me.ColorePIvaErrata.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColorePIvaErrata)
+        Me.LinkLabelChiudiAnteprimaDocumento.Name = "LinkLabelChiudiAnteprimaDocumento"
+        Me.LinkLabelChiudiAnteprimaDocumento.Location = New System.Drawing.Point(925, 274)
+        Me.LinkLabelChiudiAnteprimaDocumento.Size = New System.Drawing.Size(126, 16)
+        Me.LinkLabelChiudiAnteprimaDocumento.Text = "Chiudi anteprima"
+        Me.LinkLabelChiudiAnteprimaDocumento.Visible = False
+        Me.LinkLabelChiudiAnteprimaDocumento.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.LinkLabelChiudiAnteprimaDocumento)
         '
         'GroupBoxTrasformaIn
         '
         Me.GroupBoxTrasformaIn.Name = "GroupBoxTrasformaIn"
-        Me.GroupBoxTrasformaIn.Location = New System.Drawing.Point(853, 2118)
-        Me.GroupBoxTrasformaIn.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxTrasformaIn.Text = "GroupBoxTrasformaIn"
+        Me.GroupBoxTrasformaIn.Location = New System.Drawing.Point(497, 54)
+        Me.GroupBoxTrasformaIn.Size = New System.Drawing.Size(558, 214)
+        Me.GroupBoxTrasformaIn.Text = "Trasforma in"
+        Me.GroupBoxTrasformaIn.Visible = False
+        Me.GroupBoxTrasformaIn.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.GroupBoxTrasformaIn)
         '
-        'ImpostaComeFatturato
+        'Label2
         '
-        Me.ImpostaComeFatturato.Name = "ImpostaComeFatturato"
-        Me.ImpostaComeFatturato.Location = New System.Drawing.Point(1077, 2118)
-        Me.ImpostaComeFatturato.Size = New System.Drawing.Size(160, 22)
-        Me.ImpostaComeFatturato.Text = "ImpostaComeFatturato"
-        Me.Controls.Add(Me.ImpostaComeFatturato)
-        '
-        'GruppoNumerazioneTrasforma
-        '
-        Me.GruppoNumerazioneTrasforma.Name = "GruppoNumerazioneTrasforma"
-        Me.GruppoNumerazioneTrasforma.Location = New System.Drawing.Point(5, 2422)
-        Me.GruppoNumerazioneTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.GruppoNumerazioneTrasforma)
-        '
-        'Trasforma
-        '
-        Me.Trasforma.Name = "Trasforma"
-        Me.Trasforma.Location = New System.Drawing.Point(119, 2422)
-        Me.Trasforma.Size = New System.Drawing.Size(90, 25)
-        Me.Trasforma.Text = "Trasforma"
-        Me.Controls.Add(Me.Trasforma)
-        '
-        'SerieDocumentoTrasforma
-        '
-        Me.SerieDocumentoTrasforma.Name = "SerieDocumentoTrasforma"
-        Me.SerieDocumentoTrasforma.Location = New System.Drawing.Point(213, 2422)
-        Me.SerieDocumentoTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.SerieDocumentoTrasforma)
-        '
-        'NumeroDocumentoTrasforma
-        '
-        Me.NumeroDocumentoTrasforma.Name = "NumeroDocumentoTrasforma"
-        Me.NumeroDocumentoTrasforma.Location = New System.Drawing.Point(327, 2422)
-        Me.NumeroDocumentoTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NumeroDocumentoTrasforma)
-        '
-        'DataDocumentoTrasforma
-        '
-        Me.DataDocumentoTrasforma.Name = "DataDocumentoTrasforma"
-        Me.DataDocumentoTrasforma.Location = New System.Drawing.Point(441, 2422)
-        Me.DataDocumentoTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataDocumentoTrasforma)
-        '
-        'CodiceDocumentoTrasforma
-        '
-        Me.CodiceDocumentoTrasforma.Name = "CodiceDocumentoTrasforma"
-        Me.CodiceDocumentoTrasforma.Location = New System.Drawing.Point(555, 2422)
-        Me.CodiceDocumentoTrasforma.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceDocumentoTrasforma)
-        '
-        'TipoDocumentoTrasforma
-        '
-        Me.TipoDocumentoTrasforma.Name = "TipoDocumentoTrasforma"
-        Me.TipoDocumentoTrasforma.Location = New System.Drawing.Point(689, 2422)
-        Me.TipoDocumentoTrasforma.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoDocumentoTrasforma)
-        '
-        'AggiornaPrezziArticoli
-        '
-        Me.AggiornaPrezziArticoli.Name = "AggiornaPrezziArticoli"
-        Me.AggiornaPrezziArticoli.Location = New System.Drawing.Point(803, 2422)
-        Me.AggiornaPrezziArticoli.Size = New System.Drawing.Size(160, 22)
-        Me.AggiornaPrezziArticoli.Text = "AggiornaPrezziArticoli"
-        Me.Controls.Add(Me.AggiornaPrezziArticoli)
-        '
-        'PulisciCampiSottraiAggiungi
-        '
-        Me.PulisciCampiSottraiAggiungi.Name = "PulisciCampiSottraiAggiungi"
-        Me.PulisciCampiSottraiAggiungi.Location = New System.Drawing.Point(967, 2422)
-        Me.PulisciCampiSottraiAggiungi.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.PulisciCampiSottraiAggiungi)
-        '
-        'UtilizzaScadenzeManuali
-        '
-        Me.UtilizzaScadenzeManuali.Name = "UtilizzaScadenzeManuali"
-        Me.UtilizzaScadenzeManuali.Location = New System.Drawing.Point(169, 232)
-        Me.UtilizzaScadenzeManuali.Size = New System.Drawing.Size(160, 22)
-        Me.UtilizzaScadenzeManuali.Text = "UtilizzaScadenzeManuali"
-        Me.TabPagePagamento.Controls.Add(Me.UtilizzaScadenzeManuali)
-        '
-        'IncollaAnagrafica
-        '
-        Me.IncollaAnagrafica.Name = "IncollaAnagrafica"
-        Me.IncollaAnagrafica.Location = New System.Drawing.Point(995, 2422)
-        Me.IncollaAnagrafica.Size = New System.Drawing.Size(90, 25)
-        Me.IncollaAnagrafica.Text = "IncollaAnagrafica"
-        Me.Controls.Add(Me.IncollaAnagrafica)
-        '
-        'AnnullaIncolla
-        '
-        Me.AnnullaIncolla.Name = "AnnullaIncolla"
-        Me.AnnullaIncolla.Location = New System.Drawing.Point(1089, 2422)
-        Me.AnnullaIncolla.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.AnnullaIncolla)
-        '
-        'NascondiPrezzoDiAcquisto
-        '
-        Me.NascondiPrezzoDiAcquisto.Name = "NascondiPrezzoDiAcquisto"
-        Me.NascondiPrezzoDiAcquisto.Location = New System.Drawing.Point(5, 2451)
-        Me.NascondiPrezzoDiAcquisto.Size = New System.Drawing.Size(160, 22)
-        Me.NascondiPrezzoDiAcquisto.Text = "NascondiPrezzoDiAcquisto"
-        Me.Controls.Add(Me.NascondiPrezzoDiAcquisto)
-        '
-        'DescrizioneBancaCliente
-        '
-        Me.DescrizioneBancaCliente.Name = "DescrizioneBancaCliente"
-        Me.DescrizioneBancaCliente.Location = New System.Drawing.Point(119, 34)
-        Me.DescrizioneBancaCliente.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBancaCliente.Controls.Add(Me.DescrizioneBancaCliente)
-        '
-        'AgenziaBancaCliente
-        '
-        Me.AgenziaBancaCliente.Name = "AgenziaBancaCliente"
-        Me.AgenziaBancaCliente.Location = New System.Drawing.Point(233, 34)
-        Me.AgenziaBancaCliente.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBancaCliente.Controls.Add(Me.AgenziaBancaCliente)
-        '
-        'IbanBancaCliente
-        '
-        Me.IbanBancaCliente.Name = "IbanBancaCliente"
-        Me.IbanBancaCliente.Location = New System.Drawing.Point(347, 34)
-        Me.IbanBancaCliente.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBancaCliente.Controls.Add(Me.IbanBancaCliente)
-        '
-        'BicBancaCliente
-        '
-        Me.BicBancaCliente.Name = "BicBancaCliente"
-        Me.BicBancaCliente.Location = New System.Drawing.Point(461, 34)
-        Me.BicBancaCliente.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBancaCliente.Controls.Add(Me.BicBancaCliente)
-        '
-        'NoteBancaCliente
-        '
-        Me.NoteBancaCliente.Name = "NoteBancaCliente"
-        Me.NoteBancaCliente.Location = New System.Drawing.Point(5, 61)
-        Me.NoteBancaCliente.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBancaCliente.Controls.Add(Me.NoteBancaCliente)
-        '
-        'Label76
-        '
-        Me.Label76.Name = "Label76"
-        Me.Label76.Location = New System.Drawing.Point(169, 2451)
-        Me.Label76.Size = New System.Drawing.Size(110, 20)
-        Me.Label76.Text = "Label76"
-        Me.Label76.AutoSize = False
-        Me.Controls.Add(Me.Label76)
-        '
-        'Label84
-        '
-        Me.Label84.Name = "Label84"
-        Me.Label84.Location = New System.Drawing.Point(283, 2451)
-        Me.Label84.Size = New System.Drawing.Size(110, 20)
-        Me.Label84.Text = "Label84"
-        Me.Label84.AutoSize = False
-        Me.Controls.Add(Me.Label84)
-        '
-        'Doc
-        '
-        Me.Doc.Name = "Doc"
-        Me.Doc.Location = New System.Drawing.Point(397, 2451)
-        Me.Doc.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Doc)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(10, 25)
+        Me.Label2.Size = New System.Drawing.Size(90, 15)
+        Me.Label2.Text = "Documento"
+        Me.Label2.AutoSize = False
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.Label2)
         '
         'DocTrasforma
         '
         Me.DocTrasforma.Name = "DocTrasforma"
-        Me.DocTrasforma.Location = New System.Drawing.Point(531, 2451)
-        Me.DocTrasforma.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DocTrasforma)
+        Me.DocTrasforma.Location = New System.Drawing.Point(104, 22)
+        Me.DocTrasforma.Size = New System.Drawing.Size(250, 23)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.DocTrasforma)
         '
-        'GroupBoxInfoAnagrafica
+        'CodiceDocumentoTrasforma
         '
-        Me.GroupBoxInfoAnagrafica.Name = "GroupBoxInfoAnagrafica"
-        Me.GroupBoxInfoAnagrafica.Location = New System.Drawing.Point(665, 2451)
-        Me.GroupBoxInfoAnagrafica.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxInfoAnagrafica.Text = "GroupBoxInfoAnagrafica"
-        Me.Controls.Add(Me.GroupBoxInfoAnagrafica)
+        Me.CodiceDocumentoTrasforma.Name = "CodiceDocumentoTrasforma"
+        Me.CodiceDocumentoTrasforma.Location = New System.Drawing.Point(358, 22)
+        Me.CodiceDocumentoTrasforma.Size = New System.Drawing.Size(70, 23)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.CodiceDocumentoTrasforma)
         '
-        'LabelCodiceIvaAssociatoAnagrafica
+        'TipoDocumentoTrasforma
         '
-        Me.LabelCodiceIvaAssociatoAnagrafica.Name = "LabelCodiceIvaAssociatoAnagrafica"
-        Me.LabelCodiceIvaAssociatoAnagrafica.Location = New System.Drawing.Point(889, 2451)
-        Me.LabelCodiceIvaAssociatoAnagrafica.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceIvaAssociatoAnagrafica.Text = "CodiceIvaAssociatoAnagrafica"
-        Me.LabelCodiceIvaAssociatoAnagrafica.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceIvaAssociatoAnagrafica)
+        Me.TipoDocumentoTrasforma.Name = "TipoDocumentoTrasforma"
+        Me.TipoDocumentoTrasforma.Location = New System.Drawing.Point(432, 22)
+        Me.TipoDocumentoTrasforma.Size = New System.Drawing.Size(116, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.TipoDocumentoTrasforma)
         '
-        'InformazioniRiferimento
+        'Label3
         '
-        Me.InformazioniRiferimento.Name = "InformazioniRiferimento"
-        Me.InformazioniRiferimento.Location = New System.Drawing.Point(1003, 2451)
-        Me.InformazioniRiferimento.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.InformazioniRiferimento)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(10, 53)
+        Me.Label3.Size = New System.Drawing.Size(90, 15)
+        Me.Label3.Text = "N° / Serie / Data"
+        Me.Label3.AutoSize = False
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.Label3)
         '
-        'GroupBoxAgente
+        'NumeroDocumentoTrasforma
         '
-        Me.GroupBoxAgente.Name = "GroupBoxAgente"
-        Me.GroupBoxAgente.Location = New System.Drawing.Point(1031, 2451)
-        Me.GroupBoxAgente.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxAgente.Text = "GroupBoxAgente"
-        Me.Controls.Add(Me.GroupBoxAgente)
+        Me.NumeroDocumentoTrasforma.Name = "NumeroDocumentoTrasforma"
+        Me.NumeroDocumentoTrasforma.Location = New System.Drawing.Point(104, 50)
+        Me.NumeroDocumentoTrasforma.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.NumeroDocumentoTrasforma)
         '
-        'CodiceAgente
+        'SerieDocumentoTrasforma
         '
-        Me.CodiceAgente.Name = "CodiceAgente"
-        Me.CodiceAgente.Location = New System.Drawing.Point(5, 2495)
-        Me.CodiceAgente.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceAgente)
+        Me.SerieDocumentoTrasforma.Name = "SerieDocumentoTrasforma"
+        Me.SerieDocumentoTrasforma.Location = New System.Drawing.Point(178, 50)
+        Me.SerieDocumentoTrasforma.Size = New System.Drawing.Size(40, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.SerieDocumentoTrasforma)
         '
-        'Agente
+        'DataDocumentoTrasforma
         '
-        Me.Agente.Name = "Agente"
-        Me.Agente.Location = New System.Drawing.Point(139, 2495)
-        Me.Agente.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Agente)
+        Me.DataDocumentoTrasforma.Name = "DataDocumentoTrasforma"
+        Me.DataDocumentoTrasforma.Location = New System.Drawing.Point(222, 50)
+        Me.DataDocumentoTrasforma.Size = New System.Drawing.Size(90, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.DataDocumentoTrasforma)
         '
-        'PercentualeProvvigioneAgente
+        'Label4
         '
-        Me.PercentualeProvvigioneAgente.Name = "PercentualeProvvigioneAgente"
-        Me.PercentualeProvvigioneAgente.Location = New System.Drawing.Point(273, 2495)
-        Me.PercentualeProvvigioneAgente.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeProvvigioneAgente)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Location = New System.Drawing.Point(10, 81)
+        Me.Label4.Size = New System.Drawing.Size(90, 15)
+        Me.Label4.Text = "Numerazione"
+        Me.Label4.AutoSize = False
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.Label4)
         '
-        'BloccaData
+        'GruppoNumerazioneTrasforma
         '
-        Me.BloccaData.Name = "BloccaData"
-        Me.BloccaData.Location = New System.Drawing.Point(387, 2495)
-        Me.BloccaData.Size = New System.Drawing.Size(160, 22)
-        Me.BloccaData.Text = "BloccaData"
-        Me.Controls.Add(Me.BloccaData)
+        Me.GruppoNumerazioneTrasforma.Name = "GruppoNumerazioneTrasforma"
+        Me.GruppoNumerazioneTrasforma.Location = New System.Drawing.Point(104, 78)
+        Me.GruppoNumerazioneTrasforma.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.GruppoNumerazioneTrasforma)
         '
-        'LabelAnnoNumerazione
+        'TipoDocumentoFatturaElettronicaTrasforma
         '
-        Me.LabelAnnoNumerazione.Name = "LabelAnnoNumerazione"
-        Me.LabelAnnoNumerazione.Location = New System.Drawing.Point(551, 2495)
-        Me.LabelAnnoNumerazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelAnnoNumerazione.Text = ""
-        Me.LabelAnnoNumerazione.AutoSize = False
-        Me.LabelAnnoNumerazione.Visible = False
-        Me.Controls.Add(Me.LabelAnnoNumerazione)
+        Me.TipoDocumentoFatturaElettronicaTrasforma.Name = "TipoDocumentoFatturaElettronicaTrasforma"
+        Me.TipoDocumentoFatturaElettronicaTrasforma.Location = New System.Drawing.Point(178, 78)
+        Me.TipoDocumentoFatturaElettronicaTrasforma.Size = New System.Drawing.Size(134, 21)
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.TipoDocumentoFatturaElettronicaTrasforma)
         '
-        'CercaInQualunqueParte
+        'TipoFatturaElettronicaSemplificataTrasforma
         '
-        Me.CercaInQualunqueParte.Name = "CercaInQualunqueParte"
-        Me.CercaInQualunqueParte.Location = New System.Drawing.Point(665, 2495)
-        Me.CercaInQualunqueParte.Size = New System.Drawing.Size(140, 22)
-        Me.CercaInQualunqueParte.Text = "CercaInQualunqueParte"
-        Me.Controls.Add(Me.CercaInQualunqueParte)
+        Me.TipoFatturaElettronicaSemplificataTrasforma.Name = "TipoFatturaElettronicaSemplificataTrasforma"
+        Me.TipoFatturaElettronicaSemplificataTrasforma.Location = New System.Drawing.Point(104, 104)
+        Me.TipoFatturaElettronicaSemplificataTrasforma.Size = New System.Drawing.Size(300, 20)
+        Me.TipoFatturaElettronicaSemplificataTrasforma.Text = "Fattura elettronica semplificata"
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.TipoFatturaElettronicaSemplificataTrasforma)
         '
-        'CercaIniziali
+        'ImpostaComeFatturato
         '
-        Me.CercaIniziali.Name = "CercaIniziali"
-        Me.CercaIniziali.Location = New System.Drawing.Point(809, 2495)
-        Me.CercaIniziali.Size = New System.Drawing.Size(140, 22)
-        Me.CercaIniziali.Text = "CercaIniziali"
-        Me.Controls.Add(Me.CercaIniziali)
+        Me.ImpostaComeFatturato.Name = "ImpostaComeFatturato"
+        Me.ImpostaComeFatturato.Location = New System.Drawing.Point(104, 126)
+        Me.ImpostaComeFatturato.Size = New System.Drawing.Size(300, 20)
+        Me.ImpostaComeFatturato.Text = "Imposta il documento di partenza come fatturato"
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.ImpostaComeFatturato)
         '
-        'VisualizzaSeriali
+        'AggiornaPrezziArticoli
         '
-        Me.VisualizzaSeriali.Name = "VisualizzaSeriali"
-        Me.VisualizzaSeriali.Location = New System.Drawing.Point(953, 2495)
-        Me.VisualizzaSeriali.Size = New System.Drawing.Size(160, 22)
-        Me.VisualizzaSeriali.Text = "VisualizzaSeriali"
-        Me.Controls.Add(Me.VisualizzaSeriali)
+        Me.AggiornaPrezziArticoli.Name = "AggiornaPrezziArticoli"
+        Me.AggiornaPrezziArticoli.Location = New System.Drawing.Point(104, 148)
+        Me.AggiornaPrezziArticoli.Size = New System.Drawing.Size(300, 20)
+        Me.AggiornaPrezziArticoli.Text = "Aggiorna i prezzi degli articoli"
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.AggiornaPrezziArticoli)
         '
-        'IndiceDestinazione
+        'Trasforma
         '
-        Me.IndiceDestinazione.Name = "IndiceDestinazione"
-        Me.IndiceDestinazione.Location = New System.Drawing.Point(1117, 2495)
-        Me.IndiceDestinazione.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IndiceDestinazione)
+        Me.Trasforma.Name = "Trasforma"
+        Me.Trasforma.Location = New System.Drawing.Point(104, 176)
+        Me.Trasforma.Size = New System.Drawing.Size(120, 25)
+        Me.Trasforma.Text = "Trasforma »"
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.Trasforma)
         '
-        'GroupBoxVuotoPagamenti
+        'ChiudiGeneraDocumento
         '
-        Me.GroupBoxVuotoPagamenti.Name = "GroupBoxVuotoPagamenti"
-        Me.GroupBoxVuotoPagamenti.Location = New System.Drawing.Point(333, 232)
-        Me.GroupBoxVuotoPagamenti.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxVuotoPagamenti.Text = "GroupBoxVuotoPagamenti"
-        Me.TabPagePagamento.Controls.Add(Me.GroupBoxVuotoPagamenti)
+        Me.ChiudiGeneraDocumento.Name = "ChiudiGeneraDocumento"
+        Me.ChiudiGeneraDocumento.Location = New System.Drawing.Point(228, 176)
+        Me.ChiudiGeneraDocumento.Size = New System.Drawing.Size(90, 25)
+        Me.ChiudiGeneraDocumento.Text = "Chiudi"
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.ChiudiGeneraDocumento)
         '
-        'LabelSelezionaPagamento
+        'ImmagineGeneraDocumento0
         '
-        Me.LabelSelezionaPagamento.Name = "LabelSelezionaPagamento"
-        Me.LabelSelezionaPagamento.Location = New System.Drawing.Point(5, 276)
-        Me.LabelSelezionaPagamento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelSelezionaPagamento.Text = "SelezionaPagamento"
-        Me.LabelSelezionaPagamento.AutoSize = False
-        Me.TabPagePagamento.Controls.Add(Me.LabelSelezionaPagamento)
+        Me.ImmagineGeneraDocumento0.Name = "ImmagineGeneraDocumento0"
+        Me.ImmagineGeneraDocumento0.Location = New System.Drawing.Point(500, 176)
+        Me.ImmagineGeneraDocumento0.Size = New System.Drawing.Size(20, 20)
+        Me.ImmagineGeneraDocumento0.Visible = False
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.ImmagineGeneraDocumento0)
         '
-        'PagamentoAcconto
+        'ImmagineGeneraDocumento1
         '
-        Me.PagamentoAcconto.Name = "PagamentoAcconto"
-        Me.PagamentoAcconto.Location = New System.Drawing.Point(5, 2522)
-        Me.PagamentoAcconto.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.PagamentoAcconto)
+        Me.ImmagineGeneraDocumento1.Name = "ImmagineGeneraDocumento1"
+        Me.ImmagineGeneraDocumento1.Location = New System.Drawing.Point(524, 176)
+        Me.ImmagineGeneraDocumento1.Size = New System.Drawing.Size(20, 20)
+        Me.ImmagineGeneraDocumento1.Visible = False
+        Me.GroupBoxTrasformaIn.Controls.Add(Me.ImmagineGeneraDocumento1)
         '
-        'CodicePagamentoAcconto
+        'GroupBoxParametriDocumento
         '
-        Me.CodicePagamentoAcconto.Name = "CodicePagamentoAcconto"
-        Me.CodicePagamentoAcconto.Location = New System.Drawing.Point(139, 2522)
-        Me.CodicePagamentoAcconto.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodicePagamentoAcconto)
+        Me.GroupBoxParametriDocumento.Name = "GroupBoxParametriDocumento"
+        Me.GroupBoxParametriDocumento.Location = New System.Drawing.Point(497, 54)
+        Me.GroupBoxParametriDocumento.Size = New System.Drawing.Size(558, 214)
+        Me.GroupBoxParametriDocumento.Text = "Parametri del documento"
+        Me.GroupBoxParametriDocumento.Visible = False
+        Me.GroupBoxParametriDocumento.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxParametriDocumento)
         '
-        'TabPageRiferimenti
+        'DaTerzi
         '
-        Me.TabPageRiferimenti.Name = "TabPageRiferimenti"
-        Me.TabPageRiferimenti.Text = "Riferimenti"
-        Me.TabPageRiferimenti.AutoScroll = True
+        Me.DaTerzi.Name = "DaTerzi"
+        Me.DaTerzi.Location = New System.Drawing.Point(8, 16)
+        Me.DaTerzi.Size = New System.Drawing.Size(108, 20)
+        Me.DaTerzi.Text = "Da terzi"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.DaTerzi)
         '
-        'GroupBox15
+        'DocumentoACliente
         '
-        Me.GroupBox15.Name = "GroupBox15"
-        Me.GroupBox15.Location = New System.Drawing.Point(253, 2522)
-        Me.GroupBox15.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox15.Text = "GroupBox15"
-        Me.Controls.Add(Me.GroupBox15)
+        Me.DocumentoACliente.Name = "DocumentoACliente"
+        Me.DocumentoACliente.Location = New System.Drawing.Point(117, 16)
+        Me.DocumentoACliente.Size = New System.Drawing.Size(108, 20)
+        Me.DocumentoACliente.Text = "A cliente"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.DocumentoACliente)
         '
-        'PanelInserimentoManualeScadenze
+        'DocumentoAFornitore
         '
-        Me.PanelInserimentoManualeScadenze.Name = "PanelInserimentoManualeScadenze"
-        Me.PanelInserimentoManualeScadenze.Location = New System.Drawing.Point(119, 276)
-        Me.PanelInserimentoManualeScadenze.Size = New System.Drawing.Size(220, 40)
-        Me.PanelInserimentoManualeScadenze.Text = "PanelInserimentoManualeScadenze"
-        Me.TabPagePagamento.Controls.Add(Me.PanelInserimentoManualeScadenze)
+        Me.DocumentoAFornitore.Name = "DocumentoAFornitore"
+        Me.DocumentoAFornitore.Location = New System.Drawing.Point(226, 16)
+        Me.DocumentoAFornitore.Size = New System.Drawing.Size(108, 20)
+        Me.DocumentoAFornitore.Text = "A fornitore"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.DocumentoAFornitore)
         '
-        'DataScadenza
+        'CreaCredito
         '
-        Me.DataScadenza.Name = "DataScadenza"
-        Me.DataScadenza.Location = New System.Drawing.Point(343, 276)
-        Me.DataScadenza.Size = New System.Drawing.Size(110, 23)
-        Me.TabPagePagamento.Controls.Add(Me.DataScadenza)
+        Me.CreaCredito.Name = "CreaCredito"
+        Me.CreaCredito.Location = New System.Drawing.Point(335, 16)
+        Me.CreaCredito.Size = New System.Drawing.Size(108, 20)
+        Me.CreaCredito.Text = "Crea credito"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.CreaCredito)
         '
-        'InserisciScadenza
+        'CreaDebito
         '
-        Me.InserisciScadenza.Name = "InserisciScadenza"
-        Me.InserisciScadenza.Location = New System.Drawing.Point(457, 276)
-        Me.InserisciScadenza.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciScadenza.Text = "InserisciScadenza"
-        Me.TabPagePagamento.Controls.Add(Me.InserisciScadenza)
+        Me.CreaDebito.Name = "CreaDebito"
+        Me.CreaDebito.Location = New System.Drawing.Point(444, 16)
+        Me.CreaDebito.Size = New System.Drawing.Size(108, 20)
+        Me.CreaDebito.Text = "Crea debito"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.CreaDebito)
         '
-        'ImportoScadenza
+        'Carica
         '
-        Me.ImportoScadenza.Name = "ImportoScadenza"
-        Me.ImportoScadenza.Location = New System.Drawing.Point(5, 320)
-        Me.ImportoScadenza.Size = New System.Drawing.Size(110, 23)
-        Me.TabPagePagamento.Controls.Add(Me.ImportoScadenza)
+        Me.Carica.Name = "Carica"
+        Me.Carica.Location = New System.Drawing.Point(8, 36)
+        Me.Carica.Size = New System.Drawing.Size(108, 20)
+        Me.Carica.Text = "Carica"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Carica)
         '
-        'AnnullaSelezioneScadenza
+        'Scarica
         '
-        Me.AnnullaSelezioneScadenza.Name = "AnnullaSelezioneScadenza"
-        Me.AnnullaSelezioneScadenza.Location = New System.Drawing.Point(119, 320)
-        Me.AnnullaSelezioneScadenza.Size = New System.Drawing.Size(90, 25)
-        Me.AnnullaSelezioneScadenza.Text = "AnnullaSelezioneScadenza"
-        Me.TabPagePagamento.Controls.Add(Me.AnnullaSelezioneScadenza)
+        Me.Scarica.Name = "Scarica"
+        Me.Scarica.Location = New System.Drawing.Point(117, 36)
+        Me.Scarica.Size = New System.Drawing.Size(108, 20)
+        Me.Scarica.Text = "Scarica"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Scarica)
         '
-        'CancellaScadenzeVisualizzate
+        'Impegna
         '
-        Me.CancellaScadenzeVisualizzate.Name = "CancellaScadenzeVisualizzate"
-        Me.CancellaScadenzeVisualizzate.Location = New System.Drawing.Point(213, 320)
-        Me.CancellaScadenzeVisualizzate.Size = New System.Drawing.Size(90, 25)
-        Me.CancellaScadenzeVisualizzate.Text = "CancellaScadenzeVisualizzate"
-        Me.TabPagePagamento.Controls.Add(Me.CancellaScadenzeVisualizzate)
+        Me.Impegna.Name = "Impegna"
+        Me.Impegna.Location = New System.Drawing.Point(226, 36)
+        Me.Impegna.Size = New System.Drawing.Size(108, 20)
+        Me.Impegna.Text = "Impegna"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Impegna)
         '
-        'GroupBoxBancaPropria
+        'OrdinaPerCliente
         '
-        Me.GroupBoxBancaPropria.Name = "GroupBoxBancaPropria"
-        Me.GroupBoxBancaPropria.Location = New System.Drawing.Point(213, 34)
-        Me.GroupBoxBancaPropria.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxBancaPropria.Text = "GroupBoxBancaPropria"
-        Me.TabPageBanca.Controls.Add(Me.GroupBoxBancaPropria)
+        Me.OrdinaPerCliente.Name = "OrdinaPerCliente"
+        Me.OrdinaPerCliente.Location = New System.Drawing.Point(335, 36)
+        Me.OrdinaPerCliente.Size = New System.Drawing.Size(108, 20)
+        Me.OrdinaPerCliente.Text = "Ordina cliente"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.OrdinaPerCliente)
         '
-        'GroupBoxBancaCliente
+        'OrdinaAFornitore
         '
-        Me.GroupBoxBancaCliente.Name = "GroupBoxBancaCliente"
-        Me.GroupBoxBancaCliente.Location = New System.Drawing.Point(119, 61)
-        Me.GroupBoxBancaCliente.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxBancaCliente.Text = "GroupBoxBancaCliente"
-        Me.TabPageBancaCliente.Controls.Add(Me.GroupBoxBancaCliente)
+        Me.OrdinaAFornitore.Name = "OrdinaAFornitore"
+        Me.OrdinaAFornitore.Location = New System.Drawing.Point(444, 36)
+        Me.OrdinaAFornitore.Size = New System.Drawing.Size(108, 20)
+        Me.OrdinaAFornitore.Text = "Ordina fornit."
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.OrdinaAFornitore)
+        '
+        'Evaso
+        '
+        Me.Evaso.Name = "Evaso"
+        Me.Evaso.Location = New System.Drawing.Point(8, 56)
+        Me.Evaso.Size = New System.Drawing.Size(108, 20)
+        Me.Evaso.Text = "Evaso"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Evaso)
+        '
+        'Agenti
+        '
+        Me.Agenti.Name = "Agenti"
+        Me.Agenti.Location = New System.Drawing.Point(117, 56)
+        Me.Agenti.Size = New System.Drawing.Size(108, 20)
+        Me.Agenti.Text = "Agenti"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Agenti)
+        '
+        'EsportazioneXML
+        '
+        Me.EsportazioneXML.Name = "EsportazioneXML"
+        Me.EsportazioneXML.Location = New System.Drawing.Point(226, 56)
+        Me.EsportazioneXML.Size = New System.Drawing.Size(108, 20)
+        Me.EsportazioneXML.Text = "Fatt. elettr."
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.EsportazioneXML)
+        '
+        'TipoFatturaElettronicaSemplificata
+        '
+        Me.TipoFatturaElettronicaSemplificata.Name = "TipoFatturaElettronicaSemplificata"
+        Me.TipoFatturaElettronicaSemplificata.Location = New System.Drawing.Point(335, 56)
+        Me.TipoFatturaElettronicaSemplificata.Size = New System.Drawing.Size(108, 20)
+        Me.TipoFatturaElettronicaSemplificata.Text = "F.E. sempl."
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.TipoFatturaElettronicaSemplificata)
+        '
+        'DatiAccompagnatori
+        '
+        Me.DatiAccompagnatori.Name = "DatiAccompagnatori"
+        Me.DatiAccompagnatori.Location = New System.Drawing.Point(444, 56)
+        Me.DatiAccompagnatori.Size = New System.Drawing.Size(108, 20)
+        Me.DatiAccompagnatori.Text = "Trasporto"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.DatiAccompagnatori)
+        '
+        'Lotti
+        '
+        Me.Lotti.Name = "Lotti"
+        Me.Lotti.Location = New System.Drawing.Point(8, 76)
+        Me.Lotti.Size = New System.Drawing.Size(108, 20)
+        Me.Lotti.Text = "Lotti"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Lotti)
+        '
+        'Seriali
+        '
+        Me.Seriali.Name = "Seriali"
+        Me.Seriali.Location = New System.Drawing.Point(117, 76)
+        Me.Seriali.Size = New System.Drawing.Size(108, 20)
+        Me.Seriali.Text = "Seriali"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.Seriali)
+        '
+        'CreaAutomaticamenteLotto
+        '
+        Me.CreaAutomaticamenteLotto.Name = "CreaAutomaticamenteLotto"
+        Me.CreaAutomaticamenteLotto.Location = New System.Drawing.Point(226, 76)
+        Me.CreaAutomaticamenteLotto.Size = New System.Drawing.Size(108, 20)
+        Me.CreaAutomaticamenteLotto.Text = "Crea lotto"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.CreaAutomaticamenteLotto)
+        '
+        'CreaAutomaticamenteAnagraficaArticolo
+        '
+        Me.CreaAutomaticamenteAnagraficaArticolo.Name = "CreaAutomaticamenteAnagraficaArticolo"
+        Me.CreaAutomaticamenteAnagraficaArticolo.Location = New System.Drawing.Point(335, 76)
+        Me.CreaAutomaticamenteAnagraficaArticolo.Size = New System.Drawing.Size(108, 20)
+        Me.CreaAutomaticamenteAnagraficaArticolo.Text = "Crea articolo"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.CreaAutomaticamenteAnagraficaArticolo)
+        '
+        'InserisciCodiceArticoloFornitore
+        '
+        Me.InserisciCodiceArticoloFornitore.Name = "InserisciCodiceArticoloFornitore"
+        Me.InserisciCodiceArticoloFornitore.Location = New System.Drawing.Point(444, 76)
+        Me.InserisciCodiceArticoloFornitore.Size = New System.Drawing.Size(108, 20)
+        Me.InserisciCodiceArticoloFornitore.Text = "Cod. fornitore"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.InserisciCodiceArticoloFornitore)
+        '
+        'AbilitaMessaggioFineDocumento
+        '
+        Me.AbilitaMessaggioFineDocumento.Name = "AbilitaMessaggioFineDocumento"
+        Me.AbilitaMessaggioFineDocumento.Location = New System.Drawing.Point(8, 96)
+        Me.AbilitaMessaggioFineDocumento.Size = New System.Drawing.Size(108, 20)
+        Me.AbilitaMessaggioFineDocumento.Text = "Msg. finale"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.AbilitaMessaggioFineDocumento)
+        '
+        'ModelloX
+        '
+        Me.ModelloX.Name = "ModelloX"
+        Me.ModelloX.Location = New System.Drawing.Point(117, 96)
+        Me.ModelloX.Size = New System.Drawing.Size(108, 20)
+        Me.ModelloX.Text = "Semplificato"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.ModelloX)
+        '
+        'IvaInclusa
+        '
+        Me.IvaInclusa.Name = "IvaInclusa"
+        Me.IvaInclusa.Location = New System.Drawing.Point(226, 96)
+        Me.IvaInclusa.Size = New System.Drawing.Size(108, 20)
+        Me.IvaInclusa.Text = "IVA inclusa"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.IvaInclusa)
+        '
+        'EsistenzaProvvigioniPerGruppo
+        '
+        Me.EsistenzaProvvigioniPerGruppo.Name = "EsistenzaProvvigioniPerGruppo"
+        Me.EsistenzaProvvigioniPerGruppo.Location = New System.Drawing.Point(335, 96)
+        Me.EsistenzaProvvigioniPerGruppo.Size = New System.Drawing.Size(108, 20)
+        Me.EsistenzaProvvigioniPerGruppo.Text = "Provv. gruppo"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.EsistenzaProvvigioniPerGruppo)
+        '
+        'ImpostaDocumentoComePagato
+        '
+        Me.ImpostaDocumentoComePagato.Name = "ImpostaDocumentoComePagato"
+        Me.ImpostaDocumentoComePagato.Location = New System.Drawing.Point(444, 96)
+        Me.ImpostaDocumentoComePagato.Size = New System.Drawing.Size(108, 20)
+        Me.ImpostaDocumentoComePagato.Text = "Già pagato"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.ImpostaDocumentoComePagato)
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Location = New System.Drawing.Point(6, 118)
+        Me.GroupBox1.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox1.Text = "Tipologia"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox1)
+        '
+        'TipologiaParametriDocumento
+        '
+        Me.TipologiaParametriDocumento.Name = "TipologiaParametriDocumento"
+        Me.TipologiaParametriDocumento.Location = New System.Drawing.Point(4, 17)
+        Me.TipologiaParametriDocumento.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox1.Controls.Add(Me.TipologiaParametriDocumento)
+        '
+        'GroupBox7
+        '
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Location = New System.Drawing.Point(97, 118)
+        Me.GroupBox7.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox7.Text = "Credito/debito"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox7)
+        '
+        'CreaCreditoDebito
+        '
+        Me.CreaCreditoDebito.Name = "CreaCreditoDebito"
+        Me.CreaCreditoDebito.Location = New System.Drawing.Point(4, 17)
+        Me.CreaCreditoDebito.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox7.Controls.Add(Me.CreaCreditoDebito)
+        '
+        'GroupBox10
+        '
+        Me.GroupBox10.Name = "GroupBox10"
+        Me.GroupBox10.Location = New System.Drawing.Point(188, 118)
+        Me.GroupBox10.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox10.Text = "Modello"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox10)
+        '
+        'ModelloDocumento
+        '
+        Me.ModelloDocumento.Name = "ModelloDocumento"
+        Me.ModelloDocumento.Location = New System.Drawing.Point(4, 17)
+        Me.ModelloDocumento.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox10.Controls.Add(Me.ModelloDocumento)
         '
         'GroupBox16
         '
         Me.GroupBox16.Name = "GroupBox16"
-        Me.GroupBox16.Location = New System.Drawing.Point(477, 2522)
-        Me.GroupBox16.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox16.Text = "GroupBox16"
-        Me.Controls.Add(Me.GroupBox16)
+        Me.GroupBox16.Location = New System.Drawing.Point(279, 118)
+        Me.GroupBox16.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox16.Text = "Formato"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox16)
         '
-        'GrigliaRiferimenti
+        'FormatoStampa
         '
-        Me.GrigliaRiferimenti.Name = "GrigliaRiferimenti"
-        Me.GrigliaRiferimenti.Location = New System.Drawing.Point(5, 34)
-        Me.GrigliaRiferimenti.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaRiferimenti.AllowUserToAddRows = False
-        Me.GrigliaRiferimenti.RowHeadersWidth = 24
-        Me.TabPageRiferimenti.Controls.Add(Me.GrigliaRiferimenti)
+        Me.FormatoStampa.Name = "FormatoStampa"
+        Me.FormatoStampa.Location = New System.Drawing.Point(4, 17)
+        Me.FormatoStampa.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox16.Controls.Add(Me.FormatoStampa)
         '
-        'InserisciRiferimento
+        'GroupBox28
         '
-        Me.InserisciRiferimento.Name = "InserisciRiferimento"
-        Me.InserisciRiferimento.Location = New System.Drawing.Point(5, 188)
-        Me.InserisciRiferimento.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciRiferimento.Text = "InserisciRiferimento"
-        Me.TabPageRiferimenti.Controls.Add(Me.InserisciRiferimento)
+        Me.GroupBox28.Name = "GroupBox28"
+        Me.GroupBox28.Location = New System.Drawing.Point(370, 118)
+        Me.GroupBox28.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox28.Text = "Registro IVA"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox28)
         '
-        'NumeroDocumentoRiferimento
+        'RegistroIva
         '
-        Me.NumeroDocumentoRiferimento.Name = "NumeroDocumentoRiferimento"
-        Me.NumeroDocumentoRiferimento.Location = New System.Drawing.Point(99, 188)
-        Me.NumeroDocumentoRiferimento.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageRiferimenti.Controls.Add(Me.NumeroDocumentoRiferimento)
+        Me.RegistroIva.Name = "RegistroIva"
+        Me.RegistroIva.Location = New System.Drawing.Point(4, 17)
+        Me.RegistroIva.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox28.Controls.Add(Me.RegistroIva)
         '
-        'DataDocumentoRiferimento
+        'GroupBox34
         '
-        Me.DataDocumentoRiferimento.Name = "DataDocumentoRiferimento"
-        Me.DataDocumentoRiferimento.Location = New System.Drawing.Point(213, 188)
-        Me.DataDocumentoRiferimento.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageRiferimenti.Controls.Add(Me.DataDocumentoRiferimento)
+        Me.GroupBox34.Name = "GroupBox34"
+        Me.GroupBox34.Location = New System.Drawing.Point(461, 118)
+        Me.GroupBox34.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox34.Text = "Numerazione"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox34)
         '
-        'RiferimentoDocumento
+        'GruppoNumerazione
         '
-        Me.RiferimentoDocumento.Name = "RiferimentoDocumento"
-        Me.RiferimentoDocumento.Location = New System.Drawing.Point(327, 188)
-        Me.RiferimentoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageRiferimenti.Controls.Add(Me.RiferimentoDocumento)
+        Me.GruppoNumerazione.Name = "GruppoNumerazione"
+        Me.GruppoNumerazione.Location = New System.Drawing.Point(4, 17)
+        Me.GruppoNumerazione.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox34.Controls.Add(Me.GruppoNumerazione)
         '
-        'GroupBox17
+        'GroupBox38
         '
-        Me.GroupBox17.Name = "GroupBox17"
-        Me.GroupBox17.Location = New System.Drawing.Point(701, 2522)
-        Me.GroupBox17.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox17.Text = "GroupBox17"
-        Me.Controls.Add(Me.GroupBox17)
+        Me.GroupBox38.Name = "GroupBox38"
+        Me.GroupBox38.Location = New System.Drawing.Point(6, 164)
+        Me.GroupBox38.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox38.Text = "Report"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox38)
         '
-        'Label88
+        'ReportDocumento
         '
-        Me.Label88.Name = "Label88"
-        Me.Label88.Location = New System.Drawing.Point(925, 2522)
-        Me.Label88.Size = New System.Drawing.Size(110, 20)
-        Me.Label88.Text = "Label88"
-        Me.Label88.AutoSize = False
-        Me.Controls.Add(Me.Label88)
+        Me.ReportDocumento.Name = "ReportDocumento"
+        Me.ReportDocumento.Location = New System.Drawing.Point(4, 17)
+        Me.ReportDocumento.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox38.Controls.Add(Me.ReportDocumento)
         '
-        'Label87
+        'GroupBox40
         '
-        Me.Label87.Name = "Label87"
-        Me.Label87.Location = New System.Drawing.Point(1039, 2522)
-        Me.Label87.Size = New System.Drawing.Size(110, 20)
-        Me.Label87.Text = "Label87"
-        Me.Label87.AutoSize = False
-        Me.Controls.Add(Me.Label87)
+        Me.GroupBox40.Name = "GroupBox40"
+        Me.GroupBox40.Location = New System.Drawing.Point(97, 164)
+        Me.GroupBox40.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox40.Text = "Totali stampa"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox40)
         '
-        'StampaTuttiRiferimenti
+        'SezioneTotaliInStampa
         '
-        Me.StampaTuttiRiferimenti.Name = "StampaTuttiRiferimenti"
-        Me.StampaTuttiRiferimenti.Location = New System.Drawing.Point(5, 2566)
-        Me.StampaTuttiRiferimenti.Size = New System.Drawing.Size(140, 22)
-        Me.StampaTuttiRiferimenti.Text = "StampaTuttiRiferimenti"
-        Me.Controls.Add(Me.StampaTuttiRiferimenti)
+        Me.SezioneTotaliInStampa.Name = "SezioneTotaliInStampa"
+        Me.SezioneTotaliInStampa.Location = New System.Drawing.Point(4, 17)
+        Me.SezioneTotaliInStampa.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox40.Controls.Add(Me.SezioneTotaliInStampa)
         '
-        'StampaUltimoRiferimento
+        'GroupBox41
         '
-        Me.StampaUltimoRiferimento.Name = "StampaUltimoRiferimento"
-        Me.StampaUltimoRiferimento.Location = New System.Drawing.Point(149, 2566)
-        Me.StampaUltimoRiferimento.Size = New System.Drawing.Size(140, 22)
-        Me.StampaUltimoRiferimento.Text = "StampaUltimoRiferimento"
-        Me.Controls.Add(Me.StampaUltimoRiferimento)
+        Me.GroupBox41.Name = "GroupBox41"
+        Me.GroupBox41.Location = New System.Drawing.Point(188, 164)
+        Me.GroupBox41.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox41.Text = "Tipo F.E."
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox41)
         '
-        'NonStampareRiferimenti
+        'TipoDocumentoFatturaElettronica
         '
-        Me.NonStampareRiferimenti.Name = "NonStampareRiferimenti"
-        Me.NonStampareRiferimenti.Location = New System.Drawing.Point(293, 2566)
-        Me.NonStampareRiferimenti.Size = New System.Drawing.Size(140, 22)
-        Me.NonStampareRiferimenti.Text = "NonStampareRiferimenti"
-        Me.Controls.Add(Me.NonStampareRiferimenti)
+        Me.TipoDocumentoFatturaElettronica.Name = "TipoDocumentoFatturaElettronica"
+        Me.TipoDocumentoFatturaElettronica.Location = New System.Drawing.Point(4, 17)
+        Me.TipoDocumentoFatturaElettronica.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox41.Controls.Add(Me.TipoDocumentoFatturaElettronica)
         '
-        'LabelAgentiDisabilitato
+        'GroupBox44
         '
-        Me.LabelAgentiDisabilitato.Name = "LabelAgentiDisabilitato"
-        Me.LabelAgentiDisabilitato.Location = New System.Drawing.Point(437, 2566)
-        Me.LabelAgentiDisabilitato.Size = New System.Drawing.Size(110, 20)
-        Me.LabelAgentiDisabilitato.Text = "AgentiDisabilitato"
-        Me.LabelAgentiDisabilitato.AutoSize = False
-        Me.Controls.Add(Me.LabelAgentiDisabilitato)
+        Me.GroupBox44.Name = "GroupBox44"
+        Me.GroupBox44.Location = New System.Drawing.Point(279, 164)
+        Me.GroupBox44.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox44.Text = "Tipo pagam."
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox44)
+        '
+        'TipoPagamento
+        '
+        Me.TipoPagamento.Name = "TipoPagamento"
+        Me.TipoPagamento.Location = New System.Drawing.Point(4, 17)
+        Me.TipoPagamento.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox44.Controls.Add(Me.TipoPagamento)
+        '
+        'GroupBox46
+        '
+        Me.GroupBox46.Name = "GroupBox46"
+        Me.GroupBox46.Location = New System.Drawing.Point(370, 164)
+        Me.GroupBox46.Size = New System.Drawing.Size(89, 44)
+        Me.GroupBox46.Text = "% agente"
+        Me.GroupBoxParametriDocumento.Controls.Add(Me.GroupBox46)
+        '
+        'TipoPercentualeAgente
+        '
+        Me.TipoPercentualeAgente.Name = "TipoPercentualeAgente"
+        Me.TipoPercentualeAgente.Location = New System.Drawing.Point(4, 17)
+        Me.TipoPercentualeAgente.Size = New System.Drawing.Size(81, 21)
+        Me.GroupBox46.Controls.Add(Me.TipoPercentualeAgente)
+        '
+        'GroupBoxArticoli
+        '
+        Me.GroupBoxArticoli.Name = "GroupBoxArticoli"
+        Me.GroupBoxArticoli.Location = New System.Drawing.Point(4, 54)
+        Me.GroupBoxArticoli.Size = New System.Drawing.Size(1051, 215)
+        Me.GroupBoxArticoli.Text = "Elenco articoli"
+        Me.GroupBoxArticoli.Visible = False
+        Me.GroupBoxArticoli.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxArticoli)
+        '
+        'GrigliaArticoli
+        '
+        Me.GrigliaArticoli.Name = "GrigliaArticoli"
+        Me.GrigliaArticoli.Location = New System.Drawing.Point(6, 18)
+        Me.GrigliaArticoli.Size = New System.Drawing.Size(815, 172)
+        Me.GrigliaArticoli.AllowUserToAddRows = False
+        Me.GrigliaArticoli.RowHeadersWidth = 24
+        Me.GrigliaArticoli.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GrigliaArticoli)
+        '
+        'GroupBox14
+        '
+        Me.GroupBox14.Name = "GroupBox14"
+        Me.GroupBox14.Location = New System.Drawing.Point(826, 12)
+        Me.GroupBox14.Size = New System.Drawing.Size(219, 92)
+        Me.GroupBox14.Text = "Ricerca"
+        Me.GroupBox14.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox14)
+        '
+        'Label6
+        '
+        Me.Label6.Name = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(6, 17)
+        Me.Label6.Size = New System.Drawing.Size(70, 15)
+        Me.Label6.Text = "Codice"
+        Me.Label6.AutoSize = False
+        Me.GroupBox14.Controls.Add(Me.Label6)
+        '
+        'CodiceRic
+        '
+        Me.CodiceRic.Name = "CodiceRic"
+        Me.CodiceRic.Location = New System.Drawing.Point(78, 14)
+        Me.CodiceRic.Size = New System.Drawing.Size(135, 21)
+        Me.GroupBox14.Controls.Add(Me.CodiceRic)
+        '
+        'Label7
+        '
+        Me.Label7.Name = "Label7"
+        Me.Label7.Location = New System.Drawing.Point(6, 41)
+        Me.Label7.Size = New System.Drawing.Size(70, 15)
+        Me.Label7.Text = "Descrizione"
+        Me.Label7.AutoSize = False
+        Me.GroupBox14.Controls.Add(Me.Label7)
+        '
+        'DescrizioneRic
+        '
+        Me.DescrizioneRic.Name = "DescrizioneRic"
+        Me.DescrizioneRic.Location = New System.Drawing.Point(78, 38)
+        Me.DescrizioneRic.Size = New System.Drawing.Size(135, 21)
+        Me.GroupBox14.Controls.Add(Me.DescrizioneRic)
+        '
+        'CercaIniziali
+        '
+        Me.CercaIniziali.Name = "CercaIniziali"
+        Me.CercaIniziali.Location = New System.Drawing.Point(6, 66)
+        Me.CercaIniziali.Size = New System.Drawing.Size(70, 20)
+        Me.CercaIniziali.Text = "Iniziali"
+        Me.GroupBox14.Controls.Add(Me.CercaIniziali)
+        '
+        'CercaInQualunqueParte
+        '
+        Me.CercaInQualunqueParte.Name = "CercaInQualunqueParte"
+        Me.CercaInQualunqueParte.Location = New System.Drawing.Point(0, 0)
+        Me.CercaInQualunqueParte.Size = New System.Drawing.Size(130, 20)
+        Me.CercaInQualunqueParte.Text = "In ogni parte"
+        Me.GroupBox14.Controls.Add(Me.CercaInQualunqueParte)
+        '
+        'GroupBoxCampiRinominabili
+        '
+        Me.GroupBoxCampiRinominabili.Name = "GroupBoxCampiRinominabili"
+        Me.GroupBoxCampiRinominabili.Location = New System.Drawing.Point(826, 104)
+        Me.GroupBoxCampiRinominabili.Size = New System.Drawing.Size(219, 66)
+        Me.GroupBoxCampiRinominabili.Text = "Filtri"
+        Me.GroupBoxCampiRinominabili.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBoxCampiRinominabili)
+        '
+        'LabelCampo1
+        '
+        Me.LabelCampo1.Name = "LabelCampo1"
+        Me.LabelCampo1.Location = New System.Drawing.Point(7, 19)
+        Me.LabelCampo1.Size = New System.Drawing.Size(80, 15)
+        Me.LabelCampo1.Text = ""
+        Me.LabelCampo1.AutoSize = False
+        Me.LabelCampo1.BackColor = System.Drawing.Color.White
+        Me.LabelCampo1.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo1)
+        '
+        'Campo1
+        '
+        Me.Campo1.Name = "Campo1"
+        Me.Campo1.Location = New System.Drawing.Point(6, 16)
+        Me.Campo1.Size = New System.Drawing.Size(102, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo1)
+        '
+        'LabelCampo2
+        '
+        Me.LabelCampo2.Name = "LabelCampo2"
+        Me.LabelCampo2.Location = New System.Drawing.Point(113, 19)
+        Me.LabelCampo2.Size = New System.Drawing.Size(80, 15)
+        Me.LabelCampo2.Text = ""
+        Me.LabelCampo2.AutoSize = False
+        Me.LabelCampo2.BackColor = System.Drawing.Color.White
+        Me.LabelCampo2.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo2)
+        '
+        'Campo2
+        '
+        Me.Campo2.Name = "Campo2"
+        Me.Campo2.Location = New System.Drawing.Point(112, 16)
+        Me.Campo2.Size = New System.Drawing.Size(102, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo2)
+        '
+        'LabelCampo3
+        '
+        Me.LabelCampo3.Name = "LabelCampo3"
+        Me.LabelCampo3.Location = New System.Drawing.Point(7, 44)
+        Me.LabelCampo3.Size = New System.Drawing.Size(80, 15)
+        Me.LabelCampo3.Text = ""
+        Me.LabelCampo3.AutoSize = False
+        Me.LabelCampo3.BackColor = System.Drawing.Color.White
+        Me.LabelCampo3.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo3)
+        '
+        'Campo3
+        '
+        Me.Campo3.Name = "Campo3"
+        Me.Campo3.Location = New System.Drawing.Point(6, 41)
+        Me.Campo3.Size = New System.Drawing.Size(102, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo3)
+        '
+        'LabelCampo4
+        '
+        Me.LabelCampo4.Name = "LabelCampo4"
+        Me.LabelCampo4.Location = New System.Drawing.Point(113, 44)
+        Me.LabelCampo4.Size = New System.Drawing.Size(80, 15)
+        Me.LabelCampo4.Text = ""
+        Me.LabelCampo4.AutoSize = False
+        Me.LabelCampo4.BackColor = System.Drawing.Color.White
+        Me.LabelCampo4.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo4)
+        '
+        'Campo4
+        '
+        Me.Campo4.Name = "Campo4"
+        Me.Campo4.Location = New System.Drawing.Point(112, 41)
+        Me.Campo4.Size = New System.Drawing.Size(102, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo4)
+        '
+        'GroupBox29
+        '
+        Me.GroupBox29.Name = "GroupBox29"
+        Me.GroupBox29.Location = New System.Drawing.Point(826, 170)
+        Me.GroupBox29.Size = New System.Drawing.Size(219, 42)
+        Me.GroupBox29.Text = "Inserimento"
+        Me.GroupBox29.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox29)
+        '
+        'Label8
+        '
+        Me.Label8.Name = "Label8"
+        Me.Label8.Location = New System.Drawing.Point(4, 18)
+        Me.Label8.Size = New System.Drawing.Size(30, 15)
+        Me.Label8.Text = "Q.tà"
+        Me.Label8.AutoSize = False
+        Me.GroupBox29.Controls.Add(Me.Label8)
+        '
+        'QtaInserimentoArticoloInGriglia
+        '
+        Me.QtaInserimentoArticoloInGriglia.Name = "QtaInserimentoArticoloInGriglia"
+        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(34, 15)
+        Me.QtaInserimentoArticoloInGriglia.Size = New System.Drawing.Size(36, 21)
+        Me.GroupBox29.Controls.Add(Me.QtaInserimentoArticoloInGriglia)
+        '
+        'InserisciArticolo
+        '
+        Me.InserisciArticolo.Name = "InserisciArticolo"
+        Me.InserisciArticolo.Location = New System.Drawing.Point(74, 14)
+        Me.InserisciArticolo.Size = New System.Drawing.Size(66, 23)
+        Me.InserisciArticolo.Text = "Inserisci"
+        Me.GroupBox29.Controls.Add(Me.InserisciArticolo)
+        '
+        'AggiungiArticolo
+        '
+        Me.AggiungiArticolo.Name = "AggiungiArticolo"
+        Me.AggiungiArticolo.Location = New System.Drawing.Point(142, 14)
+        Me.AggiungiArticolo.Size = New System.Drawing.Size(72, 23)
+        Me.AggiungiArticolo.Text = "Nuovo art."
+        Me.GroupBox29.Controls.Add(Me.AggiungiArticolo)
+        '
+        'CodiceArticolo
+        '
+        Me.CodiceArticolo.Name = "CodiceArticolo"
+        Me.CodiceArticolo.Location = New System.Drawing.Point(6, 190)
+        Me.CodiceArticolo.Size = New System.Drawing.Size(100, 21)
+        Me.CodiceArticolo.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.CodiceArticolo)
+        '
+        'NascondiPrezzoDiAcquisto
+        '
+        Me.NascondiPrezzoDiAcquisto.Name = "NascondiPrezzoDiAcquisto"
+        Me.NascondiPrezzoDiAcquisto.Location = New System.Drawing.Point(680, 192)
+        Me.NascondiPrezzoDiAcquisto.Size = New System.Drawing.Size(140, 18)
+        Me.NascondiPrezzoDiAcquisto.Text = "Nascondi acquisto"
+        Me.GroupBoxArticoli.Controls.Add(Me.NascondiPrezzoDiAcquisto)
+        '
+        'InfoArticoloNonDisponibile
+        '
+        Me.InfoArticoloNonDisponibile.Name = "InfoArticoloNonDisponibile"
+        Me.InfoArticoloNonDisponibile.Location = New System.Drawing.Point(200, 190)
+        Me.InfoArticoloNonDisponibile.Size = New System.Drawing.Size(420, 16)
+        Me.InfoArticoloNonDisponibile.Text = ""
+        Me.InfoArticoloNonDisponibile.AutoSize = False
+        Me.InfoArticoloNonDisponibile.ForeColor = System.Drawing.Color.Red
+        Me.InfoArticoloNonDisponibile.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.InfoArticoloNonDisponibile)
+        '
+        'GroupBoxListinoInUso
+        '
+        Me.GroupBoxListinoInUso.Name = "GroupBoxListinoInUso"
+        Me.GroupBoxListinoInUso.Location = New System.Drawing.Point(1059, 30)
+        Me.GroupBoxListinoInUso.Size = New System.Drawing.Size(209, 180)
+        Me.GroupBoxListinoInUso.Text = "Listino in uso"
+        Me.GroupBoxListinoInUso.Visible = False
+        Me.GroupBoxListinoInUso.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxListinoInUso)
+        '
+        'ListinoVendita1
+        '
+        Me.ListinoVendita1.Name = "ListinoVendita1"
+        Me.ListinoVendita1.Location = New System.Drawing.Point(8, 18)
+        Me.ListinoVendita1.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoVendita1.Text = "Vendita 1"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoVendita1)
+        '
+        'ListinoVendita2
+        '
+        Me.ListinoVendita2.Name = "ListinoVendita2"
+        Me.ListinoVendita2.Location = New System.Drawing.Point(8, 44)
+        Me.ListinoVendita2.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoVendita2.Text = "Vendita 2"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoVendita2)
+        '
+        'ListinoVendita3
+        '
+        Me.ListinoVendita3.Name = "ListinoVendita3"
+        Me.ListinoVendita3.Location = New System.Drawing.Point(8, 70)
+        Me.ListinoVendita3.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoVendita3.Text = "Vendita 3"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoVendita3)
+        '
+        'ListinoVendita4
+        '
+        Me.ListinoVendita4.Name = "ListinoVendita4"
+        Me.ListinoVendita4.Location = New System.Drawing.Point(8, 96)
+        Me.ListinoVendita4.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoVendita4.Text = "Vendita 4"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoVendita4)
+        '
+        'ListinoVendita5
+        '
+        Me.ListinoVendita5.Name = "ListinoVendita5"
+        Me.ListinoVendita5.Location = New System.Drawing.Point(8, 122)
+        Me.ListinoVendita5.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoVendita5.Text = "Vendita 5"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoVendita5)
+        '
+        'ListinoAcquisto
+        '
+        Me.ListinoAcquisto.Name = "ListinoAcquisto"
+        Me.ListinoAcquisto.Location = New System.Drawing.Point(8, 148)
+        Me.ListinoAcquisto.Size = New System.Drawing.Size(200, 24)
+        Me.ListinoAcquisto.Text = "Acquisto"
+        Me.GroupBoxListinoInUso.Controls.Add(Me.ListinoAcquisto)
+        '
+        'GroupBoxNoteDocumento
+        '
+        Me.GroupBoxNoteDocumento.Name = "GroupBoxNoteDocumento"
+        Me.GroupBoxNoteDocumento.Location = New System.Drawing.Point(4, 269)
+        Me.GroupBoxNoteDocumento.Size = New System.Drawing.Size(1051, 284)
+        Me.GroupBoxNoteDocumento.Text = "Note del documento"
+        Me.GroupBoxNoteDocumento.Visible = False
+        Me.GroupBoxNoteDocumento.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxNoteDocumento)
+        '
+        'NoteDocumento
+        '
+        Me.NoteDocumento.Name = "NoteDocumento"
+        Me.NoteDocumento.Location = New System.Drawing.Point(8, 18)
+        Me.NoteDocumento.Size = New System.Drawing.Size(1035, 258)
+        Me.NoteDocumento.Multiline = True
+        Me.NoteDocumento.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.NoteDocumento.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.GroupBoxNoteDocumento.Controls.Add(Me.NoteDocumento)
+        '
+        'GroupBoxDatiAccompagnatori
+        '
+        Me.GroupBoxDatiAccompagnatori.Name = "GroupBoxDatiAccompagnatori"
+        Me.GroupBoxDatiAccompagnatori.Location = New System.Drawing.Point(4, 269)
+        Me.GroupBoxDatiAccompagnatori.Size = New System.Drawing.Size(1051, 284)
+        Me.GroupBoxDatiAccompagnatori.Text = "Dati accompagnatori"
+        Me.GroupBoxDatiAccompagnatori.Visible = False
+        Me.GroupBoxDatiAccompagnatori.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxDatiAccompagnatori)
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Location = New System.Drawing.Point(8, 18)
+        Me.GroupBox3.Size = New System.Drawing.Size(340, 258)
+        Me.GroupBox3.Text = "Trasporto"
+        Me.GroupBoxDatiAccompagnatori.Controls.Add(Me.GroupBox3)
+        '
+        'Label9
+        '
+        Me.Label9.Name = "Label9"
+        Me.Label9.Location = New System.Drawing.Point(8, 21)
+        Me.Label9.Size = New System.Drawing.Size(110, 15)
+        Me.Label9.Text = "Trasporto a mezzo"
+        Me.Label9.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label9)
+        '
+        'TrasportoAMezzoDi
+        '
+        Me.TrasportoAMezzoDi.Name = "TrasportoAMezzoDi"
+        Me.TrasportoAMezzoDi.Location = New System.Drawing.Point(120, 18)
+        Me.TrasportoAMezzoDi.Size = New System.Drawing.Size(210, 23)
+        Me.GroupBox3.Controls.Add(Me.TrasportoAMezzoDi)
+        '
+        'Label10
+        '
+        Me.Label10.Name = "Label10"
+        Me.Label10.Location = New System.Drawing.Point(8, 47)
+        Me.Label10.Size = New System.Drawing.Size(110, 15)
+        Me.Label10.Text = "Causale"
+        Me.Label10.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label10)
+        '
+        'Causale
+        '
+        Me.Causale.Name = "Causale"
+        Me.Causale.Location = New System.Drawing.Point(120, 44)
+        Me.Causale.Size = New System.Drawing.Size(210, 23)
+        Me.GroupBox3.Controls.Add(Me.Causale)
+        '
+        'Label11
+        '
+        Me.Label11.Name = "Label11"
+        Me.Label11.Location = New System.Drawing.Point(8, 73)
+        Me.Label11.Size = New System.Drawing.Size(110, 15)
+        Me.Label11.Text = "Aspetto dei beni"
+        Me.Label11.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label11)
+        '
+        'Aspetto
+        '
+        Me.Aspetto.Name = "Aspetto"
+        Me.Aspetto.Location = New System.Drawing.Point(120, 70)
+        Me.Aspetto.Size = New System.Drawing.Size(210, 23)
+        Me.GroupBox3.Controls.Add(Me.Aspetto)
+        '
+        'Label12
+        '
+        Me.Label12.Name = "Label12"
+        Me.Label12.Location = New System.Drawing.Point(8, 99)
+        Me.Label12.Size = New System.Drawing.Size(110, 15)
+        Me.Label12.Text = "Porto"
+        Me.Label12.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label12)
+        '
+        'Porto
+        '
+        Me.Porto.Name = "Porto"
+        Me.Porto.Location = New System.Drawing.Point(120, 96)
+        Me.Porto.Size = New System.Drawing.Size(210, 23)
+        Me.GroupBox3.Controls.Add(Me.Porto)
+        '
+        'Label13
+        '
+        Me.Label13.Name = "Label13"
+        Me.Label13.Location = New System.Drawing.Point(8, 125)
+        Me.Label13.Size = New System.Drawing.Size(110, 15)
+        Me.Label13.Text = "Colli"
+        Me.Label13.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label13)
+        '
+        'Colli
+        '
+        Me.Colli.Name = "Colli"
+        Me.Colli.Location = New System.Drawing.Point(120, 122)
+        Me.Colli.Size = New System.Drawing.Size(60, 21)
+        Me.GroupBox3.Controls.Add(Me.Colli)
+        '
+        'Label14
+        '
+        Me.Label14.Name = "Label14"
+        Me.Label14.Location = New System.Drawing.Point(8, 151)
+        Me.Label14.Size = New System.Drawing.Size(110, 15)
+        Me.Label14.Text = "Peso"
+        Me.Label14.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label14)
+        '
+        'Peso
+        '
+        Me.Peso.Name = "Peso"
+        Me.Peso.Location = New System.Drawing.Point(120, 148)
+        Me.Peso.Size = New System.Drawing.Size(60, 21)
+        Me.GroupBox3.Controls.Add(Me.Peso)
+        '
+        'UMPeso
+        '
+        Me.UMPeso.Name = "UMPeso"
+        Me.UMPeso.Location = New System.Drawing.Point(184, 148)
+        Me.UMPeso.Size = New System.Drawing.Size(40, 21)
+        Me.GroupBox3.Controls.Add(Me.UMPeso)
+        '
+        'Label15
+        '
+        Me.Label15.Name = "Label15"
+        Me.Label15.Location = New System.Drawing.Point(228, 151)
+        Me.Label15.Size = New System.Drawing.Size(30, 15)
+        Me.Label15.Text = "UM"
+        Me.Label15.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label15)
+        '
+        'Label16
+        '
+        Me.Label16.Name = "Label16"
+        Me.Label16.Location = New System.Drawing.Point(8, 177)
+        Me.Label16.Size = New System.Drawing.Size(110, 15)
+        Me.Label16.Text = "Inizio trasporto"
+        Me.Label16.AutoSize = False
+        Me.GroupBox3.Controls.Add(Me.Label16)
+        '
+        'DataInizioTrasporto
+        '
+        Me.DataInizioTrasporto.Name = "DataInizioTrasporto"
+        Me.DataInizioTrasporto.Location = New System.Drawing.Point(120, 174)
+        Me.DataInizioTrasporto.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBox3.Controls.Add(Me.DataInizioTrasporto)
+        '
+        'OraInizioTrasporto
+        '
+        Me.OraInizioTrasporto.Name = "OraInizioTrasporto"
+        Me.OraInizioTrasporto.Location = New System.Drawing.Point(204, 174)
+        Me.OraInizioTrasporto.Size = New System.Drawing.Size(50, 21)
+        Me.GroupBox3.Controls.Add(Me.OraInizioTrasporto)
+        '
+        'ProponiDataEOraInizioTrasporto
+        '
+        Me.ProponiDataEOraInizioTrasporto.Name = "ProponiDataEOraInizioTrasporto"
+        Me.ProponiDataEOraInizioTrasporto.Location = New System.Drawing.Point(258, 173)
+        Me.ProponiDataEOraInizioTrasporto.Size = New System.Drawing.Size(72, 24)
+        Me.ProponiDataEOraInizioTrasporto.Text = "Adesso"
+        Me.GroupBox3.Controls.Add(Me.ProponiDataEOraInizioTrasporto)
+        '
+        'GroupBox9
+        '
+        Me.GroupBox9.Name = "GroupBox9"
+        Me.GroupBox9.Location = New System.Drawing.Point(352, 18)
+        Me.GroupBox9.Size = New System.Drawing.Size(390, 258)
+        Me.GroupBox9.Text = "Vettore"
+        Me.GroupBoxDatiAccompagnatori.Controls.Add(Me.GroupBox9)
+        '
+        'Label17
+        '
+        Me.Label17.Name = "Label17"
+        Me.Label17.Location = New System.Drawing.Point(8, 21)
+        Me.Label17.Size = New System.Drawing.Size(90, 15)
+        Me.Label17.Text = "Vettore"
+        Me.Label17.AutoSize = False
+        Me.GroupBox9.Controls.Add(Me.Label17)
+        '
+        'CodiceVettore
+        '
+        Me.CodiceVettore.Name = "CodiceVettore"
+        Me.CodiceVettore.Location = New System.Drawing.Point(100, 18)
+        Me.CodiceVettore.Size = New System.Drawing.Size(60, 21)
+        Me.GroupBox9.Controls.Add(Me.CodiceVettore)
+        '
+        'RagioneSocialeVettore
+        '
+        Me.RagioneSocialeVettore.Name = "RagioneSocialeVettore"
+        Me.RagioneSocialeVettore.Location = New System.Drawing.Point(162, 18)
+        Me.RagioneSocialeVettore.Size = New System.Drawing.Size(220, 23)
+        Me.GroupBox9.Controls.Add(Me.RagioneSocialeVettore)
+        '
+        'Label18
+        '
+        Me.Label18.Name = "Label18"
+        Me.Label18.Location = New System.Drawing.Point(8, 49)
+        Me.Label18.Size = New System.Drawing.Size(90, 15)
+        Me.Label18.Text = "Indirizzo"
+        Me.Label18.AutoSize = False
+        Me.GroupBox9.Controls.Add(Me.Label18)
+        '
+        'IndirizzoVettore
+        '
+        Me.IndirizzoVettore.Name = "IndirizzoVettore"
+        Me.IndirizzoVettore.Location = New System.Drawing.Point(100, 46)
+        Me.IndirizzoVettore.Size = New System.Drawing.Size(282, 21)
+        Me.GroupBox9.Controls.Add(Me.IndirizzoVettore)
+        '
+        'Label19
+        '
+        Me.Label19.Name = "Label19"
+        Me.Label19.Location = New System.Drawing.Point(8, 75)
+        Me.Label19.Size = New System.Drawing.Size(90, 15)
+        Me.Label19.Text = "CAP / Comune"
+        Me.Label19.AutoSize = False
+        Me.GroupBox9.Controls.Add(Me.Label19)
+        '
+        'CapVettore
+        '
+        Me.CapVettore.Name = "CapVettore"
+        Me.CapVettore.Location = New System.Drawing.Point(100, 72)
+        Me.CapVettore.Size = New System.Drawing.Size(50, 21)
+        Me.GroupBox9.Controls.Add(Me.CapVettore)
+        '
+        'ComuneVettore
+        '
+        Me.ComuneVettore.Name = "ComuneVettore"
+        Me.ComuneVettore.Location = New System.Drawing.Point(154, 72)
+        Me.ComuneVettore.Size = New System.Drawing.Size(190, 21)
+        Me.GroupBox9.Controls.Add(Me.ComuneVettore)
+        '
+        'ProvinciaVettore
+        '
+        Me.ProvinciaVettore.Name = "ProvinciaVettore"
+        Me.ProvinciaVettore.Location = New System.Drawing.Point(348, 72)
+        Me.ProvinciaVettore.Size = New System.Drawing.Size(34, 21)
+        Me.GroupBox9.Controls.Add(Me.ProvinciaVettore)
+        '
+        'Label20
+        '
+        Me.Label20.Name = "Label20"
+        Me.Label20.Location = New System.Drawing.Point(8, 101)
+        Me.Label20.Size = New System.Drawing.Size(90, 15)
+        Me.Label20.Text = "Partita IVA"
+        Me.Label20.AutoSize = False
+        Me.GroupBox9.Controls.Add(Me.Label20)
+        '
+        'PartitaIvaVettore
+        '
+        Me.PartitaIvaVettore.Name = "PartitaIvaVettore"
+        Me.PartitaIvaVettore.Location = New System.Drawing.Point(100, 98)
+        Me.PartitaIvaVettore.Size = New System.Drawing.Size(150, 21)
+        Me.GroupBox9.Controls.Add(Me.PartitaIvaVettore)
+        '
+        'Label21
+        '
+        Me.Label21.Name = "Label21"
+        Me.Label21.Location = New System.Drawing.Point(8, 127)
+        Me.Label21.Size = New System.Drawing.Size(90, 15)
+        Me.Label21.Text = "Iscrizione albo"
+        Me.Label21.AutoSize = False
+        Me.GroupBox9.Controls.Add(Me.Label21)
+        '
+        'NumeroIscrizioneAlboVettore
+        '
+        Me.NumeroIscrizioneAlboVettore.Name = "NumeroIscrizioneAlboVettore"
+        Me.NumeroIscrizioneAlboVettore.Location = New System.Drawing.Point(100, 124)
+        Me.NumeroIscrizioneAlboVettore.Size = New System.Drawing.Size(150, 21)
+        Me.GroupBox9.Controls.Add(Me.NumeroIscrizioneAlboVettore)
+        '
+        'ResetCampiVettore
+        '
+        Me.ResetCampiVettore.Name = "ResetCampiVettore"
+        Me.ResetCampiVettore.Location = New System.Drawing.Point(8, 152)
+        Me.ResetCampiVettore.Size = New System.Drawing.Size(120, 25)
+        Me.ResetCampiVettore.Text = "Pulisci vettore"
+        Me.GroupBox9.Controls.Add(Me.ResetCampiVettore)
+        '
+        'GroupBox6
+        '
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Location = New System.Drawing.Point(746, 18)
+        Me.GroupBox6.Size = New System.Drawing.Size(297, 258)
+        Me.GroupBox6.Text = "Automezzo"
+        Me.GroupBoxDatiAccompagnatori.Controls.Add(Me.GroupBox6)
+        '
+        'Label22
+        '
+        Me.Label22.Name = "Label22"
+        Me.Label22.Location = New System.Drawing.Point(8, 21)
+        Me.Label22.Size = New System.Drawing.Size(90, 15)
+        Me.Label22.Text = "Automezzo"
+        Me.Label22.AutoSize = False
+        Me.GroupBox6.Controls.Add(Me.Label22)
+        '
+        'CodiceAutomezzo
+        '
+        Me.CodiceAutomezzo.Name = "CodiceAutomezzo"
+        Me.CodiceAutomezzo.Location = New System.Drawing.Point(100, 18)
+        Me.CodiceAutomezzo.Size = New System.Drawing.Size(188, 23)
+        Me.GroupBox6.Controls.Add(Me.CodiceAutomezzo)
+        '
+        'Label23
+        '
+        Me.Label23.Name = "Label23"
+        Me.Label23.Location = New System.Drawing.Point(8, 49)
+        Me.Label23.Size = New System.Drawing.Size(90, 15)
+        Me.Label23.Text = "Descrizione"
+        Me.Label23.AutoSize = False
+        Me.GroupBox6.Controls.Add(Me.Label23)
+        '
+        'DescrizioneAutomezzo
+        '
+        Me.DescrizioneAutomezzo.Name = "DescrizioneAutomezzo"
+        Me.DescrizioneAutomezzo.Location = New System.Drawing.Point(100, 46)
+        Me.DescrizioneAutomezzo.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBox6.Controls.Add(Me.DescrizioneAutomezzo)
+        '
+        'Label24
+        '
+        Me.Label24.Name = "Label24"
+        Me.Label24.Location = New System.Drawing.Point(8, 75)
+        Me.Label24.Size = New System.Drawing.Size(90, 15)
+        Me.Label24.Text = "Modello"
+        Me.Label24.AutoSize = False
+        Me.GroupBox6.Controls.Add(Me.Label24)
+        '
+        'Modello
+        '
+        Me.Modello.Name = "Modello"
+        Me.Modello.Location = New System.Drawing.Point(100, 72)
+        Me.Modello.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBox6.Controls.Add(Me.Modello)
+        '
+        'Label25
+        '
+        Me.Label25.Name = "Label25"
+        Me.Label25.Location = New System.Drawing.Point(8, 101)
+        Me.Label25.Size = New System.Drawing.Size(90, 15)
+        Me.Label25.Text = "Targa"
+        Me.Label25.AutoSize = False
+        Me.GroupBox6.Controls.Add(Me.Label25)
+        '
+        'Targa
+        '
+        Me.Targa.Name = "Targa"
+        Me.Targa.Location = New System.Drawing.Point(100, 98)
+        Me.Targa.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBox6.Controls.Add(Me.Targa)
+        '
+        'Label26
+        '
+        Me.Label26.Name = "Label26"
+        Me.Label26.Location = New System.Drawing.Point(8, 127)
+        Me.Label26.Size = New System.Drawing.Size(90, 15)
+        Me.Label26.Text = "Proprietario"
+        Me.Label26.AutoSize = False
+        Me.GroupBox6.Controls.Add(Me.Label26)
+        '
+        'Proprietario
+        '
+        Me.Proprietario.Name = "Proprietario"
+        Me.Proprietario.Location = New System.Drawing.Point(100, 124)
+        Me.Proprietario.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBox6.Controls.Add(Me.Proprietario)
+        '
+        'ResetCampiAutomezzo
+        '
+        Me.ResetCampiAutomezzo.Name = "ResetCampiAutomezzo"
+        Me.ResetCampiAutomezzo.Location = New System.Drawing.Point(8, 152)
+        Me.ResetCampiAutomezzo.Size = New System.Drawing.Size(130, 25)
+        Me.ResetCampiAutomezzo.Text = "Pulisci automezzo"
+        Me.GroupBox6.Controls.Add(Me.ResetCampiAutomezzo)
         '
         'PanelOFT
         '
         Me.PanelOFT.Name = "PanelOFT"
-        Me.PanelOFT.Location = New System.Drawing.Point(551, 2566)
-        Me.PanelOFT.Size = New System.Drawing.Size(220, 40)
+        Me.PanelOFT.Location = New System.Drawing.Point(1, 270)
+        Me.PanelOFT.Size = New System.Drawing.Size(1263, 414)
+        Me.PanelOFT.Visible = False
+        Me.PanelOFT.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.PanelOFT)
         '
         'GroupBoxOggettoOFT
         '
         Me.GroupBoxOggettoOFT.Name = "GroupBoxOggettoOFT"
-        Me.GroupBoxOggettoOFT.Location = New System.Drawing.Point(775, 2566)
-        Me.GroupBoxOggettoOFT.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxOggettoOFT.Text = "GroupBoxOggettoOFT"
-        Me.Controls.Add(Me.GroupBoxOggettoOFT)
+        Me.GroupBoxOggettoOFT.Location = New System.Drawing.Point(4, 0)
+        Me.GroupBoxOggettoOFT.Size = New System.Drawing.Size(1255, 44)
+        Me.GroupBoxOggettoOFT.Text = "Oggetto"
+        Me.PanelOFT.Controls.Add(Me.GroupBoxOggettoOFT)
         '
         'LabelCopriOggettoOFT
         '
         Me.LabelCopriOggettoOFT.Name = "LabelCopriOggettoOFT"
-        Me.LabelCopriOggettoOFT.Location = New System.Drawing.Point(999, 2566)
-        Me.LabelCopriOggettoOFT.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCopriOggettoOFT.Text = "CopriOggettoOFT"
+        Me.LabelCopriOggettoOFT.Location = New System.Drawing.Point(9, 19)
+        Me.LabelCopriOggettoOFT.Size = New System.Drawing.Size(1235, 15)
+        Me.LabelCopriOggettoOFT.Text = "Oggetto del documento ..."
         Me.LabelCopriOggettoOFT.AutoSize = False
-        Me.Controls.Add(Me.LabelCopriOggettoOFT)
+        Me.LabelCopriOggettoOFT.BackColor = System.Drawing.Color.White
+        Me.LabelCopriOggettoOFT.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxOggettoOFT.Controls.Add(Me.LabelCopriOggettoOFT)
         '
         'OggettoOFT
         '
         Me.OggettoOFT.Name = "OggettoOFT"
-        Me.OggettoOFT.Location = New System.Drawing.Point(1113, 2566)
-        Me.OggettoOFT.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.OggettoOFT)
+        Me.OggettoOFT.Location = New System.Drawing.Point(8, 16)
+        Me.OggettoOFT.Size = New System.Drawing.Size(1239, 21)
+        Me.OggettoOFT.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxOggettoOFT.Controls.Add(Me.OggettoOFT)
         '
         'GroupBox18
         '
         Me.GroupBox18.Name = "GroupBox18"
-        Me.GroupBox18.Location = New System.Drawing.Point(5, 2610)
-        Me.GroupBox18.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox18.Text = "GroupBox18"
-        Me.Controls.Add(Me.GroupBox18)
-        '
-        'PulsanteCancellaRigaOFT
-        '
-        Me.PulsanteCancellaRigaOFT.Name = "PulsanteCancellaRigaOFT"
-        Me.PulsanteCancellaRigaOFT.Location = New System.Drawing.Point(229, 2610)
-        Me.PulsanteCancellaRigaOFT.Size = New System.Drawing.Size(90, 25)
-        Me.PulsanteCancellaRigaOFT.Text = "PulsanteCancellaRigaOFT"
-        Me.Controls.Add(Me.PulsanteCancellaRigaOFT)
-        '
-        'PulsanteAggiungiRigaOFT
-        '
-        Me.PulsanteAggiungiRigaOFT.Name = "PulsanteAggiungiRigaOFT"
-        Me.PulsanteAggiungiRigaOFT.Location = New System.Drawing.Point(323, 2610)
-        Me.PulsanteAggiungiRigaOFT.Size = New System.Drawing.Size(90, 25)
-        Me.PulsanteAggiungiRigaOFT.Text = "PulsanteAggiungiRigaOFT"
-        Me.Controls.Add(Me.PulsanteAggiungiRigaOFT)
+        Me.GroupBox18.Location = New System.Drawing.Point(4, 46)
+        Me.GroupBox18.Size = New System.Drawing.Size(300, 300)
+        Me.GroupBox18.Text = "Sezioni"
+        Me.PanelOFT.Controls.Add(Me.GroupBox18)
         '
         'GrigliaOFT
         '
         Me.GrigliaOFT.Name = "GrigliaOFT"
-        Me.GrigliaOFT.Location = New System.Drawing.Point(417, 2610)
-        Me.GrigliaOFT.Size = New System.Drawing.Size(620, 150)
+        Me.GrigliaOFT.Location = New System.Drawing.Point(8, 16)
+        Me.GrigliaOFT.Size = New System.Drawing.Size(266, 246)
         Me.GrigliaOFT.AllowUserToAddRows = False
         Me.GrigliaOFT.RowHeadersWidth = 24
-        Me.Controls.Add(Me.GrigliaOFT)
+        Me.GrigliaOFT.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBox18.Controls.Add(Me.GrigliaOFT)
         '
         'ScrollBarRigheOFT
         '
         Me.ScrollBarRigheOFT.Name = "ScrollBarRigheOFT"
-        Me.ScrollBarRigheOFT.Location = New System.Drawing.Point(1041, 2610)
-        Me.ScrollBarRigheOFT.Size = New System.Drawing.Size(17, 80)
-        Me.Controls.Add(Me.ScrollBarRigheOFT)
-        '
-        'GroupBoxTotaliRiga
-        '
-        Me.GroupBoxTotaliRiga.Name = "GroupBoxTotaliRiga"
-        Me.GroupBoxTotaliRiga.Location = New System.Drawing.Point(5, 2764)
-        Me.GroupBoxTotaliRiga.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxTotaliRiga.Text = "GroupBoxTotaliRiga"
-        Me.Controls.Add(Me.GroupBoxTotaliRiga)
-        '
-        'Label90
-        '
-        Me.Label90.Name = "Label90"
-        Me.Label90.Location = New System.Drawing.Point(229, 2764)
-        Me.Label90.Size = New System.Drawing.Size(110, 20)
-        Me.Label90.Text = "Label90"
-        Me.Label90.AutoSize = False
-        Me.Controls.Add(Me.Label90)
-        '
-        'LabelPrezzoUnitario
-        '
-        Me.LabelPrezzoUnitario.Name = "LabelPrezzoUnitario"
-        Me.LabelPrezzoUnitario.Location = New System.Drawing.Point(343, 2764)
-        Me.LabelPrezzoUnitario.Size = New System.Drawing.Size(110, 20)
-        Me.LabelPrezzoUnitario.Text = "PrezzoUnitario"
-        Me.LabelPrezzoUnitario.AutoSize = False
-        Me.Controls.Add(Me.LabelPrezzoUnitario)
-        '
-        'Label92
-        '
-        Me.Label92.Name = "Label92"
-        Me.Label92.Location = New System.Drawing.Point(457, 2764)
-        Me.Label92.Size = New System.Drawing.Size(110, 20)
-        Me.Label92.Text = "Label92"
-        Me.Label92.AutoSize = False
-        Me.Controls.Add(Me.Label92)
-        '
-        'QtaOFT
-        '
-        Me.QtaOFT.Name = "QtaOFT"
-        Me.QtaOFT.Location = New System.Drawing.Point(571, 2764)
-        Me.QtaOFT.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.QtaOFT)
-        '
-        'CodiceIvaOFT
-        '
-        Me.CodiceIvaOFT.Name = "CodiceIvaOFT"
-        Me.CodiceIvaOFT.Location = New System.Drawing.Point(685, 2764)
-        Me.CodiceIvaOFT.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceIvaOFT)
-        '
-        'PrezzoUnitarioOFT
-        '
-        Me.PrezzoUnitarioOFT.Name = "PrezzoUnitarioOFT"
-        Me.PrezzoUnitarioOFT.Location = New System.Drawing.Point(819, 2764)
-        Me.PrezzoUnitarioOFT.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PrezzoUnitarioOFT)
-        '
-        'GroupBox19
-        '
-        Me.GroupBox19.Name = "GroupBox19"
-        Me.GroupBox19.Location = New System.Drawing.Point(933, 2764)
-        Me.GroupBox19.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox19.Text = "GroupBox19"
-        Me.Controls.Add(Me.GroupBox19)
-        '
-        'TotaleOFT
-        '
-        Me.TotaleOFT.Name = "TotaleOFT"
-        Me.TotaleOFT.Location = New System.Drawing.Point(5, 2808)
-        Me.TotaleOFT.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleOFT)
-        '
-        'GroupBoxAnnotazioniOFT
-        '
-        Me.GroupBoxAnnotazioniOFT.Name = "GroupBoxAnnotazioniOFT"
-        Me.GroupBoxAnnotazioniOFT.Location = New System.Drawing.Point(119, 2808)
-        Me.GroupBoxAnnotazioniOFT.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxAnnotazioniOFT.Text = "GroupBoxAnnotazioniOFT"
-        Me.Controls.Add(Me.GroupBoxAnnotazioniOFT)
-        '
-        'LabelCopriAnnotazioniOFT
-        '
-        Me.LabelCopriAnnotazioniOFT.Name = "LabelCopriAnnotazioniOFT"
-        Me.LabelCopriAnnotazioniOFT.Location = New System.Drawing.Point(343, 2808)
-        Me.LabelCopriAnnotazioniOFT.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCopriAnnotazioniOFT.Text = "CopriAnnotazioniOFT"
-        Me.LabelCopriAnnotazioniOFT.AutoSize = False
-        Me.Controls.Add(Me.LabelCopriAnnotazioniOFT)
-        '
-        'AnnotazioniOFT
-        '
-        Me.AnnotazioniOFT.Name = "AnnotazioniOFT"
-        Me.AnnotazioniOFT.Location = New System.Drawing.Point(457, 2808)
-        Me.AnnotazioniOFT.Size = New System.Drawing.Size(110, 23)
-        Me.AnnotazioniOFT.Multiline = True
-        Me.Controls.Add(Me.AnnotazioniOFT)
-        '
-        'ModelloX
-        '
-        Me.ModelloX.Name = "ModelloX"
-        Me.ModelloX.Location = New System.Drawing.Point(571, 2808)
-        Me.ModelloX.Size = New System.Drawing.Size(160, 22)
-        Me.ModelloX.Text = "ModelloX"
-        Me.Controls.Add(Me.ModelloX)
-        '
-        'ColoreSelezioneSezione
-        '
-        Me.ColoreSelezioneSezione.Name = "ColoreSelezioneSezione"
-        Me.ColoreSelezioneSezione.Location = New System.Drawing.Point(735, 2808)
-        Me.ColoreSelezioneSezione.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreSelezioneSezione)
-        '
-        'ModelloDocumento
-        '
-        Me.ModelloDocumento.Name = "ModelloDocumento"
-        Me.ModelloDocumento.Location = New System.Drawing.Point(959, 2808)
-        Me.ModelloDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ModelloDocumento)
-        '
-        'IvaInclusa
-        '
-        Me.IvaInclusa.Name = "IvaInclusa"
-        Me.IvaInclusa.Location = New System.Drawing.Point(1073, 2808)
-        Me.IvaInclusa.Size = New System.Drawing.Size(160, 22)
-        Me.IvaInclusa.Text = "IvaInclusa"
-        Me.Controls.Add(Me.IvaInclusa)
-        '
-        'LabelPrezziIvaInclusaOFT
-        '
-        Me.LabelPrezziIvaInclusaOFT.Name = "LabelPrezziIvaInclusaOFT"
-        Me.LabelPrezziIvaInclusaOFT.Location = New System.Drawing.Point(5, 2852)
-        Me.LabelPrezziIvaInclusaOFT.Size = New System.Drawing.Size(110, 20)
-        Me.LabelPrezziIvaInclusaOFT.Text = "PrezziIvaInclusaOFT"
-        Me.LabelPrezziIvaInclusaOFT.AutoSize = False
-        Me.Controls.Add(Me.LabelPrezziIvaInclusaOFT)
-        '
-        'GroupBoxParametriDocumento
-        '
-        Me.GroupBoxParametriDocumento.Name = "GroupBoxParametriDocumento"
-        Me.GroupBoxParametriDocumento.Location = New System.Drawing.Point(119, 2852)
-        Me.GroupBoxParametriDocumento.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxParametriDocumento.Text = "GroupBoxParametriDocumento"
-        Me.Controls.Add(Me.GroupBoxParametriDocumento)
-        '
-        'OrdinaAFornitore
-        '
-        Me.OrdinaAFornitore.Name = "OrdinaAFornitore"
-        Me.OrdinaAFornitore.Location = New System.Drawing.Point(343, 2852)
-        Me.OrdinaAFornitore.Size = New System.Drawing.Size(160, 22)
-        Me.OrdinaAFornitore.Text = "OrdinaAFornitore"
-        Me.Controls.Add(Me.OrdinaAFornitore)
-        '
-        'OrdinaPerCliente
-        '
-        Me.OrdinaPerCliente.Name = "OrdinaPerCliente"
-        Me.OrdinaPerCliente.Location = New System.Drawing.Point(507, 2852)
-        Me.OrdinaPerCliente.Size = New System.Drawing.Size(160, 22)
-        Me.OrdinaPerCliente.Text = "OrdinaPerCliente"
-        Me.Controls.Add(Me.OrdinaPerCliente)
-        '
-        'Impegna
-        '
-        Me.Impegna.Name = "Impegna"
-        Me.Impegna.Location = New System.Drawing.Point(671, 2852)
-        Me.Impegna.Size = New System.Drawing.Size(160, 22)
-        Me.Impegna.Text = "Impegna"
-        Me.Controls.Add(Me.Impegna)
-        '
-        'Carica
-        '
-        Me.Carica.Name = "Carica"
-        Me.Carica.Location = New System.Drawing.Point(835, 2852)
-        Me.Carica.Size = New System.Drawing.Size(160, 22)
-        Me.Carica.Text = "Carica"
-        Me.Controls.Add(Me.Carica)
-        '
-        'Scarica
-        '
-        Me.Scarica.Name = "Scarica"
-        Me.Scarica.Location = New System.Drawing.Point(999, 2852)
-        Me.Scarica.Size = New System.Drawing.Size(160, 22)
-        Me.Scarica.Text = "Scarica"
-        Me.Controls.Add(Me.Scarica)
-        '
-        'Evaso
-        '
-        Me.Evaso.Name = "Evaso"
-        Me.Evaso.Location = New System.Drawing.Point(5, 2896)
-        Me.Evaso.Size = New System.Drawing.Size(160, 22)
-        Me.Evaso.Text = "Evaso"
-        Me.Controls.Add(Me.Evaso)
-        '
-        'Agenti
-        '
-        Me.Agenti.Name = "Agenti"
-        Me.Agenti.Location = New System.Drawing.Point(169, 2896)
-        Me.Agenti.Size = New System.Drawing.Size(160, 22)
-        Me.Agenti.Text = "Agenti"
-        Me.Controls.Add(Me.Agenti)
-        '
-        'ProponiDataEOraInizioTrasporto
-        '
-        Me.ProponiDataEOraInizioTrasporto.Name = "ProponiDataEOraInizioTrasporto"
-        Me.ProponiDataEOraInizioTrasporto.Location = New System.Drawing.Point(501, 59)
-        Me.ProponiDataEOraInizioTrasporto.Size = New System.Drawing.Size(90, 25)
-        Me.ProponiDataEOraInizioTrasporto.Text = "ProponiDataEOraInizioTrasporto"
-        Me.TabPageVarie.Controls.Add(Me.ProponiDataEOraInizioTrasporto)
-        '
-        'TempoRegistrazione
-        '
-        Me.TempoRegistrazione.Name = "TempoRegistrazione"
-        Me.TempoRegistrazione.Location = New System.Drawing.Point(333, 2896)
-        Me.TempoRegistrazione.Size = New System.Drawing.Size(110, 20)
-        Me.TempoRegistrazione.Text = ""
-        Me.TempoRegistrazione.AutoSize = False
-        Me.Controls.Add(Me.TempoRegistrazione)
-        '
-        'CreaCreditoDebito
-        '
-        Me.CreaCreditoDebito.Name = "CreaCreditoDebito"
-        Me.CreaCreditoDebito.Location = New System.Drawing.Point(447, 2896)
-        Me.CreaCreditoDebito.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CreaCreditoDebito)
-        '
-        'DaTerzi
-        '
-        Me.DaTerzi.Name = "DaTerzi"
-        Me.DaTerzi.Location = New System.Drawing.Point(561, 2896)
-        Me.DaTerzi.Size = New System.Drawing.Size(160, 22)
-        Me.DaTerzi.Text = "DaTerzi"
-        Me.Controls.Add(Me.DaTerzi)
-        '
-        'TipologiaParametriDocumento
-        '
-        Me.TipologiaParametriDocumento.Name = "TipologiaParametriDocumento"
-        Me.TipologiaParametriDocumento.Location = New System.Drawing.Point(725, 2896)
-        Me.TipologiaParametriDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipologiaParametriDocumento)
-        '
-        'CreaAutomaticamenteAnagraficaArticolo
-        '
-        Me.CreaAutomaticamenteAnagraficaArticolo.Name = "CreaAutomaticamenteAnagraficaArticolo"
-        Me.CreaAutomaticamenteAnagraficaArticolo.Location = New System.Drawing.Point(839, 2896)
-        Me.CreaAutomaticamenteAnagraficaArticolo.Size = New System.Drawing.Size(160, 22)
-        Me.CreaAutomaticamenteAnagraficaArticolo.Text = "CreaAutomaticamenteAnagraficaArticolo"
-        Me.Controls.Add(Me.CreaAutomaticamenteAnagraficaArticolo)
-        '
-        'Seriali
-        '
-        Me.Seriali.Name = "Seriali"
-        Me.Seriali.Location = New System.Drawing.Point(1003, 2896)
-        Me.Seriali.Size = New System.Drawing.Size(160, 22)
-        Me.Seriali.Text = "Seriali"
-        Me.Controls.Add(Me.Seriali)
-        '
-        'DocumentoAFornitore
-        '
-        Me.DocumentoAFornitore.Name = "DocumentoAFornitore"
-        Me.DocumentoAFornitore.Location = New System.Drawing.Point(5, 2923)
-        Me.DocumentoAFornitore.Size = New System.Drawing.Size(160, 22)
-        Me.DocumentoAFornitore.Text = "DocumentoAFornitore"
-        Me.Controls.Add(Me.DocumentoAFornitore)
-        '
-        'DocumentoACliente
-        '
-        Me.DocumentoACliente.Name = "DocumentoACliente"
-        Me.DocumentoACliente.Location = New System.Drawing.Point(169, 2923)
-        Me.DocumentoACliente.Size = New System.Drawing.Size(160, 22)
-        Me.DocumentoACliente.Text = "DocumentoACliente"
-        Me.Controls.Add(Me.DocumentoACliente)
-        '
-        'GroupBox21
-        '
-        Me.GroupBox21.Name = "GroupBox21"
-        Me.GroupBox21.Location = New System.Drawing.Point(333, 2923)
-        Me.GroupBox21.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox21.Text = "GroupBox21"
-        Me.Controls.Add(Me.GroupBox21)
-        '
-        'pagMesiDaPrimaRata
-        '
-        Me.pagMesiDaPrimaRata.Name = "pagMesiDaPrimaRata"
-        Me.pagMesiDaPrimaRata.Location = New System.Drawing.Point(557, 2923)
-        Me.pagMesiDaPrimaRata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagMesiDaPrimaRata)
-        '
-        'PagRipartizioneIva
-        '
-        Me.PagRipartizioneIva.Name = "PagRipartizioneIva"
-        Me.PagRipartizioneIva.Location = New System.Drawing.Point(671, 2923)
-        Me.PagRipartizioneIva.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PagRipartizioneIva)
-        '
-        'pagDecorrenzaRate
-        '
-        Me.pagDecorrenzaRate.Name = "pagDecorrenzaRate"
-        Me.pagDecorrenzaRate.Location = New System.Drawing.Point(785, 2923)
-        Me.pagDecorrenzaRate.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagDecorrenzaRate)
-        '
-        'pagGiorniDaPrimaRata
-        '
-        Me.pagGiorniDaPrimaRata.Name = "pagGiorniDaPrimaRata"
-        Me.pagGiorniDaPrimaRata.Location = New System.Drawing.Point(899, 2923)
-        Me.pagGiorniDaPrimaRata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagGiorniDaPrimaRata)
-        '
-        'pagGiorniDaFineMese
-        '
-        Me.pagGiorniDaFineMese.Name = "pagGiorniDaFineMese"
-        Me.pagGiorniDaFineMese.Location = New System.Drawing.Point(1013, 2923)
-        Me.pagGiorniDaFineMese.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagGiorniDaFineMese)
-        '
-        'pagMesiTraRate
-        '
-        Me.pagMesiTraRate.Name = "pagMesiTraRate"
-        Me.pagMesiTraRate.Location = New System.Drawing.Point(1127, 2923)
-        Me.pagMesiTraRate.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagMesiTraRate)
-        '
-        'pagNumeroRate
-        '
-        Me.pagNumeroRate.Name = "pagNumeroRate"
-        Me.pagNumeroRate.Location = New System.Drawing.Point(5, 2967)
-        Me.pagNumeroRate.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagNumeroRate)
-        '
-        'pagGiorniTraRate
-        '
-        Me.pagGiorniTraRate.Name = "pagGiorniTraRate"
-        Me.pagGiorniTraRate.Location = New System.Drawing.Point(119, 2967)
-        Me.pagGiorniTraRate.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.pagGiorniTraRate)
-        '
-        'VisualizzaOpzioniDocumento
-        '
-        Me.VisualizzaOpzioniDocumento.Name = "VisualizzaOpzioniDocumento"
-        Me.VisualizzaOpzioniDocumento.Location = New System.Drawing.Point(233, 2967)
-        Me.VisualizzaOpzioniDocumento.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.VisualizzaOpzioniDocumento)
-        '
-        'ImmagineChiudiParametriDocumento
-        '
-        Me.ImmagineChiudiParametriDocumento.Name = "ImmagineChiudiParametriDocumento"
-        Me.ImmagineChiudiParametriDocumento.Location = New System.Drawing.Point(261, 2967)
-        Me.ImmagineChiudiParametriDocumento.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineChiudiParametriDocumento)
-        '
-        'ImmagineApriParametriDocumento
-        '
-        Me.ImmagineApriParametriDocumento.Name = "ImmagineApriParametriDocumento"
-        Me.ImmagineApriParametriDocumento.Location = New System.Drawing.Point(289, 2967)
-        Me.ImmagineApriParametriDocumento.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineApriParametriDocumento)
-        '
-        'LabelParametriDocumento
-        '
-        Me.LabelParametriDocumento.Name = "LabelParametriDocumento"
-        Me.LabelParametriDocumento.Location = New System.Drawing.Point(317, 2967)
-        Me.LabelParametriDocumento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelParametriDocumento.Text = "ParametriDocumento"
-        Me.LabelParametriDocumento.AutoSize = False
-        Me.Controls.Add(Me.LabelParametriDocumento)
-        '
-        'GroupBox23
-        '
-        Me.GroupBox23.Name = "GroupBox23"
-        Me.GroupBox23.Location = New System.Drawing.Point(431, 2967)
-        Me.GroupBox23.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox23.Text = "GroupBox23"
-        Me.Controls.Add(Me.GroupBox23)
-        '
-        'GroupBox22
-        '
-        Me.GroupBox22.Name = "GroupBox22"
-        Me.GroupBox22.Location = New System.Drawing.Point(655, 2967)
-        Me.GroupBox22.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox22.Text = "GroupBox22"
-        Me.Controls.Add(Me.GroupBox22)
-        '
-        'GroupBox20
-        '
-        Me.GroupBox20.Name = "GroupBox20"
-        Me.GroupBox20.Location = New System.Drawing.Point(879, 2967)
-        Me.GroupBox20.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox20.Text = "GroupBox20"
-        Me.Controls.Add(Me.GroupBox20)
-        '
-        'GroupBox24
-        '
-        Me.GroupBox24.Name = "GroupBox24"
-        Me.GroupBox24.Location = New System.Drawing.Point(5, 3011)
-        Me.GroupBox24.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox24.Text = "GroupBox24"
-        Me.Controls.Add(Me.GroupBox24)
-        '
-        'CreaCredito
-        '
-        Me.CreaCredito.Name = "CreaCredito"
-        Me.CreaCredito.Location = New System.Drawing.Point(229, 3011)
-        Me.CreaCredito.Size = New System.Drawing.Size(160, 22)
-        Me.CreaCredito.Text = "CreaCredito"
-        Me.Controls.Add(Me.CreaCredito)
-        '
-        'CreaDebito
-        '
-        Me.CreaDebito.Name = "CreaDebito"
-        Me.CreaDebito.Location = New System.Drawing.Point(393, 3011)
-        Me.CreaDebito.Size = New System.Drawing.Size(160, 22)
-        Me.CreaDebito.Text = "CreaDebito"
-        Me.Controls.Add(Me.CreaDebito)
-        '
-        'NumeroBollo
-        '
-        Me.NumeroBollo.Name = "NumeroBollo"
-        Me.NumeroBollo.Location = New System.Drawing.Point(557, 3011)
-        Me.NumeroBollo.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NumeroBollo)
-        '
-        'NettoDaPagare
-        '
-        Me.NettoDaPagare.Name = "NettoDaPagare"
-        Me.NettoDaPagare.Location = New System.Drawing.Point(671, 3011)
-        Me.NettoDaPagare.Size = New System.Drawing.Size(110, 20)
-        Me.NettoDaPagare.Text = "NettoDaPagare"
-        Me.NettoDaPagare.AutoSize = False
-        Me.Controls.Add(Me.NettoDaPagare)
-        '
-        'TotaleDocumento
-        '
-        Me.TotaleDocumento.Name = "TotaleDocumento"
-        Me.TotaleDocumento.Location = New System.Drawing.Point(785, 3011)
-        Me.TotaleDocumento.Size = New System.Drawing.Size(110, 20)
-        Me.TotaleDocumento.Text = "TotaleDocumento"
-        Me.TotaleDocumento.AutoSize = False
-        Me.Controls.Add(Me.TotaleDocumento)
-        '
-        'TotaleIva
-        '
-        Me.TotaleIva.Name = "TotaleIva"
-        Me.TotaleIva.Location = New System.Drawing.Point(899, 3011)
-        Me.TotaleIva.Size = New System.Drawing.Size(110, 20)
-        Me.TotaleIva.Text = "TotaleIva"
-        Me.TotaleIva.AutoSize = False
-        Me.Controls.Add(Me.TotaleIva)
-        '
-        'TotaleImponibile
-        '
-        Me.TotaleImponibile.Name = "TotaleImponibile"
-        Me.TotaleImponibile.Location = New System.Drawing.Point(1013, 3011)
-        Me.TotaleImponibile.Size = New System.Drawing.Size(110, 20)
-        Me.TotaleImponibile.Text = "TotaleImponibile"
-        Me.TotaleImponibile.AutoSize = False
-        Me.Controls.Add(Me.TotaleImponibile)
-        '
-        'EsportazioneXML
-        '
-        Me.EsportazioneXML.Name = "EsportazioneXML"
-        Me.EsportazioneXML.Location = New System.Drawing.Point(5, 3055)
-        Me.EsportazioneXML.Size = New System.Drawing.Size(160, 22)
-        Me.EsportazioneXML.Text = "EsportazioneXML"
-        Me.Controls.Add(Me.EsportazioneXML)
-        '
-        'ImpostaDocumentoComePagato
-        '
-        Me.ImpostaDocumentoComePagato.Name = "ImpostaDocumentoComePagato"
-        Me.ImpostaDocumentoComePagato.Location = New System.Drawing.Point(169, 3055)
-        Me.ImpostaDocumentoComePagato.Size = New System.Drawing.Size(160, 22)
-        Me.ImpostaDocumentoComePagato.Text = "ImpostaDocumentoComePagato"
-        Me.Controls.Add(Me.ImpostaDocumentoComePagato)
-        '
-        'AbilitaMessaggioFineDocumento
-        '
-        Me.AbilitaMessaggioFineDocumento.Name = "AbilitaMessaggioFineDocumento"
-        Me.AbilitaMessaggioFineDocumento.Location = New System.Drawing.Point(333, 3055)
-        Me.AbilitaMessaggioFineDocumento.Size = New System.Drawing.Size(160, 22)
-        Me.AbilitaMessaggioFineDocumento.Text = "AbilitaMessaggioFineDocumento"
-        Me.Controls.Add(Me.AbilitaMessaggioFineDocumento)
-        '
-        'GroupBox25
-        '
-        Me.GroupBox25.Name = "GroupBox25"
-        Me.GroupBox25.Location = New System.Drawing.Point(497, 3055)
-        Me.GroupBox25.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox25.Text = "GroupBox25"
-        Me.Controls.Add(Me.GroupBox25)
-        '
-        'DatiAccompagnatori
-        '
-        Me.DatiAccompagnatori.Name = "DatiAccompagnatori"
-        Me.DatiAccompagnatori.Location = New System.Drawing.Point(721, 3055)
-        Me.DatiAccompagnatori.Size = New System.Drawing.Size(160, 22)
-        Me.DatiAccompagnatori.Text = "DatiAccompagnatori"
-        Me.Controls.Add(Me.DatiAccompagnatori)
-        '
-        'ResetCampiDestinazione
-        '
-        Me.ResetCampiDestinazione.Name = "ResetCampiDestinazione"
-        Me.ResetCampiDestinazione.Location = New System.Drawing.Point(885, 3055)
-        Me.ResetCampiDestinazione.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiDestinazione.Text = "ResetCampiDestinazione"
-        Me.Controls.Add(Me.ResetCampiDestinazione)
-        '
-        'StampaFoglioAdesivoPerPacchi
-        '
-        Me.StampaFoglioAdesivoPerPacchi.Name = "StampaFoglioAdesivoPerPacchi"
-        Me.StampaFoglioAdesivoPerPacchi.Location = New System.Drawing.Point(979, 3055)
-        Me.StampaFoglioAdesivoPerPacchi.Size = New System.Drawing.Size(90, 25)
-        Me.StampaFoglioAdesivoPerPacchi.Text = "StampaFoglioAdesivoPerPacchi"
-        Me.Controls.Add(Me.StampaFoglioAdesivoPerPacchi)
-        '
-        'GroupBoxSpeseIncasso
-        '
-        Me.GroupBoxSpeseIncasso.Name = "GroupBoxSpeseIncasso"
-        Me.GroupBoxSpeseIncasso.Location = New System.Drawing.Point(5, 3099)
-        Me.GroupBoxSpeseIncasso.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxSpeseIncasso.Text = "GroupBoxSpeseIncasso"
-        Me.Controls.Add(Me.GroupBoxSpeseIncasso)
-        '
-        'ImportoSpeseIncasso
-        '
-        Me.ImportoSpeseIncasso.Name = "ImportoSpeseIncasso"
-        Me.ImportoSpeseIncasso.Location = New System.Drawing.Point(229, 3099)
-        Me.ImportoSpeseIncasso.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ImportoSpeseIncasso)
-        '
-        'DescrizioneSpeseIncasso
-        '
-        Me.DescrizioneSpeseIncasso.Name = "DescrizioneSpeseIncasso"
-        Me.DescrizioneSpeseIncasso.Location = New System.Drawing.Point(343, 3099)
-        Me.DescrizioneSpeseIncasso.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DescrizioneSpeseIncasso)
-        '
-        'LabelDescrizioneSpeseIncasso
-        '
-        Me.LabelDescrizioneSpeseIncasso.Name = "LabelDescrizioneSpeseIncasso"
-        Me.LabelDescrizioneSpeseIncasso.Location = New System.Drawing.Point(457, 3099)
-        Me.LabelDescrizioneSpeseIncasso.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneSpeseIncasso.Text = "DescrizioneSpeseIncasso"
-        Me.LabelDescrizioneSpeseIncasso.AutoSize = False
-        Me.Controls.Add(Me.LabelDescrizioneSpeseIncasso)
-        '
-        'LabelImportoSpeseIncasso
-        '
-        Me.LabelImportoSpeseIncasso.Name = "LabelImportoSpeseIncasso"
-        Me.LabelImportoSpeseIncasso.Location = New System.Drawing.Point(571, 3099)
-        Me.LabelImportoSpeseIncasso.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoSpeseIncasso.Text = "ImportoSpeseIncasso"
-        Me.LabelImportoSpeseIncasso.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoSpeseIncasso)
-        '
-        'LabelImportoDescrizioneIncasso
-        '
-        Me.LabelImportoDescrizioneIncasso.Name = "LabelImportoDescrizioneIncasso"
-        Me.LabelImportoDescrizioneIncasso.Location = New System.Drawing.Point(685, 3099)
-        Me.LabelImportoDescrizioneIncasso.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoDescrizioneIncasso.Text = "ImportoDescrizioneIncasso"
-        Me.LabelImportoDescrizioneIncasso.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoDescrizioneIncasso)
-        '
-        'LabelCodiceIvaSpeseIncasso
-        '
-        Me.LabelCodiceIvaSpeseIncasso.Name = "LabelCodiceIvaSpeseIncasso"
-        Me.LabelCodiceIvaSpeseIncasso.Location = New System.Drawing.Point(799, 3099)
-        Me.LabelCodiceIvaSpeseIncasso.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceIvaSpeseIncasso.Text = "CodiceIvaSpeseIncasso"
-        Me.LabelCodiceIvaSpeseIncasso.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceIvaSpeseIncasso)
-        '
-        'CodiceIvaSpeseIncasso
-        '
-        Me.CodiceIvaSpeseIncasso.Name = "CodiceIvaSpeseIncasso"
-        Me.CodiceIvaSpeseIncasso.Location = New System.Drawing.Point(913, 3099)
-        Me.CodiceIvaSpeseIncasso.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceIvaSpeseIncasso)
-        '
-        'LabelModalitaPrezzi
-        '
-        Me.LabelModalitaPrezzi.Name = "LabelModalitaPrezzi"
-        Me.LabelModalitaPrezzi.Location = New System.Drawing.Point(1047, 3099)
-        Me.LabelModalitaPrezzi.Size = New System.Drawing.Size(110, 20)
-        Me.LabelModalitaPrezzi.Text = "ModalitaPrezzi"
-        Me.LabelModalitaPrezzi.AutoSize = False
-        Me.Controls.Add(Me.LabelModalitaPrezzi)
-        '
-        'ResetCampiSpeseIncasso
-        '
-        Me.ResetCampiSpeseIncasso.Name = "ResetCampiSpeseIncasso"
-        Me.ResetCampiSpeseIncasso.Location = New System.Drawing.Point(1161, 3099)
-        Me.ResetCampiSpeseIncasso.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiSpeseIncasso.Text = "ResetCampiSpeseIncasso"
-        Me.Controls.Add(Me.ResetCampiSpeseIncasso)
-        '
-        'Label95
-        '
-        Me.Label95.Name = "Label95"
-        Me.Label95.Location = New System.Drawing.Point(5, 3143)
-        Me.Label95.Size = New System.Drawing.Size(110, 20)
-        Me.Label95.Text = "Label95"
-        Me.Label95.AutoSize = False
-        Me.Controls.Add(Me.Label95)
-        '
-        'PercentualeCalcoloRitenuta
-        '
-        Me.PercentualeCalcoloRitenuta.Name = "PercentualeCalcoloRitenuta"
-        Me.PercentualeCalcoloRitenuta.Location = New System.Drawing.Point(119, 3143)
-        Me.PercentualeCalcoloRitenuta.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeCalcoloRitenuta)
-        '
-        'Label81
-        '
-        Me.Label81.Name = "Label81"
-        Me.Label81.Location = New System.Drawing.Point(233, 3143)
-        Me.Label81.Size = New System.Drawing.Size(110, 20)
-        Me.Label81.Text = "Label81"
-        Me.Label81.AutoSize = False
-        Me.Controls.Add(Me.Label81)
-        '
-        'Label96
-        '
-        Me.Label96.Name = "Label96"
-        Me.Label96.Location = New System.Drawing.Point(347, 3143)
-        Me.Label96.Size = New System.Drawing.Size(110, 20)
-        Me.Label96.Text = "Label96"
-        Me.Label96.AutoSize = False
-        Me.Controls.Add(Me.Label96)
-        '
-        'LabelEsigibilitaIva
-        '
-        Me.LabelEsigibilitaIva.Name = "LabelEsigibilitaIva"
-        Me.LabelEsigibilitaIva.Location = New System.Drawing.Point(461, 3143)
-        Me.LabelEsigibilitaIva.Size = New System.Drawing.Size(110, 20)
-        Me.LabelEsigibilitaIva.Text = """IMMEDIATA"""
-        Me.LabelEsigibilitaIva.AutoSize = False
-        Me.Controls.Add(Me.LabelEsigibilitaIva)
-        '
-        'Label99
-        '
-        Me.Label99.Name = "Label99"
-        Me.Label99.Location = New System.Drawing.Point(575, 3143)
-        Me.Label99.Size = New System.Drawing.Size(110, 20)
-        Me.Label99.Text = "Label99"
-        Me.Label99.AutoSize = False
-        Me.Controls.Add(Me.Label99)
-        '
-        'VisualizzaMagazziniInRighe
-        '
-        Me.VisualizzaMagazziniInRighe.Name = "VisualizzaMagazziniInRighe"
-        Me.VisualizzaMagazziniInRighe.Location = New System.Drawing.Point(689, 3143)
-        Me.VisualizzaMagazziniInRighe.Size = New System.Drawing.Size(160, 22)
-        Me.VisualizzaMagazziniInRighe.Text = "VisualizzaMagazziniInRighe"
-        Me.Controls.Add(Me.VisualizzaMagazziniInRighe)
-        '
-        'GrigliaTotaliImporti
-        '
-        Me.GrigliaTotaliImporti.Name = "GrigliaTotaliImporti"
-        Me.GrigliaTotaliImporti.Location = New System.Drawing.Point(5, 5)
-        Me.GrigliaTotaliImporti.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaTotaliImporti.AllowUserToAddRows = False
-        Me.GrigliaTotaliImporti.RowHeadersWidth = 24
-        Me.TabPageImporti.Controls.Add(Me.GrigliaTotaliImporti)
-        '
-        'GroupBox26
-        '
-        Me.GroupBox26.Name = "GroupBox26"
-        Me.GroupBox26.Location = New System.Drawing.Point(853, 3143)
-        Me.GroupBox26.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox26.Text = "GroupBox26"
-        Me.Controls.Add(Me.GroupBox26)
-        '
-        'GrigliaTotaliQuantita
-        '
-        Me.GrigliaTotaliQuantita.Name = "GrigliaTotaliQuantita"
-        Me.GrigliaTotaliQuantita.Location = New System.Drawing.Point(5, 5)
-        Me.GrigliaTotaliQuantita.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaTotaliQuantita.AllowUserToAddRows = False
-        Me.GrigliaTotaliQuantita.RowHeadersWidth = 24
-        Me.TabPageQuantita.Controls.Add(Me.GrigliaTotaliQuantita)
-        '
-        'VisualizzaLotti
-        '
-        Me.VisualizzaLotti.Name = "VisualizzaLotti"
-        Me.VisualizzaLotti.Location = New System.Drawing.Point(1077, 3143)
-        Me.VisualizzaLotti.Size = New System.Drawing.Size(160, 22)
-        Me.VisualizzaLotti.Text = "VisualizzaLotti"
-        Me.Controls.Add(Me.VisualizzaLotti)
-        '
-        'Label69
-        '
-        Me.Label69.Name = "Label69"
-        Me.Label69.Location = New System.Drawing.Point(5, 3187)
-        Me.Label69.Size = New System.Drawing.Size(110, 20)
-        Me.Label69.Text = "Label69"
-        Me.Label69.AutoSize = False
-        Me.Controls.Add(Me.Label69)
-        '
-        'Lotti
-        '
-        Me.Lotti.Name = "Lotti"
-        Me.Lotti.Location = New System.Drawing.Point(119, 3187)
-        Me.Lotti.Size = New System.Drawing.Size(160, 22)
-        Me.Lotti.Text = "Lotti"
-        Me.Controls.Add(Me.Lotti)
-        '
-        'CreaAutomaticamenteLotto
-        '
-        Me.CreaAutomaticamenteLotto.Name = "CreaAutomaticamenteLotto"
-        Me.CreaAutomaticamenteLotto.Location = New System.Drawing.Point(283, 3187)
-        Me.CreaAutomaticamenteLotto.Size = New System.Drawing.Size(160, 22)
-        Me.CreaAutomaticamenteLotto.Text = "CreaAutomaticamenteLotto"
-        Me.Controls.Add(Me.CreaAutomaticamenteLotto)
-        '
-        'TipoPagamento
-        '
-        Me.TipoPagamento.Name = "TipoPagamento"
-        Me.TipoPagamento.Location = New System.Drawing.Point(447, 3187)
-        Me.TipoPagamento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoPagamento)
-        '
-        'SplitPayment
-        '
-        Me.SplitPayment.Name = "SplitPayment"
-        Me.SplitPayment.Location = New System.Drawing.Point(561, 3187)
-        Me.SplitPayment.Size = New System.Drawing.Size(160, 22)
-        Me.SplitPayment.Text = "SplitPayment"
-        Me.Controls.Add(Me.SplitPayment)
+        Me.ScrollBarRigheOFT.Location = New System.Drawing.Point(276, 16)
+        Me.ScrollBarRigheOFT.Size = New System.Drawing.Size(16, 246)
+        Me.GroupBox18.Controls.Add(Me.ScrollBarRigheOFT)
+        '
+        'PulsanteAggiungiRigaOFT
+        '
+        Me.PulsanteAggiungiRigaOFT.Name = "PulsanteAggiungiRigaOFT"
+        Me.PulsanteAggiungiRigaOFT.Location = New System.Drawing.Point(8, 266)
+        Me.PulsanteAggiungiRigaOFT.Size = New System.Drawing.Size(130, 25)
+        Me.PulsanteAggiungiRigaOFT.Text = "Aggiungi sezione"
+        Me.GroupBox18.Controls.Add(Me.PulsanteAggiungiRigaOFT)
+        '
+        'PulsanteCancellaRigaOFT
+        '
+        Me.PulsanteCancellaRigaOFT.Name = "PulsanteCancellaRigaOFT"
+        Me.PulsanteCancellaRigaOFT.Location = New System.Drawing.Point(142, 266)
+        Me.PulsanteCancellaRigaOFT.Size = New System.Drawing.Size(130, 25)
+        Me.PulsanteCancellaRigaOFT.Text = "Cancella sezione"
+        Me.GroupBox18.Controls.Add(Me.PulsanteCancellaRigaOFT)
         '
         'PanelCorpo
         '
         Me.PanelCorpo.Name = "PanelCorpo"
-        Me.PanelCorpo.Location = New System.Drawing.Point(725, 3187)
-        Me.PanelCorpo.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.PanelCorpo)
+        Me.PanelCorpo.Location = New System.Drawing.Point(308, 46)
+        Me.PanelCorpo.Size = New System.Drawing.Size(951, 300)
+        Me.PanelCorpo.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.PanelOFT.Controls.Add(Me.PanelCorpo)
         '
         'ToolStrip1
         '
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Location = New System.Drawing.Point(5, 3231)
-        Me.ToolStrip1.Size = New System.Drawing.Size(620, 25)
-        Me.Controls.Add(Me.ToolStrip1)
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Size = New System.Drawing.Size(951, 25)
+        Me.PanelCorpo.Controls.Add(Me.ToolStrip1)
         '
         'RigaOFT
         '
         Me.RigaOFT.Name = "RigaOFT"
-        Me.RigaOFT.Location = New System.Drawing.Point(629, 3231)
-        Me.RigaOFT.Size = New System.Drawing.Size(620, 120)
-        Me.Controls.Add(Me.RigaOFT)
-        '
-        'GroupBox30
-        '
-        Me.GroupBox30.Name = "GroupBox30"
-        Me.GroupBox30.Location = New System.Drawing.Point(5, 3355)
-        Me.GroupBox30.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox30.Text = "GroupBox30"
-        Me.Controls.Add(Me.GroupBox30)
-        '
-        'DataLiquidazioneIva
-        '
-        Me.DataLiquidazioneIva.Name = "DataLiquidazioneIva"
-        Me.DataLiquidazioneIva.Location = New System.Drawing.Point(229, 3355)
-        Me.DataLiquidazioneIva.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataLiquidazioneIva)
-        '
-        'GroupBox31
-        '
-        Me.GroupBox31.Name = "GroupBox31"
-        Me.GroupBox31.Location = New System.Drawing.Point(343, 3355)
-        Me.GroupBox31.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox31.Text = "GroupBox31"
-        Me.Controls.Add(Me.GroupBox31)
-        '
-        'TabControlTotali
-        '
-        Me.TabControlTotali.Name = "TabControlTotali"
-        Me.TabControlTotali.Location = New System.Drawing.Point(567, 3355)
-        Me.TabControlTotali.Size = New System.Drawing.Size(620, 230)
-        Me.Controls.Add(Me.TabControlTotali)
-        '
-        'TabPageImporti
-        '
-        Me.TabPageImporti.Name = "TabPageImporti"
-        Me.TabPageImporti.Text = "Importi"
-        Me.TabPageImporti.AutoScroll = True
-        '
-        'TabPageQuantita
-        '
-        Me.TabPageQuantita.Name = "TabPageQuantita"
-        Me.TabPageQuantita.Text = "Quantita"
-        Me.TabPageQuantita.AutoScroll = True
-        '
-        'InfoArticoloNonDisponibile
-        '
-        Me.InfoArticoloNonDisponibile.Name = "InfoArticoloNonDisponibile"
-        Me.InfoArticoloNonDisponibile.Location = New System.Drawing.Point(5, 3589)
-        Me.InfoArticoloNonDisponibile.Size = New System.Drawing.Size(110, 20)
-        Me.InfoArticoloNonDisponibile.Text = "InfoArticoloNonDisponibile"
-        Me.InfoArticoloNonDisponibile.AutoSize = False
-        Me.Controls.Add(Me.InfoArticoloNonDisponibile)
-        '
-        'RiBaPagamentoManuale
-        '
-        Me.RiBaPagamentoManuale.Name = "RiBaPagamentoManuale"
-        Me.RiBaPagamentoManuale.Location = New System.Drawing.Point(307, 320)
-        Me.RiBaPagamentoManuale.Size = New System.Drawing.Size(160, 22)
-        Me.RiBaPagamentoManuale.Text = "RiBaPagamentoManuale"
-        Me.TabPagePagamento.Controls.Add(Me.RiBaPagamentoManuale)
-        '
-        'SezioneTotaliInStampa
-        '
-        Me.SezioneTotaliInStampa.Name = "SezioneTotaliInStampa"
-        Me.SezioneTotaliInStampa.Location = New System.Drawing.Point(119, 3589)
-        Me.SezioneTotaliInStampa.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.SezioneTotaliInStampa)
-        '
-        'GroupBox2
-        '
-        Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Location = New System.Drawing.Point(233, 3589)
-        Me.GroupBox2.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox2.Text = "GroupBox2"
-        Me.Controls.Add(Me.GroupBox2)
-        '
-        'TipoSottraiAggiungi
-        '
-        Me.TipoSottraiAggiungi.Name = "TipoSottraiAggiungi"
-        Me.TipoSottraiAggiungi.Location = New System.Drawing.Point(457, 3589)
-        Me.TipoSottraiAggiungi.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.TipoSottraiAggiungi)
-        '
-        'LabelDescrizioneAnticipazioni
-        '
-        Me.LabelDescrizioneAnticipazioni.Name = "LabelDescrizioneAnticipazioni"
-        Me.LabelDescrizioneAnticipazioni.Location = New System.Drawing.Point(591, 3589)
-        Me.LabelDescrizioneAnticipazioni.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneAnticipazioni.Text = "DescrizioneAnticipazioni"
-        Me.LabelDescrizioneAnticipazioni.AutoSize = False
-        Me.Controls.Add(Me.LabelDescrizioneAnticipazioni)
-        '
-        'LabelDescrizioneBollo
-        '
-        Me.LabelDescrizioneBollo.Name = "LabelDescrizioneBollo"
-        Me.LabelDescrizioneBollo.Location = New System.Drawing.Point(705, 3589)
-        Me.LabelDescrizioneBollo.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneBollo.Text = "DescrizioneBollo"
-        Me.LabelDescrizioneBollo.AutoSize = False
-        Me.Controls.Add(Me.LabelDescrizioneBollo)
-        '
-        'LabelDescrizioneAcconto
-        '
-        Me.LabelDescrizioneAcconto.Name = "LabelDescrizioneAcconto"
-        Me.LabelDescrizioneAcconto.Location = New System.Drawing.Point(819, 3589)
-        Me.LabelDescrizioneAcconto.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneAcconto.Text = "DescrizioneAcconto"
-        Me.LabelDescrizioneAcconto.AutoSize = False
-        Me.Controls.Add(Me.LabelDescrizioneAcconto)
-        '
-        'LabelDescrizioneSpese
-        '
-        Me.LabelDescrizioneSpese.Name = "LabelDescrizioneSpese"
-        Me.LabelDescrizioneSpese.Location = New System.Drawing.Point(933, 3589)
-        Me.LabelDescrizioneSpese.Size = New System.Drawing.Size(110, 20)
-        Me.LabelDescrizioneSpese.Text = "DescrizioneSpese"
-        Me.LabelDescrizioneSpese.AutoSize = False
-        Me.Controls.Add(Me.LabelDescrizioneSpese)
-        '
-        'LabelCodiceIvaSpese
-        '
-        Me.LabelCodiceIvaSpese.Name = "LabelCodiceIvaSpese"
-        Me.LabelCodiceIvaSpese.Location = New System.Drawing.Point(1047, 3589)
-        Me.LabelCodiceIvaSpese.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCodiceIvaSpese.Text = "CodiceIvaSpese"
-        Me.LabelCodiceIvaSpese.AutoSize = False
-        Me.Controls.Add(Me.LabelCodiceIvaSpese)
-        '
-        'LabelNumeroBollo
-        '
-        Me.LabelNumeroBollo.Name = "LabelNumeroBollo"
-        Me.LabelNumeroBollo.Location = New System.Drawing.Point(5, 3633)
-        Me.LabelNumeroBollo.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNumeroBollo.Text = "NumeroBollo"
-        Me.LabelNumeroBollo.AutoSize = False
-        Me.Controls.Add(Me.LabelNumeroBollo)
-        '
-        'ColoreSoldi
-        '
-        Me.ColoreSoldi.Name = "ColoreSoldi"
-        Me.ColoreSoldi.Location = New System.Drawing.Point(119, 3633)
-        Me.ColoreSoldi.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreSoldi)
-        '
-        'LabelImportoAnticipazione
-        '
-        Me.LabelImportoAnticipazione.Name = "LabelImportoAnticipazione"
-        Me.LabelImportoAnticipazione.Location = New System.Drawing.Point(343, 3633)
-        Me.LabelImportoAnticipazione.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoAnticipazione.Text = "ImportoAnticipazione"
-        Me.LabelImportoAnticipazione.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoAnticipazione)
-        '
-        'LabelImportoBollo
-        '
-        Me.LabelImportoBollo.Name = "LabelImportoBollo"
-        Me.LabelImportoBollo.Location = New System.Drawing.Point(457, 3633)
-        Me.LabelImportoBollo.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoBollo.Text = "ImportoBollo"
-        Me.LabelImportoBollo.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoBollo)
-        '
-        'LabelImportoAcconto
-        '
-        Me.LabelImportoAcconto.Name = "LabelImportoAcconto"
-        Me.LabelImportoAcconto.Location = New System.Drawing.Point(571, 3633)
-        Me.LabelImportoAcconto.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoAcconto.Text = "ImportoAcconto"
-        Me.LabelImportoAcconto.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoAcconto)
-        '
-        'LabelImportoSpese
-        '
-        Me.LabelImportoSpese.Name = "LabelImportoSpese"
-        Me.LabelImportoSpese.Location = New System.Drawing.Point(685, 3633)
-        Me.LabelImportoSpese.Size = New System.Drawing.Size(110, 20)
-        Me.LabelImportoSpese.Text = "ImportoSpese"
-        Me.LabelImportoSpese.AutoSize = False
-        Me.Controls.Add(Me.LabelImportoSpese)
-        '
-        'Label4
-        '
-        Me.Label4.Name = "Label4"
-        Me.Label4.Location = New System.Drawing.Point(799, 3633)
-        Me.Label4.Size = New System.Drawing.Size(110, 20)
-        Me.Label4.Text = "Label4"
-        Me.Label4.AutoSize = False
-        Me.Controls.Add(Me.Label4)
-        '
-        'FormatoStampa
-        '
-        Me.FormatoStampa.Name = "FormatoStampa"
-        Me.FormatoStampa.Location = New System.Drawing.Point(913, 3633)
-        Me.FormatoStampa.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.FormatoStampa)
-        '
-        'RegistroIva
-        '
-        Me.RegistroIva.Name = "RegistroIva"
-        Me.RegistroIva.Location = New System.Drawing.Point(1027, 3633)
-        Me.RegistroIva.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.RegistroIva)
-        '
-        'TipoPercentualeAgente
-        '
-        Me.TipoPercentualeAgente.Name = "TipoPercentualeAgente"
-        Me.TipoPercentualeAgente.Location = New System.Drawing.Point(1141, 3633)
-        Me.TipoPercentualeAgente.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoPercentualeAgente)
-        '
-        'AnnotazioniCommessa
-        '
-        Me.AnnotazioniCommessa.Name = "AnnotazioniCommessa"
-        Me.AnnotazioniCommessa.Location = New System.Drawing.Point(5, 3677)
-        Me.AnnotazioniCommessa.Size = New System.Drawing.Size(110, 23)
-        Me.AnnotazioniCommessa.Multiline = True
-        Me.Controls.Add(Me.AnnotazioniCommessa)
-        '
-        'DescrizioneCommessa
-        '
-        Me.DescrizioneCommessa.Name = "DescrizioneCommessa"
-        Me.DescrizioneCommessa.Location = New System.Drawing.Point(119, 3677)
-        Me.DescrizioneCommessa.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DescrizioneCommessa)
-        '
-        'CodiceCommessa
-        '
-        Me.CodiceCommessa.Name = "CodiceCommessa"
-        Me.CodiceCommessa.Location = New System.Drawing.Point(253, 3677)
-        Me.CodiceCommessa.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceCommessa)
-        '
-        'IndiceCommessa
-        '
-        Me.IndiceCommessa.Name = "IndiceCommessa"
-        Me.IndiceCommessa.Location = New System.Drawing.Point(367, 3677)
-        Me.IndiceCommessa.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IndiceCommessa)
-        '
-        'ResetCampiCommessa
-        '
-        Me.ResetCampiCommessa.Name = "ResetCampiCommessa"
-        Me.ResetCampiCommessa.Location = New System.Drawing.Point(501, 3677)
-        Me.ResetCampiCommessa.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiCommessa.Text = "ResetCampiCommessa"
-        Me.Controls.Add(Me.ResetCampiCommessa)
-        '
-        'ApriCommessa
-        '
-        Me.ApriCommessa.Name = "ApriCommessa"
-        Me.ApriCommessa.Location = New System.Drawing.Point(595, 3677)
-        Me.ApriCommessa.Size = New System.Drawing.Size(90, 25)
-        Me.ApriCommessa.Text = "ApriCommessa"
-        Me.Controls.Add(Me.ApriCommessa)
-        '
-        'InserisciCodiceArticoloFornitore
-        '
-        Me.InserisciCodiceArticoloFornitore.Name = "InserisciCodiceArticoloFornitore"
-        Me.InserisciCodiceArticoloFornitore.Location = New System.Drawing.Point(689, 3677)
-        Me.InserisciCodiceArticoloFornitore.Size = New System.Drawing.Size(160, 22)
-        Me.InserisciCodiceArticoloFornitore.Text = "InserisciCodiceArticoloFornitore"
-        Me.Controls.Add(Me.InserisciCodiceArticoloFornitore)
-        '
-        'TipoDocumentoFatturaElettronica
-        '
-        Me.TipoDocumentoFatturaElettronica.Name = "TipoDocumentoFatturaElettronica"
-        Me.TipoDocumentoFatturaElettronica.Location = New System.Drawing.Point(853, 3677)
-        Me.TipoDocumentoFatturaElettronica.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoDocumentoFatturaElettronica)
-        '
-        'Label25
-        '
-        Me.Label25.Name = "Label25"
-        Me.Label25.Location = New System.Drawing.Point(967, 3677)
-        Me.Label25.Size = New System.Drawing.Size(110, 20)
-        Me.Label25.Text = "Label25"
-        Me.Label25.AutoSize = False
-        Me.Controls.Add(Me.Label25)
-        '
-        'EsistenzaProvvigioniPerGruppo
-        '
-        Me.EsistenzaProvvigioniPerGruppo.Name = "EsistenzaProvvigioniPerGruppo"
-        Me.EsistenzaProvvigioniPerGruppo.Location = New System.Drawing.Point(1081, 3677)
-        Me.EsistenzaProvvigioniPerGruppo.Size = New System.Drawing.Size(160, 22)
-        Me.EsistenzaProvvigioniPerGruppo.Text = "EsistenzaProvvigioniPerGruppo"
-        Me.Controls.Add(Me.EsistenzaProvvigioniPerGruppo)
-        '
-        'Label34
-        '
-        Me.Label34.Name = "Label34"
-        Me.Label34.Location = New System.Drawing.Point(5, 3706)
-        Me.Label34.Size = New System.Drawing.Size(110, 20)
-        Me.Label34.Text = "Label34"
-        Me.Label34.AutoSize = False
-        Me.Controls.Add(Me.Label34)
-        '
-        'LabelSelezionaAgente
-        '
-        Me.LabelSelezionaAgente.Name = "LabelSelezionaAgente"
-        Me.LabelSelezionaAgente.Location = New System.Drawing.Point(119, 3706)
-        Me.LabelSelezionaAgente.Size = New System.Drawing.Size(110, 20)
-        Me.LabelSelezionaAgente.Text = "SelezionaAgente"
-        Me.LabelSelezionaAgente.AutoSize = False
-        Me.Controls.Add(Me.LabelSelezionaAgente)
-        '
-        'RitenutaSuSpese
-        '
-        Me.RitenutaSuSpese.Name = "RitenutaSuSpese"
-        Me.RitenutaSuSpese.Location = New System.Drawing.Point(233, 3706)
-        Me.RitenutaSuSpese.Size = New System.Drawing.Size(160, 22)
-        Me.RitenutaSuSpese.Text = "RitenutaSuSpese"
-        Me.Controls.Add(Me.RitenutaSuSpese)
-        '
-        'RitenutaPagata
-        '
-        Me.RitenutaPagata.Name = "RitenutaPagata"
-        Me.RitenutaPagata.Location = New System.Drawing.Point(397, 3706)
-        Me.RitenutaPagata.Size = New System.Drawing.Size(160, 22)
-        Me.RitenutaPagata.Text = "RitenutaPagata"
-        Me.Controls.Add(Me.RitenutaPagata)
-        '
-        'Altro
-        '
-        Me.Altro.Name = "Altro"
-        Me.Altro.Location = New System.Drawing.Point(561, 3706)
-        Me.Altro.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Altro)
-        Me.MenuStrip2.Name = "MenuStrip2"
-        Me.MenuStrip2.Dock = System.Windows.Forms.DockStyle.Top
-        '
-        'GroupBox10
-        '
-        Me.GroupBox10.Name = "GroupBox10"
-        Me.GroupBox10.Location = New System.Drawing.Point(675, 3706)
-        Me.GroupBox10.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox10.Text = "GroupBox10"
-        Me.Controls.Add(Me.GroupBox10)
-        '
-        'ImmagineDuplica1
-        '
-        Me.ImmagineDuplica1.Name = "ImmagineDuplica1"
-        Me.ImmagineDuplica1.Location = New System.Drawing.Point(899, 3706)
-        Me.ImmagineDuplica1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineDuplica1)
-        '
-        'ImmaginePubblicaInAnnuncio0
-        '
-        Me.ImmaginePubblicaInAnnuncio0.Name = "ImmaginePubblicaInAnnuncio0"
-        Me.ImmaginePubblicaInAnnuncio0.Location = New System.Drawing.Point(927, 3706)
-        Me.ImmaginePubblicaInAnnuncio0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmaginePubblicaInAnnuncio0)
-        '
-        'ImmagineAllegati
-        '
-        Me.ImmagineAllegati.Name = "ImmagineAllegati"
-        Me.ImmagineAllegati.Location = New System.Drawing.Point(955, 3706)
-        Me.ImmagineAllegati.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineAllegati)
-        '
-        'ImmaginePubblicaInAnnuncio1
-        '
-        Me.ImmaginePubblicaInAnnuncio1.Name = "ImmaginePubblicaInAnnuncio1"
-        Me.ImmaginePubblicaInAnnuncio1.Location = New System.Drawing.Point(983, 3706)
-        Me.ImmaginePubblicaInAnnuncio1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmaginePubblicaInAnnuncio1)
-        '
-        'ImmagineCancella1
-        '
-        Me.ImmagineCancella1.Name = "ImmagineCancella1"
-        Me.ImmagineCancella1.Location = New System.Drawing.Point(1011, 3706)
-        Me.ImmagineCancella1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineCancella1)
-        '
-        'ImmagineMovimenti0
-        '
-        Me.ImmagineMovimenti0.Name = "ImmagineMovimenti0"
-        Me.ImmagineMovimenti0.Location = New System.Drawing.Point(1039, 3706)
-        Me.ImmagineMovimenti0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineMovimenti0)
-        '
-        'ImmagineCancella0
-        '
-        Me.ImmagineCancella0.Name = "ImmagineCancella0"
-        Me.ImmagineCancella0.Location = New System.Drawing.Point(1067, 3706)
-        Me.ImmagineCancella0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineCancella0)
-        '
-        'ImmagineMovimenti1
-        '
-        Me.ImmagineMovimenti1.Name = "ImmagineMovimenti1"
-        Me.ImmagineMovimenti1.Location = New System.Drawing.Point(1095, 3706)
-        Me.ImmagineMovimenti1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineMovimenti1)
-        '
-        'ImmagineAllegati1
-        '
-        Me.ImmagineAllegati1.Name = "ImmagineAllegati1"
-        Me.ImmagineAllegati1.Location = New System.Drawing.Point(1123, 3706)
-        Me.ImmagineAllegati1.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineAllegati1)
-        '
-        'ImmagineDuplica0
-        '
-        Me.ImmagineDuplica0.Name = "ImmagineDuplica0"
-        Me.ImmagineDuplica0.Location = New System.Drawing.Point(1151, 3706)
-        Me.ImmagineDuplica0.Size = New System.Drawing.Size(24, 24)
-        Me.Controls.Add(Me.ImmagineDuplica0)
+        Me.RigaOFT.Location = New System.Drawing.Point(0, 27)
+        Me.RigaOFT.Size = New System.Drawing.Size(951, 273)
+        Me.RigaOFT.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.PanelCorpo.Controls.Add(Me.RigaOFT)
+        '
+        'GroupBoxTotaliRiga
+        '
+        Me.GroupBoxTotaliRiga.Name = "GroupBoxTotaliRiga"
+        Me.GroupBoxTotaliRiga.Location = New System.Drawing.Point(4, 348)
+        Me.GroupBoxTotaliRiga.Size = New System.Drawing.Size(600, 62)
+        Me.GroupBoxTotaliRiga.Text = "Importi della sezione"
+        Me.PanelOFT.Controls.Add(Me.GroupBoxTotaliRiga)
+        '
+        'Label27
+        '
+        Me.Label27.Name = "Label27"
+        Me.Label27.Location = New System.Drawing.Point(8, 19)
+        Me.Label27.Size = New System.Drawing.Size(60, 15)
+        Me.Label27.Text = "Q.tà"
+        Me.Label27.AutoSize = False
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.Label27)
+        '
+        'QtaOFT
+        '
+        Me.QtaOFT.Name = "QtaOFT"
+        Me.QtaOFT.Location = New System.Drawing.Point(8, 34)
+        Me.QtaOFT.Size = New System.Drawing.Size(60, 21)
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.QtaOFT)
+        '
+        'LabelPrezzoUnitario
+        '
+        Me.LabelPrezzoUnitario.Name = "LabelPrezzoUnitario"
+        Me.LabelPrezzoUnitario.Location = New System.Drawing.Point(74, 19)
+        Me.LabelPrezzoUnitario.Size = New System.Drawing.Size(90, 15)
+        Me.LabelPrezzoUnitario.Text = "Prezzo unitario"
+        Me.LabelPrezzoUnitario.AutoSize = False
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.LabelPrezzoUnitario)
+        '
+        'PrezzoUnitarioOFT
+        '
+        Me.PrezzoUnitarioOFT.Name = "PrezzoUnitarioOFT"
+        Me.PrezzoUnitarioOFT.Location = New System.Drawing.Point(74, 34)
+        Me.PrezzoUnitarioOFT.Size = New System.Drawing.Size(90, 21)
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.PrezzoUnitarioOFT)
+        '
+        'LabelPrezziIvaInclusaOFT
+        '
+        Me.LabelPrezziIvaInclusaOFT.Name = "LabelPrezziIvaInclusaOFT"
+        Me.LabelPrezziIvaInclusaOFT.Location = New System.Drawing.Point(170, 37)
+        Me.LabelPrezziIvaInclusaOFT.Size = New System.Drawing.Size(60, 15)
+        Me.LabelPrezziIvaInclusaOFT.Text = "Impon.:"
+        Me.LabelPrezziIvaInclusaOFT.AutoSize = False
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.LabelPrezziIvaInclusaOFT)
+        '
+        'Label28
+        '
+        Me.Label28.Name = "Label28"
+        Me.Label28.Location = New System.Drawing.Point(236, 19)
+        Me.Label28.Size = New System.Drawing.Size(70, 15)
+        Me.Label28.Text = "IVA"
+        Me.Label28.AutoSize = False
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.Label28)
+        '
+        'CodiceIvaOFT
+        '
+        Me.CodiceIvaOFT.Name = "CodiceIvaOFT"
+        Me.CodiceIvaOFT.Location = New System.Drawing.Point(236, 34)
+        Me.CodiceIvaOFT.Size = New System.Drawing.Size(70, 23)
+        Me.GroupBoxTotaliRiga.Controls.Add(Me.CodiceIvaOFT)
+        '
+        'GroupBox19
+        '
+        Me.GroupBox19.Name = "GroupBox19"
+        Me.GroupBox19.Location = New System.Drawing.Point(608, 348)
+        Me.GroupBox19.Size = New System.Drawing.Size(200, 62)
+        Me.GroupBox19.Text = "Totale"
+        Me.PanelOFT.Controls.Add(Me.GroupBox19)
+        '
+        'TotaleOFT
+        '
+        Me.TotaleOFT.Name = "TotaleOFT"
+        Me.TotaleOFT.Location = New System.Drawing.Point(8, 26)
+        Me.TotaleOFT.Size = New System.Drawing.Size(184, 21)
+        Me.GroupBox19.Controls.Add(Me.TotaleOFT)
+        '
+        'GroupBoxAnnotazioniOFT
+        '
+        Me.GroupBoxAnnotazioniOFT.Name = "GroupBoxAnnotazioniOFT"
+        Me.GroupBoxAnnotazioniOFT.Location = New System.Drawing.Point(812, 348)
+        Me.GroupBoxAnnotazioniOFT.Size = New System.Drawing.Size(447, 62)
+        Me.GroupBoxAnnotazioniOFT.Text = "Annotazioni"
+        Me.PanelOFT.Controls.Add(Me.GroupBoxAnnotazioniOFT)
+        '
+        'LabelCopriAnnotazioniOFT
+        '
+        Me.LabelCopriAnnotazioniOFT.Name = "LabelCopriAnnotazioniOFT"
+        Me.LabelCopriAnnotazioniOFT.Location = New System.Drawing.Point(9, 19)
+        Me.LabelCopriAnnotazioniOFT.Size = New System.Drawing.Size(427, 15)
+        Me.LabelCopriAnnotazioniOFT.Text = "Annotazioni ..."
+        Me.LabelCopriAnnotazioniOFT.AutoSize = False
+        Me.LabelCopriAnnotazioniOFT.BackColor = System.Drawing.Color.White
+        Me.LabelCopriAnnotazioniOFT.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxAnnotazioniOFT.Controls.Add(Me.LabelCopriAnnotazioniOFT)
+        '
+        'AnnotazioniOFT
+        '
+        Me.AnnotazioniOFT.Name = "AnnotazioniOFT"
+        Me.AnnotazioniOFT.Location = New System.Drawing.Point(8, 16)
+        Me.AnnotazioniOFT.Size = New System.Drawing.Size(431, 40)
+        Me.AnnotazioniOFT.Multiline = True
+        Me.AnnotazioniOFT.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxAnnotazioniOFT.Controls.Add(Me.AnnotazioniOFT)
+        '
+        'ComboPrezziIvaInclusa
+        '
+        Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
+        Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(460, 273)
+        Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(110, 23)
+        Me.Controls.Add(Me.ComboPrezziIvaInclusa)
+        '
+        'VisualizzaOpzioniDocumento
+        '
+        Me.VisualizzaOpzioniDocumento.Name = "VisualizzaOpzioniDocumento"
+        Me.VisualizzaOpzioniDocumento.Location = New System.Drawing.Point(6, 31)
+        Me.VisualizzaOpzioniDocumento.Size = New System.Drawing.Size(20, 20)
+        Me.VisualizzaOpzioniDocumento.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Controls.Add(Me.VisualizzaOpzioniDocumento)
+        '
+        'LabelParametriDocumento
+        '
+        Me.LabelParametriDocumento.Name = "LabelParametriDocumento"
+        Me.LabelParametriDocumento.Location = New System.Drawing.Point(30, 34)
+        Me.LabelParametriDocumento.Size = New System.Drawing.Size(200, 15)
+        Me.LabelParametriDocumento.Text = "Parametri Documento"
+        Me.LabelParametriDocumento.AutoSize = False
+        Me.Controls.Add(Me.LabelParametriDocumento)
+        '
+        'GroupBox39
+        '
+        Me.GroupBox39.Name = "GroupBox39"
+        Me.GroupBox39.Location = New System.Drawing.Point(238, 28)
+        Me.GroupBox39.Size = New System.Drawing.Size(381, 26)
+        Me.GroupBox39.Text = ""
+        Me.Controls.Add(Me.GroupBox39)
+        '
+        'Intestatario
+        '
+        Me.Intestatario.Name = "Intestatario"
+        Me.Intestatario.Location = New System.Drawing.Point(6, 7)
+        Me.Intestatario.Size = New System.Drawing.Size(120, 18)
+        Me.Intestatario.Text = "Intestatario    »"
+        Me.GroupBox39.Controls.Add(Me.Intestatario)
+        '
+        'Destinazione
+        '
+        Me.Destinazione.Name = "Destinazione"
+        Me.Destinazione.Location = New System.Drawing.Point(0, 0)
+        Me.Destinazione.Size = New System.Drawing.Size(120, 18)
+        Me.Destinazione.Text = "Destinazione    »"
+        Me.GroupBox39.Controls.Add(Me.Destinazione)
+        '
+        'Commessa
+        '
+        Me.Commessa.Name = "Commessa"
+        Me.Commessa.Location = New System.Drawing.Point(0, 0)
+        Me.Commessa.Size = New System.Drawing.Size(110, 18)
+        Me.Commessa.Text = "Commessa    »"
+        Me.GroupBox39.Controls.Add(Me.Commessa)
+        '
+        'GroupBox36
+        '
+        Me.GroupBox36.Name = "GroupBox36"
+        Me.GroupBox36.Location = New System.Drawing.Point(624, 28)
+        Me.GroupBox36.Size = New System.Drawing.Size(430, 26)
+        Me.GroupBox36.Text = ""
+        Me.Controls.Add(Me.GroupBox36)
+        '
+        'LabelStatoPagamento
+        '
+        Me.LabelStatoPagamento.Name = "LabelStatoPagamento"
+        Me.LabelStatoPagamento.Location = New System.Drawing.Point(6, 8)
+        Me.LabelStatoPagamento.Size = New System.Drawing.Size(214, 15)
+        Me.LabelStatoPagamento.Text = ""
+        Me.LabelStatoPagamento.AutoSize = False
+        Me.GroupBox36.Controls.Add(Me.LabelStatoPagamento)
+        '
+        'Label29
+        '
+        Me.Label29.Name = "Label29"
+        Me.Label29.Location = New System.Drawing.Point(226, 8)
+        Me.Label29.Size = New System.Drawing.Size(146, 15)
+        Me.Label29.Text = "Tempo di registrazione:"
+        Me.Label29.AutoSize = False
+        Me.Label29.TextAlign = System.Drawing.ContentAlignment.TopRight
+        Me.GroupBox36.Controls.Add(Me.Label29)
+        '
+        'TempoRegistrazione
+        '
+        Me.TempoRegistrazione.Name = "TempoRegistrazione"
+        Me.TempoRegistrazione.Location = New System.Drawing.Point(374, 8)
+        Me.TempoRegistrazione.Size = New System.Drawing.Size(50, 15)
+        Me.TempoRegistrazione.Text = ""
+        Me.TempoRegistrazione.AutoSize = False
+        Me.GroupBox36.Controls.Add(Me.TempoRegistrazione)
         '
         'GroupBox5
         '
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Location = New System.Drawing.Point(5, 3750)
-        Me.GroupBox5.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox5.Text = "GroupBox5"
+        Me.GroupBox5.Location = New System.Drawing.Point(4, 54)
+        Me.GroupBox5.Size = New System.Drawing.Size(228, 214)
+        Me.GroupBox5.Text = "Documento"
         Me.Controls.Add(Me.GroupBox5)
-        '
-        'Label3
-        '
-        Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(229, 3750)
-        Me.Label3.Size = New System.Drawing.Size(110, 20)
-        Me.Label3.Text = "Label3"
-        Me.Label3.AutoSize = False
-        Me.Controls.Add(Me.Label3)
-        '
-        'LabelNumeroDocumento
-        '
-        Me.LabelNumeroDocumento.Name = "LabelNumeroDocumento"
-        Me.LabelNumeroDocumento.Location = New System.Drawing.Point(343, 3750)
-        Me.LabelNumeroDocumento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelNumeroDocumento.Text = "NumeroDocumento"
-        Me.LabelNumeroDocumento.AutoSize = False
-        Me.Controls.Add(Me.LabelNumeroDocumento)
-        '
-        'DataDocumento
-        '
-        Me.DataDocumento.Name = "DataDocumento"
-        Me.DataDocumento.Location = New System.Drawing.Point(457, 3750)
-        Me.DataDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataDocumento)
-        '
-        'GroupBoxRiferimento
-        '
-        Me.GroupBoxRiferimento.Name = "GroupBoxRiferimento"
-        Me.GroupBoxRiferimento.Location = New System.Drawing.Point(571, 3750)
-        Me.GroupBoxRiferimento.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxRiferimento.Text = "GroupBoxRiferimento"
-        Me.Controls.Add(Me.GroupBoxRiferimento)
-        '
-        'LabelRiferimento
-        '
-        Me.LabelRiferimento.Name = "LabelRiferimento"
-        Me.LabelRiferimento.Location = New System.Drawing.Point(795, 3750)
-        Me.LabelRiferimento.Size = New System.Drawing.Size(110, 20)
-        Me.LabelRiferimento.Text = "Riferimento"
-        Me.LabelRiferimento.AutoSize = False
-        Me.Controls.Add(Me.LabelRiferimento)
-        '
-        'NumeroDocumento
-        '
-        Me.NumeroDocumento.Name = "NumeroDocumento"
-        Me.NumeroDocumento.Location = New System.Drawing.Point(909, 3750)
-        Me.NumeroDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NumeroDocumento)
-        '
-        'Label5
-        '
-        Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(1023, 3750)
-        Me.Label5.Size = New System.Drawing.Size(110, 20)
-        Me.Label5.Text = "Label5"
-        Me.Label5.AutoSize = False
-        Me.Controls.Add(Me.Label5)
-        '
-        'Riferimento
-        '
-        Me.Riferimento.Name = "Riferimento"
-        Me.Riferimento.Location = New System.Drawing.Point(1137, 3750)
-        Me.Riferimento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Riferimento)
-        '
-        'Indice
-        '
-        Me.Indice.Name = "Indice"
-        Me.Indice.Location = New System.Drawing.Point(5, 3794)
-        Me.Indice.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Indice)
         '
         'CodiceDocumento
         '
         Me.CodiceDocumento.Name = "CodiceDocumento"
-        Me.CodiceDocumento.Location = New System.Drawing.Point(119, 3794)
-        Me.CodiceDocumento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceDocumento)
+        Me.CodiceDocumento.Location = New System.Drawing.Point(4, 16)
+        Me.CodiceDocumento.Size = New System.Drawing.Size(48, 23)
+        Me.GroupBox5.Controls.Add(Me.CodiceDocumento)
         '
-        'TipoDocumento
+        'Doc
         '
-        Me.TipoDocumento.Name = "TipoDocumento"
-        Me.TipoDocumento.Location = New System.Drawing.Point(253, 3794)
-        Me.TipoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoDocumento)
+        Me.Doc.Name = "Doc"
+        Me.Doc.Location = New System.Drawing.Point(54, 16)
+        Me.Doc.Size = New System.Drawing.Size(170, 23)
+        Me.GroupBox5.Controls.Add(Me.Doc)
+        '
+        'LabelNumeroDocumento
+        '
+        Me.LabelNumeroDocumento.Name = "LabelNumeroDocumento"
+        Me.LabelNumeroDocumento.Location = New System.Drawing.Point(4, 42)
+        Me.LabelNumeroDocumento.Size = New System.Drawing.Size(87, 15)
+        Me.LabelNumeroDocumento.Text = "N°"
+        Me.LabelNumeroDocumento.AutoSize = False
+        Me.GroupBox5.Controls.Add(Me.LabelNumeroDocumento)
+        '
+        'InformazioniRiferimento
+        '
+        Me.InformazioniRiferimento.Name = "InformazioniRiferimento"
+        Me.InformazioniRiferimento.Location = New System.Drawing.Point(74, 40)
+        Me.InformazioniRiferimento.Size = New System.Drawing.Size(17, 17)
+        Me.GroupBox5.Controls.Add(Me.InformazioniRiferimento)
+        '
+        'Label30
+        '
+        Me.Label30.Name = "Label30"
+        Me.Label30.Location = New System.Drawing.Point(126, 42)
+        Me.Label30.Size = New System.Drawing.Size(90, 15)
+        Me.Label30.Text = "Data"
+        Me.Label30.AutoSize = False
+        Me.GroupBox5.Controls.Add(Me.Label30)
+        '
+        'NumeroDocumento
+        '
+        Me.NumeroDocumento.Name = "NumeroDocumento"
+        Me.NumeroDocumento.Location = New System.Drawing.Point(4, 58)
+        Me.NumeroDocumento.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox5.Controls.Add(Me.NumeroDocumento)
+        '
+        'Label5
+        '
+        Me.Label5.Name = "Label5"
+        Me.Label5.Location = New System.Drawing.Point(57, 61)
+        Me.Label5.Size = New System.Drawing.Size(12, 15)
+        Me.Label5.Text = "/"
+        Me.Label5.AutoSize = False
+        Me.GroupBox5.Controls.Add(Me.Label5)
         '
         'SerieDocumento
         '
         Me.SerieDocumento.Name = "SerieDocumento"
-        Me.SerieDocumento.Location = New System.Drawing.Point(367, 3794)
-        Me.SerieDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.SerieDocumento)
+        Me.SerieDocumento.Location = New System.Drawing.Point(69, 58)
+        Me.SerieDocumento.Size = New System.Drawing.Size(22, 21)
+        Me.GroupBox5.Controls.Add(Me.SerieDocumento)
         '
-        'IndiceAnagrafica
+        'LabelAnnoNumerazione
         '
-        Me.IndiceAnagrafica.Name = "IndiceAnagrafica"
-        Me.IndiceAnagrafica.Location = New System.Drawing.Point(481, 3794)
-        Me.IndiceAnagrafica.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IndiceAnagrafica)
+        Me.LabelAnnoNumerazione.Name = "LabelAnnoNumerazione"
+        Me.LabelAnnoNumerazione.Location = New System.Drawing.Point(92, 61)
+        Me.LabelAnnoNumerazione.Size = New System.Drawing.Size(32, 15)
+        Me.LabelAnnoNumerazione.Text = ""
+        Me.LabelAnnoNumerazione.AutoSize = False
+        Me.LabelAnnoNumerazione.Visible = False
+        Me.GroupBox5.Controls.Add(Me.LabelAnnoNumerazione)
+        '
+        'DataDocumento
+        '
+        Me.DataDocumento.Name = "DataDocumento"
+        Me.DataDocumento.Location = New System.Drawing.Point(126, 58)
+        Me.DataDocumento.Size = New System.Drawing.Size(98, 21)
+        Me.GroupBox5.Controls.Add(Me.DataDocumento)
+        '
+        'Label1
+        '
+        Me.Label1.Name = "Label1"
+        Me.Label1.Location = New System.Drawing.Point(4, 81)
+        Me.Label1.Size = New System.Drawing.Size(120, 15)
+        Me.Label1.Text = ""
+        Me.Label1.AutoSize = False
+        Me.Label1.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox5.Controls.Add(Me.Label1)
+        '
+        'TipoDocumento
+        '
+        Me.TipoDocumento.Name = "TipoDocumento"
+        Me.TipoDocumento.Location = New System.Drawing.Point(126, 81)
+        Me.TipoDocumento.Size = New System.Drawing.Size(98, 21)
+        Me.TipoDocumento.ReadOnly = True
+        Me.GroupBox5.Controls.Add(Me.TipoDocumento)
+        '
+        'GroupBoxRiferimento
+        '
+        Me.GroupBoxRiferimento.Name = "GroupBoxRiferimento"
+        Me.GroupBoxRiferimento.Location = New System.Drawing.Point(4, 104)
+        Me.GroupBoxRiferimento.Size = New System.Drawing.Size(220, 46)
+        Me.GroupBoxRiferimento.Text = "Riferimento del fornitore"
+        Me.GroupBox5.Controls.Add(Me.GroupBoxRiferimento)
+        '
+        'LabelRiferimento
+        '
+        Me.LabelRiferimento.Name = "LabelRiferimento"
+        Me.LabelRiferimento.Location = New System.Drawing.Point(4, 12)
+        Me.LabelRiferimento.Size = New System.Drawing.Size(70, 12)
+        Me.LabelRiferimento.Text = "Documento"
+        Me.LabelRiferimento.AutoSize = False
+        Me.LabelRiferimento.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxRiferimento.Controls.Add(Me.LabelRiferimento)
+        '
+        'Riferimento
+        '
+        Me.Riferimento.Name = "Riferimento"
+        Me.Riferimento.Location = New System.Drawing.Point(4, 24)
+        Me.Riferimento.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBoxRiferimento.Controls.Add(Me.Riferimento)
+        '
+        'Label31
+        '
+        Me.Label31.Name = "Label31"
+        Me.Label31.Location = New System.Drawing.Point(76, 12)
+        Me.Label31.Size = New System.Drawing.Size(62, 12)
+        Me.Label31.Text = "Numero"
+        Me.Label31.AutoSize = False
+        Me.Label31.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxRiferimento.Controls.Add(Me.Label31)
+        '
+        'NumeroRiferimento
+        '
+        Me.NumeroRiferimento.Name = "NumeroRiferimento"
+        Me.NumeroRiferimento.Location = New System.Drawing.Point(76, 24)
+        Me.NumeroRiferimento.Size = New System.Drawing.Size(62, 21)
+        Me.GroupBoxRiferimento.Controls.Add(Me.NumeroRiferimento)
+        '
+        'Label32
+        '
+        Me.Label32.Name = "Label32"
+        Me.Label32.Location = New System.Drawing.Point(140, 12)
+        Me.Label32.Size = New System.Drawing.Size(76, 12)
+        Me.Label32.Text = "Data"
+        Me.Label32.AutoSize = False
+        Me.Label32.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxRiferimento.Controls.Add(Me.Label32)
+        '
+        'DataRiferimento
+        '
+        Me.DataRiferimento.Name = "DataRiferimento"
+        Me.DataRiferimento.Location = New System.Drawing.Point(140, 24)
+        Me.DataRiferimento.Size = New System.Drawing.Size(76, 21)
+        Me.GroupBoxRiferimento.Controls.Add(Me.DataRiferimento)
+        '
+        'Fatturato
+        '
+        Me.Fatturato.Name = "Fatturato"
+        Me.Fatturato.Location = New System.Drawing.Point(6, 154)
+        Me.Fatturato.Size = New System.Drawing.Size(96, 18)
+        Me.Fatturato.Text = "Fatturato"
+        Me.GroupBox5.Controls.Add(Me.Fatturato)
+        '
+        'GroupBoxBloccaDocumento
+        '
+        Me.GroupBoxBloccaDocumento.Name = "GroupBoxBloccaDocumento"
+        Me.GroupBoxBloccaDocumento.Location = New System.Drawing.Point(104, 150)
+        Me.GroupBoxBloccaDocumento.Size = New System.Drawing.Size(120, 24)
+        Me.GroupBoxBloccaDocumento.Text = ""
+        Me.GroupBox5.Controls.Add(Me.GroupBoxBloccaDocumento)
+        '
+        'DocumentoBloccato
+        '
+        Me.DocumentoBloccato.Name = "DocumentoBloccato"
+        Me.DocumentoBloccato.Location = New System.Drawing.Point(4, 5)
+        Me.DocumentoBloccato.Size = New System.Drawing.Size(112, 17)
+        Me.DocumentoBloccato.Text = "Bloccato"
+        Me.GroupBoxBloccaDocumento.Controls.Add(Me.DocumentoBloccato)
+        '
+        'GroupBoxMagazzino
+        '
+        Me.GroupBoxMagazzino.Name = "GroupBoxMagazzino"
+        Me.GroupBoxMagazzino.Location = New System.Drawing.Point(4, 174)
+        Me.GroupBoxMagazzino.Size = New System.Drawing.Size(220, 38)
+        Me.GroupBoxMagazzino.Text = ""
+        Me.GroupBox5.Controls.Add(Me.GroupBoxMagazzino)
+        '
+        'LabelMagazzino
+        '
+        Me.LabelMagazzino.Name = "LabelMagazzino"
+        Me.LabelMagazzino.Location = New System.Drawing.Point(6, 0)
+        Me.LabelMagazzino.Size = New System.Drawing.Size(64, 14)
+        Me.LabelMagazzino.Text = "Magazzino"
+        Me.LabelMagazzino.AutoSize = False
+        Me.GroupBoxMagazzino.Controls.Add(Me.LabelMagazzino)
+        '
+        'CodiceMagazzino
+        '
+        Me.CodiceMagazzino.Name = "CodiceMagazzino"
+        Me.CodiceMagazzino.Location = New System.Drawing.Point(4, 13)
+        Me.CodiceMagazzino.Size = New System.Drawing.Size(48, 23)
+        Me.GroupBoxMagazzino.Controls.Add(Me.CodiceMagazzino)
+        '
+        'Magazzino
+        '
+        Me.Magazzino.Name = "Magazzino"
+        Me.Magazzino.Location = New System.Drawing.Point(54, 13)
+        Me.Magazzino.Size = New System.Drawing.Size(162, 23)
+        Me.GroupBoxMagazzino.Controls.Add(Me.Magazzino)
+        '
+        'GroupBoxIntestatario
+        '
+        Me.GroupBoxIntestatario.Name = "GroupBoxIntestatario"
+        Me.GroupBoxIntestatario.Location = New System.Drawing.Point(238, 54)
+        Me.GroupBoxIntestatario.Size = New System.Drawing.Size(381, 214)
+        Me.GroupBoxIntestatario.Text = ""
+        Me.Controls.Add(Me.GroupBoxIntestatario)
         '
         'ComuniTrovati
         '
         Me.ComuniTrovati.Name = "ComuniTrovati"
-        Me.ComuniTrovati.Location = New System.Drawing.Point(615, 3794)
-        Me.ComuniTrovati.Size = New System.Drawing.Size(150, 60)
-        Me.Controls.Add(Me.ComuniTrovati)
-        '
-        'ProvinciaTrovata
-        '
-        Me.ProvinciaTrovata.Name = "ProvinciaTrovata"
-        Me.ProvinciaTrovata.Location = New System.Drawing.Point(769, 3794)
-        Me.ProvinciaTrovata.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ProvinciaTrovata)
+        Me.ComuniTrovati.Location = New System.Drawing.Point(46, 16)
+        Me.ComuniTrovati.Size = New System.Drawing.Size(220, 62)
+        Me.ComuniTrovati.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.ComuniTrovati)
         '
         'CapTrovato
         '
         Me.CapTrovato.Name = "CapTrovato"
-        Me.CapTrovato.Location = New System.Drawing.Point(883, 3794)
-        Me.CapTrovato.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CapTrovato)
+        Me.CapTrovato.Location = New System.Drawing.Point(3, 77)
+        Me.CapTrovato.Size = New System.Drawing.Size(42, 21)
+        Me.CapTrovato.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.CapTrovato)
         '
         'ComuneTrovato
         '
         Me.ComuneTrovato.Name = "ComuneTrovato"
-        Me.ComuneTrovato.Location = New System.Drawing.Point(997, 3794)
-        Me.ComuneTrovato.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ComuneTrovato)
+        Me.ComuneTrovato.Location = New System.Drawing.Point(46, 77)
+        Me.ComuneTrovato.Size = New System.Drawing.Size(220, 21)
+        Me.ComuneTrovato.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.ComuneTrovato)
         '
-        'InfoAnagrafica
+        'ProvinciaTrovata
         '
-        Me.InfoAnagrafica.Name = "InfoAnagrafica"
-        Me.InfoAnagrafica.Location = New System.Drawing.Point(1111, 3794)
-        Me.InfoAnagrafica.Size = New System.Drawing.Size(110, 20)
-        Me.InfoAnagrafica.Text = "InfoAnagrafica"
-        Me.InfoAnagrafica.AutoSize = False
-        Me.Controls.Add(Me.InfoAnagrafica)
+        Me.ProvinciaTrovata.Name = "ProvinciaTrovata"
+        Me.ProvinciaTrovata.Location = New System.Drawing.Point(267, 77)
+        Me.ProvinciaTrovata.Size = New System.Drawing.Size(26, 21)
+        Me.ProvinciaTrovata.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.ProvinciaTrovata)
+        '
+        'Panel2
+        '
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Size = New System.Drawing.Size(186, 29)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Panel2)
+        '
+        'LabelCodiceAnagrafica
+        '
+        Me.LabelCodiceAnagrafica.Name = "LabelCodiceAnagrafica"
+        Me.LabelCodiceAnagrafica.Location = New System.Drawing.Point(4, 9)
+        Me.LabelCodiceAnagrafica.Size = New System.Drawing.Size(95, 15)
+        Me.LabelCodiceAnagrafica.Text = "Codice ..."
+        Me.LabelCodiceAnagrafica.AutoSize = False
+        Me.LabelCodiceAnagrafica.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceAnagrafica.ForeColor = System.Drawing.Color.Gray
+        Me.Panel2.Controls.Add(Me.LabelCodiceAnagrafica)
+        '
+        'CodiceAnagrafica
+        '
+        Me.CodiceAnagrafica.Name = "CodiceAnagrafica"
+        Me.CodiceAnagrafica.Location = New System.Drawing.Point(3, 6)
+        Me.CodiceAnagrafica.Size = New System.Drawing.Size(99, 21)
+        Me.Panel2.Controls.Add(Me.CodiceAnagrafica)
+        '
+        'ApriSchedaAnagrafica
+        '
+        Me.ApriSchedaAnagrafica.Name = "ApriSchedaAnagrafica"
+        Me.ApriSchedaAnagrafica.Location = New System.Drawing.Point(104, 5)
+        Me.ApriSchedaAnagrafica.Size = New System.Drawing.Size(25, 23)
+        Me.ApriSchedaAnagrafica.Text = "..."
+        Me.Panel2.Controls.Add(Me.ApriSchedaAnagrafica)
+        '
+        'ResetCampiAnagrafica
+        '
+        Me.ResetCampiAnagrafica.Name = "ResetCampiAnagrafica"
+        Me.ResetCampiAnagrafica.Location = New System.Drawing.Point(131, 5)
+        Me.ResetCampiAnagrafica.Size = New System.Drawing.Size(25, 23)
+        Me.ResetCampiAnagrafica.Text = "X"
+        Me.Panel2.Controls.Add(Me.ResetCampiAnagrafica)
+        '
+        'AziendaPrivata
+        '
+        Me.AziendaPrivata.Name = "AziendaPrivata"
+        Me.AziendaPrivata.Location = New System.Drawing.Point(188, 6)
+        Me.AziendaPrivata.Size = New System.Drawing.Size(68, 18)
+        Me.AziendaPrivata.Text = "Azienda"
+        Me.GroupBoxIntestatario.Controls.Add(Me.AziendaPrivata)
+        '
+        'UtentePrivato
+        '
+        Me.UtentePrivato.Name = "UtentePrivato"
+        Me.UtentePrivato.Location = New System.Drawing.Point(0, 0)
+        Me.UtentePrivato.Size = New System.Drawing.Size(62, 18)
+        Me.UtentePrivato.Text = "Privato"
+        Me.GroupBoxIntestatario.Controls.Add(Me.UtentePrivato)
+        '
+        'PubblicaAmministrazione
+        '
+        Me.PubblicaAmministrazione.Name = "PubblicaAmministrazione"
+        Me.PubblicaAmministrazione.Location = New System.Drawing.Point(0, 0)
+        Me.PubblicaAmministrazione.Size = New System.Drawing.Size(50, 18)
+        Me.PubblicaAmministrazione.Text = "P.A."
+        Me.GroupBoxIntestatario.Controls.Add(Me.PubblicaAmministrazione)
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Location = New System.Drawing.Point(0, 28)
+        Me.GroupBox4.Size = New System.Drawing.Size(381, 25)
+        Me.GroupBox4.Text = ""
+        Me.GroupBoxIntestatario.Controls.Add(Me.GroupBox4)
+        '
+        'IncollaAnagrafica
+        '
+        Me.IncollaAnagrafica.Name = "IncollaAnagrafica"
+        Me.IncollaAnagrafica.Location = New System.Drawing.Point(3, 2)
+        Me.IncollaAnagrafica.Size = New System.Drawing.Size(143, 23)
+        Me.IncollaAnagrafica.Text = "Incolla anagrafica"
+        Me.IncollaAnagrafica.Visible = False
+        Me.GroupBox4.Controls.Add(Me.IncollaAnagrafica)
+        '
+        'AnnullaIncolla
+        '
+        Me.AnnullaIncolla.Name = "AnnullaIncolla"
+        Me.AnnullaIncolla.Location = New System.Drawing.Point(149, 5)
+        Me.AnnullaIncolla.Size = New System.Drawing.Size(17, 17)
+        Me.AnnullaIncolla.Visible = False
+        Me.GroupBox4.Controls.Add(Me.AnnullaIncolla)
+        '
+        'GroupBoxAggiornaAnagrafica
+        '
+        Me.GroupBoxAggiornaAnagrafica.Name = "GroupBoxAggiornaAnagrafica"
+        Me.GroupBoxAggiornaAnagrafica.Location = New System.Drawing.Point(168, 0)
+        Me.GroupBoxAggiornaAnagrafica.Size = New System.Drawing.Size(122, 25)
+        Me.GroupBoxAggiornaAnagrafica.Text = ""
+        Me.GroupBoxAggiornaAnagrafica.Visible = False
+        Me.GroupBox4.Controls.Add(Me.GroupBoxAggiornaAnagrafica)
+        '
+        'AggiornaAnagraficaNo
+        '
+        Me.AggiornaAnagraficaNo.Name = "AggiornaAnagraficaNo"
+        Me.AggiornaAnagraficaNo.Location = New System.Drawing.Point(3, 6)
+        Me.AggiornaAnagraficaNo.Size = New System.Drawing.Size(58, 17)
+        Me.AggiornaAnagraficaNo.Text = "Non agg."
+        Me.GroupBoxAggiornaAnagrafica.Controls.Add(Me.AggiornaAnagraficaNo)
+        '
+        'AggiornaAnagraficaSi
+        '
+        Me.AggiornaAnagraficaSi.Name = "AggiornaAnagraficaSi"
+        Me.AggiornaAnagraficaSi.Location = New System.Drawing.Point(0, 0)
+        Me.AggiornaAnagraficaSi.Size = New System.Drawing.Size(60, 17)
+        Me.AggiornaAnagraficaSi.Text = "Aggiorna"
+        Me.GroupBoxAggiornaAnagrafica.Controls.Add(Me.AggiornaAnagraficaSi)
+        '
+        'CopiaInDestinazione
+        '
+        Me.CopiaInDestinazione.Name = "CopiaInDestinazione"
+        Me.CopiaInDestinazione.Location = New System.Drawing.Point(292, 2)
+        Me.CopiaInDestinazione.Size = New System.Drawing.Size(86, 23)
+        Me.CopiaInDestinazione.Text = "In destinaz."
+        Me.GroupBox4.Controls.Add(Me.CopiaInDestinazione)
+        '
+        'LabelRagioneSociale
+        '
+        Me.LabelRagioneSociale.Name = "LabelRagioneSociale"
+        Me.LabelRagioneSociale.Location = New System.Drawing.Point(4, 56)
+        Me.LabelRagioneSociale.Size = New System.Drawing.Size(328, 15)
+        Me.LabelRagioneSociale.Text = "Ragione Sociale ..."
+        Me.LabelRagioneSociale.AutoSize = False
+        Me.LabelRagioneSociale.BackColor = System.Drawing.Color.White
+        Me.LabelRagioneSociale.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelRagioneSociale)
         '
         'RagioneSociale
         '
         Me.RagioneSociale.Name = "RagioneSociale"
-        Me.RagioneSociale.Location = New System.Drawing.Point(5, 3858)
-        Me.RagioneSociale.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.RagioneSociale)
+        Me.RagioneSociale.Location = New System.Drawing.Point(3, 53)
+        Me.RagioneSociale.Size = New System.Drawing.Size(350, 23)
+        Me.GroupBoxIntestatario.Controls.Add(Me.RagioneSociale)
         '
-        'CodiceFiscale
+        'CercaAnagrafica
         '
-        Me.CodiceFiscale.Name = "CodiceFiscale"
-        Me.CodiceFiscale.Location = New System.Drawing.Point(139, 3858)
-        Me.CodiceFiscale.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceFiscale)
+        Me.CercaAnagrafica.Name = "CercaAnagrafica"
+        Me.CercaAnagrafica.Location = New System.Drawing.Point(353, 52)
+        Me.CercaAnagrafica.Size = New System.Drawing.Size(26, 25)
+        Me.CercaAnagrafica.Text = "?"
+        Me.GroupBoxIntestatario.Controls.Add(Me.CercaAnagrafica)
         '
-        'PartitaIva
+        'LabelIndirizzo
         '
-        Me.PartitaIva.Name = "PartitaIva"
-        Me.PartitaIva.Location = New System.Drawing.Point(253, 3858)
-        Me.PartitaIva.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PartitaIva)
-        '
-        'Provincia
-        '
-        Me.Provincia.Name = "Provincia"
-        Me.Provincia.Location = New System.Drawing.Point(367, 3858)
-        Me.Provincia.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Provincia)
-        '
-        'Comune
-        '
-        Me.Comune.Name = "Comune"
-        Me.Comune.Location = New System.Drawing.Point(481, 3858)
-        Me.Comune.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Comune)
-        '
-        'Cap
-        '
-        Me.Cap.Name = "Cap"
-        Me.Cap.Location = New System.Drawing.Point(595, 3858)
-        Me.Cap.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Cap)
+        Me.LabelIndirizzo.Name = "LabelIndirizzo"
+        Me.LabelIndirizzo.Location = New System.Drawing.Point(4, 80)
+        Me.LabelIndirizzo.Size = New System.Drawing.Size(371, 15)
+        Me.LabelIndirizzo.Text = "Indirizzo ..."
+        Me.LabelIndirizzo.AutoSize = False
+        Me.LabelIndirizzo.BackColor = System.Drawing.Color.White
+        Me.LabelIndirizzo.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelIndirizzo)
         '
         'Indirizzo
         '
         Me.Indirizzo.Name = "Indirizzo"
-        Me.Indirizzo.Location = New System.Drawing.Point(709, 3858)
-        Me.Indirizzo.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.Indirizzo)
+        Me.Indirizzo.Location = New System.Drawing.Point(3, 77)
+        Me.Indirizzo.Size = New System.Drawing.Size(375, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Indirizzo)
         '
-        'Pagamento
+        'LabelCap
         '
-        Me.Pagamento.Name = "Pagamento"
-        Me.Pagamento.Location = New System.Drawing.Point(471, 320)
-        Me.Pagamento.Size = New System.Drawing.Size(130, 23)
-        Me.TabPagePagamento.Controls.Add(Me.Pagamento)
+        Me.LabelCap.Name = "LabelCap"
+        Me.LabelCap.Location = New System.Drawing.Point(4, 102)
+        Me.LabelCap.Size = New System.Drawing.Size(38, 15)
+        Me.LabelCap.Text = "Cap"
+        Me.LabelCap.AutoSize = False
+        Me.LabelCap.BackColor = System.Drawing.Color.White
+        Me.LabelCap.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCap)
         '
-        'CodicePagamento
+        'Cap
         '
-        Me.CodicePagamento.Name = "CodicePagamento"
-        Me.CodicePagamento.Location = New System.Drawing.Point(5, 349)
-        Me.CodicePagamento.Size = New System.Drawing.Size(110, 23)
-        Me.TabPagePagamento.Controls.Add(Me.CodicePagamento)
+        Me.Cap.Name = "Cap"
+        Me.Cap.Location = New System.Drawing.Point(3, 99)
+        Me.Cap.Size = New System.Drawing.Size(42, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Cap)
         '
-        'CodiceBanca
+        'LabelComune
         '
-        Me.CodiceBanca.Name = "CodiceBanca"
-        Me.CodiceBanca.Location = New System.Drawing.Point(437, 34)
-        Me.CodiceBanca.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageBanca.Controls.Add(Me.CodiceBanca)
+        Me.LabelComune.Name = "LabelComune"
+        Me.LabelComune.Location = New System.Drawing.Point(47, 102)
+        Me.LabelComune.Size = New System.Drawing.Size(216, 15)
+        Me.LabelComune.Text = "Comune ..."
+        Me.LabelComune.AutoSize = False
+        Me.LabelComune.BackColor = System.Drawing.Color.White
+        Me.LabelComune.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelComune)
         '
-        'Bic
+        'Comune
         '
-        Me.Bic.Name = "Bic"
-        Me.Bic.Location = New System.Drawing.Point(5, 78)
-        Me.Bic.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBanca.Controls.Add(Me.Bic)
+        Me.Comune.Name = "Comune"
+        Me.Comune.Location = New System.Drawing.Point(46, 99)
+        Me.Comune.Size = New System.Drawing.Size(220, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Comune)
         '
-        'Iban
+        'LabelProvincia
         '
-        Me.Iban.Name = "Iban"
-        Me.Iban.Location = New System.Drawing.Point(119, 78)
-        Me.Iban.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBanca.Controls.Add(Me.Iban)
+        Me.LabelProvincia.Name = "LabelProvincia"
+        Me.LabelProvincia.Location = New System.Drawing.Point(268, 102)
+        Me.LabelProvincia.Size = New System.Drawing.Size(23, 15)
+        Me.LabelProvincia.Text = "Pr"
+        Me.LabelProvincia.AutoSize = False
+        Me.LabelProvincia.BackColor = System.Drawing.Color.White
+        Me.LabelProvincia.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelProvincia)
         '
-        'Agenzia
+        'Provincia
         '
-        Me.Agenzia.Name = "Agenzia"
-        Me.Agenzia.Location = New System.Drawing.Point(233, 78)
-        Me.Agenzia.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBanca.Controls.Add(Me.Agenzia)
+        Me.Provincia.Name = "Provincia"
+        Me.Provincia.Location = New System.Drawing.Point(267, 99)
+        Me.Provincia.Size = New System.Drawing.Size(26, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Provincia)
         '
-        'Banca
+        'LabelNazione
         '
-        Me.Banca.Name = "Banca"
-        Me.Banca.Location = New System.Drawing.Point(347, 78)
-        Me.Banca.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageBanca.Controls.Add(Me.Banca)
+        Me.LabelNazione.Name = "LabelNazione"
+        Me.LabelNazione.Location = New System.Drawing.Point(295, 102)
+        Me.LabelNazione.Size = New System.Drawing.Size(80, 15)
+        Me.LabelNazione.Text = "Sigla Naz."
+        Me.LabelNazione.AutoSize = False
+        Me.LabelNazione.BackColor = System.Drawing.Color.White
+        Me.LabelNazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelNazione)
+        '
+        'Stato
+        '
+        Me.Stato.Name = "Stato"
+        Me.Stato.Location = New System.Drawing.Point(294, 99)
+        Me.Stato.Size = New System.Drawing.Size(84, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Stato)
+        '
+        'LabelPartitaIva
+        '
+        Me.LabelPartitaIva.Name = "LabelPartitaIva"
+        Me.LabelPartitaIva.Location = New System.Drawing.Point(4, 124)
+        Me.LabelPartitaIva.Size = New System.Drawing.Size(110, 15)
+        Me.LabelPartitaIva.Text = "Partita Iva ..."
+        Me.LabelPartitaIva.AutoSize = False
+        Me.LabelPartitaIva.BackColor = System.Drawing.Color.White
+        Me.LabelPartitaIva.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelPartitaIva)
+        '
+        'PartitaIva
+        '
+        Me.PartitaIva.Name = "PartitaIva"
+        Me.PartitaIva.Location = New System.Drawing.Point(3, 121)
+        Me.PartitaIva.Size = New System.Drawing.Size(113, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.PartitaIva)
+        '
+        'AggiornaAnagraficaWebService
+        '
+        Me.AggiornaAnagraficaWebService.Name = "AggiornaAnagraficaWebService"
+        Me.AggiornaAnagraficaWebService.Location = New System.Drawing.Point(116, 120)
+        Me.AggiornaAnagraficaWebService.Size = New System.Drawing.Size(26, 23)
+        Me.AggiornaAnagraficaWebService.Text = "W"
+        Me.AggiornaAnagraficaWebService.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.AggiornaAnagraficaWebService)
+        '
+        'LabelCodiceFiscale
+        '
+        Me.LabelCodiceFiscale.Name = "LabelCodiceFiscale"
+        Me.LabelCodiceFiscale.Location = New System.Drawing.Point(143, 124)
+        Me.LabelCodiceFiscale.Size = New System.Drawing.Size(148, 15)
+        Me.LabelCodiceFiscale.Text = "Codice Fiscale"
+        Me.LabelCodiceFiscale.AutoSize = False
+        Me.LabelCodiceFiscale.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceFiscale.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCodiceFiscale)
+        '
+        'CodiceFiscale
+        '
+        Me.CodiceFiscale.Name = "CodiceFiscale"
+        Me.CodiceFiscale.Location = New System.Drawing.Point(142, 121)
+        Me.CodiceFiscale.Size = New System.Drawing.Size(151, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.CodiceFiscale)
+        '
+        'LabelCodiceUfficio
+        '
+        Me.LabelCodiceUfficio.Name = "LabelCodiceUfficio"
+        Me.LabelCodiceUfficio.Location = New System.Drawing.Point(295, 124)
+        Me.LabelCodiceUfficio.Size = New System.Drawing.Size(80, 15)
+        Me.LabelCodiceUfficio.Text = "Codice Sdi ..."
+        Me.LabelCodiceUfficio.AutoSize = False
+        Me.LabelCodiceUfficio.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceUfficio.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCodiceUfficio)
+        '
+        'CodiceUfficio
+        '
+        Me.CodiceUfficio.Name = "CodiceUfficio"
+        Me.CodiceUfficio.Location = New System.Drawing.Point(294, 121)
+        Me.CodiceUfficio.Size = New System.Drawing.Size(84, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.CodiceUfficio)
+        '
+        'LabelPEC
+        '
+        Me.LabelPEC.Name = "LabelPEC"
+        Me.LabelPEC.Location = New System.Drawing.Point(4, 146)
+        Me.LabelPEC.Size = New System.Drawing.Size(176, 15)
+        Me.LabelPEC.Text = "PEC ..."
+        Me.LabelPEC.AutoSize = False
+        Me.LabelPEC.BackColor = System.Drawing.Color.White
+        Me.LabelPEC.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelPEC)
+        '
+        'PEC
+        '
+        Me.PEC.Name = "PEC"
+        Me.PEC.Location = New System.Drawing.Point(3, 143)
+        Me.PEC.Size = New System.Drawing.Size(180, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.PEC)
+        '
+        'LabelCampoAltro
+        '
+        Me.LabelCampoAltro.Name = "LabelCampoAltro"
+        Me.LabelCampoAltro.Location = New System.Drawing.Point(185, 146)
+        Me.LabelCampoAltro.Size = New System.Drawing.Size(190, 15)
+        Me.LabelCampoAltro.Text = "Altro ..."
+        Me.LabelCampoAltro.AutoSize = False
+        Me.LabelCampoAltro.BackColor = System.Drawing.Color.White
+        Me.LabelCampoAltro.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCampoAltro)
+        '
+        'Altro
+        '
+        Me.Altro.Name = "Altro"
+        Me.Altro.Location = New System.Drawing.Point(184, 143)
+        Me.Altro.Size = New System.Drawing.Size(194, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Altro)
+        '
+        'GroupBoxInfoAnagrafica
+        '
+        Me.GroupBoxInfoAnagrafica.Name = "GroupBoxInfoAnagrafica"
+        Me.GroupBoxInfoAnagrafica.Location = New System.Drawing.Point(3, 164)
+        Me.GroupBoxInfoAnagrafica.Size = New System.Drawing.Size(375, 26)
+        Me.GroupBoxInfoAnagrafica.Text = ""
+        Me.GroupBoxInfoAnagrafica.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.GroupBoxInfoAnagrafica)
+        '
+        'InfoAnagrafica
+        '
+        Me.InfoAnagrafica.Name = "InfoAnagrafica"
+        Me.InfoAnagrafica.Location = New System.Drawing.Point(6, 8)
+        Me.InfoAnagrafica.Size = New System.Drawing.Size(200, 15)
+        Me.InfoAnagrafica.Text = ""
+        Me.InfoAnagrafica.AutoSize = False
+        Me.InfoAnagrafica.ForeColor = System.Drawing.Color.Red
+        Me.GroupBoxInfoAnagrafica.Controls.Add(Me.InfoAnagrafica)
+        '
+        'CaricaAnagraficaGiaPresente
+        '
+        Me.CaricaAnagraficaGiaPresente.Name = "CaricaAnagraficaGiaPresente"
+        Me.CaricaAnagraficaGiaPresente.Location = New System.Drawing.Point(210, 6)
+        Me.CaricaAnagraficaGiaPresente.Size = New System.Drawing.Size(17, 17)
+        Me.CaricaAnagraficaGiaPresente.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.GroupBoxInfoAnagrafica.Controls.Add(Me.CaricaAnagraficaGiaPresente)
+        '
+        'LabelCodiceIvaAssociatoAnagrafica
+        '
+        Me.LabelCodiceIvaAssociatoAnagrafica.Name = "LabelCodiceIvaAssociatoAnagrafica"
+        Me.LabelCodiceIvaAssociatoAnagrafica.Location = New System.Drawing.Point(3, 193)
+        Me.LabelCodiceIvaAssociatoAnagrafica.Size = New System.Drawing.Size(250, 15)
+        Me.LabelCodiceIvaAssociatoAnagrafica.Text = ""
+        Me.LabelCodiceIvaAssociatoAnagrafica.AutoSize = False
+        Me.LabelCodiceIvaAssociatoAnagrafica.Visible = False
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCodiceIvaAssociatoAnagrafica)
+        '
+        'LabelCognome
+        '
+        Me.LabelCognome.Name = "LabelCognome"
+        Me.LabelCognome.Location = New System.Drawing.Point(0, 0)
+        Me.LabelCognome.Size = New System.Drawing.Size(166, 15)
+        Me.LabelCognome.Text = "Cognome ..."
+        Me.LabelCognome.AutoSize = False
+        Me.LabelCognome.BackColor = System.Drawing.Color.White
+        Me.LabelCognome.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelCognome)
+        '
+        'Cognome
+        '
+        Me.Cognome.Name = "Cognome"
+        Me.Cognome.Location = New System.Drawing.Point(0, 0)
+        Me.Cognome.Size = New System.Drawing.Size(168, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Cognome)
+        '
+        'LabelNome
+        '
+        Me.LabelNome.Name = "LabelNome"
+        Me.LabelNome.Location = New System.Drawing.Point(0, 0)
+        Me.LabelNome.Size = New System.Drawing.Size(175, 15)
+        Me.LabelNome.Text = "Nome ..."
+        Me.LabelNome.AutoSize = False
+        Me.LabelNome.BackColor = System.Drawing.Color.White
+        Me.LabelNome.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxIntestatario.Controls.Add(Me.LabelNome)
+        '
+        'Nome
+        '
+        Me.Nome.Name = "Nome"
+        Me.Nome.Location = New System.Drawing.Point(0, 0)
+        Me.Nome.Size = New System.Drawing.Size(179, 21)
+        Me.GroupBoxIntestatario.Controls.Add(Me.Nome)
+        '
+        'GroupBoxDestinazione
+        '
+        Me.GroupBoxDestinazione.Name = "GroupBoxDestinazione"
+        Me.GroupBoxDestinazione.Location = New System.Drawing.Point(238, 54)
+        Me.GroupBoxDestinazione.Size = New System.Drawing.Size(381, 214)
+        Me.GroupBoxDestinazione.Text = ""
+        Me.GroupBoxDestinazione.Visible = False
+        Me.Controls.Add(Me.GroupBoxDestinazione)
+        '
+        'ComuniTrovati2
+        '
+        Me.ComuniTrovati2.Name = "ComuniTrovati2"
+        Me.ComuniTrovati2.Location = New System.Drawing.Point(60, 12)
+        Me.ComuniTrovati2.Size = New System.Drawing.Size(278, 47)
+        Me.ComuniTrovati2.Visible = False
+        Me.GroupBoxDestinazione.Controls.Add(Me.ComuniTrovati2)
+        '
+        'CapTrovato2
+        '
+        Me.CapTrovato2.Name = "CapTrovato2"
+        Me.CapTrovato2.Location = New System.Drawing.Point(3, 36)
+        Me.CapTrovato2.Size = New System.Drawing.Size(55, 21)
+        Me.CapTrovato2.Visible = False
+        Me.GroupBoxDestinazione.Controls.Add(Me.CapTrovato2)
+        '
+        'ComuneTrovato2
+        '
+        Me.ComuneTrovato2.Name = "ComuneTrovato2"
+        Me.ComuneTrovato2.Location = New System.Drawing.Point(60, 36)
+        Me.ComuneTrovato2.Size = New System.Drawing.Size(278, 21)
+        Me.ComuneTrovato2.Visible = False
+        Me.GroupBoxDestinazione.Controls.Add(Me.ComuneTrovato2)
+        '
+        'ProvinciaTrovata2
+        '
+        Me.ProvinciaTrovata2.Name = "ProvinciaTrovata2"
+        Me.ProvinciaTrovata2.Location = New System.Drawing.Point(340, 36)
+        Me.ProvinciaTrovata2.Size = New System.Drawing.Size(38, 21)
+        Me.ProvinciaTrovata2.Visible = False
+        Me.GroupBoxDestinazione.Controls.Add(Me.ProvinciaTrovata2)
+        '
+        'CodiceDestinazione
+        '
+        Me.CodiceDestinazione.Name = "CodiceDestinazione"
+        Me.CodiceDestinazione.Location = New System.Drawing.Point(3, 10)
+        Me.CodiceDestinazione.Size = New System.Drawing.Size(55, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.CodiceDestinazione)
+        '
+        'LabelRagioneSocialeDestinazione
+        '
+        Me.LabelRagioneSocialeDestinazione.Name = "LabelRagioneSocialeDestinazione"
+        Me.LabelRagioneSocialeDestinazione.Location = New System.Drawing.Point(61, 13)
+        Me.LabelRagioneSocialeDestinazione.Size = New System.Drawing.Size(268, 15)
+        Me.LabelRagioneSocialeDestinazione.Text = "Destinazione ..."
+        Me.LabelRagioneSocialeDestinazione.AutoSize = False
+        Me.LabelRagioneSocialeDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelRagioneSocialeDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelRagioneSocialeDestinazione)
+        '
+        'RagioneSocialeDestinazione
+        '
+        Me.RagioneSocialeDestinazione.Name = "RagioneSocialeDestinazione"
+        Me.RagioneSocialeDestinazione.Location = New System.Drawing.Point(60, 10)
+        Me.RagioneSocialeDestinazione.Size = New System.Drawing.Size(290, 23)
+        Me.GroupBoxDestinazione.Controls.Add(Me.RagioneSocialeDestinazione)
+        '
+        'ResetCampiDestinazione
+        '
+        Me.ResetCampiDestinazione.Name = "ResetCampiDestinazione"
+        Me.ResetCampiDestinazione.Location = New System.Drawing.Point(352, 9)
+        Me.ResetCampiDestinazione.Size = New System.Drawing.Size(26, 25)
+        Me.ResetCampiDestinazione.Text = "X"
+        Me.GroupBoxDestinazione.Controls.Add(Me.ResetCampiDestinazione)
+        '
+        'LabelIndirizzoDestinazione
+        '
+        Me.LabelIndirizzoDestinazione.Name = "LabelIndirizzoDestinazione"
+        Me.LabelIndirizzoDestinazione.Location = New System.Drawing.Point(4, 39)
+        Me.LabelIndirizzoDestinazione.Size = New System.Drawing.Size(371, 15)
+        Me.LabelIndirizzoDestinazione.Text = "Indirizzo ..."
+        Me.LabelIndirizzoDestinazione.AutoSize = False
+        Me.LabelIndirizzoDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelIndirizzoDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelIndirizzoDestinazione)
+        '
+        'IndirizzoDestinazione
+        '
+        Me.IndirizzoDestinazione.Name = "IndirizzoDestinazione"
+        Me.IndirizzoDestinazione.Location = New System.Drawing.Point(3, 36)
+        Me.IndirizzoDestinazione.Size = New System.Drawing.Size(375, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.IndirizzoDestinazione)
+        '
+        'LabelCapDestinazione
+        '
+        Me.LabelCapDestinazione.Name = "LabelCapDestinazione"
+        Me.LabelCapDestinazione.Location = New System.Drawing.Point(4, 63)
+        Me.LabelCapDestinazione.Size = New System.Drawing.Size(51, 15)
+        Me.LabelCapDestinazione.Text = "Cap"
+        Me.LabelCapDestinazione.AutoSize = False
+        Me.LabelCapDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelCapDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelCapDestinazione)
+        '
+        'CapDestinazione
+        '
+        Me.CapDestinazione.Name = "CapDestinazione"
+        Me.CapDestinazione.Location = New System.Drawing.Point(3, 60)
+        Me.CapDestinazione.Size = New System.Drawing.Size(55, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.CapDestinazione)
+        '
+        'LabelComuneDestinazione
+        '
+        Me.LabelComuneDestinazione.Name = "LabelComuneDestinazione"
+        Me.LabelComuneDestinazione.Location = New System.Drawing.Point(61, 63)
+        Me.LabelComuneDestinazione.Size = New System.Drawing.Size(274, 15)
+        Me.LabelComuneDestinazione.Text = "Comune ..."
+        Me.LabelComuneDestinazione.AutoSize = False
+        Me.LabelComuneDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelComuneDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelComuneDestinazione)
+        '
+        'ComuneDestinazione
+        '
+        Me.ComuneDestinazione.Name = "ComuneDestinazione"
+        Me.ComuneDestinazione.Location = New System.Drawing.Point(60, 60)
+        Me.ComuneDestinazione.Size = New System.Drawing.Size(278, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.ComuneDestinazione)
+        '
+        'LabelProvinciaDestinazione
+        '
+        Me.LabelProvinciaDestinazione.Name = "LabelProvinciaDestinazione"
+        Me.LabelProvinciaDestinazione.Location = New System.Drawing.Point(341, 63)
+        Me.LabelProvinciaDestinazione.Size = New System.Drawing.Size(34, 15)
+        Me.LabelProvinciaDestinazione.Text = "Pr"
+        Me.LabelProvinciaDestinazione.AutoSize = False
+        Me.LabelProvinciaDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelProvinciaDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelProvinciaDestinazione)
+        '
+        'ProvinciaDestinazione
+        '
+        Me.ProvinciaDestinazione.Name = "ProvinciaDestinazione"
+        Me.ProvinciaDestinazione.Location = New System.Drawing.Point(340, 60)
+        Me.ProvinciaDestinazione.Size = New System.Drawing.Size(38, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.ProvinciaDestinazione)
+        '
+        'LabelStatoDestinazione
+        '
+        Me.LabelStatoDestinazione.Name = "LabelStatoDestinazione"
+        Me.LabelStatoDestinazione.Location = New System.Drawing.Point(4, 87)
+        Me.LabelStatoDestinazione.Size = New System.Drawing.Size(186, 15)
+        Me.LabelStatoDestinazione.Text = "Nazione ..."
+        Me.LabelStatoDestinazione.AutoSize = False
+        Me.LabelStatoDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelStatoDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelStatoDestinazione)
+        '
+        'StatoDestinazione
+        '
+        Me.StatoDestinazione.Name = "StatoDestinazione"
+        Me.StatoDestinazione.Location = New System.Drawing.Point(3, 84)
+        Me.StatoDestinazione.Size = New System.Drawing.Size(190, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.StatoDestinazione)
+        '
+        'LabelTelefonoDestinazione
+        '
+        Me.LabelTelefonoDestinazione.Name = "LabelTelefonoDestinazione"
+        Me.LabelTelefonoDestinazione.Location = New System.Drawing.Point(197, 87)
+        Me.LabelTelefonoDestinazione.Size = New System.Drawing.Size(178, 15)
+        Me.LabelTelefonoDestinazione.Text = "Telefono ..."
+        Me.LabelTelefonoDestinazione.AutoSize = False
+        Me.LabelTelefonoDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelTelefonoDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelTelefonoDestinazione)
+        '
+        'TelefonoDestinazione
+        '
+        Me.TelefonoDestinazione.Name = "TelefonoDestinazione"
+        Me.TelefonoDestinazione.Location = New System.Drawing.Point(196, 84)
+        Me.TelefonoDestinazione.Size = New System.Drawing.Size(182, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.TelefonoDestinazione)
+        '
+        'LabelNoteDestinazione
+        '
+        Me.LabelNoteDestinazione.Name = "LabelNoteDestinazione"
+        Me.LabelNoteDestinazione.Location = New System.Drawing.Point(4, 111)
+        Me.LabelNoteDestinazione.Size = New System.Drawing.Size(371, 15)
+        Me.LabelNoteDestinazione.Text = "Note ..."
+        Me.LabelNoteDestinazione.AutoSize = False
+        Me.LabelNoteDestinazione.BackColor = System.Drawing.Color.White
+        Me.LabelNoteDestinazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxDestinazione.Controls.Add(Me.LabelNoteDestinazione)
+        '
+        'NoteDestinazione
+        '
+        Me.NoteDestinazione.Name = "NoteDestinazione"
+        Me.NoteDestinazione.Location = New System.Drawing.Point(3, 108)
+        Me.NoteDestinazione.Size = New System.Drawing.Size(375, 21)
+        Me.GroupBoxDestinazione.Controls.Add(Me.NoteDestinazione)
+        '
+        'StampaFoglioAdesivoPerPacchi
+        '
+        Me.StampaFoglioAdesivoPerPacchi.Name = "StampaFoglioAdesivoPerPacchi"
+        Me.StampaFoglioAdesivoPerPacchi.Location = New System.Drawing.Point(3, 180)
+        Me.StampaFoglioAdesivoPerPacchi.Size = New System.Drawing.Size(230, 26)
+        Me.StampaFoglioAdesivoPerPacchi.Text = "Stampa etichetta per pacchi"
+        Me.GroupBoxDestinazione.Controls.Add(Me.StampaFoglioAdesivoPerPacchi)
+        '
+        'GroupBoxCommessa
+        '
+        Me.GroupBoxCommessa.Name = "GroupBoxCommessa"
+        Me.GroupBoxCommessa.Location = New System.Drawing.Point(238, 54)
+        Me.GroupBoxCommessa.Size = New System.Drawing.Size(381, 214)
+        Me.GroupBoxCommessa.Text = ""
+        Me.GroupBoxCommessa.Visible = False
+        Me.Controls.Add(Me.GroupBoxCommessa)
+        '
+        'LabelCodiceCommessa
+        '
+        Me.LabelCodiceCommessa.Name = "LabelCodiceCommessa"
+        Me.LabelCodiceCommessa.Location = New System.Drawing.Point(4, 13)
+        Me.LabelCodiceCommessa.Size = New System.Drawing.Size(76, 15)
+        Me.LabelCodiceCommessa.Text = "Codice ..."
+        Me.LabelCodiceCommessa.AutoSize = False
+        Me.LabelCodiceCommessa.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceCommessa.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCommessa.Controls.Add(Me.LabelCodiceCommessa)
+        '
+        'CodiceCommessa
+        '
+        Me.CodiceCommessa.Name = "CodiceCommessa"
+        Me.CodiceCommessa.Location = New System.Drawing.Point(3, 10)
+        Me.CodiceCommessa.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxCommessa.Controls.Add(Me.CodiceCommessa)
+        '
+        'DescrizioneCommessa
+        '
+        Me.DescrizioneCommessa.Name = "DescrizioneCommessa"
+        Me.DescrizioneCommessa.Location = New System.Drawing.Point(86, 10)
+        Me.DescrizioneCommessa.Size = New System.Drawing.Size(236, 23)
+        Me.GroupBoxCommessa.Controls.Add(Me.DescrizioneCommessa)
+        '
+        'ApriCommessa
+        '
+        Me.ApriCommessa.Name = "ApriCommessa"
+        Me.ApriCommessa.Location = New System.Drawing.Point(324, 9)
+        Me.ApriCommessa.Size = New System.Drawing.Size(26, 25)
+        Me.ApriCommessa.Text = "..."
+        Me.GroupBoxCommessa.Controls.Add(Me.ApriCommessa)
+        '
+        'ResetCampiCommessa
+        '
+        Me.ResetCampiCommessa.Name = "ResetCampiCommessa"
+        Me.ResetCampiCommessa.Location = New System.Drawing.Point(352, 9)
+        Me.ResetCampiCommessa.Size = New System.Drawing.Size(26, 25)
+        Me.ResetCampiCommessa.Text = "X"
+        Me.GroupBoxCommessa.Controls.Add(Me.ResetCampiCommessa)
+        '
+        'LabelAnnotazioniCommessa
+        '
+        Me.LabelAnnotazioniCommessa.Name = "LabelAnnotazioniCommessa"
+        Me.LabelAnnotazioniCommessa.Location = New System.Drawing.Point(4, 41)
+        Me.LabelAnnotazioniCommessa.Size = New System.Drawing.Size(371, 15)
+        Me.LabelAnnotazioniCommessa.Text = "Annotazioni ..."
+        Me.LabelAnnotazioniCommessa.AutoSize = False
+        Me.LabelAnnotazioniCommessa.BackColor = System.Drawing.Color.White
+        Me.LabelAnnotazioniCommessa.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxCommessa.Controls.Add(Me.LabelAnnotazioniCommessa)
+        '
+        'AnnotazioniCommessa
+        '
+        Me.AnnotazioniCommessa.Name = "AnnotazioniCommessa"
+        Me.AnnotazioniCommessa.Location = New System.Drawing.Point(3, 38)
+        Me.AnnotazioniCommessa.Size = New System.Drawing.Size(375, 168)
+        Me.AnnotazioniCommessa.Multiline = True
+        Me.GroupBoxCommessa.Controls.Add(Me.AnnotazioniCommessa)
+        '
+        'GroupBoxIntestatarioFatturaSemplificata
+        '
+        Me.GroupBoxIntestatarioFatturaSemplificata.Name = "GroupBoxIntestatarioFatturaSemplificata"
+        Me.GroupBoxIntestatarioFatturaSemplificata.Location = New System.Drawing.Point(238, 54)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Size = New System.Drawing.Size(381, 214)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Text = "Cliente della fattura semplificata"
+        Me.GroupBoxIntestatarioFatturaSemplificata.Visible = False
+        Me.Controls.Add(Me.GroupBoxIntestatarioFatturaSemplificata)
+        '
+        'Label33
+        '
+        Me.Label33.Name = "Label33"
+        Me.Label33.Location = New System.Drawing.Point(6, 21)
+        Me.Label33.Size = New System.Drawing.Size(90, 15)
+        Me.Label33.Text = "Cliente"
+        Me.Label33.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label33)
+        '
+        'CodiceClienteFatturaSemplificata
+        '
+        Me.CodiceClienteFatturaSemplificata.Name = "CodiceClienteFatturaSemplificata"
+        Me.CodiceClienteFatturaSemplificata.Location = New System.Drawing.Point(100, 18)
+        Me.CodiceClienteFatturaSemplificata.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.CodiceClienteFatturaSemplificata)
+        '
+        'RagioneSocialeClienteFatturaSemplificata
+        '
+        Me.RagioneSocialeClienteFatturaSemplificata.Name = "RagioneSocialeClienteFatturaSemplificata"
+        Me.RagioneSocialeClienteFatturaSemplificata.Location = New System.Drawing.Point(184, 18)
+        Me.RagioneSocialeClienteFatturaSemplificata.Size = New System.Drawing.Size(190, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.RagioneSocialeClienteFatturaSemplificata)
+        '
+        'Label34
+        '
+        Me.Label34.Name = "Label34"
+        Me.Label34.Location = New System.Drawing.Point(6, 47)
+        Me.Label34.Size = New System.Drawing.Size(90, 15)
+        Me.Label34.Text = "Identificato da"
+        Me.Label34.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label34)
+        '
+        'PredefinitoPartitaIva
+        '
+        Me.PredefinitoPartitaIva.Name = "PredefinitoPartitaIva"
+        Me.PredefinitoPartitaIva.Location = New System.Drawing.Point(100, 46)
+        Me.PredefinitoPartitaIva.Size = New System.Drawing.Size(90, 18)
+        Me.PredefinitoPartitaIva.Text = "Partita IVA"
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.PredefinitoPartitaIva)
+        '
+        'PredefinitoCodiceFiscale
+        '
+        Me.PredefinitoCodiceFiscale.Name = "PredefinitoCodiceFiscale"
+        Me.PredefinitoCodiceFiscale.Location = New System.Drawing.Point(0, 0)
+        Me.PredefinitoCodiceFiscale.Size = New System.Drawing.Size(110, 18)
+        Me.PredefinitoCodiceFiscale.Text = "Codice fiscale"
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.PredefinitoCodiceFiscale)
+        '
+        'Label35
+        '
+        Me.Label35.Name = "Label35"
+        Me.Label35.Location = New System.Drawing.Point(6, 73)
+        Me.Label35.Size = New System.Drawing.Size(90, 15)
+        Me.Label35.Text = "Partita IVA"
+        Me.Label35.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label35)
+        '
+        'SiglaNazioneFatturaSemplificata
+        '
+        Me.SiglaNazioneFatturaSemplificata.Name = "SiglaNazioneFatturaSemplificata"
+        Me.SiglaNazioneFatturaSemplificata.Location = New System.Drawing.Point(100, 70)
+        Me.SiglaNazioneFatturaSemplificata.Size = New System.Drawing.Size(30, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.SiglaNazioneFatturaSemplificata)
+        '
+        'PartitaIvaFatturaSemplificata
+        '
+        Me.PartitaIvaFatturaSemplificata.Name = "PartitaIvaFatturaSemplificata"
+        Me.PartitaIvaFatturaSemplificata.Location = New System.Drawing.Point(134, 70)
+        Me.PartitaIvaFatturaSemplificata.Size = New System.Drawing.Size(150, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.PartitaIvaFatturaSemplificata)
+        '
+        'Label36
+        '
+        Me.Label36.Name = "Label36"
+        Me.Label36.Location = New System.Drawing.Point(6, 99)
+        Me.Label36.Size = New System.Drawing.Size(90, 15)
+        Me.Label36.Text = "Codice fiscale"
+        Me.Label36.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label36)
+        '
+        'CodiceFiscaleFatturaSemplificata
+        '
+        Me.CodiceFiscaleFatturaSemplificata.Name = "CodiceFiscaleFatturaSemplificata"
+        Me.CodiceFiscaleFatturaSemplificata.Location = New System.Drawing.Point(100, 96)
+        Me.CodiceFiscaleFatturaSemplificata.Size = New System.Drawing.Size(184, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.CodiceFiscaleFatturaSemplificata)
+        '
+        'Label37
+        '
+        Me.Label37.Name = "Label37"
+        Me.Label37.Location = New System.Drawing.Point(6, 125)
+        Me.Label37.Size = New System.Drawing.Size(90, 15)
+        Me.Label37.Text = "Codice Sdi"
+        Me.Label37.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label37)
+        '
+        'CodiceUfficioFatturaSemplificata
+        '
+        Me.CodiceUfficioFatturaSemplificata.Name = "CodiceUfficioFatturaSemplificata"
+        Me.CodiceUfficioFatturaSemplificata.Location = New System.Drawing.Point(100, 122)
+        Me.CodiceUfficioFatturaSemplificata.Size = New System.Drawing.Size(90, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.CodiceUfficioFatturaSemplificata)
+        '
+        'Label38
+        '
+        Me.Label38.Name = "Label38"
+        Me.Label38.Location = New System.Drawing.Point(6, 151)
+        Me.Label38.Size = New System.Drawing.Size(90, 15)
+        Me.Label38.Text = "PEC"
+        Me.Label38.AutoSize = False
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.Label38)
+        '
+        'PECFatturaSemplificata
+        '
+        Me.PECFatturaSemplificata.Name = "PECFatturaSemplificata"
+        Me.PECFatturaSemplificata.Location = New System.Drawing.Point(100, 148)
+        Me.PECFatturaSemplificata.Size = New System.Drawing.Size(274, 21)
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.PECFatturaSemplificata)
+        '
+        'CaricaDatiUltimoDocumento
+        '
+        Me.CaricaDatiUltimoDocumento.Name = "CaricaDatiUltimoDocumento"
+        Me.CaricaDatiUltimoDocumento.Location = New System.Drawing.Point(100, 176)
+        Me.CaricaDatiUltimoDocumento.Size = New System.Drawing.Size(200, 25)
+        Me.CaricaDatiUltimoDocumento.Text = "Dati dell'ultimo documento"
+        Me.GroupBoxIntestatarioFatturaSemplificata.Controls.Add(Me.CaricaDatiUltimoDocumento)
         '
         'TabBancaPagamento
         '
         Me.TabBancaPagamento.Name = "TabBancaPagamento"
-        Me.TabBancaPagamento.Location = New System.Drawing.Point(5, 3885)
-        Me.TabBancaPagamento.Size = New System.Drawing.Size(620, 230)
+        Me.TabBancaPagamento.Location = New System.Drawing.Point(624, 54)
+        Me.TabBancaPagamento.Size = New System.Drawing.Size(430, 214)
+        Me.TabBancaPagamento.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.TabBancaPagamento)
         '
         'TabPagePagamento
@@ -5375,317 +3449,2557 @@ Partial Public Class F_Documenti
         Me.TabPagePagamento.Text = "Pagamento"
         Me.TabPagePagamento.AutoScroll = True
         '
-        'IndirizzoDestinazione
+        'CodicePagamento
+        '
+        Me.CodicePagamento.Name = "CodicePagamento"
+        Me.CodicePagamento.Location = New System.Drawing.Point(3, 4)
+        Me.CodicePagamento.Size = New System.Drawing.Size(26, 21)
+        Me.TabPagePagamento.Controls.Add(Me.CodicePagamento)
         '
-        Me.IndirizzoDestinazione.Name = "IndirizzoDestinazione"
-        Me.IndirizzoDestinazione.Location = New System.Drawing.Point(629, 3885)
-        Me.IndirizzoDestinazione.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.IndirizzoDestinazione)
+        'LabelSelezionaPagamento
         '
-        'GroupBox9
+        Me.LabelSelezionaPagamento.Name = "LabelSelezionaPagamento"
+        Me.LabelSelezionaPagamento.Location = New System.Drawing.Point(32, 7)
+        Me.LabelSelezionaPagamento.Size = New System.Drawing.Size(190, 15)
+        Me.LabelSelezionaPagamento.Text = "Selezione Pagamento ..."
+        Me.LabelSelezionaPagamento.AutoSize = False
+        Me.LabelSelezionaPagamento.BackColor = System.Drawing.Color.White
+        Me.LabelSelezionaPagamento.ForeColor = System.Drawing.Color.Gray
+        Me.TabPagePagamento.Controls.Add(Me.LabelSelezionaPagamento)
+        '
+        'Pagamento
+        '
+        Me.Pagamento.Name = "Pagamento"
+        Me.Pagamento.Location = New System.Drawing.Point(31, 4)
+        Me.Pagamento.Size = New System.Drawing.Size(214, 23)
+        Me.TabPagePagamento.Controls.Add(Me.Pagamento)
         '
-        Me.GroupBox9.Name = "GroupBox9"
-        Me.GroupBox9.Location = New System.Drawing.Point(743, 3885)
-        Me.GroupBox9.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox9.Text = "GroupBox9"
-        Me.Controls.Add(Me.GroupBox9)
+        'ApriPagamento
+        '
+        Me.ApriPagamento.Name = "ApriPagamento"
+        Me.ApriPagamento.Location = New System.Drawing.Point(247, 3)
+        Me.ApriPagamento.Size = New System.Drawing.Size(24, 24)
+        Me.ApriPagamento.Text = "..."
+        Me.TabPagePagamento.Controls.Add(Me.ApriPagamento)
         '
-        'NumeroIscrizioneAlboVettore
+        'PanelInserimentoManualeScadenze
+        '
+        Me.PanelInserimentoManualeScadenze.Name = "PanelInserimentoManualeScadenze"
+        Me.PanelInserimentoManualeScadenze.Location = New System.Drawing.Point(3, 28)
+        Me.PanelInserimentoManualeScadenze.Size = New System.Drawing.Size(256, 154)
+        Me.PanelInserimentoManualeScadenze.Text = "Scadenze"
+        Me.TabPagePagamento.Controls.Add(Me.PanelInserimentoManualeScadenze)
         '
-        Me.NumeroIscrizioneAlboVettore.Name = "NumeroIscrizioneAlboVettore"
-        Me.NumeroIscrizioneAlboVettore.Location = New System.Drawing.Point(5, 88)
-        Me.NumeroIscrizioneAlboVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.NumeroIscrizioneAlboVettore)
+        'DataScadenza
+        '
+        Me.DataScadenza.Name = "DataScadenza"
+        Me.DataScadenza.Location = New System.Drawing.Point(4, 14)
+        Me.DataScadenza.Size = New System.Drawing.Size(74, 21)
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.DataScadenza)
         '
-        'Label47
+        'ImportoScadenza
+        '
+        Me.ImportoScadenza.Name = "ImportoScadenza"
+        Me.ImportoScadenza.Location = New System.Drawing.Point(80, 14)
+        Me.ImportoScadenza.Size = New System.Drawing.Size(64, 21)
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.ImportoScadenza)
+        '
+        'InserisciScadenza
         '
-        Me.Label47.Name = "Label47"
-        Me.Label47.Location = New System.Drawing.Point(967, 3885)
-        Me.Label47.Size = New System.Drawing.Size(110, 20)
-        Me.Label47.Text = "Label47"
-        Me.Label47.AutoSize = False
-        Me.Controls.Add(Me.Label47)
+        Me.InserisciScadenza.Name = "InserisciScadenza"
+        Me.InserisciScadenza.Location = New System.Drawing.Point(146, 13)
+        Me.InserisciScadenza.Size = New System.Drawing.Size(32, 23)
+        Me.InserisciScadenza.Text = "OK"
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.InserisciScadenza)
+        '
+        'AnnullaSelezioneScadenza
         '
-        'PartitaIvaVettore
+        Me.AnnullaSelezioneScadenza.Name = "AnnullaSelezioneScadenza"
+        Me.AnnullaSelezioneScadenza.Location = New System.Drawing.Point(180, 13)
+        Me.AnnullaSelezioneScadenza.Size = New System.Drawing.Size(34, 23)
+        Me.AnnullaSelezioneScadenza.Text = "Ann."
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.AnnullaSelezioneScadenza)
+        '
+        'CancellaScadenzeVisualizzate
         '
-        Me.PartitaIvaVettore.Name = "PartitaIvaVettore"
-        Me.PartitaIvaVettore.Location = New System.Drawing.Point(119, 88)
-        Me.PartitaIvaVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.PartitaIvaVettore)
+        Me.CancellaScadenzeVisualizzate.Name = "CancellaScadenzeVisualizzate"
+        Me.CancellaScadenzeVisualizzate.Location = New System.Drawing.Point(216, 13)
+        Me.CancellaScadenzeVisualizzate.Size = New System.Drawing.Size(36, 23)
+        Me.CancellaScadenzeVisualizzate.Text = "Canc."
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.CancellaScadenzeVisualizzate)
+        '
+        'GrigliaScadenze
         '
-        'ProvinciaVettore
+        Me.GrigliaScadenze.Name = "GrigliaScadenze"
+        Me.GrigliaScadenze.Location = New System.Drawing.Point(4, 37)
+        Me.GrigliaScadenze.Size = New System.Drawing.Size(248, 112)
+        Me.GrigliaScadenze.AllowUserToAddRows = False
+        Me.GrigliaScadenze.RowHeadersWidth = 24
+        Me.PanelInserimentoManualeScadenze.Controls.Add(Me.GrigliaScadenze)
         '
-        Me.ProvinciaVettore.Name = "ProvinciaVettore"
-        Me.ProvinciaVettore.Location = New System.Drawing.Point(233, 88)
-        Me.ProvinciaVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.ProvinciaVettore)
+        'GroupBox13
+        '
+        Me.GroupBox13.Name = "GroupBox13"
+        Me.GroupBox13.Location = New System.Drawing.Point(262, 28)
+        Me.GroupBox13.Size = New System.Drawing.Size(138, 60)
+        Me.GroupBox13.Text = "Creazione scadenze"
+        Me.TabPagePagamento.Controls.Add(Me.GroupBox13)
         '
-        'ComuneVettore
+        'ScadenzeAutomatiche
+        '
+        Me.ScadenzeAutomatiche.Name = "ScadenzeAutomatiche"
+        Me.ScadenzeAutomatiche.Location = New System.Drawing.Point(4, 15)
+        Me.ScadenzeAutomatiche.Size = New System.Drawing.Size(58, 18)
+        Me.ScadenzeAutomatiche.Text = "Auto"
+        Me.GroupBox13.Controls.Add(Me.ScadenzeAutomatiche)
         '
-        Me.ComuneVettore.Name = "ComuneVettore"
-        Me.ComuneVettore.Location = New System.Drawing.Point(347, 88)
-        Me.ComuneVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.ComuneVettore)
+        'ScadenzeManuali
+        '
+        Me.ScadenzeManuali.Name = "ScadenzeManuali"
+        Me.ScadenzeManuali.Location = New System.Drawing.Point(0, 0)
+        Me.ScadenzeManuali.Size = New System.Drawing.Size(68, 18)
+        Me.ScadenzeManuali.Text = "Manuali"
+        Me.GroupBox13.Controls.Add(Me.ScadenzeManuali)
         '
-        'Label48
+        'CreaScadenzeAutomaticamente
+        '
+        Me.CreaScadenzeAutomaticamente.Name = "CreaScadenzeAutomaticamente"
+        Me.CreaScadenzeAutomaticamente.Location = New System.Drawing.Point(4, 34)
+        Me.CreaScadenzeAutomaticamente.Size = New System.Drawing.Size(130, 22)
+        Me.CreaScadenzeAutomaticamente.Text = "Ricalcola"
+        Me.GroupBox13.Controls.Add(Me.CreaScadenzeAutomaticamente)
         '
-        Me.Label48.Name = "Label48"
-        Me.Label48.Location = New System.Drawing.Point(1081, 3885)
-        Me.Label48.Size = New System.Drawing.Size(110, 20)
-        Me.Label48.Text = "Label48"
-        Me.Label48.AutoSize = False
-        Me.Controls.Add(Me.Label48)
+        'GroupBox12
+        '
+        Me.GroupBox12.Name = "GroupBox12"
+        Me.GroupBox12.Location = New System.Drawing.Point(262, 90)
+        Me.GroupBox12.Size = New System.Drawing.Size(138, 64)
+        Me.GroupBox12.Text = "Scadenze manuali"
+        Me.TabPagePagamento.Controls.Add(Me.GroupBox12)
         '
-        'CapVettore
+        'UtilizzaScadenzeManuali
+        '
+        Me.UtilizzaScadenzeManuali.Name = "UtilizzaScadenzeManuali"
+        Me.UtilizzaScadenzeManuali.Location = New System.Drawing.Point(4, 15)
+        Me.UtilizzaScadenzeManuali.Size = New System.Drawing.Size(130, 18)
+        Me.UtilizzaScadenzeManuali.Text = "Usa le manuali"
+        Me.GroupBox12.Controls.Add(Me.UtilizzaScadenzeManuali)
         '
-        Me.CapVettore.Name = "CapVettore"
-        Me.CapVettore.Location = New System.Drawing.Point(461, 88)
-        Me.CapVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.CapVettore)
+        'Label43
         '
-        'Label49
+        Me.Label43.Name = "Label43"
+        Me.Label43.Location = New System.Drawing.Point(4, 40)
+        Me.Label43.Size = New System.Drawing.Size(34, 15)
+        Me.Label43.Text = "Tipo:"
+        Me.Label43.AutoSize = False
+        Me.GroupBox12.Controls.Add(Me.Label43)
         '
-        Me.Label49.Name = "Label49"
-        Me.Label49.Location = New System.Drawing.Point(5, 4119)
-        Me.Label49.Size = New System.Drawing.Size(110, 20)
-        Me.Label49.Text = "Label49"
-        Me.Label49.AutoSize = False
-        Me.Controls.Add(Me.Label49)
+        'RiBaPagamentoManuale
         '
-        'IndirizzoVettore
+        Me.RiBaPagamentoManuale.Name = "RiBaPagamentoManuale"
+        Me.RiBaPagamentoManuale.Location = New System.Drawing.Point(38, 38)
+        Me.RiBaPagamentoManuale.Size = New System.Drawing.Size(46, 18)
+        Me.RiBaPagamentoManuale.Text = "RiBa"
+        Me.GroupBox12.Controls.Add(Me.RiBaPagamentoManuale)
         '
-        Me.IndirizzoVettore.Name = "IndirizzoVettore"
-        Me.IndirizzoVettore.Location = New System.Drawing.Point(5, 115)
-        Me.IndirizzoVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.IndirizzoVettore)
+        'BonificoPagamentoManuale
         '
-        'Label50
+        Me.BonificoPagamentoManuale.Name = "BonificoPagamentoManuale"
+        Me.BonificoPagamentoManuale.Location = New System.Drawing.Point(84, 38)
+        Me.BonificoPagamentoManuale.Size = New System.Drawing.Size(52, 18)
+        Me.BonificoPagamentoManuale.Text = "Bonif."
+        Me.GroupBox12.Controls.Add(Me.BonificoPagamentoManuale)
         '
-        Me.Label50.Name = "Label50"
-        Me.Label50.Location = New System.Drawing.Point(119, 4119)
-        Me.Label50.Size = New System.Drawing.Size(110, 20)
-        Me.Label50.Text = "Label50"
-        Me.Label50.AutoSize = False
-        Me.Controls.Add(Me.Label50)
+        'NascondiScadenzeInStampa
         '
-        'RagioneSocialeVettore
+        Me.NascondiScadenzeInStampa.Name = "NascondiScadenzeInStampa"
+        Me.NascondiScadenzeInStampa.Location = New System.Drawing.Point(264, 158)
+        Me.NascondiScadenzeInStampa.Size = New System.Drawing.Size(136, 20)
+        Me.NascondiScadenzeInStampa.Text = "Non stamparle"
+        Me.TabPagePagamento.Controls.Add(Me.NascondiScadenzeInStampa)
         '
-        Me.RagioneSocialeVettore.Name = "RagioneSocialeVettore"
-        Me.RagioneSocialeVettore.Location = New System.Drawing.Point(119, 115)
-        Me.RagioneSocialeVettore.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.RagioneSocialeVettore)
+        'GroupBox21
         '
-        'CodiceVettore
-        '
-        Me.CodiceVettore.Name = "CodiceVettore"
-        Me.CodiceVettore.Location = New System.Drawing.Point(253, 115)
-        Me.CodiceVettore.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.CodiceVettore)
-        '
-        'IndiceVettore
+        Me.GroupBox21.Name = "GroupBox21"
+        Me.GroupBox21.Location = New System.Drawing.Point(3, 186)
+        Me.GroupBox21.Size = New System.Drawing.Size(397, 112)
+        Me.GroupBox21.Text = "Condizioni del pagamento"
+        Me.TabPagePagamento.Controls.Add(Me.GroupBox21)
         '
-        Me.IndiceVettore.Name = "IndiceVettore"
-        Me.IndiceVettore.Location = New System.Drawing.Point(367, 115)
-        Me.IndiceVettore.Size = New System.Drawing.Size(130, 23)
-        Me.TabPageVarie.Controls.Add(Me.IndiceVettore)
-        '
-        'DescrizioneAutomezzo
+        'GroupBox20
         '
-        Me.DescrizioneAutomezzo.Name = "DescrizioneAutomezzo"
-        Me.DescrizioneAutomezzo.Location = New System.Drawing.Point(5, 142)
-        Me.DescrizioneAutomezzo.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageVarie.Controls.Add(Me.DescrizioneAutomezzo)
-        '
-        'ResetCampiVettore
-        '
-        Me.ResetCampiVettore.Name = "ResetCampiVettore"
-        Me.ResetCampiVettore.Location = New System.Drawing.Point(119, 142)
-        Me.ResetCampiVettore.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiVettore.Text = "ResetCampiVettore"
-        Me.TabPageVarie.Controls.Add(Me.ResetCampiVettore)
-        '
-        'ResetCampiAutomezzo
-        '
-        Me.ResetCampiAutomezzo.Name = "ResetCampiAutomezzo"
-        Me.ResetCampiAutomezzo.Location = New System.Drawing.Point(213, 142)
-        Me.ResetCampiAutomezzo.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiAutomezzo.Text = "ResetCampiAutomezzo"
-        Me.TabPageVarie.Controls.Add(Me.ResetCampiAutomezzo)
+        Me.GroupBox20.Name = "GroupBox20"
+        Me.GroupBox20.Location = New System.Drawing.Point(4, 15)
+        Me.GroupBox20.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox20.Text = "Numero rate"
+        Me.GroupBox21.Controls.Add(Me.GroupBox20)
         '
-        'ApriSchedaAnagrafica
+        'pagNumeroRate
         '
-        Me.ApriSchedaAnagrafica.Name = "ApriSchedaAnagrafica"
-        Me.ApriSchedaAnagrafica.Location = New System.Drawing.Point(233, 4119)
-        Me.ApriSchedaAnagrafica.Size = New System.Drawing.Size(90, 25)
-        Me.ApriSchedaAnagrafica.Text = "ApriSchedaAnagrafica"
-        Me.Controls.Add(Me.ApriSchedaAnagrafica)
+        Me.pagNumeroRate.Name = "pagNumeroRate"
+        Me.pagNumeroRate.Location = New System.Drawing.Point(4, 18)
+        Me.pagNumeroRate.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox20.Controls.Add(Me.pagNumeroRate)
         '
-        'Label52
+        'GroupBox22
         '
-        Me.Label52.Name = "Label52"
-        Me.Label52.Location = New System.Drawing.Point(327, 4119)
-        Me.Label52.Size = New System.Drawing.Size(110, 20)
-        Me.Label52.Text = "Label52"
-        Me.Label52.AutoSize = False
-        Me.Controls.Add(Me.Label52)
+        Me.GroupBox22.Name = "GroupBox22"
+        Me.GroupBox22.Location = New System.Drawing.Point(101, 15)
+        Me.GroupBox22.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox22.Text = "Giorni tra rate"
+        Me.GroupBox21.Controls.Add(Me.GroupBox22)
         '
-        'Label51
+        'pagGiorniTraRate
         '
-        Me.Label51.Name = "Label51"
-        Me.Label51.Location = New System.Drawing.Point(441, 4119)
-        Me.Label51.Size = New System.Drawing.Size(110, 20)
-        Me.Label51.Text = "Label51"
-        Me.Label51.AutoSize = False
-        Me.Controls.Add(Me.Label51)
+        Me.pagGiorniTraRate.Name = "pagGiorniTraRate"
+        Me.pagGiorniTraRate.Location = New System.Drawing.Point(4, 18)
+        Me.pagGiorniTraRate.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox22.Controls.Add(Me.pagGiorniTraRate)
         '
-        'Label29
+        'GroupBox23
         '
-        Me.Label29.Name = "Label29"
-        Me.Label29.Location = New System.Drawing.Point(555, 4119)
-        Me.Label29.Size = New System.Drawing.Size(110, 20)
-        Me.Label29.Text = "Label29"
-        Me.Label29.AutoSize = False
-        Me.Controls.Add(Me.Label29)
+        Me.GroupBox23.Name = "GroupBox23"
+        Me.GroupBox23.Location = New System.Drawing.Point(198, 15)
+        Me.GroupBox23.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox23.Text = "Mesi tra rate"
+        Me.GroupBox21.Controls.Add(Me.GroupBox23)
         '
-        'GroupBox11
+        'pagMesiTraRate
         '
-        Me.GroupBox11.Name = "GroupBox11"
-        Me.GroupBox11.Location = New System.Drawing.Point(669, 4119)
-        Me.GroupBox11.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox11.Text = "GroupBox11"
-        Me.Controls.Add(Me.GroupBox11)
+        Me.pagMesiTraRate.Name = "pagMesiTraRate"
+        Me.pagMesiTraRate.Location = New System.Drawing.Point(4, 18)
+        Me.pagMesiTraRate.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox23.Controls.Add(Me.pagMesiTraRate)
         '
-        'Label56
+        'GroupBox24
         '
-        Me.Label56.Name = "Label56"
-        Me.Label56.Location = New System.Drawing.Point(893, 4119)
-        Me.Label56.Size = New System.Drawing.Size(110, 20)
-        Me.Label56.Text = "Label56"
-        Me.Label56.AutoSize = False
-        Me.Controls.Add(Me.Label56)
+        Me.GroupBox24.Name = "GroupBox24"
+        Me.GroupBox24.Location = New System.Drawing.Point(295, 15)
+        Me.GroupBox24.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox24.Text = "Decorrenza"
+        Me.GroupBox21.Controls.Add(Me.GroupBox24)
         '
-        'TotaleRitenuta
+        'pagDecorrenzaRate
         '
-        Me.TotaleRitenuta.Name = "TotaleRitenuta"
-        Me.TotaleRitenuta.Location = New System.Drawing.Point(1007, 4119)
-        Me.TotaleRitenuta.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleRitenuta)
+        Me.pagDecorrenzaRate.Name = "pagDecorrenzaRate"
+        Me.pagDecorrenzaRate.Location = New System.Drawing.Point(4, 18)
+        Me.pagDecorrenzaRate.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox24.Controls.Add(Me.pagDecorrenzaRate)
         '
-        'Label53
+        'GroupBox25
         '
-        Me.Label53.Name = "Label53"
-        Me.Label53.Location = New System.Drawing.Point(1121, 4119)
-        Me.Label53.Size = New System.Drawing.Size(110, 20)
-        Me.Label53.Text = "Label53"
-        Me.Label53.AutoSize = False
-        Me.Controls.Add(Me.Label53)
+        Me.GroupBox25.Name = "GroupBox25"
+        Me.GroupBox25.Location = New System.Drawing.Point(4, 62)
+        Me.GroupBox25.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox25.Text = "Giorni 1a rata"
+        Me.GroupBox21.Controls.Add(Me.GroupBox25)
         '
-        'PercentualeRitenuta
+        'pagGiorniDaPrimaRata
         '
-        Me.PercentualeRitenuta.Name = "PercentualeRitenuta"
-        Me.PercentualeRitenuta.Location = New System.Drawing.Point(5, 4163)
-        Me.PercentualeRitenuta.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.PercentualeRitenuta)
+        Me.pagGiorniDaPrimaRata.Name = "pagGiorniDaPrimaRata"
+        Me.pagGiorniDaPrimaRata.Location = New System.Drawing.Point(4, 18)
+        Me.pagGiorniDaPrimaRata.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox25.Controls.Add(Me.pagGiorniDaPrimaRata)
         '
-        'GrigliaIvaDocumento
+        'GroupBox26
         '
-        Me.GrigliaIvaDocumento.Name = "GrigliaIvaDocumento"
-        Me.GrigliaIvaDocumento.Location = New System.Drawing.Point(119, 4163)
-        Me.GrigliaIvaDocumento.Size = New System.Drawing.Size(620, 150)
-        Me.GrigliaIvaDocumento.AllowUserToAddRows = False
-        Me.GrigliaIvaDocumento.RowHeadersWidth = 24
-        Me.Controls.Add(Me.GrigliaIvaDocumento)
+        Me.GroupBox26.Name = "GroupBox26"
+        Me.GroupBox26.Location = New System.Drawing.Point(101, 62)
+        Me.GroupBox26.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox26.Text = "Mesi 1a rata"
+        Me.GroupBox21.Controls.Add(Me.GroupBox26)
         '
-        'AbilitaRitenuta
+        'pagMesiDaPrimaRata
         '
-        Me.AbilitaRitenuta.Name = "AbilitaRitenuta"
-        Me.AbilitaRitenuta.Location = New System.Drawing.Point(743, 4163)
-        Me.AbilitaRitenuta.Size = New System.Drawing.Size(160, 22)
-        Me.AbilitaRitenuta.Text = "AbilitaRitenuta"
-        Me.Controls.Add(Me.AbilitaRitenuta)
+        Me.pagMesiDaPrimaRata.Name = "pagMesiDaPrimaRata"
+        Me.pagMesiDaPrimaRata.Location = New System.Drawing.Point(4, 18)
+        Me.pagMesiDaPrimaRata.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox26.Controls.Add(Me.pagMesiDaPrimaRata)
         '
-        'ImportoSpese
+        'GroupBox32
         '
-        Me.ImportoSpese.Name = "ImportoSpese"
-        Me.ImportoSpese.Location = New System.Drawing.Point(907, 4163)
-        Me.ImportoSpese.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ImportoSpese)
+        Me.GroupBox32.Name = "GroupBox32"
+        Me.GroupBox32.Location = New System.Drawing.Point(198, 62)
+        Me.GroupBox32.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox32.Text = "Giorni fine mese"
+        Me.GroupBox21.Controls.Add(Me.GroupBox32)
         '
-        'DescrizioneSpese
+        'pagGiorniDaFineMese
         '
-        Me.DescrizioneSpese.Name = "DescrizioneSpese"
-        Me.DescrizioneSpese.Location = New System.Drawing.Point(1021, 4163)
-        Me.DescrizioneSpese.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DescrizioneSpese)
+        Me.pagGiorniDaFineMese.Name = "pagGiorniDaFineMese"
+        Me.pagGiorniDaFineMese.Location = New System.Drawing.Point(4, 18)
+        Me.pagGiorniDaFineMese.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox32.Controls.Add(Me.pagGiorniDaFineMese)
         '
-        'ImportoAcconto
+        'GroupBox33
         '
-        Me.ImportoAcconto.Name = "ImportoAcconto"
-        Me.ImportoAcconto.Location = New System.Drawing.Point(5, 4317)
-        Me.ImportoAcconto.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ImportoAcconto)
+        Me.GroupBox33.Name = "GroupBox33"
+        Me.GroupBox33.Location = New System.Drawing.Point(295, 62)
+        Me.GroupBox33.Size = New System.Drawing.Size(95, 45)
+        Me.GroupBox33.Text = "Ripartizione IVA"
+        Me.GroupBox21.Controls.Add(Me.GroupBox33)
         '
-        'DescrizioneAcconto
+        'PagRipartizioneIva
         '
-        Me.DescrizioneAcconto.Name = "DescrizioneAcconto"
-        Me.DescrizioneAcconto.Location = New System.Drawing.Point(119, 4317)
-        Me.DescrizioneAcconto.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.DescrizioneAcconto)
+        Me.PagRipartizioneIva.Name = "PagRipartizioneIva"
+        Me.PagRipartizioneIva.Location = New System.Drawing.Point(4, 18)
+        Me.PagRipartizioneIva.Size = New System.Drawing.Size(87, 21)
+        Me.GroupBox33.Controls.Add(Me.PagRipartizioneIva)
         '
-        'ImportoBollo
+        'GroupBoxDatiAggiuntiviParametriPagamento
         '
-        Me.ImportoBollo.Name = "ImportoBollo"
-        Me.ImportoBollo.Location = New System.Drawing.Point(253, 4317)
-        Me.ImportoBollo.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.ImportoBollo)
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Name = "GroupBoxDatiAggiuntiviParametriPagamento"
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Location = New System.Drawing.Point(3, 300)
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Size = New System.Drawing.Size(397, 70)
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Text = "Rate di agosto e dicembre"
+        Me.TabPagePagamento.Controls.Add(Me.GroupBoxDatiAggiuntiviParametriPagamento)
         '
-        'RiferimentoTesto
+        'GroupBox45
         '
-        Me.RiferimentoTesto.Name = "RiferimentoTesto"
-        Me.RiferimentoTesto.Location = New System.Drawing.Point(5, 291)
-        Me.RiferimentoTesto.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.RiferimentoTesto)
+        Me.GroupBox45.Name = "GroupBox45"
+        Me.GroupBox45.Location = New System.Drawing.Point(4, 14)
+        Me.GroupBox45.Size = New System.Drawing.Size(389, 25)
+        Me.GroupBox45.Text = ""
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Controls.Add(Me.GroupBox45)
+        '
+        'RateDiAgosto
+        '
+        Me.RateDiAgosto.Name = "RateDiAgosto"
+        Me.RateDiAgosto.Location = New System.Drawing.Point(4, 2)
+        Me.RateDiAgosto.Size = New System.Drawing.Size(140, 23)
+        Me.GroupBox45.Controls.Add(Me.RateDiAgosto)
+        '
+        'Label39
+        '
+        Me.Label39.Name = "Label39"
+        Me.Label39.Location = New System.Drawing.Point(150, 4)
+        Me.Label39.Size = New System.Drawing.Size(90, 15)
+        Me.Label39.Text = "posticipa di"
+        Me.Label39.AutoSize = False
+        Me.GroupBox45.Controls.Add(Me.Label39)
+        '
+        'GiorniPosticipaAgosto
+        '
+        Me.GiorniPosticipaAgosto.Name = "GiorniPosticipaAgosto"
+        Me.GiorniPosticipaAgosto.Location = New System.Drawing.Point(244, 2)
+        Me.GiorniPosticipaAgosto.Size = New System.Drawing.Size(40, 21)
+        Me.GroupBox45.Controls.Add(Me.GiorniPosticipaAgosto)
+        '
+        'Label40
+        '
+        Me.Label40.Name = "Label40"
+        Me.Label40.Location = New System.Drawing.Point(288, 4)
+        Me.Label40.Size = New System.Drawing.Size(50, 15)
+        Me.Label40.Text = "giorni"
+        Me.Label40.AutoSize = False
+        Me.GroupBox45.Controls.Add(Me.Label40)
+        '
+        'GroupBox43
+        '
+        Me.GroupBox43.Name = "GroupBox43"
+        Me.GroupBox43.Location = New System.Drawing.Point(4, 40)
+        Me.GroupBox43.Size = New System.Drawing.Size(389, 25)
+        Me.GroupBox43.Text = ""
+        Me.GroupBoxDatiAggiuntiviParametriPagamento.Controls.Add(Me.GroupBox43)
+        '
+        'RateDiDicembre
+        '
+        Me.RateDiDicembre.Name = "RateDiDicembre"
+        Me.RateDiDicembre.Location = New System.Drawing.Point(4, 2)
+        Me.RateDiDicembre.Size = New System.Drawing.Size(140, 23)
+        Me.GroupBox43.Controls.Add(Me.RateDiDicembre)
+        '
+        'Label41
+        '
+        Me.Label41.Name = "Label41"
+        Me.Label41.Location = New System.Drawing.Point(150, 4)
+        Me.Label41.Size = New System.Drawing.Size(90, 15)
+        Me.Label41.Text = "posticipa di"
+        Me.Label41.AutoSize = False
+        Me.GroupBox43.Controls.Add(Me.Label41)
+        '
+        'GiorniPosticipaDicembre
+        '
+        Me.GiorniPosticipaDicembre.Name = "GiorniPosticipaDicembre"
+        Me.GiorniPosticipaDicembre.Location = New System.Drawing.Point(244, 2)
+        Me.GiorniPosticipaDicembre.Size = New System.Drawing.Size(40, 21)
+        Me.GroupBox43.Controls.Add(Me.GiorniPosticipaDicembre)
+        '
+        'Label42
+        '
+        Me.Label42.Name = "Label42"
+        Me.Label42.Location = New System.Drawing.Point(288, 4)
+        Me.Label42.Size = New System.Drawing.Size(50, 15)
+        Me.Label42.Text = "giorni"
+        Me.Label42.AutoSize = False
+        Me.GroupBox43.Controls.Add(Me.Label42)
+        '
+        'TabPageRiferimenti
+        '
+        Me.TabPageRiferimenti.Name = "TabPageRiferimenti"
+        Me.TabPageRiferimenti.Text = "Documenti di Riferimento"
+        Me.TabPageRiferimenti.AutoScroll = True
+        '
+        'Label44
+        '
+        Me.Label44.Name = "Label44"
+        Me.Label44.Location = New System.Drawing.Point(3, 2)
+        Me.Label44.Size = New System.Drawing.Size(150, 13)
+        Me.Label44.Text = "Documento"
+        Me.Label44.AutoSize = False
+        Me.Label44.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.TabPageRiferimenti.Controls.Add(Me.Label44)
+        '
+        'RiferimentoDocumento
+        '
+        Me.RiferimentoDocumento.Name = "RiferimentoDocumento"
+        Me.RiferimentoDocumento.Location = New System.Drawing.Point(3, 14)
+        Me.RiferimentoDocumento.Size = New System.Drawing.Size(150, 21)
+        Me.TabPageRiferimenti.Controls.Add(Me.RiferimentoDocumento)
+        '
+        'LabelNumeroDocumentoRiferimento
+        '
+        Me.LabelNumeroDocumentoRiferimento.Name = "LabelNumeroDocumentoRiferimento"
+        Me.LabelNumeroDocumentoRiferimento.Location = New System.Drawing.Point(155, 2)
+        Me.LabelNumeroDocumentoRiferimento.Size = New System.Drawing.Size(70, 13)
+        Me.LabelNumeroDocumentoRiferimento.Text = "Numero"
+        Me.LabelNumeroDocumentoRiferimento.AutoSize = False
+        Me.LabelNumeroDocumentoRiferimento.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.TabPageRiferimenti.Controls.Add(Me.LabelNumeroDocumentoRiferimento)
+        '
+        'NumeroDocumentoRiferimento
+        '
+        Me.NumeroDocumentoRiferimento.Name = "NumeroDocumentoRiferimento"
+        Me.NumeroDocumentoRiferimento.Location = New System.Drawing.Point(155, 14)
+        Me.NumeroDocumentoRiferimento.Size = New System.Drawing.Size(70, 21)
+        Me.TabPageRiferimenti.Controls.Add(Me.NumeroDocumentoRiferimento)
+        '
+        'LabelDataDocumentoRiferimento
+        '
+        Me.LabelDataDocumentoRiferimento.Name = "LabelDataDocumentoRiferimento"
+        Me.LabelDataDocumentoRiferimento.Location = New System.Drawing.Point(227, 2)
+        Me.LabelDataDocumentoRiferimento.Size = New System.Drawing.Size(80, 13)
+        Me.LabelDataDocumentoRiferimento.Text = "Data"
+        Me.LabelDataDocumentoRiferimento.AutoSize = False
+        Me.LabelDataDocumentoRiferimento.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.TabPageRiferimenti.Controls.Add(Me.LabelDataDocumentoRiferimento)
+        '
+        'DataDocumentoRiferimento
+        '
+        Me.DataDocumentoRiferimento.Name = "DataDocumentoRiferimento"
+        Me.DataDocumentoRiferimento.Location = New System.Drawing.Point(227, 14)
+        Me.DataDocumentoRiferimento.Size = New System.Drawing.Size(80, 21)
+        Me.TabPageRiferimenti.Controls.Add(Me.DataDocumentoRiferimento)
+        '
+        'InserisciRiferimento
+        '
+        Me.InserisciRiferimento.Name = "InserisciRiferimento"
+        Me.InserisciRiferimento.Location = New System.Drawing.Point(309, 13)
+        Me.InserisciRiferimento.Size = New System.Drawing.Size(62, 23)
+        Me.InserisciRiferimento.Text = "Inserisci"
+        Me.TabPageRiferimenti.Controls.Add(Me.InserisciRiferimento)
+        '
+        'PulisciCampiRiferimento
+        '
+        Me.PulisciCampiRiferimento.Name = "PulisciCampiRiferimento"
+        Me.PulisciCampiRiferimento.Location = New System.Drawing.Point(373, 13)
+        Me.PulisciCampiRiferimento.Size = New System.Drawing.Size(42, 23)
+        Me.PulisciCampiRiferimento.Text = "Pulisci"
+        Me.TabPageRiferimenti.Controls.Add(Me.PulisciCampiRiferimento)
+        '
+        'GrigliaRiferimenti
+        '
+        Me.GrigliaRiferimenti.Name = "GrigliaRiferimenti"
+        Me.GrigliaRiferimenti.Location = New System.Drawing.Point(3, 38)
+        Me.GrigliaRiferimenti.Size = New System.Drawing.Size(412, 78)
+        Me.GrigliaRiferimenti.AllowUserToAddRows = False
+        Me.GrigliaRiferimenti.RowHeadersWidth = 24
+        Me.GrigliaRiferimenti.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.TabPageRiferimenti.Controls.Add(Me.GrigliaRiferimenti)
+        '
+        'GroupBox17
+        '
+        Me.GroupBox17.Name = "GroupBox17"
+        Me.GroupBox17.Location = New System.Drawing.Point(3, 116)
+        Me.GroupBox17.Size = New System.Drawing.Size(412, 34)
+        Me.GroupBox17.Text = "Stampa dei riferimenti"
+        Me.TabPageRiferimenti.Controls.Add(Me.GroupBox17)
+        '
+        'StampaTuttiRiferimenti
+        '
+        Me.StampaTuttiRiferimenti.Name = "StampaTuttiRiferimenti"
+        Me.StampaTuttiRiferimenti.Location = New System.Drawing.Point(6, 13)
+        Me.StampaTuttiRiferimenti.Size = New System.Drawing.Size(70, 18)
+        Me.StampaTuttiRiferimenti.Text = "Tutti"
+        Me.GroupBox17.Controls.Add(Me.StampaTuttiRiferimenti)
+        '
+        'StampaUltimoRiferimento
+        '
+        Me.StampaUltimoRiferimento.Name = "StampaUltimoRiferimento"
+        Me.StampaUltimoRiferimento.Location = New System.Drawing.Point(0, 0)
+        Me.StampaUltimoRiferimento.Size = New System.Drawing.Size(70, 18)
+        Me.StampaUltimoRiferimento.Text = "Ultimo"
+        Me.GroupBox17.Controls.Add(Me.StampaUltimoRiferimento)
+        '
+        'NonStampareRiferimenti
+        '
+        Me.NonStampareRiferimenti.Name = "NonStampareRiferimenti"
+        Me.NonStampareRiferimenti.Location = New System.Drawing.Point(0, 0)
+        Me.NonStampareRiferimenti.Size = New System.Drawing.Size(80, 18)
+        Me.NonStampareRiferimenti.Text = "Nessuno"
+        Me.GroupBox17.Controls.Add(Me.NonStampareRiferimenti)
+        '
+        'GroupBox42
+        '
+        Me.GroupBox42.Name = "GroupBox42"
+        Me.GroupBox42.Location = New System.Drawing.Point(3, 150)
+        Me.GroupBox42.Size = New System.Drawing.Size(412, 38)
+        Me.GroupBox42.Text = "Riferimento"
+        Me.TabPageRiferimenti.Controls.Add(Me.GroupBox42)
+        '
+        'ComboRiferimentoDocumento
+        '
+        Me.ComboRiferimentoDocumento.Name = "ComboRiferimentoDocumento"
+        Me.ComboRiferimentoDocumento.Location = New System.Drawing.Point(6, 13)
+        Me.ComboRiferimentoDocumento.Size = New System.Drawing.Size(300, 23)
+        Me.GroupBox42.Controls.Add(Me.ComboRiferimentoDocumento)
+        '
+        'ApriRiferimenti
+        '
+        Me.ApriRiferimenti.Name = "ApriRiferimenti"
+        Me.ApriRiferimenti.Location = New System.Drawing.Point(310, 12)
+        Me.ApriRiferimenti.Size = New System.Drawing.Size(96, 23)
+        Me.ApriRiferimenti.Text = "Elenco ..."
+        Me.ApriRiferimenti.Appearance = System.Windows.Forms.Appearance.Button
+        Me.GroupBox42.Controls.Add(Me.ApriRiferimenti)
+        '
+        'TabPageFatturazioneElettronica
+        '
+        Me.TabPageFatturazioneElettronica.Name = "TabPageFatturazioneElettronica"
+        Me.TabPageFatturazioneElettronica.Text = "Fatturazione Elettronica"
+        Me.TabPageFatturazioneElettronica.AutoScroll = True
+        '
+        'GroupBoxStatoInvioFE
+        '
+        Me.GroupBoxStatoInvioFE.Name = "GroupBoxStatoInvioFE"
+        Me.GroupBoxStatoInvioFE.Location = New System.Drawing.Point(3, 0)
+        Me.GroupBoxStatoInvioFE.Size = New System.Drawing.Size(412, 34)
+        Me.GroupBoxStatoInvioFE.Text = "Invio"
+        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxStatoInvioFE)
+        '
+        'Label45
+        '
+        Me.Label45.Name = "Label45"
+        Me.Label45.Location = New System.Drawing.Point(6, 15)
+        Me.Label45.Size = New System.Drawing.Size(40, 15)
+        Me.Label45.Text = "Stato:"
+        Me.Label45.AutoSize = False
+        Me.GroupBoxStatoInvioFE.Controls.Add(Me.Label45)
+        '
+        'LabelStatoFE
+        '
+        Me.LabelStatoFE.Name = "LabelStatoFE"
+        Me.LabelStatoFE.Location = New System.Drawing.Point(48, 15)
+        Me.LabelStatoFE.Size = New System.Drawing.Size(140, 15)
+        Me.LabelStatoFE.Text = ""
+        Me.LabelStatoFE.AutoSize = False
+        Me.GroupBoxStatoInvioFE.Controls.Add(Me.LabelStatoFE)
+        '
+        'Label46
+        '
+        Me.Label46.Name = "Label46"
+        Me.Label46.Location = New System.Drawing.Point(192, 15)
+        Me.Label46.Size = New System.Drawing.Size(80, 15)
+        Me.Label46.Text = "Progressivo:"
+        Me.Label46.AutoSize = False
+        Me.GroupBoxStatoInvioFE.Controls.Add(Me.Label46)
+        '
+        'LabelProgressivoFE
+        '
+        Me.LabelProgressivoFE.Name = "LabelProgressivoFE"
+        Me.LabelProgressivoFE.Location = New System.Drawing.Point(274, 15)
+        Me.LabelProgressivoFE.Size = New System.Drawing.Size(60, 15)
+        Me.LabelProgressivoFE.Text = ""
+        Me.LabelProgressivoFE.AutoSize = False
+        Me.GroupBoxStatoInvioFE.Controls.Add(Me.LabelProgressivoFE)
+        '
+        'LabelProgressivoInvioFEInviato
+        '
+        Me.LabelProgressivoInvioFEInviato.Name = "LabelProgressivoInvioFEInviato"
+        Me.LabelProgressivoInvioFEInviato.Location = New System.Drawing.Point(336, 15)
+        Me.LabelProgressivoInvioFEInviato.Size = New System.Drawing.Size(70, 15)
+        Me.LabelProgressivoInvioFEInviato.Text = ""
+        Me.LabelProgressivoInvioFEInviato.AutoSize = False
+        Me.GroupBoxStatoInvioFE.Controls.Add(Me.LabelProgressivoInvioFEInviato)
         '
         'GroupBox47
         '
         Me.GroupBox47.Name = "GroupBox47"
-        Me.GroupBox47.Location = New System.Drawing.Point(367, 4317)
-        Me.GroupBox47.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox47.Text = "GroupBox47"
-        Me.Controls.Add(Me.GroupBox47)
+        Me.GroupBox47.Location = New System.Drawing.Point(3, 34)
+        Me.GroupBox47.Size = New System.Drawing.Size(412, 38)
+        Me.GroupBox47.Text = "Causale"
+        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBox47)
         '
         'CausaleFE
         '
         Me.CausaleFE.Name = "CausaleFE"
-        Me.CausaleFE.Location = New System.Drawing.Point(119, 291)
-        Me.CausaleFE.Size = New System.Drawing.Size(110, 23)
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.CausaleFE)
-        '
-        'Label61
-        '
-        Me.Label61.Name = "Label61"
-        Me.Label61.Location = New System.Drawing.Point(591, 4317)
-        Me.Label61.Size = New System.Drawing.Size(110, 20)
-        Me.Label61.Text = "Label61"
-        Me.Label61.AutoSize = False
-        Me.Controls.Add(Me.Label61)
-        '
-        'Label62
-        '
-        Me.Label62.Name = "Label62"
-        Me.Label62.Location = New System.Drawing.Point(705, 4317)
-        Me.Label62.Size = New System.Drawing.Size(110, 20)
-        Me.Label62.Text = "Label62"
-        Me.Label62.AutoSize = False
-        Me.Controls.Add(Me.Label62)
+        Me.CausaleFE.Location = New System.Drawing.Point(6, 13)
+        Me.CausaleFE.Size = New System.Drawing.Size(270, 21)
+        Me.GroupBox47.Controls.Add(Me.CausaleFE)
         '
         'CaricaDatiFEUltimoDocumento
         '
         Me.CaricaDatiFEUltimoDocumento.Name = "CaricaDatiFEUltimoDocumento"
-        Me.CaricaDatiFEUltimoDocumento.Location = New System.Drawing.Point(233, 291)
-        Me.CaricaDatiFEUltimoDocumento.Size = New System.Drawing.Size(90, 25)
-        Me.CaricaDatiFEUltimoDocumento.Text = "CaricaDatiFEUltimoDocumento"
-        Me.TabPageFatturazioneElettronica.Controls.Add(Me.CaricaDatiFEUltimoDocumento)
+        Me.CaricaDatiFEUltimoDocumento.Location = New System.Drawing.Point(280, 12)
+        Me.CaricaDatiFEUltimoDocumento.Size = New System.Drawing.Size(126, 23)
+        Me.CaricaDatiFEUltimoDocumento.Text = "Dati ultimo doc."
+        Me.GroupBox47.Controls.Add(Me.CaricaDatiFEUltimoDocumento)
+        '
+        'GroupBoxAltriDatiGestionali
+        '
+        Me.GroupBoxAltriDatiGestionali.Name = "GroupBoxAltriDatiGestionali"
+        Me.GroupBoxAltriDatiGestionali.Location = New System.Drawing.Point(3, 72)
+        Me.GroupBoxAltriDatiGestionali.Size = New System.Drawing.Size(412, 60)
+        Me.GroupBoxAltriDatiGestionali.Text = "Altri dati gestionali"
+        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxAltriDatiGestionali)
+        '
+        'Label54
+        '
+        Me.Label54.Name = "Label54"
+        Me.Label54.Location = New System.Drawing.Point(6, 16)
+        Me.Label54.Size = New System.Drawing.Size(60, 15)
+        Me.Label54.Text = "Tipo dato"
+        Me.Label54.AutoSize = False
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.Label54)
+        '
+        'TipoDato
+        '
+        Me.TipoDato.Name = "TipoDato"
+        Me.TipoDato.Location = New System.Drawing.Point(70, 13)
+        Me.TipoDato.Size = New System.Drawing.Size(100, 21)
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.TipoDato)
+        '
+        'Label55
+        '
+        Me.Label55.Name = "Label55"
+        Me.Label55.Location = New System.Drawing.Point(176, 16)
+        Me.Label55.Size = New System.Drawing.Size(40, 15)
+        Me.Label55.Text = "Testo"
+        Me.Label55.AutoSize = False
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.Label55)
+        '
+        'RiferimentoTesto
+        '
+        Me.RiferimentoTesto.Name = "RiferimentoTesto"
+        Me.RiferimentoTesto.Location = New System.Drawing.Point(220, 13)
+        Me.RiferimentoTesto.Size = New System.Drawing.Size(186, 21)
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.RiferimentoTesto)
+        '
+        'Label57
+        '
+        Me.Label57.Name = "Label57"
+        Me.Label57.Location = New System.Drawing.Point(6, 39)
+        Me.Label57.Size = New System.Drawing.Size(60, 15)
+        Me.Label57.Text = "Numero"
+        Me.Label57.AutoSize = False
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.Label57)
+        '
+        'RiferimentoNumero
+        '
+        Me.RiferimentoNumero.Name = "RiferimentoNumero"
+        Me.RiferimentoNumero.Location = New System.Drawing.Point(70, 36)
+        Me.RiferimentoNumero.Size = New System.Drawing.Size(100, 21)
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.RiferimentoNumero)
+        '
+        'Label58
+        '
+        Me.Label58.Name = "Label58"
+        Me.Label58.Location = New System.Drawing.Point(176, 39)
+        Me.Label58.Size = New System.Drawing.Size(40, 15)
+        Me.Label58.Text = "Data"
+        Me.Label58.AutoSize = False
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.Label58)
+        '
+        'RiferimentoData
+        '
+        Me.RiferimentoData.Name = "RiferimentoData"
+        Me.RiferimentoData.Location = New System.Drawing.Point(220, 36)
+        Me.RiferimentoData.Size = New System.Drawing.Size(100, 21)
+        Me.GroupBoxAltriDatiGestionali.Controls.Add(Me.RiferimentoData)
+        '
+        'GroupBoxAltriDati
+        '
+        Me.GroupBoxAltriDati.Name = "GroupBoxAltriDati"
+        Me.GroupBoxAltriDati.Location = New System.Drawing.Point(3, 132)
+        Me.GroupBoxAltriDati.Size = New System.Drawing.Size(412, 56)
+        Me.GroupBoxAltriDati.Text = "Altri dati delle righe"
+        Me.TabPageFatturazioneElettronica.Controls.Add(Me.GroupBoxAltriDati)
+        '
+        'GrigliaAltriDati
+        '
+        Me.GrigliaAltriDati.Name = "GrigliaAltriDati"
+        Me.GrigliaAltriDati.Location = New System.Drawing.Point(6, 14)
+        Me.GrigliaAltriDati.Size = New System.Drawing.Size(400, 38)
+        Me.GrigliaAltriDati.AllowUserToAddRows = False
+        Me.GrigliaAltriDati.RowHeadersWidth = 24
+        Me.GroupBoxAltriDati.Controls.Add(Me.GrigliaAltriDati)
+        '
+        'TabControlVarie
+        '
+        Me.TabControlVarie.Name = "TabControlVarie"
+        Me.TabControlVarie.Location = New System.Drawing.Point(1059, 61)
+        Me.TabControlVarie.Size = New System.Drawing.Size(209, 207)
+        Me.TabControlVarie.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.TabControlVarie)
+        '
+        'TabPageVarie
+        '
+        Me.TabPageVarie.Name = "TabPageVarie"
+        Me.TabPageVarie.Text = "Varie"
+        Me.TabPageVarie.AutoScroll = True
+        '
+        'GroupBoxAgente
+        '
+        Me.GroupBoxAgente.Name = "GroupBoxAgente"
+        Me.GroupBoxAgente.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBoxAgente.Size = New System.Drawing.Size(196, 62)
+        Me.GroupBoxAgente.Text = "Agente"
+        Me.TabPageVarie.Controls.Add(Me.GroupBoxAgente)
+        '
+        'CodiceAgente
+        '
+        Me.CodiceAgente.Name = "CodiceAgente"
+        Me.CodiceAgente.Location = New System.Drawing.Point(4, 15)
+        Me.CodiceAgente.Size = New System.Drawing.Size(46, 23)
+        Me.GroupBoxAgente.Controls.Add(Me.CodiceAgente)
+        '
+        'LabelSelezionaAgente
+        '
+        Me.LabelSelezionaAgente.Name = "LabelSelezionaAgente"
+        Me.LabelSelezionaAgente.Location = New System.Drawing.Point(53, 18)
+        Me.LabelSelezionaAgente.Size = New System.Drawing.Size(118, 15)
+        Me.LabelSelezionaAgente.Text = "Agente ..."
+        Me.LabelSelezionaAgente.AutoSize = False
+        Me.LabelSelezionaAgente.BackColor = System.Drawing.Color.White
+        Me.LabelSelezionaAgente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxAgente.Controls.Add(Me.LabelSelezionaAgente)
+        '
+        'Agente
+        '
+        Me.Agente.Name = "Agente"
+        Me.Agente.Location = New System.Drawing.Point(52, 15)
+        Me.Agente.Size = New System.Drawing.Size(140, 23)
+        Me.GroupBoxAgente.Controls.Add(Me.Agente)
+        '
+        'Label59
+        '
+        Me.Label59.Name = "Label59"
+        Me.Label59.Location = New System.Drawing.Point(4, 41)
+        Me.Label59.Size = New System.Drawing.Size(90, 15)
+        Me.Label59.Text = "Provvigione %"
+        Me.Label59.AutoSize = False
+        Me.GroupBoxAgente.Controls.Add(Me.Label59)
+        '
+        'PercentualeProvvigioneAgente
+        '
+        Me.PercentualeProvvigioneAgente.Name = "PercentualeProvvigioneAgente"
+        Me.PercentualeProvvigioneAgente.Location = New System.Drawing.Point(96, 39)
+        Me.PercentualeProvvigioneAgente.Size = New System.Drawing.Size(50, 21)
+        Me.GroupBoxAgente.Controls.Add(Me.PercentualeProvvigioneAgente)
+        '
+        'GroupBoxVuotoPagamenti
+        '
+        Me.GroupBoxVuotoPagamenti.Name = "GroupBoxVuotoPagamenti"
+        Me.GroupBoxVuotoPagamenti.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBoxVuotoPagamenti.Size = New System.Drawing.Size(196, 62)
+        Me.GroupBoxVuotoPagamenti.Text = "Agente"
+        Me.TabPageVarie.Controls.Add(Me.GroupBoxVuotoPagamenti)
+        '
+        'LabelAgentiDisabilitato
+        '
+        Me.LabelAgentiDisabilitato.Name = "LabelAgentiDisabilitato"
+        Me.LabelAgentiDisabilitato.Location = New System.Drawing.Point(6, 26)
+        Me.LabelAgentiDisabilitato.Size = New System.Drawing.Size(184, 15)
+        Me.LabelAgentiDisabilitato.Text = "Nessun agente configurato »"
+        Me.LabelAgentiDisabilitato.AutoSize = False
+        Me.LabelAgentiDisabilitato.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxVuotoPagamenti.Controls.Add(Me.LabelAgentiDisabilitato)
+        '
+        'GroupBox30
+        '
+        Me.GroupBox30.Name = "GroupBox30"
+        Me.GroupBox30.Location = New System.Drawing.Point(2, 66)
+        Me.GroupBox30.Size = New System.Drawing.Size(196, 42)
+        Me.GroupBox30.Text = "Liquidazione IVA"
+        Me.TabPageVarie.Controls.Add(Me.GroupBox30)
+        '
+        'DataLiquidazioneIva
+        '
+        Me.DataLiquidazioneIva.Name = "DataLiquidazioneIva"
+        Me.DataLiquidazioneIva.Location = New System.Drawing.Point(4, 15)
+        Me.DataLiquidazioneIva.Size = New System.Drawing.Size(90, 21)
+        Me.GroupBox30.Controls.Add(Me.DataLiquidazioneIva)
+        '
+        'GroupBoxSpeseIncasso
+        '
+        Me.GroupBoxSpeseIncasso.Name = "GroupBoxSpeseIncasso"
+        Me.GroupBoxSpeseIncasso.Location = New System.Drawing.Point(2, 110)
+        Me.GroupBoxSpeseIncasso.Size = New System.Drawing.Size(196, 66)
+        Me.GroupBoxSpeseIncasso.Text = "Spese di incasso"
+        Me.TabPageVarie.Controls.Add(Me.GroupBoxSpeseIncasso)
+        '
+        'LabelDescrizioneSpeseIncasso
+        '
+        Me.LabelDescrizioneSpeseIncasso.Name = "LabelDescrizioneSpeseIncasso"
+        Me.LabelDescrizioneSpeseIncasso.Location = New System.Drawing.Point(5, 18)
+        Me.LabelDescrizioneSpeseIncasso.Size = New System.Drawing.Size(184, 15)
+        Me.LabelDescrizioneSpeseIncasso.Text = "Descrizione ..."
+        Me.LabelDescrizioneSpeseIncasso.AutoSize = False
+        Me.LabelDescrizioneSpeseIncasso.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneSpeseIncasso.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.LabelDescrizioneSpeseIncasso)
+        '
+        'DescrizioneSpeseIncasso
+        '
+        Me.DescrizioneSpeseIncasso.Name = "DescrizioneSpeseIncasso"
+        Me.DescrizioneSpeseIncasso.Location = New System.Drawing.Point(4, 15)
+        Me.DescrizioneSpeseIncasso.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.DescrizioneSpeseIncasso)
+        '
+        'LabelImportoSpeseIncasso
+        '
+        Me.LabelImportoSpeseIncasso.Name = "LabelImportoSpeseIncasso"
+        Me.LabelImportoSpeseIncasso.Location = New System.Drawing.Point(5, 42)
+        Me.LabelImportoSpeseIncasso.Size = New System.Drawing.Size(66, 15)
+        Me.LabelImportoSpeseIncasso.Text = "Importo"
+        Me.LabelImportoSpeseIncasso.AutoSize = False
+        Me.LabelImportoSpeseIncasso.BackColor = System.Drawing.Color.White
+        Me.LabelImportoSpeseIncasso.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.LabelImportoSpeseIncasso)
+        '
+        'ImportoSpeseIncasso
+        '
+        Me.ImportoSpeseIncasso.Name = "ImportoSpeseIncasso"
+        Me.ImportoSpeseIncasso.Location = New System.Drawing.Point(4, 39)
+        Me.ImportoSpeseIncasso.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.ImportoSpeseIncasso)
+        '
+        'LabelCodiceIvaSpeseIncasso
+        '
+        Me.LabelCodiceIvaSpeseIncasso.Name = "LabelCodiceIvaSpeseIncasso"
+        Me.LabelCodiceIvaSpeseIncasso.Location = New System.Drawing.Point(79, 42)
+        Me.LabelCodiceIvaSpeseIncasso.Size = New System.Drawing.Size(48, 15)
+        Me.LabelCodiceIvaSpeseIncasso.Text = "Iva"
+        Me.LabelCodiceIvaSpeseIncasso.AutoSize = False
+        Me.LabelCodiceIvaSpeseIncasso.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceIvaSpeseIncasso.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.LabelCodiceIvaSpeseIncasso)
+        '
+        'CodiceIvaSpeseIncasso
+        '
+        Me.CodiceIvaSpeseIncasso.Name = "CodiceIvaSpeseIncasso"
+        Me.CodiceIvaSpeseIncasso.Location = New System.Drawing.Point(78, 39)
+        Me.CodiceIvaSpeseIncasso.Size = New System.Drawing.Size(70, 23)
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.CodiceIvaSpeseIncasso)
+        '
+        'ResetCampiSpeseIncasso
+        '
+        Me.ResetCampiSpeseIncasso.Name = "ResetCampiSpeseIncasso"
+        Me.ResetCampiSpeseIncasso.Location = New System.Drawing.Point(152, 38)
+        Me.ResetCampiSpeseIncasso.Size = New System.Drawing.Size(26, 24)
+        Me.ResetCampiSpeseIncasso.Text = "X"
+        Me.GroupBoxSpeseIncasso.Controls.Add(Me.ResetCampiSpeseIncasso)
+        '
+        'TabPageBanca
+        '
+        Me.TabPageBanca.Name = "TabPageBanca"
+        Me.TabPageBanca.Text = "Banca"
+        Me.TabPageBanca.AutoScroll = True
+        '
+        'GroupBoxBancaPropria
+        '
+        Me.GroupBoxBancaPropria.Name = "GroupBoxBancaPropria"
+        Me.GroupBoxBancaPropria.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBoxBancaPropria.Size = New System.Drawing.Size(196, 174)
+        Me.GroupBoxBancaPropria.Text = "Banca di appoggio"
+        Me.TabPageBanca.Controls.Add(Me.GroupBoxBancaPropria)
+        '
+        'LabelCodiceBanca
+        '
+        Me.LabelCodiceBanca.Name = "LabelCodiceBanca"
+        Me.LabelCodiceBanca.Location = New System.Drawing.Point(5, 18)
+        Me.LabelCodiceBanca.Size = New System.Drawing.Size(50, 15)
+        Me.LabelCodiceBanca.Text = "Codice"
+        Me.LabelCodiceBanca.AutoSize = False
+        Me.LabelCodiceBanca.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceBanca.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaPropria.Controls.Add(Me.LabelCodiceBanca)
+        '
+        'CodiceBanca
+        '
+        Me.CodiceBanca.Name = "CodiceBanca"
+        Me.CodiceBanca.Location = New System.Drawing.Point(4, 15)
+        Me.CodiceBanca.Size = New System.Drawing.Size(70, 23)
+        Me.GroupBoxBancaPropria.Controls.Add(Me.CodiceBanca)
+        '
+        'InserisciBanca
+        '
+        Me.InserisciBanca.Name = "InserisciBanca"
+        Me.InserisciBanca.Location = New System.Drawing.Point(76, 14)
+        Me.InserisciBanca.Size = New System.Drawing.Size(58, 24)
+        Me.InserisciBanca.Text = "Inserisci"
+        Me.GroupBoxBancaPropria.Controls.Add(Me.InserisciBanca)
+        '
+        'CancellaDatiBanca
+        '
+        Me.CancellaDatiBanca.Name = "CancellaDatiBanca"
+        Me.CancellaDatiBanca.Location = New System.Drawing.Point(136, 14)
+        Me.CancellaDatiBanca.Size = New System.Drawing.Size(56, 24)
+        Me.CancellaDatiBanca.Text = "Pulisci"
+        Me.GroupBoxBancaPropria.Controls.Add(Me.CancellaDatiBanca)
+        '
+        'LabelBancaBanca
+        '
+        Me.LabelBancaBanca.Name = "LabelBancaBanca"
+        Me.LabelBancaBanca.Location = New System.Drawing.Point(5, 44)
+        Me.LabelBancaBanca.Size = New System.Drawing.Size(184, 15)
+        Me.LabelBancaBanca.Text = "Banca ..."
+        Me.LabelBancaBanca.AutoSize = False
+        Me.LabelBancaBanca.BackColor = System.Drawing.Color.White
+        Me.LabelBancaBanca.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaPropria.Controls.Add(Me.LabelBancaBanca)
+        '
+        'Banca
+        '
+        Me.Banca.Name = "Banca"
+        Me.Banca.Location = New System.Drawing.Point(4, 41)
+        Me.Banca.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaPropria.Controls.Add(Me.Banca)
+        '
+        'LabelAgenziaBanca
+        '
+        Me.LabelAgenziaBanca.Name = "LabelAgenziaBanca"
+        Me.LabelAgenziaBanca.Location = New System.Drawing.Point(5, 68)
+        Me.LabelAgenziaBanca.Size = New System.Drawing.Size(184, 15)
+        Me.LabelAgenziaBanca.Text = "Agenzia ..."
+        Me.LabelAgenziaBanca.AutoSize = False
+        Me.LabelAgenziaBanca.BackColor = System.Drawing.Color.White
+        Me.LabelAgenziaBanca.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaPropria.Controls.Add(Me.LabelAgenziaBanca)
+        '
+        'Agenzia
+        '
+        Me.Agenzia.Name = "Agenzia"
+        Me.Agenzia.Location = New System.Drawing.Point(4, 65)
+        Me.Agenzia.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaPropria.Controls.Add(Me.Agenzia)
+        '
+        'LabelIbanBanca
+        '
+        Me.LabelIbanBanca.Name = "LabelIbanBanca"
+        Me.LabelIbanBanca.Location = New System.Drawing.Point(5, 92)
+        Me.LabelIbanBanca.Size = New System.Drawing.Size(184, 15)
+        Me.LabelIbanBanca.Text = "IBAN ..."
+        Me.LabelIbanBanca.AutoSize = False
+        Me.LabelIbanBanca.BackColor = System.Drawing.Color.White
+        Me.LabelIbanBanca.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaPropria.Controls.Add(Me.LabelIbanBanca)
+        '
+        'Iban
+        '
+        Me.Iban.Name = "Iban"
+        Me.Iban.Location = New System.Drawing.Point(4, 89)
+        Me.Iban.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaPropria.Controls.Add(Me.Iban)
+        '
+        'LabelBicBanca
+        '
+        Me.LabelBicBanca.Name = "LabelBicBanca"
+        Me.LabelBicBanca.Location = New System.Drawing.Point(5, 116)
+        Me.LabelBicBanca.Size = New System.Drawing.Size(184, 15)
+        Me.LabelBicBanca.Text = "BIC ..."
+        Me.LabelBicBanca.AutoSize = False
+        Me.LabelBicBanca.BackColor = System.Drawing.Color.White
+        Me.LabelBicBanca.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaPropria.Controls.Add(Me.LabelBicBanca)
+        '
+        'Bic
+        '
+        Me.Bic.Name = "Bic"
+        Me.Bic.Location = New System.Drawing.Point(4, 113)
+        Me.Bic.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaPropria.Controls.Add(Me.Bic)
+        '
+        'TabPageBancaCliente
+        '
+        Me.TabPageBancaCliente.Name = "TabPageBancaCliente"
+        Me.TabPageBancaCliente.Text = "Banca Cliente"
+        Me.TabPageBancaCliente.AutoScroll = True
+        '
+        'GroupBoxBancaCliente
+        '
+        Me.GroupBoxBancaCliente.Name = "GroupBoxBancaCliente"
+        Me.GroupBoxBancaCliente.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBoxBancaCliente.Size = New System.Drawing.Size(196, 174)
+        Me.GroupBoxBancaCliente.Text = "Banca"
+        Me.TabPageBancaCliente.Controls.Add(Me.GroupBoxBancaCliente)
+        '
+        'CancellaDatiBancaCliente
+        '
+        Me.CancellaDatiBancaCliente.Name = "CancellaDatiBancaCliente"
+        Me.CancellaDatiBancaCliente.Location = New System.Drawing.Point(132, 0)
+        Me.CancellaDatiBancaCliente.Size = New System.Drawing.Size(60, 17)
+        Me.CancellaDatiBancaCliente.Text = "Pulisci"
+        Me.CancellaDatiBancaCliente.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.GroupBoxBancaCliente.Controls.Add(Me.CancellaDatiBancaCliente)
+        '
+        'LabelDescrizioneBancaCliente
+        '
+        Me.LabelDescrizioneBancaCliente.Name = "LabelDescrizioneBancaCliente"
+        Me.LabelDescrizioneBancaCliente.Location = New System.Drawing.Point(5, 23)
+        Me.LabelDescrizioneBancaCliente.Size = New System.Drawing.Size(184, 15)
+        Me.LabelDescrizioneBancaCliente.Text = "Banca ..."
+        Me.LabelDescrizioneBancaCliente.AutoSize = False
+        Me.LabelDescrizioneBancaCliente.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneBancaCliente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaCliente.Controls.Add(Me.LabelDescrizioneBancaCliente)
+        '
+        'DescrizioneBancaCliente
+        '
+        Me.DescrizioneBancaCliente.Name = "DescrizioneBancaCliente"
+        Me.DescrizioneBancaCliente.Location = New System.Drawing.Point(4, 20)
+        Me.DescrizioneBancaCliente.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaCliente.Controls.Add(Me.DescrizioneBancaCliente)
+        '
+        'LabelAgenziaBancaCliente
+        '
+        Me.LabelAgenziaBancaCliente.Name = "LabelAgenziaBancaCliente"
+        Me.LabelAgenziaBancaCliente.Location = New System.Drawing.Point(5, 47)
+        Me.LabelAgenziaBancaCliente.Size = New System.Drawing.Size(184, 15)
+        Me.LabelAgenziaBancaCliente.Text = "Agenzia ..."
+        Me.LabelAgenziaBancaCliente.AutoSize = False
+        Me.LabelAgenziaBancaCliente.BackColor = System.Drawing.Color.White
+        Me.LabelAgenziaBancaCliente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaCliente.Controls.Add(Me.LabelAgenziaBancaCliente)
+        '
+        'AgenziaBancaCliente
+        '
+        Me.AgenziaBancaCliente.Name = "AgenziaBancaCliente"
+        Me.AgenziaBancaCliente.Location = New System.Drawing.Point(4, 44)
+        Me.AgenziaBancaCliente.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaCliente.Controls.Add(Me.AgenziaBancaCliente)
+        '
+        'LabelIbanBancaCliente
+        '
+        Me.LabelIbanBancaCliente.Name = "LabelIbanBancaCliente"
+        Me.LabelIbanBancaCliente.Location = New System.Drawing.Point(5, 71)
+        Me.LabelIbanBancaCliente.Size = New System.Drawing.Size(184, 15)
+        Me.LabelIbanBancaCliente.Text = "IBAN ..."
+        Me.LabelIbanBancaCliente.AutoSize = False
+        Me.LabelIbanBancaCliente.BackColor = System.Drawing.Color.White
+        Me.LabelIbanBancaCliente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaCliente.Controls.Add(Me.LabelIbanBancaCliente)
+        '
+        'IbanBancaCliente
+        '
+        Me.IbanBancaCliente.Name = "IbanBancaCliente"
+        Me.IbanBancaCliente.Location = New System.Drawing.Point(4, 68)
+        Me.IbanBancaCliente.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaCliente.Controls.Add(Me.IbanBancaCliente)
+        '
+        'LabelBicBancaCliente
+        '
+        Me.LabelBicBancaCliente.Name = "LabelBicBancaCliente"
+        Me.LabelBicBancaCliente.Location = New System.Drawing.Point(5, 95)
+        Me.LabelBicBancaCliente.Size = New System.Drawing.Size(184, 15)
+        Me.LabelBicBancaCliente.Text = "BIC ..."
+        Me.LabelBicBancaCliente.AutoSize = False
+        Me.LabelBicBancaCliente.BackColor = System.Drawing.Color.White
+        Me.LabelBicBancaCliente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaCliente.Controls.Add(Me.LabelBicBancaCliente)
+        '
+        'BicBancaCliente
+        '
+        Me.BicBancaCliente.Name = "BicBancaCliente"
+        Me.BicBancaCliente.Location = New System.Drawing.Point(4, 92)
+        Me.BicBancaCliente.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaCliente.Controls.Add(Me.BicBancaCliente)
+        '
+        'LabelNoteBancaCliente
+        '
+        Me.LabelNoteBancaCliente.Name = "LabelNoteBancaCliente"
+        Me.LabelNoteBancaCliente.Location = New System.Drawing.Point(5, 119)
+        Me.LabelNoteBancaCliente.Size = New System.Drawing.Size(184, 15)
+        Me.LabelNoteBancaCliente.Text = "Note ..."
+        Me.LabelNoteBancaCliente.AutoSize = False
+        Me.LabelNoteBancaCliente.BackColor = System.Drawing.Color.White
+        Me.LabelNoteBancaCliente.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBoxBancaCliente.Controls.Add(Me.LabelNoteBancaCliente)
+        '
+        'NoteBancaCliente
+        '
+        Me.NoteBancaCliente.Name = "NoteBancaCliente"
+        Me.NoteBancaCliente.Location = New System.Drawing.Point(4, 116)
+        Me.NoteBancaCliente.Size = New System.Drawing.Size(188, 21)
+        Me.GroupBoxBancaCliente.Controls.Add(Me.NoteBancaCliente)
+        '
+        'Righe
+        '
+        Me.Righe.Name = "Righe"
+        Me.Righe.Location = New System.Drawing.Point(4, 269)
+        Me.Righe.Size = New System.Drawing.Size(1051, 264)
+        Me.Righe.RowHeadersWidth = 24
+        Me.Righe.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.Righe)
+        '
+        'InfoRighe
+        '
+        Me.InfoRighe.Name = "InfoRighe"
+        Me.InfoRighe.Location = New System.Drawing.Point(4, 536)
+        Me.InfoRighe.Size = New System.Drawing.Size(1051, 16)
+        Me.InfoRighe.Text = ""
+        Me.InfoRighe.AutoSize = False
+        Me.InfoRighe.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.InfoRighe.ForeColor = System.Drawing.Color.Gray
+        Me.Controls.Add(Me.InfoRighe)
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.Location = New System.Drawing.Point(1059, 269)
+        Me.TabControl1.Size = New System.Drawing.Size(209, 200)
+        Me.TabControl1.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.TabControl1)
+        '
+        'TabPage1
+        '
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Text = "Righe"
+        Me.TabPage1.AutoScroll = True
+        '
+        'ApriMagazzino
+        '
+        Me.ApriMagazzino.Name = "ApriMagazzino"
+        Me.ApriMagazzino.Location = New System.Drawing.Point(3, 3)
+        Me.ApriMagazzino.Size = New System.Drawing.Size(195, 24)
+        Me.ApriMagazzino.Text = "Apri Elenco Articoli"
+        Me.TabPage1.Controls.Add(Me.ApriMagazzino)
+        '
+        'FunzioniRighe
+        '
+        Me.FunzioniRighe.Name = "FunzioniRighe"
+        Me.FunzioniRighe.Location = New System.Drawing.Point(3, 30)
+        Me.FunzioniRighe.Size = New System.Drawing.Size(195, 23)
+        Me.TabPage1.Controls.Add(Me.FunzioniRighe)
+        '
+        'VisualizzaNote
+        '
+        Me.VisualizzaNote.Name = "VisualizzaNote"
+        Me.VisualizzaNote.Location = New System.Drawing.Point(3, 56)
+        Me.VisualizzaNote.Size = New System.Drawing.Size(96, 24)
+        Me.VisualizzaNote.Text = "Note"
+        Me.TabPage1.Controls.Add(Me.VisualizzaNote)
+        '
+        'VisualizzaDatiAccompagnatori
+        '
+        Me.VisualizzaDatiAccompagnatori.Name = "VisualizzaDatiAccompagnatori"
+        Me.VisualizzaDatiAccompagnatori.Location = New System.Drawing.Point(102, 56)
+        Me.VisualizzaDatiAccompagnatori.Size = New System.Drawing.Size(96, 24)
+        Me.VisualizzaDatiAccompagnatori.Text = "Trasporto"
+        Me.TabPage1.Controls.Add(Me.VisualizzaDatiAccompagnatori)
+        '
+        'LabelListinoInUso
+        '
+        Me.LabelListinoInUso.Name = "LabelListinoInUso"
+        Me.LabelListinoInUso.Location = New System.Drawing.Point(3, 83)
+        Me.LabelListinoInUso.Size = New System.Drawing.Size(195, 15)
+        Me.LabelListinoInUso.Text = ""
+        Me.TabPage1.Controls.Add(Me.LabelListinoInUso)
+        '
+        'GroupBox15
+        '
+        Me.GroupBox15.Name = "GroupBox15"
+        Me.GroupBox15.Location = New System.Drawing.Point(0, 97)
+        Me.GroupBox15.Size = New System.Drawing.Size(201, 78)
+        Me.GroupBox15.Text = ""
+        Me.TabPage1.Controls.Add(Me.GroupBox15)
+        '
+        'VisualizzaMagazziniInRighe
+        '
+        Me.VisualizzaMagazziniInRighe.Name = "VisualizzaMagazziniInRighe"
+        Me.VisualizzaMagazziniInRighe.Location = New System.Drawing.Point(3, 1)
+        Me.VisualizzaMagazziniInRighe.Size = New System.Drawing.Size(195, 22)
+        Me.VisualizzaMagazziniInRighe.Text = "Magazzini nelle righe"
+        Me.VisualizzaMagazziniInRighe.Appearance = System.Windows.Forms.Appearance.Button
+        Me.GroupBox15.Controls.Add(Me.VisualizzaMagazziniInRighe)
+        '
+        'VisualizzaSeriali
+        '
+        Me.VisualizzaSeriali.Name = "VisualizzaSeriali"
+        Me.VisualizzaSeriali.Location = New System.Drawing.Point(3, 27)
+        Me.VisualizzaSeriali.Size = New System.Drawing.Size(195, 22)
+        Me.VisualizzaSeriali.Text = "Seriali"
+        Me.VisualizzaSeriali.Appearance = System.Windows.Forms.Appearance.Button
+        Me.GroupBox15.Controls.Add(Me.VisualizzaSeriali)
+        '
+        'VisualizzaLotti
+        '
+        Me.VisualizzaLotti.Name = "VisualizzaLotti"
+        Me.VisualizzaLotti.Location = New System.Drawing.Point(3, 53)
+        Me.VisualizzaLotti.Size = New System.Drawing.Size(195, 22)
+        Me.VisualizzaLotti.Text = "Lotti"
+        Me.VisualizzaLotti.Appearance = System.Windows.Forms.Appearance.Button
+        Me.GroupBox15.Controls.Add(Me.VisualizzaLotti)
+        '
+        'TabPage2
+        '
+        Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.Text = "Selezione"
+        Me.TabPage2.AutoScroll = True
+        '
+        'GroupBox27
+        '
+        Me.GroupBox27.Name = "GroupBox27"
+        Me.GroupBox27.Location = New System.Drawing.Point(2, 2)
+        Me.GroupBox27.Size = New System.Drawing.Size(196, 96)
+        Me.GroupBox27.Text = "Seleziona nelle righe"
+        Me.TabPage2.Controls.Add(Me.GroupBox27)
+        '
+        'Label60
+        '
+        Me.Label60.Name = "Label60"
+        Me.Label60.Location = New System.Drawing.Point(4, 19)
+        Me.Label60.Size = New System.Drawing.Size(56, 15)
+        Me.Label60.Text = "Evaso"
+        Me.Label60.AutoSize = False
+        Me.GroupBox27.Controls.Add(Me.Label60)
+        '
+        'SelezionaEvaso
+        '
+        Me.SelezionaEvaso.Name = "SelezionaEvaso"
+        Me.SelezionaEvaso.Location = New System.Drawing.Point(62, 15)
+        Me.SelezionaEvaso.Size = New System.Drawing.Size(64, 23)
+        Me.SelezionaEvaso.Text = "Tutte"
+        Me.GroupBox27.Controls.Add(Me.SelezionaEvaso)
+        '
+        'DeselezionaEvaso
+        '
+        Me.DeselezionaEvaso.Name = "DeselezionaEvaso"
+        Me.DeselezionaEvaso.Location = New System.Drawing.Point(128, 15)
+        Me.DeselezionaEvaso.Size = New System.Drawing.Size(64, 23)
+        Me.DeselezionaEvaso.Text = "Nessuna"
+        Me.GroupBox27.Controls.Add(Me.DeselezionaEvaso)
+        '
+        'Label61
+        '
+        Me.Label61.Name = "Label61"
+        Me.Label61.Location = New System.Drawing.Point(4, 44)
+        Me.Label61.Size = New System.Drawing.Size(56, 15)
+        Me.Label61.Text = "Ritenuta"
+        Me.Label61.AutoSize = False
+        Me.GroupBox27.Controls.Add(Me.Label61)
+        '
+        'SelezionaRitenute
+        '
+        Me.SelezionaRitenute.Name = "SelezionaRitenute"
+        Me.SelezionaRitenute.Location = New System.Drawing.Point(62, 40)
+        Me.SelezionaRitenute.Size = New System.Drawing.Size(64, 23)
+        Me.SelezionaRitenute.Text = "Tutte"
+        Me.GroupBox27.Controls.Add(Me.SelezionaRitenute)
+        '
+        'DeselezionaRitenute
+        '
+        Me.DeselezionaRitenute.Name = "DeselezionaRitenute"
+        Me.DeselezionaRitenute.Location = New System.Drawing.Point(128, 40)
+        Me.DeselezionaRitenute.Size = New System.Drawing.Size(64, 23)
+        Me.DeselezionaRitenute.Text = "Nessuna"
+        Me.GroupBox27.Controls.Add(Me.DeselezionaRitenute)
+        '
+        'Label62
+        '
+        Me.Label62.Name = "Label62"
+        Me.Label62.Location = New System.Drawing.Point(4, 69)
+        Me.Label62.Size = New System.Drawing.Size(56, 15)
+        Me.Label62.Text = "Enasarco"
+        Me.Label62.AutoSize = False
+        Me.GroupBox27.Controls.Add(Me.Label62)
+        '
+        'SelezionaEnasarco
+        '
+        Me.SelezionaEnasarco.Name = "SelezionaEnasarco"
+        Me.SelezionaEnasarco.Location = New System.Drawing.Point(62, 65)
+        Me.SelezionaEnasarco.Size = New System.Drawing.Size(64, 23)
+        Me.SelezionaEnasarco.Text = "Tutte"
+        Me.GroupBox27.Controls.Add(Me.SelezionaEnasarco)
+        '
+        'DeselezionaEnasarco
+        '
+        Me.DeselezionaEnasarco.Name = "DeselezionaEnasarco"
+        Me.DeselezionaEnasarco.Location = New System.Drawing.Point(128, 65)
+        Me.DeselezionaEnasarco.Size = New System.Drawing.Size(64, 23)
+        Me.DeselezionaEnasarco.Text = "Nessuna"
+        Me.GroupBox27.Controls.Add(Me.DeselezionaEnasarco)
+        '
+        'ReimpostaLarghezzaColonne
+        '
+        Me.ReimpostaLarghezzaColonne.Name = "ReimpostaLarghezzaColonne"
+        Me.ReimpostaLarghezzaColonne.Location = New System.Drawing.Point(2, 102)
+        Me.ReimpostaLarghezzaColonne.Size = New System.Drawing.Size(196, 25)
+        Me.ReimpostaLarghezzaColonne.Text = "Larghezza colonne iniziale"
+        Me.TabPage2.Controls.Add(Me.ReimpostaLarghezzaColonne)
+        '
+        'GroupBox37
+        '
+        Me.GroupBox37.Name = "GroupBox37"
+        Me.GroupBox37.Location = New System.Drawing.Point(1059, 471)
+        Me.GroupBox37.Size = New System.Drawing.Size(209, 88)
+        Me.GroupBox37.Text = "Opzioni"
+        Me.GroupBox37.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBox37)
+        '
+        'SplitPayment
+        '
+        Me.SplitPayment.Name = "SplitPayment"
+        Me.SplitPayment.Location = New System.Drawing.Point(4, 13)
+        Me.SplitPayment.Size = New System.Drawing.Size(100, 17)
+        Me.SplitPayment.Text = "Split payment"
+        Me.GroupBox37.Controls.Add(Me.SplitPayment)
+        '
+        'Label96
+        '
+        Me.Label96.Name = "Label96"
+        Me.Label96.Location = New System.Drawing.Point(4, 30)
+        Me.Label96.Size = New System.Drawing.Size(96, 15)
+        Me.Label96.Text = "Esigibilità IVA:"
+        Me.Label96.AutoSize = False
+        Me.GroupBox37.Controls.Add(Me.Label96)
+        '
+        'LabelSplitPayment
+        '
+        Me.LabelSplitPayment.Name = "LabelSplitPayment"
+        Me.LabelSplitPayment.Location = New System.Drawing.Point(0, 0)
+        Me.LabelSplitPayment.Size = New System.Drawing.Size(96, 15)
+        Me.LabelSplitPayment.Text = "SPLIT PAYMENT"
+        Me.LabelSplitPayment.AutoSize = False
+        Me.LabelSplitPayment.Visible = False
+        Me.GroupBox37.Controls.Add(Me.LabelSplitPayment)
+        '
+        'LabelEsigibilitaIva
+        '
+        Me.LabelEsigibilitaIva.Name = "LabelEsigibilitaIva"
+        Me.LabelEsigibilitaIva.Location = New System.Drawing.Point(102, 30)
+        Me.LabelEsigibilitaIva.Size = New System.Drawing.Size(102, 15)
+        Me.LabelEsigibilitaIva.Text = ""
+        Me.LabelEsigibilitaIva.AutoSize = False
+        Me.GroupBox37.Controls.Add(Me.LabelEsigibilitaIva)
+        '
+        'Label67
+        '
+        Me.Label67.Name = "Label67"
+        Me.Label67.Location = New System.Drawing.Point(4, 46)
+        Me.Label67.Size = New System.Drawing.Size(96, 15)
+        Me.Label67.Text = "Prezzi:"
+        Me.Label67.AutoSize = False
+        Me.GroupBox37.Controls.Add(Me.Label67)
+        '
+        'LabelModalitaPrezzi
+        '
+        Me.LabelModalitaPrezzi.Name = "LabelModalitaPrezzi"
+        Me.LabelModalitaPrezzi.Location = New System.Drawing.Point(102, 46)
+        Me.LabelModalitaPrezzi.Size = New System.Drawing.Size(102, 15)
+        Me.LabelModalitaPrezzi.Text = ""
+        Me.LabelModalitaPrezzi.AutoSize = False
+        Me.GroupBox37.Controls.Add(Me.LabelModalitaPrezzi)
+        '
+        'AbilitaScontoNettoDaPagare
+        '
+        Me.AbilitaScontoNettoDaPagare.Name = "AbilitaScontoNettoDaPagare"
+        Me.AbilitaScontoNettoDaPagare.Location = New System.Drawing.Point(4, 64)
+        Me.AbilitaScontoNettoDaPagare.Size = New System.Drawing.Size(100, 18)
+        Me.AbilitaScontoNettoDaPagare.Text = "Sconto netto %"
+        Me.GroupBox37.Controls.Add(Me.AbilitaScontoNettoDaPagare)
+        '
+        'PercentualeScontoNettoDaPagare
+        '
+        Me.PercentualeScontoNettoDaPagare.Name = "PercentualeScontoNettoDaPagare"
+        Me.PercentualeScontoNettoDaPagare.Location = New System.Drawing.Point(104, 63)
+        Me.PercentualeScontoNettoDaPagare.Size = New System.Drawing.Size(40, 21)
+        Me.GroupBox37.Controls.Add(Me.PercentualeScontoNettoDaPagare)
+        '
+        'InformazioniScontoNettoDaPagare
+        '
+        Me.InformazioniScontoNettoDaPagare.Name = "InformazioniScontoNettoDaPagare"
+        Me.InformazioniScontoNettoDaPagare.Location = New System.Drawing.Point(148, 65)
+        Me.InformazioniScontoNettoDaPagare.Size = New System.Drawing.Size(17, 17)
+        Me.GroupBox37.Controls.Add(Me.InformazioniScontoNettoDaPagare)
+        '
+        'LabelNettoDaPagare
+        '
+        Me.LabelNettoDaPagare.Name = "LabelNettoDaPagare"
+        Me.LabelNettoDaPagare.Location = New System.Drawing.Point(168, 67)
+        Me.LabelNettoDaPagare.Size = New System.Drawing.Size(38, 13)
+        Me.LabelNettoDaPagare.Text = ""
+        Me.LabelNettoDaPagare.AutoSize = False
+        Me.LabelNettoDaPagare.Visible = False
+        Me.GroupBox37.Controls.Add(Me.LabelNettoDaPagare)
+        '
+        'TabControlTotali
+        '
+        Me.TabControlTotali.Name = "TabControlTotali"
+        Me.TabControlTotali.Location = New System.Drawing.Point(1059, 561)
+        Me.TabControlTotali.Size = New System.Drawing.Size(209, 123)
+        Me.TabControlTotali.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.TabControlTotali)
+        '
+        'TabPageImporti
+        '
+        Me.TabPageImporti.Name = "TabPageImporti"
+        Me.TabPageImporti.Text = "Importi"
+        Me.TabPageImporti.AutoScroll = True
+        '
+        'GrigliaTotaliImporti
+        '
+        Me.GrigliaTotaliImporti.Name = "GrigliaTotaliImporti"
+        Me.GrigliaTotaliImporti.Location = New System.Drawing.Point(0, 0)
+        Me.GrigliaTotaliImporti.Size = New System.Drawing.Size(201, 90)
+        Me.GrigliaTotaliImporti.AllowUserToAddRows = False
+        Me.GrigliaTotaliImporti.RowHeadersWidth = 24
+        Me.GrigliaTotaliImporti.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GrigliaTotaliImporti.RowHeadersVisible = False
+        Me.TabPageImporti.Controls.Add(Me.GrigliaTotaliImporti)
+        '
+        'TabPageQuantita
+        '
+        Me.TabPageQuantita.Name = "TabPageQuantita"
+        Me.TabPageQuantita.Text = "Quantità"
+        Me.TabPageQuantita.AutoScroll = True
+        '
+        'GrigliaTotaliQuantita
+        '
+        Me.GrigliaTotaliQuantita.Name = "GrigliaTotaliQuantita"
+        Me.GrigliaTotaliQuantita.Location = New System.Drawing.Point(0, 0)
+        Me.GrigliaTotaliQuantita.Size = New System.Drawing.Size(201, 90)
+        Me.GrigliaTotaliQuantita.AllowUserToAddRows = False
+        Me.GrigliaTotaliQuantita.RowHeadersWidth = 24
+        Me.GrigliaTotaliQuantita.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GrigliaTotaliQuantita.RowHeadersVisible = False
+        Me.TabPageQuantita.Controls.Add(Me.GrigliaTotaliQuantita)
+        '
+        'GroupBox11
+        '
+        Me.GroupBox11.Name = "GroupBox11"
+        Me.GroupBox11.Location = New System.Drawing.Point(4, 556)
+        Me.GroupBox11.Size = New System.Drawing.Size(330, 128)
+        Me.GroupBox11.Text = "Riepilogo IVA e totali"
+        Me.GroupBox11.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox11)
+        '
+        'GrigliaIvaDocumento
+        '
+        Me.GrigliaIvaDocumento.Name = "GrigliaIvaDocumento"
+        Me.GrigliaIvaDocumento.Location = New System.Drawing.Point(6, 14)
+        Me.GrigliaIvaDocumento.Size = New System.Drawing.Size(318, 68)
+        Me.GrigliaIvaDocumento.AllowUserToAddRows = False
+        Me.GrigliaIvaDocumento.RowHeadersWidth = 24
+        Me.GroupBox11.Controls.Add(Me.GrigliaIvaDocumento)
+        '
+        'Label68
+        '
+        Me.Label68.Name = "Label68"
+        Me.Label68.Location = New System.Drawing.Point(6, 86)
+        Me.Label68.Size = New System.Drawing.Size(96, 15)
+        Me.Label68.Text = "Imponibile"
+        Me.Label68.AutoSize = False
+        Me.GroupBox11.Controls.Add(Me.Label68)
+        '
+        'TotaleImponibile
+        '
+        Me.TotaleImponibile.Name = "TotaleImponibile"
+        Me.TotaleImponibile.Location = New System.Drawing.Point(102, 84)
+        Me.TotaleImponibile.Size = New System.Drawing.Size(62, 19)
+        Me.TotaleImponibile.Text = ""
+        Me.TotaleImponibile.AutoSize = False
+        Me.TotaleImponibile.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.TotaleImponibile.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.TotaleImponibile.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox11.Controls.Add(Me.TotaleImponibile)
+        '
+        'Label69
+        '
+        Me.Label69.Name = "Label69"
+        Me.Label69.Location = New System.Drawing.Point(168, 86)
+        Me.Label69.Size = New System.Drawing.Size(96, 15)
+        Me.Label69.Text = "IVA"
+        Me.Label69.AutoSize = False
+        Me.GroupBox11.Controls.Add(Me.Label69)
+        '
+        'TotaleIva
+        '
+        Me.TotaleIva.Name = "TotaleIva"
+        Me.TotaleIva.Location = New System.Drawing.Point(264, 84)
+        Me.TotaleIva.Size = New System.Drawing.Size(62, 19)
+        Me.TotaleIva.Text = ""
+        Me.TotaleIva.AutoSize = False
+        Me.TotaleIva.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.TotaleIva.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.TotaleIva.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox11.Controls.Add(Me.TotaleIva)
+        '
+        'Label76
+        '
+        Me.Label76.Name = "Label76"
+        Me.Label76.Location = New System.Drawing.Point(6, 106)
+        Me.Label76.Size = New System.Drawing.Size(96, 15)
+        Me.Label76.Text = "Totale documento"
+        Me.Label76.AutoSize = False
+        Me.GroupBox11.Controls.Add(Me.Label76)
+        '
+        'TotaleDocumento
+        '
+        Me.TotaleDocumento.Name = "TotaleDocumento"
+        Me.TotaleDocumento.Location = New System.Drawing.Point(102, 104)
+        Me.TotaleDocumento.Size = New System.Drawing.Size(62, 19)
+        Me.TotaleDocumento.Text = ""
+        Me.TotaleDocumento.AutoSize = False
+        Me.TotaleDocumento.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.TotaleDocumento.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.TotaleDocumento.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox11.Controls.Add(Me.TotaleDocumento)
+        '
+        'Label78
+        '
+        Me.Label78.Name = "Label78"
+        Me.Label78.Location = New System.Drawing.Point(168, 106)
+        Me.Label78.Size = New System.Drawing.Size(96, 15)
+        Me.Label78.Text = "Netto da pagare"
+        Me.Label78.AutoSize = False
+        Me.GroupBox11.Controls.Add(Me.Label78)
+        '
+        'NettoDaPagare
+        '
+        Me.NettoDaPagare.Name = "NettoDaPagare"
+        Me.NettoDaPagare.Location = New System.Drawing.Point(264, 104)
+        Me.NettoDaPagare.Size = New System.Drawing.Size(62, 19)
+        Me.NettoDaPagare.Text = ""
+        Me.NettoDaPagare.AutoSize = False
+        Me.NettoDaPagare.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.NettoDaPagare.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.NettoDaPagare.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox11.Controls.Add(Me.NettoDaPagare)
+        '
+        'GroupBox8
+        '
+        Me.GroupBox8.Name = "GroupBox8"
+        Me.GroupBox8.Location = New System.Drawing.Point(338, 556)
+        Me.GroupBox8.Size = New System.Drawing.Size(360, 32)
+        Me.GroupBox8.Text = ""
+        Me.GroupBox8.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox8)
+        '
+        'LabelDescrizioneSpese
+        '
+        Me.LabelDescrizioneSpese.Name = "LabelDescrizioneSpese"
+        Me.LabelDescrizioneSpese.Location = New System.Drawing.Point(5, 12)
+        Me.LabelDescrizioneSpese.Size = New System.Drawing.Size(128, 15)
+        Me.LabelDescrizioneSpese.Text = "Spese ..."
+        Me.LabelDescrizioneSpese.AutoSize = False
+        Me.LabelDescrizioneSpese.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneSpese.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox8.Controls.Add(Me.LabelDescrizioneSpese)
+        '
+        'DescrizioneSpese
+        '
+        Me.DescrizioneSpese.Name = "DescrizioneSpese"
+        Me.DescrizioneSpese.Location = New System.Drawing.Point(4, 9)
+        Me.DescrizioneSpese.Size = New System.Drawing.Size(150, 23)
+        Me.GroupBox8.Controls.Add(Me.DescrizioneSpese)
+        '
+        'LabelImportoSpese
+        '
+        Me.LabelImportoSpese.Name = "LabelImportoSpese"
+        Me.LabelImportoSpese.Location = New System.Drawing.Point(158, 13)
+        Me.LabelImportoSpese.Size = New System.Drawing.Size(66, 15)
+        Me.LabelImportoSpese.Text = "Importo"
+        Me.LabelImportoSpese.AutoSize = False
+        Me.LabelImportoSpese.BackColor = System.Drawing.Color.White
+        Me.LabelImportoSpese.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox8.Controls.Add(Me.LabelImportoSpese)
+        '
+        'ImportoSpese
+        '
+        Me.ImportoSpese.Name = "ImportoSpese"
+        Me.ImportoSpese.Location = New System.Drawing.Point(157, 10)
+        Me.ImportoSpese.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBox8.Controls.Add(Me.ImportoSpese)
+        '
+        'LabelCodiceIvaSpese
+        '
+        Me.LabelCodiceIvaSpese.Name = "LabelCodiceIvaSpese"
+        Me.LabelCodiceIvaSpese.Location = New System.Drawing.Point(231, 12)
+        Me.LabelCodiceIvaSpese.Size = New System.Drawing.Size(38, 15)
+        Me.LabelCodiceIvaSpese.Text = "Iva"
+        Me.LabelCodiceIvaSpese.AutoSize = False
+        Me.LabelCodiceIvaSpese.BackColor = System.Drawing.Color.White
+        Me.LabelCodiceIvaSpese.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox8.Controls.Add(Me.LabelCodiceIvaSpese)
+        '
+        'IvaSpese
+        '
+        Me.IvaSpese.Name = "IvaSpese"
+        Me.IvaSpese.Location = New System.Drawing.Point(230, 9)
+        Me.IvaSpese.Size = New System.Drawing.Size(60, 23)
+        Me.GroupBox8.Controls.Add(Me.IvaSpese)
+        '
+        'PulisciCampiSpese
+        '
+        Me.PulisciCampiSpese.Name = "PulisciCampiSpese"
+        Me.PulisciCampiSpese.Location = New System.Drawing.Point(339, 12)
+        Me.PulisciCampiSpese.Size = New System.Drawing.Size(17, 17)
+        Me.PulisciCampiSpese.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.GroupBox8.Controls.Add(Me.PulisciCampiSpese)
+        '
+        'GroupBox31
+        '
+        Me.GroupBox31.Name = "GroupBox31"
+        Me.GroupBox31.Location = New System.Drawing.Point(338, 588)
+        Me.GroupBox31.Size = New System.Drawing.Size(360, 32)
+        Me.GroupBox31.Text = ""
+        Me.GroupBox31.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox31)
+        '
+        'LabelDescrizioneAcconto
+        '
+        Me.LabelDescrizioneAcconto.Name = "LabelDescrizioneAcconto"
+        Me.LabelDescrizioneAcconto.Location = New System.Drawing.Point(5, 12)
+        Me.LabelDescrizioneAcconto.Size = New System.Drawing.Size(128, 15)
+        Me.LabelDescrizioneAcconto.Text = "Acconto ..."
+        Me.LabelDescrizioneAcconto.AutoSize = False
+        Me.LabelDescrizioneAcconto.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneAcconto.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox31.Controls.Add(Me.LabelDescrizioneAcconto)
+        '
+        'DescrizioneAcconto
+        '
+        Me.DescrizioneAcconto.Name = "DescrizioneAcconto"
+        Me.DescrizioneAcconto.Location = New System.Drawing.Point(4, 9)
+        Me.DescrizioneAcconto.Size = New System.Drawing.Size(150, 23)
+        Me.GroupBox31.Controls.Add(Me.DescrizioneAcconto)
+        '
+        'LabelImportoAcconto
+        '
+        Me.LabelImportoAcconto.Name = "LabelImportoAcconto"
+        Me.LabelImportoAcconto.Location = New System.Drawing.Point(158, 13)
+        Me.LabelImportoAcconto.Size = New System.Drawing.Size(66, 15)
+        Me.LabelImportoAcconto.Text = "Importo"
+        Me.LabelImportoAcconto.AutoSize = False
+        Me.LabelImportoAcconto.BackColor = System.Drawing.Color.White
+        Me.LabelImportoAcconto.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox31.Controls.Add(Me.LabelImportoAcconto)
+        '
+        'ImportoAcconto
+        '
+        Me.ImportoAcconto.Name = "ImportoAcconto"
+        Me.ImportoAcconto.Location = New System.Drawing.Point(157, 10)
+        Me.ImportoAcconto.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBox31.Controls.Add(Me.ImportoAcconto)
+        '
+        'CodicePagamentoAcconto
+        '
+        Me.CodicePagamentoAcconto.Name = "CodicePagamentoAcconto"
+        Me.CodicePagamentoAcconto.Location = New System.Drawing.Point(230, 10)
+        Me.CodicePagamentoAcconto.Size = New System.Drawing.Size(30, 21)
+        Me.GroupBox31.Controls.Add(Me.CodicePagamentoAcconto)
+        '
+        'PagamentoAcconto
+        '
+        Me.PagamentoAcconto.Name = "PagamentoAcconto"
+        Me.PagamentoAcconto.Location = New System.Drawing.Point(263, 9)
+        Me.PagamentoAcconto.Size = New System.Drawing.Size(66, 23)
+        Me.GroupBox31.Controls.Add(Me.PagamentoAcconto)
+        '
+        'PulisciCampiAcconto
+        '
+        Me.PulisciCampiAcconto.Name = "PulisciCampiAcconto"
+        Me.PulisciCampiAcconto.Location = New System.Drawing.Point(339, 12)
+        Me.PulisciCampiAcconto.Size = New System.Drawing.Size(17, 17)
+        Me.PulisciCampiAcconto.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.GroupBox31.Controls.Add(Me.PulisciCampiAcconto)
+        '
+        'GroupBox35
+        '
+        Me.GroupBox35.Name = "GroupBox35"
+        Me.GroupBox35.Location = New System.Drawing.Point(338, 620)
+        Me.GroupBox35.Size = New System.Drawing.Size(360, 32)
+        Me.GroupBox35.Text = ""
+        Me.GroupBox35.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox35)
+        '
+        'LabelDescrizioneBollo
+        '
+        Me.LabelDescrizioneBollo.Name = "LabelDescrizioneBollo"
+        Me.LabelDescrizioneBollo.Location = New System.Drawing.Point(5, 12)
+        Me.LabelDescrizioneBollo.Size = New System.Drawing.Size(128, 15)
+        Me.LabelDescrizioneBollo.Text = "Bollo ..."
+        Me.LabelDescrizioneBollo.AutoSize = False
+        Me.LabelDescrizioneBollo.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneBollo.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox35.Controls.Add(Me.LabelDescrizioneBollo)
+        '
+        'DescrizioneBollo
+        '
+        Me.DescrizioneBollo.Name = "DescrizioneBollo"
+        Me.DescrizioneBollo.Location = New System.Drawing.Point(4, 9)
+        Me.DescrizioneBollo.Size = New System.Drawing.Size(150, 23)
+        Me.GroupBox35.Controls.Add(Me.DescrizioneBollo)
+        '
+        'LabelImportoBollo
+        '
+        Me.LabelImportoBollo.Name = "LabelImportoBollo"
+        Me.LabelImportoBollo.Location = New System.Drawing.Point(158, 13)
+        Me.LabelImportoBollo.Size = New System.Drawing.Size(66, 15)
+        Me.LabelImportoBollo.Text = "Importo"
+        Me.LabelImportoBollo.AutoSize = False
+        Me.LabelImportoBollo.BackColor = System.Drawing.Color.White
+        Me.LabelImportoBollo.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox35.Controls.Add(Me.LabelImportoBollo)
+        '
+        'ImportoBollo
+        '
+        Me.ImportoBollo.Name = "ImportoBollo"
+        Me.ImportoBollo.Location = New System.Drawing.Point(157, 10)
+        Me.ImportoBollo.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBox35.Controls.Add(Me.ImportoBollo)
+        '
+        'LabelNumeroBollo
+        '
+        Me.LabelNumeroBollo.Name = "LabelNumeroBollo"
+        Me.LabelNumeroBollo.Location = New System.Drawing.Point(231, 13)
+        Me.LabelNumeroBollo.Size = New System.Drawing.Size(46, 15)
+        Me.LabelNumeroBollo.Text = "N°"
+        Me.LabelNumeroBollo.AutoSize = False
+        Me.LabelNumeroBollo.BackColor = System.Drawing.Color.White
+        Me.LabelNumeroBollo.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox35.Controls.Add(Me.LabelNumeroBollo)
+        '
+        'NumeroBollo
+        '
+        Me.NumeroBollo.Name = "NumeroBollo"
+        Me.NumeroBollo.Location = New System.Drawing.Point(230, 10)
+        Me.NumeroBollo.Size = New System.Drawing.Size(50, 21)
+        Me.GroupBox35.Controls.Add(Me.NumeroBollo)
+        '
+        'IvaBollo
+        '
+        Me.IvaBollo.Name = "IvaBollo"
+        Me.IvaBollo.Location = New System.Drawing.Point(283, 9)
+        Me.IvaBollo.Size = New System.Drawing.Size(46, 23)
+        Me.GroupBox35.Controls.Add(Me.IvaBollo)
+        '
+        'PulisciCampiBollo
+        '
+        Me.PulisciCampiBollo.Name = "PulisciCampiBollo"
+        Me.PulisciCampiBollo.Location = New System.Drawing.Point(339, 12)
+        Me.PulisciCampiBollo.Size = New System.Drawing.Size(17, 17)
+        Me.PulisciCampiBollo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.GroupBox35.Controls.Add(Me.PulisciCampiBollo)
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Location = New System.Drawing.Point(338, 652)
+        Me.GroupBox2.Size = New System.Drawing.Size(360, 32)
+        Me.GroupBox2.Text = ""
+        Me.GroupBox2.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox2)
+        '
+        'TipoSottraiAggiungi
+        '
+        Me.TipoSottraiAggiungi.Name = "TipoSottraiAggiungi"
+        Me.TipoSottraiAggiungi.Location = New System.Drawing.Point(4, 9)
+        Me.TipoSottraiAggiungi.Size = New System.Drawing.Size(70, 23)
+        Me.GroupBox2.Controls.Add(Me.TipoSottraiAggiungi)
+        '
+        'LabelDescrizioneAnticipazioni
+        '
+        Me.LabelDescrizioneAnticipazioni.Name = "LabelDescrizioneAnticipazioni"
+        Me.LabelDescrizioneAnticipazioni.Location = New System.Drawing.Point(78, 12)
+        Me.LabelDescrizioneAnticipazioni.Size = New System.Drawing.Size(108, 15)
+        Me.LabelDescrizioneAnticipazioni.Text = "Anticipazione ..."
+        Me.LabelDescrizioneAnticipazioni.AutoSize = False
+        Me.LabelDescrizioneAnticipazioni.BackColor = System.Drawing.Color.White
+        Me.LabelDescrizioneAnticipazioni.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox2.Controls.Add(Me.LabelDescrizioneAnticipazioni)
+        '
+        'DescrizioneSottraiAggiungi
+        '
+        Me.DescrizioneSottraiAggiungi.Name = "DescrizioneSottraiAggiungi"
+        Me.DescrizioneSottraiAggiungi.Location = New System.Drawing.Point(77, 9)
+        Me.DescrizioneSottraiAggiungi.Size = New System.Drawing.Size(130, 23)
+        Me.GroupBox2.Controls.Add(Me.DescrizioneSottraiAggiungi)
+        '
+        'LabelImportoAnticipazione
+        '
+        Me.LabelImportoAnticipazione.Name = "LabelImportoAnticipazione"
+        Me.LabelImportoAnticipazione.Location = New System.Drawing.Point(211, 13)
+        Me.LabelImportoAnticipazione.Size = New System.Drawing.Size(66, 15)
+        Me.LabelImportoAnticipazione.Text = "Importo"
+        Me.LabelImportoAnticipazione.AutoSize = False
+        Me.LabelImportoAnticipazione.BackColor = System.Drawing.Color.White
+        Me.LabelImportoAnticipazione.ForeColor = System.Drawing.Color.Gray
+        Me.GroupBox2.Controls.Add(Me.LabelImportoAnticipazione)
+        '
+        'ImportoSottraiAggiungi
+        '
+        Me.ImportoSottraiAggiungi.Name = "ImportoSottraiAggiungi"
+        Me.ImportoSottraiAggiungi.Location = New System.Drawing.Point(210, 10)
+        Me.ImportoSottraiAggiungi.Size = New System.Drawing.Size(70, 21)
+        Me.GroupBox2.Controls.Add(Me.ImportoSottraiAggiungi)
+        '
+        'PulisciCampiSottraiAggiungi
+        '
+        Me.PulisciCampiSottraiAggiungi.Name = "PulisciCampiSottraiAggiungi"
+        Me.PulisciCampiSottraiAggiungi.Location = New System.Drawing.Point(339, 12)
+        Me.PulisciCampiSottraiAggiungi.Size = New System.Drawing.Size(17, 17)
+        Me.PulisciCampiSottraiAggiungi.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.GroupBox2.Controls.Add(Me.PulisciCampiSottraiAggiungi)
+        '
+        'GroupBoxRitenuta
+        '
+        Me.GroupBoxRitenuta.Name = "GroupBoxRitenuta"
+        Me.GroupBoxRitenuta.Location = New System.Drawing.Point(702, 556)
+        Me.GroupBoxRitenuta.Size = New System.Drawing.Size(353, 64)
+        Me.GroupBoxRitenuta.Text = "Ritenuta"
+        Me.GroupBoxRitenuta.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBoxRitenuta)
+        '
+        'AbilitaRitenuta
+        '
+        Me.AbilitaRitenuta.Name = "AbilitaRitenuta"
+        Me.AbilitaRitenuta.Location = New System.Drawing.Point(4, 10)
+        Me.AbilitaRitenuta.Size = New System.Drawing.Size(70, 18)
+        Me.AbilitaRitenuta.Text = "Applica"
+        Me.GroupBoxRitenuta.Controls.Add(Me.AbilitaRitenuta)
+        '
+        'Label79
+        '
+        Me.Label79.Name = "Label79"
+        Me.Label79.Location = New System.Drawing.Point(74, 11)
+        Me.Label79.Size = New System.Drawing.Size(14, 15)
+        Me.Label79.Text = "%"
+        Me.Label79.AutoSize = False
+        Me.GroupBoxRitenuta.Controls.Add(Me.Label79)
+        '
+        'PercentualeRitenuta
+        '
+        Me.PercentualeRitenuta.Name = "PercentualeRitenuta"
+        Me.PercentualeRitenuta.Location = New System.Drawing.Point(88, 9)
+        Me.PercentualeRitenuta.Size = New System.Drawing.Size(36, 21)
+        Me.GroupBoxRitenuta.Controls.Add(Me.PercentualeRitenuta)
+        '
+        'Label81
+        '
+        Me.Label81.Name = "Label81"
+        Me.Label81.Location = New System.Drawing.Point(126, 11)
+        Me.Label81.Size = New System.Drawing.Size(28, 15)
+        Me.Label81.Text = "su %"
+        Me.Label81.AutoSize = False
+        Me.GroupBoxRitenuta.Controls.Add(Me.Label81)
+        '
+        'PercentualeCalcoloRitenuta
+        '
+        Me.PercentualeCalcoloRitenuta.Name = "PercentualeCalcoloRitenuta"
+        Me.PercentualeCalcoloRitenuta.Location = New System.Drawing.Point(154, 9)
+        Me.PercentualeCalcoloRitenuta.Size = New System.Drawing.Size(36, 21)
+        Me.GroupBoxRitenuta.Controls.Add(Me.PercentualeCalcoloRitenuta)
+        '
+        'RitenutaSuSpese
+        '
+        Me.RitenutaSuSpese.Name = "RitenutaSuSpese"
+        Me.RitenutaSuSpese.Location = New System.Drawing.Point(194, 10)
+        Me.RitenutaSuSpese.Size = New System.Drawing.Size(90, 18)
+        Me.RitenutaSuSpese.Text = "su spese"
+        Me.GroupBoxRitenuta.Controls.Add(Me.RitenutaSuSpese)
+        '
+        'RitenutaPagata
+        '
+        Me.RitenutaPagata.Name = "RitenutaPagata"
+        Me.RitenutaPagata.Location = New System.Drawing.Point(286, 10)
+        Me.RitenutaPagata.Size = New System.Drawing.Size(62, 18)
+        Me.RitenutaPagata.Text = "pagata"
+        Me.GroupBoxRitenuta.Controls.Add(Me.RitenutaPagata)
+        '
+        'Label84
+        '
+        Me.Label84.Name = "Label84"
+        Me.Label84.Location = New System.Drawing.Point(4, 33)
+        Me.Label84.Size = New System.Drawing.Size(70, 15)
+        Me.Label84.Text = "Imponibile"
+        Me.Label84.AutoSize = False
+        Me.GroupBoxRitenuta.Controls.Add(Me.Label84)
+        '
+        'TotaleImponibileRitenuta
+        '
+        Me.TotaleImponibileRitenuta.Name = "TotaleImponibileRitenuta"
+        Me.TotaleImponibileRitenuta.Location = New System.Drawing.Point(76, 31)
+        Me.TotaleImponibileRitenuta.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxRitenuta.Controls.Add(Me.TotaleImponibileRitenuta)
+        '
+        'Label87
+        '
+        Me.Label87.Name = "Label87"
+        Me.Label87.Location = New System.Drawing.Point(162, 33)
+        Me.Label87.Size = New System.Drawing.Size(56, 15)
+        Me.Label87.Text = "Ritenuta"
+        Me.Label87.AutoSize = False
+        Me.GroupBoxRitenuta.Controls.Add(Me.Label87)
+        '
+        'TotaleRitenuta
+        '
+        Me.TotaleRitenuta.Name = "TotaleRitenuta"
+        Me.TotaleRitenuta.Location = New System.Drawing.Point(220, 31)
+        Me.TotaleRitenuta.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxRitenuta.Controls.Add(Me.TotaleRitenuta)
+        '
+        'LabelCalcoloRitenuta
+        '
+        Me.LabelCalcoloRitenuta.Name = "LabelCalcoloRitenuta"
+        Me.LabelCalcoloRitenuta.Location = New System.Drawing.Point(4, 53)
+        Me.LabelCalcoloRitenuta.Size = New System.Drawing.Size(200, 11)
+        Me.LabelCalcoloRitenuta.Text = ""
+        Me.LabelCalcoloRitenuta.AutoSize = False
+        Me.LabelCalcoloRitenuta.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxRitenuta.Controls.Add(Me.LabelCalcoloRitenuta)
+        '
+        'LabelCalcoloRitenutaImporto
+        '
+        Me.LabelCalcoloRitenutaImporto.Name = "LabelCalcoloRitenutaImporto"
+        Me.LabelCalcoloRitenutaImporto.Location = New System.Drawing.Point(206, 53)
+        Me.LabelCalcoloRitenutaImporto.Size = New System.Drawing.Size(140, 11)
+        Me.LabelCalcoloRitenutaImporto.Text = ""
+        Me.LabelCalcoloRitenutaImporto.AutoSize = False
+        Me.LabelCalcoloRitenutaImporto.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxRitenuta.Controls.Add(Me.LabelCalcoloRitenutaImporto)
+        '
+        'GroupBoxEnasarco
+        '
+        Me.GroupBoxEnasarco.Name = "GroupBoxEnasarco"
+        Me.GroupBoxEnasarco.Location = New System.Drawing.Point(702, 620)
+        Me.GroupBoxEnasarco.Size = New System.Drawing.Size(353, 64)
+        Me.GroupBoxEnasarco.Text = "Enasarco"
+        Me.GroupBoxEnasarco.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBoxEnasarco)
+        '
+        'AbilitaEnasarco
+        '
+        Me.AbilitaEnasarco.Name = "AbilitaEnasarco"
+        Me.AbilitaEnasarco.Location = New System.Drawing.Point(4, 10)
+        Me.AbilitaEnasarco.Size = New System.Drawing.Size(70, 18)
+        Me.AbilitaEnasarco.Text = "Applica"
+        Me.GroupBoxEnasarco.Controls.Add(Me.AbilitaEnasarco)
+        '
+        'Label88
+        '
+        Me.Label88.Name = "Label88"
+        Me.Label88.Location = New System.Drawing.Point(74, 11)
+        Me.Label88.Size = New System.Drawing.Size(14, 15)
+        Me.Label88.Text = "%"
+        Me.Label88.AutoSize = False
+        Me.GroupBoxEnasarco.Controls.Add(Me.Label88)
+        '
+        'PercentualeEnasarco
+        '
+        Me.PercentualeEnasarco.Name = "PercentualeEnasarco"
+        Me.PercentualeEnasarco.Location = New System.Drawing.Point(88, 9)
+        Me.PercentualeEnasarco.Size = New System.Drawing.Size(36, 21)
+        Me.GroupBoxEnasarco.Controls.Add(Me.PercentualeEnasarco)
+        '
+        'Label90
+        '
+        Me.Label90.Name = "Label90"
+        Me.Label90.Location = New System.Drawing.Point(126, 11)
+        Me.Label90.Size = New System.Drawing.Size(28, 15)
+        Me.Label90.Text = "su %"
+        Me.Label90.AutoSize = False
+        Me.GroupBoxEnasarco.Controls.Add(Me.Label90)
+        '
+        'PercentualeCalcoloEnasarco
+        '
+        Me.PercentualeCalcoloEnasarco.Name = "PercentualeCalcoloEnasarco"
+        Me.PercentualeCalcoloEnasarco.Location = New System.Drawing.Point(154, 9)
+        Me.PercentualeCalcoloEnasarco.Size = New System.Drawing.Size(36, 21)
+        Me.GroupBoxEnasarco.Controls.Add(Me.PercentualeCalcoloEnasarco)
+        '
+        'EnasarcoPagato
+        '
+        Me.EnasarcoPagato.Name = "EnasarcoPagato"
+        Me.EnasarcoPagato.Location = New System.Drawing.Point(194, 10)
+        Me.EnasarcoPagato.Size = New System.Drawing.Size(90, 18)
+        Me.EnasarcoPagato.Text = "pagato"
+        Me.GroupBoxEnasarco.Controls.Add(Me.EnasarcoPagato)
+        '
+        'InfoEnasarco
+        '
+        Me.InfoEnasarco.Name = "InfoEnasarco"
+        Me.InfoEnasarco.Location = New System.Drawing.Point(286, 13)
+        Me.InfoEnasarco.Size = New System.Drawing.Size(17, 17)
+        Me.GroupBoxEnasarco.Controls.Add(Me.InfoEnasarco)
+        '
+        'Label92
+        '
+        Me.Label92.Name = "Label92"
+        Me.Label92.Location = New System.Drawing.Point(4, 33)
+        Me.Label92.Size = New System.Drawing.Size(70, 15)
+        Me.Label92.Text = "Imponibile"
+        Me.Label92.AutoSize = False
+        Me.GroupBoxEnasarco.Controls.Add(Me.Label92)
+        '
+        'TotaleImponibileEnasarco
+        '
+        Me.TotaleImponibileEnasarco.Name = "TotaleImponibileEnasarco"
+        Me.TotaleImponibileEnasarco.Location = New System.Drawing.Point(76, 31)
+        Me.TotaleImponibileEnasarco.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxEnasarco.Controls.Add(Me.TotaleImponibileEnasarco)
+        '
+        'Label95
+        '
+        Me.Label95.Name = "Label95"
+        Me.Label95.Location = New System.Drawing.Point(162, 33)
+        Me.Label95.Size = New System.Drawing.Size(56, 15)
+        Me.Label95.Text = "Enasarco"
+        Me.Label95.AutoSize = False
+        Me.GroupBoxEnasarco.Controls.Add(Me.Label95)
+        '
+        'TotaleEnasarco
+        '
+        Me.TotaleEnasarco.Name = "TotaleEnasarco"
+        Me.TotaleEnasarco.Location = New System.Drawing.Point(220, 31)
+        Me.TotaleEnasarco.Size = New System.Drawing.Size(80, 21)
+        Me.GroupBoxEnasarco.Controls.Add(Me.TotaleEnasarco)
+        '
+        'DataRiferimentoEnasarco
+        '
+        Me.DataRiferimentoEnasarco.Name = "DataRiferimentoEnasarco"
+        Me.DataRiferimentoEnasarco.Location = New System.Drawing.Point(304, 31)
+        Me.DataRiferimentoEnasarco.Size = New System.Drawing.Size(44, 21)
+        Me.GroupBoxEnasarco.Controls.Add(Me.DataRiferimentoEnasarco)
+        '
+        'LabelCalcoloEnasarco
+        '
+        Me.LabelCalcoloEnasarco.Name = "LabelCalcoloEnasarco"
+        Me.LabelCalcoloEnasarco.Location = New System.Drawing.Point(4, 53)
+        Me.LabelCalcoloEnasarco.Size = New System.Drawing.Size(200, 11)
+        Me.LabelCalcoloEnasarco.Text = ""
+        Me.LabelCalcoloEnasarco.AutoSize = False
+        Me.LabelCalcoloEnasarco.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxEnasarco.Controls.Add(Me.LabelCalcoloEnasarco)
+        '
+        'LabelCalcoloEnasarcoImporto
+        '
+        Me.LabelCalcoloEnasarcoImporto.Name = "LabelCalcoloEnasarcoImporto"
+        Me.LabelCalcoloEnasarcoImporto.Location = New System.Drawing.Point(206, 53)
+        Me.LabelCalcoloEnasarcoImporto.Size = New System.Drawing.Size(140, 11)
+        Me.LabelCalcoloEnasarcoImporto.Text = ""
+        Me.LabelCalcoloEnasarcoImporto.AutoSize = False
+        Me.LabelCalcoloEnasarcoImporto.Font = New System.Drawing.Font("Arial", 7.0!)
+        Me.GroupBoxEnasarco.Controls.Add(Me.LabelCalcoloEnasarcoImporto)
+        '
+        'ImmagineAllegati0
+        '
+        Me.ImmagineAllegati0.Name = "ImmagineAllegati0"
+        Me.ImmagineAllegati0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineAllegati0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineAllegati0.Text = ""
+        Me.ImmagineAllegati0.Visible = False
+        Me.Controls.Add(Me.ImmagineAllegati0)
+        '
+        'ImmagineRicerca1
+        '
+        Me.ImmagineRicerca1.Name = "ImmagineRicerca1"
+        Me.ImmagineRicerca1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineRicerca1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineRicerca1.Text = ""
+        Me.ImmagineRicerca1.Visible = False
+        Me.Controls.Add(Me.ImmagineRicerca1)
+        '
+        'ImmagineRicerca0
+        '
+        Me.ImmagineRicerca0.Name = "ImmagineRicerca0"
+        Me.ImmagineRicerca0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineRicerca0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineRicerca0.Text = ""
+        Me.ImmagineRicerca0.Visible = False
+        Me.Controls.Add(Me.ImmagineRicerca0)
+        '
+        'ImmagineStampa0
+        '
+        Me.ImmagineStampa0.Name = "ImmagineStampa0"
+        Me.ImmagineStampa0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineStampa0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineStampa0.Text = ""
+        Me.ImmagineStampa0.Visible = False
+        Me.Controls.Add(Me.ImmagineStampa0)
+        '
+        'ImmagineStampa1
+        '
+        Me.ImmagineStampa1.Name = "ImmagineStampa1"
+        Me.ImmagineStampa1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineStampa1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineStampa1.Text = ""
+        Me.ImmagineStampa1.Visible = False
+        Me.Controls.Add(Me.ImmagineStampa1)
+        '
+        'ImmagineEsporta0
+        '
+        Me.ImmagineEsporta0.Name = "ImmagineEsporta0"
+        Me.ImmagineEsporta0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineEsporta0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineEsporta0.Text = ""
+        Me.ImmagineEsporta0.Visible = False
+        Me.Controls.Add(Me.ImmagineEsporta0)
+        '
+        'ImmagineEsporta1
+        '
+        Me.ImmagineEsporta1.Name = "ImmagineEsporta1"
+        Me.ImmagineEsporta1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineEsporta1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineEsporta1.Text = ""
+        Me.ImmagineEsporta1.Visible = False
+        Me.Controls.Add(Me.ImmagineEsporta1)
+        '
+        'ImmagineLucchettoAperto
+        '
+        Me.ImmagineLucchettoAperto.Name = "ImmagineLucchettoAperto"
+        Me.ImmagineLucchettoAperto.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineLucchettoAperto.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineLucchettoAperto.Text = ""
+        Me.ImmagineLucchettoAperto.Visible = False
+        Me.Controls.Add(Me.ImmagineLucchettoAperto)
+        '
+        'ImmagineLucchettoChiuso
+        '
+        Me.ImmagineLucchettoChiuso.Name = "ImmagineLucchettoChiuso"
+        Me.ImmagineLucchettoChiuso.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineLucchettoChiuso.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineLucchettoChiuso.Text = ""
+        Me.ImmagineLucchettoChiuso.Visible = False
+        Me.Controls.Add(Me.ImmagineLucchettoChiuso)
+        '
+        'ImmagineSalva1
+        '
+        Me.ImmagineSalva1.Name = "ImmagineSalva1"
+        Me.ImmagineSalva1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineSalva1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineSalva1.Text = ""
+        Me.ImmagineSalva1.Visible = False
+        Me.Controls.Add(Me.ImmagineSalva1)
+        '
+        'ImmagineSalva0
+        '
+        Me.ImmagineSalva0.Name = "ImmagineSalva0"
+        Me.ImmagineSalva0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineSalva0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineSalva0.Text = ""
+        Me.ImmagineSalva0.Visible = False
+        Me.Controls.Add(Me.ImmagineSalva0)
+        '
+        'ImmagineInviaFatturaElettronica1
+        '
+        Me.ImmagineInviaFatturaElettronica1.Name = "ImmagineInviaFatturaElettronica1"
+        Me.ImmagineInviaFatturaElettronica1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineInviaFatturaElettronica1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineInviaFatturaElettronica1.Text = ""
+        Me.ImmagineInviaFatturaElettronica1.Visible = False
+        Me.Controls.Add(Me.ImmagineInviaFatturaElettronica1)
+        '
+        'ImmagineInviaFatturaElettronica0
+        '
+        Me.ImmagineInviaFatturaElettronica0.Name = "ImmagineInviaFatturaElettronica0"
+        Me.ImmagineInviaFatturaElettronica0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineInviaFatturaElettronica0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineInviaFatturaElettronica0.Text = ""
+        Me.ImmagineInviaFatturaElettronica0.Visible = False
+        Me.Controls.Add(Me.ImmagineInviaFatturaElettronica0)
+        '
+        'ImmagineDuplica1
+        '
+        Me.ImmagineDuplica1.Name = "ImmagineDuplica1"
+        Me.ImmagineDuplica1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineDuplica1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineDuplica1.Text = ""
+        Me.ImmagineDuplica1.Visible = False
+        Me.Controls.Add(Me.ImmagineDuplica1)
+        '
+        'ImmaginePubblicaInAnnuncio0
+        '
+        Me.ImmaginePubblicaInAnnuncio0.Name = "ImmaginePubblicaInAnnuncio0"
+        Me.ImmaginePubblicaInAnnuncio0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmaginePubblicaInAnnuncio0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmaginePubblicaInAnnuncio0.Text = ""
+        Me.ImmaginePubblicaInAnnuncio0.Visible = False
+        Me.Controls.Add(Me.ImmaginePubblicaInAnnuncio0)
+        '
+        'ImmagineAllegati
+        '
+        Me.ImmagineAllegati.Name = "ImmagineAllegati"
+        Me.ImmagineAllegati.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineAllegati.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineAllegati.Text = ""
+        Me.ImmagineAllegati.Visible = False
+        Me.Controls.Add(Me.ImmagineAllegati)
+        '
+        'ImmaginePubblicaInAnnuncio1
+        '
+        Me.ImmaginePubblicaInAnnuncio1.Name = "ImmaginePubblicaInAnnuncio1"
+        Me.ImmaginePubblicaInAnnuncio1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmaginePubblicaInAnnuncio1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmaginePubblicaInAnnuncio1.Text = ""
+        Me.ImmaginePubblicaInAnnuncio1.Visible = False
+        Me.Controls.Add(Me.ImmaginePubblicaInAnnuncio1)
+        '
+        'ImmagineCancella1
+        '
+        Me.ImmagineCancella1.Name = "ImmagineCancella1"
+        Me.ImmagineCancella1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineCancella1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineCancella1.Text = ""
+        Me.ImmagineCancella1.Visible = False
+        Me.Controls.Add(Me.ImmagineCancella1)
+        '
+        'ImmagineMovimenti0
+        '
+        Me.ImmagineMovimenti0.Name = "ImmagineMovimenti0"
+        Me.ImmagineMovimenti0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineMovimenti0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineMovimenti0.Text = ""
+        Me.ImmagineMovimenti0.Visible = False
+        Me.Controls.Add(Me.ImmagineMovimenti0)
+        '
+        'ImmagineCancella0
+        '
+        Me.ImmagineCancella0.Name = "ImmagineCancella0"
+        Me.ImmagineCancella0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineCancella0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineCancella0.Text = ""
+        Me.ImmagineCancella0.Visible = False
+        Me.Controls.Add(Me.ImmagineCancella0)
+        '
+        'ImmagineMovimenti1
+        '
+        Me.ImmagineMovimenti1.Name = "ImmagineMovimenti1"
+        Me.ImmagineMovimenti1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineMovimenti1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineMovimenti1.Text = ""
+        Me.ImmagineMovimenti1.Visible = False
+        Me.Controls.Add(Me.ImmagineMovimenti1)
+        '
+        'ImmagineAllegati1
+        '
+        Me.ImmagineAllegati1.Name = "ImmagineAllegati1"
+        Me.ImmagineAllegati1.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineAllegati1.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineAllegati1.Text = ""
+        Me.ImmagineAllegati1.Visible = False
+        Me.Controls.Add(Me.ImmagineAllegati1)
+        '
+        'ImmagineDuplica0
+        '
+        Me.ImmagineDuplica0.Name = "ImmagineDuplica0"
+        Me.ImmagineDuplica0.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineDuplica0.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineDuplica0.Text = ""
+        Me.ImmagineDuplica0.Visible = False
+        Me.Controls.Add(Me.ImmagineDuplica0)
+        '
+        'ImmagineChiudiParametriDocumento
+        '
+        Me.ImmagineChiudiParametriDocumento.Name = "ImmagineChiudiParametriDocumento"
+        Me.ImmagineChiudiParametriDocumento.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineChiudiParametriDocumento.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineChiudiParametriDocumento.Text = ""
+        Me.ImmagineChiudiParametriDocumento.Visible = False
+        Me.Controls.Add(Me.ImmagineChiudiParametriDocumento)
+        '
+        'ImmagineApriParametriDocumento
+        '
+        Me.ImmagineApriParametriDocumento.Name = "ImmagineApriParametriDocumento"
+        Me.ImmagineApriParametriDocumento.Location = New System.Drawing.Point(0, 0)
+        Me.ImmagineApriParametriDocumento.Size = New System.Drawing.Size(10, 10)
+        Me.ImmagineApriParametriDocumento.Text = ""
+        Me.ImmagineApriParametriDocumento.Visible = False
+        Me.Controls.Add(Me.ImmagineApriParametriDocumento)
+        '
+        'PulsantePerImmagine
+        '
+        Me.PulsantePerImmagine.Name = "PulsantePerImmagine"
+        Me.PulsantePerImmagine.Location = New System.Drawing.Point(0, 0)
+        Me.PulsantePerImmagine.Size = New System.Drawing.Size(10, 10)
+        Me.PulsantePerImmagine.Text = ""
+        Me.PulsantePerImmagine.Visible = False
+        Me.Controls.Add(Me.PulsantePerImmagine)
+        '
+        'ProgressBarMenu
+        '
+        Me.ProgressBarMenu.Name = "ProgressBarMenu"
+        Me.ProgressBarMenu.Location = New System.Drawing.Point(0, 0)
+        Me.ProgressBarMenu.Size = New System.Drawing.Size(10, 10)
+        Me.ProgressBarMenu.Text = ""
+        Me.ProgressBarMenu.Visible = False
+        Me.Controls.Add(Me.ProgressBarMenu)
+        '
+        'IndiceAnagrafica
+        '
+        Me.IndiceAnagrafica.Name = "IndiceAnagrafica"
+        Me.IndiceAnagrafica.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceAnagrafica.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceAnagrafica.Text = ""
+        Me.IndiceAnagrafica.Visible = False
+        Me.Controls.Add(Me.IndiceAnagrafica)
+        '
+        'IndiceDestinazione
+        '
+        Me.IndiceDestinazione.Name = "IndiceDestinazione"
+        Me.IndiceDestinazione.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceDestinazione.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceDestinazione.Text = ""
+        Me.IndiceDestinazione.Visible = False
+        Me.Controls.Add(Me.IndiceDestinazione)
+        '
+        'IndiceCommessa
+        '
+        Me.IndiceCommessa.Name = "IndiceCommessa"
+        Me.IndiceCommessa.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceCommessa.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceCommessa.Text = ""
+        Me.IndiceCommessa.Visible = False
+        Me.Controls.Add(Me.IndiceCommessa)
+        '
+        'IndiceVettore
+        '
+        Me.IndiceVettore.Name = "IndiceVettore"
+        Me.IndiceVettore.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceVettore.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceVettore.Text = ""
+        Me.IndiceVettore.Visible = False
+        Me.Controls.Add(Me.IndiceVettore)
+        '
+        'IndiceScadenza
+        '
+        Me.IndiceScadenza.Name = "IndiceScadenza"
+        Me.IndiceScadenza.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceScadenza.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceScadenza.Text = ""
+        Me.IndiceScadenza.Visible = False
+        Me.Controls.Add(Me.IndiceScadenza)
+        '
+        'Combo4
+        '
+        Me.Combo4.Name = "Combo4"
+        Me.Combo4.Location = New System.Drawing.Point(0, 0)
+        Me.Combo4.Size = New System.Drawing.Size(10, 10)
+        Me.Combo4.Text = ""
+        Me.Combo4.Visible = False
+        Me.Controls.Add(Me.Combo4)
+        '
+        'Combo5
+        '
+        Me.Combo5.Name = "Combo5"
+        Me.Combo5.Location = New System.Drawing.Point(0, 0)
+        Me.Combo5.Size = New System.Drawing.Size(10, 10)
+        Me.Combo5.Text = ""
+        Me.Combo5.Visible = False
+        Me.Controls.Add(Me.Combo5)
+        '
+        'BloccaData
+        '
+        Me.BloccaData.Name = "BloccaData"
+        Me.BloccaData.Location = New System.Drawing.Point(0, 0)
+        Me.BloccaData.Size = New System.Drawing.Size(10, 10)
+        Me.BloccaData.Text = ""
+        Me.BloccaData.Visible = False
+        Me.Controls.Add(Me.BloccaData)
+        '
+        'GroupBoxColori
+        '
+        Me.GroupBoxColori.Name = "GroupBoxColori"
+        Me.GroupBoxColori.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBoxColori.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Text = ""
+        Me.GroupBoxColori.Visible = False
+        Me.Controls.Add(Me.GroupBoxColori)
+        '
+        'ColoreIva
+        '
+        Me.ColoreIva.Name = "ColoreIva"
+        Me.ColoreIva.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreIva.Size = New System.Drawing.Size(4, 4)
+        Me.ColoreIva.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.GroupBoxColori.Controls.Add(Me.ColoreIva)
+        '
+        'ColoreInfo
+        '
+        Me.ColoreInfo.Name = "ColoreInfo"
+        Me.ColoreInfo.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreInfo.Size = New System.Drawing.Size(4, 4)
+        Me.ColoreInfo.BackColor = System.Drawing.SystemColors.Info
+        Me.GroupBoxColori.Controls.Add(Me.ColoreInfo)
+        '
+        'ColorePagatoParzialmente
+        '
+        Me.ColorePagatoParzialmente.Name = "ColorePagatoParzialmente"
+        Me.ColorePagatoParzialmente.Location = New System.Drawing.Point(0, 0)
+        Me.ColorePagatoParzialmente.Size = New System.Drawing.Size(4, 4)
+        Me.ColorePagatoParzialmente.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(200, Byte), Integer))
+        Me.GroupBoxColori.Controls.Add(Me.ColorePagatoParzialmente)
+        '
+        'ColoreRossoRitenuta
+        '
+        Me.ColoreRossoRitenuta.Name = "ColoreRossoRitenuta"
+        Me.ColoreRossoRitenuta.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreRossoRitenuta.Size = New System.Drawing.Size(4, 4)
+        Me.ColoreRossoRitenuta.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.GroupBoxColori.Controls.Add(Me.ColoreRossoRitenuta)
+        '
+        'ColorePIvaErrata
+        '
+        Me.ColorePIvaErrata.Name = "ColorePIvaErrata"
+        Me.ColorePIvaErrata.Location = New System.Drawing.Point(0, 0)
+        Me.ColorePIvaErrata.Size = New System.Drawing.Size(4, 4)
+        Me.ColorePIvaErrata.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(189, Byte), Integer), CType(CType(189, Byte), Integer))
+        Me.GroupBoxColori.Controls.Add(Me.ColorePIvaErrata)
+        '
+        'ColoreSoldi
+        '
+        Me.ColoreSoldi.Name = "ColoreSoldi"
+        Me.ColoreSoldi.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreSoldi.Size = New System.Drawing.Size(4, 4)
+        Me.ColoreSoldi.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(230, Byte), Integer))
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSoldi)
+        '
+        'ColoreSelezioneSezione
+        '
+        Me.ColoreSelezioneSezione.Name = "ColoreSelezioneSezione"
+        Me.ColoreSelezioneSezione.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreSelezioneSezione.Size = New System.Drawing.Size(4, 4)
+        Me.ColoreSelezioneSezione.BackColor = System.Drawing.Color.FromArgb(CType(CType(1, Byte), Integer), CType(CType(120, Byte), Integer), CType(CType(200, Byte), Integer))
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSelezioneSezione)
+        '
+        'Panel1
+        '
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Size = New System.Drawing.Size(10, 10)
+        Me.Panel1.Text = ""
+        Me.Panel1.Visible = False
+        Me.Controls.Add(Me.Panel1)
+        '
+        'Indice
+        '
+        Me.Indice.Name = "Indice"
+        Me.Indice.Location = New System.Drawing.Point(0, 0)
+        Me.Indice.Size = New System.Drawing.Size(10, 10)
+        Me.Indice.Text = ""
+        Me.Indice.Visible = False
+        Me.Controls.Add(Me.Indice)
+        '
+        'LabelImportoDescrizioneIncasso
+        '
+        Me.LabelImportoDescrizioneIncasso.Name = "LabelImportoDescrizioneIncasso"
+        Me.LabelImportoDescrizioneIncasso.Location = New System.Drawing.Point(0, 0)
+        Me.LabelImportoDescrizioneIncasso.Size = New System.Drawing.Size(10, 10)
+        Me.LabelImportoDescrizioneIncasso.Text = ""
+        Me.LabelImportoDescrizioneIncasso.AutoSize = False
+        Me.LabelImportoDescrizioneIncasso.Visible = False
+        Me.Controls.Add(Me.LabelImportoDescrizioneIncasso)
+        '
+        'Label99
+        '
+        Me.Label99.Name = "Label99"
+        Me.Label99.Location = New System.Drawing.Point(0, 0)
+        Me.Label99.Size = New System.Drawing.Size(10, 10)
+        Me.Label99.Text = ""
+        Me.Label99.AutoSize = False
+        Me.Label99.Visible = False
+        Me.Controls.Add(Me.Label99)
+        '
+        'Label47
+        '
+        Me.Label47.Name = "Label47"
+        Me.Label47.Location = New System.Drawing.Point(0, 0)
+        Me.Label47.Size = New System.Drawing.Size(10, 10)
+        Me.Label47.Text = ""
+        Me.Label47.AutoSize = False
+        Me.Label47.Visible = False
+        Me.Controls.Add(Me.Label47)
+        '
+        'Label48
+        '
+        Me.Label48.Name = "Label48"
+        Me.Label48.Location = New System.Drawing.Point(0, 0)
+        Me.Label48.Size = New System.Drawing.Size(10, 10)
+        Me.Label48.Text = ""
+        Me.Label48.AutoSize = False
+        Me.Label48.Visible = False
+        Me.Controls.Add(Me.Label48)
+        '
+        'Label49
+        '
+        Me.Label49.Name = "Label49"
+        Me.Label49.Location = New System.Drawing.Point(0, 0)
+        Me.Label49.Size = New System.Drawing.Size(10, 10)
+        Me.Label49.Text = ""
+        Me.Label49.AutoSize = False
+        Me.Label49.Visible = False
+        Me.Controls.Add(Me.Label49)
+        '
+        'Label50
+        '
+        Me.Label50.Name = "Label50"
+        Me.Label50.Location = New System.Drawing.Point(0, 0)
+        Me.Label50.Size = New System.Drawing.Size(10, 10)
+        Me.Label50.Text = ""
+        Me.Label50.AutoSize = False
+        Me.Label50.Visible = False
+        Me.Controls.Add(Me.Label50)
+        '
+        'Label51
+        '
+        Me.Label51.Name = "Label51"
+        Me.Label51.Location = New System.Drawing.Point(0, 0)
+        Me.Label51.Size = New System.Drawing.Size(10, 10)
+        Me.Label51.Text = ""
+        Me.Label51.AutoSize = False
+        Me.Label51.Visible = False
+        Me.Controls.Add(Me.Label51)
+        '
+        'Label52
+        '
+        Me.Label52.Name = "Label52"
+        Me.Label52.Location = New System.Drawing.Point(0, 0)
+        Me.Label52.Size = New System.Drawing.Size(10, 10)
+        Me.Label52.Text = ""
+        Me.Label52.AutoSize = False
+        Me.Label52.Visible = False
+        Me.Controls.Add(Me.Label52)
+        '
+        'Label53
+        '
+        Me.Label53.Name = "Label53"
+        Me.Label53.Location = New System.Drawing.Point(0, 0)
+        Me.Label53.Size = New System.Drawing.Size(10, 10)
+        Me.Label53.Text = ""
+        Me.Label53.AutoSize = False
+        Me.Label53.Visible = False
+        Me.Controls.Add(Me.Label53)
+        '
+        'Label56
+        '
+        Me.Label56.Name = "Label56"
+        Me.Label56.Location = New System.Drawing.Point(0, 0)
+        Me.Label56.Size = New System.Drawing.Size(10, 10)
+        Me.Label56.Text = ""
+        Me.Label56.AutoSize = False
+        Me.Label56.Visible = False
+        Me.Controls.Add(Me.Label56)
         Me.TabBancaPagamento.Controls.Add(Me.TabPagePagamento)
         Me.TabBancaPagamento.Controls.Add(Me.TabPageRiferimenti)
         Me.TabBancaPagamento.Controls.Add(Me.TabPageFatturazioneElettronica)
@@ -5709,7 +6023,7 @@ Partial Public Class F_Documenti
         'F_Documenti
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1280, 725)
+        Me.ClientSize = New System.Drawing.Size(1272, 698)
         Me.Font = New System.Drawing.Font("Arial", 9.0!)
         Me.KeyPreview = True
         Me.Name = "F_Documenti"
