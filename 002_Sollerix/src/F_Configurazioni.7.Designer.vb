@@ -605,121 +605,142 @@ Partial Class F_Configurazioni
         Me.TabGenerale.UseVisualStyleBackColor = True
         Me.TabGenerale.Controls.Add(Me.GroupBox2)
         Me.GroupBox2.Controls.Add(Me.Provincia)
-        Me.Provincia.Location = New System.Drawing.Point(213, 20)
+        Me.Provincia.Location = New System.Drawing.Point(213, 124)
         Me.Provincia.Name = "Provincia"
         Me.Provincia.Size = New System.Drawing.Size(309, 23)
-        Me.Provincia.TabIndex = 2
+        Me.Provincia.TabIndex = 9
         Me.GroupBox2.Controls.Add(Me.Cap)
-        Me.Cap.Location = New System.Drawing.Point(213, 49)
+        Me.Cap.Location = New System.Drawing.Point(213, 72)
         Me.Cap.Name = "Cap"
         Me.Cap.Size = New System.Drawing.Size(309, 23)
-        Me.Cap.TabIndex = 3
+        Me.Cap.TabIndex = 5
         Me.GroupBox2.Controls.Add(Me.Comune)
         Me.GroupBox2.Controls.Add(Me.Label3)
-        Me.Label3.Location = New System.Drawing.Point(8, 81)
+        Me.Label3.Location = New System.Drawing.Point(8, 101)
         Me.Label3.Name = "Label3"
+        Me.Label3.AutoSize = False
+        Me.Label3.Visible = True
         Me.Label3.Size = New System.Drawing.Size(200, 15)
-        Me.Label3.TabIndex = 4
+        Me.Label3.TabIndex = 6
         Me.Label3.Text = "Comune"
-        Me.Comune.Location = New System.Drawing.Point(213, 78)
+        Me.Comune.Location = New System.Drawing.Point(213, 98)
         Me.Comune.Name = "Comune"
         Me.Comune.Size = New System.Drawing.Size(309, 23)
-        Me.Comune.TabIndex = 5
+        Me.Comune.TabIndex = 7
         Me.GroupBox2.Controls.Add(Me.Indirizzo)
         Me.GroupBox2.Controls.Add(Me.Label2)
-        Me.Label2.Location = New System.Drawing.Point(8, 110)
+        Me.Label2.Location = New System.Drawing.Point(8, 49)
         Me.Label2.Name = "Label2"
+        Me.Label2.AutoSize = False
+        Me.Label2.Visible = True
         Me.Label2.Size = New System.Drawing.Size(200, 15)
-        Me.Label2.TabIndex = 6
+        Me.Label2.TabIndex = 2
         Me.Label2.Text = "Indirizzo"
-        Me.Indirizzo.Location = New System.Drawing.Point(213, 107)
+        Me.Indirizzo.Location = New System.Drawing.Point(213, 46)
         Me.Indirizzo.Name = "Indirizzo"
         Me.Indirizzo.Size = New System.Drawing.Size(309, 23)
-        Me.Indirizzo.TabIndex = 7
+        Me.Indirizzo.TabIndex = 3
         Me.GroupBox2.Controls.Add(Me.RagioneSociale)
         Me.GroupBox2.Controls.Add(Me.Label1)
-        Me.Label1.Location = New System.Drawing.Point(8, 139)
+        Me.Label1.Location = New System.Drawing.Point(8, 23)
         Me.Label1.Name = "Label1"
+        Me.Label1.AutoSize = False
+        Me.Label1.Visible = True
         Me.Label1.Size = New System.Drawing.Size(200, 15)
-        Me.Label1.TabIndex = 8
+        Me.Label1.TabIndex = 0
         Me.Label1.Text = "Ragione sociale"
-        Me.RagioneSociale.Location = New System.Drawing.Point(213, 136)
+        Me.RagioneSociale.Location = New System.Drawing.Point(213, 20)
         Me.RagioneSociale.Name = "RagioneSociale"
         Me.RagioneSociale.Size = New System.Drawing.Size(309, 23)
-        Me.RagioneSociale.TabIndex = 9
+        Me.RagioneSociale.TabIndex = 1
         Me.GroupBox2.Controls.Add(Me.Riga1)
-        Me.Riga1.Location = New System.Drawing.Point(213, 165)
+        Me.Riga1.Location = New System.Drawing.Point(213, 228)
         Me.Riga1.Name = "Riga1"
         Me.Riga1.Size = New System.Drawing.Size(309, 23)
-        Me.Riga1.TabIndex = 10
+        Me.Riga1.TabIndex = 17
         Me.GroupBox2.Controls.Add(Me.CodiceFiscale)
-        Me.CodiceFiscale.Location = New System.Drawing.Point(213, 194)
+        Me.CodiceFiscale.Location = New System.Drawing.Point(213, 202)
         Me.CodiceFiscale.Name = "CodiceFiscale"
         Me.CodiceFiscale.Size = New System.Drawing.Size(309, 23)
-        Me.CodiceFiscale.TabIndex = 11
+        Me.CodiceFiscale.TabIndex = 15
         Me.GroupBox2.Controls.Add(Me.PIva)
         Me.GroupBox2.Controls.Add(Me.Label4)
-        Me.Label4.Location = New System.Drawing.Point(8, 226)
+        Me.Label4.Location = New System.Drawing.Point(8, 179)
         Me.Label4.Name = "Label4"
+        Me.Label4.AutoSize = False
+        Me.Label4.Visible = True
         Me.Label4.Size = New System.Drawing.Size(200, 15)
         Me.Label4.TabIndex = 12
-        Me.Label4.Text = "P Iva"
-        Me.PIva.Location = New System.Drawing.Point(213, 223)
+        Me.Label4.Text = "Partita IVA"
+        Me.PIva.Location = New System.Drawing.Point(213, 176)
         Me.PIva.Name = "PIva"
         Me.PIva.Size = New System.Drawing.Size(309, 23)
         Me.PIva.TabIndex = 13
         Me.GroupBox2.Controls.Add(Me.Riga3)
         Me.GroupBox2.Controls.Add(Me.Label6)
-        Me.Label6.Location = New System.Drawing.Point(8, 255)
+        Me.Label6.Location = New System.Drawing.Point(8, 283)
         Me.Label6.Name = "Label6"
+        Me.Label6.AutoSize = False
+        Me.Label6.Visible = True
         Me.Label6.Size = New System.Drawing.Size(200, 15)
-        Me.Label6.TabIndex = 14
-        Me.Label6.Text = "Riga3"
-        Me.Riga3.Location = New System.Drawing.Point(213, 252)
+        Me.Label6.TabIndex = 20
+        Me.Label6.Text = "Riga 3 intestazione (email)"
+        Me.Riga3.Location = New System.Drawing.Point(213, 280)
         Me.Riga3.Name = "Riga3"
         Me.Riga3.Size = New System.Drawing.Size(309, 23)
-        Me.Riga3.TabIndex = 15
+        Me.Riga3.TabIndex = 21
         Me.GroupBox2.Controls.Add(Me.Riga2)
-        Me.Riga2.Location = New System.Drawing.Point(213, 281)
+        Me.Riga2.Location = New System.Drawing.Point(213, 254)
         Me.Riga2.Name = "Riga2"
         Me.Riga2.Size = New System.Drawing.Size(309, 23)
-        Me.Riga2.TabIndex = 16
+        Me.Riga2.TabIndex = 19
         Me.GroupBox2.Controls.Add(Me.Nazione)
         Me.GroupBox2.Controls.Add(Me.Label24)
-        Me.Label24.Location = New System.Drawing.Point(8, 313)
+        Me.Label24.Location = New System.Drawing.Point(8, 153)
         Me.Label24.Name = "Label24"
+        Me.Label24.AutoSize = False
+        Me.Label24.Visible = True
         Me.Label24.Size = New System.Drawing.Size(200, 15)
-        Me.Label24.TabIndex = 17
+        Me.Label24.TabIndex = 10
         Me.Label24.Text = "Nazione"
-        Me.Nazione.Location = New System.Drawing.Point(213, 310)
+        Me.Nazione.Location = New System.Drawing.Point(213, 150)
         Me.Nazione.Name = "Nazione"
         Me.Nazione.Size = New System.Drawing.Size(309, 23)
-        Me.Nazione.TabIndex = 18
+        Me.Nazione.TabIndex = 11
         Me.GroupBox2.Controls.Add(Me.PEC)
         Me.GroupBox2.Controls.Add(Me.Label82)
-        Me.Label82.Location = New System.Drawing.Point(8, 342)
+        Me.Label82.Location = New System.Drawing.Point(8, 309)
         Me.Label82.Name = "Label82"
+        Me.Label82.AutoSize = False
+        Me.Label82.Visible = True
         Me.Label82.Size = New System.Drawing.Size(200, 15)
-        Me.Label82.TabIndex = 19
-        Me.Label82.Text = "Pec"
-        Me.PEC.Location = New System.Drawing.Point(213, 339)
+        Me.Label82.TabIndex = 22
+        Me.Label82.Text = "PEC"
+        Me.PEC.Location = New System.Drawing.Point(213, 306)
         Me.PEC.Name = "PEC"
         Me.PEC.Size = New System.Drawing.Size(309, 23)
-        Me.PEC.TabIndex = 20
+        Me.PEC.TabIndex = 23
         Me.GroupBox2.Controls.Add(Me.CodiceUfficio)
         Me.GroupBox2.Controls.Add(Me.Label83)
-        Me.Label83.Location = New System.Drawing.Point(8, 371)
+        Me.GroupBox2.Controls.Add(Me.Label70)
+        Me.GroupBox2.Controls.Add(Me.Label81)
+        Me.GroupBox2.Controls.Add(Me.Label97)
+        Me.GroupBox2.Controls.Add(Me.Label98)
+        Me.GroupBox2.Controls.Add(Me.Label109)
+        Me.Label83.Location = New System.Drawing.Point(8, 335)
         Me.Label83.Name = "Label83"
+        Me.Label83.AutoSize = False
+        Me.Label83.Visible = True
         Me.Label83.Size = New System.Drawing.Size(200, 15)
-        Me.Label83.TabIndex = 21
+        Me.Label83.TabIndex = 24
         Me.Label83.Text = "Codice ufficio"
-        Me.CodiceUfficio.Location = New System.Drawing.Point(213, 368)
+        Me.CodiceUfficio.Location = New System.Drawing.Point(213, 332)
         Me.CodiceUfficio.Name = "CodiceUfficio"
         Me.CodiceUfficio.Size = New System.Drawing.Size(309, 23)
-        Me.CodiceUfficio.TabIndex = 22
+        Me.CodiceUfficio.TabIndex = 25
         Me.GroupBox2.Location = New System.Drawing.Point(6, 8)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(530, 405)
+        Me.GroupBox2.Size = New System.Drawing.Size(530, 365)
         Me.GroupBox2.TabIndex = 23
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Intestazione azienda"
@@ -728,21 +749,24 @@ Partial Class F_Configurazioni
         Me.PercorsoArchivioInUso.Location = New System.Drawing.Point(213, 20)
         Me.PercorsoArchivioInUso.Name = "PercorsoArchivioInUso"
         Me.PercorsoArchivioInUso.Size = New System.Drawing.Size(309, 23)
-        Me.PercorsoArchivioInUso.TabIndex = 24
+        Me.PercorsoArchivioInUso.TabIndex = 1
         Me.GroupBox3.Controls.Add(Me.NomeArchivioInUso)
         Me.GroupBox3.Controls.Add(Me.Label7)
-        Me.Label7.Location = New System.Drawing.Point(8, 52)
+        Me.GroupBox3.Controls.Add(Me.Label15)
+        Me.Label7.Location = New System.Drawing.Point(8, 49)
         Me.Label7.Name = "Label7"
+        Me.Label7.AutoSize = False
+        Me.Label7.Visible = True
         Me.Label7.Size = New System.Drawing.Size(200, 15)
-        Me.Label7.TabIndex = 25
+        Me.Label7.TabIndex = 2
         Me.Label7.Text = "Nome archivio in uso"
-        Me.NomeArchivioInUso.Location = New System.Drawing.Point(213, 49)
+        Me.NomeArchivioInUso.Location = New System.Drawing.Point(213, 46)
         Me.NomeArchivioInUso.Name = "NomeArchivioInUso"
         Me.NomeArchivioInUso.Size = New System.Drawing.Size(309, 23)
-        Me.NomeArchivioInUso.TabIndex = 26
+        Me.NomeArchivioInUso.TabIndex = 3
         Me.GroupBox3.Location = New System.Drawing.Point(542, 8)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(530, 86)
+        Me.GroupBox3.Size = New System.Drawing.Size(530, 79)
         Me.GroupBox3.TabIndex = 27
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Archivio in uso"
@@ -756,56 +780,57 @@ Partial Class F_Configurazioni
         Me.LogoAzienda.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.LogoAzienda.TabStop = False
         Me.GroupBox7.Controls.Add(Me.CancellaImmagine)
-        Me.CancellaImmagine.Location = New System.Drawing.Point(8, 126)
+        Me.CancellaImmagine.Location = New System.Drawing.Point(216, 50)
         Me.CancellaImmagine.Name = "CancellaImmagine"
         Me.CancellaImmagine.Size = New System.Drawing.Size(160, 24)
         Me.CancellaImmagine.TabIndex = 29
         Me.CancellaImmagine.Text = "Cancella immagine"
         Me.CancellaImmagine.UseVisualStyleBackColor = True
         Me.GroupBox7.Controls.Add(Me.SelezionaImmagine)
-        Me.SelezionaImmagine.Location = New System.Drawing.Point(173, 126)
+        Me.SelezionaImmagine.Location = New System.Drawing.Point(216, 20)
         Me.SelezionaImmagine.Name = "SelezionaImmagine"
         Me.SelezionaImmagine.Size = New System.Drawing.Size(160, 24)
         Me.SelezionaImmagine.TabIndex = 30
         Me.SelezionaImmagine.Text = "Seleziona immagine"
         Me.SelezionaImmagine.UseVisualStyleBackColor = True
         Me.GroupBox7.Controls.Add(Me.PercorsoImmagine)
-        Me.PercorsoImmagine.Location = New System.Drawing.Point(213, 154)
+        Me.PercorsoImmagine.Location = New System.Drawing.Point(213, 126)
         Me.PercorsoImmagine.Name = "PercorsoImmagine"
         Me.PercorsoImmagine.Size = New System.Drawing.Size(309, 23)
-        Me.PercorsoImmagine.TabIndex = 31
+        Me.PercorsoImmagine.TabIndex = 1
         Me.GroupBox7.Controls.Add(Me.VisualizzaLogoInStampa)
-        Me.VisualizzaLogoInStampa.Location = New System.Drawing.Point(8, 183)
+        Me.VisualizzaLogoInStampa.Location = New System.Drawing.Point(8, 155)
         Me.VisualizzaLogoInStampa.Name = "VisualizzaLogoInStampa"
         Me.VisualizzaLogoInStampa.Size = New System.Drawing.Size(245, 20)
         Me.VisualizzaLogoInStampa.TabIndex = 32
         Me.VisualizzaLogoInStampa.Text = "Visualizza logo in stampa"
         Me.GroupBox7.Controls.Add(Me.VisualizzaIntestazioneInStampa)
-        Me.VisualizzaIntestazioneInStampa.Location = New System.Drawing.Point(258, 183)
+        Me.VisualizzaIntestazioneInStampa.Location = New System.Drawing.Point(258, 155)
         Me.VisualizzaIntestazioneInStampa.Name = "VisualizzaIntestazioneInStampa"
-        Me.VisualizzaIntestazioneInStampa.Size = New System.Drawing.Size(245, 20)
+        Me.VisualizzaIntestazioneInStampa.Size = New System.Drawing.Size(260, 20)
         Me.VisualizzaIntestazioneInStampa.TabIndex = 33
         Me.VisualizzaIntestazioneInStampa.Text = "Visualizza intestazione in stampa"
         Me.GroupBox7.Controls.Add(Me.VisualizzaLogoInDocumenti)
-        Me.VisualizzaLogoInDocumenti.Location = New System.Drawing.Point(8, 207)
+        Me.VisualizzaLogoInDocumenti.Location = New System.Drawing.Point(8, 179)
         Me.VisualizzaLogoInDocumenti.Name = "VisualizzaLogoInDocumenti"
         Me.VisualizzaLogoInDocumenti.Size = New System.Drawing.Size(245, 20)
         Me.VisualizzaLogoInDocumenti.TabIndex = 34
         Me.VisualizzaLogoInDocumenti.Text = "Visualizza logo in documenti"
         Me.GroupBox7.Controls.Add(Me.VisualizzaLineaInStampa)
-        Me.VisualizzaLineaInStampa.Location = New System.Drawing.Point(258, 207)
+        Me.GroupBox7.Controls.Add(Me.Label87)
+        Me.VisualizzaLineaInStampa.Location = New System.Drawing.Point(258, 179)
         Me.VisualizzaLineaInStampa.Name = "VisualizzaLineaInStampa"
-        Me.VisualizzaLineaInStampa.Size = New System.Drawing.Size(245, 20)
+        Me.VisualizzaLineaInStampa.Size = New System.Drawing.Size(260, 20)
         Me.VisualizzaLineaInStampa.TabIndex = 35
         Me.VisualizzaLineaInStampa.Text = "Visualizza linea in stampa"
-        Me.GroupBox7.Location = New System.Drawing.Point(542, 100)
+        Me.GroupBox7.Location = New System.Drawing.Point(542, 93)
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Size = New System.Drawing.Size(530, 239)
+        Me.GroupBox7.Size = New System.Drawing.Size(530, 207)
         Me.GroupBox7.TabIndex = 36
         Me.GroupBox7.TabStop = False
         Me.GroupBox7.Text = "Logo"
         Me.TabGenerale.Controls.Add(Me.GroupBox8)
-        Me.GroupBox8.Location = New System.Drawing.Point(542, 345)
+        Me.GroupBox8.Location = New System.Drawing.Point(542, 469)
         Me.GroupBox8.Name = "GroupBox8"
         Me.GroupBox8.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox8.TabIndex = 37
@@ -813,7 +838,7 @@ Partial Class F_Configurazioni
         Me.GroupBox8.TabStop = False
         Me.GroupBox8.Visible = False
         Me.TabGenerale.Controls.Add(Me.GroupBox20)
-        Me.GroupBox20.Location = New System.Drawing.Point(542, 345)
+        Me.GroupBox20.Location = New System.Drawing.Point(542, 469)
         Me.GroupBox20.Name = "GroupBox20"
         Me.GroupBox20.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox20.TabIndex = 38
@@ -821,7 +846,7 @@ Partial Class F_Configurazioni
         Me.GroupBox20.TabStop = False
         Me.GroupBox20.Visible = False
         Me.TabGenerale.Controls.Add(Me.GroupBox23)
-        Me.GroupBox23.Location = New System.Drawing.Point(542, 345)
+        Me.GroupBox23.Location = New System.Drawing.Point(542, 469)
         Me.GroupBox23.Name = "GroupBox23"
         Me.GroupBox23.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox23.TabIndex = 39
@@ -829,7 +854,7 @@ Partial Class F_Configurazioni
         Me.GroupBox23.TabStop = False
         Me.GroupBox23.Visible = False
         Me.TabGenerale.Controls.Add(Me.GroupBox22)
-        Me.GroupBox22.Location = New System.Drawing.Point(542, 345)
+        Me.GroupBox22.Location = New System.Drawing.Point(542, 469)
         Me.GroupBox22.Name = "GroupBox22"
         Me.GroupBox22.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox22.TabIndex = 40
@@ -840,18 +865,19 @@ Partial Class F_Configurazioni
         Me.GroupBox27.Controls.Add(Me.Panel3)
         Me.Panel3.Location = New System.Drawing.Point(8, 20)
         Me.Panel3.Name = "Panel3"
+        Me.Panel3.Visible = False
         Me.Panel3.Size = New System.Drawing.Size(514, 2)
         Me.Panel3.TabIndex = 41
         Me.Panel3.BackColor = System.Drawing.Color.WhiteSmoke
         Me.GroupBox27.Controls.Add(Me.AggiornaAutomaticamentePrezziArticoliComposti)
-        Me.AggiornaAutomaticamentePrezziArticoliComposti.Location = New System.Drawing.Point(8, 28)
+        Me.AggiornaAutomaticamentePrezziArticoliComposti.Location = New System.Drawing.Point(8, 20)
         Me.AggiornaAutomaticamentePrezziArticoliComposti.Name = "AggiornaAutomaticamentePrezziArticoliComposti"
-        Me.AggiornaAutomaticamentePrezziArticoliComposti.Size = New System.Drawing.Size(245, 20)
+        Me.AggiornaAutomaticamentePrezziArticoliComposti.Size = New System.Drawing.Size(500, 20)
         Me.AggiornaAutomaticamentePrezziArticoliComposti.TabIndex = 42
         Me.AggiornaAutomaticamentePrezziArticoliComposti.Text = "Aggiorna automaticamente prezzi articoli composti"
-        Me.GroupBox27.Location = New System.Drawing.Point(542, 345)
+        Me.GroupBox27.Location = New System.Drawing.Point(542, 469)
         Me.GroupBox27.Name = "GroupBox27"
-        Me.GroupBox27.Size = New System.Drawing.Size(530, 60)
+        Me.GroupBox27.Size = New System.Drawing.Size(530, 48)
         Me.GroupBox27.TabIndex = 43
         Me.GroupBox27.TabStop = False
         Me.GroupBox27.Text = "Articoli"
@@ -860,29 +886,31 @@ Partial Class F_Configurazioni
         Me.GroupBox31.Controls.Add(Me.Label69)
         Me.Label69.Location = New System.Drawing.Point(8, 23)
         Me.Label69.Name = "Label69"
+        Me.Label69.AutoSize = False
+        Me.Label69.Visible = True
         Me.Label69.Size = New System.Drawing.Size(200, 15)
-        Me.Label69.TabIndex = 44
-        Me.Label69.Text = "Importo minimo liquidazione Iva"
+        Me.Label69.TabIndex = 0
+        Me.Label69.Text = "Importo minimo liquidazione IVA"
         Me.ImportoMinimoLiquidazioneIva.Location = New System.Drawing.Point(213, 20)
         Me.ImportoMinimoLiquidazioneIva.Name = "ImportoMinimoLiquidazioneIva"
         Me.ImportoMinimoLiquidazioneIva.Size = New System.Drawing.Size(309, 23)
-        Me.ImportoMinimoLiquidazioneIva.TabIndex = 45
+        Me.ImportoMinimoLiquidazioneIva.TabIndex = 1
         Me.GroupBox31.Controls.Add(Me.IvaPerCassa)
-        Me.IvaPerCassa.Location = New System.Drawing.Point(8, 49)
+        Me.IvaPerCassa.Location = New System.Drawing.Point(8, 46)
         Me.IvaPerCassa.Name = "IvaPerCassa"
         Me.IvaPerCassa.Size = New System.Drawing.Size(245, 20)
         Me.IvaPerCassa.TabIndex = 46
-        Me.IvaPerCassa.Text = "Iva per cassa"
-        Me.GroupBox31.Controls.Add(Me.Label70)
-        Me.Label70.Location = New System.Drawing.Point(258, 49)
+        Me.IvaPerCassa.Text = "IVA per cassa"
+        Me.Label70.Location = New System.Drawing.Point(8, 75)
         Me.Label70.Name = "Label70"
-        Me.Label70.Size = New System.Drawing.Size(250, 15)
-        Me.Label70.TabIndex = 47
-        Me.Label70.Text = ""
-        Me.Label70.AutoSize = True
-        Me.GroupBox31.Location = New System.Drawing.Point(542, 411)
+        Me.Label70.Visible = True
+        Me.Label70.Size = New System.Drawing.Size(200, 15)
+        Me.Label70.TabIndex = 4
+        Me.Label70.Text = "Cap"
+        Me.Label70.AutoSize = False
+        Me.GroupBox31.Location = New System.Drawing.Point(542, 523)
         Me.GroupBox31.Name = "GroupBox31"
-        Me.GroupBox31.Size = New System.Drawing.Size(530, 81)
+        Me.GroupBox31.Size = New System.Drawing.Size(530, 76)
         Me.GroupBox31.TabIndex = 48
         Me.GroupBox31.TabStop = False
         Me.GroupBox31.Text = "Iva"
@@ -894,64 +922,70 @@ Partial Class F_Configurazioni
         Me.GroupBox34.TabIndex = 49
         Me.GroupBox34.TabStop = False
         Me.GroupBox34.Text = ""
-        Me.GroupBox35.Location = New System.Drawing.Point(6, 419)
+        Me.GroupBox35.Location = New System.Drawing.Point(542, 605)
         Me.GroupBox35.Name = "GroupBox35"
-        Me.GroupBox35.Size = New System.Drawing.Size(530, 62)
+        Me.GroupBox35.Visible = False
+        Me.GroupBox35.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox35.TabIndex = 50
         Me.GroupBox35.TabStop = False
         Me.GroupBox35.Text = ""
         Me.TabGenerale.Controls.Add(Me.GroupBox41)
         Me.GroupBox41.Controls.Add(Me.CCreazioneDB)
         Me.GroupBox41.Controls.Add(Me.Label9)
-        Me.Label9.Location = New System.Drawing.Point(8, 23)
+        Me.Label9.Location = New System.Drawing.Point(8, 53)
         Me.Label9.Name = "Label9"
+        Me.Label9.AutoSize = False
+        Me.Label9.Visible = True
         Me.Label9.Size = New System.Drawing.Size(200, 15)
-        Me.Label9.TabIndex = 51
-        Me.Label9.Text = "C creazione DB"
-        Me.CCreazioneDB.Location = New System.Drawing.Point(213, 20)
+        Me.Label9.TabIndex = 0
+        Me.Label9.Text = "Esito"
+        Me.CCreazioneDB.Location = New System.Drawing.Point(213, 50)
         Me.CCreazioneDB.Name = "CCreazioneDB"
         Me.CCreazioneDB.Size = New System.Drawing.Size(309, 23)
-        Me.CCreazioneDB.TabIndex = 52
+        Me.CCreazioneDB.TabIndex = 1
         Me.GroupBox41.Controls.Add(Me.Button1)
-        Me.Button1.Location = New System.Drawing.Point(8, 49)
+        Me.Button1.Location = New System.Drawing.Point(8, 20)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(160, 24)
+        Me.Button1.Size = New System.Drawing.Size(514, 24)
         Me.Button1.TabIndex = 53
         Me.Button1.Text = "Aggiornamento e controllo DataBase"
         Me.Button1.UseVisualStyleBackColor = True
         Me.GroupBox41.Controls.Add(Me.EseguiComando)
-        Me.EseguiComando.Location = New System.Drawing.Point(173, 49)
+        Me.EseguiComando.Location = New System.Drawing.Point(362, 171)
         Me.EseguiComando.Name = "EseguiComando"
         Me.EseguiComando.Size = New System.Drawing.Size(160, 24)
         Me.EseguiComando.TabIndex = 54
         Me.EseguiComando.Text = "Esegui comando"
         Me.EseguiComando.UseVisualStyleBackColor = True
         Me.GroupBox41.Controls.Add(Me.ComandoDaEseguire)
-        Me.ComandoDaEseguire.Location = New System.Drawing.Point(213, 77)
+        Me.ComandoDaEseguire.Location = New System.Drawing.Point(213, 76)
         Me.ComandoDaEseguire.Name = "ComandoDaEseguire"
-        Me.ComandoDaEseguire.Size = New System.Drawing.Size(309, 90)
-        Me.ComandoDaEseguire.TabIndex = 55
+        Me.ComandoDaEseguire.Size = New System.Drawing.Size(309, 60)
+        Me.ComandoDaEseguire.TabIndex = 3
         Me.ComandoDaEseguire.Multiline = True
         Me.ComandoDaEseguire.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.GroupBox41.Controls.Add(Me.PasswordComando)
         Me.GroupBox41.Controls.Add(Me.Label94)
-        Me.Label94.Location = New System.Drawing.Point(8, 176)
+        Me.GroupBox41.Controls.Add(Me.Label32)
+        Me.Label94.Location = New System.Drawing.Point(8, 145)
         Me.Label94.Name = "Label94"
+        Me.Label94.AutoSize = False
+        Me.Label94.Visible = True
         Me.Label94.Size = New System.Drawing.Size(200, 15)
-        Me.Label94.TabIndex = 56
+        Me.Label94.TabIndex = 4
         Me.Label94.Text = "Password comando"
-        Me.PasswordComando.Location = New System.Drawing.Point(213, 173)
+        Me.PasswordComando.Location = New System.Drawing.Point(213, 142)
         Me.PasswordComando.Name = "PasswordComando"
         Me.PasswordComando.Size = New System.Drawing.Size(309, 23)
-        Me.PasswordComando.TabIndex = 57
-        Me.GroupBox41.Location = New System.Drawing.Point(6, 487)
+        Me.PasswordComando.TabIndex = 5
+        Me.GroupBox41.Location = New System.Drawing.Point(542, 605)
         Me.GroupBox41.Name = "GroupBox41"
-        Me.GroupBox41.Size = New System.Drawing.Size(530, 210)
+        Me.GroupBox41.Size = New System.Drawing.Size(530, 205)
         Me.GroupBox41.TabIndex = 58
         Me.GroupBox41.TabStop = False
         Me.GroupBox41.Text = "Comandi database"
         Me.TabGenerale.Controls.Add(Me.GroupBox44)
-        Me.GroupBox44.Location = New System.Drawing.Point(542, 498)
+        Me.GroupBox44.Location = New System.Drawing.Point(542, 605)
         Me.GroupBox44.Name = "GroupBox44"
         Me.GroupBox44.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox44.TabIndex = 59
@@ -971,87 +1005,90 @@ Partial Class F_Configurazioni
         Me.Panel1.Size = New System.Drawing.Size(514, 2)
         Me.Panel1.TabIndex = 61
         Me.Panel1.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.GroupBox45.Location = New System.Drawing.Point(542, 498)
+        Me.GroupBox45.Location = New System.Drawing.Point(542, 605)
         Me.GroupBox45.Name = "GroupBox45"
-        Me.GroupBox45.Size = New System.Drawing.Size(530, 44)
+        Me.GroupBox45.Visible = False
+        Me.GroupBox45.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox45.TabIndex = 62
         Me.GroupBox45.TabStop = False
         Me.GroupBox45.Text = ""
-        Me.TabGenerale.Controls.Add(Me.Label81)
-        Me.Label81.Location = New System.Drawing.Point(542, 548)
+        Me.Label81.Location = New System.Drawing.Point(8, 127)
         Me.Label81.Name = "Label81"
-        Me.Label81.Size = New System.Drawing.Size(10, 15)
-        Me.Label81.TabIndex = 63
-        Me.Label81.Text = ""
-        Me.Label81.AutoSize = True
+        Me.Label81.Visible = True
+        Me.Label81.Size = New System.Drawing.Size(200, 15)
+        Me.Label81.TabIndex = 8
+        Me.Label81.Text = "Provincia (sigla)"
+        Me.Label81.AutoSize = False
         Me.TabGenerale.Controls.Add(Me.GroupBox13)
         Me.GroupBox13.Controls.Add(Me.PercorsoImmagineFull)
         Me.GroupBox13.Controls.Add(Me.Label96)
         Me.Label96.Location = New System.Drawing.Point(8, 23)
         Me.Label96.Name = "Label96"
+        Me.Label96.AutoSize = False
+        Me.Label96.Visible = True
         Me.Label96.Size = New System.Drawing.Size(200, 15)
-        Me.Label96.TabIndex = 64
-        Me.Label96.Text = "Percorso immagine full"
+        Me.Label96.TabIndex = 0
+        Me.Label96.Text = "Percorso immagine"
         Me.PercorsoImmagineFull.Location = New System.Drawing.Point(213, 20)
         Me.PercorsoImmagineFull.Name = "PercorsoImmagineFull"
         Me.PercorsoImmagineFull.Size = New System.Drawing.Size(309, 23)
-        Me.PercorsoImmagineFull.TabIndex = 65
-        Me.GroupBox13.Controls.Add(Me.Label97)
-        Me.Label97.Location = New System.Drawing.Point(8, 49)
+        Me.PercorsoImmagineFull.TabIndex = 1
+        Me.Label97.Location = New System.Drawing.Point(8, 205)
         Me.Label97.Name = "Label97"
-        Me.Label97.Size = New System.Drawing.Size(250, 15)
-        Me.Label97.TabIndex = 66
-        Me.Label97.Text = ""
-        Me.Label97.AutoSize = True
+        Me.Label97.Visible = True
+        Me.Label97.Size = New System.Drawing.Size(200, 15)
+        Me.Label97.TabIndex = 14
+        Me.Label97.Text = "Codice fiscale"
+        Me.Label97.AutoSize = False
         Me.GroupBox13.Controls.Add(Me.CancellaImmagineFull)
-        Me.CancellaImmagineFull.Location = New System.Drawing.Point(258, 49)
+        Me.CancellaImmagineFull.Location = New System.Drawing.Point(216, 79)
         Me.CancellaImmagineFull.Name = "CancellaImmagineFull"
         Me.CancellaImmagineFull.Size = New System.Drawing.Size(160, 24)
         Me.CancellaImmagineFull.TabIndex = 67
-        Me.CancellaImmagineFull.Text = "Cancella immagine full"
+        Me.CancellaImmagineFull.Text = "Cancella immagine"
         Me.CancellaImmagineFull.UseVisualStyleBackColor = True
         Me.GroupBox13.Controls.Add(Me.SelezionaImmagineFull)
-        Me.SelezionaImmagineFull.Location = New System.Drawing.Point(8, 77)
+        Me.SelezionaImmagineFull.Location = New System.Drawing.Point(216, 49)
         Me.SelezionaImmagineFull.Name = "SelezionaImmagineFull"
         Me.SelezionaImmagineFull.Size = New System.Drawing.Size(160, 24)
         Me.SelezionaImmagineFull.TabIndex = 68
-        Me.SelezionaImmagineFull.Text = "Seleziona immagine full"
+        Me.SelezionaImmagineFull.Text = "Seleziona immagine"
         Me.SelezionaImmagineFull.UseVisualStyleBackColor = True
-        Me.GroupBox13.Controls.Add(Me.Label98)
-        Me.Label98.Location = New System.Drawing.Point(173, 77)
+        Me.Label98.Location = New System.Drawing.Point(8, 231)
         Me.Label98.Name = "Label98"
-        Me.Label98.Size = New System.Drawing.Size(250, 15)
-        Me.Label98.TabIndex = 69
-        Me.Label98.Text = ""
-        Me.Label98.AutoSize = True
+        Me.Label98.Visible = True
+        Me.Label98.Size = New System.Drawing.Size(200, 15)
+        Me.Label98.TabIndex = 16
+        Me.Label98.Text = "Riga 1 intestazione (telefono)"
+        Me.Label98.AutoSize = False
         Me.GroupBox13.Controls.Add(Me.LogoFull)
-        Me.LogoFull.Location = New System.Drawing.Point(8, 105)
+        Me.LogoFull.Location = New System.Drawing.Point(382, 49)
         Me.LogoFull.Name = "LogoFull"
-        Me.LogoFull.Size = New System.Drawing.Size(245, 20)
+        Me.LogoFull.Size = New System.Drawing.Size(140, 20)
         Me.LogoFull.TabIndex = 70
-        Me.LogoFull.Text = "Logo full"
+        Me.LogoFull.Text = "Logo a tutta pagina"
         Me.GroupBox13.Controls.Add(Me.LogoStandard)
-        Me.LogoStandard.Location = New System.Drawing.Point(258, 105)
+        Me.LogoStandard.Location = New System.Drawing.Point(382, 73)
         Me.LogoStandard.Name = "LogoStandard"
-        Me.LogoStandard.Size = New System.Drawing.Size(245, 20)
+        Me.LogoStandard.Size = New System.Drawing.Size(140, 20)
         Me.LogoStandard.TabIndex = 71
         Me.LogoStandard.Text = "Logo standard"
         Me.GroupBox13.Controls.Add(Me.LogoAziendaFull)
-        Me.LogoAziendaFull.Location = New System.Drawing.Point(8, 129)
+        Me.LogoAziendaFull.Location = New System.Drawing.Point(8, 49)
         Me.LogoAziendaFull.Name = "LogoAziendaFull"
         Me.LogoAziendaFull.Size = New System.Drawing.Size(200, 100)
         Me.LogoAziendaFull.TabIndex = 72
         Me.LogoAziendaFull.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.LogoAziendaFull.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.LogoAziendaFull.TabStop = False
-        Me.GroupBox13.Location = New System.Drawing.Point(542, 548)
+        Me.GroupBox13.Location = New System.Drawing.Point(542, 306)
         Me.GroupBox13.Name = "GroupBox13"
-        Me.GroupBox13.Size = New System.Drawing.Size(530, 243)
+        Me.GroupBox13.Size = New System.Drawing.Size(530, 157)
         Me.GroupBox13.TabIndex = 73
         Me.GroupBox13.TabStop = False
         Me.GroupBox13.Text = "Logo a tutta pagina"
         Me.TabGenerale.Controls.Add(Me.GroupBox36)
-        Me.GroupBox36.Location = New System.Drawing.Point(6, 703)
+        Me.GroupBox36.Location = New System.Drawing.Point(6, 603)
         Me.GroupBox36.Name = "GroupBox36"
         Me.GroupBox36.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox36.TabIndex = 74
@@ -1059,7 +1096,7 @@ Partial Class F_Configurazioni
         Me.GroupBox36.TabStop = False
         Me.GroupBox36.Visible = False
         Me.TabGenerale.Controls.Add(Me.GroupBox32)
-        Me.GroupBox32.Location = New System.Drawing.Point(6, 703)
+        Me.GroupBox32.Location = New System.Drawing.Point(6, 603)
         Me.GroupBox32.Name = "GroupBox32"
         Me.GroupBox32.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox32.TabIndex = 75
@@ -1070,12 +1107,12 @@ Partial Class F_Configurazioni
         Me.GroupBox38.Controls.Add(Me.DisattivaeSollerix)
         Me.DisattivaeSollerix.Location = New System.Drawing.Point(8, 20)
         Me.DisattivaeSollerix.Name = "DisattivaeSollerix"
-        Me.DisattivaeSollerix.Size = New System.Drawing.Size(245, 20)
+        Me.DisattivaeSollerix.Size = New System.Drawing.Size(400, 20)
         Me.DisattivaeSollerix.TabIndex = 76
-        Me.DisattivaeSollerix.Text = "Disattivae sollerix"
-        Me.GroupBox38.Location = New System.Drawing.Point(6, 703)
+        Me.DisattivaeSollerix.Text = "Disattiva e-Sollerix"
+        Me.GroupBox38.Location = New System.Drawing.Point(6, 549)
         Me.GroupBox38.Name = "GroupBox38"
-        Me.GroupBox38.Size = New System.Drawing.Size(530, 52)
+        Me.GroupBox38.Size = New System.Drawing.Size(530, 48)
         Me.GroupBox38.TabIndex = 77
         Me.GroupBox38.TabStop = False
         Me.GroupBox38.Text = "e-Sollerix"
@@ -1084,55 +1121,62 @@ Partial Class F_Configurazioni
         Me.GroupBox39.Controls.Add(Me.Label80)
         Me.Label80.Location = New System.Drawing.Point(8, 23)
         Me.Label80.Name = "Label80"
+        Me.Label80.AutoSize = False
+        Me.Label80.Visible = True
         Me.Label80.Size = New System.Drawing.Size(200, 15)
-        Me.Label80.TabIndex = 78
-        Me.Label80.Text = "Tipo attivita"
+        Me.Label80.TabIndex = 0
+        Me.Label80.Text = "Tipo attività"
         Me.TipoAttivita.Location = New System.Drawing.Point(213, 20)
         Me.TipoAttivita.Name = "TipoAttivita"
         Me.TipoAttivita.Size = New System.Drawing.Size(309, 23)
-        Me.TipoAttivita.TabIndex = 79
+        Me.TipoAttivita.TabIndex = 1
         Me.GroupBox39.Controls.Add(Me.TipoVendita)
         Me.GroupBox39.Controls.Add(Me.Label79)
-        Me.Label79.Location = New System.Drawing.Point(8, 52)
+        Me.Label79.Location = New System.Drawing.Point(8, 49)
         Me.Label79.Name = "Label79"
+        Me.Label79.AutoSize = False
+        Me.Label79.Visible = True
         Me.Label79.Size = New System.Drawing.Size(200, 15)
-        Me.Label79.TabIndex = 80
+        Me.Label79.TabIndex = 2
         Me.Label79.Text = "Tipo vendita"
-        Me.TipoVendita.Location = New System.Drawing.Point(213, 49)
+        Me.TipoVendita.Location = New System.Drawing.Point(213, 46)
         Me.TipoVendita.Name = "TipoVendita"
         Me.TipoVendita.Size = New System.Drawing.Size(309, 23)
-        Me.TipoVendita.TabIndex = 81
-        Me.GroupBox39.Location = New System.Drawing.Point(6, 761)
+        Me.TipoVendita.TabIndex = 3
+        Me.GroupBox39.Location = New System.Drawing.Point(6, 379)
         Me.GroupBox39.Name = "GroupBox39"
-        Me.GroupBox39.Size = New System.Drawing.Size(530, 86)
+        Me.GroupBox39.Size = New System.Drawing.Size(530, 79)
         Me.GroupBox39.TabIndex = 82
         Me.GroupBox39.TabStop = False
         Me.GroupBox39.Text = "Attività"
         Me.TabGenerale.Controls.Add(Me.GroupBox40)
         Me.GroupBox40.Controls.Add(Me.PasswordFE)
-        Me.PasswordFE.Location = New System.Drawing.Point(213, 20)
+        Me.PasswordFE.Location = New System.Drawing.Point(213, 46)
         Me.PasswordFE.Name = "PasswordFE"
         Me.PasswordFE.Size = New System.Drawing.Size(309, 23)
-        Me.PasswordFE.TabIndex = 83
+        Me.PasswordFE.TabIndex = 3
         Me.GroupBox40.Controls.Add(Me.CodiceClienteFE)
         Me.GroupBox40.Controls.Add(Me.Label103)
-        Me.Label103.Location = New System.Drawing.Point(8, 52)
+        Me.GroupBox40.Controls.Add(Me.Label12)
+        Me.Label103.Location = New System.Drawing.Point(8, 23)
         Me.Label103.Name = "Label103"
+        Me.Label103.AutoSize = False
+        Me.Label103.Visible = True
         Me.Label103.Size = New System.Drawing.Size(200, 15)
-        Me.Label103.TabIndex = 84
+        Me.Label103.TabIndex = 0
         Me.Label103.Text = "Codice cliente FE"
-        Me.CodiceClienteFE.Location = New System.Drawing.Point(213, 49)
+        Me.CodiceClienteFE.Location = New System.Drawing.Point(213, 20)
         Me.CodiceClienteFE.Name = "CodiceClienteFE"
         Me.CodiceClienteFE.Size = New System.Drawing.Size(309, 23)
-        Me.CodiceClienteFE.TabIndex = 85
-        Me.GroupBox40.Location = New System.Drawing.Point(542, 797)
+        Me.CodiceClienteFE.TabIndex = 1
+        Me.GroupBox40.Location = New System.Drawing.Point(6, 464)
         Me.GroupBox40.Name = "GroupBox40"
-        Me.GroupBox40.Size = New System.Drawing.Size(530, 86)
+        Me.GroupBox40.Size = New System.Drawing.Size(530, 79)
         Me.GroupBox40.TabIndex = 86
         Me.GroupBox40.TabStop = False
         Me.GroupBox40.Text = "Fattura elettronica"
         Me.TabGenerale.Controls.Add(Me.GroupBox48)
-        Me.GroupBox48.Location = New System.Drawing.Point(6, 853)
+        Me.GroupBox48.Location = New System.Drawing.Point(6, 603)
         Me.GroupBox48.Name = "GroupBox48"
         Me.GroupBox48.Size = New System.Drawing.Size(530, 20)
         Me.GroupBox48.TabIndex = 87
@@ -1143,22 +1187,22 @@ Partial Class F_Configurazioni
         Me.GroupBoxImpegnato.Controls.Add(Me.AbilitaGestioneImpegnato)
         Me.AbilitaGestioneImpegnato.Location = New System.Drawing.Point(8, 20)
         Me.AbilitaGestioneImpegnato.Name = "AbilitaGestioneImpegnato"
-        Me.AbilitaGestioneImpegnato.Size = New System.Drawing.Size(245, 20)
+        Me.AbilitaGestioneImpegnato.Size = New System.Drawing.Size(400, 20)
         Me.AbilitaGestioneImpegnato.TabIndex = 88
         Me.AbilitaGestioneImpegnato.Text = "Abilita gestione impegnato"
-        Me.GroupBoxImpegnato.Location = New System.Drawing.Point(6, 853)
+        Me.GroupBoxImpegnato.Location = New System.Drawing.Point(6, 603)
         Me.GroupBoxImpegnato.Name = "GroupBoxImpegnato"
-        Me.GroupBoxImpegnato.Size = New System.Drawing.Size(530, 52)
+        Me.GroupBoxImpegnato.Size = New System.Drawing.Size(530, 48)
         Me.GroupBoxImpegnato.TabIndex = 89
         Me.GroupBoxImpegnato.TabStop = False
         Me.GroupBoxImpegnato.Text = "Impegnato"
-        Me.TabGenerale.Controls.Add(Me.Label109)
-        Me.Label109.Location = New System.Drawing.Point(542, 889)
+        Me.Label109.Location = New System.Drawing.Point(8, 257)
         Me.Label109.Name = "Label109"
-        Me.Label109.Size = New System.Drawing.Size(10, 15)
-        Me.Label109.TabIndex = 90
-        Me.Label109.Text = ""
-        Me.Label109.AutoSize = True
+        Me.Label109.Visible = True
+        Me.Label109.Size = New System.Drawing.Size(200, 15)
+        Me.Label109.TabIndex = 18
+        Me.Label109.Text = "Riga 2 intestazione (web)"
+        Me.Label109.AutoSize = False
         Me.TabControl1.Controls.Add(Me.TabUtenti)
         '
         'TabUtenti
@@ -1305,13 +1349,13 @@ Partial Class F_Configurazioni
         Me.ConfermaPasswordProgramma.Name = "ConfermaPasswordProgramma"
         Me.ConfermaPasswordProgramma.Size = New System.Drawing.Size(309, 23)
         Me.ConfermaPasswordProgramma.TabIndex = 112
-        Me.GroupBox4.Controls.Add(Me.Label12)
-        Me.Label12.Location = New System.Drawing.Point(8, 78)
+        Me.Label12.Location = New System.Drawing.Point(8, 49)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(250, 15)
-        Me.Label12.TabIndex = 113
-        Me.Label12.Text = ""
-        Me.Label12.AutoSize = True
+        Me.Label12.Visible = True
+        Me.Label12.Size = New System.Drawing.Size(200, 15)
+        Me.Label12.TabIndex = 2
+        Me.Label12.Text = "Password FE"
+        Me.Label12.AutoSize = False
         Me.GroupBox4.Controls.Add(Me.PasswordProgramma)
         Me.GroupBox4.Controls.Add(Me.Label13)
         Me.Label13.Location = New System.Drawing.Point(8, 99)
@@ -1506,13 +1550,13 @@ Partial Class F_Configurazioni
         Me.PermessiCalendarioAppuntamenti.Size = New System.Drawing.Size(245, 20)
         Me.PermessiCalendarioAppuntamenti.TabIndex = 145
         Me.PermessiCalendarioAppuntamenti.Text = "Calendario appuntamenti"
-        Me.GroupBox1.Controls.Add(Me.Label87)
-        Me.Label87.Location = New System.Drawing.Point(8, 236)
+        Me.Label87.Location = New System.Drawing.Point(8, 129)
         Me.Label87.Name = "Label87"
-        Me.Label87.Size = New System.Drawing.Size(250, 15)
-        Me.Label87.TabIndex = 146
-        Me.Label87.Text = ""
-        Me.Label87.AutoSize = True
+        Me.Label87.Visible = True
+        Me.Label87.Size = New System.Drawing.Size(200, 15)
+        Me.Label87.TabIndex = 0
+        Me.Label87.Text = "Percorso immagine"
+        Me.Label87.AutoSize = False
         Me.GroupBox1.Controls.Add(Me.PermessiAnalisi)
         Me.PermessiAnalisi.Location = New System.Drawing.Point(258, 236)
         Me.PermessiAnalisi.Name = "PermessiAnalisi"
@@ -1579,13 +1623,13 @@ Partial Class F_Configurazioni
         Me.RispostaRecuperoPassword.Name = "RispostaRecuperoPassword"
         Me.RispostaRecuperoPassword.Size = New System.Drawing.Size(309, 23)
         Me.RispostaRecuperoPassword.TabIndex = 157
-        Me.GroupBox24.Controls.Add(Me.Label15)
-        Me.Label15.Location = New System.Drawing.Point(8, 49)
+        Me.Label15.Location = New System.Drawing.Point(8, 23)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(250, 15)
-        Me.Label15.TabIndex = 158
-        Me.Label15.Text = ""
-        Me.Label15.AutoSize = True
+        Me.Label15.Visible = True
+        Me.Label15.Size = New System.Drawing.Size(200, 15)
+        Me.Label15.TabIndex = 0
+        Me.Label15.Text = "Percorso archivio in uso"
+        Me.Label15.AutoSize = False
         Me.GroupBox24.Controls.Add(Me.DomandaRecuperoPassword)
         Me.GroupBox24.Controls.Add(Me.Label25)
         Me.Label25.Location = New System.Drawing.Point(8, 70)
@@ -2576,13 +2620,13 @@ Partial Class F_Configurazioni
         Me.GroupBox14.TabIndex = 317
         Me.GroupBox14.TabStop = False
         Me.GroupBox14.Text = "Ritenuta d'acconto"
-        Me.TabPage2.Controls.Add(Me.Label32)
-        Me.Label32.Location = New System.Drawing.Point(542, 8)
+        Me.Label32.Location = New System.Drawing.Point(8, 79)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(10, 15)
-        Me.Label32.TabIndex = 318
-        Me.Label32.Text = ""
-        Me.Label32.AutoSize = True
+        Me.Label32.Visible = True
+        Me.Label32.Size = New System.Drawing.Size(200, 15)
+        Me.Label32.TabIndex = 2
+        Me.Label32.Text = "Comando"
+        Me.Label32.AutoSize = False
         Me.TabPage2.Controls.Add(Me.Label76)
         Me.Label76.Location = New System.Drawing.Point(542, 8)
         Me.Label76.Name = "Label76"
