@@ -1834,7 +1834,8 @@ Partial Class F_Configurazioni
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(245, 20)
         Me.CheckBox1.TabIndex = 191
-        Me.CheckBox1.Text = "Check box1"
+        Me.CheckBox1.Text = ""
+        Me.CheckBox1.Visible = False
         Me.GroupBox17.Controls.Add(Me.ClientDiPostaPredefinito)
         Me.GroupBox17.Controls.Add(Me.Label43)
         Me.Label43.Location = New System.Drawing.Point(8, 143)
@@ -1968,10 +1969,10 @@ Partial Class F_Configurazioni
         Me.GroupBox18.TabStop = False
         Me.GroupBox18.Text = "Ragione sociale in stampa"
         Me.TabPage1.Controls.Add(Me.GroupBox15)
-        Me.GroupBox15.Controls.Add(Me.LineaIntestazione)
-        Me.LineaIntestazione.Location = New System.Drawing.Point(8, 20)
+        Me.GroupBox21.Controls.Add(Me.LineaIntestazione)
+        Me.LineaIntestazione.Location = New System.Drawing.Point(234, 67)
         Me.LineaIntestazione.Name = "LineaIntestazione"
-        Me.LineaIntestazione.Size = New System.Drawing.Size(514, 2)
+        Me.LineaIntestazione.Size = New System.Drawing.Size(280, 2)
         Me.LineaIntestazione.TabIndex = 213
         Me.LineaIntestazione.BackColor = System.Drawing.Color.WhiteSmoke
         Me.GroupBox15.Controls.Add(Me.RigheGrassetto)
@@ -2008,8 +2009,8 @@ Partial Class F_Configurazioni
         Me.RigheInCorsivo.Size = New System.Drawing.Size(245, 20)
         Me.RigheInCorsivo.TabIndex = 219
         Me.RigheInCorsivo.Text = "Righe in corsivo"
-        Me.GroupBox15.Controls.Add(Me.EsempioRighe)
-        Me.EsempioRighe.Location = New System.Drawing.Point(258, 110)
+        Me.GroupBox21.Controls.Add(Me.EsempioRighe)
+        Me.EsempioRighe.Location = New System.Drawing.Point(231, 76)
         Me.EsempioRighe.Name = "EsempioRighe"
         Me.EsempioRighe.Size = New System.Drawing.Size(250, 15)
         Me.EsempioRighe.TabIndex = 220
@@ -2058,14 +2059,15 @@ Partial Class F_Configurazioni
         Me.PictureBox2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.PictureBox2.TabStop = False
+        Me.PictureBox2.Visible = False
         Me.GroupBox21.Location = New System.Drawing.Point(6, 439)
         Me.GroupBox21.Name = "GroupBox21"
-        Me.GroupBox21.Size = New System.Drawing.Size(530, 134)
+        Me.GroupBox21.Size = New System.Drawing.Size(530, 205)
         Me.GroupBox21.TabIndex = 227
         Me.GroupBox21.TabStop = False
         Me.GroupBox21.Text = "Esempio"
-        Me.TabPage1.Controls.Add(Me.EsempioRagioneSociale)
-        Me.EsempioRagioneSociale.Location = New System.Drawing.Point(6, 579)
+        Me.GroupBox21.Controls.Add(Me.EsempioRagioneSociale)
+        Me.EsempioRagioneSociale.Location = New System.Drawing.Point(231, 33)
         Me.EsempioRagioneSociale.Name = "EsempioRagioneSociale"
         Me.EsempioRagioneSociale.Size = New System.Drawing.Size(10, 15)
         Me.EsempioRagioneSociale.TabIndex = 228
@@ -2088,8 +2090,8 @@ Partial Class F_Configurazioni
         Me.IT.Name = "IT"
         Me.IT.Size = New System.Drawing.Size(245, 20)
         Me.IT.TabIndex = 231
-        Me.IT.Text = "It"
-        Me.GroupBox25.Location = New System.Drawing.Point(6, 579)
+        Me.IT.Text = "Prefisso IT nella partita IVA"
+        Me.GroupBox25.Location = New System.Drawing.Point(6, 650)
         Me.GroupBox25.Name = "GroupBox25"
         Me.GroupBox25.Size = New System.Drawing.Size(530, 81)
         Me.GroupBox25.TabIndex = 232
@@ -2101,19 +2103,19 @@ Partial Class F_Configurazioni
         Me.NomeCodiceIdentificativoArticoloIMEI.Name = "NomeCodiceIdentificativoArticoloIMEI"
         Me.NomeCodiceIdentificativoArticoloIMEI.Size = New System.Drawing.Size(245, 20)
         Me.NomeCodiceIdentificativoArticoloIMEI.TabIndex = 233
-        Me.NomeCodiceIdentificativoArticoloIMEI.Text = "Nome codice identificativo articolo IMEI"
+        Me.NomeCodiceIdentificativoArticoloIMEI.Text = "IMEI"
         Me.GroupBox26.Controls.Add(Me.NomeCodiceIdentificativoArticoloMatricola)
         Me.NomeCodiceIdentificativoArticoloMatricola.Location = New System.Drawing.Point(258, 20)
         Me.NomeCodiceIdentificativoArticoloMatricola.Name = "NomeCodiceIdentificativoArticoloMatricola"
         Me.NomeCodiceIdentificativoArticoloMatricola.Size = New System.Drawing.Size(245, 20)
         Me.NomeCodiceIdentificativoArticoloMatricola.TabIndex = 234
-        Me.NomeCodiceIdentificativoArticoloMatricola.Text = "Nome codice identificativo articolo matricola"
+        Me.NomeCodiceIdentificativoArticoloMatricola.Text = "Matricola"
         Me.GroupBox26.Controls.Add(Me.NomeCodiceIdentificativoArticoloSeriale)
         Me.NomeCodiceIdentificativoArticoloSeriale.Location = New System.Drawing.Point(8, 44)
         Me.NomeCodiceIdentificativoArticoloSeriale.Name = "NomeCodiceIdentificativoArticoloSeriale"
         Me.NomeCodiceIdentificativoArticoloSeriale.Size = New System.Drawing.Size(245, 20)
         Me.NomeCodiceIdentificativoArticoloSeriale.TabIndex = 235
-        Me.NomeCodiceIdentificativoArticoloSeriale.Text = "Nome codice identificativo articolo seriale"
+        Me.NomeCodiceIdentificativoArticoloSeriale.Text = "Seriale"
         Me.GroupBox26.Location = New System.Drawing.Point(542, 588)
         Me.GroupBox26.Name = "GroupBox26"
         Me.GroupBox26.Size = New System.Drawing.Size(530, 76)
@@ -2172,13 +2174,13 @@ Partial Class F_Configurazioni
         Me.PredefinitoVendita1.Name = "PredefinitoVendita1"
         Me.PredefinitoVendita1.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita1.TabIndex = 245
-        Me.PredefinitoVendita1.Text = "Predefinito vendita1"
+        Me.PredefinitoVendita1.Text = "Predefinito listino 1"
         Me.Panel7.Controls.Add(Me.PredefinitoVendita1Ivato)
         Me.PredefinitoVendita1Ivato.Location = New System.Drawing.Point(249, 2)
         Me.PredefinitoVendita1Ivato.Name = "PredefinitoVendita1Ivato"
         Me.PredefinitoVendita1Ivato.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita1Ivato.TabIndex = 246
-        Me.PredefinitoVendita1Ivato.Text = "Predefinito vendita1 ivato"
+        Me.PredefinitoVendita1Ivato.Text = "Predefinito listino 1 ivato"
         Me.GroupBox28.Controls.Add(Me.Panel8)
         Me.Panel8.Location = New System.Drawing.Point(8, 80)
         Me.Panel8.Name = "Panel8"
@@ -2201,13 +2203,13 @@ Partial Class F_Configurazioni
         Me.PredefinitoVendita2.Name = "PredefinitoVendita2"
         Me.PredefinitoVendita2.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita2.TabIndex = 250
-        Me.PredefinitoVendita2.Text = "Predefinito vendita2"
+        Me.PredefinitoVendita2.Text = "Predefinito listino 2"
         Me.Panel8.Controls.Add(Me.PredefinitoVendita2Ivato)
         Me.PredefinitoVendita2Ivato.Location = New System.Drawing.Point(249, 2)
         Me.PredefinitoVendita2Ivato.Name = "PredefinitoVendita2Ivato"
         Me.PredefinitoVendita2Ivato.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita2Ivato.TabIndex = 251
-        Me.PredefinitoVendita2Ivato.Text = "Predefinito vendita2 ivato"
+        Me.PredefinitoVendita2Ivato.Text = "Predefinito listino 2 ivato"
         Me.GroupBox28.Controls.Add(Me.Panel9)
         Me.Panel9.Location = New System.Drawing.Point(8, 110)
         Me.Panel9.Name = "Panel9"
@@ -2230,13 +2232,13 @@ Partial Class F_Configurazioni
         Me.PredefinitoVendita3.Name = "PredefinitoVendita3"
         Me.PredefinitoVendita3.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita3.TabIndex = 255
-        Me.PredefinitoVendita3.Text = "Predefinito vendita3"
+        Me.PredefinitoVendita3.Text = "Predefinito listino 3"
         Me.Panel9.Controls.Add(Me.PredefinitoVendita3Ivato)
         Me.PredefinitoVendita3Ivato.Location = New System.Drawing.Point(249, 2)
         Me.PredefinitoVendita3Ivato.Name = "PredefinitoVendita3Ivato"
         Me.PredefinitoVendita3Ivato.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita3Ivato.TabIndex = 256
-        Me.PredefinitoVendita3Ivato.Text = "Predefinito vendita3 ivato"
+        Me.PredefinitoVendita3Ivato.Text = "Predefinito listino 3 ivato"
         Me.GroupBox28.Controls.Add(Me.Panel10)
         Me.Panel10.Location = New System.Drawing.Point(8, 140)
         Me.Panel10.Name = "Panel10"
@@ -2259,13 +2261,13 @@ Partial Class F_Configurazioni
         Me.PredefinitoVendita4.Name = "PredefinitoVendita4"
         Me.PredefinitoVendita4.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita4.TabIndex = 260
-        Me.PredefinitoVendita4.Text = "Predefinito vendita4"
+        Me.PredefinitoVendita4.Text = "Predefinito listino 4"
         Me.Panel10.Controls.Add(Me.PredefinitoVendita4Ivato)
         Me.PredefinitoVendita4Ivato.Location = New System.Drawing.Point(249, 2)
         Me.PredefinitoVendita4Ivato.Name = "PredefinitoVendita4Ivato"
         Me.PredefinitoVendita4Ivato.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita4Ivato.TabIndex = 261
-        Me.PredefinitoVendita4Ivato.Text = "Predefinito vendita4 ivato"
+        Me.PredefinitoVendita4Ivato.Text = "Predefinito listino 4 ivato"
         Me.GroupBox28.Controls.Add(Me.Panel11)
         Me.Panel11.Location = New System.Drawing.Point(8, 170)
         Me.Panel11.Name = "Panel11"
@@ -2288,13 +2290,13 @@ Partial Class F_Configurazioni
         Me.PredefinitoVendita5.Name = "PredefinitoVendita5"
         Me.PredefinitoVendita5.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita5.TabIndex = 265
-        Me.PredefinitoVendita5.Text = "Predefinito vendita5"
+        Me.PredefinitoVendita5.Text = "Predefinito listino 5"
         Me.Panel11.Controls.Add(Me.PredefinitoVendita5Ivato)
         Me.PredefinitoVendita5Ivato.Location = New System.Drawing.Point(249, 2)
         Me.PredefinitoVendita5Ivato.Name = "PredefinitoVendita5Ivato"
         Me.PredefinitoVendita5Ivato.Size = New System.Drawing.Size(200, 22)
         Me.PredefinitoVendita5Ivato.TabIndex = 266
-        Me.PredefinitoVendita5Ivato.Text = "Predefinito vendita5 ivato"
+        Me.PredefinitoVendita5Ivato.Text = "Predefinito listino 5 ivato"
         Me.Panel11.Controls.Add(Me.Label51)
         Me.Label51.Location = New System.Drawing.Point(454, 4)
         Me.Label51.Name = "Label51"
@@ -2370,7 +2372,7 @@ Partial Class F_Configurazioni
         Me.Label58.TabIndex = 277
         Me.Label58.Text = ""
         Me.Label58.AutoSize = True
-        Me.GroupBox28.Location = New System.Drawing.Point(6, 666)
+        Me.GroupBox28.Location = New System.Drawing.Point(6, 737)
         Me.GroupBox28.Name = "GroupBox28"
         Me.GroupBox28.Size = New System.Drawing.Size(530, 284)
         Me.GroupBox28.TabIndex = 278
@@ -2488,39 +2490,46 @@ Partial Class F_Configurazioni
         Me.TabPage6.Controls.Add(Me.VisualizzaImmagineFinePaginaInDocumenti)
         Me.VisualizzaImmagineFinePaginaInDocumenti.Location = New System.Drawing.Point(6, 8)
         Me.VisualizzaImmagineFinePaginaInDocumenti.Name = "VisualizzaImmagineFinePaginaInDocumenti"
-        Me.VisualizzaImmagineFinePaginaInDocumenti.Size = New System.Drawing.Size(200, 23)
+        Me.VisualizzaImmagineFinePaginaInDocumenti.Size = New System.Drawing.Size(400, 23)
         Me.VisualizzaImmagineFinePaginaInDocumenti.TabIndex = 296
+        Me.VisualizzaImmagineFinePaginaInDocumenti.Text = "Visualizza immagine fine pagina nei documenti"
         Me.TabPage6.Controls.Add(Me.Label41)
-        Me.Label41.Location = New System.Drawing.Point(542, 8)
+        Me.Label41.Location = New System.Drawing.Point(412, 8)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(10, 15)
         Me.Label41.TabIndex = 297
         Me.Label41.Text = ""
         Me.Label41.AutoSize = True
         Me.TabPage6.Controls.Add(Me.PercorsoImmagineFinePagina)
-        Me.PercorsoImmagineFinePagina.Location = New System.Drawing.Point(542, 8)
+        Me.PercorsoImmagineFinePagina.Location = New System.Drawing.Point(338, 38)
         Me.PercorsoImmagineFinePagina.Name = "PercorsoImmagineFinePagina"
-        Me.PercorsoImmagineFinePagina.Size = New System.Drawing.Size(200, 23)
+        Me.PercorsoImmagineFinePagina.Size = New System.Drawing.Size(170, 23)
         Me.PercorsoImmagineFinePagina.TabIndex = 298
         Me.TabPage6.Controls.Add(Me.ImmagineFinePaginaDocumenti)
-        Me.ImmagineFinePaginaDocumenti.Location = New System.Drawing.Point(6, 37)
+        Me.ImmagineFinePaginaDocumenti.Location = New System.Drawing.Point(6, 67)
         Me.ImmagineFinePaginaDocumenti.Name = "ImmagineFinePaginaDocumenti"
-        Me.ImmagineFinePaginaDocumenti.Size = New System.Drawing.Size(200, 23)
+        Me.ImmagineFinePaginaDocumenti.Size = New System.Drawing.Size(502, 120)
         Me.ImmagineFinePaginaDocumenti.TabIndex = 299
+        Me.ImmagineFinePaginaDocumenti.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ImmagineFinePaginaDocumenti.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.TabPage6.Controls.Add(Me.CancellaImmagineFinePagina)
-        Me.CancellaImmagineFinePagina.Location = New System.Drawing.Point(542, 37)
+        Me.CancellaImmagineFinePagina.Location = New System.Drawing.Point(172, 37)
         Me.CancellaImmagineFinePagina.Name = "CancellaImmagineFinePagina"
-        Me.CancellaImmagineFinePagina.Size = New System.Drawing.Size(200, 23)
+        Me.CancellaImmagineFinePagina.Size = New System.Drawing.Size(160, 24)
         Me.CancellaImmagineFinePagina.TabIndex = 300
+        Me.CancellaImmagineFinePagina.Text = "Cancella immagine"
+        Me.CancellaImmagineFinePagina.UseVisualStyleBackColor = True
         Me.TabPage6.Controls.Add(Me.SelezionaImmagineFinePagina)
-        Me.SelezionaImmagineFinePagina.Location = New System.Drawing.Point(6, 66)
+        Me.SelezionaImmagineFinePagina.Location = New System.Drawing.Point(6, 37)
         Me.SelezionaImmagineFinePagina.Name = "SelezionaImmagineFinePagina"
-        Me.SelezionaImmagineFinePagina.Size = New System.Drawing.Size(200, 23)
+        Me.SelezionaImmagineFinePagina.Size = New System.Drawing.Size(160, 24)
         Me.SelezionaImmagineFinePagina.TabIndex = 301
+        Me.SelezionaImmagineFinePagina.Text = "Seleziona immagine"
+        Me.SelezionaImmagineFinePagina.UseVisualStyleBackColor = True
         Me.TabPage6.Controls.Add(Me.CopriImmagine)
-        Me.CopriImmagine.Location = New System.Drawing.Point(542, 66)
+        Me.CopriImmagine.Location = New System.Drawing.Point(6, 67)
         Me.CopriImmagine.Name = "CopriImmagine"
-        Me.CopriImmagine.Size = New System.Drawing.Size(200, 23)
+        Me.CopriImmagine.Size = New System.Drawing.Size(502, 120)
         Me.CopriImmagine.TabIndex = 302
         Me.TabControl3.Controls.Add(Me.TabPage7)
         '
@@ -2543,27 +2552,33 @@ Partial Class F_Configurazioni
         Me.TabPage7.Controls.Add(Me.SelezionaImmagineFinePaginaA5)
         Me.SelezionaImmagineFinePaginaA5.Location = New System.Drawing.Point(6, 8)
         Me.SelezionaImmagineFinePaginaA5.Name = "SelezionaImmagineFinePaginaA5"
-        Me.SelezionaImmagineFinePaginaA5.Size = New System.Drawing.Size(200, 23)
+        Me.SelezionaImmagineFinePaginaA5.Size = New System.Drawing.Size(160, 24)
         Me.SelezionaImmagineFinePaginaA5.TabIndex = 305
+        Me.SelezionaImmagineFinePaginaA5.Text = "Seleziona immagine"
+        Me.SelezionaImmagineFinePaginaA5.UseVisualStyleBackColor = True
         Me.TabPage7.Controls.Add(Me.PercorsoImmagineFinePaginaA5)
-        Me.PercorsoImmagineFinePaginaA5.Location = New System.Drawing.Point(542, 8)
+        Me.PercorsoImmagineFinePaginaA5.Location = New System.Drawing.Point(338, 9)
         Me.PercorsoImmagineFinePaginaA5.Name = "PercorsoImmagineFinePaginaA5"
-        Me.PercorsoImmagineFinePaginaA5.Size = New System.Drawing.Size(200, 23)
+        Me.PercorsoImmagineFinePaginaA5.Size = New System.Drawing.Size(170, 23)
         Me.PercorsoImmagineFinePaginaA5.TabIndex = 306
         Me.TabPage7.Controls.Add(Me.CancellaImmagineFinePaginaA5)
-        Me.CancellaImmagineFinePaginaA5.Location = New System.Drawing.Point(6, 37)
+        Me.CancellaImmagineFinePaginaA5.Location = New System.Drawing.Point(172, 8)
         Me.CancellaImmagineFinePaginaA5.Name = "CancellaImmagineFinePaginaA5"
-        Me.CancellaImmagineFinePaginaA5.Size = New System.Drawing.Size(200, 23)
+        Me.CancellaImmagineFinePaginaA5.Size = New System.Drawing.Size(160, 24)
         Me.CancellaImmagineFinePaginaA5.TabIndex = 307
+        Me.CancellaImmagineFinePaginaA5.Text = "Cancella immagine"
+        Me.CancellaImmagineFinePaginaA5.UseVisualStyleBackColor = True
         Me.TabPage7.Controls.Add(Me.ImmagineFinePaginaDocumentiA5)
-        Me.ImmagineFinePaginaDocumentiA5.Location = New System.Drawing.Point(542, 37)
+        Me.ImmagineFinePaginaDocumentiA5.Location = New System.Drawing.Point(6, 38)
         Me.ImmagineFinePaginaDocumentiA5.Name = "ImmagineFinePaginaDocumentiA5"
-        Me.ImmagineFinePaginaDocumentiA5.Size = New System.Drawing.Size(200, 23)
+        Me.ImmagineFinePaginaDocumentiA5.Size = New System.Drawing.Size(502, 149)
         Me.ImmagineFinePaginaDocumentiA5.TabIndex = 308
+        Me.ImmagineFinePaginaDocumentiA5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.ImmagineFinePaginaDocumentiA5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.TabPage7.Controls.Add(Me.CopriImmagineA5)
-        Me.CopriImmagineA5.Location = New System.Drawing.Point(6, 66)
+        Me.CopriImmagineA5.Location = New System.Drawing.Point(6, 38)
         Me.CopriImmagineA5.Name = "CopriImmagineA5"
-        Me.CopriImmagineA5.Size = New System.Drawing.Size(200, 23)
+        Me.CopriImmagineA5.Size = New System.Drawing.Size(502, 149)
         Me.CopriImmagineA5.TabIndex = 309
         Me.TabControl1.Controls.Add(Me.TabPage5)
         '
@@ -2801,49 +2816,49 @@ Partial Class F_Configurazioni
         Me.TabPage4.Text = "Enasarco"
         Me.TabPage4.UseVisualStyleBackColor = True
         Me.TabPage4.Controls.Add(Me.GroupBox42)
-        Me.GroupBox42.Controls.Add(Me.PercentualeCalcoloEnasarcoProposto)
-        Me.PercentualeCalcoloEnasarcoProposto.Location = New System.Drawing.Point(213, 20)
-        Me.PercentualeCalcoloEnasarcoProposto.Name = "PercentualeCalcoloEnasarcoProposto"
-        Me.PercentualeCalcoloEnasarcoProposto.Size = New System.Drawing.Size(309, 23)
-        Me.PercentualeCalcoloEnasarcoProposto.TabIndex = 346
-        Me.GroupBox42.Controls.Add(Me.EnasarcoProposto)
-        Me.EnasarcoProposto.Location = New System.Drawing.Point(213, 49)
-        Me.EnasarcoProposto.Name = "EnasarcoProposto"
-        Me.EnasarcoProposto.Size = New System.Drawing.Size(309, 23)
-        Me.EnasarcoProposto.TabIndex = 347
         Me.GroupBox42.Controls.Add(Me.AbilitaGestioneEnasarco)
-        Me.AbilitaGestioneEnasarco.Location = New System.Drawing.Point(8, 78)
+        Me.AbilitaGestioneEnasarco.Location = New System.Drawing.Point(8, 20)
         Me.AbilitaGestioneEnasarco.Name = "AbilitaGestioneEnasarco"
         Me.AbilitaGestioneEnasarco.Size = New System.Drawing.Size(245, 20)
         Me.AbilitaGestioneEnasarco.TabIndex = 348
         Me.AbilitaGestioneEnasarco.Text = "Abilita gestione enasarco"
-        Me.GroupBox42.Controls.Add(Me.MassimaleEnasarco)
-        Me.MassimaleEnasarco.Location = New System.Drawing.Point(213, 102)
-        Me.MassimaleEnasarco.Name = "MassimaleEnasarco"
-        Me.MassimaleEnasarco.Size = New System.Drawing.Size(309, 23)
-        Me.MassimaleEnasarco.TabIndex = 349
         Me.GroupBox42.Location = New System.Drawing.Point(6, 8)
         Me.GroupBox42.Name = "GroupBox42"
-        Me.GroupBox42.Size = New System.Drawing.Size(530, 139)
+        Me.GroupBox42.Size = New System.Drawing.Size(530, 50)
         Me.GroupBox42.TabIndex = 350
         Me.GroupBox42.TabStop = False
         Me.GroupBox42.Text = "Enasarco"
         Me.TabPage4.Controls.Add(Me.GroupBoxEnasarco)
-        Me.GroupBoxEnasarco.Controls.Add(Me.AnnoEnasarco)
         Me.GroupBoxEnasarco.Controls.Add(Me.Label95)
-        Me.Label95.Location = New System.Drawing.Point(8, 23)
+        Me.Label95.Location = New System.Drawing.Point(8, 20)
         Me.Label95.Name = "Label95"
-        Me.Label95.Size = New System.Drawing.Size(200, 15)
-        Me.Label95.TabIndex = 351
-        Me.Label95.Text = "Anno enasarco"
-        Me.AnnoEnasarco.Location = New System.Drawing.Point(213, 20)
+        Me.Label95.Size = New System.Drawing.Size(514, 15)
+        Me.Label95.TabIndex = 345
+        Me.Label95.Text = "Anno, percentuale, su % dell'imponibile e massimale"
+        Me.GroupBoxEnasarco.Controls.Add(Me.AnnoEnasarco)
+        Me.AnnoEnasarco.Location = New System.Drawing.Point(8, 40)
         Me.AnnoEnasarco.Name = "AnnoEnasarco"
-        Me.AnnoEnasarco.Size = New System.Drawing.Size(309, 23)
-        Me.AnnoEnasarco.TabIndex = 352
+        Me.AnnoEnasarco.Size = New System.Drawing.Size(115, 23)
+        Me.AnnoEnasarco.TabIndex = 346
+        Me.GroupBoxEnasarco.Controls.Add(Me.EnasarcoProposto)
+        Me.EnasarcoProposto.Location = New System.Drawing.Point(123, 40)
+        Me.EnasarcoProposto.Name = "EnasarcoProposto"
+        Me.EnasarcoProposto.Size = New System.Drawing.Size(115, 23)
+        Me.EnasarcoProposto.TabIndex = 347
+        Me.GroupBoxEnasarco.Controls.Add(Me.PercentualeCalcoloEnasarcoProposto)
+        Me.PercentualeCalcoloEnasarcoProposto.Location = New System.Drawing.Point(238, 40)
+        Me.PercentualeCalcoloEnasarcoProposto.Name = "PercentualeCalcoloEnasarcoProposto"
+        Me.PercentualeCalcoloEnasarcoProposto.Size = New System.Drawing.Size(115, 23)
+        Me.PercentualeCalcoloEnasarcoProposto.TabIndex = 348
+        Me.GroupBoxEnasarco.Controls.Add(Me.MassimaleEnasarco)
+        Me.MassimaleEnasarco.Location = New System.Drawing.Point(353, 40)
+        Me.MassimaleEnasarco.Name = "MassimaleEnasarco"
+        Me.MassimaleEnasarco.Size = New System.Drawing.Size(115, 23)
+        Me.MassimaleEnasarco.TabIndex = 349
         Me.GroupBoxEnasarco.Controls.Add(Me.GrigliaEnasarco)
-        Me.GrigliaEnasarco.Location = New System.Drawing.Point(8, 49)
+        Me.GrigliaEnasarco.Location = New System.Drawing.Point(8, 64)
         Me.GrigliaEnasarco.Name = "GrigliaEnasarco"
-        Me.GrigliaEnasarco.Size = New System.Drawing.Size(514, 200)
+        Me.GrigliaEnasarco.Size = New System.Drawing.Size(514, 185)
         Me.GrigliaEnasarco.TabIndex = 353
         Me.GrigliaEnasarco.AllowUserToAddRows = False
         Me.GrigliaEnasarco.AllowUserToDeleteRows = False
@@ -2870,6 +2885,7 @@ Partial Class F_Configurazioni
         Me.Button2.Size = New System.Drawing.Size(160, 24)
         Me.Button2.TabIndex = 356
         Me.Button2.Text = ""
+        Me.Button2.Visible = False
         Me.Button2.UseVisualStyleBackColor = True
         Me.GroupBoxEnasarco.Controls.Add(Me.IndiceEnasarco)
         Me.GroupBoxEnasarco.Controls.Add(Me.Label84)

@@ -104,6 +104,7 @@ Public Class AdminArchiveTests
     ''' S6: Opzioni, Configurazioni. The company header, the price decimals and the withholding
     ''' rate are saved to TabellaConfigurazioni row 1 and shown again when the form is reopened;
     ''' with a logo the save also restarts the main window's image loader and goes on to the end.
+    ''' Every tab is readable, and the Enasarco table lists a year typed in the boxes over its columns.
     ''' </summary>
     <Fact>
     Public Sub ConfigurazioniSalvateERilette()
@@ -141,7 +142,49 @@ Public Class AdminArchiveTests
         Assert.Equal("Bologna", Configurazioni.Comune.Text)
         Assert.Equal("3", Configurazioni.DecimaliPrezzo.Text)
         Assert.Equal(20.0, ConvertiInNumero(Configurazioni.RitenutaAccontoProposta.Text))
+
+        ' Each tab shows its buttons and tick boxes with a caption and no text over another.
+        Dim Difetti As New List(Of String)
+        For Each Pagina As TabPage In Configurazioni.TabControl1.TabPages
+            Configurazioni.TabControl1.SelectedTab = Pagina
+            Configurazioni.CaricaEsempiFont()
+            For Each Interne In Pagina.Controls.OfType(Of TabControl)()
+                For Each Interna As TabPage In Interne.TabPages
+                    Interne.SelectedTab = Interna
+                    ControllaDisposizione(Interna, Difetti)
+                Next
+            Next
+            ControllaDisposizione(Pagina, Difetti)
+        Next
+        Assert.Empty(Difetti)
+        ' A year of the Enasarco table, typed in the boxes over the grid's columns, is listed there.
+        Configurazioni.TabControl1.SelectedTab = Configurazioni.TabPage5
+        Configurazioni.TabControl2.SelectedTab = Configurazioni.TabPage4
+        Configurazioni.AbilitaGestioneEnasarco.Checked = True
+        Configurazioni.ResetCampiEnasarco.PerformClick()
+        Configurazioni.AnnoEnasarco.Text = "2024"
+        Configurazioni.EnasarcoProposto.Text = "8,5"
+        Configurazioni.PercentualeCalcoloEnasarcoProposto.Text = "50"
+        Configurazioni.MassimaleEnasarco.Text = "40000"
+        Configurazioni.InserisciEnasarco.PerformClick()
+        Dim Griglia = Configurazioni.GrigliaEnasarco
+        Assert.Equal(8.5, CDbl(Leggi("SELECT EnasarcoProposto FROM TabellaMassimaliEnasarco WHERE AnnoEnasarco = ?", 2024)))
+        Assert.Contains("8,5", Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(Riga) CStr(Riga.Cells("EnasarcoProposto").FormattedValue)))
+        Assert.InRange(Griglia.Left + Griglia.GetColumnDisplayRectangle(Griglia.Columns("MassimaleEnasarco").Index, False).X - Configurazioni.MassimaleEnasarco.Left, -3, 3)
         Configurazioni.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The buttons and tick boxes shown in a frame with no caption or their control's name
+    ''' (Button2), and the controls shown over one another.
+    ''' </summary>
+    Private Shared Sub ControllaDisposizione(Contenitore As Control, Difetti As List(Of String))
+        Dim Visti = Contenitore.Controls.Cast(Of Control)().Where(Function(c) c.Visible AndAlso Not TypeOf c Is PictureBox AndAlso Not (TypeOf c Is Label AndAlso c.Text = "")).ToList()
+        For Each Controllo In Visti
+            If TypeOf Controllo Is ButtonBase AndAlso (Controllo.Text = "" OrElse (Char.IsDigit(Controllo.Name.Last()) AndAlso Controllo.Text.Replace(" ", "").ToLower() = Controllo.Name.ToLower())) Then Difetti.Add(Controllo.Name)
+            Difetti.AddRange(From Altro In Visti Where String.CompareOrdinal(Controllo.Name, Altro.Name) < 0 AndAlso Controllo.Bounds.IntersectsWith(Altro.Bounds) Select Controllo.Name & " / " & Altro.Name)
+            ControllaDisposizione(Controllo, Difetti)
+        Next
     End Sub
 
     ''' <summary>
