@@ -452,6 +452,7 @@ Partial Public Class F_SchedaAutomezzo
 
         GrigliaBollo.DataSource = Nothing
         GrigliaBollo.RowCount = 1
+        GrigliaBollo.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaBollo.ColumnCount = 0
         GrigliaBollo.AutoGenerateColumns = False
 

@@ -6,7 +6,8 @@ Public Class ServiceTests
     ''' <summary>
     ''' V5: two company vehicles, one with its insurance already expired and one no longer active.
     ''' The vehicle list shows the active one only, the expired deadline in red; with "Solo attivi"
-    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance.
+    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance
+    ''' and, on its Bollo tab, a road tax paid.
     ''' </summary>
     <Fact>
     Public Sub ElencoAutomezziConScadenze()
@@ -39,10 +40,15 @@ Public Class ServiceTests
             Scheda.TipoManutenzione.Text = "Ordinaria"
             Scheda.Data.Text = "10/03/2024"
             Scheda.Inserisci.PerformClick()
+            Scheda.TabControl1.SelectedIndex = 1
+            Scheda.ImportoBollo.Text = "300"
+            Scheda.DataBollo.Text = "01/03/2024"
+            Scheda.InserisciBollo.PerformClick()
         Finally
             g_Attivato = False
         End Try
         Assert.Equal("Ordinaria", CStr(Scheda.Griglia.Rows(0).Cells("TipoManutenzione").Value))
+        Assert.Equal(1, Scheda.GrigliaBollo.RowCount)
         Scheda.Nuovo.PerformClick()
         Assert.Equal("", Scheda.Targa.Text)
         Assert.Equal(0, Scheda.Griglia.RowCount)
