@@ -984,6 +984,7 @@ Public Class F_InterventiProgrammati
         ' Disposing the default instance first makes ShowDialog open a fresh form each time.
         F_ProgrammazioneInterventi.Dispose()
         F_ProgrammazioneInterventi.ShowDialog()
+        F_InterventiProgrammati_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         F_ProgrammazioneInterventi.WindowState = FormWindowState.Normal
 
         Me.Cursor = System.Windows.Forms.Cursors.Default

@@ -706,6 +706,7 @@ Public Class F_ProgrammazioneInterventi
         ' Activated fires when the dialog closes.
         g_RiferimentoCombo = "F_ProgrammazioneInterventi_DescrizioneInterventoProgrammato" : AggiornaComboDescrizioneInterventoProgrammato = True
         F_DatiCombo.ShowDialog()
+        F_ProgrammazioneInterventi_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         g_RiferimentoCombo = ""
     End Sub
 

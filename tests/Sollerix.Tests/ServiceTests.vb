@@ -242,31 +242,46 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V3: a yearly maintenance programme for a customer, made in F_ProgrammazioneInterventi (the
-    ''' form the Programmazioni button opens) for next month; "Aggiorna interventi" creates its
-    ''' visit to be booked, listed in F_InterventiProgrammati, whose Stampa prints it.
+    ''' V3: a yearly maintenance programme for a customer, made for next month in the dialog that
+    ''' the Programmazioni button opens, its visit's description first added to the list through
+    ''' the « button there (F_DatiCombo); once the dialog closes the list of F_InterventiProgrammati
+    ''' shows the visit to be booked, and its Stampa prints it.
     ''' </summary>
     <Fact>
     Public Sub InterventoProgrammatoCreatoEStampato()
         AccountingTests.NuovoArchivio()
         Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Indirizzo, Cap, Comune, Provincia, Attiva) VALUES ('C01', 'Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 1)")
-        ' The visits' descriptions list, as its Configura dialog (F_DatiCombo) saves it.
-        Leggi("INSERT INTO TabellaDatiCombo (RiferimentoCombo, NumeroRiga, Descrizione) VALUES ('F_ProgrammazioneInterventi_DescrizioneInterventoProgrammato', 1, 'Manutenzione caldaia')")
         Dim Mese As Date = Today.AddMonths(1)
 
+        ' The two dialogs filled as they open, the steps in the programme's dialog posted so that
+        ' the timer goes on watching for the list's dialog they open.
+        Dim Dialoghi As New Timer With {.Interval = 200}
+        AddHandler Dialoghi.Tick, Sub()
+                                      Dim Elenco = Application.OpenForms.OfType(Of F_DatiCombo)().FirstOrDefault(Function(F) F.Visible)
+                                      If Elenco IsNot Nothing Then
+                                          Elenco.Griglia.Rows.Add("Manutenzione caldaia")
+                                          Elenco.Salva.PerformClick()
+                                      End If
+                                      Dim Programmazione = Application.OpenForms.OfType(Of F_ProgrammazioneInterventi)().FirstOrDefault(Function(F) F.Visible AndAlso F.Tag Is Nothing)
+                                      If Programmazione Is Nothing Then Exit Sub
+                                      Programmazione.Tag = "compilata"
+                                      Programmazione.BeginInvoke(Sub()
+                                                                     Programmazione.CodiceAnagrafica.Text = "C01"
+                                                                     Programmazione.CaricaDatiAnagrafica("Codice")
+                                                                     Programmazione.ConfiguraDescrizioneInterventoProgrammato.PerformClick()
+                                                                     Programmazione.Mese.Text = StrConv(MonthName(Mese.Month), VbStrConv.ProperCase)
+                                                                     Programmazione.DescrizioneInterventoProgrammato.Text = "Manutenzione caldaia"
+                                                                     Programmazione.Cadenza.Text = "Annuale"
+                                                                     Programmazione.SalvaProgrammazione.PerformClick()
+                                                                     Programmazione.Close()
+                                                                 End Sub)
+                                  End Sub
         Dim Interventi = Sollerix.My.MyProject.Forms.F_InterventiProgrammati
-        Dim Programmazione = Sollerix.My.MyProject.Forms.F_ProgrammazioneInterventi
         Using Risposte As New RispostaAutomatica()
             Interventi.Show()
-            Programmazione.Show()
-            Programmazione.CodiceAnagrafica.Text = "C01"
-            Programmazione.CaricaDatiAnagrafica("Codice")
-            Programmazione.Mese.Text = StrConv(MonthName(Mese.Month), VbStrConv.ProperCase)
-            Programmazione.DescrizioneInterventoProgrammato.Text = "Manutenzione caldaia"
-            Programmazione.Cadenza.Text = "Annuale"
-            Programmazione.SalvaProgrammazione.PerformClick()
-            Programmazione.Close()
-            Interventi.AggiornaSituazioneInterventi.PerformClick()
+            Dialoghi.Start()
+            Interventi.Programmazioni.PerformClick()
+            Dialoghi.Dispose()
             Assert.Equal(1, Interventi.GrigliaInterventi.RowCount)
             Interventi.Stampa.PerformClick()
             Dim Fine As Date = Now.AddSeconds(10)
