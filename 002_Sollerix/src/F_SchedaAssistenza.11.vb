@@ -634,9 +634,10 @@ Partial Public Class F_SchedaAssistenza
         ' "F_SchedaAssistenza_Stati_A1". It must be set before ShowDialog, since the dialog opens
         ' modally below.
         g_RiferimentoCombo = "F_SchedaAssistenza_Stati_" & CodiceSchedaAssistenza.Text
-        ' The flag is set on every opening and is left True after the dialog closes.
+        ' The flag is set on every opening; the Activated routine run below reloads the list.
         AggiornaComboStati = True
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         ' The key is cleared only after the modal dialog returns, so it holds this ticket's value
         ' only while the dialog is open.
         g_RiferimentoCombo = ""

@@ -224,6 +224,7 @@ Partial Public Class F_SchedaAssistenza
         AggiornaStatiAvanzamento = True
 
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
 
         ' Cleared after the dialog closes so later combo dialogs do not reuse this key.
         g_RiferimentoCombo = ""

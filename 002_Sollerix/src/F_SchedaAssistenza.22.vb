@@ -259,6 +259,7 @@ Partial Public Class F_SchedaAssistenza
         g_RiferimentoCombo = Me.Name & "_Incaricati"
         AggiornaComboIncaricati = True
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         g_RiferimentoCombo = ""
     End Sub
 

@@ -745,6 +745,7 @@ Partial Public Class F_SchedaAssistenza
         g_RiferimentoCombo = "F_SchedaAssistenza" & "_" & "DescrizioneArticolo"
         AggiornaComboDescrizioneArticolo = True
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         g_RiferimentoCombo = ""
 
     End Sub
@@ -759,6 +760,7 @@ Partial Public Class F_SchedaAssistenza
         g_RiferimentoCombo = "F_SchedaAssistenza" & "_" & "MarcaArticolo"
         AggiornaComboMarcaArticolo = True
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         g_RiferimentoCombo = ""
 
     End Sub
@@ -773,6 +775,7 @@ Partial Public Class F_SchedaAssistenza
         g_RiferimentoCombo = "F_SchedaAssistenza" & "_" & "ModelloArticolo"
         AggiornaComboModelloArticolo = True
         F_DatiCombo.ShowDialog()
+        F_SchedaAssistenza_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         g_RiferimentoCombo = ""
 
     End Sub

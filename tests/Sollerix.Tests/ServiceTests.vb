@@ -58,9 +58,10 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V1: a new repair ticket, opened as the main window's menu opens it, with a customer and two
-    ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
-    ''' two unloading stock movements, and the items' stock drops by the quantities.
+    ''' V1: a new repair ticket, opened as the main window's menu opens it, with a customer, a
+    ''' technician first added to the list through the « button (F_DatiCombo) and two item lines
+    ''' typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and two
+    ''' unloading stock movements, and the items' stock drops by the quantities.
     ''' </summary>
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
@@ -81,6 +82,17 @@ Public Class ServiceTests
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
             Scheda.DescrizioneArticolo.Text = "Notebook"
+            Dim Elenco As New Timer With {.Interval = 200}
+            AddHandler Elenco.Tick, Sub()
+                                        Dim Dialogo = Application.OpenForms.OfType(Of F_DatiCombo)().FirstOrDefault(Function(F) F.Visible)
+                                        If Dialogo Is Nothing Then Exit Sub
+                                        Dialogo.Griglia.Rows.Add("Luca")
+                                        Dialogo.Salva.PerformClick()
+                                    End Sub
+            Elenco.Start()
+            Scheda.ConfiguraIncaricati.PerformClick()
+            Elenco.Dispose()
+            Scheda.Incaricato.SelectedIndex = Scheda.Incaricato.FindStringExact("Luca")
             ' Each code and quantity typed in its cell, as a user does: leaving the code cell fills
             ' the line from the item (on the grid's blank new row Mono ends the edit before the typed
             ' code reaches the row, so the line is added first).
@@ -102,7 +114,7 @@ Public Class ServiceTests
         End Using
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
-        Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP'"))
+        Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP' and Incaricato = 'Luca'"))
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRigheSchedaAssistenza")))
         For Each Articolo In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
             Assert.Equal(IndiceScheda, CLng(Leggi("Select IndiceSchedaAssistenza FROM TabellaRigheSchedaAssistenza WHERE Codice = ?", Articolo(0))))
