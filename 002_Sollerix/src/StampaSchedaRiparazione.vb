@@ -8,7 +8,8 @@ Public Class StampaSchedaRiparazione
     Inherits DataDynamics.ActiveReports.ActiveReport
 
     Protected WithEvents PageHeader1 As DataDynamics.ActiveReports.PageHeader
-    Protected WithEvents ReportHeader1 As DataDynamics.ActiveReports.ReportHeader
+    ' The ticket's data under the letterhead and title: a report header would print above the page header.
+    Protected WithEvents GroupHeaderScheda As DataDynamics.ActiveReports.GroupHeader
     Protected WithEvents GroupHeader1 As DataDynamics.ActiveReports.GroupHeader
     Protected WithEvents Detail1 As DataDynamics.ActiveReports.Detail
     Protected WithEvents ReportFooter1 As DataDynamics.ActiveReports.ReportFooter
@@ -40,15 +41,15 @@ Public Class StampaSchedaRiparazione
 
     Private Sub InitializeComponent()
         Me.PageHeader1 = New DataDynamics.ActiveReports.PageHeader
-        Me.ReportHeader1 = New DataDynamics.ActiveReports.ReportHeader
+        Me.GroupHeaderScheda = New DataDynamics.ActiveReports.GroupHeader
         Me.GroupHeader1 = New DataDynamics.ActiveReports.GroupHeader
         Me.Detail1 = New DataDynamics.ActiveReports.Detail
         Me.ReportFooter1 = New DataDynamics.ActiveReports.ReportFooter
         Me.PageFooter1 = New DataDynamics.ActiveReports.PageFooter
         Me.PageHeader1.Name = "PageHeader1"
         Me.PageHeader1.Height = 1.0!
-        Me.ReportHeader1.Name = "ReportHeader1"
-        Me.ReportHeader1.Height = 1.5!
+        Me.GroupHeaderScheda.Name = "GroupHeaderScheda"
+        Me.GroupHeaderScheda.Height = 1.5!
         Me.GroupHeader1.Name = "GroupHeader1"
         Me.GroupHeader1.Height = 0.3!
         Me.Detail1.Name = "Detail1"
@@ -66,7 +67,7 @@ Public Class StampaSchedaRiparazione
         Me.DatiScheda = CampoStampa("DatiScheda", "", 0, 0, 3.5!, "font-size: 9pt")
         Me.DatiCliente = CampoStampa("DatiCliente", "", 3.8!, 0, 3.47!, "font-size: 9pt")
         Me.DatiArticolo = CampoStampa("DatiArticolo", "", 0, 0.8!, 7.27!, "font-size: 9pt")
-        Me.ReportHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.DatiScheda, Me.DatiCliente, Me.DatiArticolo})
+        Me.GroupHeaderScheda.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.DatiScheda, Me.DatiCliente, Me.DatiArticolo})
 
         Me.GroupHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {EtichettaStampa("LabelCodice", "Codice", 0, 0.08!, 1.0!), EtichettaStampa("LabelDescrizione", "Descrizione", 1.0!, 0.08!, 3.5!), _
             EtichettaStampa("LabelQta", "Q.tà", 4.5!, 0.08!, 0.7!, "font-size: 8pt; font-weight: bold; text-align: right"), EtichettaStampa("LabelPrezzo", "Prezzo", 5.2!, 0.08!, 1.0!, "font-size: 8pt; font-weight: bold; text-align: right"), _
@@ -98,7 +99,7 @@ Public Class StampaSchedaRiparazione
         Me.PageSettings.Margins.Bottom = 0.4!
         Me.PrintWidth = 7.27!
         Me.Sections.Add(Me.PageHeader1)
-        Me.Sections.Add(Me.ReportHeader1)
+        Me.Sections.Add(Me.GroupHeaderScheda)
         Me.Sections.Add(Me.GroupHeader1)
         Me.Sections.Add(Me.Detail1)
         Me.Sections.Add(Me.ReportFooter1)

@@ -61,7 +61,8 @@ Public Class ServiceTests
     ''' V1: a new repair ticket, opened as the main window's menu opens it, with a customer, a
     ''' technician first added to the list through the « button (F_DatiCombo) and two item lines
     ''' typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and two
-    ''' unloading stock movements, and the items' stock drops by the quantities.
+    ''' unloading stock movements, and the items' stock drops by the quantities. Its repair sheet
+    ''' prints the title above the ticket's data.
     ''' </summary>
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
@@ -111,7 +112,13 @@ Public Class ServiceTests
             ' Not publishing its status (the archive's default), the save withdraws it from the
             ' vendor's repairs catalogue without a word.
             Assert.Empty(Risposte.Testi)
+            Scheda.StampaSchedaRiparazione.PerformClick()
         End Using
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Riparazione.pdf")
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.InRange(Testo.IndexOf("Scheda riparazione - Riparazione"), 0, Testo.IndexOf("Articolo: Notebook"))
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
         Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP' and Incaricato = 'Luca'"))
