@@ -28,7 +28,7 @@ Partial Public Class F_SchedaAssistenza
     End Sub
 
 
-    Private Sub CodiceSchedaAssistenza_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodiceSchedaAssistenza.TextChanged
+    Private Sub CodiceSchedaAssistenza_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CodiceSchedaAssistenza.TextChanged, CodiceSchedaAssistenza.SelectedIndexChanged ' Mono raises no TextChanged when the text set picks an item
         ' Codes other than INT and RIP leave the title as it was.
         Select Case CodiceSchedaAssistenza.Text
             Case "INT"

@@ -58,11 +58,11 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V1: a new repair ticket, opened as the main window's menu opens it, with a customer, a
-    ''' technician first added to the list through the « button (F_DatiCombo) and two item lines
-    ''' typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and two
-    ''' unloading stock movements, and the items' stock drops by the quantities. Its repair sheet
-    ''' prints the title above the ticket's data.
+    ''' V1: a new repair ticket (so titled), opened as the main window's menu opens it, with a
+    ''' customer, a technician first added to the list through the « button (F_DatiCombo) and two
+    ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
+    ''' two unloading stock movements, and the items' stock drops by the quantities. Its repair
+    ''' sheet prints the title above the ticket's data.
     ''' </summary>
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
@@ -80,6 +80,7 @@ Public Class ServiceTests
             Scheda.Show()
             Scheda.TipoSchedaAssistenza.Text = "Riparazione"
             Application.DoEvents()
+            Assert.Equal("» scheda riparazione ...", Scheda.LabelMenuTitolo.Text)
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
             Scheda.DescrizioneArticolo.Text = "Notebook"
