@@ -182,7 +182,7 @@ Partial Public Class F_ElencoInterventiRiparazioni
     ''' The layout follows the code text. Any value other than INT or RIP leaves the current layout
     ''' unchanged.
     ''' </summary>
-    Private Sub CodiceSchedaAssistenza_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceSchedaAssistenza.TextChanged
+    Private Sub CodiceSchedaAssistenza_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceSchedaAssistenza.TextChanged, CodiceSchedaAssistenza.SelectedIndexChanged ' Mono raises no TextChanged when the text set picks an item
 
         Select Case CodiceSchedaAssistenza.Text
 

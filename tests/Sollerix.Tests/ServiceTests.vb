@@ -226,8 +226,9 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V2: two repair tickets, one invoiced; the ticket history lists both, with "Solo non
-    ''' fatturati" only the other, and its Stampa prints the listed one through the preview.
+    ''' V2: two repair tickets, one invoiced; the ticket history, switched to repairs (so titled, without
+    ''' the destination filters), lists both, with "Solo non fatturati" only the other, and its Stampa prints the
+    ''' listed one through the preview.
     ''' </summary>
     <Fact>
     Public Sub StoricoRiparazioniFiltratoEStampato()
@@ -242,6 +243,8 @@ Public Class ServiceTests
             Elenco.Show()
             Elenco.TipoSchedaAssistenza.Text = "Riparazione"
             Assert.Equal(2, Elenco.Griglia.RowCount)
+            Assert.Equal("» elenco riparazioni ...", Elenco.LabelMenuTitolo.Text)
+            Assert.False(Elenco.GroupBoxDestinazione.Visible)
             ' The option's click refreshes the list.
             Elenco.SoloNonFatturati.Checked = True
             Elenco.AggiornaGriglia()
