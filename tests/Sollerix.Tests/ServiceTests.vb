@@ -6,7 +6,8 @@ Public Class ServiceTests
     ''' <summary>
     ''' V5: two company vehicles, one with its insurance already expired and one no longer active.
     ''' The vehicle list shows the active one only, the expired deadline in red; with "Solo attivi"
-    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance.
+    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance
+    ''' and, on its Bollo tab, a road tax paid.
     ''' </summary>
     <Fact>
     Public Sub ElencoAutomezziConScadenze()
@@ -39,10 +40,15 @@ Public Class ServiceTests
             Scheda.TipoManutenzione.Text = "Ordinaria"
             Scheda.Data.Text = "10/03/2024"
             Scheda.Inserisci.PerformClick()
+            Scheda.TabControl1.SelectedIndex = 1
+            Scheda.ImportoBollo.Text = "300"
+            Scheda.DataBollo.Text = "01/03/2024"
+            Scheda.InserisciBollo.PerformClick()
         Finally
             g_Attivato = False
         End Try
         Assert.Equal("Ordinaria", CStr(Scheda.Griglia.Rows(0).Cells("TipoManutenzione").Value))
+        Assert.Equal(1, Scheda.GrigliaBollo.RowCount)
         Scheda.Nuovo.PerformClick()
         Assert.Equal("", Scheda.Targa.Text)
         Assert.Equal(0, Scheda.Griglia.RowCount)
@@ -52,9 +58,11 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V1: a new repair ticket, opened as the main window's menu opens it, with a customer and two
+    ''' V1: a new repair ticket (so titled), opened as the main window's menu opens it, with a
+    ''' customer, a technician first added to the list through the « button (F_DatiCombo) and two
     ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
-    ''' two unloading stock movements, and the items' stock drops by the quantities.
+    ''' two unloading stock movements, and the items' stock drops by the quantities. Its repair
+    ''' sheet prints the title above the ticket's data.
     ''' </summary>
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
@@ -72,9 +80,21 @@ Public Class ServiceTests
             Scheda.Show()
             Scheda.TipoSchedaAssistenza.Text = "Riparazione"
             Application.DoEvents()
+            Assert.Equal("» scheda riparazione ...", Scheda.LabelMenuTitolo.Text)
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
             Scheda.DescrizioneArticolo.Text = "Notebook"
+            Dim Elenco As New Timer With {.Interval = 200}
+            AddHandler Elenco.Tick, Sub()
+                                        Dim Dialogo = Application.OpenForms.OfType(Of F_DatiCombo)().FirstOrDefault(Function(F) F.Visible)
+                                        If Dialogo Is Nothing Then Exit Sub
+                                        Dialogo.Griglia.Rows.Add("Luca")
+                                        Dialogo.Salva.PerformClick()
+                                    End Sub
+            Elenco.Start()
+            Scheda.ConfiguraIncaricati.PerformClick()
+            Elenco.Dispose()
+            Scheda.Incaricato.SelectedIndex = Scheda.Incaricato.FindStringExact("Luca")
             ' Each code and quantity typed in its cell, as a user does: leaving the code cell fills
             ' the line from the item (on the grid's blank new row Mono ends the edit before the typed
             ' code reaches the row, so the line is added first).
@@ -93,10 +113,16 @@ Public Class ServiceTests
             ' Not publishing its status (the archive's default), the save withdraws it from the
             ' vendor's repairs catalogue without a word.
             Assert.Empty(Risposte.Testi)
+            Scheda.StampaSchedaRiparazione.PerformClick()
         End Using
+        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Riparazione.pdf")
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Close()
+        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Assert.InRange(Testo.IndexOf("Scheda riparazione - Riparazione"), 0, Testo.IndexOf("Articolo: Notebook"))
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
-        Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP'"))
+        Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP' and Incaricato = 'Luca'"))
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRigheSchedaAssistenza")))
         For Each Articolo In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
             Assert.Equal(IndiceScheda, CLng(Leggi("Select IndiceSchedaAssistenza FROM TabellaRigheSchedaAssistenza WHERE Codice = ?", Articolo(0))))
@@ -200,8 +226,9 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V2: two repair tickets, one invoiced; the ticket history lists both, with "Solo non
-    ''' fatturati" only the other, and its Stampa prints the listed one through the preview.
+    ''' V2: two repair tickets, one invoiced; the ticket history, switched to repairs (so titled, without
+    ''' the destination filters), lists both, with "Solo non fatturati" only the other, and its Stampa prints the
+    ''' listed one through the preview.
     ''' </summary>
     <Fact>
     Public Sub StoricoRiparazioniFiltratoEStampato()
@@ -216,6 +243,8 @@ Public Class ServiceTests
             Elenco.Show()
             Elenco.TipoSchedaAssistenza.Text = "Riparazione"
             Assert.Equal(2, Elenco.Griglia.RowCount)
+            Assert.Equal("» elenco riparazioni ...", Elenco.LabelMenuTitolo.Text)
+            Assert.False(Elenco.GroupBoxDestinazione.Visible)
             ' The option's click refreshes the list.
             Elenco.SoloNonFatturati.Checked = True
             Elenco.AggiornaGriglia()
@@ -236,31 +265,46 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' V3: a yearly maintenance programme for a customer, made in F_ProgrammazioneInterventi (the
-    ''' form the Programmazioni button opens) for next month; "Aggiorna interventi" creates its
-    ''' visit to be booked, listed in F_InterventiProgrammati, whose Stampa prints it.
+    ''' V3: a yearly maintenance programme for a customer, made for next month in the dialog that
+    ''' the Programmazioni button opens, its visit's description first added to the list through
+    ''' the « button there (F_DatiCombo); once the dialog closes the list of F_InterventiProgrammati
+    ''' shows the visit to be booked, and its Stampa prints it.
     ''' </summary>
     <Fact>
     Public Sub InterventoProgrammatoCreatoEStampato()
         AccountingTests.NuovoArchivio()
         Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Indirizzo, Cap, Comune, Provincia, Attiva) VALUES ('C01', 'Rossi Mario', 'Via Roma 1', '00100', 'Roma', 'RM', 1)")
-        ' The visits' descriptions list, as its Configura dialog (F_DatiCombo) saves it.
-        Leggi("INSERT INTO TabellaDatiCombo (RiferimentoCombo, NumeroRiga, Descrizione) VALUES ('F_ProgrammazioneInterventi_DescrizioneInterventoProgrammato', 1, 'Manutenzione caldaia')")
         Dim Mese As Date = Today.AddMonths(1)
 
+        ' The two dialogs filled as they open, the steps in the programme's dialog posted so that
+        ' the timer goes on watching for the list's dialog they open.
+        Dim Dialoghi As New Timer With {.Interval = 200}
+        AddHandler Dialoghi.Tick, Sub()
+                                      Dim Elenco = Application.OpenForms.OfType(Of F_DatiCombo)().FirstOrDefault(Function(F) F.Visible)
+                                      If Elenco IsNot Nothing Then
+                                          Elenco.Griglia.Rows.Add("Manutenzione caldaia")
+                                          Elenco.Salva.PerformClick()
+                                      End If
+                                      Dim Programmazione = Application.OpenForms.OfType(Of F_ProgrammazioneInterventi)().FirstOrDefault(Function(F) F.Visible AndAlso F.Tag Is Nothing)
+                                      If Programmazione Is Nothing Then Exit Sub
+                                      Programmazione.Tag = "compilata"
+                                      Programmazione.BeginInvoke(Sub()
+                                                                     Programmazione.CodiceAnagrafica.Text = "C01"
+                                                                     Programmazione.CaricaDatiAnagrafica("Codice")
+                                                                     Programmazione.ConfiguraDescrizioneInterventoProgrammato.PerformClick()
+                                                                     Programmazione.Mese.Text = StrConv(MonthName(Mese.Month), VbStrConv.ProperCase)
+                                                                     Programmazione.DescrizioneInterventoProgrammato.Text = "Manutenzione caldaia"
+                                                                     Programmazione.Cadenza.Text = "Annuale"
+                                                                     Programmazione.SalvaProgrammazione.PerformClick()
+                                                                     Programmazione.Close()
+                                                                 End Sub)
+                                  End Sub
         Dim Interventi = Sollerix.My.MyProject.Forms.F_InterventiProgrammati
-        Dim Programmazione = Sollerix.My.MyProject.Forms.F_ProgrammazioneInterventi
         Using Risposte As New RispostaAutomatica()
             Interventi.Show()
-            Programmazione.Show()
-            Programmazione.CodiceAnagrafica.Text = "C01"
-            Programmazione.CaricaDatiAnagrafica("Codice")
-            Programmazione.Mese.Text = StrConv(MonthName(Mese.Month), VbStrConv.ProperCase)
-            Programmazione.DescrizioneInterventoProgrammato.Text = "Manutenzione caldaia"
-            Programmazione.Cadenza.Text = "Annuale"
-            Programmazione.SalvaProgrammazione.PerformClick()
-            Programmazione.Close()
-            Interventi.AggiornaSituazioneInterventi.PerformClick()
+            Dialoghi.Start()
+            Interventi.Programmazioni.PerformClick()
+            Dialoghi.Dispose()
             Assert.Equal(1, Interventi.GrigliaInterventi.RowCount)
             Interventi.Stampa.PerformClick()
             Dim Fine As Date = Now.AddSeconds(10)
