@@ -726,7 +726,6 @@ Partial Public Class F_Documenti
         Me.StampaDocumento.Text = "Stampa"
         Me.VisualizzaAnteprima.Name = "VisualizzaAnteprima"
         Me.VisualizzaAnteprima.Text = "Anteprima"
-        Me.VisualizzaAnteprima.CheckOnClick = True
         Me.Esporta.Name = "Esporta"
         Me.Esporta.Text = "Esporta"
         Me.StampaPdf.Name = "StampaPdf"

@@ -232,6 +232,12 @@ Public Class DocumentsTests
         Dim F = FatturaCompilata()
         Dim Indice As Integer = SalvaConCliente(F)
 
+        ' Stampa > Anteprima, clicked as the mouse clicks it (MouseUp, then Click): the preview
+        ' shows inside the editor.
+        GetType(ToolStripItem).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.VisualizzaAnteprima, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        F.VisualizzaAnteprima.PerformClick()
+        Assert.True(F.Viewer1.Visible)
+
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.StampaDocumento.PerformClick()
             Assert.Empty(Risposte.Titoli)
