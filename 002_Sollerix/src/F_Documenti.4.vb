@@ -104,6 +104,9 @@ Partial Public Class F_Documenti
             ' follow are set with it already lowered.
             NonAggiornareAnagrafica = True
             RagioneSociale.Text = VarDataReader.Item("RagioneSociale")
+            ' Mono raises no TextChanged when the name is the item the list still holds selected
+            ' from before Nuovo: the hint over the name is hidden here.
+            If RagioneSociale.Text <> "" Then LabelRagioneSociale.Visible = False
             NonAggiornareAnagrafica = False
             Indirizzo.Text = VarDataReader.Item("Indirizzo")
 

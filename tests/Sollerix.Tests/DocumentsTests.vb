@@ -119,6 +119,18 @@ Public Class DocumentsTests
         Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl'")))
 
+        ' The editor opened again, Indietro to the saved invoice, Nuovo and Indietro again: its
+        ' customer's name is not under the empty box's hint.
+        F.Close()
+        g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
+        F = Sollerix.My.MyProject.Forms.F_Documenti
+        F.Show()
+        F.Indietro.PerformClick()
+        F.NuovoDocumento.PerformClick()
+        F.Indietro.PerformClick()
+        Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
+        Assert.False(F.LabelRagioneSociale.Visible)
+
         ' A one-line document: after Nuovo the grid holds only its empty row, and the line typed
         ' there (the item of the previous document's first line) is saved with its movement.
         F.NuovoDocumento.PerformClick()
