@@ -2703,8 +2703,8 @@ Partial Public Class F_Documenti
         'GroupBoxAggiornaAnagrafica
         '
         Me.GroupBoxAggiornaAnagrafica.Name = "GroupBoxAggiornaAnagrafica"
-        Me.GroupBoxAggiornaAnagrafica.Location = New System.Drawing.Point(168, 0)
-        Me.GroupBoxAggiornaAnagrafica.Size = New System.Drawing.Size(122, 25)
+        Me.GroupBoxAggiornaAnagrafica.Location = New System.Drawing.Point(122, 0)
+        Me.GroupBoxAggiornaAnagrafica.Size = New System.Drawing.Size(168, 25)
         Me.GroupBoxAggiornaAnagrafica.Text = ""
         Me.GroupBoxAggiornaAnagrafica.Visible = False
         Me.GroupBox4.Controls.Add(Me.GroupBoxAggiornaAnagrafica)
@@ -2713,7 +2713,7 @@ Partial Public Class F_Documenti
         '
         Me.AggiornaAnagraficaNo.Name = "AggiornaAnagraficaNo"
         Me.AggiornaAnagraficaNo.Location = New System.Drawing.Point(3, 6)
-        Me.AggiornaAnagraficaNo.Size = New System.Drawing.Size(58, 17)
+        Me.AggiornaAnagraficaNo.Size = New System.Drawing.Size(80, 17)
         Me.AggiornaAnagraficaNo.Text = "Non agg."
         Me.GroupBoxAggiornaAnagrafica.Controls.Add(Me.AggiornaAnagraficaNo)
         '
@@ -2721,7 +2721,7 @@ Partial Public Class F_Documenti
         '
         Me.AggiornaAnagraficaSi.Name = "AggiornaAnagraficaSi"
         Me.AggiornaAnagraficaSi.Location = New System.Drawing.Point(0, 0)
-        Me.AggiornaAnagraficaSi.Size = New System.Drawing.Size(60, 17)
+        Me.AggiornaAnagraficaSi.Size = New System.Drawing.Size(80, 17)
         Me.AggiornaAnagraficaSi.Text = "Aggiorna"
         Me.GroupBoxAggiornaAnagrafica.Controls.Add(Me.AggiornaAnagraficaSi)
         '

@@ -120,7 +120,8 @@ Public Class DocumentsTests
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl'")))
 
         ' The editor opened again, Indietro to the saved invoice, Nuovo and Indietro again: its
-        ' customer's name is not under the empty box's hint.
+        ' customer's name is not under the empty box's hint, and the choice of updating the
+        ' customer shows its whole captions.
         F.Close()
         g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
         F = Sollerix.My.MyProject.Forms.F_Documenti
@@ -130,6 +131,9 @@ Public Class DocumentsTests
         F.Indietro.PerformClick()
         Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
         Assert.False(F.LabelRagioneSociale.Visible)
+        For Each Opzione In {F.AggiornaAnagraficaNo, F.AggiornaAnagraficaSi}
+            Assert.True(TextRenderer.MeasureText(Opzione.Text, Opzione.Font).Width + 16 <= Opzione.Width, Opzione.Text)
+        Next
 
         ' A one-line document: after Nuovo the grid holds only its empty row, and the line typed
         ' there (the item of the previous document's first line) is saved with its movement.
