@@ -634,6 +634,7 @@ errore:
         GrigliaScadenze.RowCount = 0
         GrigliaRiferimenti.RowCount = 0
         GrigliaAltriDati.RowCount = 0
+        AggiornaGrigliaTotali()
         If ModelloX.Checked Then
             PulisciVRigheOFT()
             PulisciCampiRigheOFT()

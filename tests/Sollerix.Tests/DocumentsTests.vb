@@ -134,9 +134,13 @@ Public Class DocumentsTests
         For Each Opzione In {F.AggiornaAnagraficaNo, F.AggiornaAnagraficaSi}
             Assert.True(TextRenderer.MeasureText(Opzione.Text, Opzione.Font).Width + 16 <= Opzione.Width, Opzione.Text)
         Next
+        ' Another type picked in the editor: a new document, whose totals are not the invoice's.
+        F.CodiceDocumento.SelectedIndex = F.CodiceDocumento.Items.IndexOf("DDT")
+        Assert.Equal("", F.GrigliaTotaliImporti(1, 2).FormattedValue)
 
         ' A one-line document: after Nuovo the grid holds only its empty row, and the line typed
         ' there (the item of the previous document's first line) is saved with its movement.
+        F.CodiceDocumento.SelectedIndex = F.CodiceDocumento.Items.IndexOf(CodiceFattura())
         F.NuovoDocumento.PerformClick()
         Assert.Equal(1, F.Righe.RowCount)
         ScriviRiga(F, "ART22", 1)
