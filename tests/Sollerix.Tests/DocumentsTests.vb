@@ -119,8 +119,28 @@ Public Class DocumentsTests
         Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl'")))
 
+        ' The editor opened again, Indietro to the saved invoice, Nuovo and Indietro again: its
+        ' customer's name is not under the empty box's hint, and the choice of updating the
+        ' customer shows its whole captions.
+        F.Close()
+        g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
+        F = Sollerix.My.MyProject.Forms.F_Documenti
+        F.Show()
+        F.Indietro.PerformClick()
+        F.NuovoDocumento.PerformClick()
+        F.Indietro.PerformClick()
+        Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
+        Assert.False(F.LabelRagioneSociale.Visible)
+        For Each Opzione In {F.AggiornaAnagraficaNo, F.AggiornaAnagraficaSi}
+            Assert.True(TextRenderer.MeasureText(Opzione.Text, Opzione.Font).Width + 16 <= Opzione.Width, Opzione.Text)
+        Next
+        ' Another type picked in the editor: a new document, whose totals are not the invoice's.
+        F.CodiceDocumento.SelectedIndex = F.CodiceDocumento.Items.IndexOf("DDT")
+        Assert.Equal("", F.GrigliaTotaliImporti(1, 2).FormattedValue)
+
         ' A one-line document: after Nuovo the grid holds only its empty row, and the line typed
         ' there (the item of the previous document's first line) is saved with its movement.
+        F.CodiceDocumento.SelectedIndex = F.CodiceDocumento.Items.IndexOf(CodiceFattura())
         F.NuovoDocumento.PerformClick()
         Assert.Equal(1, F.Righe.RowCount)
         ScriviRiga(F, "ART22", 1)
@@ -231,6 +251,12 @@ Public Class DocumentsTests
     Public Sub FatturaInAnteprimaEPdf()
         Dim F = FatturaCompilata()
         Dim Indice As Integer = SalvaConCliente(F)
+
+        ' Stampa > Anteprima, clicked as the mouse clicks it (MouseUp, then Click): the preview
+        ' shows inside the editor.
+        GetType(ToolStripItem).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.VisualizzaAnteprima, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        F.VisualizzaAnteprima.PerformClick()
+        Assert.True(F.Viewer1.Visible)
 
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.StampaDocumento.PerformClick()
