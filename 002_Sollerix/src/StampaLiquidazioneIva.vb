@@ -215,7 +215,7 @@ Public Class StampaLiquidazioneIva
         AccontoGiaVersato.Text = F_RegistroIva.AccontoGiaVersato.Text
         SaldoPrecedenteADebito.Text = F_RegistroIva.SaldoPrecedenteADebito.Text
         SaldoPrecedenteACredito.Text = F_RegistroIva.SaldoPrecedenteACredito.Text
-        LabelIvaDaVersare.Text = F_RegistroIva.GroupBoxCalcoli.Text
+        LabelIvaDaVersare.Text = F_RegistroIva.LabelCalcoli.Text
         IvaDaVersareADebito.Text = F_RegistroIva.IvaDaVersareADebito.Text
         IvaDaVersareACredito.Text = F_RegistroIva.IvaDaVersareACredito.Text
         ' The form shows "..." when there is no amount, and it prints as an empty box.

@@ -57,7 +57,8 @@ Public Class AccountingTests
     ''' A2: two sales invoices of today (100 at 22% and 50 at 10%) written as the document editor
     ''' writes them, with their VAT lines and their movements in the VAT settlement (the program's
     ''' InserisciMovimentoLiquidazioneIva). The yearly VAT register lists both and shows 27,00 of
-    ''' VAT due; its sales register print goes to the preview with both invoices' VAT lines.
+    ''' VAT due; its sales register print goes to the preview with both invoices' VAT lines, and the
+    ''' settlement print names its 27,00 as the VAT to pay.
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaVenditeTotaliEStampa()
@@ -89,11 +90,16 @@ Public Class AccountingTests
             Assert.Equal("27,00 €", Registro.IvaDaVersareADebito.Text)
             Pagina.Start()
             Registro.RegistroIvaVenditeToolStripMenuItem.PerformClick()
-            Pagina.Stop()
             Assert.Equal("StampaRegistroIva", g_ReportStampa)
             Assert.True(Anteprima.Visible)
             Anteprima.EsportaInPDF(Pdf)
             Anteprima.Close()
+            ' The settlement print says what its balance is: the VAT to pay.
+            Registro.LiquidazioneIvaToolStripMenuItem.PerformClick()
+            Pagina.Stop()
+            Dim Liquidazione As String = TestoStampato("LiquidazioneIva")
+            Assert.Contains("Tot. iva da versare:", Liquidazione)
+            Assert.Contains("27,00", Liquidazione)
             Registro.Close()
         End Using
         ConnessioneDB.Close()
