@@ -335,6 +335,7 @@ Partial Public Class F_Analisi
                 Griglia.Columns(4).Visible = False
                 Griglia.Columns(5).Visible = False
         End Select
+        Griglia.PerformLayout() ' Mono: the Mese fill column is sized again only on a layout
 
     End Sub
 

@@ -221,6 +221,7 @@ Partial Public Class F_ProvvigioniAgenti
         ' Indice and IndiceDocumento stay bound but hidden.
         Me.Griglia.Columns(0).Visible = False
         Me.Griglia.Columns(2).Visible = False
+        Griglia.PerformLayout() ' Mono: the fill column is sized again only on a layout
         ' The upper bound 7 must match the number of inserted columns.
         For I As Integer = 0 To 7
             Me.Griglia.Columns(I).SortMode = DataGridViewColumnSortMode.NotSortable

@@ -367,6 +367,7 @@ Partial Public Class F_Scadenzario
         Griglia.Columns.Item(18).Visible = False
         Griglia.Columns.Item(19).Visible = False
         Griglia.Columns.Item(20).Visible = False
+        Griglia.PerformLayout() ' Mono: the Ragione Sociale fill column is sized again only on a layout
         Griglia.Columns.Item(15).SortMode = DataGridViewColumnSortMode.NotSortable
         Griglia.Columns.Item(16).SortMode = DataGridViewColumnSortMode.NotSortable
 

@@ -426,6 +426,7 @@ Partial Public Class F_StatisticheNEW
         End Try
 
         GrigliaUscita.Columns(0).Visible = False
+        GrigliaUscita.PerformLayout() ' Mono: the Ragione Sociale fill column is sized again only on a layout
 
         Dim iColIndex As Integer
         For iColIndex = 0 To GrigliaUscita.ColumnCount - 1
@@ -553,6 +554,7 @@ Partial Public Class F_StatisticheNEW
         End Try
 
         If NascondiPrima And Griglia.ColumnCount > 0 Then Griglia.Columns(0).Visible = False
+        Griglia.PerformLayout() ' Mono: the fill column is sized again only on a layout
         Griglia.Visible = True
         Griglia.ClearSelection()
     End Sub
@@ -631,6 +633,7 @@ Partial Public Class F_StatisticheNEW
             {"TotaleDocumentoTMP", "Totale", g_FormatoValuta, "100"}, {"TotaleRitenutaTMP", "Ritenuta", g_FormatoValuta, "60"}}
         RiempiGrigliaStatistiche(GrigliaIngresso, Sql, Comando, Colonne, True)
         If Not EsistenzaDocumentiConRitenutaTMP And GrigliaIngresso.ColumnCount > 9 Then GrigliaIngresso.Columns(9).Visible = False
+        GrigliaIngresso.PerformLayout() ' Mono: the Ragione Sociale fill column is sized again only on a layout
 
         CalcolaTotaliDocumentiIngresso()
         TotaleRecordIngresso.Visible = True

@@ -8,6 +8,11 @@ Public Class AccountingTests
         Archivio.Nuovo(PrimaDellAccesso)
     End Sub
 
+    ''' <summary>The width of a grid's visible columns (and row headers): what it shows without scrolling sideways.</summary>
+    Friend Shared Function LarghezzaColonne(Griglia As DataGridView) As Integer
+        Return Griglia.Columns.Cast(Of DataGridViewColumn)().Where(Function(C) C.Visible).Sum(Function(C) C.Width) + If(Griglia.RowHeadersVisible, Griglia.RowHeadersWidth, 0)
+    End Function
+
     ''' <summary>
     ''' A3: two open customer due dates are settled at once in F_SaldaPiuScadenze, opened from the
     ''' schedule; each becomes Saldata with its payment row, the cash book (A1, which starts the day
@@ -33,6 +38,8 @@ Public Class AccountingTests
         Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
         Scadenzario.Show()
         Assert.Equal(3, Scadenzario.Griglia.RowCount)
+        ' The customer's column fills the room the hidden columns leave.
+        Assert.InRange(LarghezzaColonne(Scadenzario.Griglia), Scadenzario.Griglia.ClientSize.Width - 25, Scadenzario.Griglia.ClientSize.Width)
         Scadenzario.PagaScadenzeClienteToolStripMenuItem.PerformClick()
         Dim Salda = Sollerix.My.MyProject.Forms.F_SaldaPiuScadenze
         Salda.Anagrafica.SelectedItem = "Rossi Mario"
@@ -160,6 +167,7 @@ Public Class AccountingTests
         Dim Provvigioni = Sollerix.My.MyProject.Forms.F_ProvvigioniAgenti
         Provvigioni.Show()
         Assert.Equal(2, Provvigioni.Griglia.RowCount)
+        Assert.InRange(LarghezzaColonne(Provvigioni.Griglia), Provvigioni.Griglia.ClientSize.Width - 25, Provvigioni.Griglia.ClientSize.Width)
         Assert.Equal("16,00 €", Provvigioni.TotaleProvvigioni.Text)
         Assert.Equal("10,00 €", Provvigioni.TotaleProvvigioniMaturate.Text)
         Assert.Equal("6,00 €", Provvigioni.TotaleProvvigioniDaMaturare.Text)

@@ -24,6 +24,11 @@ Public Class AnalysisTests
             Assert.Equal("Vendite", F.Tipo.Text)
             Assert.Equal("1.220,00 €", F.TotaleGriglia.Text)
 
+            ' The purchases alone, with the month column in view.
+            F.Tipo.Text = "Acquisti"
+            Assert.Equal("488,00 €", F.TotaleGriglia.Text)
+            Assert.InRange(AccountingTests.LarghezzaColonne(F.Griglia), F.Griglia.ClientSize.Width - 25, F.Griglia.ClientSize.Width)
+
             F.Tipo.Text = "Vendite e Acquisti"
             Assert.Equal("1.220,00 €", F.Griglia.Rows(2).Cells(3).FormattedValue)
             Assert.Equal("488,00 €", F.Griglia.Rows(4).Cells(4).FormattedValue)
@@ -71,6 +76,8 @@ Public Class AnalysisTests
             Assert.Equal("Rossi Mario", F.GrigliaUscita.Rows(0).Cells(7).Value)
             Assert.Equal("1.000,00", F.TotaleImponibileUscita.Text)
             Assert.Equal("1.220,00", F.TotaleUscita.Text)
+            ' The grid's columns fill its width.
+            Assert.InRange(AccountingTests.LarghezzaColonne(F.GrigliaUscita), F.GrigliaUscita.ClientSize.Width - 25, F.GrigliaUscita.ClientSize.Width)
             Assert.Equal(1, F.GrigliaIngresso.RowCount)
             Assert.Equal("Bianchi Srl", F.GrigliaIngresso.Rows(0).Cells(5).Value)
             Assert.Equal("488,00", F.TotaleIngresso.Text)
