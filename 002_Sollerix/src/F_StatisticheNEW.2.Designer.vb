@@ -1854,7 +1854,7 @@ Partial Class F_StatisticheNEW
         'F_StatisticheNEW
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1264, 686)
         Me.Controls.Add(Me.TabControl2)
         Me.Controls.Add(Me.LabelMenuTitolo)

@@ -407,6 +407,9 @@ Public Class AccountingTests
         End Using
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaPrimaNota")))
         Assert.Equal(2, PrimaNota.Griglia.RowCount)
+        ' Every column, Uscite and the delete one too, is in view, each under its entry box.
+        Assert.True(LarghezzaColonne(PrimaNota.Griglia) <= PrimaNota.Griglia.ClientSize.Width)
+        Assert.InRange(PrimaNota.Griglia.Left + PrimaNota.Griglia.GetColumnDisplayRectangle(PrimaNota.Griglia.Columns("Descrizione").Index, False).Left - PrimaNota.Descrizione.Left, -5, 5)
         Assert.Equal(69.5, ConvertiInNumero(PrimaNota.TotaleSaldoVisualizzati.Text), 2)
         PrimaNota.Stampa.PerformClick()
         Assert.Equal("StampaPrimaNota", g_ReportStampa)

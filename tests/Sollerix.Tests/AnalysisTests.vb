@@ -76,6 +76,8 @@ Public Class AnalysisTests
             Assert.Equal("Rossi Mario", F.GrigliaUscita.Rows(0).Cells(7).Value)
             Assert.Equal("1.000,00", F.TotaleImponibileUscita.Text)
             Assert.Equal("1.220,00", F.TotaleUscita.Text)
+            ' The totals stand in their box.
+            Assert.True(F.TotaleUscita.Right <= F.TotaleUscita.Parent.ClientSize.Width)
             ' The grid's columns fill its width.
             Assert.InRange(AccountingTests.LarghezzaColonne(F.GrigliaUscita), F.GrigliaUscita.ClientSize.Width - 25, F.GrigliaUscita.ClientSize.Width)
             Assert.Equal(1, F.GrigliaIngresso.RowCount)
