@@ -105,7 +105,9 @@ Partial Public Class StampaSollecitoPagamento
 
         ' The body is copied once, at report start. Edits made on screen afterwards do not reach
         ' this print.
-        CorpoRich.RTF = F_SollecitiPagamenti.CorpoDaInviare.Rtf
+        ' Mono's RichTextBox writes the euro sign as \'20AC, which RTF reads as a space and "AC":
+        ' it goes to the report as the Windows-1252 byte \'80.
+        CorpoRich.RTF = F_SollecitiPagamenti.CorpoDaInviare.Rtf.Replace("\'20AC", "\'80")
 
     End Sub
 

@@ -376,7 +376,8 @@ Public Class AccountingTests
         Assert.Contains("Via Roma 1", Testo)
         Assert.Contains("FT 7/2024", Testo)
         Assert.Contains("FT 9/2024", Testo)
-        Assert.Contains("249,50", Testo)
+        ' The total after its euro sign (octal 200 in the PDF's WinAnsi text).
+        Assert.Contains("\200 249,50", Testo)
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaSollecitiPagamenti")))
         Assert.Equal(1, CInt(Solleciti.Griglia.Rows(0).Cells("Solleciti").Value))
         Solleciti.Close()
