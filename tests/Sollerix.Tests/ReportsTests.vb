@@ -14,7 +14,7 @@ Public Class ReportsTests
         Dim Moduli = Sollerix.My.MyProject.Forms
 
         Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaScadenze (Data, Anagrafica, Descrizione255, Riferimento, Dare, Avere, ResiduoDaPagare, Aperta, Saldata, Insoluta, Visibile, Nascosta) VALUES (?, ?, ?, ?, ?, ?, ?, 1, 0, 0, 1, 0)", ConnessioneDB)
-        For Each Scadenza In {New Object() {New Date(2024, 3, 10), "Rossi Mario", "Fattura n. 7", "FT 7/2024", 0.0, 150.0, 150.0},
+        For Each Scadenza In {New Object() {New Date(2024, 3, 10), "Rossi Mario", "Fattura n. 7", "Fattura N° 7 del 10/03/2024", 0.0, 150.0, 150.0},
                               New Object() {New Date(2024, 4, 30), "Bianchi Srl", "Fattura fornitore n. 12", "FF 12/2024", 88.5, 0.0, 88.5}}
             Inserisci.Parameters.Clear()
             For Each Valore In Scadenza
@@ -44,6 +44,8 @@ Public Class ReportsTests
         Assert.Contains("Bianchi Srl", Testo)
         Assert.Contains("Fattura fornitore n. 12", Testo)
         Assert.Contains("88,50", Testo)
+        ' The reference, as the documents write it, fits its column on one line.
+        Assert.Contains("(Fattura N\260 7 del 10/03/2024) Tj", File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252)))
     End Sub
 
     ''' <summary>
