@@ -239,7 +239,7 @@ Public Class AccountingTests
     Public Sub RiBaSelezionateStampateEMarcate()
         NuovoArchivio(Sub() Leggi("INSERT INTO TabellaBanche (Codice, Banca, Agenzia, Iban, Bic, Attiva) VALUES ('BP', 'Banca Prova', 'Roma', 'IT60X0542811101000000123456', '', 1)"))
         For Each Ricevuta In {New Object() {New Date(2024, 3, 10), "Rossi Mario", 150.0}, New Object() {New Date(2024, 3, 20), "Bianchi Srl", 100.0}, New Object() {New Date(2024, 5, 10), "Verdi Snc", 70.0}}
-            Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', '1', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
+            Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', 'Unica scadenza', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
         Next
 
         Dim RiBa = Sollerix.My.MyProject.Forms.F_RiBa
@@ -279,6 +279,8 @@ Public Class AccountingTests
         Assert.Contains("Bianchi Srl", Testo)
         Assert.DoesNotContain("Verdi Snc", Testo)
         Assert.Contains("250,00", Testo)
+        ' The instalment, as the documents name a single one, on one line of its box.
+        Assert.Contains("(Unica scadenza) Tj", Testo)
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRiba WHERE EsportataStampata = 1 and RibaSelezionata = 0")))
         Assert.Equal(0, RiBa.Griglia.RowCount)
         RiBa.Close()
