@@ -93,6 +93,7 @@ Public MustInherit Class F_ImportiDocumentiDaPagare
         Griglia.Columns("SerieDocumento").HeaderText = "S."
         Griglia.Columns("DataDocumento").HeaderText = "Data"
         Griglia.Columns("DataDocumento").DefaultCellStyle.Format = "d"
+        Griglia.Columns("RagioneSociale").HeaderText = "Cliente / Fornitore"
         Griglia.Columns("RagioneSociale").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Griglia.Columns("TotaleDocumento").HeaderText = "Totale documento"
         Griglia.Columns("Importo").HeaderText = NomeImporto

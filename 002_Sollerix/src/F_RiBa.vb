@@ -83,7 +83,10 @@ Public Class F_RiBa
         Next
         Griglia.Columns("DataScadenza").HeaderText = "Scadenza"
         Griglia.Columns("DataScadenza").DefaultCellStyle.Format = "d"
+        Griglia.Columns("RagioneSociale").HeaderText = "Cliente"
         Griglia.Columns("RagioneSociale").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        Griglia.Columns("BancaCliente").HeaderText = "Banca cliente"
+        Griglia.Columns("IbanBancaCliente").HeaderText = "Iban cliente"
         Griglia.Columns("RiferimentoDocumento").HeaderText = "Documento"
         Griglia.Columns("NumeroScadenza").HeaderText = "Rata"
         Griglia.Columns("ImportoScadenza").HeaderText = "Importo"

@@ -246,6 +246,7 @@ Public Class AccountingTests
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             RiBa.Show()
             Assert.Equal(3, RiBa.Griglia.RowCount)
+            Assert.Equal("Cliente", RiBa.Griglia.Columns("RagioneSociale").HeaderText)
             RiBa.Dal.Text = "31/03/2024"
             RiBa.Al.Text = "01/03/2024"
             RiBa.Aggiorna.PerformClick()
@@ -305,6 +306,7 @@ Public Class AccountingTests
         Dim Ritenute = Sollerix.My.MyProject.Forms.F_Ritenute
         Ritenute.Show()
         Assert.Equal(2, Ritenute.GrigliaUscita.RowCount)
+        Assert.Equal("Cliente / Fornitore", Ritenute.GrigliaUscita.Columns("RagioneSociale").HeaderText)
         Assert.Equal("30,00", Ritenute.TotaleUscita.Text)
         Assert.Equal("5,00", Ritenute.TotaleIngressoDaSaldare.Text)
         ' The user ticks "Pagata" on Rossi Mario's invoice.
