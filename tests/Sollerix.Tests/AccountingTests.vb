@@ -8,6 +8,11 @@ Public Class AccountingTests
         Archivio.Nuovo(PrimaDellAccesso)
     End Sub
 
+    ''' <summary>The width of a grid's visible columns (and row headers): what it shows without scrolling sideways.</summary>
+    Friend Shared Function LarghezzaColonne(Griglia As DataGridView) As Integer
+        Return Griglia.Columns.Cast(Of DataGridViewColumn)().Where(Function(C) C.Visible).Sum(Function(C) C.Width) + If(Griglia.RowHeadersVisible, Griglia.RowHeadersWidth, 0)
+    End Function
+
     ''' <summary>
     ''' A3: two open customer due dates are settled at once in F_SaldaPiuScadenze, opened from the
     ''' schedule; each becomes Saldata with its payment row, the cash book (A1, which starts the day
@@ -33,6 +38,8 @@ Public Class AccountingTests
         Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
         Scadenzario.Show()
         Assert.Equal(3, Scadenzario.Griglia.RowCount)
+        ' The customer's column fills the room the hidden columns leave.
+        Assert.InRange(LarghezzaColonne(Scadenzario.Griglia), Scadenzario.Griglia.ClientSize.Width - 25, Scadenzario.Griglia.ClientSize.Width)
         Scadenzario.PagaScadenzeClienteToolStripMenuItem.PerformClick()
         Dim Salda = Sollerix.My.MyProject.Forms.F_SaldaPiuScadenze
         Salda.Anagrafica.SelectedItem = "Rossi Mario"
@@ -57,7 +64,8 @@ Public Class AccountingTests
     ''' A2: two sales invoices of today (100 at 22% and 50 at 10%) written as the document editor
     ''' writes them, with their VAT lines and their movements in the VAT settlement (the program's
     ''' InserisciMovimentoLiquidazioneIva). The yearly VAT register lists both and shows 27,00 of
-    ''' VAT due; its sales register print goes to the preview with both invoices' VAT lines.
+    ''' VAT due; its sales register print goes to the preview with both invoices' VAT lines, and the
+    ''' settlement print names its 27,00 as the VAT to pay.
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaVenditeTotaliEStampa()
@@ -89,11 +97,16 @@ Public Class AccountingTests
             Assert.Equal("27,00 €", Registro.IvaDaVersareADebito.Text)
             Pagina.Start()
             Registro.RegistroIvaVenditeToolStripMenuItem.PerformClick()
-            Pagina.Stop()
             Assert.Equal("StampaRegistroIva", g_ReportStampa)
             Assert.True(Anteprima.Visible)
             Anteprima.EsportaInPDF(Pdf)
             Anteprima.Close()
+            ' The settlement print says what its balance is: the VAT to pay.
+            Registro.LiquidazioneIvaToolStripMenuItem.PerformClick()
+            Pagina.Stop()
+            Dim Liquidazione As String = TestoStampato("LiquidazioneIva")
+            Assert.Contains("Tot. iva da versare:", Liquidazione)
+            Assert.Contains("27,00", Liquidazione)
             Registro.Close()
         End Using
         ConnessioneDB.Close()
@@ -154,6 +167,7 @@ Public Class AccountingTests
         Dim Provvigioni = Sollerix.My.MyProject.Forms.F_ProvvigioniAgenti
         Provvigioni.Show()
         Assert.Equal(2, Provvigioni.Griglia.RowCount)
+        Assert.InRange(LarghezzaColonne(Provvigioni.Griglia), Provvigioni.Griglia.ClientSize.Width - 25, Provvigioni.Griglia.ClientSize.Width)
         Assert.Equal("16,00 €", Provvigioni.TotaleProvvigioni.Text)
         Assert.Equal("10,00 €", Provvigioni.TotaleProvvigioniMaturate.Text)
         Assert.Equal("6,00 €", Provvigioni.TotaleProvvigioniDaMaturare.Text)
@@ -225,13 +239,14 @@ Public Class AccountingTests
     Public Sub RiBaSelezionateStampateEMarcate()
         NuovoArchivio(Sub() Leggi("INSERT INTO TabellaBanche (Codice, Banca, Agenzia, Iban, Bic, Attiva) VALUES ('BP', 'Banca Prova', 'Roma', 'IT60X0542811101000000123456', '', 1)"))
         For Each Ricevuta In {New Object() {New Date(2024, 3, 10), "Rossi Mario", 150.0}, New Object() {New Date(2024, 3, 20), "Bianchi Srl", 100.0}, New Object() {New Date(2024, 5, 10), "Verdi Snc", 70.0}}
-            Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', '1', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
+            Leggi("INSERT INTO TabellaRiba (DataScadenza, RagioneSociale, RiferimentoDocumento, NumeroScadenza, ImportoScadenza, TotaleDocumento, CodiceBancaPropria, BancaCliente, IbanBancaCliente, RibaSelezionata, EsportataStampata) VALUES (?, ?, 'Fattura N° 1 del 01/02/2024', 'Unica scadenza', ?, ?, 'BP', 'Banca Cliente', 'IT02L1234512345123456789012', 0, 0)", Ricevuta(0), Ricevuta(1), Ricevuta(2), Ricevuta(2))
         Next
 
         Dim RiBa = Sollerix.My.MyProject.Forms.F_RiBa
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             RiBa.Show()
             Assert.Equal(3, RiBa.Griglia.RowCount)
+            Assert.Equal("Cliente", RiBa.Griglia.Columns("RagioneSociale").HeaderText)
             RiBa.Dal.Text = "31/03/2024"
             RiBa.Al.Text = "01/03/2024"
             RiBa.Aggiorna.PerformClick()
@@ -265,6 +280,8 @@ Public Class AccountingTests
         Assert.Contains("Bianchi Srl", Testo)
         Assert.DoesNotContain("Verdi Snc", Testo)
         Assert.Contains("250,00", Testo)
+        ' The instalment, as the documents name a single one, on one line of its box.
+        Assert.Contains("(Unica scadenza) Tj", Testo)
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRiba WHERE EsportataStampata = 1 and RibaSelezionata = 0")))
         Assert.Equal(0, RiBa.Griglia.RowCount)
         RiBa.Close()
@@ -289,6 +306,7 @@ Public Class AccountingTests
         Dim Ritenute = Sollerix.My.MyProject.Forms.F_Ritenute
         Ritenute.Show()
         Assert.Equal(2, Ritenute.GrigliaUscita.RowCount)
+        Assert.Equal("Cliente / Fornitore", Ritenute.GrigliaUscita.Columns("RagioneSociale").HeaderText)
         Assert.Equal("30,00", Ritenute.TotaleUscita.Text)
         Assert.Equal("5,00", Ritenute.TotaleIngressoDaSaldare.Text)
         ' The user ticks "Pagata" on Rossi Mario's invoice.
@@ -362,7 +380,8 @@ Public Class AccountingTests
         Assert.Contains("Via Roma 1", Testo)
         Assert.Contains("FT 7/2024", Testo)
         Assert.Contains("FT 9/2024", Testo)
-        Assert.Contains("249,50", Testo)
+        ' The total after its euro sign (octal 200 in the PDF's WinAnsi text).
+        Assert.Contains("\200 249,50", Testo)
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaSollecitiPagamenti")))
         Assert.Equal(1, CInt(Solleciti.Griglia.Rows(0).Cells("Solleciti").Value))
         Solleciti.Close()
@@ -393,6 +412,9 @@ Public Class AccountingTests
         End Using
         Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaPrimaNota")))
         Assert.Equal(2, PrimaNota.Griglia.RowCount)
+        ' Every column, Uscite and the delete one too, is in view, each under its entry box.
+        Assert.True(LarghezzaColonne(PrimaNota.Griglia) <= PrimaNota.Griglia.ClientSize.Width)
+        Assert.InRange(PrimaNota.Griglia.Left + PrimaNota.Griglia.GetColumnDisplayRectangle(PrimaNota.Griglia.Columns("Descrizione").Index, False).Left - PrimaNota.Descrizione.Left, -5, 5)
         Assert.Equal(69.5, ConvertiInNumero(PrimaNota.TotaleSaldoVisualizzati.Text), 2)
         PrimaNota.Stampa.PerformClick()
         Assert.Equal("StampaPrimaNota", g_ReportStampa)
