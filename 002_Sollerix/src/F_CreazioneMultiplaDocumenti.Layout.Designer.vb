@@ -2,9 +2,14 @@ Partial Public Class F_CreazioneMultiplaDocumenti
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Creates every control the pieces of this form declare, in the plainest layout: the menus
-    ''' and tool strip at the top, the grid of lines, the tab controls with their pages, then the
-    ''' other controls in rows. Generated from the declarations.
+    ''' Creates every control the pieces of this form declare, for a 1280 x 725 form (the width the
+    ''' code's own arithmetic assumes): under the menu the lines given to every document, with the
+    ''' price mode combo over the header of the column after the quantity, where the code moves it;
+    ''' under them the item list button, the warehouse, the price list and the totals; at the bottom
+    ''' left the document to create, the payment, the options and the count of documents; at the
+    ''' bottom right the customers, over which the code opens the item list (hidden until then). A
+    ''' hint label sits inside its box; stores of images and colours, internal values and frames the
+    ''' code never uses are kept out of sight.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -109,712 +114,785 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Me.SuspendLayout()
         Me.MenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Chiudi, Me.CreaDocumenti})
         Me.CreaDocumenti.Name = "CreaDocumenti"
-        Me.CreaDocumenti.Text = "CreaDocumenti"
+        Me.CreaDocumenti.Text = "Crea documenti"
         Me.Chiudi.Name = "Chiudi"
         Me.Chiudi.Text = "Chiudi"
-        '
-        'LabelCampo1
-        '
-        Me.LabelCampo1.Name = "LabelCampo1"
-        Me.LabelCampo1.Location = New System.Drawing.Point(5, 290)
-        Me.LabelCampo1.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo1.Text = "Campo1"
-        Me.LabelCampo1.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo1)
-        '
-        'Campo4
-        '
-        Me.Campo4.Name = "Campo4"
-        Me.Campo4.Location = New System.Drawing.Point(119, 290)
-        Me.Campo4.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo4)
-        '
-        'Campo3
-        '
-        Me.Campo3.Name = "Campo3"
-        Me.Campo3.Location = New System.Drawing.Point(253, 290)
-        Me.Campo3.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo3)
-        '
-        'Campo2
-        '
-        Me.Campo2.Name = "Campo2"
-        Me.Campo2.Location = New System.Drawing.Point(387, 290)
-        Me.Campo2.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo2)
-        '
-        'Campo1
-        '
-        Me.Campo1.Name = "Campo1"
-        Me.Campo1.Location = New System.Drawing.Point(521, 290)
-        Me.Campo1.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Campo1)
-        '
-        'GroupBox14
-        '
-        Me.GroupBox14.Name = "GroupBox14"
-        Me.GroupBox14.Location = New System.Drawing.Point(655, 290)
-        Me.GroupBox14.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox14.Text = "GroupBox14"
-        Me.Controls.Add(Me.GroupBox14)
-        '
-        'InserisciArticolo
-        '
-        Me.InserisciArticolo.Name = "InserisciArticolo"
-        Me.InserisciArticolo.Location = New System.Drawing.Point(879, 290)
-        Me.InserisciArticolo.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciArticolo.Text = "InserisciArticolo"
-        Me.Controls.Add(Me.InserisciArticolo)
-        '
-        'AggiungiArticolo
-        '
-        Me.AggiungiArticolo.Name = "AggiungiArticolo"
-        Me.AggiungiArticolo.Location = New System.Drawing.Point(973, 290)
-        Me.AggiungiArticolo.Size = New System.Drawing.Size(90, 25)
-        Me.AggiungiArticolo.Text = "AggiungiArticolo"
-        Me.Controls.Add(Me.AggiungiArticolo)
-        '
-        'GroupBox29
-        '
-        Me.GroupBox29.Name = "GroupBox29"
-        Me.GroupBox29.Location = New System.Drawing.Point(5, 334)
-        Me.GroupBox29.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox29.Text = "GroupBox29"
-        Me.Controls.Add(Me.GroupBox29)
-        '
-        'QtaInserimentoArticoloInGriglia
-        '
-        Me.QtaInserimentoArticoloInGriglia.Name = "QtaInserimentoArticoloInGriglia"
-        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(229, 334)
-        Me.QtaInserimentoArticoloInGriglia.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.QtaInserimentoArticoloInGriglia)
-        '
-        'Label69
-        '
-        Me.Label69.Name = "Label69"
-        Me.Label69.Location = New System.Drawing.Point(343, 334)
-        Me.Label69.Size = New System.Drawing.Size(110, 20)
-        Me.Label69.Text = "Label69"
-        Me.Label69.AutoSize = False
-        Me.Controls.Add(Me.Label69)
-        '
-        'IvaInclusa
-        '
-        Me.IvaInclusa.Name = "IvaInclusa"
-        Me.IvaInclusa.Location = New System.Drawing.Point(457, 334)
-        Me.IvaInclusa.Size = New System.Drawing.Size(160, 22)
-        Me.IvaInclusa.Text = "IvaInclusa"
-        Me.Controls.Add(Me.IvaInclusa)
-        '
-        'GroupBox9
-        '
-        Me.GroupBox9.Name = "GroupBox9"
-        Me.GroupBox9.Location = New System.Drawing.Point(621, 334)
-        Me.GroupBox9.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox9.Text = "GroupBox9"
-        Me.Controls.Add(Me.GroupBox9)
-        '
-        'TotaleImponibile
-        '
-        Me.TotaleImponibile.Name = "TotaleImponibile"
-        Me.TotaleImponibile.Location = New System.Drawing.Point(845, 334)
-        Me.TotaleImponibile.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleImponibile)
-        '
-        'TotaleIva
-        '
-        Me.TotaleIva.Name = "TotaleIva"
-        Me.TotaleIva.Location = New System.Drawing.Point(959, 334)
-        Me.TotaleIva.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleIva)
-        '
-        'TotaleDocumento
-        '
-        Me.TotaleDocumento.Name = "TotaleDocumento"
-        Me.TotaleDocumento.Location = New System.Drawing.Point(5, 378)
-        Me.TotaleDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TotaleDocumento)
-        '
-        'GroupBox5
-        '
-        Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Location = New System.Drawing.Point(119, 378)
-        Me.GroupBox5.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox5.Text = "GroupBox5"
-        Me.Controls.Add(Me.GroupBox5)
         '
         'InfoArticoloNonDisponibile
         '
         Me.InfoArticoloNonDisponibile.Name = "InfoArticoloNonDisponibile"
-        Me.InfoArticoloNonDisponibile.Location = New System.Drawing.Point(343, 378)
-        Me.InfoArticoloNonDisponibile.Size = New System.Drawing.Size(110, 20)
-        Me.InfoArticoloNonDisponibile.Text = ""
+        Me.InfoArticoloNonDisponibile.Location = New System.Drawing.Point(426, 150)
+        Me.InfoArticoloNonDisponibile.Size = New System.Drawing.Size(420, 40)
+        Me.InfoArticoloNonDisponibile.Text = "Articolo non disponibile in magazzino"
         Me.InfoArticoloNonDisponibile.AutoSize = False
+        Me.InfoArticoloNonDisponibile.BackColor = System.Drawing.Color.FromArgb(255, 189, 189)
+        Me.InfoArticoloNonDisponibile.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.InfoArticoloNonDisponibile.Visible = False
         Me.Controls.Add(Me.InfoArticoloNonDisponibile)
         '
-        'GroupBoxMagazzino
+        'ComboPrezziIvaInclusa
         '
-        Me.GroupBoxMagazzino.Name = "GroupBoxMagazzino"
-        Me.GroupBoxMagazzino.Location = New System.Drawing.Point(457, 378)
-        Me.GroupBoxMagazzino.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxMagazzino.Text = "GroupBoxMagazzino"
-        Me.Controls.Add(Me.GroupBoxMagazzino)
+        Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
+        Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(571, 32)
+        Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(86, 23)
+        Me.ComboPrezziIvaInclusa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboPrezziIvaInclusa.Items.AddRange(New Object() {"Imponibile €", "Iva Inclusa €"})
+        Me.Controls.Add(Me.ComboPrezziIvaInclusa)
         '
-        'VisualizzaMagazziniInRighe
+        'RigheCreazioneMultiplaDocumenti
         '
-        Me.VisualizzaMagazziniInRighe.Name = "VisualizzaMagazziniInRighe"
-        Me.VisualizzaMagazziniInRighe.Location = New System.Drawing.Point(681, 378)
-        Me.VisualizzaMagazziniInRighe.Size = New System.Drawing.Size(160, 22)
-        Me.VisualizzaMagazziniInRighe.Text = "VisualizzaMagazziniInRighe"
-        Me.Controls.Add(Me.VisualizzaMagazziniInRighe)
+        Me.RigheCreazioneMultiplaDocumenti.Name = "RigheCreazioneMultiplaDocumenti"
+        Me.RigheCreazioneMultiplaDocumenti.Location = New System.Drawing.Point(4, 28)
+        Me.RigheCreazioneMultiplaDocumenti.Size = New System.Drawing.Size(1264, 266)
+        Me.RigheCreazioneMultiplaDocumenti.RowHeadersVisible = False
+        Me.RigheCreazioneMultiplaDocumenti.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.RigheCreazioneMultiplaDocumenti.ColumnHeadersHeight = 28
+        Me.RigheCreazioneMultiplaDocumenti.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.RigheCreazioneMultiplaDocumenti)
         '
-        'LabelMagazzino
+        'GroupBoxArticoli
         '
-        Me.LabelMagazzino.Name = "LabelMagazzino"
-        Me.LabelMagazzino.Location = New System.Drawing.Point(845, 378)
-        Me.LabelMagazzino.Size = New System.Drawing.Size(110, 20)
-        Me.LabelMagazzino.Text = "Magazzino"
-        Me.LabelMagazzino.AutoSize = False
-        Me.Controls.Add(Me.LabelMagazzino)
+        Me.GroupBoxArticoli.Name = "GroupBoxArticoli"
+        Me.GroupBoxArticoli.Location = New System.Drawing.Point(282, 352)
+        Me.GroupBoxArticoli.Size = New System.Drawing.Size(986, 342)
+        Me.GroupBoxArticoli.Text = "Elenco articoli"
+        Me.GroupBoxArticoli.Visible = False
+        Me.GroupBoxArticoli.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBoxArticoli)
         '
-        'CodiceMagazzino
+        'GrigliaArticoli
         '
-        Me.CodiceMagazzino.Name = "CodiceMagazzino"
-        Me.CodiceMagazzino.Location = New System.Drawing.Point(959, 378)
-        Me.CodiceMagazzino.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodiceMagazzino)
+        Me.GrigliaArticoli.Name = "GrigliaArticoli"
+        Me.GrigliaArticoli.Location = New System.Drawing.Point(6, 18)
+        Me.GrigliaArticoli.Size = New System.Drawing.Size(756, 318)
+        Me.GrigliaArticoli.AllowUserToAddRows = False
+        Me.GrigliaArticoli.RowHeadersVisible = False
+        Me.GrigliaArticoli.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.GrigliaArticoli.MultiSelect = False
+        Me.GrigliaArticoli.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
+        Me.GrigliaArticoli.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GrigliaArticoli)
         '
-        'Magazzino
+        'GroupBox32
         '
-        Me.Magazzino.Name = "Magazzino"
-        Me.Magazzino.Location = New System.Drawing.Point(5, 422)
-        Me.Magazzino.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Magazzino)
+        Me.GroupBox32.Name = "GroupBox32"
+        Me.GroupBox32.Location = New System.Drawing.Point(768, 12)
+        Me.GroupBox32.Size = New System.Drawing.Size(212, 114)
+        Me.GroupBox32.Text = "Ricerca"
+        Me.GroupBox32.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox32)
         '
-        'GroupBox28
+        'Label68
         '
-        Me.GroupBox28.Name = "GroupBox28"
-        Me.GroupBox28.Location = New System.Drawing.Point(139, 422)
-        Me.GroupBox28.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox28.Text = "GroupBox28"
-        Me.Controls.Add(Me.GroupBox28)
+        Me.Label68.Name = "Label68"
+        Me.Label68.Location = New System.Drawing.Point(6, 19)
+        Me.Label68.Size = New System.Drawing.Size(74, 17)
+        Me.Label68.Text = "Codice"
+        Me.Label68.AutoSize = False
+        Me.GroupBox32.Controls.Add(Me.Label68)
         '
-        'Label3
+        'CodiceRic
         '
-        Me.Label3.Name = "Label3"
-        Me.Label3.Location = New System.Drawing.Point(363, 422)
-        Me.Label3.Size = New System.Drawing.Size(110, 20)
-        Me.Label3.Text = "Label3"
-        Me.Label3.AutoSize = False
-        Me.Controls.Add(Me.Label3)
+        Me.CodiceRic.Name = "CodiceRic"
+        Me.CodiceRic.Location = New System.Drawing.Point(82, 16)
+        Me.CodiceRic.Size = New System.Drawing.Size(124, 21)
+        Me.GroupBox32.Controls.Add(Me.CodiceRic)
         '
-        'Listino
+        'Label99
         '
-        Me.Listino.Name = "Listino"
-        Me.Listino.Location = New System.Drawing.Point(477, 422)
-        Me.Listino.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Listino)
+        Me.Label99.Name = "Label99"
+        Me.Label99.Location = New System.Drawing.Point(6, 44)
+        Me.Label99.Size = New System.Drawing.Size(74, 17)
+        Me.Label99.Text = "Descrizione"
+        Me.Label99.AutoSize = False
+        Me.GroupBox32.Controls.Add(Me.Label99)
         '
-        'GroupBox6
+        'DescrizioneRic
         '
-        Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Location = New System.Drawing.Point(611, 422)
-        Me.GroupBox6.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox6.Text = "GroupBox6"
-        Me.Controls.Add(Me.GroupBox6)
+        Me.DescrizioneRic.Name = "DescrizioneRic"
+        Me.DescrizioneRic.Location = New System.Drawing.Point(82, 41)
+        Me.DescrizioneRic.Size = New System.Drawing.Size(124, 21)
+        Me.GroupBox32.Controls.Add(Me.DescrizioneRic)
         '
-        'ApriMagazzino
+        'CercaIniziali
         '
-        Me.ApriMagazzino.Name = "ApriMagazzino"
-        Me.ApriMagazzino.Location = New System.Drawing.Point(835, 422)
-        Me.ApriMagazzino.Size = New System.Drawing.Size(90, 25)
-        Me.ApriMagazzino.Text = "ApriMagazzino"
-        Me.Controls.Add(Me.ApriMagazzino)
+        Me.CercaIniziali.Name = "CercaIniziali"
+        Me.CercaIniziali.Location = New System.Drawing.Point(6, 66)
+        Me.CercaIniziali.Size = New System.Drawing.Size(74, 20)
+        Me.CercaIniziali.Text = "Iniziali"
+        Me.GroupBox32.Controls.Add(Me.CercaIniziali)
         '
-        'Label12
+        'CercaInQualunqueParte
         '
-        Me.Label12.Name = "Label12"
-        Me.Label12.Location = New System.Drawing.Point(929, 422)
-        Me.Label12.Size = New System.Drawing.Size(110, 20)
-        Me.Label12.Text = "Label12"
-        Me.Label12.AutoSize = False
-        Me.Controls.Add(Me.Label12)
+        Me.CercaInQualunqueParte.Name = "CercaInQualunqueParte"
+        Me.CercaInQualunqueParte.Location = New System.Drawing.Point(82, 66)
+        Me.CercaInQualunqueParte.Size = New System.Drawing.Size(124, 20)
+        Me.CercaInQualunqueParte.Text = "In ogni parte"
+        Me.CercaInQualunqueParte.Checked = True
+        Me.GroupBox32.Controls.Add(Me.CercaInQualunqueParte)
         '
-        'GroupBox7
+        'NascondiPrezzoDiAcquisto
         '
-        Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Location = New System.Drawing.Point(5, 466)
-        Me.GroupBox7.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox7.Text = "GroupBox7"
-        Me.Controls.Add(Me.GroupBox7)
+        Me.NascondiPrezzoDiAcquisto.Name = "NascondiPrezzoDiAcquisto"
+        Me.NascondiPrezzoDiAcquisto.Location = New System.Drawing.Point(6, 88)
+        Me.NascondiPrezzoDiAcquisto.Size = New System.Drawing.Size(200, 20)
+        Me.NascondiPrezzoDiAcquisto.Text = "Nascondi prezzo d'acquisto"
+        Me.GroupBox32.Controls.Add(Me.NascondiPrezzoDiAcquisto)
         '
-        'GroupBox3
+        'GroupBoxCampiRinominabili
         '
-        Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Location = New System.Drawing.Point(229, 466)
-        Me.GroupBox3.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox3.Text = "GroupBox3"
-        Me.Controls.Add(Me.GroupBox3)
+        Me.GroupBoxCampiRinominabili.Name = "GroupBoxCampiRinominabili"
+        Me.GroupBoxCampiRinominabili.Location = New System.Drawing.Point(768, 128)
+        Me.GroupBoxCampiRinominabili.Size = New System.Drawing.Size(212, 112)
+        Me.GroupBoxCampiRinominabili.Text = "Filtri"
+        Me.GroupBoxCampiRinominabili.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBoxCampiRinominabili)
         '
-        'Label6
+        'LabelCampo1
         '
-        Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(453, 466)
-        Me.Label6.Size = New System.Drawing.Size(110, 20)
-        Me.Label6.Text = "Label6"
-        Me.Label6.AutoSize = False
-        Me.Controls.Add(Me.Label6)
+        Me.LabelCampo1.Name = "LabelCampo1"
+        Me.LabelCampo1.Location = New System.Drawing.Point(8, 19)
+        Me.LabelCampo1.Size = New System.Drawing.Size(170, 17)
+        Me.LabelCampo1.Text = "Campo 1 ..."
+        Me.LabelCampo1.AutoSize = False
+        Me.LabelCampo1.BackColor = System.Drawing.Color.White
+        Me.LabelCampo1.ForeColor = System.Drawing.Color.Silver
+        Me.LabelCampo1.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo1)
         '
-        'CodicePagamento
+        'Campo1
         '
-        Me.CodicePagamento.Name = "CodicePagamento"
-        Me.CodicePagamento.Location = New System.Drawing.Point(567, 466)
-        Me.CodicePagamento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodicePagamento)
+        Me.Campo1.Name = "Campo1"
+        Me.Campo1.Location = New System.Drawing.Point(4, 16)
+        Me.Campo1.Size = New System.Drawing.Size(204, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo1)
         '
-        'Pagamento
+        'LabelCampo2
         '
-        Me.Pagamento.Name = "Pagamento"
-        Me.Pagamento.Location = New System.Drawing.Point(701, 466)
-        Me.Pagamento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Pagamento)
+        Me.LabelCampo2.Name = "LabelCampo2"
+        Me.LabelCampo2.Location = New System.Drawing.Point(8, 43)
+        Me.LabelCampo2.Size = New System.Drawing.Size(170, 17)
+        Me.LabelCampo2.Text = "Campo 2 ..."
+        Me.LabelCampo2.AutoSize = False
+        Me.LabelCampo2.BackColor = System.Drawing.Color.White
+        Me.LabelCampo2.ForeColor = System.Drawing.Color.Silver
+        Me.LabelCampo2.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo2)
         '
-        'GroupBox1
+        'Campo2
         '
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Location = New System.Drawing.Point(835, 466)
-        Me.GroupBox1.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox1.Text = "GroupBox1"
-        Me.Controls.Add(Me.GroupBox1)
+        Me.Campo2.Name = "Campo2"
+        Me.Campo2.Location = New System.Drawing.Point(4, 40)
+        Me.Campo2.Size = New System.Drawing.Size(204, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo2)
         '
-        'Label13
+        'LabelCampo3
         '
-        Me.Label13.Name = "Label13"
-        Me.Label13.Location = New System.Drawing.Point(1059, 466)
-        Me.Label13.Size = New System.Drawing.Size(110, 20)
-        Me.Label13.Text = "Label13"
-        Me.Label13.AutoSize = False
-        Me.Controls.Add(Me.Label13)
+        Me.LabelCampo3.Name = "LabelCampo3"
+        Me.LabelCampo3.Location = New System.Drawing.Point(8, 67)
+        Me.LabelCampo3.Size = New System.Drawing.Size(170, 17)
+        Me.LabelCampo3.Text = "Campo 3 ..."
+        Me.LabelCampo3.AutoSize = False
+        Me.LabelCampo3.BackColor = System.Drawing.Color.White
+        Me.LabelCampo3.ForeColor = System.Drawing.Color.Silver
+        Me.LabelCampo3.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo3)
         '
-        'GruppoNumerazionePrimoDocumento
+        'Campo3
         '
-        Me.GruppoNumerazionePrimoDocumento.Name = "GruppoNumerazionePrimoDocumento"
-        Me.GruppoNumerazionePrimoDocumento.Location = New System.Drawing.Point(5, 510)
-        Me.GruppoNumerazionePrimoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.GruppoNumerazionePrimoDocumento)
+        Me.Campo3.Name = "Campo3"
+        Me.Campo3.Location = New System.Drawing.Point(4, 64)
+        Me.Campo3.Size = New System.Drawing.Size(204, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo3)
         '
-        'CodicePrimoDocumento
+        'LabelCampo4
         '
-        Me.CodicePrimoDocumento.Name = "CodicePrimoDocumento"
-        Me.CodicePrimoDocumento.Location = New System.Drawing.Point(119, 510)
-        Me.CodicePrimoDocumento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.CodicePrimoDocumento)
+        Me.LabelCampo4.Name = "LabelCampo4"
+        Me.LabelCampo4.Location = New System.Drawing.Point(8, 91)
+        Me.LabelCampo4.Size = New System.Drawing.Size(170, 17)
+        Me.LabelCampo4.Text = "Campo 4 ..."
+        Me.LabelCampo4.AutoSize = False
+        Me.LabelCampo4.BackColor = System.Drawing.Color.White
+        Me.LabelCampo4.ForeColor = System.Drawing.Color.Silver
+        Me.LabelCampo4.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.LabelCampo4)
         '
-        'TipoPrimoDocumento
+        'Campo4
         '
-        Me.TipoPrimoDocumento.Name = "TipoPrimoDocumento"
-        Me.TipoPrimoDocumento.Location = New System.Drawing.Point(253, 510)
-        Me.TipoPrimoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.TipoPrimoDocumento)
+        Me.Campo4.Name = "Campo4"
+        Me.Campo4.Location = New System.Drawing.Point(4, 88)
+        Me.Campo4.Size = New System.Drawing.Size(204, 23)
+        Me.GroupBoxCampiRinominabili.Controls.Add(Me.Campo4)
         '
-        'Documento
+        'GroupBox29
         '
-        Me.Documento.Name = "Documento"
-        Me.Documento.Location = New System.Drawing.Point(367, 510)
-        Me.Documento.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Documento)
+        Me.GroupBox29.Name = "GroupBox29"
+        Me.GroupBox29.Location = New System.Drawing.Point(768, 242)
+        Me.GroupBox29.Size = New System.Drawing.Size(212, 44)
+        Me.GroupBox29.Text = ""
+        Me.GroupBox29.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox29)
         '
-        'SeriePrimoDocumento
+        'Label69
         '
-        Me.SeriePrimoDocumento.Name = "SeriePrimoDocumento"
-        Me.SeriePrimoDocumento.Location = New System.Drawing.Point(501, 510)
-        Me.SeriePrimoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.SeriePrimoDocumento)
+        Me.Label69.Name = "Label69"
+        Me.Label69.Location = New System.Drawing.Point(6, 18)
+        Me.Label69.Size = New System.Drawing.Size(110, 17)
+        Me.Label69.Text = "Quantità proposta:"
+        Me.Label69.AutoSize = False
+        Me.GroupBox29.Controls.Add(Me.Label69)
         '
-        'NumeroPrimoDocumento
+        'QtaInserimentoArticoloInGriglia
         '
-        Me.NumeroPrimoDocumento.Name = "NumeroPrimoDocumento"
-        Me.NumeroPrimoDocumento.Location = New System.Drawing.Point(615, 510)
-        Me.NumeroPrimoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.NumeroPrimoDocumento)
+        Me.QtaInserimentoArticoloInGriglia.Name = "QtaInserimentoArticoloInGriglia"
+        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(118, 15)
+        Me.QtaInserimentoArticoloInGriglia.Size = New System.Drawing.Size(88, 21)
+        Me.QtaInserimentoArticoloInGriglia.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroupBox29.Controls.Add(Me.QtaInserimentoArticoloInGriglia)
         '
-        'DataPrimoDocumento
+        'GroupBox14
         '
-        Me.DataPrimoDocumento.Name = "DataPrimoDocumento"
-        Me.DataPrimoDocumento.Location = New System.Drawing.Point(729, 510)
-        Me.DataPrimoDocumento.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DataPrimoDocumento)
+        Me.GroupBox14.Name = "GroupBox14"
+        Me.GroupBox14.Location = New System.Drawing.Point(768, 288)
+        Me.GroupBox14.Size = New System.Drawing.Size(212, 44)
+        Me.GroupBox14.Text = ""
+        Me.GroupBox14.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBox14)
         '
-        'GroupBox4
+        'AggiungiArticolo
         '
-        Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Location = New System.Drawing.Point(843, 510)
-        Me.GroupBox4.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox4.Text = "GroupBox4"
-        Me.Controls.Add(Me.GroupBox4)
+        Me.AggiungiArticolo.Name = "AggiungiArticolo"
+        Me.AggiungiArticolo.Location = New System.Drawing.Point(6, 13)
+        Me.AggiungiArticolo.Size = New System.Drawing.Size(96, 25)
+        Me.AggiungiArticolo.Text = "Aggiungi"
+        Me.GroupBox14.Controls.Add(Me.AggiungiArticolo)
         '
-        'LabelFattureDaCreare
+        'InserisciArticolo
         '
-        Me.LabelFattureDaCreare.Name = "LabelFattureDaCreare"
-        Me.LabelFattureDaCreare.Location = New System.Drawing.Point(1067, 510)
-        Me.LabelFattureDaCreare.Size = New System.Drawing.Size(110, 20)
-        Me.LabelFattureDaCreare.Text = "FattureDaCreare"
-        Me.LabelFattureDaCreare.AutoSize = False
-        Me.Controls.Add(Me.LabelFattureDaCreare)
+        Me.InserisciArticolo.Name = "InserisciArticolo"
+        Me.InserisciArticolo.Location = New System.Drawing.Point(106, 13)
+        Me.InserisciArticolo.Size = New System.Drawing.Size(100, 25)
+        Me.InserisciArticolo.Text = "Inserisci"
+        Me.GroupBox14.Controls.Add(Me.InserisciArticolo)
         '
-        'LabelMenuTitolo
+        'CodiceArticolo
         '
-        Me.LabelMenuTitolo.Name = "LabelMenuTitolo"
-        Me.LabelMenuTitolo.Location = New System.Drawing.Point(5, 554)
-        Me.LabelMenuTitolo.Size = New System.Drawing.Size(110, 20)
-        Me.LabelMenuTitolo.Text = ""
-        Me.LabelMenuTitolo.AutoSize = False
-        Me.Controls.Add(Me.LabelMenuTitolo)
+        Me.CodiceArticolo.Name = "CodiceArticolo"
+        Me.CodiceArticolo.Location = New System.Drawing.Point(6, 318)
+        Me.CodiceArticolo.Size = New System.Drawing.Size(100, 21)
+        Me.CodiceArticolo.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.CodiceArticolo)
         '
-        'ProgressBarMenu
+        'Combo4
         '
-        Me.ProgressBarMenu.Name = "ProgressBarMenu"
-        Me.ProgressBarMenu.Location = New System.Drawing.Point(119, 554)
-        Me.ProgressBarMenu.Size = New System.Drawing.Size(200, 16)
-        Me.Controls.Add(Me.ProgressBarMenu)
-        Me.MenuStrip2.Name = "MenuStrip2"
-        Me.MenuStrip2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Combo4.Name = "Combo4"
+        Me.Combo4.Location = New System.Drawing.Point(110, 318)
+        Me.Combo4.Size = New System.Drawing.Size(40, 23)
+        Me.Combo4.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.Combo4)
+        '
+        'Combo5
+        '
+        Me.Combo5.Name = "Combo5"
+        Me.Combo5.Location = New System.Drawing.Point(154, 318)
+        Me.Combo5.Size = New System.Drawing.Size(40, 23)
+        Me.Combo5.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.Combo5)
+        '
+        'GroupBoxColori
+        '
+        Me.GroupBoxColori.Name = "GroupBoxColori"
+        Me.GroupBoxColori.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBoxColori.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Text = ""
+        Me.GroupBoxColori.Visible = False
+        Me.GroupBoxArticoli.Controls.Add(Me.GroupBoxColori)
+        '
+        'ColoreSoldi
+        '
+        Me.ColoreSoldi.Name = "ColoreSoldi"
+        Me.ColoreSoldi.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreSoldi.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSoldi)
+        '
+        'ColoreSelezioneSezione
+        '
+        Me.ColoreSelezioneSezione.Name = "ColoreSelezioneSezione"
+        Me.ColoreSelezioneSezione.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreSelezioneSezione.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreSelezioneSezione)
+        '
+        'ColorePIvaErrata
+        '
+        Me.ColorePIvaErrata.Name = "ColorePIvaErrata"
+        Me.ColorePIvaErrata.Location = New System.Drawing.Point(0, 0)
+        Me.ColorePIvaErrata.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColorePIvaErrata)
+        '
+        'ColoreRossoRitenuta
+        '
+        Me.ColoreRossoRitenuta.Name = "ColoreRossoRitenuta"
+        Me.ColoreRossoRitenuta.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreRossoRitenuta.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreRossoRitenuta)
+        '
+        'ColorePagatoParzialmente
+        '
+        Me.ColorePagatoParzialmente.Name = "ColorePagatoParzialmente"
+        Me.ColorePagatoParzialmente.Location = New System.Drawing.Point(0, 0)
+        Me.ColorePagatoParzialmente.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColorePagatoParzialmente)
+        '
+        'ColoreInfo
+        '
+        Me.ColoreInfo.Name = "ColoreInfo"
+        Me.ColoreInfo.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreInfo.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreInfo)
+        '
+        'ColoreIva
+        '
+        Me.ColoreIva.Name = "ColoreIva"
+        Me.ColoreIva.Location = New System.Drawing.Point(0, 0)
+        Me.ColoreIva.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxColori.Controls.Add(Me.ColoreIva)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Location = New System.Drawing.Point(323, 554)
-        Me.GroupBox2.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox2.Text = "GroupBox2"
+        Me.GroupBox2.Location = New System.Drawing.Point(282, 352)
+        Me.GroupBox2.Size = New System.Drawing.Size(986, 342)
+        Me.GroupBox2.Text = ""
+        Me.GroupBox2.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.GroupBox2)
         '
         'Label2
         '
         Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(547, 554)
-        Me.Label2.Size = New System.Drawing.Size(110, 20)
-        Me.Label2.Text = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(6, 12)
+        Me.Label2.Size = New System.Drawing.Size(400, 16)
+        Me.Label2.Text = "Clienti"
         Me.Label2.AutoSize = False
-        Me.Controls.Add(Me.Label2)
-        '
-        'IndiceAnagrafica
-        '
-        Me.IndiceAnagrafica.Name = "IndiceAnagrafica"
-        Me.IndiceAnagrafica.Location = New System.Drawing.Point(661, 554)
-        Me.IndiceAnagrafica.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.IndiceAnagrafica)
+        Me.Label2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox2.Controls.Add(Me.Label2)
         '
         'CodiceAnagrafica
         '
         Me.CodiceAnagrafica.Name = "CodiceAnagrafica"
-        Me.CodiceAnagrafica.Location = New System.Drawing.Point(795, 554)
-        Me.CodiceAnagrafica.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceAnagrafica)
+        Me.CodiceAnagrafica.Location = New System.Drawing.Point(6, 32)
+        Me.CodiceAnagrafica.Size = New System.Drawing.Size(90, 21)
+        Me.GroupBox2.Controls.Add(Me.CodiceAnagrafica)
         '
         'ResetCampiAnagrafica
         '
         Me.ResetCampiAnagrafica.Name = "ResetCampiAnagrafica"
-        Me.ResetCampiAnagrafica.Location = New System.Drawing.Point(909, 554)
-        Me.ResetCampiAnagrafica.Size = New System.Drawing.Size(90, 25)
-        Me.ResetCampiAnagrafica.Text = "ResetCampiAnagrafica"
-        Me.Controls.Add(Me.ResetCampiAnagrafica)
+        Me.ResetCampiAnagrafica.Location = New System.Drawing.Point(98, 31)
+        Me.ResetCampiAnagrafica.Size = New System.Drawing.Size(60, 23)
+        Me.ResetCampiAnagrafica.Text = "Azzera"
+        Me.GroupBox2.Controls.Add(Me.ResetCampiAnagrafica)
         '
         'RagioneSociale
         '
         Me.RagioneSociale.Name = "RagioneSociale"
-        Me.RagioneSociale.Location = New System.Drawing.Point(1003, 554)
-        Me.RagioneSociale.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.RagioneSociale)
+        Me.RagioneSociale.Location = New System.Drawing.Point(160, 32)
+        Me.RagioneSociale.Size = New System.Drawing.Size(320, 23)
+        Me.GroupBox2.Controls.Add(Me.RagioneSociale)
         '
         'AggiungiCliente
         '
         Me.AggiungiCliente.Name = "AggiungiCliente"
-        Me.AggiungiCliente.Location = New System.Drawing.Point(5, 598)
+        Me.AggiungiCliente.Location = New System.Drawing.Point(484, 31)
         Me.AggiungiCliente.Size = New System.Drawing.Size(90, 25)
-        Me.AggiungiCliente.Text = "AggiungiCliente"
-        Me.Controls.Add(Me.AggiungiCliente)
-        '
-        'PulsantePerImmagine
-        '
-        Me.PulsantePerImmagine.Name = "PulsantePerImmagine"
-        Me.PulsantePerImmagine.Location = New System.Drawing.Point(99, 598)
-        Me.PulsantePerImmagine.Size = New System.Drawing.Size(90, 25)
-        Me.PulsantePerImmagine.Text = "PulsantePerImmagine"
-        Me.Controls.Add(Me.PulsantePerImmagine)
-        '
-        'GrigliaClienti
-        '
-        Me.GrigliaClienti.Name = "GrigliaClienti"
-        Me.GrigliaClienti.Location = New System.Drawing.Point(193, 598)
-        Me.GrigliaClienti.Size = New System.Drawing.Size(560, 150)
-        Me.GrigliaClienti.AllowUserToAddRows = False
-        Me.GrigliaClienti.RowHeadersWidth = 24
-        Me.Controls.Add(Me.GrigliaClienti)
+        Me.AggiungiCliente.Text = "Aggiungi"
+        Me.GroupBox2.Controls.Add(Me.AggiungiCliente)
         '
         'InserisciClientiConFatturazioneAutomaticaAttiva
         '
         Me.InserisciClientiConFatturazioneAutomaticaAttiva.Name = "InserisciClientiConFatturazioneAutomaticaAttiva"
-        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Location = New System.Drawing.Point(757, 598)
-        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Size = New System.Drawing.Size(90, 25)
-        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Text = "InserisciClientiConFatturazioneAutomaticaAttiva"
-        Me.Controls.Add(Me.InserisciClientiConFatturazioneAutomaticaAttiva)
+        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Location = New System.Drawing.Point(578, 31)
+        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Size = New System.Drawing.Size(402, 25)
+        Me.InserisciClientiConFatturazioneAutomaticaAttiva.Text = "Inserisci i clienti con creazione multipla attiva"
+        Me.GroupBox2.Controls.Add(Me.InserisciClientiConFatturazioneAutomaticaAttiva)
         '
-        'GroupBoxInterventoRiparazioneEffettuata
+        'GrigliaClienti
         '
-        Me.GroupBoxInterventoRiparazioneEffettuata.Name = "GroupBoxInterventoRiparazioneEffettuata"
-        Me.GroupBoxInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(851, 598)
-        Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxInterventoRiparazioneEffettuata.Text = "GroupBoxInterventoRiparazioneEffettuata"
-        Me.Controls.Add(Me.GroupBoxInterventoRiparazioneEffettuata)
+        Me.GrigliaClienti.Name = "GrigliaClienti"
+        Me.GrigliaClienti.Location = New System.Drawing.Point(6, 60)
+        Me.GrigliaClienti.Size = New System.Drawing.Size(974, 276)
+        Me.GrigliaClienti.AllowUserToAddRows = False
+        Me.GrigliaClienti.RowHeadersWidth = 24
+        Me.GrigliaClienti.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.GroupBox2.Controls.Add(Me.GrigliaClienti)
         '
-        'RigheCreazioneMultiplaDocumenti
+        'IndiceAnagrafica
         '
-        Me.RigheCreazioneMultiplaDocumenti.Name = "RigheCreazioneMultiplaDocumenti"
-        Me.RigheCreazioneMultiplaDocumenti.Location = New System.Drawing.Point(5, 30)
-        Me.RigheCreazioneMultiplaDocumenti.Size = New System.Drawing.Size(1180, 250)
-        Me.RigheCreazioneMultiplaDocumenti.RowHeadersWidth = 24
-        Me.Controls.Add(Me.RigheCreazioneMultiplaDocumenti)
+        Me.IndiceAnagrafica.Name = "IndiceAnagrafica"
+        Me.IndiceAnagrafica.Location = New System.Drawing.Point(0, 0)
+        Me.IndiceAnagrafica.Size = New System.Drawing.Size(10, 10)
+        Me.IndiceAnagrafica.Visible = False
+        Me.GroupBox2.Controls.Add(Me.IndiceAnagrafica)
         '
-        'LabelInterventoRiparazioneEffettuata
+        'PulsantePerImmagine
         '
-        Me.LabelInterventoRiparazioneEffettuata.Name = "LabelInterventoRiparazioneEffettuata"
-        Me.LabelInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(5, 752)
-        Me.LabelInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(110, 20)
-        Me.LabelInterventoRiparazioneEffettuata.Text = "InterventoRiparazioneEffettuata"
-        Me.LabelInterventoRiparazioneEffettuata.AutoSize = False
-        Me.Controls.Add(Me.LabelInterventoRiparazioneEffettuata)
+        Me.PulsantePerImmagine.Name = "PulsantePerImmagine"
+        Me.PulsantePerImmagine.Location = New System.Drawing.Point(0, 0)
+        Me.PulsantePerImmagine.Size = New System.Drawing.Size(10, 10)
+        Me.PulsantePerImmagine.Text = ""
+        Me.PulsantePerImmagine.Visible = False
+        Me.GroupBox2.Controls.Add(Me.PulsantePerImmagine)
         '
-        'ComboPrezziIvaInclusa
+        'GroupBox6
         '
-        Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
-        Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(119, 752)
-        Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.ComboPrezziIvaInclusa)
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Location = New System.Drawing.Point(4, 298)
+        Me.GroupBox6.Size = New System.Drawing.Size(274, 50)
+        Me.GroupBox6.Text = ""
+        Me.GroupBox6.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox6)
         '
-        'GroupBoxArticoli
+        'ApriMagazzino
         '
-        Me.GroupBoxArticoli.Name = "GroupBoxArticoli"
-        Me.GroupBoxArticoli.Location = New System.Drawing.Point(253, 752)
-        Me.GroupBoxArticoli.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxArticoli.Text = "GroupBoxArticoli"
-        Me.Controls.Add(Me.GroupBoxArticoli)
+        Me.ApriMagazzino.Name = "ApriMagazzino"
+        Me.ApriMagazzino.Location = New System.Drawing.Point(6, 14)
+        Me.ApriMagazzino.Size = New System.Drawing.Size(262, 28)
+        Me.ApriMagazzino.Text = "Apri Elenco Articoli"
+        Me.GroupBox6.Controls.Add(Me.ApriMagazzino)
         '
-        'GroupBox32
+        'Label12
         '
-        Me.GroupBox32.Name = "GroupBox32"
-        Me.GroupBox32.Location = New System.Drawing.Point(477, 752)
-        Me.GroupBox32.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox32.Text = "GroupBox32"
-        Me.Controls.Add(Me.GroupBox32)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Location = New System.Drawing.Point(0, 0)
+        Me.Label12.Size = New System.Drawing.Size(10, 10)
+        Me.Label12.Text = ""
+        Me.Label12.AutoSize = False
+        Me.Label12.Visible = False
+        Me.GroupBox6.Controls.Add(Me.Label12)
         '
-        'NascondiPrezzoDiAcquisto
+        'GroupBoxMagazzino
         '
-        Me.NascondiPrezzoDiAcquisto.Name = "NascondiPrezzoDiAcquisto"
-        Me.NascondiPrezzoDiAcquisto.Location = New System.Drawing.Point(701, 752)
-        Me.NascondiPrezzoDiAcquisto.Size = New System.Drawing.Size(160, 22)
-        Me.NascondiPrezzoDiAcquisto.Text = "NascondiPrezzoDiAcquisto"
-        Me.Controls.Add(Me.NascondiPrezzoDiAcquisto)
+        Me.GroupBoxMagazzino.Name = "GroupBoxMagazzino"
+        Me.GroupBoxMagazzino.Location = New System.Drawing.Point(282, 298)
+        Me.GroupBoxMagazzino.Size = New System.Drawing.Size(460, 50)
+        Me.GroupBoxMagazzino.Text = ""
+        Me.GroupBoxMagazzino.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBoxMagazzino)
         '
-        'Label99
+        'LabelMagazzino
         '
-        Me.Label99.Name = "Label99"
-        Me.Label99.Location = New System.Drawing.Point(865, 752)
-        Me.Label99.Size = New System.Drawing.Size(110, 20)
-        Me.Label99.Text = "Label99"
-        Me.Label99.AutoSize = False
-        Me.Controls.Add(Me.Label99)
+        Me.LabelMagazzino.Name = "LabelMagazzino"
+        Me.LabelMagazzino.Location = New System.Drawing.Point(6, 20)
+        Me.LabelMagazzino.Size = New System.Drawing.Size(66, 17)
+        Me.LabelMagazzino.Text = "Magazzino"
+        Me.LabelMagazzino.AutoSize = False
+        Me.GroupBoxMagazzino.Controls.Add(Me.LabelMagazzino)
         '
-        'CercaInQualunqueParte
+        'CodiceMagazzino
         '
-        Me.CercaInQualunqueParte.Name = "CercaInQualunqueParte"
-        Me.CercaInQualunqueParte.Location = New System.Drawing.Point(979, 752)
-        Me.CercaInQualunqueParte.Size = New System.Drawing.Size(140, 22)
-        Me.CercaInQualunqueParte.Text = "CercaInQualunqueParte"
-        Me.Controls.Add(Me.CercaInQualunqueParte)
+        Me.CodiceMagazzino.Name = "CodiceMagazzino"
+        Me.CodiceMagazzino.Location = New System.Drawing.Point(76, 16)
+        Me.CodiceMagazzino.Size = New System.Drawing.Size(50, 23)
+        Me.GroupBoxMagazzino.Controls.Add(Me.CodiceMagazzino)
         '
-        'CercaIniziali
+        'Magazzino
         '
-        Me.CercaIniziali.Name = "CercaIniziali"
-        Me.CercaIniziali.Location = New System.Drawing.Point(5, 796)
-        Me.CercaIniziali.Size = New System.Drawing.Size(140, 22)
-        Me.CercaIniziali.Text = "CercaIniziali"
-        Me.Controls.Add(Me.CercaIniziali)
+        Me.Magazzino.Name = "Magazzino"
+        Me.Magazzino.Location = New System.Drawing.Point(128, 16)
+        Me.Magazzino.Size = New System.Drawing.Size(150, 23)
+        Me.GroupBoxMagazzino.Controls.Add(Me.Magazzino)
         '
-        'GroupBoxColori
+        'VisualizzaMagazziniInRighe
         '
-        Me.GroupBoxColori.Name = "GroupBoxColori"
-        Me.GroupBoxColori.Location = New System.Drawing.Point(149, 796)
-        Me.GroupBoxColori.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxColori.Text = "GroupBoxColori"
-        Me.Controls.Add(Me.GroupBoxColori)
+        Me.VisualizzaMagazziniInRighe.Name = "VisualizzaMagazziniInRighe"
+        Me.VisualizzaMagazziniInRighe.Location = New System.Drawing.Point(284, 17)
+        Me.VisualizzaMagazziniInRighe.Size = New System.Drawing.Size(170, 22)
+        Me.VisualizzaMagazziniInRighe.Text = "Magazzini nelle righe"
+        Me.GroupBoxMagazzino.Controls.Add(Me.VisualizzaMagazziniInRighe)
         '
-        'ColoreSoldi
+        'GroupBox28
         '
-        Me.ColoreSoldi.Name = "ColoreSoldi"
-        Me.ColoreSoldi.Location = New System.Drawing.Point(373, 796)
-        Me.ColoreSoldi.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreSoldi)
+        Me.GroupBox28.Name = "GroupBox28"
+        Me.GroupBox28.Location = New System.Drawing.Point(746, 298)
+        Me.GroupBox28.Size = New System.Drawing.Size(214, 50)
+        Me.GroupBox28.Text = ""
+        Me.GroupBox28.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox28)
         '
-        'ColoreSelezioneSezione
+        'Label3
         '
-        Me.ColoreSelezioneSezione.Name = "ColoreSelezioneSezione"
-        Me.ColoreSelezioneSezione.Location = New System.Drawing.Point(597, 796)
-        Me.ColoreSelezioneSezione.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreSelezioneSezione)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Location = New System.Drawing.Point(6, 20)
+        Me.Label3.Size = New System.Drawing.Size(46, 17)
+        Me.Label3.Text = "Listino"
+        Me.Label3.AutoSize = False
+        Me.GroupBox28.Controls.Add(Me.Label3)
         '
-        'ColorePIvaErrata
+        'Listino
         '
-        Me.ColorePIvaErrata.Name = "ColorePIvaErrata"
-        Me.ColorePIvaErrata.Location = New System.Drawing.Point(821, 796)
-        Me.ColorePIvaErrata.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColorePIvaErrata)
+        Me.Listino.Name = "Listino"
+        Me.Listino.Location = New System.Drawing.Point(54, 16)
+        Me.Listino.Size = New System.Drawing.Size(154, 23)
+        Me.Listino.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.Listino.Items.AddRange(New Object() {"Acquisto", "Vendita 1", "Vendita 2", "Vendita 3", "Vendita 4", "Vendita 5"})
+        Me.GroupBox28.Controls.Add(Me.Listino)
         '
-        'ColoreRossoRitenuta
+        'GroupBox9
         '
-        Me.ColoreRossoRitenuta.Name = "ColoreRossoRitenuta"
-        Me.ColoreRossoRitenuta.Location = New System.Drawing.Point(5, 840)
-        Me.ColoreRossoRitenuta.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreRossoRitenuta)
+        Me.GroupBox9.Name = "GroupBox9"
+        Me.GroupBox9.Location = New System.Drawing.Point(964, 298)
+        Me.GroupBox9.Size = New System.Drawing.Size(304, 50)
+        Me.GroupBox9.Text = "Imponibile / IVA / Totale"
+        Me.GroupBox9.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
+        Me.Controls.Add(Me.GroupBox9)
         '
-        'ColorePagatoParzialmente
+        'TotaleImponibile
         '
-        Me.ColorePagatoParzialmente.Name = "ColorePagatoParzialmente"
-        Me.ColorePagatoParzialmente.Location = New System.Drawing.Point(229, 840)
-        Me.ColorePagatoParzialmente.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColorePagatoParzialmente)
+        Me.TotaleImponibile.Name = "TotaleImponibile"
+        Me.TotaleImponibile.Location = New System.Drawing.Point(6, 20)
+        Me.TotaleImponibile.Size = New System.Drawing.Size(96, 21)
+        Me.TotaleImponibile.ReadOnly = True
+        Me.TotaleImponibile.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroupBox9.Controls.Add(Me.TotaleImponibile)
         '
-        'ColoreInfo
+        'TotaleIva
         '
-        Me.ColoreInfo.Name = "ColoreInfo"
-        Me.ColoreInfo.Location = New System.Drawing.Point(453, 840)
-        Me.ColoreInfo.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreInfo)
+        Me.TotaleIva.Name = "TotaleIva"
+        Me.TotaleIva.Location = New System.Drawing.Point(104, 20)
+        Me.TotaleIva.Size = New System.Drawing.Size(96, 21)
+        Me.TotaleIva.ReadOnly = True
+        Me.TotaleIva.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroupBox9.Controls.Add(Me.TotaleIva)
         '
-        'ColoreIva
+        'TotaleDocumento
         '
-        Me.ColoreIva.Name = "ColoreIva"
-        Me.ColoreIva.Location = New System.Drawing.Point(677, 840)
-        Me.ColoreIva.Size = New System.Drawing.Size(220, 40)
-        Me.Controls.Add(Me.ColoreIva)
+        Me.TotaleDocumento.Name = "TotaleDocumento"
+        Me.TotaleDocumento.Location = New System.Drawing.Point(202, 20)
+        Me.TotaleDocumento.Size = New System.Drawing.Size(96, 21)
+        Me.TotaleDocumento.ReadOnly = True
+        Me.TotaleDocumento.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.GroupBox9.Controls.Add(Me.TotaleDocumento)
         '
-        'CodiceArticolo
+        'GroupBox1
         '
-        Me.CodiceArticolo.Name = "CodiceArticolo"
-        Me.CodiceArticolo.Location = New System.Drawing.Point(901, 840)
-        Me.CodiceArticolo.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceArticolo)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Location = New System.Drawing.Point(4, 352)
+        Me.GroupBox1.Size = New System.Drawing.Size(274, 88)
+        Me.GroupBox1.Text = ""
+        Me.GroupBox1.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox1)
         '
-        'Label68
+        'Label13
         '
-        Me.Label68.Name = "Label68"
-        Me.Label68.Location = New System.Drawing.Point(1015, 840)
-        Me.Label68.Size = New System.Drawing.Size(110, 20)
-        Me.Label68.Text = "Label68"
-        Me.Label68.AutoSize = False
-        Me.Controls.Add(Me.Label68)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Location = New System.Drawing.Point(6, 12)
+        Me.Label13.Size = New System.Drawing.Size(262, 16)
+        Me.Label13.Text = "Documento da creare"
+        Me.Label13.AutoSize = False
+        Me.Label13.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox1.Controls.Add(Me.Label13)
         '
-        'DescrizioneRic
+        'Documento
         '
-        Me.DescrizioneRic.Name = "DescrizioneRic"
-        Me.DescrizioneRic.Location = New System.Drawing.Point(5, 884)
-        Me.DescrizioneRic.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.DescrizioneRic)
+        Me.Documento.Name = "Documento"
+        Me.Documento.Location = New System.Drawing.Point(6, 32)
+        Me.Documento.Size = New System.Drawing.Size(200, 23)
+        Me.GroupBox1.Controls.Add(Me.Documento)
         '
-        'CodiceRic
+        'CodicePrimoDocumento
         '
-        Me.CodiceRic.Name = "CodiceRic"
-        Me.CodiceRic.Location = New System.Drawing.Point(119, 884)
-        Me.CodiceRic.Size = New System.Drawing.Size(110, 23)
-        Me.Controls.Add(Me.CodiceRic)
+        Me.CodicePrimoDocumento.Name = "CodicePrimoDocumento"
+        Me.CodicePrimoDocumento.Location = New System.Drawing.Point(208, 32)
+        Me.CodicePrimoDocumento.Size = New System.Drawing.Size(60, 23)
+        Me.GroupBox1.Controls.Add(Me.CodicePrimoDocumento)
         '
-        'Combo5
+        'NumeroPrimoDocumento
         '
-        Me.Combo5.Name = "Combo5"
-        Me.Combo5.Location = New System.Drawing.Point(233, 884)
-        Me.Combo5.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Combo5)
+        Me.NumeroPrimoDocumento.Name = "NumeroPrimoDocumento"
+        Me.NumeroPrimoDocumento.Location = New System.Drawing.Point(6, 60)
+        Me.NumeroPrimoDocumento.Size = New System.Drawing.Size(60, 21)
+        Me.NumeroPrimoDocumento.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.GroupBox1.Controls.Add(Me.NumeroPrimoDocumento)
         '
-        'Combo4
+        'SeriePrimoDocumento
         '
-        Me.Combo4.Name = "Combo4"
-        Me.Combo4.Location = New System.Drawing.Point(367, 884)
-        Me.Combo4.Size = New System.Drawing.Size(130, 23)
-        Me.Controls.Add(Me.Combo4)
+        Me.SeriePrimoDocumento.Name = "SeriePrimoDocumento"
+        Me.SeriePrimoDocumento.Location = New System.Drawing.Point(68, 60)
+        Me.SeriePrimoDocumento.Size = New System.Drawing.Size(40, 21)
+        Me.SeriePrimoDocumento.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.GroupBox1.Controls.Add(Me.SeriePrimoDocumento)
         '
-        'GrigliaArticoli
+        'DataPrimoDocumento
         '
-        Me.GrigliaArticoli.Name = "GrigliaArticoli"
-        Me.GrigliaArticoli.Location = New System.Drawing.Point(501, 884)
-        Me.GrigliaArticoli.Size = New System.Drawing.Size(560, 150)
-        Me.GrigliaArticoli.AllowUserToAddRows = False
-        Me.GrigliaArticoli.RowHeadersWidth = 24
-        Me.Controls.Add(Me.GrigliaArticoli)
+        Me.DataPrimoDocumento.Name = "DataPrimoDocumento"
+        Me.DataPrimoDocumento.Location = New System.Drawing.Point(110, 60)
+        Me.DataPrimoDocumento.Size = New System.Drawing.Size(90, 21)
+        Me.DataPrimoDocumento.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.GroupBox1.Controls.Add(Me.DataPrimoDocumento)
         '
-        'GroupBoxCampiRinominabili
+        'TipoPrimoDocumento
         '
-        Me.GroupBoxCampiRinominabili.Name = "GroupBoxCampiRinominabili"
-        Me.GroupBoxCampiRinominabili.Location = New System.Drawing.Point(5, 1038)
-        Me.GroupBoxCampiRinominabili.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBoxCampiRinominabili.Text = "GroupBoxCampiRinominabili"
-        Me.Controls.Add(Me.GroupBoxCampiRinominabili)
+        Me.TipoPrimoDocumento.Name = "TipoPrimoDocumento"
+        Me.TipoPrimoDocumento.Location = New System.Drawing.Point(0, 0)
+        Me.TipoPrimoDocumento.Size = New System.Drawing.Size(10, 10)
+        Me.TipoPrimoDocumento.Visible = False
+        Me.GroupBox1.Controls.Add(Me.TipoPrimoDocumento)
         '
-        'LabelCampo4
+        'GruppoNumerazionePrimoDocumento
         '
-        Me.LabelCampo4.Name = "LabelCampo4"
-        Me.LabelCampo4.Location = New System.Drawing.Point(229, 1038)
-        Me.LabelCampo4.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo4.Text = "Campo4"
-        Me.LabelCampo4.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo4)
+        Me.GruppoNumerazionePrimoDocumento.Name = "GruppoNumerazionePrimoDocumento"
+        Me.GruppoNumerazionePrimoDocumento.Location = New System.Drawing.Point(0, 0)
+        Me.GruppoNumerazionePrimoDocumento.Size = New System.Drawing.Size(10, 10)
+        Me.GruppoNumerazionePrimoDocumento.Visible = False
+        Me.GroupBox1.Controls.Add(Me.GruppoNumerazionePrimoDocumento)
         '
-        'LabelCampo3
+        'GroupBox3
         '
-        Me.LabelCampo3.Name = "LabelCampo3"
-        Me.LabelCampo3.Location = New System.Drawing.Point(343, 1038)
-        Me.LabelCampo3.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo3.Text = "Campo3"
-        Me.LabelCampo3.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo3)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Location = New System.Drawing.Point(4, 444)
+        Me.GroupBox3.Size = New System.Drawing.Size(274, 62)
+        Me.GroupBox3.Text = ""
+        Me.GroupBox3.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox3)
         '
-        'LabelCampo2
+        'Label6
         '
-        Me.LabelCampo2.Name = "LabelCampo2"
-        Me.LabelCampo2.Location = New System.Drawing.Point(457, 1038)
-        Me.LabelCampo2.Size = New System.Drawing.Size(110, 20)
-        Me.LabelCampo2.Text = "Campo2"
-        Me.LabelCampo2.AutoSize = False
-        Me.Controls.Add(Me.LabelCampo2)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(6, 12)
+        Me.Label6.Size = New System.Drawing.Size(262, 16)
+        Me.Label6.Text = "Pagamento"
+        Me.Label6.AutoSize = False
+        Me.Label6.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox3.Controls.Add(Me.Label6)
+        '
+        'CodicePagamento
+        '
+        Me.CodicePagamento.Name = "CodicePagamento"
+        Me.CodicePagamento.Location = New System.Drawing.Point(6, 32)
+        Me.CodicePagamento.Size = New System.Drawing.Size(56, 23)
+        Me.GroupBox3.Controls.Add(Me.CodicePagamento)
+        '
+        'Pagamento
+        '
+        Me.Pagamento.Name = "Pagamento"
+        Me.Pagamento.Location = New System.Drawing.Point(64, 32)
+        Me.Pagamento.Size = New System.Drawing.Size(204, 23)
+        Me.GroupBox3.Controls.Add(Me.Pagamento)
+        '
+        'GroupBox7
+        '
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Location = New System.Drawing.Point(4, 510)
+        Me.GroupBox7.Size = New System.Drawing.Size(274, 62)
+        Me.GroupBox7.Text = "Opzioni"
+        Me.GroupBox7.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox7)
         '
         'NonUtilizzarePagamentoCliente
         '
         Me.NonUtilizzarePagamentoCliente.Name = "NonUtilizzarePagamentoCliente"
-        Me.NonUtilizzarePagamentoCliente.Location = New System.Drawing.Point(571, 1038)
-        Me.NonUtilizzarePagamentoCliente.Size = New System.Drawing.Size(160, 22)
-        Me.NonUtilizzarePagamentoCliente.Text = "NonUtilizzarePagamentoCliente"
-        Me.Controls.Add(Me.NonUtilizzarePagamentoCliente)
+        Me.NonUtilizzarePagamentoCliente.Location = New System.Drawing.Point(6, 16)
+        Me.NonUtilizzarePagamentoCliente.Size = New System.Drawing.Size(262, 20)
+        Me.NonUtilizzarePagamentoCliente.Text = "Non usare il pagamento del cliente"
+        Me.GroupBox7.Controls.Add(Me.NonUtilizzarePagamentoCliente)
         '
         'NonUtilizzareScontoCliente
         '
         Me.NonUtilizzareScontoCliente.Name = "NonUtilizzareScontoCliente"
-        Me.NonUtilizzareScontoCliente.Location = New System.Drawing.Point(735, 1038)
-        Me.NonUtilizzareScontoCliente.Size = New System.Drawing.Size(160, 22)
-        Me.NonUtilizzareScontoCliente.Text = "NonUtilizzareScontoCliente"
-        Me.Controls.Add(Me.NonUtilizzareScontoCliente)
+        Me.NonUtilizzareScontoCliente.Location = New System.Drawing.Point(6, 38)
+        Me.NonUtilizzareScontoCliente.Size = New System.Drawing.Size(262, 20)
+        Me.NonUtilizzareScontoCliente.Text = "Non usare lo sconto del cliente"
+        Me.GroupBox7.Controls.Add(Me.NonUtilizzareScontoCliente)
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Location = New System.Drawing.Point(4, 576)
+        Me.GroupBox4.Size = New System.Drawing.Size(274, 56)
+        Me.GroupBox4.Text = ""
+        Me.GroupBox4.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.Controls.Add(Me.GroupBox4)
+        '
+        'LabelFattureDaCreare
+        '
+        Me.LabelFattureDaCreare.Name = "LabelFattureDaCreare"
+        Me.LabelFattureDaCreare.Location = New System.Drawing.Point(6, 12)
+        Me.LabelFattureDaCreare.Size = New System.Drawing.Size(262, 18)
+        Me.LabelFattureDaCreare.Text = "Documenti da creare: 0"
+        Me.LabelFattureDaCreare.AutoSize = False
+        Me.LabelFattureDaCreare.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox4.Controls.Add(Me.LabelFattureDaCreare)
+        '
+        'ProgressBarMenu
+        '
+        Me.ProgressBarMenu.Name = "ProgressBarMenu"
+        Me.ProgressBarMenu.Location = New System.Drawing.Point(6, 34)
+        Me.ProgressBarMenu.Size = New System.Drawing.Size(262, 14)
+        Me.GroupBox4.Controls.Add(Me.ProgressBarMenu)
+        '
+        'IvaInclusa
+        '
+        Me.IvaInclusa.Name = "IvaInclusa"
+        Me.IvaInclusa.Location = New System.Drawing.Point(0, 0)
+        Me.IvaInclusa.Size = New System.Drawing.Size(10, 10)
+        Me.IvaInclusa.Text = "IVA inclusa"
+        Me.IvaInclusa.Visible = False
+        Me.Controls.Add(Me.IvaInclusa)
+        '
+        'LabelMenuTitolo
+        '
+        Me.LabelMenuTitolo.Name = "LabelMenuTitolo"
+        Me.LabelMenuTitolo.Location = New System.Drawing.Point(0, 0)
+        Me.LabelMenuTitolo.Size = New System.Drawing.Size(10, 10)
+        Me.LabelMenuTitolo.Text = ""
+        Me.LabelMenuTitolo.AutoSize = False
+        Me.LabelMenuTitolo.Visible = False
+        Me.Controls.Add(Me.LabelMenuTitolo)
+        '
+        'GroupBoxInterventoRiparazioneEffettuata
+        '
+        Me.GroupBoxInterventoRiparazioneEffettuata.Name = "GroupBoxInterventoRiparazioneEffettuata"
+        Me.GroupBoxInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Text = ""
+        Me.GroupBoxInterventoRiparazioneEffettuata.Visible = False
+        Me.Controls.Add(Me.GroupBoxInterventoRiparazioneEffettuata)
+        '
+        'LabelInterventoRiparazioneEffettuata
+        '
+        Me.LabelInterventoRiparazioneEffettuata.Name = "LabelInterventoRiparazioneEffettuata"
+        Me.LabelInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(0, 0)
+        Me.LabelInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(10, 10)
+        Me.LabelInterventoRiparazioneEffettuata.Text = ""
+        Me.LabelInterventoRiparazioneEffettuata.AutoSize = False
+        Me.LabelInterventoRiparazioneEffettuata.Visible = False
+        Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.LabelInterventoRiparazioneEffettuata)
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox5.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBox5.Text = ""
+        Me.GroupBox5.Visible = False
+        Me.Controls.Add(Me.GroupBox5)
         '
         'GroupBox8
         '
         Me.GroupBox8.Name = "GroupBox8"
-        Me.GroupBox8.Location = New System.Drawing.Point(899, 1038)
-        Me.GroupBox8.Size = New System.Drawing.Size(220, 40)
-        Me.GroupBox8.Text = "GroupBox8"
+        Me.GroupBox8.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox8.Size = New System.Drawing.Size(10, 10)
+        Me.GroupBox8.Text = ""
+        Me.GroupBox8.Visible = False
         Me.Controls.Add(Me.GroupBox8)
+        Me.TimerArticoloNonDisponibile.Interval = 3000
+        Me.MenuStrip2.Name = "MenuStrip2"
+        Me.MenuStrip2.Dock = System.Windows.Forms.DockStyle.Top
         Me.Controls.Add(Me.MenuStrip2)
         Me.MainMenuStrip = Me.MenuStrip2
         '
         'F_CreazioneMultiplaDocumenti
         '
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1200, 700)
+        Me.ClientSize = New System.Drawing.Size(1272, 698)
         Me.Font = New System.Drawing.Font("Arial", 9.0!)
         Me.KeyPreview = True
         Me.Name = "F_CreazioneMultiplaDocumenti"

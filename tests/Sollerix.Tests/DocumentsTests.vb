@@ -293,8 +293,27 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' The visible controls of a container that show a control's name as their caption (GroupBox14,
+    ''' Label69, CreaDocumenti) or stand over one another, but for a hint label inside its own box
+    ''' (LabelCampo1 in Campo1) and the price mode combo the code moves over the lines' header.
+    ''' </summary>
+    Private Shared ReadOnly NomeDiControllo As New Text.RegularExpressions.Regex("^[A-Z][a-z]+([A-Z][a-z]+|[0-9]+)+$")
+
+    Private Shared Function DifettiDisposizione(Contenitore As Control) As List(Of String)
+        Dim Visti = Contenitore.Controls.Cast(Of Control)().Where(Function(c) c.Visible).ToList()
+        Dim Difetti = (From C In Visti Where (TypeOf C Is Label OrElse TypeOf C Is ButtonBase OrElse TypeOf C Is GroupBox) AndAlso NomeDiControllo.IsMatch(C.Text) Select C.Name & ": " & C.Text).ToList()
+        Difetti.AddRange(From C In Visti, A In Visti Where String.CompareOrdinal(C.Name, A.Name) < 0 AndAlso C.Bounds.IntersectsWith(A.Bounds) AndAlso
+                         C.Name <> "Label" & A.Name AndAlso A.Name <> "Label" & C.Name AndAlso C.Name & A.Name <> "ComboPrezziIvaInclusaRigheCreazioneMultiplaDocumenti" Select C.Name & " / " & A.Name)
+        For Each C In Visti
+            Difetti.AddRange(DifettiDisposizione(C))
+        Next
+        Return Difetti
+    End Function
+
+    ''' <summary>
     ''' D8: F_CreazioneMultiplaDocumenti makes one invoice for each of the two customers listed, with
-    ''' the same two lines (22% and 10%), each saved with its total and its stock movements.
+    ''' the same two lines (22% and 10%, added from its item list), each saved with its total and its
+    ''' stock movements. Its captions are readable and its controls stand apart, the item list too.
     ''' </summary>
     <Fact>
     Public Sub CreazioneMultiplaFatture()
@@ -311,13 +330,16 @@ Public Class DocumentsTests
                 F.AggiungiCliente.PerformClick()
             Next
             Assert.Equal(2, F.GrigliaClienti.RowCount)
+            Assert.Empty(DifettiDisposizione(F).Concat(From Voce As ToolStripItem In F.MenuStrip2.Items Where NomeDiControllo.IsMatch(Voce.Text) Select Voce.Name))
+            Assert.False(F.GroupBoxArticoli.Visible)
+            F.ApriMagazzino.PerformClick()
+            Assert.Empty(DifettiDisposizione(F.GroupBoxArticoli))
             For Each Riga In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
-                F.RigheCreazioneMultiplaDocumenti.Rows.Add(1)
-                Dim R As Integer = F.RigheCreazioneMultiplaDocumenti.RowCount - 2
-                F.InserisciArticoloInRiga(CStr(Riga(0)), R, "Articolo")
-                F.RigheCreazioneMultiplaDocumenti.Rows(R).Cells(F_CreazioneMultiplaDocumenti.NumColQta).Value = FormatNumber(Riga(1), 2)
-                F.RigheCreazioneMultiplaDocumenti.Rows(R).Cells(F_CreazioneMultiplaDocumenti.NumColPrezzoTotale).Value = FormatNumber(F.TotaleRiga(R), 2)
+                F.GrigliaArticoli.CurrentCell = F.GrigliaArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(1).FormattedValue) = CStr(Riga(0))).Cells(1)
+                F.QtaInserimentoArticoloInGriglia.Text = FormatNumber(Riga(1), 2)
+                F.AggiungiArticolo.PerformClick()
             Next
+            F.ApriMagazzino.PerformClick()
             F.CodicePrimoDocumento.SelectedIndex = F.CodicePrimoDocumento.Items.IndexOf(CodiceFattura())
             F.CreaDocumenti.PerformClick()
         End Using
