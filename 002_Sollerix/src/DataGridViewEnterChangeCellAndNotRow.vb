@@ -79,6 +79,17 @@ Public Class DataGridViewEnterChangeCellAndNotRow
 
     End Function
 
+    ''' <summary>
+    ''' Mono gives the Enter typed in a cell being edited to the editing box and lets the grid only
+    ''' preview it, never through ProcessDialogKey: the edit would never end. Enter moves on as above.
+    ''' </summary>
+    Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+        If m.Msg = &H100 AndAlso m.WParam.ToInt32() = Keys.Enter AndAlso ModifierKeys = Keys.None AndAlso IsCurrentCellInEditMode Then
+            Return ProcessDialogKey(Keys.Enter)
+        End If
+        Return MyBase.ProcessKeyPreview(m)
+    End Function
+
     'Sposta la cella successiva a sinistra, destra, su, giu.
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
 

@@ -56,20 +56,24 @@ Public Class DocumentsTests
     Friend Shared Sub ScriviRiga(F As F_Documenti, Codice As String, Quantita As Double)
         Dim R As Integer = F.Righe.RowCount - 1
         Assert.True(F.Righe.Rows(R).IsNewRow, "the grid has no empty row to type into")
-        ScriviCella(F, F_Documenti.NumColCodice, R, Codice)
+        ScriviCella(F.Righe, F_Documenti.NumColCodice, R, Codice)
         Do While F.TimerColonnaQta.Enabled
             Application.DoEvents()
         Loop
-        ScriviCella(F, F_Documenti.NumColQta, R, FormatNumber(Quantita, 2))
+        ScriviCella(F.Righe, F_Documenti.NumColQta, R, FormatNumber(Quantita, 2))
     End Sub
 
-    ''' <summary>Text typed into a cell of Righe (the keys make the cell dirty), then confirmed.</summary>
-    Private Shared Sub ScriviCella(F As F_Documenti, Colonna As Integer, Riga As Integer, Testo As String)
-        F.Righe.CurrentCell = F.Righe(Colonna, Riga)
-        F.Righe.BeginEdit(True)
-        F.Righe.EditingControl.Text = Testo
-        F.Righe.NotifyCurrentCellDirty(True)
-        GetType(DataGridViewEnterChangeCellAndNotRow).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Righe, {Keys.Enter})
+    ''' <summary>
+    ''' Text typed into a cell of a lines grid (the keys make the cell dirty), then Invio as the box
+    ''' being edited receives it.
+    ''' </summary>
+    Private Shared Sub ScriviCella(Griglia As DataGridView, Colonna As Integer, Riga As Integer, Testo As String)
+        Griglia.CurrentCell = Griglia(Colonna, Riga)
+        Griglia.BeginEdit(True)
+        Griglia.EditingControl.Text = Testo
+        Griglia.NotifyCurrentCellDirty(True)
+        Dim Invio = Message.Create(Griglia.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Griglia.EditingControl, {Invio})
         Application.DoEvents()
     End Sub
 
@@ -312,8 +316,9 @@ Public Class DocumentsTests
 
     ''' <summary>
     ''' D8: F_CreazioneMultiplaDocumenti makes one invoice for each of the two customers listed, with
-    ''' the same two lines (22% and 10%, added from its item list), each saved with its total and its
-    ''' stock movements. Its captions are readable and its controls stand apart, the item list too.
+    ''' the same two lines (22% added from its item list, 10% typed into the grid with Invio), each
+    ''' saved with its total and its stock movements. Its captions are readable and its controls
+    ''' stand apart, the item list too.
     ''' </summary>
     <Fact>
     Public Sub CreazioneMultiplaFatture()
@@ -334,12 +339,18 @@ Public Class DocumentsTests
             Assert.False(F.GroupBoxArticoli.Visible)
             F.ApriMagazzino.PerformClick()
             Assert.Empty(DifettiDisposizione(F.GroupBoxArticoli))
-            For Each Riga In {New Object() {"ART22", 2.0}, New Object() {"ART10", 3.0}}
-                F.GrigliaArticoli.CurrentCell = F.GrigliaArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(1).FormattedValue) = CStr(Riga(0))).Cells(1)
-                F.QtaInserimentoArticoloInGriglia.Text = FormatNumber(Riga(1), 2)
-                F.AggiungiArticolo.PerformClick()
-            Next
+            F.GrigliaArticoli.CurrentCell = F.GrigliaArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(1).FormattedValue) = "ART22").Cells(1)
+            F.QtaInserimentoArticoloInGriglia.Text = "2"
+            F.AggiungiArticolo.PerformClick()
             F.ApriMagazzino.PerformClick()
+            ' The second line typed into the grid's empty row: code, Invio, quantity, Invio.
+            Dim Righe = F.RigheCreazioneMultiplaDocumenti
+            ScriviCella(Righe, F_CreazioneMultiplaDocumenti.NumColCodice, 1, "ART10")
+            Do While F.TimerColonnaQta.Enabled
+                Application.DoEvents()
+            Loop
+            ScriviCella(Righe, F_CreazioneMultiplaDocumenti.NumColQta, 1, "3")
+            Assert.Equal("Libro tecnico", Righe.Rows(1).Cells(F_CreazioneMultiplaDocumenti.NumColDescrizione).FormattedValue)
             F.CodicePrimoDocumento.SelectedIndex = F.CodicePrimoDocumento.Items.IndexOf(CodiceFattura())
             F.CreaDocumenti.PerformClick()
         End Using
