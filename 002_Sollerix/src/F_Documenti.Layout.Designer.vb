@@ -5,6 +5,16 @@ Partial Public Class F_Documenti
         InitializeComponent()
     End Sub
 
+    ''' <summary>The timers and other components go with the form, so none ticks on a closed editor.</summary>
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Creates every control the pieces of this form declare, for a 1280 x 725 form (the size the
     ''' code's own arithmetic assumes): under the menus, the document data, the holder / destination /

@@ -401,11 +401,16 @@ Partial Module FunzioniGenerali
             ' This is a case-insensitive substring match on process names, which carry no ".exe"
             ' extension, so pass the bare name. Any process whose name contains it counts, and an
             ' empty name matches every process.
-            If LCase(Processo.ProcessName).Contains(LCase(NomeEXE)) Then
+            ' Mono reads the name only now, and a process that ended since the list was taken has
+            ' none: it is not running.
+            Try
+                If LCase(Processo.ProcessName).Contains(LCase(NomeEXE)) Then
 
-                Return True
+                    Return True
 
-            End If
+                End If
+            Catch Terminato As InvalidOperationException
+            End Try
 
         Next
 
