@@ -178,7 +178,7 @@ Partial Public Class F_EsportazioneInvioXML
         ' The data source and all columns are dropped before the columns are inserted again.
         ' Otherwise each refresh would add a second set of nine columns.
         GrigliaRiferimentiDocumenti.DataSource = Nothing
-        GrigliaRiferimentiDocumenti.RowCount = 1
+        GrigliaRiferimentiDocumenti.RowCount = 1 : GrigliaRiferimentiDocumenti.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         GrigliaRiferimentiDocumenti.ColumnCount = 0
         GrigliaRiferimentiDocumenti.Refresh()
         ' Only the nine columns defined below may appear, because the handlers address them by

@@ -154,6 +154,7 @@ Public Class EInvoiceTests
     ''' e-invoice for a private company whose lines, VAT summary, payment and total agree with the
     ''' document, and the progressive in it is the one recorded on the document. The customer is
     ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
+    ''' A DDT typed in the window's references (Inserisci) is written in the general data.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -162,6 +163,18 @@ Public Class EInvoiceTests
         Esegui("UPDATE TabellaDocumenti SET CodiceUfficio = '0000000', PEC = ? WHERE Indice = ?", "amministrazione@bianchispa.it", Indice)
         Dim Uscita As String = Path.Combine(Cartella, "Esportate")
         Directory.CreateDirectory(Uscita)
+        g_InviaEsportaFattura = ""
+        g_IndiceFatturaDaEsportareInviare = Indice
+        Using Risposta As New RispostaAutomatica()
+            Dim Finestra = Moduli.F_EsportazioneInvioXML
+            Finestra.Show()
+            Finestra.TabControl1.SelectedTab = Finestra.TabPage6
+            Finestra.NumeroRiferimentiDocumenti.Text = "D-5"
+            Finestra.DataRiferimentiDocumenti.Text = "01/03/2024"
+            Finestra.InserisciRiferimentiDocumenti.PerformClick()
+            Assert.Equal(1, Finestra.GrigliaRiferimentiDocumenti.RowCount)
+            Finestra.Close()
+        End Using
 
         Dim Messaggi = EsportazioneInvioAutomatica(Indice, "Esporta", Uscita)
 
@@ -186,6 +199,8 @@ Public Class EInvoiceTests
         Assert.Equal(427D, Somma(Fattura, "ImportoPagamento"))
         Assert.Equal("MP05", Testo(Fattura, "ModalitaPagamento"))
         Assert.Equal(CStr(Scalare("SELECT ProgressivoInvioFatturaPA FROM TabellaDocumenti WHERE Indice = ?", Indice)), Testo(Fattura, "ProgressivoInvio"))
+        Assert.Equal("D-5", Testo(Fattura, "NumeroDDT"))
+        Assert.Equal("2024-03-01", Testo(Fattura, "DataDDT"))
         ConnessioneDB.Close()
     End Sub
 
