@@ -280,6 +280,8 @@ Partial Public Class F_EsportazioneInvioXML
 
         GrigliaRiferimentiDocumenti.Visible = True
         GrigliaRiferimentiDocumenti.ClearSelection()
+        ' Mono raises no RowsAdded for the rows of the data source, so the button follows the rows here.
+        AbilitaDisabilitaPulsanteAssociazioni()
     End Sub
 
     Private Sub GrigliaRiferimentiDocumenti_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GrigliaRiferimentiDocumenti.CellMouseLeave

@@ -154,7 +154,8 @@ Public Class EInvoiceTests
     ''' e-invoice for a private company whose lines, VAT summary, payment and total agree with the
     ''' document, and the progressive in it is the one recorded on the document. The customer is
     ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
-    ''' A DDT typed in the window's references (Inserisci) is written in the general data.
+    ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
+    ''' F_AssociazioneDocumentiFatturaPA is written with that line's number.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -172,7 +173,12 @@ Public Class EInvoiceTests
             Finestra.NumeroRiferimentiDocumenti.Text = "D-5"
             Finestra.DataRiferimentiDocumenti.Text = "01/03/2024"
             Finestra.InserisciRiferimentiDocumenti.PerformClick()
-            Assert.Equal(1, Finestra.GrigliaRiferimentiDocumenti.RowCount)
+            Assert.True(Finestra.ApriAssociazioni.Enabled)
+            Finestra.ApriAssociazioni.PerformClick()
+            Moduli.F_AssociazioneDocumentiFatturaPA.Griglia.Rows(1).Cells(0).Value = True
+            Moduli.F_AssociazioneDocumentiFatturaPA.Salva.PerformClick()
+            Moduli.F_AssociazioneDocumentiFatturaPA.Chiudi.PerformClick()
+            Assert.Equal("", Finestra.Messaggi.Text)
             Finestra.Close()
         End Using
 
@@ -201,6 +207,7 @@ Public Class EInvoiceTests
         Assert.Equal(CStr(Scalare("SELECT ProgressivoInvioFatturaPA FROM TabellaDocumenti WHERE Indice = ?", Indice)), Testo(Fattura, "ProgressivoInvio"))
         Assert.Equal("D-5", Testo(Fattura, "NumeroDDT"))
         Assert.Equal("2024-03-01", Testo(Fattura, "DataDDT"))
+        Assert.Equal("2", Testo(Fattura, "RiferimentoNumeroLinea"))
         ConnessioneDB.Close()
     End Sub
 
