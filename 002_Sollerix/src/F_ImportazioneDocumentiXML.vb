@@ -104,7 +104,7 @@ Public Class F_ImportazioneDocumentiXML
             MsgBox("Selezionare il tipo di documento!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Dim Codice As String = Trim(TipoDocumento.Text.Split("-"c)(0))
+        Dim Codice As String = Trim(Split(TipoDocumento.Text, " - ")(0))
         Dim Messaggio As String = ""
         Cursor = Cursors.WaitCursor
         Dim Indice As Long = ImportaDocumento(Fattura, Codice, Messaggio)

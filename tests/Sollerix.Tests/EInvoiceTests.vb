@@ -335,9 +335,9 @@ Public Class EInvoiceTests
     End Sub
 
     ''' <summary>
-    ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML as a supplier document of
-    ''' the archive: header, lines, VAT summary and due date are written, and a second import of the
-    ''' same file is refused.
+    ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML (its Importa button) as the
+    ''' supplier document type chosen: header, lines, VAT summary and due date are written, and a second
+    ''' import of the same file is refused.
     ''' </summary>
     <Fact>
     Public Sub FatturaFornitoreImportata()
@@ -358,22 +358,22 @@ Public Class EInvoiceTests
             "<DatiPagamento><CondizioniPagamento>TP02</CondizioniPagamento><DettaglioPagamento><ModalitaPagamento>MP05</ModalitaPagamento><DataScadenzaPagamento>2024-03-31</DataScadenzaPagamento><ImportoPagamento>183.00</ImportoPagamento></DettaglioPagamento></DatiPagamento>" &
             "</FatturaElettronicaBody></p:FatturaElettronica>")
 
-        ' Fatture elettroniche, Importazione: the window loads the file and offers the supplier document types.
-        Dim Codice As String = ""
-        Dim Indice As Long
-        Dim Motivo As String = ""
-        Dim Messaggi = MessaggiDurante(Sub()
-                                           Moduli.F_ImportazioneDocumentiXML.Dispose()
-                                           Moduli.F_ImportazioneDocumentiXML.FileDaImportare = NomeFile
-                                           Moduli.F_ImportazioneDocumentiXML.Show()
-                                           System.Windows.Forms.Application.DoEvents()
-                                           Assert.Equal(2, Moduli.F_ImportazioneDocumentiXML.Griglia.RowCount)
-                                           Codice = Trim(Moduli.F_ImportazioneDocumentiXML.TipoDocumento.Text.Split("-"c)(0))
-                                           Indice = F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo)
-                                           Moduli.F_ImportazioneDocumentiXML.Close()
-                                       End Sub)
-        Assert.Empty(Messaggi)
-        Assert.True(Indice > 0, Motivo)
+        ' Fatture elettroniche, Importazione: the window loads the file and offers the supplier document
+        ' types; the one chosen (a code with a dash in it) is the type the document gets.
+        Dim Codice As String = "FAF-DDT"
+        Dim Importa = Function() MessaggiDurante(Sub()
+                                                     Moduli.F_ImportazioneDocumentiXML.Dispose()
+                                                     Moduli.F_ImportazioneDocumentiXML.FileDaImportare = NomeFile
+                                                     Moduli.F_ImportazioneDocumentiXML.Show()
+                                                     System.Windows.Forms.Application.DoEvents()
+                                                     Assert.Equal(2, Moduli.F_ImportazioneDocumentiXML.Griglia.RowCount)
+                                                     Moduli.F_ImportazioneDocumentiXML.TipoDocumento.SelectedItem = Codice & " - Fattura da Fornitore"
+                                                     Moduli.F_ImportazioneDocumentiXML.Importa.PerformClick()
+                                                     Moduli.F_ImportazioneDocumentiXML.Close()
+                                                 End Sub)
+        Dim Messaggi = Importa()
+        Assert.Equal({"Documento importato!"}, Messaggi.Where(Function(m) m.StartsWith("Documento")))
+        Dim Indice As Long = CLng(Scalare("SELECT max(Indice) FROM TabellaDocumenti"))
         Assert.Equal(Codice, CStr(Scalare("SELECT CodiceDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
         Assert.Equal("Ferramenta Neri Snc", CStr(Scalare("SELECT RagioneSociale FROM TabellaDocumenti WHERE Indice = ?", Indice)))
         Assert.Equal("118/B", CStr(Scalare("SELECT NumeroRiferimento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
@@ -384,8 +384,8 @@ Public Class EInvoiceTests
         Assert.Equal(33.0, CDbl(Scalare("SELECT Importo FROM TabellaIvaDelDocumento WHERE IndiceDocumento = ?", Indice)))
         Assert.Equal(183.0, CDbl(Scalare("SELECT ImportoScadenza FROM TabellaScadenzeDocumenti WHERE IndiceDocumento = ?", Indice)))
         ' The same supplier document is not registered twice.
-        Assert.Equal(0L, F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo))
-        Assert.Contains("già importato", Motivo)
+        Assert.Contains(Importa(), Function(m) m.Contains("già importato"))
+        Assert.Equal(1, CInt(Scalare("SELECT count(*) FROM TabellaDocumenti")))
         ConnessioneDB.Close()
     End Sub
 
