@@ -45,7 +45,7 @@ Partial Class F_InviaFatturaXML2CSolution
         'PanelPulsanti
         '
         Me.PanelPulsanti.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.PanelPulsanti.Height = 44
+        Me.PanelPulsanti.Size = New System.Drawing.Size(900, 44)
         Me.PanelPulsanti.Name = "PanelPulsanti"
         Me.Visualizza.Location = New System.Drawing.Point(8, 8)
         Me.Visualizza.Size = New System.Drawing.Size(150, 28)

@@ -235,7 +235,7 @@ Public Class EInvoiceTests
     ''' E2: the invoice is sent in F_EsportazioneInvioXML's send mode (as F_InvioMultiploFatture.Invia
     ''' runs it) to the hub stand-in, which keeps the uploaded file; the document records the sent
     ''' progressive; once the program has brought the local situation up to date from the hub, the
-    ''' sent-invoices list of F_InviaFatturaXML2CSolution shows it as sent.
+    ''' sent-invoices list of F_InviaFatturaXML2CSolution shows it as sent, and its Chiudi closes it.
     ''' </summary>
     <Fact>
     Public Sub FatturaInviataAlHub()
@@ -278,7 +278,11 @@ Public Class EInvoiceTests
             Assert.Equal("IT01234567897_" & Progressivo & ".xml", CStr(Elenco.Rows(0).Cells("Nome file").Value))
             Assert.Equal("Inviata", CStr(Elenco.Rows(0).Cells("Stato").Value))
             Assert.Equal("Bianchi Spa", CStr(Elenco.Rows(0).Cells("Destinatario").Value))
-            Moduli.F_InviaFatturaXML2CSolution.Close()
+            ' Its Chiudi button lies inside the window and closes it.
+            Dim Lista = Moduli.F_InviaFatturaXML2CSolution
+            Assert.True(Lista.Chiudi.Right <= Lista.PanelPulsanti.ClientSize.Width, Lista.Chiudi.Bounds.ToString())
+            Lista.Chiudi.PerformClick()
+            Assert.False(Lista.Visible)
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
             Hub.Kill()
