@@ -10,6 +10,9 @@ Public Class F_DatiAziendaliFE
 
     Private Shared ReadOnly CampiTesto() As String = {"DenominazioneCedente", "NomeCedente", "CognomeCedente", "RegimeFiscaleCedente", "RiferimentoAmministrazione", "IndirizzoCedente", "CapCedente", "ComuneCedente", "IndirizzoStabileOrganizzazione", "CapStabileOrganizzazione", "ComuneStabileOrganizzazione", "NazioneStabileOrganizzazione", "Ufficio", "NumeroREA", "CapitaleSociale", "IDPaeseRappresentanteFiscale", "IDCodiceRappresentanteFiscale", "DenominazioneRappresentanteFiscale", "NomeRappresentanteFiscale", "CognomeRappresentanteFiscale", "CodiceCausalePagamentoRitenuta", "CodiceCausalePagamentoEnasarco"}
     Private Shared ReadOnly CampiSiNo() As String = {"PersonaGiuridica", "PersonaFisica", "SocioUnico", "InLiquidazione", "PersonaGiuridicaRappresentanteFiscale", "PersonaFisicaRappresentanteFiscale", "Art73"}
+    ''' <summary>The captions of the boxes and ticks, in the order of CampiTesto and CampiSiNo.</summary>
+    Private Shared ReadOnly DidascalieTesto() As String = {"Denominazione cedente", "Nome cedente", "Cognome cedente", "Regime fiscale cedente", "Riferimento amministrazione", "Indirizzo cedente", "Cap cedente", "Comune cedente", "Indirizzo stabile organizzazione", "Cap stabile organizzazione", "Comune stabile organizzazione", "Nazione stabile organizzazione", "Ufficio REA (provincia)", "Numero REA", "Capitale sociale", "Paese rappresentante fiscale", "Codice rappresentante fiscale", "Denominazione rappresentante fiscale", "Nome rappresentante fiscale", "Cognome rappresentante fiscale", "Causale pagamento ritenuta (modello CU)", "Causale pagamento Enasarco (modello CU)"}
+    Private Shared ReadOnly DidascalieSiNo() As String = {"Persona giuridica", "Persona fisica", "Socio unico", "In liquidazione", "Rappresentante fiscale persona giuridica", "Rappresentante fiscale persona fisica", "Articolo 73"}
 
     Private Caselle As New Dictionary(Of String, TextBox)
     Private Spunte As New Dictionary(Of String, CheckBox)
@@ -18,7 +21,7 @@ Public Class F_DatiAziendaliFE
         InitializeComponent()
         Dim Y As Integer = 10
         For Each Campo In CampiTesto
-            Dim Etichetta As New Label With {.Text = Campo, .Location = New Point(10, Y + 3), .Size = New Size(260, 18)}
+            Dim Etichetta As New Label With {.Text = DidascalieTesto(Array.IndexOf(CampiTesto, Campo)), .Location = New Point(10, Y + 3), .Size = New Size(260, 18)}
             Dim Casella As New TextBox With {.Name = Campo, .Location = New Point(280, Y), .Size = New Size(400, 22)}
             PanelCampi.Controls.Add(Etichetta)
             PanelCampi.Controls.Add(Casella)
@@ -26,7 +29,7 @@ Public Class F_DatiAziendaliFE
             Y += 26
         Next
         For Each Campo In CampiSiNo
-            Dim Spunta As New CheckBox With {.Name = Campo, .Text = Campo, .Location = New Point(280, Y), .Size = New Size(400, 20)}
+            Dim Spunta As New CheckBox With {.Name = Campo, .Text = DidascalieSiNo(Array.IndexOf(CampiSiNo, Campo)), .Location = New Point(280, Y), .Size = New Size(400, 20)}
             PanelCampi.Controls.Add(Spunta)
             Spunte.Add(Campo, Spunta)
             Y += 24

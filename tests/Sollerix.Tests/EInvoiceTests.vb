@@ -155,7 +155,8 @@ Public Class EInvoiceTests
     ''' document, and the progressive in it is the one recorded on the document. The customer is
     ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
     ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
-    ''' F_AssociazioneDocumentiFatturaPA is written with that line's number.
+    ''' F_AssociazioneDocumentiFatturaPA is written with that line's number; so is the REA registration
+    ''' saved in the window's Dati aziendali FE (each box with its caption).
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -179,6 +180,21 @@ Public Class EInvoiceTests
             Moduli.F_AssociazioneDocumentiFatturaPA.Salva.PerformClick()
             Moduli.F_AssociazioneDocumentiFatturaPA.Chiudi.PerformClick()
             Assert.Equal("", Finestra.Messaggi.Text)
+            ' Dati aziendali FE: a REA registration saved there (the window shows it back at once).
+            Dim Didascalie As New List(Of String)
+            Dim Dati As New Timer With {.Interval = 200}
+            AddHandler Dati.Tick, Sub()
+                                      Dim Scheda = Application.OpenForms.OfType(Of F_DatiAziendaliFE)().FirstOrDefault()
+                                      If Scheda Is Nothing Then Return
+                                      Dati.Stop()
+                                      Didascalie.AddRange(Scheda.PanelCampi.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                                      Scheda.Controls.Find("Ufficio", True)(0).Text = "MI"
+                                      Scheda.Controls.Find("NumeroREA", True)(0).Text = "123456"
+                                      Scheda.Salva.PerformClick()
+                                  End Sub
+            Dati.Start()
+            Finestra.ToolStripMenuItem1.PerformClick()
+            Assert.Contains("Numero REA", Didascalie)
             Finestra.Close()
         End Using
 
@@ -208,6 +224,7 @@ Public Class EInvoiceTests
         Assert.Equal("D-5", Testo(Fattura, "NumeroDDT"))
         Assert.Equal("2024-03-01", Testo(Fattura, "DataDDT"))
         Assert.Equal("2", Testo(Fattura, "RiferimentoNumeroLinea"))
+        Assert.Equal("123456", Testo(Fattura, "NumeroREA"))
         ConnessioneDB.Close()
     End Sub
 
