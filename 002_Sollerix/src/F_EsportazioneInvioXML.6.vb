@@ -510,6 +510,7 @@ Partial Public Class F_EsportazioneInvioXML
         ' closed.
         CaricaDatiAziendali = True
         My.Forms.F_DatiAziendaliFE.ShowDialog()
+        F_EsportazioneInvioXML_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
 
     End Sub
 

@@ -156,7 +156,8 @@ Public Class EInvoiceTests
     ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
     ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
     ''' F_AssociazioneDocumentiFatturaPA is written with that line's number; so is the REA registration
-    ''' saved in the window's Dati aziendali FE (each box with its caption).
+    ''' saved in the window's Dati aziendali FE (each box with its caption), which the window shows
+    ''' back at once.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -195,6 +196,7 @@ Public Class EInvoiceTests
             Dati.Start()
             Finestra.ToolStripMenuItem1.PerformClick()
             Assert.Contains("Numero REA", Didascalie)
+            Assert.Equal("123456", Finestra.NumeroREA.Text)
             Finestra.Close()
         End Using
 
