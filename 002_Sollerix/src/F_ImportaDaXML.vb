@@ -100,6 +100,7 @@ Public Class F_ImportaDaXML
             Righe.Rows(Nuova).Cells(4).Value = FormatNumber(Prezzo, 2)
             Righe.Rows(Nuova).Cells(9).Value = Riga.Cells(5).Value & ""
             Righe.Rows(Nuova).Cells(F_Documenti.NumColPrezzoTotale).Value = FormatNumber(Qta * Prezzo, g_DecimaliValuta)
+            F_Documenti.TotaleRiga(Nuova) ' net, VAT and gross of the line, as for a line typed in
         Next
         F_Documenti.CalcolaTotali()
         F_Documenti.AggiornaGrigliaTotali()

@@ -360,7 +360,8 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML (its Importa button) as the
     ''' supplier document type chosen: header, lines, VAT summary and due date are written, and a second
-    ''' import of the same file is refused.
+    ''' import of the same file is refused. Its lines imported into a new invoice (F_ImportaDaXML) are
+    ''' saved with their net amount and VAT.
     ''' </summary>
     <Fact>
     Public Sub FatturaFornitoreImportata()
@@ -409,6 +410,22 @@ Public Class EInvoiceTests
         ' The same supplier document is not registered twice.
         Assert.Contains(Importa(), Function(m) m.Contains("già importato"))
         Assert.Equal(1, CInt(Scalare("SELECT count(*) FROM TabellaDocumenti")))
+
+        ' Documenti, Importa righe da XML: the file's lines go into a new invoice with their net amounts.
+        Using Risposta As New RispostaAutomatica()
+            Dim Documento = Moduli.F_Documenti
+            g_CodiceDocumentoSelezionatoInGrigliaAvvio = "FA"
+            Documento.Show()
+            Documento.ImportaRigheDaExcelXMLToolStripMenuItem.PerformClick()
+            Moduli.F_ImportaDaXML.CaricaFile(NomeFile) ' the file chosen in its dialog
+            Moduli.F_ImportaDaXML.Importa.PerformClick()
+            Documento.RagioneSociale.Text = "Rossi Mario Srl"
+            Documento.CodiceAnagrafica.Text = "C00001"
+            Documento.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+            Documento.Close()
+        End Using
+        Assert.Equal(150.0, CDbl(Scalare("SELECT sum(Imponibile) FROM TabellaRighe WHERE CodiceDocumento = 'FA'")))
+        Assert.Equal(33.0, CDbl(Scalare("SELECT sum(Iva) FROM TabellaRighe WHERE CodiceDocumento = 'FA'")))
         ConnessioneDB.Close()
     End Sub
 
