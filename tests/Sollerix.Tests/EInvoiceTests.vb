@@ -154,6 +154,10 @@ Public Class EInvoiceTests
     ''' e-invoice for a private company whose lines, VAT summary, payment and total agree with the
     ''' document, and the progressive in it is the one recorded on the document. The customer is
     ''' reached by PEC (recipient code 0000000), so its PEC address goes into the transmission data.
+    ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
+    ''' F_AssociazioneDocumentiFatturaPA is written with that line's number; so is the REA registration
+    ''' saved in the window's Dati aziendali FE (each box with its caption), which the window shows
+    ''' back at once.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -162,6 +166,39 @@ Public Class EInvoiceTests
         Esegui("UPDATE TabellaDocumenti SET CodiceUfficio = '0000000', PEC = ? WHERE Indice = ?", "amministrazione@bianchispa.it", Indice)
         Dim Uscita As String = Path.Combine(Cartella, "Esportate")
         Directory.CreateDirectory(Uscita)
+        g_InviaEsportaFattura = ""
+        g_IndiceFatturaDaEsportareInviare = Indice
+        Using Risposta As New RispostaAutomatica()
+            Dim Finestra = Moduli.F_EsportazioneInvioXML
+            Finestra.Show()
+            Finestra.TabControl1.SelectedTab = Finestra.TabPage6
+            Finestra.NumeroRiferimentiDocumenti.Text = "D-5"
+            Finestra.DataRiferimentiDocumenti.Text = "01/03/2024"
+            Finestra.InserisciRiferimentiDocumenti.PerformClick()
+            Assert.True(Finestra.ApriAssociazioni.Enabled)
+            Finestra.ApriAssociazioni.PerformClick()
+            Moduli.F_AssociazioneDocumentiFatturaPA.Griglia.Rows(1).Cells(0).Value = True
+            Moduli.F_AssociazioneDocumentiFatturaPA.Salva.PerformClick()
+            Moduli.F_AssociazioneDocumentiFatturaPA.Chiudi.PerformClick()
+            Assert.Equal("", Finestra.Messaggi.Text)
+            ' Dati aziendali FE: a REA registration saved there (the window shows it back at once).
+            Dim Didascalie As New List(Of String)
+            Dim Dati As New Timer With {.Interval = 200}
+            AddHandler Dati.Tick, Sub()
+                                      Dim Scheda = Application.OpenForms.OfType(Of F_DatiAziendaliFE)().FirstOrDefault()
+                                      If Scheda Is Nothing Then Return
+                                      Dati.Stop()
+                                      Didascalie.AddRange(Scheda.PanelCampi.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                                      Scheda.Controls.Find("Ufficio", True)(0).Text = "MI"
+                                      Scheda.Controls.Find("NumeroREA", True)(0).Text = "123456"
+                                      Scheda.Salva.PerformClick()
+                                  End Sub
+            Dati.Start()
+            Finestra.ToolStripMenuItem1.PerformClick()
+            Assert.Contains("Numero REA", Didascalie)
+            Assert.Equal("123456", Finestra.NumeroREA.Text)
+            Finestra.Close()
+        End Using
 
         Dim Messaggi = EsportazioneInvioAutomatica(Indice, "Esporta", Uscita)
 
@@ -186,6 +223,10 @@ Public Class EInvoiceTests
         Assert.Equal(427D, Somma(Fattura, "ImportoPagamento"))
         Assert.Equal("MP05", Testo(Fattura, "ModalitaPagamento"))
         Assert.Equal(CStr(Scalare("SELECT ProgressivoInvioFatturaPA FROM TabellaDocumenti WHERE Indice = ?", Indice)), Testo(Fattura, "ProgressivoInvio"))
+        Assert.Equal("D-5", Testo(Fattura, "NumeroDDT"))
+        Assert.Equal("2024-03-01", Testo(Fattura, "DataDDT"))
+        Assert.Equal("2", Testo(Fattura, "RiferimentoNumeroLinea"))
+        Assert.Equal("123456", Testo(Fattura, "NumeroREA"))
         ConnessioneDB.Close()
     End Sub
 
@@ -213,7 +254,7 @@ Public Class EInvoiceTests
     ''' E2: the invoice is sent in F_EsportazioneInvioXML's send mode (as F_InvioMultiploFatture.Invia
     ''' runs it) to the hub stand-in, which keeps the uploaded file; the document records the sent
     ''' progressive; once the program has brought the local situation up to date from the hub, the
-    ''' sent-invoices list of F_InviaFatturaXML2CSolution shows it as sent.
+    ''' sent-invoices list of F_InviaFatturaXML2CSolution shows it as sent, and its Chiudi closes it.
     ''' </summary>
     <Fact>
     Public Sub FatturaInviataAlHub()
@@ -256,7 +297,11 @@ Public Class EInvoiceTests
             Assert.Equal("IT01234567897_" & Progressivo & ".xml", CStr(Elenco.Rows(0).Cells("Nome file").Value))
             Assert.Equal("Inviata", CStr(Elenco.Rows(0).Cells("Stato").Value))
             Assert.Equal("Bianchi Spa", CStr(Elenco.Rows(0).Cells("Destinatario").Value))
-            Moduli.F_InviaFatturaXML2CSolution.Close()
+            ' Its Chiudi button lies inside the window and closes it.
+            Dim Lista = Moduli.F_InviaFatturaXML2CSolution
+            Assert.True(Lista.Chiudi.Right <= Lista.PanelPulsanti.ClientSize.Width, Lista.Chiudi.Bounds.ToString())
+            Lista.Chiudi.PerformClick()
+            Assert.False(Lista.Visible)
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
             Hub.Kill()
@@ -313,9 +358,10 @@ Public Class EInvoiceTests
     End Sub
 
     ''' <summary>
-    ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML as a supplier document of
-    ''' the archive: header, lines, VAT summary and due date are written, and a second import of the
-    ''' same file is refused.
+    ''' E6: a supplier's e-invoice imported with F_ImportazioneDocumentiXML (its Importa button) as the
+    ''' supplier document type chosen: header, lines, VAT summary and due date are written, and a second
+    ''' import of the same file is refused. Its lines imported into a new invoice (F_ImportaDaXML) are
+    ''' saved with their net amount and VAT.
     ''' </summary>
     <Fact>
     Public Sub FatturaFornitoreImportata()
@@ -336,22 +382,22 @@ Public Class EInvoiceTests
             "<DatiPagamento><CondizioniPagamento>TP02</CondizioniPagamento><DettaglioPagamento><ModalitaPagamento>MP05</ModalitaPagamento><DataScadenzaPagamento>2024-03-31</DataScadenzaPagamento><ImportoPagamento>183.00</ImportoPagamento></DettaglioPagamento></DatiPagamento>" &
             "</FatturaElettronicaBody></p:FatturaElettronica>")
 
-        ' Fatture elettroniche, Importazione: the window loads the file and offers the supplier document types.
-        Dim Codice As String = ""
-        Dim Indice As Long
-        Dim Motivo As String = ""
-        Dim Messaggi = MessaggiDurante(Sub()
-                                           Moduli.F_ImportazioneDocumentiXML.Dispose()
-                                           Moduli.F_ImportazioneDocumentiXML.FileDaImportare = NomeFile
-                                           Moduli.F_ImportazioneDocumentiXML.Show()
-                                           System.Windows.Forms.Application.DoEvents()
-                                           Assert.Equal(2, Moduli.F_ImportazioneDocumentiXML.Griglia.RowCount)
-                                           Codice = Trim(Moduli.F_ImportazioneDocumentiXML.TipoDocumento.Text.Split("-"c)(0))
-                                           Indice = F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo)
-                                           Moduli.F_ImportazioneDocumentiXML.Close()
-                                       End Sub)
-        Assert.Empty(Messaggi)
-        Assert.True(Indice > 0, Motivo)
+        ' Fatture elettroniche, Importazione: the window loads the file and offers the supplier document
+        ' types; the one chosen (a code with a dash in it) is the type the document gets.
+        Dim Codice As String = "FAF-DDT"
+        Dim Importa = Function() MessaggiDurante(Sub()
+                                                     Moduli.F_ImportazioneDocumentiXML.Dispose()
+                                                     Moduli.F_ImportazioneDocumentiXML.FileDaImportare = NomeFile
+                                                     Moduli.F_ImportazioneDocumentiXML.Show()
+                                                     System.Windows.Forms.Application.DoEvents()
+                                                     Assert.Equal(2, Moduli.F_ImportazioneDocumentiXML.Griglia.RowCount)
+                                                     Moduli.F_ImportazioneDocumentiXML.TipoDocumento.SelectedItem = Codice & " - Fattura da Fornitore"
+                                                     Moduli.F_ImportazioneDocumentiXML.Importa.PerformClick()
+                                                     Moduli.F_ImportazioneDocumentiXML.Close()
+                                                 End Sub)
+        Dim Messaggi = Importa()
+        Assert.Equal({"Documento importato!"}, Messaggi.Where(Function(m) m.StartsWith("Documento")))
+        Dim Indice As Long = CLng(Scalare("SELECT max(Indice) FROM TabellaDocumenti"))
         Assert.Equal(Codice, CStr(Scalare("SELECT CodiceDocumento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
         Assert.Equal("Ferramenta Neri Snc", CStr(Scalare("SELECT RagioneSociale FROM TabellaDocumenti WHERE Indice = ?", Indice)))
         Assert.Equal("118/B", CStr(Scalare("SELECT NumeroRiferimento FROM TabellaDocumenti WHERE Indice = ?", Indice)))
@@ -362,8 +408,24 @@ Public Class EInvoiceTests
         Assert.Equal(33.0, CDbl(Scalare("SELECT Importo FROM TabellaIvaDelDocumento WHERE IndiceDocumento = ?", Indice)))
         Assert.Equal(183.0, CDbl(Scalare("SELECT ImportoScadenza FROM TabellaScadenzeDocumenti WHERE IndiceDocumento = ?", Indice)))
         ' The same supplier document is not registered twice.
-        Assert.Equal(0L, F_ImportazioneDocumentiXML.ImportaDocumento(F_ImportazioneDocumentiXML.LeggiFattura(NomeFile), Codice, Motivo))
-        Assert.Contains("già importato", Motivo)
+        Assert.Contains(Importa(), Function(m) m.Contains("già importato"))
+        Assert.Equal(1, CInt(Scalare("SELECT count(*) FROM TabellaDocumenti")))
+
+        ' Documenti, Importa righe da XML: the file's lines go into a new invoice with their net amounts.
+        Using Risposta As New RispostaAutomatica()
+            Dim Documento = Moduli.F_Documenti
+            g_CodiceDocumentoSelezionatoInGrigliaAvvio = "FA"
+            Documento.Show()
+            Documento.ImportaRigheDaExcelXMLToolStripMenuItem.PerformClick()
+            Moduli.F_ImportaDaXML.CaricaFile(NomeFile) ' the file chosen in its dialog
+            Moduli.F_ImportaDaXML.Importa.PerformClick()
+            Documento.RagioneSociale.Text = "Rossi Mario Srl"
+            Documento.CodiceAnagrafica.Text = "C00001"
+            Documento.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+            Documento.Close()
+        End Using
+        Assert.Equal(150.0, CDbl(Scalare("SELECT sum(Imponibile) FROM TabellaRighe WHERE CodiceDocumento = 'FA'")))
+        Assert.Equal(33.0, CDbl(Scalare("SELECT sum(Iva) FROM TabellaRighe WHERE CodiceDocumento = 'FA'")))
         ConnessioneDB.Close()
     End Sub
 
