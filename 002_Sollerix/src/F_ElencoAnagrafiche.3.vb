@@ -117,6 +117,9 @@ Partial Public Class F_ElencoAnagrafiche
 
 
     Private Sub Griglia_SelectionChanged(sender As Object, e As System.EventArgs) Handles Griglia.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If Griglia.SelectedRows.Count > 0 Then
             ' Routes keyboard and programmatic selection changes through the click logic so that
             ' Indice always follows the highlighted row.

@@ -170,6 +170,9 @@ Partial Public Class F_Magazzino
     End Sub
 
     Private Sub Griglia_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Griglia.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If Griglia.SelectedRows.Count > 0 Then
             'Gestione Evento CLICK sulla griglia
             Griglia_Click("", AcceptButton)

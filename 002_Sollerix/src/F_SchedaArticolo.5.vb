@@ -287,6 +287,9 @@ Partial Public Class F_SchedaArticolo
     End Sub
 
     Private Sub GrigliaCodiciABarre_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaCodiciABarre.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If GrigliaCodiciABarre.SelectedRows.Count > 0 Then
             ' Routes keyboard selection through the click logic. The handler ignores both
             ' arguments passed here.

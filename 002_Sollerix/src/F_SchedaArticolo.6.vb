@@ -285,6 +285,9 @@ Partial Public Class F_SchedaArticolo
         End If
     End Sub
     Private Sub GrigliaCodiciFatturaPA_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrigliaCodiciFatturaPA.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If GrigliaCodiciFatturaPA.SelectedRows.Count > 0 Then
             ' The click logic runs here as well, so keyboard moves fill the fields too, and a
             ' selection change while the current cell is in column 4 also asks to delete.

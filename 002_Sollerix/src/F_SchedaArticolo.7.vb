@@ -219,6 +219,9 @@ Partial Public Class F_SchedaArticolo
 
 
     Private Sub GrigliaFornitori_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrigliaFornitori.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If NonFareClickGrigliaFornitori = True Then
         Else
             If GrigliaFornitori.SelectedRows.Count > 0 Then

@@ -737,6 +737,9 @@ Public Class F_TabellaLotti
     End Sub
 
     Private Sub Griglia_SelectionChanged(sender As Object, e As EventArgs) Handles Griglia.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If Griglia.SelectedRows.Count > 0 Then
             ' Keyboard navigation changes the selection without a click, so it is routed through
             ' Griglia_Click to load the lot details. The arguments passed are placeholders.

@@ -12,6 +12,24 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
+    ''' The user's left click on a grid cell as Mono's X11 driver delivers it: the press, with the
+    ''' button held (Control.MouseButtons), then the Click.
+    ''' </summary>
+    Private Shared Sub Premi(Griglia As DataGridView, Riga As Integer, Colonna As Integer)
+        Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Metodo = Function(Nome As String) GetType(DataGridView).GetMethod(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim Cella As Rectangle = Griglia.GetCellDisplayRectangle(Colonna, Riga, False)
+        Tasto.SetValue(Nothing, MouseButtons.Left)
+        Try
+            Metodo("OnMouseDown").Invoke(Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + Cella.Width \ 2, Cella.Y + Cella.Height \ 2, 0)})
+        Finally
+            Tasto.SetValue(Nothing, MouseButtons.None)
+        End Try
+        Metodo("OnClick").Invoke(Griglia, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
     ''' R1: a customer card with no name is refused; two customers are created through the card's
     ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
     ''' and the IBAN checked with the card's own helpers.
@@ -139,12 +157,18 @@ Public Class RegistryTests
     ''' <summary>
     ''' R3: on a saved item the user types a VAT-inclusive price (its hint label goes) and a
     ''' discount, adds a lot and removes it from the lots grid's button column, stores a generated
-    ''' EAN13 barcode and loads 5 pieces by the manual stock change.
+    ''' EAN13 barcode and loads 5 pieces by the manual stock change. With two rows in each grid
+    ''' with a red cross (barcodes, e-invoice codes, suppliers), pressing the cross of the row not
+    ''' selected deletes that row.
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_PrezziLottiCodiceABarre()
         ' The card's lots are open once a document type keeps lots, as set in its configuration.
-        NuovoArchivioConParametri(Sub() Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1"))
+        NuovoArchivioConParametri(Sub()
+                                      Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
+                                      Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR1', 'Alfa Srl', 1, 1)")
+                                      Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR2', 'Beta Srl', 1, 1)")
+                                  End Sub)
         Dim Clic = Sub(Controllo As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controllo, {EventArgs.Empty})
         Using Risposte As New RispostaAutomatica()
             Dim F = Sollerix.My.MyProject.Forms.F_SchedaArticolo
@@ -179,6 +203,29 @@ Public Class RegistryTests
             Dim Codice As String = F.CodiceABarre.Text
             F.InserisciCodiceABarre.PerformClick()
             Assert.Equal("ART010", CStr(Leggi("select CodiceArticoloAssociato from TabellaCodiciABarre where CodiceABarre = ?", Codice)))
+            F.CodiceABarre.Text = "8001234567895"
+            F.InserisciCodiceABarre.PerformClick()
+            For Each Fornitore In {1, 2}
+                F.Fornitore.SelectedIndex = Fornitore
+                F.CodiceArticoloFornitore.Text = "F" & Fornitore
+                F.InserisciFornitore.PerformClick()
+            Next
+            For Each Griglia In {F.GrigliaCodiciABarre, F.GrigliaCodiciFatturaPA, F.GrigliaFornitori}
+                If Griglia Is F.GrigliaCodiciFatturaPA Then
+                    F.TabControl3.SelectedTab = F.TabPage2
+                    For Each Tipo In {"EAN", "SKU"}
+                        F.CodiceFatturaPA.Text = Tipo
+                        F.ValoreCodiceFatturaPA.Text = Tipo & "1"
+                        F.InserisciCodiceFatturaPA.PerformClick()
+                    Next
+                End If
+                Assert.Equal(2, Griglia.RowCount)
+                Premi(Griglia, 1 - Griglia.CurrentCell.RowIndex, If(Griglia Is F.GrigliaFornitori, 10, 4))
+                Assert.Equal(1, Griglia.RowCount)
+            Next
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaCodiciABarre")))
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaCodiciFatturaPA")))
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaFornitoriArticoli")))
 
             ' Manual stock change: the user answers 5 in the quantity box (a plain form under Mono).
             Dim Orologio As New Timer With {.Interval = 150}
@@ -292,7 +339,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R2: two customers made through the card; the customer list shows both, its name filter
     ''' (as typed: AggiornaGriglia on KeyUp) keeps one, a name nobody has empties it, and Stampa
-    ''' sends the filtered list through TabellaStampa to the preview.
+    ''' sends the filtered list through TabellaStampa to the preview. Pressing the red cross of a
+    ''' row other than the selected one deletes that customer.
     ''' </summary>
     <Fact>
     Public Sub R2_ElencoAnagrafiche_FiltraEStampa()
@@ -336,6 +384,11 @@ Public Class RegistryTests
             Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "ElencoAnagrafiche.pdf")
             Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
             Moduli.F_AnteprimaDiStampa.Close()
+            F.RagioneSociale.Text = ""
+            F.AggiornaGriglia()
+            Premi(F.Griglia, Codici().IndexOf("CLI002"), 35)
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaAnagrafiche where Codice = ?", "CLI002")))
+            Assert.DoesNotContain("CLI002", Codici())
             F.Close()
             Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("(CLI001 - Rossi Mario Srl) Tj", Testo)
@@ -347,7 +400,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R4: two items with stock and sale price made through the card; the item list shows both,
     ''' its description filter keeps one, and "Calcola valore magazzino" of both reports their
-    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00).
+    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00). Pressing the red cross of the
+    ''' generic item, never used, from another row deletes it.
     ''' </summary>
     <Fact>
     Public Sub R4_Magazzino_FiltroEValore()
@@ -385,8 +439,13 @@ Public Class RegistryTests
             Dim Messaggi As Integer = Risposte.Titoli.Count
             F.CalcolaValoreMagazzinoToolStripMenuItem.PerformClick()
             Application.DoEvents()
-            F.Close()
             Assert.Equal(Messaggi + 2, Risposte.Titoli.Count)
+            Dim Riga = Function(Codice As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells(1).Value) = Codice).Index
+            Premi(F.Griglia, Riga("ART001"), 2)
+            Premi(F.Griglia, Riga("ARTGEN"), 14)
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaArticoli where Codice = 'ARTGEN'")))
+            Assert.Equal(2, F.Griglia.RowCount)
+            F.Close()
         End Using
         ConnessioneDB.Close()
     End Sub
@@ -454,8 +513,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R9: an item gets two lots in its card (a lot without number is refused; the second is
     ''' entered as not active); a delivery note unloads 10 pieces of the first. The lots table
-    ''' lists both, finds one by number, refuses to delete the used lot, deletes the unused one,
-    ''' shows the used lot's movement and prints it to the preview.
+    ''' lists both, finds one by number, refuses to delete the used lot, deletes the unused one by
+    ''' its red cross, shows the used lot's movement and prints it to the preview.
     ''' </summary>
     <Fact>
     Public Sub R9_TabellaLotti_CercaCancellaStampa()
@@ -499,9 +558,12 @@ Public Class RegistryTests
             Assert.Equal(1, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L001'")))
             Assert.Equal(1, F.GrigliaMovimentiLotto.Rows.Cast(Of DataGridViewRow)().Count(Function(R) R.Cells.Cast(Of DataGridViewCell)().Any(Function(C) ("" & CStr(C.FormattedValue)).Contains("Rossi Mario Srl"))))
 
-            F.NumeroLottoRic.Text = "L002"
+            ' The red cross of the unused lot, pressed while the other row is selected.
+            F.NumeroLottoRic.Text = ""
             F.CercaLotto.PerformClick()
-            F.Cancella()
+            Dim Riga = Function(Lotto As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells(3).Value) = Lotto).Index
+            Premi(F.Griglia, Riga("L001"), 3)
+            Premi(F.Griglia, Riga("L002"), 6)
             Assert.Equal(0, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L002'")))
 
             F.NumeroLottoRic.Text = ""
