@@ -50,6 +50,12 @@ Public Class F_StampaEtichette
     ''' </summary>
     Private Sub GrigliaStampaEtichette_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles GrigliaStampaEtichette.CellEndEdit
         Dim Riga As DataGridViewRow = GrigliaStampaEtichette.Rows(e.RowIndex)
+        ' Mono keeps a code typed into the last (new) row there until the edit has ended, reading
+        ' empty: the row is filled once the grid has added it.
+        If Riga.IsNewRow Then
+            BeginInvoke(New DataGridViewCellEventHandler(AddressOf GrigliaStampaEtichette_CellEndEdit), sender, e)
+            Exit Sub
+        End If
         If e.ColumnIndex = 2 Then
             Dim Codice As String = Trim(CStr(Riga.Cells(2).FormattedValue))
             Dim IndiceArticolo As Long = TrovaIndiceArticoloDaCodice(Codice)

@@ -712,7 +712,8 @@ Public Class RegistryTests
     ''' R10: from the item list, Etichette opens the label window with both items; their code,
     ''' description and price become label rows; a label size is saved in the configuration form;
     ''' printing without a printer is refused, and with one the demo gate refuses it (the licence
-    ''' window opens). The customer card's parcel label shows the destination's lines.
+    ''' window opens). The customer card's parcel label shows the destination's lines. The older
+    ''' label sheet of the main window fills a row from the code typed into its last row.
     ''' </summary>
     <Fact>
     Public Sub R10_StampaEtichetteNEW_ImportaConfiguraStampa()
@@ -798,6 +799,18 @@ Public Class RegistryTests
             A.Close()
             Assert.Equal({"Rossi Mario Srl", "Via Roma 1", "20100 Milano (MI)"}, Pacco)
             Assert.Contains("Attenzione la ragione sociale del destinatario dev'essere valorizzata!", Risposte.Testi)
+
+            Moduli.F_PrimoAvvio.StampaEtichette.PerformClick()
+            Dim V = Moduli.F_StampaEtichette
+            Dim G = V.GrigliaStampaEtichette
+            G.CurrentCell = G.Rows(0).Cells(2)
+            G.BeginEdit(True)
+            G.EditingControl.Text = "ART002"
+            G.EndEdit()
+            Application.DoEvents()
+            Assert.Equal("Dado M4|2,00|1", String.Join("|", {3, 5, 6}.Select(Function(n) CStr(G.Rows(0).Cells(n).FormattedValue))))
+            Assert.Equal("1 Etichette da stampare", V.LabelEtichetteDaStampare.Text)
+            V.Close()
         End Using
         Assert.Equal({"ART001|Vite 4x20|1,20", "ART002|Dado M4|2,00"}, Righe.Take(2))
         Assert.EndsWith("|Scaffale 50x30", Righe(2))
