@@ -31,8 +31,9 @@ Partial Public Class F_Magazzino
         If Griglia.Rows.Count > 0 Then
             For Contatore = 0 To Griglia.RowCount - 1
                 ' Val reads a blank or non-numeric cell as 0, so such rows are printed too. Only
-                ' rows whose column 15 is not 0 are skipped.
-                If Val(Griglia.Rows(Contatore).Cells(15).FormattedValue) = 0 Then
+                ' rows whose column 15 is not 0 are skipped. Mono formats an empty (Null) check box
+                ' as DBNull, which Val refuses: such rows are printed too.
+                If IsDBNull(Griglia.Rows(Contatore).Cells(15).FormattedValue) OrElse Val(Griglia.Rows(Contatore).Cells(15).FormattedValue) = 0 Then
                     g_Comando = "INSERT INTO TabellaStampa (Descrizione1, Descrizione2, Descrizione3, Descrizione4,  Descrizione5, Descrizione6) "
                     g_Comando = g_Comando & "VALUES (?, ?, ?, ?, ?, ?)"
                     Comando.CommandText = g_Comando

@@ -30,6 +30,23 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
+    ''' The text of the print that the preview shows once its timer has opened it (exported as
+    ''' Nome.pdf), the preview then closed.
+    ''' </summary>
+    Private Shared Function TestoAnteprima(Nome As String) As String
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Dim Fine As Date = Now.AddSeconds(10)
+        Do While Not Anteprima.Visible And Now < Fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim Pdf As String = Path.Combine(g_CartellaCondivisa, Nome & ".pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Return File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+    End Function
+
+    ''' <summary>
     ''' R1: a customer card with no name is refused; two customers are created through the card's
     ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
     ''' and the IBAN checked with the card's own helpers.
@@ -374,23 +391,14 @@ Public Class RegistryTests
             Assert.Equal({"CLI001"}, Codici())
 
             F.Stampa.PerformClick()
-            Dim Fine As Date = Now.AddSeconds(10)
-            Do While Not Moduli.F_AnteprimaDiStampa.Visible And Now < Fine
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            Loop
+            Dim Testo As String = TestoAnteprima("ElencoAnagrafiche")
             Assert.Equal("StampaElencoAnagrafiche", g_ReportStampa)
-            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
-            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "ElencoAnagrafiche.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
             F.RagioneSociale.Text = ""
             F.AggiornaGriglia()
             Premi(F.Griglia, Codici().IndexOf("CLI002"), 35)
             Assert.Equal(0, CInt(Leggi("select count(*) from TabellaAnagrafiche where Codice = ?", "CLI002")))
             Assert.DoesNotContain("CLI002", Codici())
             F.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("(CLI001 - Rossi Mario Srl) Tj", Testo)
             Assert.DoesNotContain("Bianchi Srl", Testo)
         End Using
@@ -400,8 +408,9 @@ Public Class RegistryTests
     ''' <summary>
     ''' R4: two items with stock and sale price made through the card; the item list shows both,
     ''' its description filter keeps one, and "Calcola valore magazzino" of both reports their
-    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00). Pressing the red cross of the
-    ''' generic item, never used, from another row deletes it.
+    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00). The price list prints the items
+    ''' but the one whose card excludes it (the generic item's flag is empty). Pressing the red
+    ''' cross of the generic item, never used, from another row deletes it.
     ''' </summary>
     <Fact>
     Public Sub R4_Magazzino_FiltroEValore()
@@ -416,6 +425,7 @@ Public Class RegistryTests
                 S.Descrizione.Text = Articolo(1)
                 S.Giacenza.Text = Articolo(2)
                 S.PrezzoVendita1.Text = Articolo(3)
+                S.EscludiDaStampaListino.Checked = (Articolo(0) = "ART002")
                 S.SalvaArticolo.PerformClick()
                 S.Close()
             Next
@@ -440,6 +450,11 @@ Public Class RegistryTests
             F.CalcolaValoreMagazzinoToolStripMenuItem.PerformClick()
             Application.DoEvents()
             Assert.Equal(Messaggi + 2, Risposte.Titoli.Count)
+            F.StampaListinoPrezzi.PerformClick()
+            Dim Testo As String = TestoAnteprima("Listino")
+            Assert.Contains("(Articolo Generico) Tj", Testo)
+            Assert.Contains("(Vite 4x20) Tj", Testo)
+            Assert.DoesNotContain("Dado M4", Testo)
             Dim Riga = Function(Codice As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells(1).Value) = Codice).Index
             Premi(F.Griglia, Riga("ART001"), 2)
             Premi(F.Griglia, Riga("ARTGEN"), 14)
