@@ -243,15 +243,16 @@ Partial Public Class F_DistintaBase
 
             ' This test is on ArticoloCompostoKit, not on Produzione as above, so a Tipologia that
             ' is neither value gets this taller box with ListinoDaAggiornare visible. The Y and
-            ' height pairs keep the bottom edge at 227 in both layouts (145 + 82 = 170 + 57).
+            ' height pairs keep the bottom edge at 227 in both layouts (145 + 82 = 170 + 57). The
+            ' width stays as the form's scaling made it (205 at 96 dpi), so the total fits in the box.
             GroupBoxTotale.Location = New Point(GroupBoxTotale.Location.X, 145)
-            GroupBoxTotale.Size = New Size(205, 82)
+            GroupBoxTotale.Size = New Size(GroupBoxTotale.Width, 82)
             ListinoDaAggiornare.Visible = True
 
         Else
 
             GroupBoxTotale.Location = New Point(GroupBoxTotale.Location.X, 170)
-            GroupBoxTotale.Size = New Size(205, 57)
+            GroupBoxTotale.Size = New Size(GroupBoxTotale.Width, 57)
             ListinoDaAggiornare.Visible = False
 
         End If

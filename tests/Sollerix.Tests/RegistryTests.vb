@@ -661,7 +661,8 @@ Public Class RegistryTests
 
     ''' <summary>
     ''' R11: a production item's card opens its bill of materials; two components are added from the
-    ''' item grid (the second twice, so quantity 2), the total follows their list prices; with
+    ''' item grid (the second twice, so quantity 2), the total follows their list prices (its box
+    ''' holds it whole); with
     ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
     ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
     ''' total into the chosen price list.
@@ -677,6 +678,7 @@ Public Class RegistryTests
         Next
         Dim Moduli = Sollerix.My.MyProject.Forms
         Dim Totali As New List(Of String)
+        Dim TotaleNelRiquadro As Boolean
         Dim Distinta As New Timer With {.Interval = 300}
         AddHandler Distinta.Tick, Sub()
                                       Dim D = Moduli.F_DistintaBase
@@ -689,6 +691,7 @@ Public Class RegistryTests
                                           Aggiungi.Invoke(D, {Nothing, Nothing})
                                       Next
                                       Totali.Add(D.TotaleDistinta.Text)
+                                      TotaleNelRiquadro = D.TotaleDistinta.Right <= D.GroupBoxTotale.ClientSize.Width
                                       D.TipologiaPrezziDistinta.Text = "Da Listino"
                                       Leggi("UPDATE TabellaArticoli SET PrezzoVendita1 = 1.5 WHERE Codice = 'C1'")
                                       D.AggiornaPrezziComponentiDaListino.PerformClick()
@@ -711,6 +714,7 @@ Public Class RegistryTests
             S.Close()
         End Using
         Assert.Equal({"5,20 €", "5,50 €"}, Totali)
+        Assert.True(TotaleNelRiquadro)
         Assert.Equal(2, CInt(Leggi("select count(*) from TabellaDistintaBase where CodiceArticoloComposto = 'PROD'")))
         Assert.Equal(2.0, CDbl(Leggi("select QuantitaArticolo from TabellaDistintaBase where CodiceArticolo = 'C2'")), 3)
         Assert.Equal(1.5, CDbl(Leggi("select PrezzoArticolo from TabellaDistintaBase where CodiceArticolo = 'C1'")), 3)
