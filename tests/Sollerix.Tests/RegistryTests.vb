@@ -12,6 +12,41 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
+    ''' The user's left click on a grid cell as Mono's X11 driver delivers it: the press, with the
+    ''' button held (Control.MouseButtons), then the Click.
+    ''' </summary>
+    Private Shared Sub Premi(Griglia As DataGridView, Riga As Integer, Colonna As Integer)
+        Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Metodo = Function(Nome As String) GetType(DataGridView).GetMethod(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim Cella As Rectangle = Griglia.GetCellDisplayRectangle(Colonna, Riga, False)
+        Tasto.SetValue(Nothing, MouseButtons.Left)
+        Try
+            Metodo("OnMouseDown").Invoke(Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + Cella.Width \ 2, Cella.Y + Cella.Height \ 2, 0)})
+        Finally
+            Tasto.SetValue(Nothing, MouseButtons.None)
+        End Try
+        Metodo("OnClick").Invoke(Griglia, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The text of the print that the preview shows once its timer has opened it (exported as
+    ''' Nome.pdf), the preview then closed.
+    ''' </summary>
+    Private Shared Function TestoAnteprima(Nome As String) As String
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Dim Fine As Date = Now.AddSeconds(10)
+        Do While Not Anteprima.Visible And Now < Fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim Pdf As String = Path.Combine(g_CartellaCondivisa, Nome & ".pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Return File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+    End Function
+
+    ''' <summary>
     ''' R1: a customer card with no name is refused; two customers are created through the card's
     ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
     ''' and the IBAN checked with the card's own helpers.
@@ -139,12 +174,18 @@ Public Class RegistryTests
     ''' <summary>
     ''' R3: on a saved item the user types a VAT-inclusive price (its hint label goes) and a
     ''' discount, adds a lot and removes it from the lots grid's button column, stores a generated
-    ''' EAN13 barcode and loads 5 pieces by the manual stock change.
+    ''' EAN13 barcode and loads 5 pieces by the manual stock change. With two rows in each grid
+    ''' with a red cross (barcodes, e-invoice codes, suppliers), pressing the cross of the row not
+    ''' selected deletes that row.
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_PrezziLottiCodiceABarre()
         ' The card's lots are open once a document type keeps lots, as set in its configuration.
-        NuovoArchivioConParametri(Sub() Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1"))
+        NuovoArchivioConParametri(Sub()
+                                      Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
+                                      Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR1', 'Alfa Srl', 1, 1)")
+                                      Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR2', 'Beta Srl', 1, 1)")
+                                  End Sub)
         Dim Clic = Sub(Controllo As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controllo, {EventArgs.Empty})
         Using Risposte As New RispostaAutomatica()
             Dim F = Sollerix.My.MyProject.Forms.F_SchedaArticolo
@@ -179,6 +220,29 @@ Public Class RegistryTests
             Dim Codice As String = F.CodiceABarre.Text
             F.InserisciCodiceABarre.PerformClick()
             Assert.Equal("ART010", CStr(Leggi("select CodiceArticoloAssociato from TabellaCodiciABarre where CodiceABarre = ?", Codice)))
+            F.CodiceABarre.Text = "8001234567895"
+            F.InserisciCodiceABarre.PerformClick()
+            For Each Fornitore In {1, 2}
+                F.Fornitore.SelectedIndex = Fornitore
+                F.CodiceArticoloFornitore.Text = "F" & Fornitore
+                F.InserisciFornitore.PerformClick()
+            Next
+            For Each Griglia In {F.GrigliaCodiciABarre, F.GrigliaCodiciFatturaPA, F.GrigliaFornitori}
+                If Griglia Is F.GrigliaCodiciFatturaPA Then
+                    F.TabControl3.SelectedTab = F.TabPage2
+                    For Each Tipo In {"EAN", "SKU"}
+                        F.CodiceFatturaPA.Text = Tipo
+                        F.ValoreCodiceFatturaPA.Text = Tipo & "1"
+                        F.InserisciCodiceFatturaPA.PerformClick()
+                    Next
+                End If
+                Assert.Equal(2, Griglia.RowCount)
+                Premi(Griglia, 1 - Griglia.CurrentCell.RowIndex, If(Griglia Is F.GrigliaFornitori, 10, 4))
+                Assert.Equal(1, Griglia.RowCount)
+            Next
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaCodiciABarre")))
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaCodiciFatturaPA")))
+            Assert.Equal(1, CInt(Leggi("select count(*) from TabellaFornitoriArticoli")))
 
             ' Manual stock change: the user answers 5 in the quantity box (a plain form under Mono).
             Dim Orologio As New Timer With {.Interval = 150}
@@ -292,7 +356,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R2: two customers made through the card; the customer list shows both, its name filter
     ''' (as typed: AggiornaGriglia on KeyUp) keeps one, a name nobody has empties it, and Stampa
-    ''' sends the filtered list through TabellaStampa to the preview.
+    ''' sends the filtered list through TabellaStampa to the preview. Pressing the red cross of a
+    ''' row other than the selected one deletes that customer.
     ''' </summary>
     <Fact>
     Public Sub R2_ElencoAnagrafiche_FiltraEStampa()
@@ -326,18 +391,14 @@ Public Class RegistryTests
             Assert.Equal({"CLI001"}, Codici())
 
             F.Stampa.PerformClick()
-            Dim Fine As Date = Now.AddSeconds(10)
-            Do While Not Moduli.F_AnteprimaDiStampa.Visible And Now < Fine
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            Loop
+            Dim Testo As String = TestoAnteprima("ElencoAnagrafiche")
             Assert.Equal("StampaElencoAnagrafiche", g_ReportStampa)
-            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
-            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "ElencoAnagrafiche.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
+            F.RagioneSociale.Text = ""
+            F.AggiornaGriglia()
+            Premi(F.Griglia, Codici().IndexOf("CLI002"), 35)
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaAnagrafiche where Codice = ?", "CLI002")))
+            Assert.DoesNotContain("CLI002", Codici())
             F.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("(CLI001 - Rossi Mario Srl) Tj", Testo)
             Assert.DoesNotContain("Bianchi Srl", Testo)
         End Using
@@ -347,7 +408,9 @@ Public Class RegistryTests
     ''' <summary>
     ''' R4: two items with stock and sale price made through the card; the item list shows both,
     ''' its description filter keeps one, and "Calcola valore magazzino" of both reports their
-    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00).
+    ''' value at the list price (100 x 1,20 + 40 x 2,00 = 200,00). The price list prints the items
+    ''' but the one whose card excludes it (the generic item's flag is empty). Pressing the red
+    ''' cross of the generic item, never used, from another row deletes it.
     ''' </summary>
     <Fact>
     Public Sub R4_Magazzino_FiltroEValore()
@@ -362,6 +425,7 @@ Public Class RegistryTests
                 S.Descrizione.Text = Articolo(1)
                 S.Giacenza.Text = Articolo(2)
                 S.PrezzoVendita1.Text = Articolo(3)
+                S.EscludiDaStampaListino.Checked = (Articolo(0) = "ART002")
                 S.SalvaArticolo.PerformClick()
                 S.Close()
             Next
@@ -385,8 +449,18 @@ Public Class RegistryTests
             Dim Messaggi As Integer = Risposte.Titoli.Count
             F.CalcolaValoreMagazzinoToolStripMenuItem.PerformClick()
             Application.DoEvents()
-            F.Close()
             Assert.Equal(Messaggi + 2, Risposte.Titoli.Count)
+            F.StampaListinoPrezzi.PerformClick()
+            Dim Testo As String = TestoAnteprima("Listino")
+            Assert.Contains("(Articolo Generico) Tj", Testo)
+            Assert.Contains("(Vite 4x20) Tj", Testo)
+            Assert.DoesNotContain("Dado M4", Testo)
+            Dim Riga = Function(Codice As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells(1).Value) = Codice).Index
+            Premi(F.Griglia, Riga("ART001"), 2)
+            Premi(F.Griglia, Riga("ARTGEN"), 14)
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaArticoli where Codice = 'ARTGEN'")))
+            Assert.Equal(2, F.Griglia.RowCount)
+            F.Close()
         End Using
         ConnessioneDB.Close()
     End Sub
@@ -454,8 +528,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R9: an item gets two lots in its card (a lot without number is refused; the second is
     ''' entered as not active); a delivery note unloads 10 pieces of the first. The lots table
-    ''' lists both, finds one by number, refuses to delete the used lot, deletes the unused one,
-    ''' shows the used lot's movement and prints it to the preview.
+    ''' lists both, finds one by number, refuses to delete the used lot, deletes the unused one by
+    ''' its red cross, shows the used lot's movement and prints it to the preview.
     ''' </summary>
     <Fact>
     Public Sub R9_TabellaLotti_CercaCancellaStampa()
@@ -499,9 +573,12 @@ Public Class RegistryTests
             Assert.Equal(1, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L001'")))
             Assert.Equal(1, F.GrigliaMovimentiLotto.Rows.Cast(Of DataGridViewRow)().Count(Function(R) R.Cells.Cast(Of DataGridViewCell)().Any(Function(C) ("" & CStr(C.FormattedValue)).Contains("Rossi Mario Srl"))))
 
-            F.NumeroLottoRic.Text = "L002"
+            ' The red cross of the unused lot, pressed while the other row is selected.
+            F.NumeroLottoRic.Text = ""
             F.CercaLotto.PerformClick()
-            F.Cancella()
+            Dim Riga = Function(Lotto As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells(3).Value) = Lotto).Index
+            Premi(F.Griglia, Riga("L001"), 3)
+            Premi(F.Griglia, Riga("L002"), 6)
             Assert.Equal(0, CInt(Leggi("select count(*) from TabellaLotti where NumeroLotto = 'L002'")))
 
             F.NumeroLottoRic.Text = ""
@@ -584,7 +661,8 @@ Public Class RegistryTests
 
     ''' <summary>
     ''' R11: a production item's card opens its bill of materials; two components are added from the
-    ''' item grid (the second twice, so quantity 2), the total follows their list prices; with
+    ''' item grid (the second twice, so quantity 2), the total follows their list prices (its box
+    ''' holds it whole); with
     ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
     ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
     ''' total into the chosen price list.
@@ -600,6 +678,7 @@ Public Class RegistryTests
         Next
         Dim Moduli = Sollerix.My.MyProject.Forms
         Dim Totali As New List(Of String)
+        Dim TotaleNelRiquadro As Boolean
         Dim Distinta As New Timer With {.Interval = 300}
         AddHandler Distinta.Tick, Sub()
                                       Dim D = Moduli.F_DistintaBase
@@ -612,6 +691,7 @@ Public Class RegistryTests
                                           Aggiungi.Invoke(D, {Nothing, Nothing})
                                       Next
                                       Totali.Add(D.TotaleDistinta.Text)
+                                      TotaleNelRiquadro = D.TotaleDistinta.Right <= D.GroupBoxTotale.ClientSize.Width
                                       D.TipologiaPrezziDistinta.Text = "Da Listino"
                                       Leggi("UPDATE TabellaArticoli SET PrezzoVendita1 = 1.5 WHERE Codice = 'C1'")
                                       D.AggiornaPrezziComponentiDaListino.PerformClick()
@@ -634,6 +714,7 @@ Public Class RegistryTests
             S.Close()
         End Using
         Assert.Equal({"5,20 €", "5,50 €"}, Totali)
+        Assert.True(TotaleNelRiquadro)
         Assert.Equal(2, CInt(Leggi("select count(*) from TabellaDistintaBase where CodiceArticoloComposto = 'PROD'")))
         Assert.Equal(2.0, CDbl(Leggi("select QuantitaArticolo from TabellaDistintaBase where CodiceArticolo = 'C2'")), 3)
         Assert.Equal(1.5, CDbl(Leggi("select PrezzoArticolo from TabellaDistintaBase where CodiceArticolo = 'C1'")), 3)
@@ -650,7 +731,8 @@ Public Class RegistryTests
     ''' R10: from the item list, Etichette opens the label window with both items; their code,
     ''' description and price become label rows; a label size is saved in the configuration form;
     ''' printing without a printer is refused, and with one the demo gate refuses it (the licence
-    ''' window opens). The customer card's parcel label shows the destination's lines.
+    ''' window opens). The customer card's parcel label shows the destination's lines. The older
+    ''' label sheet of the main window fills a row from the code typed into its last row.
     ''' </summary>
     <Fact>
     Public Sub R10_StampaEtichetteNEW_ImportaConfiguraStampa()
@@ -736,6 +818,18 @@ Public Class RegistryTests
             A.Close()
             Assert.Equal({"Rossi Mario Srl", "Via Roma 1", "20100 Milano (MI)"}, Pacco)
             Assert.Contains("Attenzione la ragione sociale del destinatario dev'essere valorizzata!", Risposte.Testi)
+
+            Moduli.F_PrimoAvvio.StampaEtichette.PerformClick()
+            Dim V = Moduli.F_StampaEtichette
+            Dim G = V.GrigliaStampaEtichette
+            G.CurrentCell = G.Rows(0).Cells(2)
+            G.BeginEdit(True)
+            G.EditingControl.Text = "ART002"
+            G.EndEdit()
+            Application.DoEvents()
+            Assert.Equal("Dado M4|2,00|1", String.Join("|", {3, 5, 6}.Select(Function(n) CStr(G.Rows(0).Cells(n).FormattedValue))))
+            Assert.Equal("1 Etichette da stampare", V.LabelEtichetteDaStampare.Text)
+            V.Close()
         End Using
         Assert.Equal({"ART001|Vite 4x20|1,20", "ART002|Dado M4|2,00"}, Righe.Take(2))
         Assert.EndsWith("|Scaffale 50x30", Righe(2))
