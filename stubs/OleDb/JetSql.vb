@@ -693,8 +693,9 @@ Namespace OleDb
                         Dim nextIsParen As Boolean = nx < toks.Count AndAlso toks(nx).T = "("
                         Dim prev As Integer = PrevSig(toks, i)
                         Dim prevIsDot As Boolean = prev >= 0 AndAlso toks(prev).T = "."
-                        If nextIsParen AndAlso Not prevIsDot AndAlso TextFunctions.Contains(u) AndAlso Not (u = "LEFT" AndAlso prev >= 0 AndAlso toks(prev).K = "b"c) Then nocase.Add(depth + 1)
-                        If nextIsParen AndAlso Not prevIsDot AndAlso FunctionNames.ContainsKey(u) AndAlso Not (u = "LEFT" AndAlso prev >= 0 AndAlso toks(prev).K = "b"c) Then
+                        Dim isCall As Boolean = nextIsParen AndAlso Not prevIsDot AndAlso Not (u = "LEFT" AndAlso prev >= 0 AndAlso toks(prev).K = "b"c)
+                        If isCall AndAlso TextFunctions.Contains(u) Then nocase.Add(depth + 1)
+                        If isCall AndAlso FunctionNames.ContainsKey(u) Then
                             out.Add(FunctionNames(u))
                             If u = "CONVERT" Then
                                 ' CONVERT(type, x[, style]) -> jet_convert('type', x[, style])
