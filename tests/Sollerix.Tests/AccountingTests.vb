@@ -69,7 +69,7 @@ Public Class AccountingTests
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaVenditeTotaliEStampa()
-        Dim Cartella As String = Archivio.Nuovo()
+        Archivio.Nuovo()
         Dim Codice As String = CStr(Leggi("Select TabellaTipiDiDocumenti.Codice FROM TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice WHERE Attivo = 1 and DocumentoDaTerzi = 0 and RegistroIva = 'Vendite' ORDER BY Ordinamento"))
         For Each Fattura In {New Object() {1, "Rossi Mario", "22", 22.0, 100.0}, New Object() {2, "Bianchi Srl", "10", 10.0, 50.0}}
             Dim Iva As Double = Fattura(4) * Fattura(3) / 100
@@ -81,8 +81,7 @@ Public Class AccountingTests
         Next
 
         Dim Registro = Sollerix.My.MyProject.Forms.F_RegistroIva
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
-        Dim Pdf As String = Path.Combine(Cartella, "RegistroIvaVendite.pdf")
+        Dim Testo As String = ""
         ' The start page asked by the print: the proposed 1 is confirmed.
         Dim Pagina As New Timer With {.Interval = 200}
         AddHandler Pagina.Tick, Sub()
@@ -98,19 +97,16 @@ Public Class AccountingTests
             Pagina.Start()
             Registro.RegistroIvaVenditeToolStripMenuItem.PerformClick()
             Assert.Equal("StampaRegistroIva", g_ReportStampa)
-            Assert.True(Anteprima.Visible)
-            Anteprima.EsportaInPDF(Pdf)
-            Anteprima.Close()
+            Testo = TestoAnteprima("RegistroIvaVendite")
             ' The settlement print says what its balance is: the VAT to pay.
             Registro.LiquidazioneIvaToolStripMenuItem.PerformClick()
             Pagina.Stop()
-            Dim Liquidazione As String = TestoStampato("LiquidazioneIva")
+            Dim Liquidazione As String = TestoAnteprima("LiquidazioneIva")
             Assert.Contains("Tot. iva da versare:", Liquidazione)
             Assert.Contains("27,00", Liquidazione)
             Registro.Close()
         End Using
         ConnessioneDB.Close()
-        Dim Testo As String = System.Text.Encoding.GetEncoding(1252).GetString(File.ReadAllBytes(Pdf))
         Assert.Contains("Rossi Mario", Testo)
         Assert.Contains("Bianchi Srl", Testo)
         Assert.Contains("100", Testo)
@@ -219,16 +215,6 @@ Public Class AccountingTests
         ConnessioneDB.Close()
     End Sub
 
-    ''' <summary>The preview's pages exported to a PDF beside the archive, as text; the preview closed.</summary>
-    Private Shared Function TestoStampato(Nome As String) As String
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
-        Assert.True(Anteprima.Visible)
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), Nome & ".pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
-        Return System.Text.Encoding.GetEncoding(1252).GetString(File.ReadAllBytes(Pdf))
-    End Function
-
     ''' <summary>
     ''' A4: three RiBa due dates on the own bank BP (two in March, one in May). F_RiBa refuses a
     ''' period that ends before it starts; March on BP lists two, both are ticked (RibaSelezionata),
@@ -275,7 +261,7 @@ Public Class AccountingTests
             Assert.Single(Risposte.Titoli)
         End Using
         Assert.Equal("StampaRiba", g_ReportStampa)
-        Dim Testo As String = TestoStampato("RiBa")
+        Dim Testo As String = TestoAnteprima("RiBa")
         Assert.Contains("Rossi Mario", Testo)
         Assert.Contains("Bianchi Srl", Testo)
         Assert.DoesNotContain("Verdi Snc", Testo)
@@ -317,7 +303,7 @@ Public Class AccountingTests
         Assert.Equal("10,00", Ritenute.TotaleUscitaDaSaldare.Text)
         Ritenute.Stampa.PerformClick()
         Assert.Equal("StampaRitenuteDAcconto", g_ReportStampa)
-        Dim Testo As String = TestoStampato("Ritenute")
+        Dim Testo As String = TestoAnteprima("Ritenute")
         Assert.Contains("Rossi Mario", Testo)
         Assert.Contains("Bianchi Srl", Testo)
         Assert.Contains("Avv. Neri", Testo)
@@ -329,7 +315,7 @@ Public Class AccountingTests
         Assert.Equal("8,50", Enasarco.TotaleUscitaDaSaldare.Text)
         Enasarco.Stampa.PerformClick()
         Assert.Equal("StampaEnasarco", g_ReportStampa)
-        Testo = TestoStampato("Enasarco")
+        Testo = TestoAnteprima("Enasarco")
         Assert.Contains("Rossi Mario", Testo)
         Assert.Contains("8,50", Testo)
         Enasarco.Close()
@@ -375,7 +361,7 @@ Public Class AccountingTests
             Assert.Single(Risposte.Titoli)
         End Using
         Assert.Equal("StampaSollecitoPagamento", g_ReportStampa)
-        Dim Testo As String = TestoStampato("Sollecito")
+        Dim Testo As String = TestoAnteprima("Sollecito")
         Assert.Contains("risultano scadute", Testo)
         Assert.Contains("Via Roma 1", Testo)
         Assert.Contains("FT 7/2024", Testo)
@@ -418,7 +404,7 @@ Public Class AccountingTests
         Assert.Equal(69.5, ConvertiInNumero(PrimaNota.TotaleSaldoVisualizzati.Text), 2)
         PrimaNota.Stampa.PerformClick()
         Assert.Equal("StampaPrimaNota", g_ReportStampa)
-        Dim Testo As String = TestoStampato("PrimaNota")
+        Dim Testo As String = TestoAnteprima("PrimaNota")
         Assert.Contains("Incasso fattura 7", Testo)
         Assert.Contains("Carta per stampante", Testo)
         Assert.Contains("69,50", Testo)

@@ -85,15 +85,8 @@ Public Class AnalysisTests
             Assert.Equal("488,00", F.TotaleIngresso.Text)
 
             F.Stampa.PerformClick()
-            Dim Fine As Date = Now.AddSeconds(10)
-            Do While Not Moduli.F_AnteprimaDiStampa.Visible And Now < Fine
-                Application.DoEvents()
-            Loop
+            Dim Testo As String = TestoAnteprima("Statistiche")
             Assert.Equal("StampaStatistiche", g_ReportStampa)
-            Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Statistiche.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("Rossi Mario", Testo)
             Assert.Contains("1.220,00", Testo)
             Assert.DoesNotContain("Bianchi Srl", Testo)

@@ -332,10 +332,7 @@ Public Class DocumentsDialogTests
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.StampaDocumento.PerformClick()
         End Using
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Fattura.pdf")
-        Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-        Moduli.F_AnteprimaDiStampa.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Dim Testo As String = TestoAnteprima("Fattura")
         Assert.Contains("Trapano a percussione", Testo)
         Assert.Contains("Garanzia di 24 mesi.", Testo)
         ' 100,00 the unit price of ART22, 200,00 its line, 310,00 the invoice's total.

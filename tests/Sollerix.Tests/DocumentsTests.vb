@@ -266,15 +266,10 @@ Public Class DocumentsTests
             F.StampaDocumento.PerformClick()
             Assert.Empty(Risposte.Titoli)
         End Using
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
         Assert.Equal("StampaDocumento", g_ReportStampa)
-        Assert.True(Anteprima.Visible)
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Fattura.pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
+        Dim Testo As String = TestoAnteprima("Fattura")
         F.Close()
 
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
         Assert.StartsWith("%PDF", Testo)
         Assert.Contains("Rossi Mario Srl", Testo)
         Assert.Contains("Trapano a percussione", Testo)

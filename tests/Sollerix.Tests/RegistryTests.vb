@@ -30,23 +30,6 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
-    ''' The text of the print that the preview shows once its timer has opened it (exported as
-    ''' Nome.pdf), the preview then closed.
-    ''' </summary>
-    Private Shared Function TestoAnteprima(Nome As String) As String
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
-        Dim Fine As Date = Now.AddSeconds(10)
-        Do While Not Anteprima.Visible And Now < Fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-        Dim Pdf As String = Path.Combine(g_CartellaCondivisa, Nome & ".pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
-        Return File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
-    End Function
-
-    ''' <summary>
     ''' R1: a customer card with no name is refused; two customers are created through the card's
     ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
     ''' and the IBAN checked with the card's own helpers.
@@ -513,12 +496,8 @@ Public Class RegistryTests
             Assert.Equal(40.0, Qta("ART002", "02"), 3)
 
             F.StampaSpostamentoArticoli.PerformClick()
-            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
-            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "Spostamento.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
+            Dim Testo As String = TestoAnteprima("Spostamento")
             F.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("ART001", Testo)
             Assert.Contains("ART002", Testo)
         End Using
@@ -586,13 +565,9 @@ Public Class RegistryTests
             Assert.Equal(1, F.Griglia.RowCount)
             F.Stampa.PerformClick()
             Assert.Equal("StampaDettaglioLotti", g_ReportStampa)
-            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
-            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "Lotti.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
+            Dim Testo As String = TestoAnteprima("Lotti")
             Application.DoEvents()
             F.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("Lotto: L001", Testo)
         End Using
         ConnessioneDB.Close()
@@ -647,13 +622,9 @@ Public Class RegistryTests
 
             F.Stampa.PerformClick()
             Assert.Equal("StampaGenericaO", g_ReportStampa)
-            Assert.True(Moduli.F_AnteprimaDiStampa.Visible)
-            Dim Pdf As String = Path.Combine(g_CartellaCondivisa, "MovimentiArticolo.pdf")
-            Moduli.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-            Moduli.F_AnteprimaDiStampa.Close()
+            Dim Testo As String = TestoAnteprima("MovimentiArticolo")
             F.Close()
             S.Close()
-            Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
             Assert.Contains("Movimenti articolo: ART001 - Vite 4x20", Testo)
         End Using
         ConnessioneDB.Close()
@@ -678,6 +649,7 @@ Public Class RegistryTests
         Next
         Dim Moduli = Sollerix.My.MyProject.Forms
         Dim Totali As New List(Of String)
+        Dim Testo As String = ""
         Dim TotaleNelRiquadro As Boolean
         Dim Distinta As New Timer With {.Interval = 300}
         AddHandler Distinta.Tick, Sub()
@@ -698,8 +670,7 @@ Public Class RegistryTests
                                       Totali.Add(D.TotaleDistinta.Text)
                                       D.ListinoDaAggiornare.Text = "Imposta come: Vendita 1"
                                       D.Stampa.PerformClick()
-                                      Moduli.F_AnteprimaDiStampa.EsportaInPDF(Path.Combine(g_CartellaCondivisa, "Distinta.pdf"))
-                                      Moduli.F_AnteprimaDiStampa.Close()
+                                      Testo = TestoAnteprima("Distinta")
                                       D.Chiudi.PerformClick()
                                   End Sub
         Using Risposte As New RispostaAutomatica()
@@ -720,7 +691,6 @@ Public Class RegistryTests
         Assert.Equal(1.5, CDbl(Leggi("select PrezzoArticolo from TabellaDistintaBase where CodiceArticolo = 'C1'")), 3)
         Assert.Equal("Da Listino", CStr(Leggi("select TipologiaPrezziDistinta from TabellaArticoli where Codice = 'PROD'")))
         Assert.Equal(5.5, CDbl(Leggi("select PrezzoVendita1 from TabellaArticoli where Codice = 'PROD'")), 3)
-        Dim Testo As String = File.ReadAllText(Path.Combine(g_CartellaCondivisa, "Distinta.pdf"), System.Text.Encoding.GetEncoding(1252))
         Assert.Contains("|Interruttore", Testo)
         Assert.Contains("|Cassetta", Testo)
         Assert.Contains("(Totale distinta: 5,50 \200) Tj", Testo)

@@ -115,10 +115,7 @@ Public Class ServiceTests
             Assert.Empty(Risposte.Testi)
             Scheda.StampaSchedaRiparazione.PerformClick()
         End Using
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Riparazione.pdf")
-        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.EsportaInPDF(Pdf)
-        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+        Dim Testo As String = TestoAnteprima("Riparazione")
         Assert.InRange(Testo.IndexOf("Scheda riparazione - Riparazione"), 0, Testo.IndexOf("Articolo: Notebook"))
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
@@ -252,14 +249,10 @@ Public Class ServiceTests
             Assert.Equal("Rossi Mario", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
             Elenco.Stampa.PerformClick()
         End Using
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
         Assert.Equal("StampaGenericaO", g_ReportStampa)
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Storico.pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
+        Dim Testo As String = TestoAnteprima("Storico")
         Elenco.Close()
         ConnessioneDB.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
         Assert.Contains("Rossi Mario", Testo)
         Assert.DoesNotContain("Bianchi Srl", Testo)
     End Sub
@@ -313,14 +306,10 @@ Public Class ServiceTests
             Loop
         End Using
         Assert.Equal(Mese.Year, CInt(Leggi("Select Anno FROM TabellaInterventiProgrammati WHERE CodiceAnagrafica = 'C01' and Stato = 'Da Fissare' and DescrizioneInterventoProgrammato = 'Manutenzione caldaia'")))
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
         Assert.Equal("StampaInterventiProgrammati", g_ReportStampa)
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Interventi.pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
+        Dim Testo As String = TestoAnteprima("Interventi")
         Interventi.Close()
         ConnessioneDB.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
         Assert.Contains("Rossi Mario", Testo)
         Assert.Contains("Manutenzione caldaia", Testo)
     End Sub
@@ -358,12 +347,9 @@ Public Class ServiceTests
         ' The print past the gate, as a licensed user's Stampa runs it.
         g_ReportStampa = "StampaCalendarioAppuntamenti"
         Anteprima.Show()
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Calendario.pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
+        Dim Testo As String = TestoAnteprima("Calendario")
         Calendario.Close()
         ConnessioneDB.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
         Assert.Contains("Sopralluogo", Testo)
         Assert.Contains("Bianchi Srl", Testo)
     End Sub
@@ -397,14 +383,10 @@ Public Class ServiceTests
             Assert.Equal(1, Commessa.GrigliaArticoli.RowCount)
             Commessa.Stampa.PerformClick()
         End Using
-        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
         Assert.Equal("StampaCommessa", g_ReportStampa)
-        Dim Pdf As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Commessa.pdf")
-        Anteprima.EsportaInPDF(Pdf)
-        Anteprima.Close()
+        Dim Testo As String = TestoAnteprima("Commessa")
         Commessa.Close()
         ConnessioneDB.Close()
-        Dim Testo As String = File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
         Assert.Contains("Impianto Rossi", Testo)
         Assert.Contains("Preventivo", Testo)
         Assert.Contains("Caldaia", Testo)

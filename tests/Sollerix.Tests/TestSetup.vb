@@ -120,6 +120,24 @@ Public Module Archivio
         Next
     End Sub
 
+    ''' <summary>
+    ''' The text of the print that the preview shows once its timer has opened it (exported as
+    ''' Nome.pdf in the shared folder), the preview then closed.
+    ''' </summary>
+    Public Function TestoAnteprima(Nome As String) As String
+        Dim Anteprima = Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa
+        Dim Fine As Date = Now.AddSeconds(10)
+        Do While Not Anteprima.Visible And Now < Fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.True(Anteprima.Visible)
+        Dim Pdf As String = Path.Combine(g_CartellaCondivisa, Nome & ".pdf")
+        Anteprima.EsportaInPDF(Pdf)
+        Anteprima.Close()
+        Return File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
+    End Function
+
     ''' <summary>The first column of the first row of a query with ? parameters.</summary>
     Public Function Leggi(Sql As String, ParamArray Valori() As Object) As Object
         Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
