@@ -356,6 +356,7 @@ Partial Public Class F_Magazzino
 
     Private Sub ModificaListiniIvaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ModificaListiniIvaToolStripMenuItem.Click
         F_MagazzinoUtility.ShowDialog()
+        F_Magazzino_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
     End Sub
 
     Private Sub Magazzino_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles Magazzino.SelectedIndexChanged

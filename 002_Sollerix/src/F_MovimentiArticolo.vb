@@ -23,6 +23,7 @@ Public Class F_MovimentiArticolo
                 Me.WindowState = FormWindowState.Maximized
             End If
         End If
+        F_MovimentiArticolo_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the window is shown
     End Sub
 
     Private Sub F_MovimentiArticolo_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated

@@ -443,6 +443,26 @@ Public Class RegistryTests
             Premi(F.Griglia, Riga("ARTGEN"), 14)
             Assert.Equal(0, CInt(Leggi("select count(*) from TabellaArticoli where Codice = 'ARTGEN'")))
             Assert.Equal(2, F.Griglia.RowCount)
+
+            ' "Modifica listini / iva" +10% on list 1: the list and both prints show 1,20 x 1,1.
+            Dim Variazione As New Timer With {.Interval = 300}
+            AddHandler Variazione.Tick, Sub()
+                                            If Not Moduli.F_MagazzinoUtility.Visible Then Exit Sub
+                                            Variazione.Stop()
+                                            With Moduli.F_MagazzinoUtility
+                                                .Listino.Text = "Vendita1"
+                                                .Variazione.Text = "10"
+                                                .Applica.PerformClick()
+                                            End With
+                                        End Sub
+            Variazione.Start()
+            F.ModificaListiniIvaToolStripMenuItem.PerformClick()
+            Variazione.Dispose()
+            Assert.Equal(1.32, ConvertiInNumero(F.Griglia.Rows(Riga("ART001")).Cells(4).FormattedValue), 3)
+            F.Stampa.PerformClick()
+            Assert.Contains("(1,32", TestoAnteprima("Magazzino"))
+            F.StampaListinoPrezzi.PerformClick()
+            Assert.Contains("(1,32", TestoAnteprima("Listino2"))
             F.Close()
         End Using
         ConnessioneDB.Close()
@@ -604,9 +624,7 @@ Public Class RegistryTests
 
             Dim F = Moduli.F_MovimentiArticolo
             S.Movimenti.PerformClick()
-            ' Mono raises Activated only through a window manager, which Xvfb has not: the test
-            ' activates the window as the user's click on it would.
-            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
+            Application.DoEvents()
             Assert.Equal(2, F.GrigliaMovimentiArticolo.RowCount)
             Assert.Equal(100.0, ConvertiInNumero(F.TotaleCarica.Text), 3)
             Assert.Equal(5.0, ConvertiInNumero(F.TotaleScarica.Text), 3)
