@@ -174,12 +174,20 @@ Namespace DataDynamics.ActiveReports.Document
             Return t / 1000.0! * size / 72 * If(bold, 1.06!, 1.0!)
         End Function
 
-        ''' <summary>Splits the text on its line breaks and wraps each line at word boundaries to the width.</summary>
+        ''' <summary>Splits the text on its line breaks and wraps each line at word boundaries to the width (fixed-pitch text at the width's character count).</summary>
         Public Function Wrap(text As String, width As Single, size As Single, bold As Boolean, Optional mono As Boolean = False) As List(Of String)
             Dim result As New List(Of String)
             For Each para In text.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(vbLf(0))
                 If width <= 0 OrElse TextWidth(para, size, bold, mono) <= width + 0.01 Then
                     result.Add(para)
+                    Continue For
+                End If
+                If mono Then
+                    ' A fixed-pitch box is a grid of characters: a wider line goes on at the box's width, spaces and all, so padded columns stay under their captions.
+                    Dim perLine = Math.Max(1, CInt(Math.Floor((width + 0.01) / TextWidth(" ", size, bold, True))))
+                    For i = 0 To para.Length - 1 Step perLine
+                        result.Add(para.Substring(i, Math.Min(perLine, para.Length - i)))
+                    Next
                     Continue For
                 End If
                 Dim line = ""
