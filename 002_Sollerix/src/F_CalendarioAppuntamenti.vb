@@ -172,6 +172,8 @@ Public Class F_CalendarioAppuntamenti
         End If
         If Not VisualizzazioneGiornaliera.Checked And IsDateCris(Al.Text) Then
             LabelIntervalloSelezionato.Text = "Dal " & Format(CDate(Dal.Text), "dd MMMM yyyy") & " al " & Format(CDate(Al.Text), "dd MMMM yyyy")
+        ElseIf VisualizzazioneGiornaliera.Checked Then
+            ImpostaPeriodo(CDate(Dal.Text))
         End If
         CaricaAppuntamenti()
     End Sub

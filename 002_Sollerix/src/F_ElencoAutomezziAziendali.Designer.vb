@@ -98,7 +98,7 @@ Partial Class F_ElencoAutomezziAziendali
         'Griglia
         '
         Me.Griglia.Location = New System.Drawing.Point(8, 38)
-        Me.Griglia.Size = New System.Drawing.Size(798, 380)
+        Me.Griglia.Size = New System.Drawing.Size(948, 380)
         Me.Griglia.TabIndex = 7
         Me.Griglia.Name = "Griglia"
         Me.Griglia.AllowUserToAddRows = False
@@ -125,7 +125,7 @@ Partial Class F_ElencoAutomezziAziendali
         'F_ElencoAutomezziAziendali
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.ClientSize = New System.Drawing.Size(814, 448)
+        Me.ClientSize = New System.Drawing.Size(964, 448)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "F_ElencoAutomezziAziendali"

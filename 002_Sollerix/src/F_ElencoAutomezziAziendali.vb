@@ -36,7 +36,7 @@ Public Class F_ElencoAutomezziAziendali
     Sub AggiornaGriglia()
         If NonAggiornare Then Exit Sub
         Dim Comando As New OleDbCommand
-        Dim Sql As String = "Select Indice, Codice, Tipologia, Descrizione, Targa, NumeroTelaio, DataImmatricolazione, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, Attivo FROM TabellaAutomezziAziendali where Indice > 0 "
+        Dim Sql As String = "Select Indice, Codice, Tipologia, Descrizione, Targa, NumeroTelaio, DataImmatricolazione, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, Attivo, AbilitaScadenzaAssicurazione, AbilitaScadenzaBollo, AbilitaScadenzaRevisione FROM TabellaAutomezziAziendali where Indice > 0 "
         If Tipologia.Text <> "" And Tipologia.Text <> "Tutte" Then
             Sql &= " and Tipologia = ? "
             Comando.Parameters.AddWithValue("?", Tipologia.Text)
@@ -54,9 +54,16 @@ Public Class F_ElencoAutomezziAziendali
         Dim ds As New DataSet
         Dim da As New OleDbDataAdapter(Comando)
         da.Fill(ds, "Automezzi")
+        ' A deadline whose "Abilita" tick is off is hidden on the card, so it is left empty here.
+        For Each Mezzo As DataRow In ds.Tables("Automezzi").Rows
+            For Each Nome As String In New String() {"ScadenzaAssicurazione", "ScadenzaBollo", "ScadenzaRevisione"}
+                If Val(Testo(Mezzo("Abilita" & Nome))) <> 1 Then Mezzo(Nome) = DBNull.Value
+            Next
+        Next
         Griglia.DataSource = ds.Tables("Automezzi").DefaultView
-        Griglia.Columns("Indice").Visible = False
-        Griglia.Columns("Attivo").Visible = False
+        For Each Nome As String In New String() {"Indice", "Attivo", "AbilitaScadenzaAssicurazione", "AbilitaScadenzaBollo", "AbilitaScadenzaRevisione"}
+            Griglia.Columns(Nome).Visible = False
+        Next
         Griglia.Columns("Descrizione").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         Griglia.Columns("NumeroTelaio").HeaderText = "Telaio"
         Griglia.Columns("DataImmatricolazione").HeaderText = "Immatricolazione"
@@ -106,11 +113,12 @@ Public Class F_ElencoAutomezziAziendali
         Dim Comando As New OleDbCommand("DELETE FROM TabellaStampa", ConnessioneDB)
         Comando.ExecuteNonQuery()
         ScriviRigaStampa("Elenco automezzi aziendali - data di stampa: " & Today.ToShortDateString, True)
-        ScriviRigaStampa("Codice | Tipologia | Descrizione | Targa | Assicurazione | Bollo | Revisione", True)
+        ' Each field is padded to its column's width, as the other lists' prints pad theirs.
+        ScriviRigaStampa(LSet("Codice", 12) & "|" & LSet("Tipologia", 20) & "|" & LSet("Descrizione", 50) & "|" & LSet("Targa", 12) & "|" & LSet("Assicurazione", 13) & "|" & LSet("Bollo", 13) & "|" & "Revisione", True)
         For Each Riga As DataGridViewRow In Griglia.Rows
-            ScriviRigaStampa(Testo(Riga.Cells("Codice").FormattedValue) & " | " & Testo(Riga.Cells("Tipologia").FormattedValue) & " | " &
-                Testo(Riga.Cells("Descrizione").FormattedValue) & " | " & Testo(Riga.Cells("Targa").FormattedValue) & " | " &
-                Testo(Riga.Cells("ScadenzaAssicurazione").FormattedValue) & " | " & Testo(Riga.Cells("ScadenzaBollo").FormattedValue) & " | " &
+            ScriviRigaStampa(LSet(Testo(Riga.Cells("Codice").FormattedValue), 12) & "|" & LSet(Testo(Riga.Cells("Tipologia").FormattedValue), 20) & "|" &
+                LSet(Testo(Riga.Cells("Descrizione").FormattedValue), 50) & "|" & LSet(Testo(Riga.Cells("Targa").FormattedValue), 12) & "|" &
+                LSet(Testo(Riga.Cells("ScadenzaAssicurazione").FormattedValue), 13) & "|" & LSet(Testo(Riga.Cells("ScadenzaBollo").FormattedValue), 13) & "|" &
                 Testo(Riga.Cells("ScadenzaRevisione").FormattedValue), False)
         Next
         g_ReportStampa = "StampaGenericaO"

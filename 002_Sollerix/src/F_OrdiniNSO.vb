@@ -26,6 +26,16 @@ Public Class F_OrdiniNSO
             Connessione.Close()
         End Try
         Griglia.DataSource = Ordini
+        For Each Colonna As DataGridViewColumn In Griglia.Columns
+            Select Case Colonna.Name
+                Case "Indice", "CodiceUtente2C" : Colonna.Visible = False
+                Case "NumeroOrdine" : Colonna.HeaderText = "Numero ordine"
+                Case "DataOrdine" : Colonna.HeaderText = "Data ordine"
+                Case "MittenteAcquirente" : Colonna.HeaderText = "Acquirente"
+                Case "NomeFile" : Colonna.HeaderText = "File"
+                Case "DataRicezione" : Colonna.HeaderText = "Data ricezione"
+            End Select
+        Next
     End Sub
 
     Private Sub Chiudi_Click(sender As Object, e As EventArgs) Handles Chiudi.Click

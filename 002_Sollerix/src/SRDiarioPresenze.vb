@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Subreport of StampaDiarioPresenze: the month's attendance rows (one per type) of the employee
-''' whose code the master puts in Parameters(0) before each detail row. Year and month come from
+''' whose code the master puts in Parameters(0) before each detail row. Only the employee's first
+''' row carries the code; every row carries IndiceDipendente. Year and month come from
 ''' F_DiarioPresenze, as in the master's query.
 ''' </summary>
 Public Class SRDiarioPresenze
@@ -36,23 +37,23 @@ Public Class SRDiarioPresenze
         Me.Detail1.Controls.Add(CampoStampa("Tipologia", "Tipologia", 0, 0, 0.9!, "font-size: 7pt"))
         Dim g As Integer
         For g = 0 To 30
-            Me.GroupHeader1.Controls.Add(EtichettaStampa("LabelG" & Format(g + 1, "00"), CStr(g + 1), 0.9! + g * 0.215!, 0, 0.215!, "font-size: 6pt; font-weight: bold; text-align: center"))
-            Giorni(g) = CampoStampa("G" & Format(g + 1, "00"), "G" & Format(g + 1, "00"), 0.9! + g * 0.215!, 0, 0.215!, "font-size: 6pt; text-align: center")
+            Me.GroupHeader1.Controls.Add(EtichettaStampa("LabelG" & Format(g + 1, "00"), CStr(g + 1), 0.9! + g * 0.2!, 0, 0.2!, "font-size: 6pt; font-weight: bold; text-align: center"))
+            Giorni(g) = CampoStampa("G" & Format(g + 1, "00"), "G" & Format(g + 1, "00"), 0.9! + g * 0.2!, 0, 0.2!, "font-size: 6pt; text-align: center")
             Me.Detail1.Controls.Add(Giorni(g))
         Next
-        Me.GroupHeader1.Controls.Add(EtichettaStampa("LabelTotale", "Tot.", 7.6!, 0, 0.5!, "font-size: 7pt; font-weight: bold; text-align: right"))
-        Me.Totale = CampoStampa("Totale", "Totale", 7.6!, 0, 0.5!, "font-size: 7pt; font-weight: bold; text-align: right")
+        Me.GroupHeader1.Controls.Add(EtichettaStampa("LabelTotale", "Tot.", 7.1!, 0, 0.38!, "font-size: 7pt; font-weight: bold; text-align: right"))
+        Me.Totale = CampoStampa("Totale", "Totale", 7.1!, 0, 0.38!, "font-size: 7pt; font-weight: bold; text-align: right")
         Me.Detail1.Controls.Add(Me.Totale)
 
         Me.MasterReport = False
-        Me.PrintWidth = 8.1!
+        Me.PrintWidth = 7.48!
         Me.Sections.Add(Me.GroupHeader1)
         Me.Sections.Add(Me.Detail1)
     End Sub
 
     Private Sub SRDiarioPresenze_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
-        reader = LettoreStampa("Select * from TabellaDiarioPresenze where Anno = ? and Mese = ? and CodiceDipendente = ? ORDER BY Indice", ConnessioneDB, _
-                               CInt(Val(F_DiarioPresenze.Anno.Text)), F_DiarioPresenze.Mese.Text, CStr(Me.Parameters(0).Value))
+        reader = LettoreStampa("Select * from TabellaDiarioPresenze where Anno = ? and Mese = ? and IndiceDipendente IN (Select IndiceDipendente from TabellaDiarioPresenze where Anno = ? and Mese = ? and CodiceDipendente = ?) ORDER BY Indice", ConnessioneDB, _
+                               CInt(Val(F_DiarioPresenze.Anno.Text)), F_DiarioPresenze.Mese.Text, CInt(Val(F_DiarioPresenze.Anno.Text)), F_DiarioPresenze.Mese.Text, CStr(Me.Parameters(0).Value))
         Me.DataSource = reader
     End Sub
 

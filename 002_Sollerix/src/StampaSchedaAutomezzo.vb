@@ -74,8 +74,9 @@ Public Class StampaSchedaAutomezzo
             DatiAutomezzo.Text = TestoCampoStampa(Lettore, "Codice") & " - " & TestoCampoStampa(Lettore, "Descrizione") & "   Targa: " & TestoCampoStampa(Lettore, "Targa") _
                 & "   Tipologia: " & TestoCampoStampa(Lettore, "Tipologia") & vbCrLf & "Telaio: " & TestoCampoStampa(Lettore, "NumeroTelaio") _
                 & "   Immatricolazione: " & DataPerStampa(TestoCampoStampa(Lettore, "DataImmatricolazione")) & vbCrLf _
-                & "Scadenze: assicurazione " & DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaAssicurazione")) & ", bollo " & DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaBollo")) _
-                & ", revisione " & DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaRevisione"))
+                & "Scadenze: assicurazione " & If(Val(TestoCampoStampa(Lettore, "AbilitaScadenzaAssicurazione")) = 1, DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaAssicurazione")), "-") _
+                & ", bollo " & If(Val(TestoCampoStampa(Lettore, "AbilitaScadenzaBollo")) = 1, DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaBollo")), "-") _
+                & ", revisione " & If(Val(TestoCampoStampa(Lettore, "AbilitaScadenzaRevisione")) = 1, DataPerStampa(TestoCampoStampa(Lettore, "ScadenzaRevisione")), "-")
         End If
         Lettore.Close()
         reader = LettoreStampa("Select * from TabellaRigheAutomezziAziendali where IndiceAutomezzo = ? ORDER BY Data, Indice", ConnessioneDB, IndiceAutomezzo)

@@ -565,7 +565,7 @@ Public Class EInvoiceTests
     ''' starts from its folder at the start of a licensed account. The main window's Ordini NSO, Ricevuti
     ''' refuses while the vendor has not activated the paid service for the company's VAT number; once
     ''' activated it opens F_AggiornamentoOrdiniNSOInCorso, which waits for the file and opens
-    ''' F_OrdiniNSO listing it.
+    ''' F_OrdiniNSO listing it under readable captions.
     ''' </summary>
     <Fact>
     Public Sub OrdineNSORicevuto()
@@ -596,7 +596,7 @@ Public Class EInvoiceTests
             ' The vendor activates the service bought for the company's VAT number.
             File.WriteAllText(Path.Combine(DatiHub, "nso_attivi.txt"), g_PartitaIvaInseritaInConfigurazioni)
 
-            Dim Righe As Integer, Acquirente As String = "", Numero As String = ""
+            Dim Righe As Integer, Acquirente As String = "", Numero As String = "", Intestazioni As String = ""
             Dim Messaggi = MessaggiDurante(Sub()
                                                Moduli.F_PrimoAvvio.RicevutiToolStripMenuItem.PerformClick()
                                                For Prova = 1 To 50
@@ -608,6 +608,7 @@ Public Class EInvoiceTests
                                                If Righe > 0 Then
                                                    Acquirente = CStr(Moduli.F_OrdiniNSO.Griglia.Rows(0).Cells("MittenteAcquirente").Value)
                                                    Numero = CStr(Moduli.F_OrdiniNSO.Griglia.Rows(0).Cells("NumeroOrdine").Value)
+                                                   Intestazioni = String.Join("|", Moduli.F_OrdiniNSO.Griglia.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.HeaderText))
                                                End If
                                                Moduli.F_OrdiniNSO.Close()
                                            End Sub)
@@ -615,6 +616,7 @@ Public Class EInvoiceTests
             Assert.Equal(1, Righe)
             Assert.Equal("ASL Torino 3", Acquirente)
             Assert.Equal("ORD-15", Numero)
+            Assert.Equal("Id|Numero ordine|Data ordine|Acquirente|File|Data ricezione", Intestazioni)
         Finally
             Environment.SetEnvironmentVariable("FE_HUB_URL", Nothing)
             Environment.SetEnvironmentVariable("SOLLERIX_NSO_URL", Nothing)

@@ -4,17 +4,19 @@
 Public Class ServiceTests
 
     ''' <summary>
-    ''' V5: two company vehicles, one with its insurance already expired and one no longer active.
-    ''' The vehicle list shows the active one only, the expired deadline in red; with "Solo attivi"
-    ''' off both are listed. The card of the first, opened from the list, lists a new maintenance
-    ''' and, on its Bollo tab, a road tax paid.
+    ''' V5: two company vehicles, one with its insurance already expired and its road tax deadline
+    ''' not ticked, one no longer active. The vehicle list shows the active one only, its
+    ''' description readable, the expired deadline in red, the unticked one empty; its print has
+    ''' each value under its heading; with "Solo attivi" off both are listed. The card of the first,
+    ''' opened from the list, prints no unticked deadline, lists a new maintenance and, on its Bollo
+    ''' tab, a road tax paid.
     ''' </summary>
     <Fact>
     Public Sub ElencoAutomezziConScadenze()
         AccountingTests.NuovoArchivio()
-        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, NumeroTelaio, [Note]) VALUES (?, ?, ?, ?, ?, ?, ?, ?, '', '')", ConnessioneDB)
-        For Each Mezzo In {New Object() {1, "01", "Furgone", "Fiat Ducato", "AB123CD", Today.AddDays(-3), Today.AddMonths(6), Today.AddYears(1)},
-                           New Object() {0, "02", "Auto", "Fiat Panda", "EF456GH", Today.AddMonths(2), Today.AddMonths(3), Today.AddYears(2)}}
+        Dim Inserisci As New OleDb.OleDbCommand("INSERT INTO TabellaAutomezziAziendali (Attivo, Codice, Tipologia, Descrizione, Targa, ScadenzaAssicurazione, ScadenzaBollo, ScadenzaRevisione, AbilitaScadenzaAssicurazione, AbilitaScadenzaBollo, AbilitaScadenzaRevisione, NumeroTelaio, [Note]) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, '', '')", ConnessioneDB)
+        For Each Mezzo In {New Object() {1, "01", "Furgone", "Fiat Ducato", "AB123CD", Today.AddDays(-3), Today.AddMonths(-2), Today.AddYears(1), 1, 0, 1},
+                           New Object() {0, "02", "Auto", "Fiat Panda", "EF456GH", Today.AddMonths(2), Today.AddMonths(3), Today.AddYears(2), 1, 1, 1}}
             Inserisci.Parameters.Clear()
             For Each V In Mezzo
                 Inserisci.Parameters.AddWithValue("?", V)
@@ -27,6 +29,13 @@ Public Class ServiceTests
         Assert.Equal(1, Elenco.Griglia.RowCount)
         Assert.Equal("AB123CD", CStr(Elenco.Griglia.Rows(0).Cells("Targa").Value))
         Assert.Equal(System.Drawing.Color.Red, Elenco.Griglia.Rows(0).Cells("ScadenzaAssicurazione").Style.ForeColor)
+        Assert.Equal("", CStr(Elenco.Griglia.Rows(0).Cells("ScadenzaBollo").FormattedValue))
+        Assert.InRange(Elenco.Griglia.Columns("Descrizione").Width, 100, 1000)
+        Assert.NotEqual(System.Drawing.Color.Red, Elenco.Griglia.Rows(0).Cells("ScadenzaBollo").Style.ForeColor)
+        Elenco.Stampa.PerformClick()
+        Dim Righe = System.Text.RegularExpressions.Regex.Matches(TestoAnteprima("Automezzi"), "\(([^)]*\|[^)]*)\) Tj").Cast(Of System.Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        Assert.Equal(Righe(0).IndexOf("Targa"), Righe(1).IndexOf("AB123CD"))
+        Assert.Equal(Righe(0).IndexOf("Revisione"), Righe(1).IndexOf(Today.AddYears(1).ToString("dd/MM/yyyy")))
         Elenco.SoloAttivi.Checked = False
         Assert.Equal(2, Elenco.Griglia.RowCount)
 
@@ -35,6 +44,8 @@ Public Class ServiceTests
         GetType(F_ElencoAutomezziAziendali).GetMethod("Griglia_CellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Elenco, {Nothing, New DataGridViewCellEventArgs(0, 0)})
         Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAutomezzo
         Assert.Equal("AB123CD", Scheda.Targa.Text)
+        Scheda.Stampa.PerformClick()
+        Assert.Contains(", bollo -, revisione " & Today.AddYears(1).ToString("dd/MM/yyyy"), TestoAnteprima("SchedaAutomezzo"))
         g_Attivato = True
         Try
             Scheda.TipoManutenzione.Text = "Ordinaria"
@@ -190,8 +201,9 @@ Public Class ServiceTests
 
     ''' <summary>
     ''' V6: a month of the attendance diary for two employees: creating the month lists each
-    ''' employee with the "Ordinario" row first; 8 and 4 hours typed on days 1 and 2 of the first
-    ''' and 6 on day 1 of the second are saved with their monthly totals.
+    ''' employee with the "Ordinario" row first; 8 and 4 hours typed on days 1 and 2 of the first,
+    ''' 7 of sickness on day 3 of its second row and 6 on day 1 of the second are saved with their
+    ''' monthly totals. The print lists the second row too, its total column on the page.
     ''' </summary>
     <Fact>
     Public Sub DiarioPresenzeMeseSalvato()
@@ -211,10 +223,15 @@ Public Class ServiceTests
             Dim SecondoDipendente As Integer = Diario.Griglia.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = "D02").Index
             Diario.Griglia.Rows(0).Cells(4).Value = "8"
             Diario.Griglia.Rows(0).Cells(5).Value = "4"
+            Diario.Griglia.Rows(1).Cells(6).Value = "7"
             Diario.Griglia.Rows(SecondoDipendente).Cells(4).Value = "6"
             Diario.CreaSalvaMese.PerformClick()
-            Diario.Close()
+            Diario.Stampa.PerformClick()
         End Using
+        Dim Testo As String = TestoAnteprima("Diario")
+        Diario.Close()
+        Assert.Contains("(Malattia) Tj", Testo)
+        Assert.InRange(Val(System.Text.RegularExpressions.Regex.Match(Testo, "([\d.]+) [\d.]+ Td \(Tot\.\) Tj").Groups(1).Value), 1, (8.27 - 0.39) * 72)
 
         Assert.Equal(12.0, CDbl(Leggi("Select Totale FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D01' and Tipologia = 'Ordinario' and Anno = ? and Mese = ?", Today.Year, ConvertiMeseInStringa(Today.Month))))
         Assert.Equal(6.0, CDbl(Leggi("Select Totale FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D02' and Tipologia = 'Ordinario'")))
@@ -316,8 +333,9 @@ Public Class ServiceTests
 
     ''' <summary>
     ''' V7: two appointments of today for one person, entered and saved in the calendar as the main
-    ''' window opens it, are listed in time order; without a licence (limited mode) its Stampa is
-    ''' refused, and the print past that gate lists both.
+    ''' window opens it, are listed in time order; the day view, updated on another day and back,
+    ''' is headed with the day shown; without a licence (limited mode) its Stampa is refused, and
+    ''' the print past that gate lists both.
     ''' </summary>
     <Fact>
     Public Sub CalendarioDueAppuntamentiStampati()
@@ -339,6 +357,14 @@ Public Class ServiceTests
             Next
             Assert.Equal(2, Calendario.Griglia.RowCount)
             Assert.Equal("Rossi Mario", CStr(Calendario.Griglia.Rows(0).Cells("RagioneSociale").Value))
+            ' The day view on a day typed in Dal: Aggiorna heads the grid with that day.
+            Calendario.VisualizzazioneGiornaliera.Checked = True
+            For Each Giorno In {Today.AddDays(1), Today}
+                Calendario.Dal.Text = Giorno.ToString("dd/MM/yyyy")
+                Calendario.Aggiorna.PerformClick()
+                Assert.Equal(Format(Giorno, "dddd dd MMMM yyyy"), Calendario.LabelIntervalloSelezionato.Text)
+            Next
+            Assert.Equal(2, Calendario.Griglia.RowCount)
             Calendario.Stampa.PerformClick()
             Assert.Contains("modalità limitata", String.Join(" ", Risposte.Testi))
         End Using
