@@ -1847,6 +1847,7 @@ Partial Class F_Configurazioni
         Me.ClientDiPostaPredefinito.Name = "ClientDiPostaPredefinito"
         Me.ClientDiPostaPredefinito.Size = New System.Drawing.Size(309, 23)
         Me.ClientDiPostaPredefinito.TabIndex = 193
+        Me.ClientDiPostaPredefinito.Items.AddRange(New Object() {"", "Outlook 2003 / Windows Live Mail / Outlook Express", "Mozilla Thunderbird", "Outlook 2007", "Outlook 2010", "Outlook 2013", "Outlook 2016"})
         Me.GroupBox17.Controls.Add(Me.Label49)
         Me.Label49.Location = New System.Drawing.Point(8, 169)
         Me.Label49.Name = "Label49"
@@ -2773,6 +2774,7 @@ Partial Class F_Configurazioni
         Me.TipoCassaFatturaPA.Name = "TipoCassaFatturaPA"
         Me.TipoCassaFatturaPA.Size = New System.Drawing.Size(309, 23)
         Me.TipoCassaFatturaPA.TabIndex = 339
+        Me.TipoCassaFatturaPA.Items.AddRange(New Object() {"", "TC01", "TC02", "TC03", "TC04", "TC05", "TC06", "TC07", "TC08", "TC09", "TC10", "TC11", "TC12", "TC13", "TC14", "TC15", "TC16", "TC17", "TC18", "TC19", "TC20", "TC21", "TC22"})
         Me.GroupBox33.Controls.Add(Me.TipoCassaINPSFatturaPA)
         Me.GroupBox33.Controls.Add(Me.Label77)
         Me.Label77.Location = New System.Drawing.Point(8, 186)

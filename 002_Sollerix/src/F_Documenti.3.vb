@@ -305,6 +305,10 @@ Partial Public Class F_Documenti
         End If
         CodiceMagazzino.Text = g_CodiceMagazzino
 
+        NonFareSelectIndexChangedComboPrezziIvaInclusa = True
+        ComboPrezziIvaInclusa.Text = "Imponibile €"
+        NonFareSelectIndexChangedComboPrezziIvaInclusa = False
+
         If g_IndiceDocumento <> 0 Then
             Indice.Text = g_IndiceDocumento
             g_IndiceDocumento = 0

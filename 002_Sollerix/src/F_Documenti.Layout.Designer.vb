@@ -2274,6 +2274,8 @@ Partial Public Class F_Documenti
         Me.ComboPrezziIvaInclusa.Name = "ComboPrezziIvaInclusa"
         Me.ComboPrezziIvaInclusa.Location = New System.Drawing.Point(460, 273)
         Me.ComboPrezziIvaInclusa.Size = New System.Drawing.Size(110, 23)
+        Me.ComboPrezziIvaInclusa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboPrezziIvaInclusa.Items.AddRange(New Object() {"Imponibile €", "Iva Inclusa €"})
         Me.Controls.Add(Me.ComboPrezziIvaInclusa)
         '
         'VisualizzaOpzioniDocumento

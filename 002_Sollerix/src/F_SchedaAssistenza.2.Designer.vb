@@ -1036,14 +1036,13 @@ Partial Class F_SchedaAssistenza
         Me.GroupBoxInterventoRiparazioneRichiesta.Name = "GroupBoxInterventoRiparazioneRichiesta"
         Me.GroupBoxInterventoRiparazioneRichiesta.Size = New System.Drawing.Size(511, 92)
         Me.GroupBoxInterventoRiparazioneRichiesta.TabStop = False
-        Me.GroupBoxInterventoRiparazioneRichiesta.Text = "Richiesta"
-        Me.ImpostaSuggerimento(Me.LabelInterventoRiparazioneRichiesta, "Intervento / riparazione richiesta ...", 8, 22, 480, 18, FontSuggerimento)
+        Me.ImpostaTitolo(Me.LabelInterventoRiparazioneRichiesta, "Intervento / riparazione richiesta ...", 505)
         Me.InterventoRiparazioneRichiesta.Font = FontArial9
-        Me.InterventoRiparazioneRichiesta.Location = New System.Drawing.Point(6, 19)
+        Me.InterventoRiparazioneRichiesta.Location = New System.Drawing.Point(6, 29)
         Me.InterventoRiparazioneRichiesta.Multiline = True
         Me.InterventoRiparazioneRichiesta.Name = "InterventoRiparazioneRichiesta"
         Me.InterventoRiparazioneRichiesta.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.InterventoRiparazioneRichiesta.Size = New System.Drawing.Size(499, 66)
+        Me.InterventoRiparazioneRichiesta.Size = New System.Drawing.Size(499, 56)
         Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.LabelInterventoRiparazioneEffettuata)
         Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.InterventoRiparazioneEffettuata)
         Me.GroupBoxInterventoRiparazioneEffettuata.Font = FontArial9
@@ -1052,15 +1051,15 @@ Partial Class F_SchedaAssistenza
         Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(508, 92)
         Me.GroupBoxInterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBoxInterventoRiparazioneEffettuata.TabStop = False
-        Me.GroupBoxInterventoRiparazioneEffettuata.Text = "Effettuata"
-        Me.ImpostaSuggerimento(Me.LabelInterventoRiparazioneEffettuata, "Intervento / riparazione effettuata ...", 8, 22, 480, 18, FontSuggerimento)
+        Me.ImpostaTitolo(Me.LabelInterventoRiparazioneEffettuata, "Intervento / riparazione effettuata ...", 502)
+        Me.LabelInterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.InterventoRiparazioneEffettuata.Font = FontArial9
-        Me.InterventoRiparazioneEffettuata.Location = New System.Drawing.Point(6, 19)
+        Me.InterventoRiparazioneEffettuata.Location = New System.Drawing.Point(6, 29)
         Me.InterventoRiparazioneEffettuata.Multiline = True
         Me.InterventoRiparazioneEffettuata.Name = "InterventoRiparazioneEffettuata"
         Me.InterventoRiparazioneEffettuata.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.InterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.InterventoRiparazioneEffettuata.Size = New System.Drawing.Size(496, 66)
+        Me.InterventoRiparazioneEffettuata.Size = New System.Drawing.Size(496, 56)
         '
         'GroupBox5: the lines of the ticket
         '
@@ -1294,6 +1293,17 @@ Partial Class F_SchedaAssistenza
         Etichetta.ForeColor = System.Drawing.Color.Silver
         Etichetta.Location = New System.Drawing.Point(X, Y)
         Etichetta.Size = New System.Drawing.Size(Larghezza, Altezza)
+        Etichetta.Text = Testo
+        Etichetta.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+    End Sub
+
+    ''' <summary>Caption at the top of its frame, over the field and in the style of Label1 (the date's caption).</summary>
+    Private Sub ImpostaTitolo(ByVal Etichetta As System.Windows.Forms.Label, ByVal Testo As String, ByVal Larghezza As Integer)
+        Etichetta.BackColor = System.Drawing.Color.FromArgb(230, 230, 230)
+        Etichetta.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Etichetta.ForeColor = System.Drawing.Color.Gray
+        Etichetta.Location = New System.Drawing.Point(3, 10)
+        Etichetta.Size = New System.Drawing.Size(Larghezza, 16)
         Etichetta.Text = Testo
         Etichetta.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
     End Sub

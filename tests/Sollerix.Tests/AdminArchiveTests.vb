@@ -121,6 +121,9 @@ Public Class AdminArchiveTests
         Configurazioni.DecimaliPrezzo.Text = "3"
         Configurazioni.RitenutaAccontoProposta.Text = "20"
         Configurazioni.LogoAzienda.Image = New Bitmap(20, 10)
+        ' The mail client and the pension fund picked from their lists.
+        Configurazioni.ClientDiPostaPredefinito.SelectedIndex = Configurazioni.ClientDiPostaPredefinito.FindStringExact("Mozilla Thunderbird")
+        Configurazioni.TipoCassaFatturaPA.SelectedIndex = Configurazioni.TipoCassaFatturaPA.FindStringExact("TC02")
         Using Risposte As New RispostaAutomatica()
             Configurazioni.SalvaConfigurazione.PerformClick()
             Application.DoEvents()
@@ -142,6 +145,8 @@ Public Class AdminArchiveTests
         Assert.Equal("Bologna", Configurazioni.Comune.Text)
         Assert.Equal("3", Configurazioni.DecimaliPrezzo.Text)
         Assert.Equal(20.0, ConvertiInNumero(Configurazioni.RitenutaAccontoProposta.Text))
+        Assert.Equal("Mozilla Thunderbird", Configurazioni.ClientDiPostaPredefinito.Text)
+        Assert.Equal("TC02", Configurazioni.TipoCassaFatturaPA.Text)
 
         ' Each tab shows its buttons and tick boxes with a caption and no text over another.
         Dim Difetti As New List(Of String)

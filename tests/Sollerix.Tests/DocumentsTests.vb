@@ -103,6 +103,9 @@ Public Class DocumentsTests
     <Fact>
     Public Sub FatturaConDueAliquoteSalvata()
         Dim F = FatturaCompilata()
+        ' The box over the price column shows the price mode in use and offers both.
+        Assert.Equal("Imponibile €", F.ComboPrezziIvaInclusa.Text)
+        Assert.Equal({"Imponibile €", "Iva Inclusa €"}, F.ComboPrezziIvaInclusa.Items.Cast(Of String)())
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
             ' One warning ("valorizzare l'intestatario") and nothing written.

@@ -81,6 +81,13 @@ Public Class ServiceTests
             Scheda.TipoSchedaAssistenza.Text = "Riparazione"
             Application.DoEvents()
             Assert.Equal("» scheda riparazione ...", Scheda.LabelMenuTitolo.Text)
+            ' Each box's caption names it above the typed text, not over it.
+            Assert.Equal("Malfunzionamento Riscontrato", Scheda.LabelInterventoRiparazioneRichiesta.Text)
+            For Each Casella In {Scheda.InterventoRiparazioneRichiesta, Scheda.InterventoRiparazioneEffettuata}
+                Casella.Text = "Non si accende"
+                Dim Titolo = Casella.Parent.Controls.OfType(Of Label)().Single()
+                Assert.True(Titolo.Visible AndAlso Titolo.Bottom <= Casella.Top, Titolo.Text)
+            Next
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
             Scheda.DescrizioneArticolo.Text = "Notebook"
