@@ -172,6 +172,11 @@ Public Class AccountingTests
         Provvigioni.CalcolaTotaleProvvigioni()
         Assert.Equal("10,00 €", Provvigioni.TotaleProvvigioniPagate.Text)
         Assert.Equal("0,00 €", Provvigioni.TotaleProvvigioniDaPagare.Text)
+        ' Reopened, the paid commission (Rossi) shows ticked, the other not.
+        Provvigioni.Close()
+        Provvigioni = Sollerix.My.MyProject.Forms.F_ProvvigioniAgenti
+        Provvigioni.Show()
+        Assert.Equal(New Object() {False, True}, Provvigioni.Griglia.Rows.Cast(Of DataGridViewRow)().OrderBy(Function(R) CStr(R.Cells("DescrizioneLungaCliente").Value)).Select(Function(R) R.Cells("ProvvigionePagata").FormattedValue))
         ' "Nascondi provvigioni pagate" lists only the unpaid one.
         Provvigioni.NascondiProvvigioniPagate.Checked = True
         GetType(F_ProvvigioniAgenti).GetMethod("NascondiProvvigioniPagate_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Provvigioni, {Nothing, Nothing})

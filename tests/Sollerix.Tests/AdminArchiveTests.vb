@@ -212,6 +212,8 @@ Public Class AdminArchiveTests
             Application.DoEvents()
         End Using
         Assert.Equal("abcd", Leggi("SELECT PasswordUtente FROM TabellaUtenti WHERE NomeUtente = ?", "Mario"))
+        ' The users list shows the new user ticked as active.
+        Assert.Equal(Of Object)(True, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Mario").Cells("Attivo").FormattedValue)
         Using Risposte As New RispostaAutomatica(DialogResult.No)
             Configurazioni.Close()
             Application.DoEvents()
@@ -383,33 +385,8 @@ Public Class AdminArchiveTests
         Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES (?, ?, 1)", "C0009", "Bianchi Spa")
         Dim FileXML As String = Path.Combine(Cartella, "Esportazione.xml")
 
-        ' The user types the file name in the save dialog and clicks Save.
-        Dim Digitazione As New Timer With {.Interval = 300}
-        AddHandler Digitazione.Tick, Sub()
-                                         For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then
-                                                 Dim Controlli As New List(Of Control)
-                                                 Dim Da As New Queue(Of Control)({Finestra})
-                                                 While Da.Count > 0
-                                                     Dim C = Da.Dequeue()
-                                                     Controlli.Add(C)
-                                                     For Each Figlio As Control In C.Controls
-                                                         Da.Enqueue(Figlio)
-                                                     Next
-                                                 End While
-                                                 Dim Nome = Controlli.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                                                 Dim Salva = Controlli.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
-                                                 If Nome Is Nothing OrElse Salva Is Nothing Then Finestra.Close() : Continue For
-                                                 Nome.Text = FileXML
-                                                 Salva.PerformClick()
-                                             End If
-                                         Next
-                                     End Sub
         Using Risposte As New RispostaAutomatica()
-            Digitazione.Start()
-            Sollerix.My.MyProject.Forms.F_PrimoAvvio.EsportDatiInXMLToolStripMenuItem.PerformClick()
-            Digitazione.Stop()
-            Application.DoEvents()
+            SalvaConNome(FileXML, Sub() Sollerix.My.MyProject.Forms.F_PrimoAvvio.EsportDatiInXMLToolStripMenuItem.PerformClick())
         End Using
         Dim Dati As New System.Data.DataSet
         Dati.ReadXml(FileXML)

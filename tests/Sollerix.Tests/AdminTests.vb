@@ -59,6 +59,7 @@ Public Class AdminTests
             Assert.Equal({"Associazione Magazzini eseguita correttamente!"}, Messaggi.Testi)
         End Using
         Assert.Equal(2, Magazzini.Griglia.RowCount)
+        Assert.All(Magazzini.Griglia.Rows.Cast(Of DataGridViewRow)(), Sub(R) Assert.Equal(Of Object)(True, R.Cells("Attivo").FormattedValue))
         Assert.Equal("Deposito", CStr(Leggi("Select Descrizione From TabellaMagazzini Where Codice = ?", "02")))
         Magazzini.Close()
         ConnessioneDB.Close()

@@ -466,9 +466,10 @@ Public Class EInvoiceTests
                 Moduli.F_InvioMultiploFatture.Dal.Text = "01/01/2024"
                 Moduli.F_InvioMultiploFatture.AggiornaGriglia()
                 Righe = Moduli.F_InvioMultiploFatture.Griglia.RowCount
-                For Each Riga As System.Windows.Forms.DataGridViewRow In Moduli.F_InvioMultiploFatture.Griglia.Rows
-                    Riga.Cells(11).Value = 1
-                Next
+                ' "Seleziona tutti" ticks both rows and counts them.
+                Moduli.F_InvioMultiploFatture.SelezionaTutti.PerformClick()
+                Assert.All(Moduli.F_InvioMultiploFatture.Griglia.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)(), Sub(Riga) Assert.Equal(Of Object)(True, Riga.Cells(11).FormattedValue))
+                Assert.EndsWith("Documenti selezionati: 2", Moduli.F_InvioMultiploFatture.DocumentiVisualizzati.Text)
                 Moduli.F_InvioMultiploFatture.InviaFattureSelezionate(Righe)
                 Moduli.F_InvioMultiploFatture.Close()
             End Using

@@ -354,6 +354,7 @@ Public Class RegistryTests
                 S.Codice.Text = Cliente(0)
                 S.RagioneSociale.Text = Cliente(1)
                 S.Comune.Text = Cliente(2)
+                S.Attiva.Checked = (Cliente(0) = "CLI001")
                 S.Salva.PerformClick()
                 S.Close()
             Next
@@ -364,6 +365,17 @@ Public Class RegistryTests
             Dim Codici = Function() F.Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("Codice").FormattedValue)).ToList()
             Assert.Contains("CLI001", Codici())
             Assert.Contains("CLI002", Codici())
+            ' The active customer is ticked, the other not; the TXT export (past the demo gate) writes them as 1 and 0.
+            Dim Txt As String = Path.Combine(g_CartellaCondivisa, "Anagrafiche.txt")
+            g_Attivato = True
+            SalvaConNome(Txt, Sub() F.InTXTToolStripMenuItem.PerformClick())
+            g_Attivato = False
+            Assert.Equal("Esportazione completata!", Risposte.Testi.Last())
+            Assert.Contains("CLI001" & vbTab & "Rossi Mario Srl" & vbTab & "1", File.ReadAllLines(Txt))
+            Assert.Contains("CLI002" & vbTab & "Bianchi Srl" & vbTab & "0", File.ReadAllLines(Txt))
+            Dim Attiva = Function(Codice As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("Codice").Value) = Codice).Cells("Attiva").FormattedValue
+            Assert.Equal(Of Object)(True, Attiva("CLI001"))
+            Assert.Equal(Of Object)(False, Attiva("CLI002"))
 
             F.RagioneSociale.Text = "Nessuno"
             F.AggiornaGriglia()
@@ -418,6 +430,13 @@ Public Class RegistryTests
             Application.DoEvents()
             ' With the counter's generic item that the login adds.
             Assert.Equal(3, F.Griglia.RowCount)
+            ' The TXT export (past the demo gate) ends without errors and writes the ticked "active" flag as 1.
+            Dim Txt As String = Path.Combine(g_CartellaCondivisa, "ElencoArticoli.txt")
+            g_Attivato = True
+            SalvaConNome(Txt, Sub() F.InTXTToolStripMenuItem.PerformClick())
+            g_Attivato = False
+            Assert.Equal("Esportazione completata!", Risposte.Testi.Last())
+            Assert.All(File.ReadAllLines(Txt), Sub(Linea) Assert.EndsWith(vbTab & "1", Linea))
 
             F.Descrizione.Text = "Vite"
             F.AggiornaGrigliaArticoli()

@@ -176,6 +176,16 @@ Public Class ServiceTests
         Dim Elenco = Sollerix.My.MyProject.Forms.F_ElencoSchedeProduzione
         Elenco.Show()
         Assert.Equal(1, Elenco.Griglia.RowCount)
+        ' The produced sheet is ticked; the TXT export (past the demo gate) writes it as 1, without errors.
+        Assert.Equal(Of Object)(True, Elenco.Griglia.Rows(0).Cells("StatoSchedaProduzione").FormattedValue)
+        Dim Txt As String = Path.Combine(Path.GetDirectoryName(g_DBNome), "Schede.txt")
+        Using Risposte As New RispostaAutomatica()
+            g_Attivato = True
+            SalvaConNome(Txt, Sub() Elenco.EsportaToolStripMenuItem.PerformClick())
+            g_Attivato = False
+            Assert.Equal({"Esportazione completata!"}, Risposte.Testi)
+        End Using
+        Assert.EndsWith(vbTab & "1", File.ReadAllText(Txt).TrimEnd())
         Dim Filtra = GetType(F_ElencoSchedeProduzione).GetMethod("CodiceArticolo_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For Each Prova In {New Object() {"PRO", 1}, New Object() {"C1", 0}}
             Elenco.CodiceArticolo.Text = CStr(Prova(0))

@@ -138,6 +138,37 @@ Public Module Archivio
         Return File.ReadAllText(Pdf, System.Text.Encoding.GetEncoding(1252))
     End Function
 
+    ''' <summary>
+    ''' Runs Azione, and in the save dialog it opens types NomeFile and clicks Save, as a user does.
+    ''' </summary>
+    Public Sub SalvaConNome(NomeFile As String, Azione As Action)
+        Dim Digitazione As New Timer With {.Interval = 300}
+        AddHandler Digitazione.Tick, Sub()
+                                         For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then
+                                                 Dim Controlli As New List(Of Control)
+                                                 Dim Da As New Queue(Of Control)({Finestra})
+                                                 While Da.Count > 0
+                                                     Dim C = Da.Dequeue()
+                                                     Controlli.Add(C)
+                                                     For Each Figlio As Control In C.Controls
+                                                         Da.Enqueue(Figlio)
+                                                     Next
+                                                 End While
+                                                 Dim Nome = Controlli.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                 Dim Salva = Controlli.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+                                                 If Nome Is Nothing OrElse Salva Is Nothing Then Finestra.Close() : Continue For
+                                                 Nome.Text = NomeFile
+                                                 Salva.PerformClick()
+                                             End If
+                                         Next
+                                     End Sub
+        Digitazione.Start()
+        Azione()
+        Digitazione.Stop()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The first column of the first row of a query with ? parameters.</summary>
     Public Function Leggi(Sql As String, ParamArray Valori() As Object) As Object
         Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
