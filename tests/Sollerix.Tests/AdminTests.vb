@@ -66,16 +66,17 @@ Public Class AdminTests
 
     ''' <summary>
     ''' S14: Opzioni, Utility, Importazione, Articoli. A csv file saved by Excel (";" between
-    ''' fields, decimal commas) is read, its columns are paired by name and two items are written,
-    ''' with the VAT-inclusive price and the warehouse link; an xlsx sheet then updates them.
+    ''' fields, decimal commas, accented names) is read, its columns are paired by name and two items
+    ''' are written, with the unit, the VAT-inclusive price and the warehouse link; an xlsx sheet then
+    ''' updates them.
     ''' </summary>
     <Fact>
     Public Sub ImportazioneArticoliDaFoglio()
         Dim Cartella As String = Archivio.Nuovo()
         Dim Foglio As String = Path.Combine(Cartella, "articoli.csv")
-        File.WriteAllText(Foglio, "Codice;Descrizione;Prezzo vendita 1;Codice Iva" & vbCrLf &
-                                  "A100;Vite inox;1,50;22" & vbCrLf &
-                                  "A101;""Dado; M6"";0,80;" & vbCrLf)
+        File.WriteAllText(Foglio, "Codice;Descrizione;Unità di misura;Prezzo vendita 1;Codice Iva" & vbCrLf &
+                                  "A100;Vite inox;PZ;1,50;22" & vbCrLf &
+                                  "A101;""Dado; M6"";PZ;0,80;" & vbCrLf)
 
         g_TipoImportazioneExcel = "Articoli"
         Dim Importazione = Sollerix.My.MyProject.Forms.F_ImportazioneExcel
@@ -90,6 +91,7 @@ Public Class AdminTests
         Assert.Equal(1.5, CDbl(Leggi("Select PrezzoVendita1 From TabellaArticoli Where Codice = ?", "A100")))
         Assert.Equal(1.83, CDbl(Leggi("Select PrezzoVendita1IvaInclusa From TabellaArticoli Where Codice = ?", "A100")), 2)
         Assert.Equal("22", CStr(Leggi("Select CodiceIva From TabellaArticoli Where Codice = ?", "A100")))
+        Assert.Equal("PZ", CStr(Leggi("Select UM From TabellaArticoli Where Codice = ?", "A100")))
         Assert.True(CLng(Leggi("Select Count(*) From TabellaMagazziniAssociataArticoli Where CodiceArticoloAssociato = ?", "A101")) > 0)
 
         ' A second import, from an xlsx sheet (the least Excel writes), updates the codes already there.
