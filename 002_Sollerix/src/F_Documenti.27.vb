@@ -59,10 +59,11 @@ Partial Public Class F_Documenti
             On Error Resume Next
             ' Disposing first means that My.Forms builds a fresh instance on the next access, so
             ' nothing from a previous opening carries over. The line index reaches the dialog
-            ' through RigaDocumento.Text.
+            ' through RigaDocumento.Text. Closed, a modal dialog is only hidden: it goes after its use.
             My.Forms.F_AltriDatiGestionali.Dispose()
             My.Forms.F_AltriDatiGestionali.RigaDocumento.Text = Righe.CurrentRow.Index
             My.Forms.F_AltriDatiGestionali.ShowDialog()
+            My.Forms.F_AltriDatiGestionali.Dispose()
             On Error GoTo 0
         End If
 

@@ -419,17 +419,21 @@ Public Class DocumentsDialogTests
 
     ''' <summary>
     ''' D13: the Altri dati button of the first line opens F_AltriDatiGestionali; a reference typed
-    ''' there is saved with the document in TabellaAltriDatiRigheDocumento and shown again.
+    ''' there is saved with the document in TabellaAltriDatiRigheDocumento and shown again; the
+    ''' closed dialog goes with its use.
     ''' </summary>
     <Fact>
     Public Sub AltriDatiGestionaliDellaRiga()
         Dim F = FatturaSalvata()
+        Dim Usato As F_AltriDatiGestionali = Nothing
         F.Righe.CurrentCell = F.Righe.Rows(0).Cells(F_Documenti.NumColAltriDati)
         NelDialogo(Of F_AltriDatiGestionali)(Sub() Esegui(F, "Righe_MouseUp", F.Righe, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)),
             Sub(Altri)
+                Usato = Altri
                 Altri.Griglia.Rows.Add("CIG", "Z1234567890", "", "")
                 Altri.Conferma.PerformClick()
             End Sub)
+        Assert.True(Usato.IsDisposed, "the closed dialog was left undisposed")
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
         End Using
