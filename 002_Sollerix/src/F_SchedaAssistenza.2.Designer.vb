@@ -1034,7 +1034,7 @@ Partial Class F_SchedaAssistenza
         Me.GroupBoxInterventoRiparazioneRichiesta.Font = FontArial9
         Me.GroupBoxInterventoRiparazioneRichiesta.Location = New System.Drawing.Point(238, 266)
         Me.GroupBoxInterventoRiparazioneRichiesta.Name = "GroupBoxInterventoRiparazioneRichiesta"
-        Me.GroupBoxInterventoRiparazioneRichiesta.Size = New System.Drawing.Size(511, 92)
+        Me.GroupBoxInterventoRiparazioneRichiesta.Size = New System.Drawing.Size(511, 108)
         Me.GroupBoxInterventoRiparazioneRichiesta.TabStop = False
         Me.ImpostaTitolo(Me.LabelInterventoRiparazioneRichiesta, "Intervento / riparazione richiesta ...", 505)
         Me.InterventoRiparazioneRichiesta.Font = FontArial9
@@ -1042,13 +1042,13 @@ Partial Class F_SchedaAssistenza
         Me.InterventoRiparazioneRichiesta.Multiline = True
         Me.InterventoRiparazioneRichiesta.Name = "InterventoRiparazioneRichiesta"
         Me.InterventoRiparazioneRichiesta.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.InterventoRiparazioneRichiesta.Size = New System.Drawing.Size(499, 56)
+        Me.InterventoRiparazioneRichiesta.Size = New System.Drawing.Size(499, 72)
         Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.LabelInterventoRiparazioneEffettuata)
         Me.GroupBoxInterventoRiparazioneEffettuata.Controls.Add(Me.InterventoRiparazioneEffettuata)
         Me.GroupBoxInterventoRiparazioneEffettuata.Font = FontArial9
         Me.GroupBoxInterventoRiparazioneEffettuata.Location = New System.Drawing.Point(752, 266)
         Me.GroupBoxInterventoRiparazioneEffettuata.Name = "GroupBoxInterventoRiparazioneEffettuata"
-        Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(508, 92)
+        Me.GroupBoxInterventoRiparazioneEffettuata.Size = New System.Drawing.Size(508, 108)
         Me.GroupBoxInterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBoxInterventoRiparazioneEffettuata.TabStop = False
         Me.ImpostaTitolo(Me.LabelInterventoRiparazioneEffettuata, "Intervento / riparazione effettuata ...", 502)
@@ -1059,7 +1059,7 @@ Partial Class F_SchedaAssistenza
         Me.InterventoRiparazioneEffettuata.Name = "InterventoRiparazioneEffettuata"
         Me.InterventoRiparazioneEffettuata.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.InterventoRiparazioneEffettuata.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.InterventoRiparazioneEffettuata.Size = New System.Drawing.Size(496, 56)
+        Me.InterventoRiparazioneEffettuata.Size = New System.Drawing.Size(496, 72)
         '
         'GroupBox5: the lines of the ticket
         '
@@ -1072,9 +1072,9 @@ Partial Class F_SchedaAssistenza
         Me.GroupBox5.Controls.Add(Me.PulsantePerImmagine)
         Me.GroupBox5.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBox5.Font = FontArial9
-        Me.GroupBox5.Location = New System.Drawing.Point(238, 358)
+        Me.GroupBox5.Location = New System.Drawing.Point(238, 374)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(1022, 288)
+        Me.GroupBox5.Size = New System.Drawing.Size(1022, 272)
         Me.GroupBox5.TabStop = False
         Me.GroupBox5.Text = "Righe"
         Me.ComboPrezziIvaInclusa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -1100,7 +1100,7 @@ Partial Class F_SchedaAssistenza
         Me.RigheAssistenza.Location = New System.Drawing.Point(6, 42)
         Me.RigheAssistenza.Name = "RigheAssistenza"
         Me.RigheAssistenza.RowHeadersWidth = 24
-        Me.RigheAssistenza.Size = New System.Drawing.Size(1010, 240)
+        Me.RigheAssistenza.Size = New System.Drawing.Size(1010, 224)
         Me.RigheAssistenza.TabIndex = 30
         Me.GrigliaRigheApp.AllowUserToAddRows = False
         Me.GrigliaRigheApp.Location = New System.Drawing.Point(6, 42)

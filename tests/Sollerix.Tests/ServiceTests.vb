@@ -98,6 +98,7 @@ Public Class ServiceTests
                 Casella.Text = "Non si accende"
                 Dim Titolo = Casella.Parent.Controls.OfType(Of Label)().Single()
                 Assert.True(Titolo.Visible AndAlso Titolo.Bottom <= Casella.Top, Titolo.Text)
+                Assert.True(Casella.Parent.Bottom <= Scheda.GroupBox5.Top, "la cornice copre le righe")
             Next
             Scheda.AziendaPrivata.Checked = True
             Scheda.RagioneSociale.Text = "Rossi Mario"
