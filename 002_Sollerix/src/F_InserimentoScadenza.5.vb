@@ -650,7 +650,7 @@ Partial Public Class F_InserimentoScadenza
         Griglia.Visible = False
         'Svuoto la griglia
         Griglia.DataSource = Nothing
-        Griglia.RowCount = 1
+        Griglia.RowCount = 1 : Griglia.CurrentCell = Nothing ' Mono: removing columns before the current cell fails
         Griglia.ColumnCount = 0
         Griglia.Refresh()
         ' With AutoGenerateColumns off, only the six columns defined below appear.

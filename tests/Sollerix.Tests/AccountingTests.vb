@@ -419,9 +419,9 @@ Public Class AccountingTests
 
     ''' <summary>
     ''' A3: two due dates typed in F_InserimentoScadenza, opened from the schedule (a first try
-    ''' without amount is refused); the schedule lists each as the dialog closes, and the first is
-    ''' settled from its "Saldata" menu: it has its payment row and its receipt in the cash book,
-    ''' the other stays open.
+    ''' without amount is refused; the second gets a payment of 9,50 on account in the same dialog);
+    ''' the schedule lists each as the dialog closes, and the first is settled from its "Saldata"
+    ''' menu: it has its payment row and its receipt in the cash book, the other stays open.
     ''' </summary>
     <Fact>
     Public Sub ScadenzeInseriteESaldateDalloScadenzario()
@@ -444,6 +444,7 @@ Public Class AccountingTests
                                               Inserimento.Inserisci.PerformClick()
                                               Inserimento.Avere.Text = CStr(Scadenza(2))
                                               Inserimento.AggiornaResiduoETotalePagato()
+                                              If CStr(Scadenza(1)) = "Bianchi Srl" Then Inserimento.DataPagamento.Text = FormatDateTime(Today, DateFormat.ShortDate) : Inserimento.ImportoPagamento.Text = "9,50" : Inserimento.InserisciPagamento.PerformClick()
                                               Inserimento.Inserisci.PerformClick()
                                           End Sub
                 Orologio.Start()
@@ -454,7 +455,7 @@ Public Class AccountingTests
             ' Each first try, without amount, is refused.
             Assert.Equal(2, Risposte.Titoli.Count)
         End Using
-        Assert.Equal(249.5, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
+        Assert.Equal(240.0, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
         Assert.Equal(2, Scadenzario.Griglia.RowCount)
         Scadenzario.Griglia.Rows(0).Cells(15).Value = True
         ' The settlement date asked: today, as proposed.
@@ -471,8 +472,8 @@ Public Class AccountingTests
         End Using
         Assert.Equal(1, CInt(Leggi("Select Saldata FROM TabellaScadenze WHERE Anagrafica = 'Rossi Mario'")))
         Assert.Equal(1, CInt(Leggi("Select Aperta FROM TabellaScadenze WHERE Anagrafica = 'Bianchi Srl'")))
-        Assert.Equal(150.0, CDbl(Leggi("Select sum(ImportoPagamento) FROM TabellaPagamentiScadenza")), 2)
-        Assert.Equal(150.0, CDbl(Leggi("Select sum(Entrate) FROM TabellaPrimaNota")), 2)
+        Assert.Equal(159.5, CDbl(Leggi("Select sum(ImportoPagamento) FROM TabellaPagamentiScadenza")), 2)
+        Assert.Equal(159.5, CDbl(Leggi("Select sum(Entrate) FROM TabellaPrimaNota")), 2)
         Scadenzario.Close()
         ConnessioneDB.Close()
     End Sub
