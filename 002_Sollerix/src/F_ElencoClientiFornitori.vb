@@ -80,7 +80,7 @@ Public Class F_ElencoClientiFornitori
         Next
         ' The saved header sort is shown the same way the print applies it.
         Dim Colonna As Integer = CaricaOrdinamentoGriglia(Me.Name, Griglia.Name, "Colonna")
-        If Colonna > 0 And Colonna < Griglia.ColumnCount Then
+        If Colonna < Griglia.ColumnCount Then
             Griglia.Sort(Griglia.Columns(Colonna), IIf(CaricaOrdinamentoGriglia(Me.Name, Griglia.Name, "Ordinamento") = 1, System.ComponentModel.ListSortDirection.Descending, System.ComponentModel.ListSortDirection.Ascending))
         End If
         Totali.Text = "Anagrafiche: " & Griglia.RowCount & "   -   Imponibile: " & FormatNumber(T(0), g_DecimaliValuta) & "   Iva: " & FormatNumber(T(1), g_DecimaliValuta) & "   Totale: " & FormatNumber(T(2), g_DecimaliValuta)

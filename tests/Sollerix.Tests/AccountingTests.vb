@@ -187,8 +187,8 @@ Public Class AccountingTests
 
     ''' <summary>
     ''' A10: the customers' turnover list of this year: Rossi Mario has two invoices (100 + 50 taxable),
-    ''' Bianchi Srl one (40), and an invoice of last year is left out. A period that ends before it
-    ''' starts is refused with a message and leaves the list as it was.
+    ''' Bianchi Srl one (40), and an invoice of last year is left out; list and print go by code. A
+    ''' period that ends before it starts is refused with a message and leaves the list as it was.
     ''' </summary>
     <Fact>
     Public Sub ElencoClientiFornitoriFatturato()
@@ -206,10 +206,14 @@ Public Class AccountingTests
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             Elenco.Show()
             Assert.Equal(2, Elenco.Griglia.RowCount)
-            Assert.Equal("Bianchi Srl", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
-            Assert.Equal(150.0, CDbl(Elenco.Griglia.Rows(1).Cells("Imponibile").Value), 2)
-            Assert.Equal(183.0, CDbl(Elenco.Griglia.Rows(1).Cells("Totale").Value), 2)
+            Assert.Equal("Rossi Mario", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
+            Assert.Equal(150.0, CDbl(Elenco.Griglia.Rows(0).Cells("Imponibile").Value), 2)
+            Assert.Equal(183.0, CDbl(Elenco.Griglia.Rows(0).Cells("Totale").Value), 2)
             Assert.Contains("Imponibile: 190,00", Elenco.Totali.Text)
+            ' The print lists them in the same order, by code (no header clicked yet).
+            Elenco.StampaElenco.PerformClick()
+            Dim Testo As String = TestoAnteprima("ElencoClienti")
+            Assert.True(Testo.IndexOf("Rossi Mario") < Testo.IndexOf("Bianchi Srl"))
             Elenco.Dal.Text = "31/12/" & Today.Year
             Elenco.Al.Text = "01/01/" & Today.Year
             Elenco.Aggiorna.PerformClick()
