@@ -187,8 +187,8 @@ Public Class AccountingTests
 
     ''' <summary>
     ''' A10: the customers' turnover list of this year: Rossi Mario has two invoices (100 + 50 taxable),
-    ''' Bianchi Srl one (40), and an invoice of last year is left out. A period that ends before it
-    ''' starts is refused with a message and leaves the list as it was.
+    ''' Bianchi Srl one (40), and an invoice of last year is left out; list and print go by code. A
+    ''' period that ends before it starts is refused with a message and leaves the list as it was.
     ''' </summary>
     <Fact>
     Public Sub ElencoClientiFornitoriFatturato()
@@ -206,10 +206,14 @@ Public Class AccountingTests
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             Elenco.Show()
             Assert.Equal(2, Elenco.Griglia.RowCount)
-            Assert.Equal("Bianchi Srl", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
-            Assert.Equal(150.0, CDbl(Elenco.Griglia.Rows(1).Cells("Imponibile").Value), 2)
-            Assert.Equal(183.0, CDbl(Elenco.Griglia.Rows(1).Cells("Totale").Value), 2)
+            Assert.Equal("Rossi Mario", CStr(Elenco.Griglia.Rows(0).Cells("RagioneSociale").Value))
+            Assert.Equal(150.0, CDbl(Elenco.Griglia.Rows(0).Cells("Imponibile").Value), 2)
+            Assert.Equal(183.0, CDbl(Elenco.Griglia.Rows(0).Cells("Totale").Value), 2)
             Assert.Contains("Imponibile: 190,00", Elenco.Totali.Text)
+            ' The print lists them in the same order, by code (no header clicked yet).
+            Elenco.StampaElenco.PerformClick()
+            Dim Testo As String = TestoAnteprima("ElencoClienti")
+            Assert.True(Testo.IndexOf("Rossi Mario") < Testo.IndexOf("Bianchi Srl"))
             Elenco.Dal.Text = "31/12/" & Today.Year
             Elenco.Al.Text = "01/01/" & Today.Year
             Elenco.Aggiorna.PerformClick()
@@ -419,9 +423,9 @@ Public Class AccountingTests
 
     ''' <summary>
     ''' A3: two due dates typed in F_InserimentoScadenza, opened from the schedule (a first try
-    ''' without amount is refused); the schedule lists each as the dialog closes, and the first is
-    ''' settled from its "Saldata" menu: it has its payment row and its receipt in the cash book,
-    ''' the other stays open.
+    ''' without amount is refused; the second gets a payment of 9,50 on account in the same dialog);
+    ''' the schedule lists each as the dialog closes, and the first is settled from its "Saldata"
+    ''' menu: it has its payment row and its receipt in the cash book, the other stays open.
     ''' </summary>
     <Fact>
     Public Sub ScadenzeInseriteESaldateDalloScadenzario()
@@ -444,6 +448,7 @@ Public Class AccountingTests
                                               Inserimento.Inserisci.PerformClick()
                                               Inserimento.Avere.Text = CStr(Scadenza(2))
                                               Inserimento.AggiornaResiduoETotalePagato()
+                                              If CStr(Scadenza(1)) = "Bianchi Srl" Then Inserimento.DataPagamento.Text = FormatDateTime(Today, DateFormat.ShortDate) : Inserimento.ImportoPagamento.Text = "9,50" : Inserimento.InserisciPagamento.PerformClick()
                                               Inserimento.Inserisci.PerformClick()
                                           End Sub
                 Orologio.Start()
@@ -454,7 +459,7 @@ Public Class AccountingTests
             ' Each first try, without amount, is refused.
             Assert.Equal(2, Risposte.Titoli.Count)
         End Using
-        Assert.Equal(249.5, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
+        Assert.Equal(240.0, CDbl(Leggi("Select sum(ResiduoDaPagare) FROM TabellaScadenze WHERE Aperta = 1")), 2)
         Assert.Equal(2, Scadenzario.Griglia.RowCount)
         Scadenzario.Griglia.Rows(0).Cells(15).Value = True
         ' The settlement date asked: today, as proposed.
@@ -471,8 +476,8 @@ Public Class AccountingTests
         End Using
         Assert.Equal(1, CInt(Leggi("Select Saldata FROM TabellaScadenze WHERE Anagrafica = 'Rossi Mario'")))
         Assert.Equal(1, CInt(Leggi("Select Aperta FROM TabellaScadenze WHERE Anagrafica = 'Bianchi Srl'")))
-        Assert.Equal(150.0, CDbl(Leggi("Select sum(ImportoPagamento) FROM TabellaPagamentiScadenza")), 2)
-        Assert.Equal(150.0, CDbl(Leggi("Select sum(Entrate) FROM TabellaPrimaNota")), 2)
+        Assert.Equal(159.5, CDbl(Leggi("Select sum(ImportoPagamento) FROM TabellaPagamentiScadenza")), 2)
+        Assert.Equal(159.5, CDbl(Leggi("Select sum(Entrate) FROM TabellaPrimaNota")), 2)
         Scadenzario.Close()
         ConnessioneDB.Close()
     End Sub
