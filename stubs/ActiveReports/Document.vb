@@ -36,6 +36,8 @@ Namespace DataDynamics.ActiveReports.Document
         Public Dashed As LineStyle = LineStyle.Solid
         Public Image As Image
         Public Stretch, Zoom As Boolean
+        ''' <summary>A cross-section box's Bottom, inside the group footer that ends it (-1 for any other item).</summary>
+        Public CrossBottom As Single = -1
     End Class
 
     Public Class Page

@@ -64,6 +64,8 @@ Namespace DataDynamics.ActiveReports
         Private ReadOnly pageH As Single
         Private ReadOnly pageHeader As Section
         Private ReadOnly pageFooter As Section
+        ''' <summary>The cross-section boxes of each group header being laid out, ended by its group footer.</summary>
+        Private ReadOnly crossBoxes As New Stack(Of List(Of PageItem))
 
         Public Sub New(report As ActiveReport)
             master = report
@@ -262,6 +264,9 @@ Namespace DataDynamics.ActiveReports
                 NewPage(If(TypeOf s Is ReportHeader, s, Nothing))
                 If TypeOf s Is ReportHeader Then Return
             End If
+            Dim ending As List(Of PageItem) = Nothing
+            If TypeOf s Is GroupHeader Then crossBoxes.Push(New List(Of PageItem))
+            If TypeOf s Is GroupFooter AndAlso crossBoxes.Count > 0 Then ending = crossBoxes.Pop()
             If Not s.Visible Then Return
             Dim items = BuildItems(s, xOff)
             Dim h = Measure(s, items)
@@ -272,6 +277,13 @@ Namespace DataDynamics.ActiveReports
             If s.PrintAtBottom AndAlso (TypeOf s Is GroupFooter OrElse TypeOf s Is ReportFooter) AndAlso bodyBottom - h > y Then y = bodyBottom - h
             Dim top = y
             Place(items, top)
+            If TypeOf s Is GroupHeader Then crossBoxes.Peek().AddRange(items.Where(Function(it) it.CrossBottom >= 0))
+            ' A cross-section box runs from its group header down to its Bottom in the group footer, when both are on this page.
+            If ending IsNot Nothing Then
+                For Each it In ending.Where(Function(b) page.Items.Contains(b))
+                    it.H = top + it.CrossBottom - it.Y
+                Next
+            End If
             y = top + h
             ' Subreports run at their place in the section, one under the other; the section ends below them.
             Dim subs = s.Controls.OfType(Of SubReport)().Where(Function(x) x.Visible AndAlso x.Report IsNot Nothing).OrderBy(Function(x) x.Top).ToList()
@@ -356,7 +368,7 @@ Namespace DataDynamics.ActiveReports
                     Dim cb = DirectCast(c, CrossSectionBox)
                     Dim w = If(cb.Right > cb.Left, cb.Right - cb.Left, c.Width)
                     Dim h = If(cb.Bottom > cb.Top, cb.Bottom - cb.Top, Math.Max(0, s.Height - c.Top))
-                    list.Add(New PageItem With {.Kind = PageItemKind.Rect, .X = x, .Y = c.Top, .W = w, .H = h, .LineColor = cb.LineColor, .LineWidth = cb.LineWeight})
+                    list.Add(New PageItem With {.Kind = PageItemKind.Rect, .X = x, .Y = c.Top, .W = w, .H = h, .LineColor = cb.LineColor, .LineWidth = cb.LineWeight, .CrossBottom = cb.Bottom})
                 ElseIf TypeOf c Is Picture Then
                     Dim p = DirectCast(c, Picture)
                     If p.BackColor.A > 0 Then list.Add(New PageItem With {.Kind = PageItemKind.Rect, .X = x, .Y = c.Top, .W = c.Width, .H = c.Height, .FillColor = p.BackColor})
