@@ -114,7 +114,7 @@ Public Class StampaSchedaRiparazione
                 & " del " & DataPerStampa(TestoCampoStampa(Lettore, "DataSchedaAssistenza"))
             DatiScheda.Text = "Data intervento: " & DataPerStampa(TestoCampoStampa(Lettore, "DataInterventoRiparazione")) & " " & TestoCampoStampa(Lettore, "OraIntervento") & vbCrLf _
                 & "Durata: " & TestoCampoStampa(Lettore, "DurataIntervento") & vbCrLf & "Incaricato: " & TestoCampoStampa(Lettore, "Incaricato") & vbCrLf _
-                & "Stato: " & TestoCampoStampa(Lettore, "StatoIntervento")
+                & "Stato: " & TestoCampoStampa(Lettore, If(TestoCampoStampa(Lettore, "CodiceSchedaAssistenza") = "RIP", "DicituraAvanzamentoRiparazione", "StatoIntervento"))
             DatiCliente.Text = TestoCampoStampa(Lettore, "RagioneSociale") & vbCrLf & TestoCampoStampa(Lettore, "Indirizzo") & vbCrLf _
                 & TestoCampoStampa(Lettore, "Cap") & " " & TestoCampoStampa(Lettore, "Comune") & " (" & TestoCampoStampa(Lettore, "Provincia") & ")"
             If TestoCampoStampa(Lettore, "RagioneSocialeDestinazione") <> "" Then DatiCliente.Text &= vbCrLf & "Presso: " & TestoCampoStampa(Lettore, "RagioneSocialeDestinazione") & " - " & TestoCampoStampa(Lettore, "IndirizzoDestinazione") & " " & TestoCampoStampa(Lettore, "ComuneDestinazione")

@@ -73,7 +73,7 @@ Public Class ServiceTests
     ''' customer, a technician first added to the list through the « button (F_DatiCombo) and two
     ''' item lines typed by code (2 and 3 pieces); saving it writes the ticket, its two lines and
     ''' two unloading stock movements, and the items' stock drops by the quantities. Its repair
-    ''' sheet prints the title above the ticket's data.
+    ''' sheet prints the title above the ticket's data and the repair's state.
     ''' </summary>
     <Fact>
     Public Sub SchedaAssistenzaConDueArticoliScaricaIlMagazzino()
@@ -136,6 +136,8 @@ Public Class ServiceTests
         End Using
         Dim Testo As String = TestoAnteprima("Riparazione")
         Assert.InRange(Testo.IndexOf("Scheda riparazione - Riparazione"), 0, Testo.IndexOf("Articolo: Notebook"))
+        ' A repair's state is its progress (Accettato for a new one), as the ticket shows it.
+        Assert.Contains("(Stato: Accettato) Tj", Testo)
 
         ' The archive is new: the ticket, its lines and its movements are the only ones.
         Dim IndiceScheda As Long = CLng(Leggi("Select Indice FROM TabellaSchedaAssistenza WHERE RagioneSociale = 'Rossi Mario' and CodiceSchedaAssistenza = 'RIP' and Incaricato = 'Luca'"))
