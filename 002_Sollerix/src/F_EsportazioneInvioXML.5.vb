@@ -469,6 +469,11 @@ Partial Public Class F_EsportazioneInvioXML
         GrigliaRiferimenti.Rows.Clear()
         GrigliaRiferimenti.ColumnCount = 6
         GrigliaRiferimenti.AllowUserToAddRows = False
+        ' The three indexes stay hidden, as in F_Documenti; the others get its captions.
+        For c As Integer = 0 To 5
+            GrigliaRiferimenti.Columns(c).HeaderText = {"Indice", "IndiceDocumentoAssociato", "IndiceDocumentoRiferimento", "Documento", "Numero", "Data"}(c)
+            GrigliaRiferimenti.Columns(c).Visible = c > 2
+        Next
 
         Comando.CommandText = "Select * FROM TabellaRiferimentiDocumenti where IndiceDocumentoAssociato = ? order by DataDocumentoRiferimento DESC, Indice "
         Comando.Parameters.AddWithValue("@IndiceDocumentoAssociato", IndiceDocumentoTMP)

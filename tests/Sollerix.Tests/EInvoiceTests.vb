@@ -157,13 +157,15 @@ Public Class EInvoiceTests
     ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
     ''' F_AssociazioneDocumentiFatturaPA is written with that line's number; so is the REA registration
     ''' saved in the window's Dati aziendali FE (each box with its caption), which the window shows
-    ''' back at once.
+    ''' back at once. The DDT the invoice was made from is listed under its captions.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
         Dim Cartella As String = NuovoArchivio()
         Dim Indice As Long = NuovaFattura()
         Esegui("UPDATE TabellaDocumenti SET CodiceUfficio = '0000000', PEC = ? WHERE Indice = ?", "amministrazione@bianchispa.it", Indice)
+        ' The invoice was made from a DDT, as the editor's Trasforma records it.
+        Esegui("INSERT INTO TabellaRiferimentiDocumenti (IndiceDocumentoAssociato, IndiceDocumentoRiferimento, DocumentoRiferimento, NumeroDocumentoRiferimento, DataDocumentoRiferimento) VALUES (?, 99, 'DDT', '12', ?)", Indice, New Date(2024, 3, 10))
         Dim Uscita As String = Path.Combine(Cartella, "Esportate")
         Directory.CreateDirectory(Uscita)
         g_InviaEsportaFattura = ""
@@ -172,6 +174,7 @@ Public Class EInvoiceTests
             Dim Finestra = Moduli.F_EsportazioneInvioXML
             Finestra.Show()
             Finestra.TabControl1.SelectedTab = Finestra.TabPage6
+            Assert.Equal("Documento|Numero|Data", String.Join("|", Finestra.GrigliaRiferimenti.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.HeaderText)))
             Finestra.NumeroRiferimentiDocumenti.Text = "D-5"
             Finestra.DataRiferimentiDocumenti.Text = "01/03/2024"
             Finestra.InserisciRiferimentiDocumenti.PerformClick()
