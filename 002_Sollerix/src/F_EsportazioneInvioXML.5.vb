@@ -510,7 +510,7 @@ Partial Public Class F_EsportazioneInvioXML
         GrigliaAltriDati.ColumnCount = Campi.Length
         GrigliaAltriDati.AllowUserToAddRows = False
         For c = 0 To Campi.Length - 1
-            GrigliaAltriDati.Columns(c).HeaderText = Campi(c)
+            GrigliaAltriDati.Columns(c).HeaderText = {"Indice", "Indice doc.", "Codice doc.", "Numero doc.", "Serie doc.", "Data doc.", "Numero riga", "Ordinamento", "Tipo Dato", "Rif. Testo", "Rif. Numero", "Rif. Data"}(c)
         Next
 
         Comando.CommandText = "Select * FROM TabellaAltriDatiRigheDocumento where IndiceAssociatoDocumento = ? ORDER BY NumeroRiga, Ordinamento "

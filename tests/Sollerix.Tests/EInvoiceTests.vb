@@ -157,7 +157,8 @@ Public Class EInvoiceTests
     ''' A DDT typed in the window's references (Inserisci) and linked to the second line in
     ''' F_AssociazioneDocumentiFatturaPA is written with that line's number; so is the REA registration
     ''' saved in the window's Dati aziendali FE (each box with its caption), which the window shows
-    ''' back at once. The DDT the invoice was made from is listed under its captions.
+    ''' back at once. The DDT the invoice was made from and the lines' other data are listed under
+    ''' their captions.
     ''' </summary>
     <Fact>
     Public Sub FatturaEsportataInXmlConTotaliCoerenti()
@@ -175,6 +176,7 @@ Public Class EInvoiceTests
             Finestra.Show()
             Finestra.TabControl1.SelectedTab = Finestra.TabPage6
             Assert.Equal("Documento|Numero|Data", String.Join("|", Finestra.GrigliaRiferimenti.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.HeaderText)))
+            Assert.Contains("Tipo Dato", Finestra.GrigliaAltriDati.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
             Finestra.NumeroRiferimentiDocumenti.Text = "D-5"
             Finestra.DataRiferimentiDocumenti.Text = "01/03/2024"
             Finestra.InserisciRiferimentiDocumenti.PerformClick()
