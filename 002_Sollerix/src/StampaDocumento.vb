@@ -59,8 +59,8 @@ Public Class StampaDocumento
         Me.LabelCodice = EtichettaStampa("LabelCodice", "Codice", 0, 2.1!, 1.0!)
         Me.LabelUM = EtichettaStampa("LabelUM", "UM", 4.0!, 2.1!, 0.35!)
         Me.LabelQta = EtichettaStampa("LabelQta", "Q.tà", 4.35!, 2.1!, 0.6!, "font-size: 8pt; font-weight: bold; text-align: right")
-        Me.LabelPrezzo = EtichettaStampa("LabelPrezzo", "Prezzo", 4.95!, 2.1!, 0.85!, "font-size: 8pt; font-weight: bold; text-align: right")
-        Me.LabelSconto = EtichettaStampa("LabelSconto", "Sconto", 5.8!, 2.1!, 0.5!, "font-size: 8pt; font-weight: bold; text-align: right")
+        Me.LabelPrezzo = EtichettaStampa("LabelPrezzo", "Prezzo", 4.95!, 2.1!, 0.75!, "font-size: 8pt; font-weight: bold; text-align: right")
+        Me.LabelSconto = EtichettaStampa("LabelSconto", "Sconto", 5.7!, 2.1!, 0.6!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.LabelIva = EtichettaStampa("LabelIva", "Iva", 6.3!, 2.1!, 0.4!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.LabelTotale = EtichettaStampa("LabelTotale", "Totale", 6.7!, 2.1!, 0.77!, "font-size: 8pt; font-weight: bold; text-align: right")
         Me.PageHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.LabelCodice, EtichettaStampa("LabelDescrizione", "Descrizione", 1.0!, 2.1!, 3.0!), Me.LabelUM, Me.LabelQta, Me.LabelPrezzo, Me.LabelSconto, Me.LabelIva, _
@@ -70,8 +70,8 @@ Public Class StampaDocumento
         Me.Descrizione = CampoStampa("Descrizione", "Descrizione", 1.0!, 0, 3.0!)
         Me.UM = CampoStampa("UM", "UM", 4.0!, 0, 0.35!)
         Me.Qta = CampoStampa("Qta", "Qta", 4.35!, 0, 0.6!, "font-size: 8pt; text-align: right")
-        Me.PrezzoUnitario = CampoStampa("PrezzoUnitario", "PrezzoUnitario", 4.95!, 0, 0.85!, "font-size: 8pt; text-align: right")
-        Me.Sconto = CampoStampa("Sconto", "ScontoTEXT", 5.8!, 0, 0.5!, "font-size: 8pt; text-align: right")
+        Me.PrezzoUnitario = CampoStampa("PrezzoUnitario", "PrezzoUnitario", 4.95!, 0, 0.75!, "font-size: 8pt; text-align: right")
+        Me.Sconto = CampoStampa("Sconto", "ScontoTEXT", 5.7!, 0, 0.6!, "font-size: 8pt; text-align: right")
         Me.CodiceIva = CampoStampa("CodiceIva", "CodiceIva", 6.3!, 0, 0.4!, "font-size: 8pt; text-align: right")
         Me.Totale = CampoStampa("Totale", "Totale", 6.7!, 0, 0.77!, "font-size: 8pt; text-align: right")
         Me.Detail1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Codice, Me.Descrizione, Me.UM, Me.Qta, Me.PrezzoUnitario, Me.Sconto, Me.CodiceIva, Me.Totale})
@@ -149,6 +149,16 @@ Public Class StampaDocumento
             If TestoCampoStampa(Testata, "Pagamento") <> "" Then DatiDocumento.Text = "Pagamento: " & TestoCampoStampa(Testata, "Pagamento")
             If TestoCampoStampa(Testata, "Banca") <> "" Then DatiDocumento.Text &= vbCrLf & "Banca: " & TestoCampoStampa(Testata, "Banca") & " " & TestoCampoStampa(Testata, "Iban")
             If TestoCampoStampa(Testata, "Riferimento") <> "" Then DatiDocumento.Text &= vbCrLf & "Rif.: " & TestoCampoStampa(Testata, "Riferimento") & " " & TestoCampoStampa(Testata, "NumeroRiferimento") & " " & DataPerStampa(TestoCampoStampa(Testata, "DataRiferimento"))
+            ' The due dates of the document, unless its "Non stamparle" is ticked or the totals are not printed.
+            If Val(TestoCampoStampa(Testata, "NascondiScadenzeInStampa")) <> 1 And LeggiVarInteger("F_OpzioniStampaDocumento_NonStampareTotali_" & F_Documenti.CodiceDocumento.Text) <> 1 Then
+                Dim Scadenze As OleDb.OleDbDataReader = LettoreStampa("Select * from TabellaScadenzeDocumenti where IndiceDocumento = ? ORDER BY Indice", ConnessioneDB, IndiceDocumento)
+                Dim Elenco As New List(Of String)
+                While Scadenze.Read()
+                    Elenco.Add(DataPerStampa(TestoCampoStampa(Scadenze, "DataScadenza")) & " " & FormatNumber(ConvertiInNumero(TestoCampoStampa(Scadenze, "ImportoScadenza")), g_DecimaliValuta) & " €")
+                End While
+                Scadenze.Close()
+                If Elenco.Count > 0 Then DatiDocumento.Text &= vbCrLf & "Scadenze: " & String.Join(" - ", Elenco)
+            End If
             Note.Text = TestoCampoStampa(Testata, "NoteDocumento")
             Totali.Text = "Imponibile " & FormatNumber(ConvertiInNumero(TestoCampoStampa(Testata, "TotaleImponibile")), g_DecimaliValuta) & " €" & vbCrLf _
                 & "Iva " & FormatNumber(ConvertiInNumero(TestoCampoStampa(Testata, "TotaleIva")), g_DecimaliValuta) & " €" & vbCrLf _

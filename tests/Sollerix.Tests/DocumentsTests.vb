@@ -77,6 +77,15 @@ Public Class DocumentsTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The editor opened again on the invoice type, Indietro to the last saved invoice.</summary>
+    Private Shared Function FatturaRiaperta() As F_Documenti
+        g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
+        Dim F = Sollerix.My.MyProject.Forms.F_Documenti
+        F.Show()
+        F.Indietro.PerformClick()
+        Return F
+    End Function
+
     ''' <summary>
     ''' A customer typed in the header (a new one, Rossi Mario Srl unless another is given), then
     ''' Salva: the index of the saved document.
@@ -130,10 +139,7 @@ Public Class DocumentsTests
         ' customer's name is not under the empty box's hint, and the choice of updating the
         ' customer shows its whole captions.
         F.Close()
-        g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
-        F = Sollerix.My.MyProject.Forms.F_Documenti
-        F.Show()
-        F.Indietro.PerformClick()
+        F = FatturaRiaperta()
         F.NuovoDocumento.PerformClick()
         F.Indietro.PerformClick()
         Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
@@ -252,7 +258,8 @@ Public Class DocumentsTests
 
     ''' <summary>
     ''' D3: the saved invoice's Stampa opens the print preview (the demo allows it for the first
-    ''' documents) with StampaDocumento; its PDF export carries the customer, the lines and the total.
+    ''' documents) with StampaDocumento; its PDF export carries the customer, the lines, the total and
+    ''' the due date. Set to A5 in the document types, the print's column captions stand apart.
     ''' </summary>
     <Fact>
     Public Sub FatturaInAnteprimaEPdf()
@@ -278,6 +285,26 @@ Public Class DocumentsTests
         Assert.Contains("Trapano a percussione", Testo)
         Assert.Contains("Libro tecnico", Testo)
         Assert.Contains("310,00", Testo)
+        ' Its due date (today, the whole total) under the payment data.
+        Assert.Contains("Scadenze: " & FormatDateTime(Now.Date, DateFormat.ShortDate) & " 310,00", Testo)
+
+        ' The invoice's type set to "A5 - Semplificato" in the document types, the invoice printed
+        ' again: the caption Sconto starts past Prezzo (6 letters of 8 pt bold, 25.8 pt wide).
+        Dim Tipi = Sollerix.My.MyProject.Forms.F_TabellaDocumenti
+        Tipi.Show()
+        Tipi.Griglia.CurrentCell = Tipi.Griglia.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells("Codice").FormattedValue) = CodiceFattura()).Cells("Codice")
+        Tipi.FormatoStampa.Text = "A5 - Semplificato"
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            Tipi.Inserisci.PerformClick()
+        End Using
+        Tipi.Close()
+        F = FatturaRiaperta()
+        F.StampaDocumento.PerformClick()
+        Assert.Equal("StampaDocumentoA5Singolo", g_ReportStampa)
+        Testo = TestoAnteprima("FatturaA5")
+        F.Close()
+        Dim X = Function(Didascalia As String) CDbl(Text.RegularExpressions.Regex.Match(Testo, "([0-9.]+) [0-9.]+ Td \(" & Didascalia & "\) Tj").Groups(1).Value.Replace(".", ","))
+        Assert.True(X("Sconto") - X("Prezzo") > 25.8, X("Sconto") & " / " & X("Prezzo"))
     End Sub
 
     ''' <summary>Customers made with the customer card F_SchedaAnagrafica (name and code), as the user makes them.</summary>
