@@ -515,6 +515,8 @@ Partial Public Class F_ElencoDocumenti
         Griglia.Columns(27).Visible = False
         Griglia.Columns(28).Visible = False
         Griglia.Columns(29).Visible = False
+        ' The two Fill columns share the width the hidden columns leave (Mono computes them again only on layout).
+        Griglia.PerformLayout()
 
         ' The column and direction are read back per form and grid name, so the last sort the user
         ' chose is applied after each search.

@@ -181,6 +181,9 @@ Public Class DocumentsTests
         Elenco.CodiceArticolo.Text = "ART10"
         Elenco.AggiornaGriglia()
         Assert.Equal(Indice, CInt(Elenco.Griglia.Rows(0).Cells(0).Value))
+        ' The reference column, beside the customer's, is wide enough for its caption.
+        Dim Riferimento = Elenco.Griglia.Columns("PrimoDiRiferimento")
+        Assert.True(TextRenderer.MeasureText(Riferimento.HeaderText, Riferimento.HeaderCell.Style.Font).Width <= Riferimento.Width, CStr(Riferimento.Width))
         Elenco.CodiceArticolo.Text = "ART99"
         Elenco.AggiornaGriglia()
         Assert.Equal(0, Elenco.Griglia.Rows.Cast(Of DataGridViewRow).Count(Function(R) Val(R.Cells(0).FormattedValue) > 0))
