@@ -567,6 +567,7 @@ Partial Public Class F_GestioneEvasi
             Colonna.ReadOnly = (c <> 9)
             If Larghezze(c) = 0 Then Colonna.Visible = False Else Colonna.Width = Larghezze(c)
             If c >= 6 Then Colonna.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            If c = 11 Then Colonna.DefaultCellStyle.Format = g_FormatoValuta
             GrigliaEvasioneArticoli.Columns.Add(Colonna)
         Next
         GrigliaEvasioneArticoli.Columns(9).DefaultCellStyle.BackColor = Color.LightYellow

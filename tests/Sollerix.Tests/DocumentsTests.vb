@@ -411,6 +411,8 @@ Public Class DocumentsTests
         End Using
         Dim RigaArt10 = Function() G.GrigliaEvasioneArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(4).FormattedValue) = "ART10")
         Assert.Equal("3,00", RigaArt10().Cells(8).FormattedValue)
+        ' Its taxable amount (3 x 20) as money, as the document's subtotal is.
+        Assert.Equal("60,00", RigaArt10().Cells(11).FormattedValue)
         Using Risposte As New RispostaAutomatica(DialogResult.Yes)
             ' Nothing typed in Evadi: refused.
             G.EvadiArticoli.PerformClick()
