@@ -643,6 +643,7 @@ Partial Public Class F_Inventario
             Griglia.Sort(Griglia.Columns(ColonnaOrdinata), CaricaOrdinamentoGriglia(Me.Name, Griglia.Name, "Ordinamento"))
         End If
 
+        CalcolaValoreInventario_Click("", AcceptButton)
         LabelNumeroArticoli.Text = "Articoli: " & Griglia.RowCount
         Griglia.Visible = True
         Griglia.ClearSelection()
@@ -706,7 +707,6 @@ Partial Public Class F_Inventario
         Comando.Dispose()
 
         AggiornaGriglia()
-        CalcolaValoreInventario_Click("", AcceptButton)
 
         ' Loading fills the header boxes, whose TextChanged handlers set Modificato.
         Modificato = False

@@ -303,6 +303,7 @@ Public Class RegistryTests
                 S.Codice.Text = Articolo(0)
                 S.Descrizione.Text = Articolo(1)
                 S.Giacenza.Text = Articolo(2)
+                S.PrezzoAcquisto.Text = "2,00"
                 S.SalvaArticolo.PerformClick()
                 S.Close()
             Next
@@ -320,6 +321,8 @@ Public Class RegistryTests
             Assert.Equal(100.0, ConvertiInNumero(F.Griglia.Rows(RigaViti).Cells(10).FormattedValue), 3)
             F.InserisciQtaEffettiva(CLng(F.Griglia.Rows(RigaViti).Cells(0).Value), "95")
             F.AggiornaGriglia()
+            ' The inventory's value follows the counted quantity.
+            Assert.Equal("270,00 €", F.Valore.Text)
             g_NonVisualizzareMessaggioConfermaRiallineamentoInventario = True
             F.RiallineaMagazzino_Click("", EventArgs.Empty)
             F.Close()
