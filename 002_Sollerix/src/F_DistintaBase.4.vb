@@ -508,6 +508,7 @@ Partial Public Class F_DistintaBase
         GrigliaComponenti.DataSource = Nothing
         GrigliaComponenti.RowCount = 0
         GrigliaComponenti.Refresh()
+        CalcolaTotaleArticoloComposto()
 
         F_MsgBox.ShowDialog()
 

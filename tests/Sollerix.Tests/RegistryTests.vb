@@ -684,7 +684,7 @@ Public Class RegistryTests
     ''' holds it whole); with
     ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
     ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
-    ''' total into the chosen price list.
+    ''' total into the chosen price list. Deleting the whole bill empties its total.
     ''' </summary>
     <Fact>
     Public Sub R11_DistintaBase_ComponentiPrezziSalvaStampa()
@@ -742,6 +742,27 @@ Public Class RegistryTests
         Assert.Contains("|Interruttore", Testo)
         Assert.Contains("|Cassetta", Testo)
         Assert.Contains("(Totale distinta: 5,50 \200) Tj", Testo)
+
+        ' Opened again and deleted whole, the bill shows no total left over.
+        Dim Cancella As New Timer With {.Interval = 300}
+        AddHandler Cancella.Tick, Sub()
+                                      If Not Moduli.F_DistintaBase.Visible Then Exit Sub
+                                      Cancella.Stop()
+                                      Moduli.F_DistintaBase.CancellaDistinta.PerformClick()
+                                      Totali.Add(Moduli.F_DistintaBase.TotaleDistinta.Text)
+                                      Moduli.F_DistintaBase.Chiudi.PerformClick()
+                                  End Sub
+        Using Risposte As New RispostaAutomatica()
+            Moduli.F_SchedaArticolo.Show()
+            Moduli.F_SchedaArticolo.Codice.Text = "PROD"
+            Moduli.F_SchedaArticolo.CaricaArticolo("Codice")
+            Cancella.Start()
+            Moduli.F_SchedaArticolo.DistintaBase.PerformClick()
+            Cancella.Stop()
+            Moduli.F_SchedaArticolo.Close()
+        End Using
+        Assert.Equal(0, CInt(Leggi("select count(*) from TabellaDistintaBase")))
+        Assert.Equal("0,00 €", Totali(2))
         ConnessioneDB.Close()
     End Sub
 
