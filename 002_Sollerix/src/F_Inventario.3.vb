@@ -711,6 +711,7 @@ Partial Public Class F_Inventario
         ' Loading fills the header boxes, whose TextChanged handlers set Modificato.
         Modificato = False
         SalvaInventario.Enabled = False
+        CancellaInventario.Enabled = True
     End Sub
 
     ''' <summary>

@@ -289,7 +289,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R7: an inventory of the warehouse lists both items with their stock; an actual quantity is
     ''' typed for one, and the realignment writes an 'Inventario' movement that brings its stock
-    ''' to the counted quantity. The inventory list shows it.
+    ''' to the counted quantity. The inventory list shows it; reached again with << after Nuovo, it
+    ''' can be deleted.
     ''' </summary>
     <Fact>
     Public Sub R7_Inventario_CreaContaRiallinea()
@@ -334,7 +335,22 @@ Public Class RegistryTests
             Elenco.Show()
             System.Windows.Forms.Application.DoEvents()
             Assert.Equal(1, Elenco.Griglia.RowCount)
+
+            ' Shown, then Nuovo, then reached again with <<, it can still be deleted: its movement goes
+            ' and the stock is back.
+            Dim Fine As Date = Now.AddSeconds(3)
+            Do While Moduli.F_MsgBox.Visible And Now < Fine ' the realignment's notice goes by itself
+                Application.DoEvents()
+            Loop
+            Moduli.F_PrimoAvvio.NuovoInventario.PerformClick()
+            Moduli.F_Inventario.Indietro.PerformClick()
+            Moduli.F_Inventario.NuovoInventario.PerformClick()
+            Moduli.F_Inventario.Indietro.PerformClick()
+            Moduli.F_Inventario.CancellaInventario.PerformClick()
+            Moduli.F_Inventario.Close()
             Elenco.Close()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaInventario")))
+            Assert.Equal(100.0, CDbl(Leggi("select Qta from TabellaMagazziniAssociataArticoli where CodiceArticoloAssociato = ? and CodiceMagazzino = ?", "ART001", g_CodiceMagazzino)), 3)
         End Using
         ConnessioneDB.Close()
     End Sub
