@@ -208,6 +208,7 @@ Partial Public Class F_SchedaArticolo
         AggiornaGrigliaLotti()
         AggiornaGrigliaMagazzini()
         AggiornaLabelAllegati()
+        ReimpostaATuttiGliArticoli.Visible = False
     End Sub
 
     ''' <summary>

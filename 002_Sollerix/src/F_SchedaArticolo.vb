@@ -442,6 +442,8 @@ Partial Public Class F_SchedaArticolo
 
         CaricaFornitori()
 
+        ReimpostaATuttiGliArticoli.Visible = False
+
         'Se carico l'articolo da una query select da ricerca contestuale.
         If g_IndiceArticolo <> 0 Then
             PulisciCampi()
@@ -638,6 +640,7 @@ Partial Public Class F_SchedaArticolo
         AggiornaGrigliaLotti()
         CaricaSerialiDisponibili()
         AggiornaLabelAllegati()
+        ReimpostaATuttiGliArticoli.Visible = ControllaSeNecessarioEseguireRiallineamentoPrezzi("Articolo")
 
         Me.Cursor = Cursors.Default
 

@@ -89,11 +89,13 @@ Public Class RegistryTests
     ''' <summary>
     ''' R3: an item without description is refused; an item with opening stock is created through
     ''' the card's Crea with a picture, gets its warehouse row and its first movement, and
-    ''' CaricaArticolo shows it again by code, picture included.
+    ''' CaricaArticolo shows it again by code, picture included. The card warns of disagreeing
+    ''' prices only for an item whose prices disagree.
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_CreaERicarica()
-        NuovoArchivioConParametri()
+        ' An item whose VAT-inclusive price disagrees with its net price (10 + 22% is not 15).
+        NuovoArchivioConParametri(Sub() Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, CodiceIva, ValoreIva, PrezzoVendita1, PrezzoVendita1IvaInclusa, ArticoloAttivo, Tipologia) VALUES ('ART9', 'Storto', 'Storto', '22', 22, 10, 15, 1, 'Articolo')"))
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             Dim F = Moduli.F_SchedaArticolo
@@ -149,6 +151,11 @@ Public Class RegistryTests
             Assert.Equal("1,20", F.PrezzoVendita1.Text)
             Assert.Equal(100.0, ConvertiInNumero(F.Giacenza.Text), 3)
             Assert.Equal(40, F.ImmagineArticolo.Image.Width)
+            ' The price realignment warning shows only for an item whose prices disagree.
+            Assert.False(F.ReimpostaATuttiGliArticoli.Visible)
+            F.Codice.Text = "ART9"
+            F.CaricaArticolo("Codice")
+            Assert.True(F.ReimpostaATuttiGliArticoli.Visible)
             F.Close()
         End Using
         ConnessioneDB.Close()
