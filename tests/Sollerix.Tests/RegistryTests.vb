@@ -89,11 +89,13 @@ Public Class RegistryTests
     ''' <summary>
     ''' R3: an item without description is refused; an item with opening stock is created through
     ''' the card's Crea with a picture, gets its warehouse row and its first movement, and
-    ''' CaricaArticolo shows it again by code, picture included.
+    ''' CaricaArticolo shows it again by code, picture included. The card warns of disagreeing
+    ''' prices only for an item whose prices disagree.
     ''' </summary>
     <Fact>
     Public Sub R3_SchedaArticolo_CreaERicarica()
-        NuovoArchivioConParametri()
+        ' An item whose VAT-inclusive price disagrees with its net price (10 + 22% is not 15).
+        NuovoArchivioConParametri(Sub() Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, CodiceIva, ValoreIva, PrezzoVendita1, PrezzoVendita1IvaInclusa, ArticoloAttivo, Tipologia) VALUES ('ART9', 'Storto', 'Storto', '22', 22, 10, 15, 1, 'Articolo')"))
         Dim Moduli = Sollerix.My.MyProject.Forms
         Using Risposte As New RispostaAutomatica()
             Dim F = Moduli.F_SchedaArticolo
@@ -149,6 +151,11 @@ Public Class RegistryTests
             Assert.Equal("1,20", F.PrezzoVendita1.Text)
             Assert.Equal(100.0, ConvertiInNumero(F.Giacenza.Text), 3)
             Assert.Equal(40, F.ImmagineArticolo.Image.Width)
+            ' The price realignment warning shows only for an item whose prices disagree.
+            Assert.False(F.ReimpostaATuttiGliArticoli.Visible)
+            F.Codice.Text = "ART9"
+            F.CaricaArticolo("Codice")
+            Assert.True(F.ReimpostaATuttiGliArticoli.Visible)
             F.Close()
         End Using
         ConnessioneDB.Close()
@@ -289,7 +296,8 @@ Public Class RegistryTests
     ''' <summary>
     ''' R7: an inventory of the warehouse lists both items with their stock; an actual quantity is
     ''' typed for one, and the realignment writes an 'Inventario' movement that brings its stock
-    ''' to the counted quantity. The inventory list shows it.
+    ''' to the counted quantity. The inventory list shows it; reached again with << after Nuovo, it
+    ''' can be deleted.
     ''' </summary>
     <Fact>
     Public Sub R7_Inventario_CreaContaRiallinea()
@@ -303,6 +311,7 @@ Public Class RegistryTests
                 S.Codice.Text = Articolo(0)
                 S.Descrizione.Text = Articolo(1)
                 S.Giacenza.Text = Articolo(2)
+                S.PrezzoAcquisto.Text = "2,00"
                 S.SalvaArticolo.PerformClick()
                 S.Close()
             Next
@@ -320,6 +329,8 @@ Public Class RegistryTests
             Assert.Equal(100.0, ConvertiInNumero(F.Griglia.Rows(RigaViti).Cells(10).FormattedValue), 3)
             F.InserisciQtaEffettiva(CLng(F.Griglia.Rows(RigaViti).Cells(0).Value), "95")
             F.AggiornaGriglia()
+            ' The inventory's value follows the counted quantity.
+            Assert.Equal("270,00 €", F.Valore.Text)
             g_NonVisualizzareMessaggioConfermaRiallineamentoInventario = True
             F.RiallineaMagazzino_Click("", EventArgs.Empty)
             F.Close()
@@ -331,7 +342,22 @@ Public Class RegistryTests
             Elenco.Show()
             System.Windows.Forms.Application.DoEvents()
             Assert.Equal(1, Elenco.Griglia.RowCount)
+
+            ' Shown, then Nuovo, then reached again with <<, it can still be deleted: its movement goes
+            ' and the stock is back.
+            Dim Fine As Date = Now.AddSeconds(3)
+            Do While Moduli.F_MsgBox.Visible And Now < Fine ' the realignment's notice goes by itself
+                Application.DoEvents()
+            Loop
+            Moduli.F_PrimoAvvio.NuovoInventario.PerformClick()
+            Moduli.F_Inventario.Indietro.PerformClick()
+            Moduli.F_Inventario.NuovoInventario.PerformClick()
+            Moduli.F_Inventario.Indietro.PerformClick()
+            Moduli.F_Inventario.CancellaInventario.PerformClick()
+            Moduli.F_Inventario.Close()
             Elenco.Close()
+            Assert.Equal(0, CInt(Leggi("select count(*) from TabellaInventario")))
+            Assert.Equal(100.0, CDbl(Leggi("select Qta from TabellaMagazziniAssociataArticoli where CodiceArticoloAssociato = ? and CodiceMagazzino = ?", "ART001", g_CodiceMagazzino)), 3)
         End Using
         ConnessioneDB.Close()
     End Sub
@@ -681,7 +707,7 @@ Public Class RegistryTests
     ''' holds it whole); with
     ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
     ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
-    ''' total into the chosen price list.
+    ''' total into the chosen price list. Deleting the whole bill empties its total.
     ''' </summary>
     <Fact>
     Public Sub R11_DistintaBase_ComponentiPrezziSalvaStampa()
@@ -739,6 +765,27 @@ Public Class RegistryTests
         Assert.Contains("|Interruttore", Testo)
         Assert.Contains("|Cassetta", Testo)
         Assert.Contains("(Totale distinta: 5,50 \200) Tj", Testo)
+
+        ' Opened again and deleted whole, the bill shows no total left over.
+        Dim Cancella As New Timer With {.Interval = 300}
+        AddHandler Cancella.Tick, Sub()
+                                      If Not Moduli.F_DistintaBase.Visible Then Exit Sub
+                                      Cancella.Stop()
+                                      Moduli.F_DistintaBase.CancellaDistinta.PerformClick()
+                                      Totali.Add(Moduli.F_DistintaBase.TotaleDistinta.Text)
+                                      Moduli.F_DistintaBase.Chiudi.PerformClick()
+                                  End Sub
+        Using Risposte As New RispostaAutomatica()
+            Moduli.F_SchedaArticolo.Show()
+            Moduli.F_SchedaArticolo.Codice.Text = "PROD"
+            Moduli.F_SchedaArticolo.CaricaArticolo("Codice")
+            Cancella.Start()
+            Moduli.F_SchedaArticolo.DistintaBase.PerformClick()
+            Cancella.Stop()
+            Moduli.F_SchedaArticolo.Close()
+        End Using
+        Assert.Equal(0, CInt(Leggi("select count(*) from TabellaDistintaBase")))
+        Assert.Equal("0,00 €", Totali(2))
         ConnessioneDB.Close()
     End Sub
 
