@@ -351,8 +351,9 @@ Partial Public Class F_Configurazioni
         End If
     End Sub
 
-    Private Sub TabUtenti_Enter(sender As Object, e As EventArgs) Handles TabUtenti.Enter
-        TimerTabUtenti.Start()
+    Private Sub TabUtenti_Enter(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
+        ' Mono raises the page's Enter at every focus move inside it: the users tab is entered when it is selected.
+        If TabControl1.SelectedTab Is TabUtenti Then TimerTabUtenti.Start()
     End Sub
 
     Private Sub TabUtentiMobili_Enter(sender As Object, e As EventArgs) Handles TabUtentiMobili.Enter

@@ -217,8 +217,14 @@ Public Class AdminArchiveTests
             Application.DoEvents()
         End Using
         Assert.Equal("abcd", Leggi("SELECT PasswordUtente FROM TabellaUtenti WHERE NomeUtente = ?", "Mario"))
-        ' The users list shows the new user ticked as active.
-        Assert.Equal(Of Object)(True, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Mario").Cells("Attivo").FormattedValue)
+        ' The users list shows the new user ticked as active; a click on it loads it, and it stays loaded.
+        Dim Mario = Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Mario")
+        Assert.Equal(Of Object)(True, Mario.Cells("Attivo").FormattedValue)
+        For Attesa = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(50) : Next
+        Configurazioni.GrigliaUtenti.Focus()
+        Configurazioni.GrigliaUtenti.CurrentCell = Mario.Cells(1)
+        For Attesa = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(50) : Next
+        Assert.Equal("Mario", Configurazioni.NomeUtente.Text)
         Using Risposte As New RispostaAutomatica(DialogResult.No)
             Configurazioni.Close()
             Application.DoEvents()
