@@ -245,6 +245,7 @@ Public Class F_TabellaMagazzini
             ColonnaImmagine.Name = ("")
             ColonnaImmagine.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             ColonnaImmagine.Width = CancellaTutto.Width + Conta
+            ColonnaImmagine.MinimumWidth = ColonnaImmagine.Width ' Mono takes the hidden columns' widths too from the space of a Fill column.
             ColonnaImmagine.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
             ' Nazione
@@ -412,6 +413,9 @@ Public Class F_TabellaMagazzini
         End If
     End Sub
     Private Sub Griglia_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Griglia.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If Griglia.SelectedRows.Count > 0 Then
             ' Keyboard or code-driven selection changes fill the fields the same way as a click.
             ' An empty selection resets to new-record mode.

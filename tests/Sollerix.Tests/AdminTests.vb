@@ -14,7 +14,7 @@ Public Class AdminTests
     ''' <summary>
     ''' S13: Opzioni, Tabelle, Aliquote Iva. A new rate is added as the default one, its value is
     ''' changed, then it is deleted; the other rates stop being the default. Then Magazzini gets a
-    ''' second warehouse.
+    ''' second warehouse, which the delete picture of its row deletes.
     ''' </summary>
     <Fact>
     Public Sub TabellaIvaAggiungeModificaCancella()
@@ -61,6 +61,18 @@ Public Class AdminTests
         Assert.Equal(2, Magazzini.Griglia.RowCount)
         Assert.All(Magazzini.Griglia.Rows.Cast(Of DataGridViewRow)(), Sub(R) Assert.Equal(Of Object)(True, R.Cells("Attivo").FormattedValue))
         Assert.Equal("Deposito", CStr(Leggi("Select Descrizione From TabellaMagazzini Where Codice = ?", "02")))
+
+        ' A click on the row's delete picture (Mono holds the button while the press makes the cell
+        ' current), once confirmed, deletes the warehouse.
+        Dim Pulsante = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Cella As Rectangle = Magazzini.Griglia.GetCellDisplayRectangle(12, 1, False)
+        Using Messaggi As New RispostaAutomatica()
+            Pulsante.SetValue(Nothing, MouseButtons.Left)
+            GetType(DataGridView).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Magazzini.Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + 10, Cella.Y + 5, 0)})
+            Pulsante.SetValue(Nothing, MouseButtons.None)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Magazzini.Griglia, {EventArgs.Empty})
+        End Using
+        Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaMagazzini Where Codice = ?", "02")))
         Magazzini.Close()
         ConnessioneDB.Close()
     End Sub
