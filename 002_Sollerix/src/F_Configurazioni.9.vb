@@ -504,6 +504,9 @@ Partial Public Class F_Configurazioni
     End Function
 
     Private Sub GrigliaUtenti_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaUtenti.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If GrigliaUtenti.SelectedRows.Count > 0 Then
             GrigliaUtenti_Click("", AcceptButton)
         Else

@@ -193,8 +193,9 @@ Public Class AdminArchiveTests
     End Sub
 
     ''' <summary>
-    ''' S5: a user "Mario" with a password and no stock permission is made in F_Configurazioni; in
-    ''' F_SelezioneUtente a wrong password is refused, the right one logs in, and the main window
+    ''' S5: a user "Mario" with a password and no stock permission is made in F_Configurazioni, whose
+    ''' list loads him with a click and deletes a second user by its picture; in F_SelezioneUtente a
+    ''' wrong password is refused, the right one logs in, and the main window
     ''' disables the stock menu (SettaPermessiUtente) while documents stay enabled.
     ''' </summary>
     <Fact>
@@ -225,6 +226,21 @@ Public Class AdminArchiveTests
         Configurazioni.GrigliaUtenti.CurrentCell = Mario.Cells(1)
         For Attesa = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(50) : Next
         Assert.Equal("Mario", Configurazioni.NomeUtente.Text)
+        ' A second user goes with a click on its row's delete picture (Mono holds the button while the
+        ' press makes the cell current); the list keeps the first one.
+        Configurazioni.NuovoUtente.PerformClick()
+        Configurazioni.NomeUtente.Text = "Luca"
+        Using Risposte As New RispostaAutomatica()
+            Configurazioni.InserisciUtente.PerformClick()
+            Application.DoEvents()
+            Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+            Dim Cella As Rectangle = Configurazioni.GrigliaUtenti.GetCellDisplayRectangle(4, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Luca").Index, False)
+            Tasto.SetValue(Nothing, MouseButtons.Left)
+            GetType(DataGridView).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Configurazioni.GrigliaUtenti, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + 10, Cella.Y + 5, 0)})
+            Tasto.SetValue(Nothing, MouseButtons.None)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Configurazioni.GrigliaUtenti, {EventArgs.Empty})
+        End Using
+        Assert.Equal({"Mario"}, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("NomeUtente").Value)))
         Using Risposte As New RispostaAutomatica(DialogResult.No)
             Configurazioni.Close()
             Application.DoEvents()
