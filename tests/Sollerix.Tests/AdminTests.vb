@@ -14,7 +14,8 @@ Public Class AdminTests
     ''' <summary>
     ''' S13: Opzioni, Tabelle, Aliquote Iva. A new rate is added as the default one, its value is
     ''' changed, then it is deleted; the other rates stop being the default. Then Magazzini gets a
-    ''' second warehouse, which the delete picture of its row deletes.
+    ''' second warehouse, which the delete picture of its row deletes; a new document type is offered
+    ''' in the main window's "new document" menu.
     ''' </summary>
     <Fact>
     Public Sub TabellaIvaAggiungeModificaCancella()
@@ -74,6 +75,24 @@ Public Class AdminTests
         End Using
         Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaMagazzini Where Codice = ?", "02")))
         Magazzini.Close()
+
+        ' A new customer document type saved in Tabelle, Documenti is in the main window's "new
+        ' document" menu once the table closes.
+        Dim Principale = Sollerix.My.MyProject.Forms.F_PrimoAvvio
+        Principale.Show()
+        Principale.TimerNews.Stop()
+        Principale.TimerFormBenvenuto.Stop()
+        Principale.DocumentiToolStripMenuItem.PerformClick()
+        Dim Tipi = Sollerix.My.MyProject.Forms.F_TabellaDocumenti
+        Tipi.Codice.Text = "FX"
+        Tipi.Documento.Text = "Fattura export"
+        CType(Tipi.Controls.Find("DocumentoACliente", True)(0), CheckBox).Checked = True
+        Tipi.Inserisci.PerformClick()
+        Tipi.Close()
+        Assert.Contains("FX", Principale.NuovoDocumento.DropDownItems.Cast(Of ToolStripItem)().Select(Function(Voce) Voce.Name))
+        g_PuoiChiudereFormPrimoAvvio = True
+        Principale.Close()
+        g_PuoiChiudereFormPrimoAvvio = False
         ConnessioneDB.Close()
     End Sub
 
