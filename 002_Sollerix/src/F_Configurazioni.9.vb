@@ -351,8 +351,9 @@ Partial Public Class F_Configurazioni
         End If
     End Sub
 
-    Private Sub TabUtenti_Enter(sender As Object, e As EventArgs) Handles TabUtenti.Enter
-        TimerTabUtenti.Start()
+    Private Sub TabUtenti_Enter(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
+        ' Mono raises the page's Enter at every focus move inside it: the users tab is entered when it is selected.
+        If TabControl1.SelectedTab Is TabUtenti Then TimerTabUtenti.Start()
     End Sub
 
     Private Sub TabUtentiMobili_Enter(sender As Object, e As EventArgs) Handles TabUtentiMobili.Enter
@@ -503,6 +504,9 @@ Partial Public Class F_Configurazioni
     End Function
 
     Private Sub GrigliaUtenti_SelectionChanged(sender As Object, e As EventArgs) Handles GrigliaUtenti.SelectionChanged
+        ' Mono moves the selection while a mouse press is still making a cell current: the Click that
+        ' follows does the work, so a delete does not rebuild the grid under the press.
+        If Control.MouseButtons <> MouseButtons.None Then Exit Sub
         If GrigliaUtenti.SelectedRows.Count > 0 Then
             GrigliaUtenti_Click("", AcceptButton)
         Else
