@@ -201,6 +201,8 @@ Partial Public Class F_Documenti
         End If
         If DocumentoModificato Then
             AggiornareContenutiGroupBoxInfoAvvio = True
+            ' The main window gets no Activated under Mono when the editor closes.
+            If F_PrimoAvvio.Visible Then F_PrimoAvvio.CaricaContenutiGroupBoxInfo()
         End If
         If F_RegistroIva.Visible And DocumentoModificato Then
             g_AggiornaRegistroIvaPerModificaDocumento = True

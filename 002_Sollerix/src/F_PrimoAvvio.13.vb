@@ -500,6 +500,7 @@ Partial Public Class F_PrimoAvvio
             g_IndiceScadenza = Val(GrigliaScadenze.Rows(GrigliaScadenze.CurrentRow.Index).Cells(0).FormattedValue)
             ' ShowDialog blocks here until the due-date form is closed.
             F_InserimentoScadenza.ShowDialog()
+            F_PrimoAvvio_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
         End If
 
         On Error GoTo 0

@@ -4,7 +4,7 @@ Public Class MainWindowTests
     ''' <summary>
     ''' The main window opening on a new archive (S1, S12): its Load builds the "new document" menu
     ''' from the document types, the sections, the memo grid with the memo written to the archive, the
-    ''' last documents and the due dates.
+    ''' last documents and the due dates, where a due date changed in its dialog shows the change.
     ''' </summary>
     <Fact>
     Public Sub FinestraPrincipaleCaricaMenuDocumentiEMemo()
@@ -17,7 +17,7 @@ Public Class MainWindowTests
         Memo.ExecuteNonQuery()
 
         Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, IndiceAnagrafica, RagioneSociale, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti) VALUES ('FA', 'Fattura', 1, '', ?, 0, 'Rossi Mario', 122, 122)", Date.Today)
-        Leggi("INSERT INTO TabellaScadenze (Data, IndiceAnagrafica, Anagrafica, Riferimento, Dare, ResiduoDaPagare, Aperta, Saldata, Insoluta, Visibile) VALUES (?, 0, 'Bianchi Srl', 'FT 3', 50, 50, 1, 0, 0, 1)", Date.Today)
+        Leggi("INSERT INTO TabellaScadenze (Data, IndiceAnagrafica, Anagrafica, Descrizione255, Riferimento, Dare, ResiduoDaPagare, Aperta, Saldata, Insoluta, Visibile, Nascosta) VALUES (?, 0, 'Bianchi Srl', 'Rata', 'FT 3', 50, 50, 1, 0, 0, 1, 0)", Date.Today)
 
         ' F_SelezioneUtente's last step.
         Dim Finestra = Moduli.F_PrimoAvvio
@@ -39,6 +39,18 @@ Public Class MainWindowTests
             Assert.Equal(1, Finestra.GrigliaUltimiDocumenti.RowCount)
             Assert.Equal("Rossi Mario", Finestra.GrigliaUltimiDocumenti.Rows(0).Cells(6).Value)
             Assert.Equal(1, Finestra.GrigliaScadenze.RowCount)
+            ' A due date opened from its row and changed shows its new amount once the dialog closes.
+            Dim Modifica As New Timer With {.Interval = 200}
+            AddHandler Modifica.Tick, Sub()
+                                          If Not Moduli.F_InserimentoScadenza.Visible Then Exit Sub
+                                          Modifica.Dispose()
+                                          Moduli.F_InserimentoScadenza.Dare.Text = "80"
+                                          Moduli.F_InserimentoScadenza.Inserisci.PerformClick()
+                                      End Sub
+            Modifica.Start()
+            Finestra.GrigliaScadenze.CurrentCell = Finestra.GrigliaScadenze.Rows(0).Cells(6)
+            GetType(F_PrimoAvvio).GetMethod("GrigliaScadenze_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Finestra, {Nothing, EventArgs.Empty})
+            Assert.Equal("80,00", Finestra.GrigliaScadenze.Rows(0).Cells(4).FormattedValue)
         Finally
             ' Only the session-ending paths may close the main window.
             g_PuoiChiudereFormPrimoAvvio = True
@@ -51,8 +63,8 @@ Public Class MainWindowTests
     ''' <summary>
     ''' S12: the home page lists the expired insurance of a company vehicle and an item below its
     ''' minimum stock in the under-stock grid; "select all" and "create order" open the supplier order
-    ''' (OF) with the quantity to order; saved, it is written to the operations log that the main
-    ''' menu's "Log operazioni" shows. An item saved in the item card is listed once the card closes.
+    ''' (OF) with the quantity to order; saved, it is listed in the last documents once the editor
+    ''' closes and written to the operations log that the main menu's "Log operazioni" shows. An item saved in the item card is listed once the card closes.
     ''' </summary>
     <Fact>
     Public Sub SottoscortaCreaOrdineAFornitoreNelLogOperazioni()
@@ -97,6 +109,8 @@ Public Class MainWindowTests
             End Using
             Assert.Equal(13.0, CDbl(Leggi("Select OrdinatiAFornitore FROM TabellaArticoli WHERE Codice = 'VITE8'")))
             Ordine.Close()
+            ' The saved order is in the home page's last documents once the editor closes.
+            Assert.Equal("Ferramenta Bianchi Srl", Finestra.GrigliaUltimiDocumenti.Rows(0).Cells(6).Value)
 
             Finestra.LogOperazioni.PerformClick()
             Dim Log = Moduli.F_LogOperazioni
