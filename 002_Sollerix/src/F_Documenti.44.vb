@@ -32,9 +32,7 @@ Partial Public Class F_Documenti
         ' The activation check comes after the save, so a demo install still saves the document
         ' before the licence dialog opens.
         If g_Attivato = False Then MsgBox("Attenzione, funzione non disponibile in versione DEMO!", MsgBoxStyle.Exclamation) : F_Licenza.Close() : F_Licenza.ShowDialog() : Exit Sub
-        ' The replacement is written back into the global g_TestoEmail, so after this line the
-        ' global no longer contains the placeholder.
-        g_TestoEmail = g_TestoEmail.Replace("%RagioneSociale%", RagioneSociale.Text)
+        Dim TestoEmail As String = g_TestoEmail.Replace("%RagioneSociale%", RagioneSociale.Text)
         ' The setting is read per document code. An empty value means no terms pages are appended.
         g_NomeCondizioniDaAllegare = LeggiVarString("F_OpzioniStampaDocumento_CondizioniDaAllegare_" + CodiceDocumento.Text)
         Dim TestoTMP1 As String
@@ -54,8 +52,8 @@ Partial Public Class F_Documenti
         End If
         ' The fully encoded body is for the Outlook /m argument. The version below keeps its
         ' characters and only encodes CR, and it is written to Email.ini.
-        VERTestoEmailAnsi = EliminaSpazi(SostituisciLettereAccentate(g_TestoEmail))
-        VERTestoHTMLEmail = EliminaInvio(SostituisciLettereAccentate(g_TestoEmail))
+        VERTestoEmailAnsi = EliminaSpazi(SostituisciLettereAccentate(TestoEmail))
+        VERTestoHTMLEmail = EliminaInvio(SostituisciLettereAccentate(TestoEmail))
         If g_PartitaIvaInseritaInConfigurazioni = "12345678901" And g_Attivato = True And (CodiceDocumento.Text = "FAPFL" Or CodiceDocumento.Text = "FAPLOR" Or CodiceDocumento.Text = "FAPPIA" Or CodiceDocumento.Text = "FAPCON" Or CodiceDocumento.Text = "FAPPAG" Or CodiceDocumento.Text = "FAPEDP") Then
             TestoTMP1 = EliminaSpazi(TipoDocumento.Text + " del " + DataDocumento.Text)
         Else
@@ -138,10 +136,10 @@ Partial Public Class F_Documenti
                 If g_PartitaIvaInseritaInConfigurazioni = "12345678901" And g_Attivato = True And (CodiceDocumento.Text = "FAPFL" Or CodiceDocumento.Text = "FAPLOR" Or CodiceDocumento.Text = "FAPPIA" Or CodiceDocumento.Text = "FAPCON" Or CodiceDocumento.Text = "FAPPAG" Or CodiceDocumento.Text = "FAPEDP") Then
                     ' -compose takes one comma-separated list of key='value' pairs. Quoting the
                     ' whole list keeps it as a single argument. The body here is the unencoded
-                    ' g_TestoEmail.
-                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " del " + DataDocumento.Text + "',body='" + g_TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
+                    ' TestoEmail.
+                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " del " + DataDocumento.Text + "',body='" + TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
                 Else
-                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " n° " + NumeroDocumento.Text + SerieDocumento.Text + " del " + DataDocumento.Text + "',body='" + g_TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
+                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " n° " + NumeroDocumento.Text + SerieDocumento.Text + " del " + DataDocumento.Text + "',body='" + TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
                 End If
             Else
                 MsgBox("Mozilla Thunderbird non risulta installato!", MsgBoxStyle.Critical)

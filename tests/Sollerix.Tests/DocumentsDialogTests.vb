@@ -5,8 +5,8 @@
 Public Class DocumentsDialogTests
 
     ''' <summary>A new archive with two items (22% and 10% VAT) stocked 50 each in the warehouse in use.</summary>
-    Private Shared Sub NuovoArchivio()
-        Archivio.Nuovo()
+    Private Shared Sub NuovoArchivio(Optional PrimaDellAccesso As Action = Nothing)
+        Archivio.Nuovo(PrimaDellAccesso)
         For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0}, New Object() {"ART10", "Libro tecnico", "10", 20.0}}
             Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta) VALUES (?, ?, ?, 'pz', ?, ?, ?, 1, 'Articolo', 50)",
                   Articolo(0), Articolo(1), Articolo(1), Articolo(2), Articolo(3), CDbl(Articolo(3)) / 2)
@@ -24,8 +24,8 @@ Public Class DocumentsDialogTests
     ''' An invoice saved in F_Documenti as from the main window's new document: a customer and two
     ''' lines typed by item code, 2 x ART22 (100, 22%) and 3 x ART10 (20, 10%).
     ''' </summary>
-    Private Shared Function FatturaSalvata() As F_Documenti
-        NuovoArchivio()
+    Private Shared Function FatturaSalvata(Optional PrimaDellAccesso As Action = Nothing) As F_Documenti
+        NuovoArchivio(PrimaDellAccesso)
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
         Dim F = Sollerix.My.MyProject.Forms.F_Documenti
         g_CodiceDocumentoSelezionatoInGrigliaAvvio = "FA"
@@ -196,11 +196,12 @@ Public Class DocumentsDialogTests
     ''' <summary>
     ''' D4: with the mail program of the configuration, the editor's e-mail stops at the licence gate of
     ''' the demo and hands nothing on; behind the gate it makes the invoice's PDF and hands it, with the
-    ''' customer's address and the subject, to Email.exe through Email.ini.
+    ''' customer's address and the subject, to Email.exe through Email.ini; the configured text greets
+    ''' each document's customer, also a second one.
     ''' </summary>
     <Fact>
     Public Sub EmailDocumentoConPdfAlProgrammaDiPosta()
-        Dim F = FatturaSalvata()
+        Dim F = FatturaSalvata(Sub() Leggi("UPDATE TabellaConfigurazioni SET TestoPredefinitoEmail = 'Gentile %RagioneSociale%'"))
         Leggi("UPDATE TabellaAnagrafiche SET Email1 = 'rossi@example.com', PredefinitoEmail1 = 1, PredefinitoEmail2 = 0 WHERE Codice = 'C00001'")
         g_CartellaCondivisa = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Sollerix"
         g_CartellaCondivisaFileTemporanei = Path.GetDirectoryName(g_DBNome)
@@ -215,20 +216,33 @@ Public Class DocumentsDialogTests
         Assert.False(File.Exists(Registro))
 
         ' Behind the gate, as a licensed copy runs it.
-        g_Attivato = True
-        Try
-            F.InviaEmail.PerformClick()
-        Finally
-            g_Attivato = False
-        End Try
-        For Prova = 1 To 40
-            If File.Exists(Registro) Then Exit For
-            Threading.Thread.Sleep(250)
-        Next
-        Dim Testo As String = File.ReadAllText(Registro)
+        Dim Invia As Func(Of String) = Function()
+                                           g_Attivato = True
+                                           Try
+                                               F.InviaEmail.PerformClick()
+                                           Finally
+                                               g_Attivato = False
+                                           End Try
+                                           For Prova = 1 To 40
+                                               If File.Exists(Registro) Then Exit For
+                                               Threading.Thread.Sleep(250)
+                                           Next
+                                           Return File.ReadAllText(Registro)
+                                       End Function
+        Dim Testo As String = Invia()
         Assert.Contains("Email=rossi@example.com", Testo)
         Assert.Contains("OggettoEmail=Fattura n° 1 del " & FormatDateTime(Today, DateFormat.ShortDate), Testo)
         Assert.Contains("AllegatoPresente=True", Testo)
+        Assert.Contains("CorpoEmail=Gentile Rossi Mario Srl", Testo)
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.NuovoDocumento_Click(Nothing, EventArgs.Empty)
+            DocumentsTests.ScriviRiga(F, "ART10", 1)
+            F.RagioneSociale.Text = "Bianchi Luca Spa"
+            F.CodiceAnagrafica.Text = "C00002"
+            F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+        End Using
+        File.Delete(Registro)
+        Assert.Contains("CorpoEmail=Gentile Bianchi Luca Spa", Invia())
         F.Close()
         ConnessioneDB.Close()
     End Sub
