@@ -20,7 +20,7 @@ Partial Class F_TipologieDiarioPresenze
         'LabelOrdinamento
         '
         Me.LabelOrdinamento.Location = New System.Drawing.Point(8, 268)
-        Me.LabelOrdinamento.Size = New System.Drawing.Size(80, 18)
+        Me.LabelOrdinamento.Size = New System.Drawing.Size(60, 18)
         Me.LabelOrdinamento.TabIndex = 1
         Me.LabelOrdinamento.Name = "LabelOrdinamento"
         Me.LabelOrdinamento.Text = "Ordine"

@@ -256,6 +256,8 @@ Public Class ServiceTests
         Assert.Equal(12.0, CDbl(Leggi("Select Totale FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D01' and Tipologia = 'Ordinario' and Anno = ? and Mese = ?", Today.Year, ConvertiMeseInStringa(Today.Month))))
         Assert.Equal(6.0, CDbl(Leggi("Select Totale FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D02' and Tipologia = 'Ordinario'")))
         Assert.Equal(8.0, CDbl(Leggi("Select G01 FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D01' and Tipologia = 'Ordinario'")))
+        ' The types' window: the caption "Ordine" leaves "Tipologia" readable.
+        Assert.True(Sollerix.My.MyProject.Forms.F_TipologieDiarioPresenze.LabelOrdinamento.Right <= Sollerix.My.MyProject.Forms.F_TipologieDiarioPresenze.LabelTipologia.Left)
         ConnessioneDB.Close()
     End Sub
 
