@@ -233,12 +233,7 @@ Public Class AdminArchiveTests
         Using Risposte As New RispostaAutomatica()
             Configurazioni.InserisciUtente.PerformClick()
             Application.DoEvents()
-            Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-            Dim Cella As Rectangle = Configurazioni.GrigliaUtenti.GetCellDisplayRectangle(4, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Luca").Index, False)
-            Tasto.SetValue(Nothing, MouseButtons.Left)
-            GetType(DataGridView).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Configurazioni.GrigliaUtenti, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + 10, Cella.Y + 5, 0)})
-            Tasto.SetValue(Nothing, MouseButtons.None)
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Configurazioni.GrigliaUtenti, {EventArgs.Empty})
+            Premi(Configurazioni.GrigliaUtenti, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("NomeUtente").Value) = "Luca").Index, 4)
         End Using
         Assert.Equal({"Mario"}, Configurazioni.GrigliaUtenti.Rows.Cast(Of DataGridViewRow)().Select(Function(R) CStr(R.Cells("NomeUtente").Value)))
         Using Risposte As New RispostaAutomatica(DialogResult.No)

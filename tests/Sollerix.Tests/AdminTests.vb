@@ -65,13 +65,8 @@ Public Class AdminTests
 
         ' A click on the row's delete picture (Mono holds the button while the press makes the cell
         ' current), once confirmed, deletes the warehouse.
-        Dim Pulsante = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim Cella As Rectangle = Magazzini.Griglia.GetCellDisplayRectangle(12, 1, False)
         Using Messaggi As New RispostaAutomatica()
-            Pulsante.SetValue(Nothing, MouseButtons.Left)
-            GetType(DataGridView).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Magazzini.Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + 10, Cella.Y + 5, 0)})
-            Pulsante.SetValue(Nothing, MouseButtons.None)
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Magazzini.Griglia, {EventArgs.Empty})
+            Premi(Magazzini.Griglia, 1, 12)
         End Using
         Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaMagazzini Where Codice = ?", "02")))
         Magazzini.Close()

@@ -45,49 +45,6 @@ Public Class DocumentsDialogTests
     End Function
 
     ''' <summary>
-    ''' Runs Apri (the user's click that opens a modal dialog of type T), does Passi on the dialog
-    ''' once it shows, then closes it if Passi left it open; an error in Passi fails the test.
-    ''' Passi is posted, not run inside the Tick: a timer is not raised again while its own handler
-    ''' runs, so a message box opened meanwhile (no one answers it here; Mono's grids show one on a
-    ''' data error) would freeze the wait for good. The timer keeps watching instead, and after a
-    ''' minute it closes every modal window still open and fails the test rather than hang the run.
-    ''' </summary>
-    Private Shared Sub NelDialogo(Of T As Form)(Apri As Action, Passi As Action(Of T))
-        Dim Errore As Exception = Nothing
-        Dim Fatto As Boolean = False
-        Dim Trovato As Boolean = False
-        Dim Scadenza As Date = Now.AddMinutes(1)
-        Dim Orologio As New Timer With {.Interval = 100}
-        AddHandler Orologio.Tick, Sub()
-                                      If Now > Scadenza Then
-                                          Errore = New TimeoutException("still open after a minute")
-                                          For Each Finestra In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.Visible).ToList()
-                                              Finestra.DialogResult = DialogResult.Cancel
-                                          Next
-                                      End If
-                                      Dim Dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
-                                      If Trovato OrElse Dialogo Is Nothing Then Exit Sub
-                                      Trovato = True
-                                      Dialogo.BeginInvoke(Sub()
-                                                              If Not Dialogo.Visible Then Exit Sub
-                                                              Try
-                                                                  Passi(Dialogo)
-                                                              Catch Ex As Exception
-                                                                  Errore = Ex
-                                                              End Try
-                                                              Fatto = True
-                                                              ' As a click on its close box: the modal loop ends.
-                                                              If Dialogo.Visible Then Dialogo.DialogResult = DialogResult.Cancel
-                                                          End Sub)
-                                  End Sub
-        Orologio.Start()
-        Apri()
-        Orologio.Dispose()
-        If Errore IsNot Nothing Then Throw New Exception("Nel dialogo " & GetType(T).Name, Errore)
-        Assert.True(Fatto, GetType(T).Name & " did not open")
-    End Sub
-
-    ''' <summary>
     ''' D10: the main window's Banco opens the counter beside the editor; the customer picked in
     ''' Seleziona cliente brings its 10% discount, Seleziona documento picks a delivery note; two
     ''' items rung up by code (2 and 3 pieces) and registered make one delivery note for that

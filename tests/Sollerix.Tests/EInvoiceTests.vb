@@ -188,18 +188,13 @@ Public Class EInvoiceTests
             Assert.Equal("", Finestra.Messaggi.Text)
             ' Dati aziendali FE: a REA registration saved there (the window shows it back at once).
             Dim Didascalie As New List(Of String)
-            Dim Dati As New Timer With {.Interval = 200}
-            AddHandler Dati.Tick, Sub()
-                                      Dim Scheda = Application.OpenForms.OfType(Of F_DatiAziendaliFE)().FirstOrDefault()
-                                      If Scheda Is Nothing Then Return
-                                      Dati.Stop()
-                                      Didascalie.AddRange(Scheda.PanelCampi.Controls.OfType(Of Label)().Select(Function(l) l.Text))
-                                      Scheda.Controls.Find("Ufficio", True)(0).Text = "MI"
-                                      Scheda.Controls.Find("NumeroREA", True)(0).Text = "123456"
-                                      Scheda.Salva.PerformClick()
-                                  End Sub
-            Dati.Start()
-            Finestra.ToolStripMenuItem1.PerformClick()
+            NelDialogo(Of F_DatiAziendaliFE)(Sub() Finestra.ToolStripMenuItem1.PerformClick(),
+                Sub(Scheda)
+                    Didascalie.AddRange(Scheda.PanelCampi.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                    Scheda.Controls.Find("Ufficio", True)(0).Text = "MI"
+                    Scheda.Controls.Find("NumeroREA", True)(0).Text = "123456"
+                    Scheda.Salva.PerformClick()
+                End Sub)
             Assert.Contains("Numero REA", Didascalie)
             Assert.Equal("123456", Finestra.NumeroREA.Text)
             Finestra.Close()

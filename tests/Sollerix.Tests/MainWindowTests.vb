@@ -40,16 +40,12 @@ Public Class MainWindowTests
             Assert.Equal("Rossi Mario", Finestra.GrigliaUltimiDocumenti.Rows(0).Cells(6).Value)
             Assert.Equal(1, Finestra.GrigliaScadenze.RowCount)
             ' A due date opened from its row and changed shows its new amount once the dialog closes.
-            Dim Modifica As New Timer With {.Interval = 200}
-            AddHandler Modifica.Tick, Sub()
-                                          If Not Moduli.F_InserimentoScadenza.Visible Then Exit Sub
-                                          Modifica.Dispose()
-                                          Moduli.F_InserimentoScadenza.Dare.Text = "80"
-                                          Moduli.F_InserimentoScadenza.Inserisci.PerformClick()
-                                      End Sub
-            Modifica.Start()
             Finestra.GrigliaScadenze.CurrentCell = Finestra.GrigliaScadenze.Rows(0).Cells(6)
-            GetType(F_PrimoAvvio).GetMethod("GrigliaScadenze_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Finestra, {Nothing, EventArgs.Empty})
+            NelDialogo(Of F_InserimentoScadenza)(Sub() GetType(F_PrimoAvvio).GetMethod("GrigliaScadenze_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Finestra, {Nothing, EventArgs.Empty}),
+                Sub(Scadenza)
+                    Scadenza.Dare.Text = "80"
+                    Scadenza.Inserisci.PerformClick()
+                End Sub)
             Assert.Equal("80,00", Finestra.GrigliaScadenze.Rows(0).Cells(4).FormattedValue)
         Finally
             ' Only the session-ending paths may close the main window.

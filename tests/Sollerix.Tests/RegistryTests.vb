@@ -12,24 +12,6 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
-    ''' The user's left click on a grid cell as Mono's X11 driver delivers it: the press, with the
-    ''' button held (Control.MouseButtons), then the Click.
-    ''' </summary>
-    Private Shared Sub Premi(Griglia As DataGridView, Riga As Integer, Colonna As Integer)
-        Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim Metodo = Function(Nome As String) GetType(DataGridView).GetMethod(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim Cella As Rectangle = Griglia.GetCellDisplayRectangle(Colonna, Riga, False)
-        Tasto.SetValue(Nothing, MouseButtons.Left)
-        Try
-            Metodo("OnMouseDown").Invoke(Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + Cella.Width \ 2, Cella.Y + Cella.Height \ 2, 0)})
-        Finally
-            Tasto.SetValue(Nothing, MouseButtons.None)
-        End Try
-        Metodo("OnClick").Invoke(Griglia, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
     ''' R1: a customer card with no name is refused; two customers are created through the card's
     ''' Salva, stored in TabellaAnagrafiche and reloaded in the card; the fiscal code is computed
     ''' and the IBAN checked with the card's own helpers.
@@ -490,19 +472,12 @@ Public Class RegistryTests
             Assert.Equal(2, F.Griglia.RowCount)
 
             ' "Modifica listini / iva" +10% on list 1: the list and both prints show 1,20 x 1,1.
-            Dim Variazione As New Timer With {.Interval = 300}
-            AddHandler Variazione.Tick, Sub()
-                                            If Not Moduli.F_MagazzinoUtility.Visible Then Exit Sub
-                                            Variazione.Stop()
-                                            With Moduli.F_MagazzinoUtility
-                                                .Listino.Text = "Vendita1"
-                                                .Variazione.Text = "10"
-                                                .Applica.PerformClick()
-                                            End With
-                                        End Sub
-            Variazione.Start()
-            F.ModificaListiniIvaToolStripMenuItem.PerformClick()
-            Variazione.Dispose()
+            NelDialogo(Of F_MagazzinoUtility)(Sub() F.ModificaListiniIvaToolStripMenuItem.PerformClick(),
+                Sub(Utility)
+                    Utility.Listino.Text = "Vendita1"
+                    Utility.Variazione.Text = "10"
+                    Utility.Applica.PerformClick()
+                End Sub)
             Assert.Equal(1.32, ConvertiInNumero(F.Griglia.Rows(Riga("ART001")).Cells(4).FormattedValue), 3)
             F.Stampa.PerformClick()
             Assert.Contains("(1,32", TestoAnteprima("Magazzino"))
@@ -767,21 +742,16 @@ Public Class RegistryTests
         Assert.Contains("(Totale distinta: 5,50 \200) Tj", Testo)
 
         ' Opened again and deleted whole, the bill shows no total left over.
-        Dim Cancella As New Timer With {.Interval = 300}
-        AddHandler Cancella.Tick, Sub()
-                                      If Not Moduli.F_DistintaBase.Visible Then Exit Sub
-                                      Cancella.Stop()
-                                      Moduli.F_DistintaBase.CancellaDistinta.PerformClick()
-                                      Totali.Add(Moduli.F_DistintaBase.TotaleDistinta.Text)
-                                      Moduli.F_DistintaBase.Chiudi.PerformClick()
-                                  End Sub
         Using Risposte As New RispostaAutomatica()
             Moduli.F_SchedaArticolo.Show()
             Moduli.F_SchedaArticolo.Codice.Text = "PROD"
             Moduli.F_SchedaArticolo.CaricaArticolo("Codice")
-            Cancella.Start()
-            Moduli.F_SchedaArticolo.DistintaBase.PerformClick()
-            Cancella.Stop()
+            NelDialogo(Of F_DistintaBase)(Sub() Moduli.F_SchedaArticolo.DistintaBase.PerformClick(),
+                Sub(D)
+                    D.CancellaDistinta.PerformClick()
+                    Totali.Add(D.TotaleDistinta.Text)
+                    D.Chiudi.PerformClick()
+                End Sub)
             Moduli.F_SchedaArticolo.Close()
         End Using
         Assert.Equal(0, CInt(Leggi("select count(*) from TabellaDistintaBase")))

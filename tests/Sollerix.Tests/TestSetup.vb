@@ -169,6 +169,67 @@ Public Module Archivio
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' The user's left click on a grid cell as Mono's X11 driver delivers it: the press, with the
+    ''' button held (Control.MouseButtons), then the Click.
+    ''' </summary>
+    Public Sub Premi(Griglia As DataGridView, Riga As Integer, Colonna As Integer)
+        Dim Tasto = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Metodo = Function(Nome As String) GetType(DataGridView).GetMethod(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim Cella As Rectangle = Griglia.GetCellDisplayRectangle(Colonna, Riga, False)
+        Tasto.SetValue(Nothing, MouseButtons.Left)
+        Try
+            Metodo("OnMouseDown").Invoke(Griglia, {New MouseEventArgs(MouseButtons.Left, 1, Cella.X + Cella.Width \ 2, Cella.Y + Cella.Height \ 2, 0)})
+        Finally
+            Tasto.SetValue(Nothing, MouseButtons.None)
+        End Try
+        Metodo("OnClick").Invoke(Griglia, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs Apri (the user's click that opens a modal dialog of type T), does Passi on the dialog
+    ''' once it shows, then closes it if Passi left it open; an error in Passi fails the test.
+    ''' Passi is posted, not run inside the Tick: a timer is not raised again while its own handler
+    ''' runs, so a message box opened meanwhile (no one answers it here; Mono's grids show one on a
+    ''' data error) would freeze the wait for good. The timer keeps watching instead, and after a
+    ''' minute it closes every modal window still open and fails the test rather than hang the run.
+    ''' </summary>
+    Public Sub NelDialogo(Of T As Form)(Apri As Action, Passi As Action(Of T))
+        Dim Errore As Exception = Nothing
+        Dim Fatto As Boolean = False
+        Dim Trovato As Boolean = False
+        Dim Scadenza As Date = Now.AddMinutes(1)
+        Dim Orologio As New Timer With {.Interval = 100}
+        AddHandler Orologio.Tick, Sub()
+                                      If Now > Scadenza Then
+                                          Errore = New TimeoutException("still open after a minute")
+                                          For Each Finestra In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.Visible).ToList()
+                                              Finestra.DialogResult = DialogResult.Cancel
+                                          Next
+                                      End If
+                                      Dim Dialogo = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Visible)
+                                      If Trovato OrElse Dialogo Is Nothing Then Exit Sub
+                                      Trovato = True
+                                      Dialogo.BeginInvoke(Sub()
+                                                              If Not Dialogo.Visible Then Exit Sub
+                                                              Try
+                                                                  Passi(Dialogo)
+                                                              Catch Ex As Exception
+                                                                  Errore = Ex
+                                                              End Try
+                                                              Fatto = True
+                                                              ' As a click on its close box: the modal loop ends.
+                                                              If Dialogo.Visible Then Dialogo.DialogResult = DialogResult.Cancel
+                                                          End Sub)
+                                  End Sub
+        Orologio.Start()
+        Apri()
+        Orologio.Dispose()
+        If Errore IsNot Nothing Then Throw New Exception("Nel dialogo " & GetType(T).Name, Errore)
+        Assert.True(Fatto, GetType(T).Name & " did not open")
+    End Sub
+
     ''' <summary>The first column of the first row of a query with ? parameters.</summary>
     Public Function Leggi(Sql As String, ParamArray Valori() As Object) As Object
         Dim Comando As New OleDb.OleDbCommand(Sql, ConnessioneDB)
