@@ -137,8 +137,8 @@ Namespace DataDynamics.ActiveReports.Document
                 AddHandler pd.QueryPageSettings, Sub(s, e) e.PageSettings.Landscape = Pages(index).Width > Pages(index).Height
                 AddHandler pd.PrintPage,
                     Sub(s, e)
-                        e.Graphics.PageUnit = GraphicsUnit.Pixel
-                        Dim dpi = e.Graphics.DpiX
+                        e.Graphics.PageUnit = GraphicsUnit.Point
+                        Dim dpi = 72.0!
                         Pages(index).Draw(e.Graphics, -e.PageSettings.HardMarginX / 100 * dpi, -e.PageSettings.HardMarginY / 100 * dpi, dpi)
                         index += 1
                         e.HasMorePages = index <= last

@@ -287,7 +287,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 If _documento Is Nothing Then
                     _documento = New System.Drawing.Printing.PrintDocument()
                     AddHandler _documento.PrintPage, Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
-                                                         Grafico.Disegna(e.Graphics, e.MarginBounds)
+                                                         e.Graphics.PageUnit = GraphicsUnit.Point
+                                                         Dim m = e.MarginBounds
+                                                         Grafico.Disegna(e.Graphics, New Rectangle(m.X * 72 \ 100, m.Y * 72 \ 100, m.Width * 72 \ 100, m.Height * 72 \ 100))
                                                          e.HasMorePages = False
                                                      End Sub
                 End If
