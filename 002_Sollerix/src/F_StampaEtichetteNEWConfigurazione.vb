@@ -211,6 +211,9 @@ Public Class F_StampaEtichetteNEWConfigurazione
     End Sub
 
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Documento.PrintPage
+        ' Mono's printer graphics place text in points whatever the page unit, sized as on the screen:
+        ' the label is drawn in points scaled to hundredths of an inch, line heights the screen's (GetHeight).
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         DisegnaEtichetta(e.Graphics, e.PageBounds)
         EtichetteRimaste -= 1
         e.HasMorePages = EtichetteRimaste > 0
@@ -226,8 +229,8 @@ Public Class F_StampaEtichetteNEWConfigurazione
         Using Carattere As New Font("Arial", Dimensione)
             For Each Testo As String In New String() {Riga1.Text, Riga2.Text, Riga3.Text, Riga4.Text, Riga5.Text}
                 If Trim(Testo) <> "" Then
-                    G.DrawString(Testo, Carattere, Brushes.Black, New RectangleF(Area.Left + 4, Y, Area.Width - 8, Carattere.GetHeight(G)))
-                    Y += Carattere.GetHeight(G)
+                    G.DrawString(Testo, Carattere, Brushes.Black, New RectangleF(Area.Left + 4, Y, Area.Width - 8, Carattere.GetHeight()))
+                    Y += Carattere.GetHeight()
                 End If
             Next
             Dim Codice As String = Trim(CodiceABarre.Text)
@@ -273,7 +276,7 @@ Public Class F_StampaEtichetteNEWConfigurazione
     Private Sub DisegnaEAN13(ByVal G As Graphics, ByVal Codice As String, ByVal Spazio As RectangleF, ByVal Carattere As Font)
         Dim Moduli As String = ModuliEAN13(Codice)
         Dim Modulo As Single = Spazio.Width / Moduli.Length
-        Dim AltezzaBarre As Single = Math.Max(5, Spazio.Height - Carattere.GetHeight(G))
+        Dim AltezzaBarre As Single = Math.Max(5, Spazio.Height - Carattere.GetHeight())
         For i As Integer = 0 To Moduli.Length - 1
             If Moduli(i) = "1"c Then G.FillRectangle(Brushes.Black, Spazio.Left + i * Modulo, Spazio.Top, Modulo, AltezzaBarre)
         Next
