@@ -138,7 +138,9 @@ Namespace DataDynamics.ActiveReports.Document
                 AddHandler pd.PrintPage,
                     Sub(s, e)
                         e.Graphics.PageUnit = GraphicsUnit.Point
-                        Dim dpi = 72.0!
+                        ' Tenths of a point: text laid out in whole points rounds each letter's advance to a point.
+                        e.Graphics.Transform = New Drawing2D.Matrix(0.1!, 0, 0, 0.1!, 0, 0)
+                        Dim dpi = 720.0!
                         Pages(index).Draw(e.Graphics, -e.PageSettings.HardMarginX / 100 * dpi, -e.PageSettings.HardMarginY / 100 * dpi, dpi)
                         index += 1
                         e.HasMorePages = index <= last
