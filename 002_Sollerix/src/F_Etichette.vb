@@ -67,10 +67,7 @@ Public Class F_Etichette
     End Sub
 
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Documento.PrintPage
-        ' The label takes the upper half of the sheet. Mono's printer graphics place text in points
-        ' whatever the page unit, sized as on the screen: on paper the page is drawn in points scaled to
-        ' hundredths of an inch, and line heights are the screen's (GetHeight), as in the preview.
-        If Not Documento.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
+        ' The label takes the upper half of the sheet.
         Dim Area As New Rectangle(e.MarginBounds.Left, e.MarginBounds.Top, e.MarginBounds.Width, e.MarginBounds.Height \ 2)
         DisegnaEtichetta(e.Graphics, Area)
         e.HasMorePages = False

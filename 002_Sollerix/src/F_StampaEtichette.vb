@@ -131,9 +131,6 @@ Public Class F_StampaEtichette
     End Sub
 
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Documento.PrintPage
-        ' Mono's printer graphics place text in points whatever the page unit, sized as on the screen:
-        ' on paper the page is drawn in points scaled to hundredths of an inch, as in the preview.
-        If Not Documento.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         Prossima = DisegnaPagina(e.Graphics, e.MarginBounds, Etichette, Prossima)
         e.HasMorePages = Prossima < Etichette.Count
     End Sub

@@ -211,9 +211,6 @@ Public Class F_StampaEtichetteNEWConfigurazione
     End Sub
 
     Private Sub Documento_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Documento.PrintPage
-        ' Mono's printer graphics place text in points whatever the page unit, sized as on the screen:
-        ' the label is drawn in points scaled to hundredths of an inch, line heights the screen's (GetHeight).
-        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         DisegnaEtichetta(e.Graphics, e.PageBounds)
         EtichetteRimaste -= 1
         e.HasMorePages = EtichetteRimaste > 0
