@@ -75,7 +75,7 @@ Public Class SRRiepilogoRegistroIva
         Loop
         Lettore.Close()
 
-        Codici.Sort()
+        Codici.Sort(Function(a, b) If(Val(a) = Val(b), String.Compare(a, b), Val(a).CompareTo(Val(b)))) ' by rate: 4, 10, 22
         SommaImponibile = 0
         SommaImposta = 0
         For Each Codice As String In Codici

@@ -2,7 +2,7 @@
 ''' Landscape twin of StampaGenericaV: prints the lines that the caller wrote to TabellaStampa on the
 ''' working archive (Descrizione, Grassetto), for the wide grids of F_ElencoInterventiRiparazioni,
 ''' F_MovimentiArticolo and F_ElencoSchedeProduzione. The lines are padded into columns, so they
-''' print in a fixed-width font.
+''' print in a fixed-width font, 6.5 pt: a movements line of 197 characters fits the width.
 ''' </summary>
 Public Class StampaGenericaO
     Inherits DataDynamics.ActiveReports.ActiveReport
@@ -36,7 +36,7 @@ Public Class StampaGenericaO
         Me.Intestazione_Righe = CampoStampa("Intestazione_Righe", "", 0, 0.25!, 6.0!)
         Me.PageHeader1.Controls.AddRange(New DataDynamics.ActiveReports.ARControl() {Me.Intestazione_RagioneSociale, Me.Intestazione_Righe, LineaStampa("LineaIntestazione", 0.68!, 10.69!)})
 
-        Me.txtDescrizione1 = CampoStampa("txtDescrizione1", "Descrizione", 0, 0, 10.69!, "font-family: Courier New; font-size: 7pt")
+        Me.txtDescrizione1 = CampoStampa("txtDescrizione1", "Descrizione", 0, 0, 10.69!, "font-family: Courier New; font-size: 6.5pt")
         Me.txtDescrizione1.Height = 0.16!
         Me.txtGrassetto1 = CampoStampa("txtGrassetto1", "Grassetto", 0, 0, 0.1!)
         Me.txtGrassetto1.Visible = False
@@ -76,7 +76,7 @@ Public Class StampaGenericaO
     Private Sub Detail1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
         ' Grassetto is stored through ConvertiTrueFalse, so it reads back as True/-1/1 for bold lines.
         Dim Grassetto As Boolean = (txtGrassetto1.Text.ToLower() = "true" Or Val(txtGrassetto1.Text) <> 0)
-        txtDescrizione1.Style = "font-family: Courier New; font-size: 7pt; font-weight: " & If(Grassetto, "bold", "normal")
+        txtDescrizione1.Style = "font-family: Courier New; font-size: 6.5pt; font-weight: " & If(Grassetto, "bold", "normal")
     End Sub
 
     Private Sub StampaGenericaO_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd

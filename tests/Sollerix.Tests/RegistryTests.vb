@@ -664,14 +664,14 @@ Public Class RegistryTests
             F.Close()
             S.Close()
             Assert.Contains("Movimenti articolo: ART001 - Vite 4x20", Testo)
-            ' Each value stands under its caption, also where the 196-character lines wrap: the load's
-            ' lines have their separators where the captions' lines have them.
+            ' Each value stands under its caption, and the 196-character lines print whole: the load's
+            ' line has its separators where the captions' line has them, two lines below it.
             Dim Righe = Testo.Split(vbLf(0)).Where(Function(R) R.EndsWith(") Tj ET")).Select(Function(R) Text.RegularExpressions.Regex.Replace(R.Substring(R.IndexOf(" Td (") + 5), "\\[0-7]{3}", "?")).ToList()
             Dim Separatori = Function(R As String) String.Join(",", Enumerable.Range(0, R.Length).Where(Function(C) R(C) = "|"c))
             Dim Titoli = Righe.FindIndex(Function(R) R.StartsWith("Documento"))
             Dim Carico = Righe.FindIndex(Function(R) R.Contains("100,00"))
             Assert.Equal(Separatori(Righe(Titoli)), Separatori(Righe(Carico)))
-            Assert.Equal(Separatori(Righe(Titoli + 1)), Separatori(Righe(Carico + 1)))
+            Assert.Equal(Titoli + 2, Carico)
         End Using
         ConnessioneDB.Close()
     End Sub
