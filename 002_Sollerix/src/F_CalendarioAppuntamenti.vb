@@ -97,10 +97,8 @@ Public Class F_CalendarioAppuntamenti
         Else
             Sql &= " (Tipo = 'Appuntamento' or Tipo = '' or isnull(Tipo)) "
         End If
-        If Riferimento.Text <> "" Then
-            Sql &= " and Riferimento = ? "
-            Comando.Parameters.AddWithValue("?", Riferimento.Text)
-        End If
+        Sql &= " and Riferimento = ? "
+        Comando.Parameters.AddWithValue("?", Riferimento.Text)
         Sql &= " and Data >= ? and Data <= ? "
         Comando.Parameters.Add("?", OleDbType.Date).Value = CDate(Dal.Text)
         Comando.Parameters.Add("?", OleDbType.Date).Value = CDate(Al.Text)

@@ -117,6 +117,7 @@ Partial Public Class F_SchedaArticolo
 
         g_IndiceArticolo = CLng(Val(Indice.Text))
         F_DistintaBase.ShowDialog()
+        F_SchedaArticolo_Activated(Me, EventArgs.Empty) ' Mono raises no Activated when the dialog closes
     End Sub
 
     Private Sub ArticoloCompostoKit_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArticoloCompostoKit.CheckedChanged

@@ -682,7 +682,8 @@ Public Class RegistryTests
     ''' holds it whole); with
     ''' "Da Listino" prices a changed list price is read again; the bill prints to the preview;
     ''' closing with unsaved changes asks to save, and Yes stores the components and writes the
-    ''' total into the chosen price list. Deleting the whole bill empties its total.
+    ''' total into the chosen price list, which the card then shows and keeps when saved again.
+    ''' Deleting the whole bill empties its total.
     ''' </summary>
     <Fact>
     Public Sub R11_DistintaBase_ComponentiPrezziSalvaStampa()
@@ -695,6 +696,7 @@ Public Class RegistryTests
         Next
         Dim Moduli = Sollerix.My.MyProject.Forms
         Dim Totali As New List(Of String)
+        Dim Scheda As New List(Of String)
         Dim Testo As String = ""
         Dim TotaleNelRiquadro As Boolean
         Dim Distinta As New Timer With {.Interval = 300}
@@ -728,8 +730,14 @@ Public Class RegistryTests
             Distinta.Start()
             S.DistintaBase.PerformClick()
             Distinta.Stop()
+            ' The card shows the price the bill saved; saved again with a new description, it keeps that price (PrezzoVendita1 below).
+            Scheda.Add(S.PrezzoVendita1.Text)
+            S.Descrizione.Text = "Quadro elettrico 12 moduli"
+            S.SalvaArticolo.PerformClick()
+            Scheda.Add(CStr(Leggi("select Descrizione from TabellaArticoli where Codice = 'PROD'")))
             S.Close()
         End Using
+        Assert.Equal({"5,50", "Quadro elettrico 12 moduli"}, Scheda)
         Assert.Equal({"5,20 €", "5,50 €"}, Totali)
         Assert.True(TotaleNelRiquadro)
         Assert.Equal(2, CInt(Leggi("select count(*) from TabellaDistintaBase where CodiceArticoloComposto = 'PROD'")))

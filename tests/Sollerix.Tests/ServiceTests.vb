@@ -357,7 +357,7 @@ Public Class ServiceTests
     ''' V7: two appointments of today for one person, entered and saved in the calendar as the main
     ''' window opens it, are listed in time order; the day view, updated on another day and back,
     ''' is headed with the day shown; without a licence (limited mode) its Stampa is refused, and
-    ''' the print past that gate lists both.
+    ''' the print past that gate lists both. With no reference chosen, window and print agree.
     ''' </summary>
     <Fact>
     Public Sub CalendarioDueAppuntamentiStampati()
@@ -396,6 +396,13 @@ Public Class ServiceTests
         g_ReportStampa = "StampaCalendarioAppuntamenti"
         Anteprima.Show()
         Dim Testo As String = TestoAnteprima("Calendario")
+        ' With no reference chosen, the window lists what the print lists.
+        Calendario.Riferimento.Text = ""
+        Calendario.Aggiorna.PerformClick()
+        Sollerix.My.MyProject.Forms.F_AnteprimaDiStampa.Show()
+        Dim TestoSenzaRiferimento As String = TestoAnteprima("CalendarioSenzaRiferimento")
+        Assert.Equal({"Rossi Mario", "Bianchi Srl"}.Where(Function(Nome) TestoSenzaRiferimento.Contains(Nome)),
+                     Calendario.Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(Riga) CStr(Riga.Cells("RagioneSociale").Value)))
         Calendario.Close()
         ConnessioneDB.Close()
         Assert.Contains("Sopralluogo", Testo)
