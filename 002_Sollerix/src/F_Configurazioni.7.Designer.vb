@@ -735,6 +735,7 @@ Partial Class F_Configurazioni
         Me.Label83.TabIndex = 24
         Me.Label83.Text = "Codice ufficio"
         Me.CodiceUfficio.Location = New System.Drawing.Point(213, 332)
+        Me.CodiceUfficio.MaxLength = 7
         Me.CodiceUfficio.Name = "CodiceUfficio"
         Me.CodiceUfficio.Size = New System.Drawing.Size(309, 23)
         Me.CodiceUfficio.TabIndex = 25

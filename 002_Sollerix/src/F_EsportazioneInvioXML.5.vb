@@ -497,7 +497,7 @@ Partial Public Class F_EsportazioneInvioXML
     ''' <summary>
     ''' Fills GrigliaAltriDati with the other management data of the lines
     ''' (TabellaAltriDatiRigheDocumento), with the columns of F_Documenti: 6 NumeroRiga,
-    ''' 8 TipoDato, 9 RiferimentoTesto, 10 RiferimentoNumero, 11 RiferimentoData.
+    ''' 8 TipoDato, 9 RiferimentoTesto, 10 RiferimentoNumero, 11 RiferimentoData; the others stay hidden.
     ''' </summary>
     Public Sub AggiornaGrigliaAltriDati(ByVal IndiceDocumentoTMP As Long)
         Dim Comando As New OleDbCommand
@@ -511,6 +511,7 @@ Partial Public Class F_EsportazioneInvioXML
         GrigliaAltriDati.AllowUserToAddRows = False
         For c = 0 To Campi.Length - 1
             GrigliaAltriDati.Columns(c).HeaderText = {"Indice", "Indice doc.", "Codice doc.", "Numero doc.", "Serie doc.", "Data doc.", "Numero riga", "Ordinamento", "Tipo Dato", "Rif. Testo", "Rif. Numero", "Rif. Data"}(c)
+            GrigliaAltriDati.Columns(c).Visible = c = 6 Or c > 7
         Next
 
         Comando.CommandText = "Select * FROM TabellaAltriDatiRigheDocumento where IndiceAssociatoDocumento = ? ORDER BY NumeroRiga, Ordinamento "

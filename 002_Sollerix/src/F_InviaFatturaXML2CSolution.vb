@@ -187,7 +187,7 @@ Public Class F_InviaFatturaXML2CSolution
             Tabella.Columns.Add("Id")
             Tabella.Columns.Add("Identificativo SdI")
             Tabella.Columns.Add("Nome file")
-            Tabella.Columns.Add("Data invio")
+            Tabella.Columns.Add("Data invio", GetType(Date))
             Tabella.Columns.Add("Stato")
             Tabella.Columns.Add("Messaggio")
             If Risposta.ElectronicInvoices IsNot Nothing Then

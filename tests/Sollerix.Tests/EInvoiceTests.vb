@@ -431,16 +431,24 @@ Public Class EInvoiceTests
 
     ''' <summary>
     ''' The hub stand-in started on a data folder inside Cartella, with the company's e-invoice
-    ''' account as the login stores it and FE_HUB_URL pointing the program's clients at it.
+    ''' account as the login stores it and FE_HUB_URL pointing the program's clients at it. The
+    ''' company's SdI code is typed in Opzioni, Configurazioni and saved by its button, with no message.
     ''' </summary>
     Private Shared Function HubConAccount(Cartella As String, ByRef DatiHub As String) As Process
+        Using Risposte As New RispostaAutomatica()
+            Dim Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+            Configurazioni.Show()
+            Configurazioni.CodiceUfficio.Text = "KRRH6B9"
+            Configurazioni.SalvaConfigurazione.PerformClick()
+            Configurazioni.Close()
+            Assert.Empty(Risposte.Testi)
+        End Using
         Dim Indirizzo As String = ""
         DatiHub = Path.Combine(Cartella, "Hub")
         Dim Hub As Process = AvviaStandIn("Hub", DatiHub, Indirizzo)
         Environment.SetEnvironmentVariable("FE_HUB_URL", Indirizzo)
         g_CodiceCliente2CSolution = "C000123"
         g_PasswordCifrata2CSolution = "Pw0rdCifrata"
-        g_IdentificativoAziendaleFatturaElettronica = "KRRH6B9"
         g_PercorsoCartella2CSolFileDaInviareTemp = Path.Combine(Cartella, "DaInviare") & "\"
         Directory.CreateDirectory(g_PercorsoCartella2CSolFileDaInviareTemp)
         Return Hub
