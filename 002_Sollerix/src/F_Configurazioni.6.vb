@@ -305,7 +305,6 @@ Partial Public Class F_Configurazioni
 
         ScriviVarInteger("F_Configurazioni_AbilitaGestioneImpegnato", AbilitaGestioneImpegnato.Checked.GetHashCode())
         g_GestioneImpegnato = AbilitaGestioneImpegnato.Checked
-        g_IdentificativoAziendaleFatturaElettronica = UCase(Trim(CodiceUfficio.Text))
 
         RegistrazioneCompletata = True
         Modificato = False

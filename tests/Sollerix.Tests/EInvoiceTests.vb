@@ -82,6 +82,7 @@ Public Class EInvoiceTests
         Testata("TotaleImponibile") = 350.0
         Testata("TotaleIva") = 77.0
         Testata("TotaleDocumento") = 427.0
+        Testata("TotaleDaVisualizzareInCercaDocumenti") = 427.0
         Testata("NettoDaPagare") = 427.0
         InserisciRiga("TabellaDocumenti", Testata)
         Dim Indice As Long = CLng(Scalare("SELECT max(Indice) FROM TabellaDocumenti"))
@@ -432,7 +433,8 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' The hub stand-in started on a data folder inside Cartella, with the company's e-invoice
     ''' account as the login stores it and FE_HUB_URL pointing the program's clients at it. The
-    ''' company's SdI code is typed in Opzioni, Configurazioni and saved by its button, with no message.
+    ''' company's SdI code is typed in Opzioni, Configurazioni and saved by its button, with no
+    ''' message; logging in again reads it.
     ''' </summary>
     Private Shared Function HubConAccount(Cartella As String, ByRef DatiHub As String) As Process
         Using Risposte As New RispostaAutomatica()
@@ -443,6 +445,7 @@ Public Class EInvoiceTests
             Configurazioni.Close()
             Assert.Empty(Risposte.Testi)
         End Using
+        Archivio.Accedi() ' the login reads the saved code
         Dim Indirizzo As String = ""
         DatiHub = Path.Combine(Cartella, "Hub")
         Dim Hub As Process = AvviaStandIn("Hub", DatiHub, Indirizzo)

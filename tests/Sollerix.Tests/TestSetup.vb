@@ -92,16 +92,22 @@ Public Module Archivio
         ConnessioneDB.ConnectionString = g_StringaConnessioneDB
         ConnessioneDB.Open()
         If PrimaDellAccesso IsNot Nothing Then PrimaDellAccesso()
+        Accedi()
+        Return Cartella
+    End Function
 
-        ' Accedi hands over to F_SelezioneUtente (no password, one user), whose Accedi opens the main window.
+    ''' <summary>
+    ''' Accedi hands over to F_SelezioneUtente (no password, one user), whose Accedi reads the
+    ''' archive's settings and opens the main window.
+    ''' </summary>
+    Public Sub Accedi()
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             Sollerix.My.MyProject.Forms.F_SelezioneUtente.Show()
             Sollerix.My.MyProject.Forms.F_SelezioneUtente.CommandAccedi_Click("", EventArgs.Empty)
             Assert.Empty(Risposte.Testi)
         End Using
         ChiudiFinestraPrincipale()
-        Return Cartella
-    End Function
+    End Sub
 
     ''' <summary>
     ''' The main window closed as ending the session closes it, before its news timer first ticks:
