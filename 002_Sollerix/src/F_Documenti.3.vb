@@ -308,7 +308,7 @@ Partial Public Class F_Documenti
         CodiceMagazzino.Text = g_CodiceMagazzino
 
         NonFareSelectIndexChangedComboPrezziIvaInclusa = True
-        ComboPrezziIvaInclusa.Text = "Imponibile €"
+        ComboPrezziIvaInclusa.Text = If(IvaInclusa.Checked, "Iva Inclusa €", "Imponibile €")
         NonFareSelectIndexChangedComboPrezziIvaInclusa = False
 
         If g_IndiceDocumento <> 0 Then

@@ -20,7 +20,9 @@ Partial Class F_TabellaDocumenti
         Campo("ModelloDocumento", Me.ModelloDocumento, "Modello")
         Me.ReportStampa = New System.Windows.Forms.TextBox()
         Campo("ReportStampa", Me.ReportStampa, "Report di stampa")
-        Me.FormatoStampa = New System.Windows.Forms.TextBox()
+        Me.FormatoStampa = New System.Windows.Forms.ComboBox()
+        Me.FormatoStampa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FormatoStampa.Items.AddRange(New Object() {"", "A4 - Completo", "A5 - Semplificato doppio", "A5 - Semplificato"})
         Campo("FormatoStampa", Me.FormatoStampa, "Formato di stampa")
         Me.RegistroIva = New System.Windows.Forms.ComboBox()
         Me.RegistroIva.Items.AddRange(New Object() {"", "Vendite", "Acquisti", "Corrispettivi"})
@@ -45,7 +47,7 @@ Partial Class F_TabellaDocumenti
     Friend WithEvents Gruppo As System.Windows.Forms.TextBox
     Friend WithEvents ModelloDocumento As System.Windows.Forms.TextBox
     Friend WithEvents ReportStampa As System.Windows.Forms.TextBox
-    Friend WithEvents FormatoStampa As System.Windows.Forms.TextBox
+    Friend WithEvents FormatoStampa As System.Windows.Forms.ComboBox
     Friend WithEvents RegistroIva As System.Windows.Forms.ComboBox
     Friend WithEvents TipoDocumentoFatturaElettronica As System.Windows.Forms.TextBox
     Friend WithEvents SezionaleProgressivoFE As System.Windows.Forms.TextBox

@@ -15,7 +15,8 @@ Public Class AdminTests
     ''' S13: Opzioni, Tabelle, Aliquote Iva. A new rate is added as the default one, its value is
     ''' changed, then it is deleted; the other rates stop being the default. Then Magazzini gets a
     ''' second warehouse, which the delete picture of its row deletes; a new document type is offered
-    ''' in the main window's "new document" menu.
+    ''' in the main window's "new document" menu, where it opens in the editor and a document of it
+    ''' is saved.
     ''' </summary>
     <Fact>
     Public Sub TabellaIvaAggiungeModificaCancella()
@@ -72,19 +73,30 @@ Public Class AdminTests
         Magazzini.Close()
 
         ' A new customer document type saved in Tabelle, Documenti is in the main window's "new
-        ' document" menu once the table closes.
+        ' document" menu once the table closes; chosen there, it opens in the editor, and a
+        ' document of it is saved.
         Dim Principale = Sollerix.My.MyProject.Forms.F_PrimoAvvio
         Principale.Show()
         Principale.TimerNews.Stop()
         Principale.TimerFormBenvenuto.Stop()
         Principale.DocumentiToolStripMenuItem.PerformClick()
         Dim Tipi = Sollerix.My.MyProject.Forms.F_TabellaDocumenti
-        Tipi.Codice.Text = "FX"
+        Tipi.Codice.Text = "XA"
         Tipi.Documento.Text = "Fattura export"
         CType(Tipi.Controls.Find("DocumentoACliente", True)(0), CheckBox).Checked = True
         Tipi.Inserisci.PerformClick()
         Tipi.Close()
-        Assert.Contains("FX", Principale.NuovoDocumento.DropDownItems.Cast(Of ToolStripItem)().Select(Function(Voce) Voce.Name))
+        Assert.Contains("XA", Principale.NuovoDocumento.DropDownItems.Cast(Of ToolStripItem)().Select(Function(Voce) Voce.Name))
+        ' An item to sell on it: 2 x 100 at 22%.
+        Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, ArticoloAttivo, Tipologia) VALUES ('ART22', 'Trapano', 'Trapano', 'pz', '22', 100, 1, 'Articolo')")
+        Leggi("INSERT INTO TabellaMagazziniAssociataArticoli (CodiceArticoloAssociato, CodiceMagazzino, Attivo) VALUES ('ART22', ?, 1)", g_CodiceMagazzino)
+        Principale.NuovoDocumento.DropDownItems("XA").PerformClick()
+        Dim Editor = Sollerix.My.MyProject.Forms.F_Documenti
+        Assert.Equal("XA", Editor.CodiceDocumento.Text)
+        DocumentsTests.ScriviRiga(Editor, "ART22", 2)
+        DocumentsTests.SalvaConCliente(Editor)
+        Assert.Equal(244.0, CDbl(Leggi("Select TotaleDocumento From TabellaDocumenti Where CodiceDocumento = ?", "XA")), 2)
+        Editor.Close()
         g_PuoiChiudereFormPrimoAvvio = True
         Principale.Close()
         g_PuoiChiudereFormPrimoAvvio = False

@@ -90,7 +90,7 @@ Public Class DocumentsTests
     ''' A customer typed in the header (a new one, Rossi Mario Srl unless another is given), then
     ''' Salva: the index of the saved document.
     ''' </summary>
-    Private Shared Function SalvaConCliente(F As F_Documenti, Optional Codice As String = "C00001", Optional Nome As String = "Rossi Mario Srl") As Integer
+    Friend Shared Function SalvaConCliente(F As F_Documenti, Optional Codice As String = "C00001", Optional Nome As String = "Rossi Mario Srl") As Integer
         F.RagioneSociale.Text = Nome
         F.Indirizzo.Text = "Via Roma 1"
         F.Cap.Text = "00100"
@@ -162,6 +162,18 @@ Public Class DocumentsTests
         Assert.Equal("ART22", Leggi("Select Codice FROM TabellaRighe WHERE IndiceDocumento = ?", Indice))
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
         Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+
+        ' "Iva Inclusa €" chosen in the invoice, then a new invoice opened: the box shows the mode
+        ' that the restored tick holds.
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            F.ComboPrezziIvaInclusa.SelectedIndex = F.ComboPrezziIvaInclusa.Items.IndexOf("Iva Inclusa €")
+        End Using
+        F.Close()
+        g_CodiceDocumentoSelezionatoInGrigliaAvvio = CodiceFattura()
+        F = Sollerix.My.MyProject.Forms.F_Documenti
+        F.Show()
+        Assert.True(F.IvaInclusa.Checked)
+        Assert.Equal("Iva Inclusa €", F.ComboPrezziIvaInclusa.Text)
         F.Close()
     End Sub
 
@@ -291,12 +303,13 @@ Public Class DocumentsTests
         ' Its due date (today, the whole total) under the payment data.
         Assert.Contains("Scadenze: " & FormatDateTime(Now.Date, DateFormat.ShortDate) & " 310,00", Testo)
 
-        ' The invoice's type set to "A5 - Semplificato" in the document types, the invoice printed
-        ' again: the caption Sconto starts past Prezzo (6 letters of 8 pt bold, 25.8 pt wide).
+        ' The invoice's type set to "A5 - Semplificato", chosen from the list of the document types,
+        ' the invoice printed again: the caption Sconto starts past Prezzo (6 letters of 8 pt bold,
+        ' 25.8 pt wide).
         Dim Tipi = Sollerix.My.MyProject.Forms.F_TabellaDocumenti
         Tipi.Show()
         Tipi.Griglia.CurrentCell = Tipi.Griglia.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells("Codice").FormattedValue) = CodiceFattura()).Cells("Codice")
-        Tipi.FormatoStampa.Text = "A5 - Semplificato"
+        Tipi.FormatoStampa.SelectedIndex = Tipi.FormatoStampa.Items.IndexOf("A5 - Semplificato")
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
             Tipi.Inserisci.PerformClick()
         End Using
