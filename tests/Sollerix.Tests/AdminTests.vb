@@ -87,9 +87,8 @@ Public Class AdminTests
         Tipi.Inserisci.PerformClick()
         Tipi.Close()
         Assert.Contains("XA", Principale.NuovoDocumento.DropDownItems.Cast(Of ToolStripItem)().Select(Function(Voce) Voce.Name))
-        ' An item to sell on it: 2 x 100 at 22%.
-        Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, ArticoloAttivo, Tipologia) VALUES ('ART22', 'Trapano', 'Trapano', 'pz', '22', 100, 1, 'Articolo')")
-        Leggi("INSERT INTO TabellaMagazziniAssociataArticoli (CodiceArticoloAssociato, CodiceMagazzino, Attivo) VALUES ('ART22', ?, 1)", g_CodiceMagazzino)
+        ' Items to sell on it: 2 x ART22 (100 at 22%).
+        DocumentsTests.ArticoliInMagazzino()
         Principale.NuovoDocumento.DropDownItems("XA").PerformClick()
         Dim Editor = Sollerix.My.MyProject.Forms.F_Documenti
         Assert.Equal("XA", Editor.CodiceDocumento.Text)

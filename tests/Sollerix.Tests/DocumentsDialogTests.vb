@@ -7,12 +7,7 @@ Public Class DocumentsDialogTests
     ''' <summary>A new archive with two items (22% and 10% VAT) stocked 50 each in the warehouse in use.</summary>
     Private Shared Sub NuovoArchivio(Optional PrimaDellAccesso As Action = Nothing)
         Archivio.Nuovo(PrimaDellAccesso)
-        For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0}, New Object() {"ART10", "Libro tecnico", "10", 20.0}}
-            Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta) VALUES (?, ?, ?, 'pz', ?, ?, ?, 1, 'Articolo', 50)",
-                  Articolo(0), Articolo(1), Articolo(1), Articolo(2), Articolo(3), CDbl(Articolo(3)) / 2)
-            Leggi("INSERT INTO TabellaMagazziniAssociataArticoli (CodiceArticoloAssociato, CodiceMagazzino, Qta, Attivo) VALUES (?, ?, 50, 1)", Articolo(0), g_CodiceMagazzino)
-            Leggi("INSERT INTO TabellaMovimentiArticoli (Codice, CodiceMagazzino, Carica) VALUES (?, ?, 50)", Articolo(0), g_CodiceMagazzino)
-        Next
+        DocumentsTests.ArticoliInMagazzino()
     End Sub
 
     ''' <summary>Calls a handler of a form, as its event would.</summary>

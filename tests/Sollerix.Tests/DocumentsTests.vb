@@ -9,7 +9,11 @@ Public Class DocumentsTests
     Private Shared Sub NuovoArchivio()
         Archivio.Nuovo()
         g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = True
+        ArticoliInMagazzino()
+    End Sub
 
+    ''' <summary>Two items with different VAT rates (22% and 10%), stocked 50 each in the warehouse in use.</summary>
+    Friend Shared Sub ArticoliInMagazzino()
         For Each Articolo In {New Object() {"ART22", "Trapano a percussione", "22", 100.0},
                               New Object() {"ART10", "Libro tecnico", "10", 20.0}}
             Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, PrezzoVendita1, PrezzoAcquisto, ArticoloAttivo, Tipologia, Qta) VALUES (?, ?, ?, 'pz', ?, ?, ?, 1, 'Articolo', 50)",
