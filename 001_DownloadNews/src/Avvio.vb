@@ -167,6 +167,12 @@ Public Class Avvio
             ScriviSuIni(g_CartellaCondivisa & "\DatiSoftware.ini", "Dati", "DataCerta", Trim(strData))
         End If
 
+        ' A browser with no document (none under Mono, which has no engine) has nothing to wait for.
+        Do While (WebBrowserIDU.Document IsNot Nothing And WebBrowserIDU.IsBusy) Or (WebBrowserInstall.Document IsNot Nothing And WebBrowserInstall.IsBusy)
+            My.Application.DoEvents()
+            Call Thread.Sleep(100)
+        Loop
+
         End
 
         On Error GoTo 0
