@@ -111,7 +111,7 @@ Public Class DataGridViewEnterChangeCellAndNotRow
                 MoveToNextCell("Sinistra")
                 Return True
             Case Else
-                Return MyBase.ProcessDialogKey(e.KeyData)
+                Return MyBase.ProcessDataGridViewKey(e)
         End Select
 
     End Function
@@ -122,6 +122,8 @@ Public Class DataGridViewEnterChangeCellAndNotRow
     ''' then Down pair wraps to the first cell of the next row.
     ''' </summary>
     Private Sub MoveToNextCell(ByVal Dove As String)
+
+        If CurrentCell Is Nothing Then Exit Sub
 
         Dim NumeroColonnaTMP As Integer = CurrentCell.ColumnIndex
         Dim NumeroRigaTMP As Integer = CurrentCell.RowIndex
