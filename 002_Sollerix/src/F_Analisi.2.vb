@@ -120,7 +120,7 @@ Partial Public Class F_Analisi
         Cmd.Connection = ConnessioneDB
 
         Reader = Cmd.ExecuteReader
-        If Reader.HasRows Then
+        If Reader IsNot Nothing AndAlso Reader.HasRows Then
             Do While Reader.Read()
                 IndiceAnagrafica.Items.Add(Reader("Indice"))
                 RagioneSociale.Items.Add(Reader("RagioneSociale"))
