@@ -160,10 +160,9 @@ Partial Public Class F_Analisi
                 Query = Query & " and TabellaAnagrafiche.Campo9 = '" & ConvertiInStringa(Campo9Anagrafiche.Text) & "' "
             End If
 
-            ' The row's year is added only when Anno holds a positive number. Otherwise the query
-            ' returns one row per year in ascending order, and the read loop leaves the cell with
-            ' the value of the last row read.
-            If Val(Anno.Text) > 0 Then
+            ' The row's year is added whenever the row label holds a positive year, so each row
+            ' gets the total of its own year.
+            If Anno2 > 0 Then
                 Query = Query & " and Year(DataDocumento) = " & Anno2 & " "
             End If
 
@@ -237,7 +236,7 @@ Partial Public Class F_Analisi
                 Query = Query & " and TabellaAnagrafiche.Campo9 = '" & ConvertiInStringa(Campo9Anagrafiche.Text) & "' "
             End If
 
-            If Val(Anno.Text) > 0 Then
+            If Anno2 > 0 Then
                 ' Third-party documents are assigned to a year by DataRiferimento, not
                 ' DataDocumento. Their total for a row can include documents dated in another
                 ' year, and years that only they cover get no row of their own.
