@@ -12,7 +12,7 @@ Partial Public Class F_Analisi
     ''' </summary>
     Public Sub CaricaGrigliaAnniMesiTMP()
 
-        On Error Resume Next
+        On Error GoTo ErroreCaricamento
 
         Dim Ctrl As Integer
         Dim Ciclo As Integer
@@ -135,7 +135,7 @@ Partial Public Class F_Analisi
                                 GrigliaAnniMesi.Rows(Ciclo1).Cells(3).Value = FormatNumber(ConvertiInNumeroPerDB("0"), g_DecimaliValuta) & " €"
                             End If
                         Next
-                        On Error GoTo 0
+                        On Error GoTo ErroreCaricamento
                     End While
                 End If
                 Reader1.Close()
@@ -214,7 +214,7 @@ Partial Public Class F_Analisi
                             End If
                         Next
 
-                        On Error GoTo 0
+                        On Error GoTo ErroreCaricamento
                     End While
                 End If
                 Reader2.Close()
@@ -228,6 +228,12 @@ Partial Public Class F_Analisi
             End If
         Next
         On Error GoTo 0
+        Exit Sub
+
+ErroreCaricamento:
+        If Reader1 IsNot Nothing AndAlso Not Reader1.IsClosed Then Reader1.Close()
+        If Reader2 IsNot Nothing AndAlso Not Reader2.IsClosed Then Reader2.Close()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     ''' <summary>
