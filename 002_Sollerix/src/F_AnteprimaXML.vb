@@ -38,7 +38,13 @@ Public Class F_AnteprimaXML
         Dim xmlDOC As New XmlDocument
         ' With no resolver, external DTDs and entities named in the invoice are not fetched.
         xmlDOC.XmlResolver = Nothing
-        xmlDOC.Load(FileDaVisualizzare.Text)
+        Try
+            xmlDOC.Load(FileDaVisualizzare.Text)
+        Catch ex As XmlException
+            MsgBox("Errore di visualizzazione!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
+            Me.Close()
+            Exit Sub
+        End Try
 
         Dim X As XPathNavigator = xmlDOC.CreateNavigator()
 
