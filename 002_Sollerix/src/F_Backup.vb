@@ -14,6 +14,7 @@ Public Class F_Backup
     ''' </summary>
     Dim ConnessioneDBLocale As New OleDb.OleDbConnection
     Dim ConnessioneDBinCloud As New OleDb.OleDbConnection
+    Dim BackupInCloudEseguito As Boolean
 
     Private Sub F_Backup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If g_IconaFormImposta = True Then
@@ -84,7 +85,7 @@ Public Class F_Backup
         If g_ArchivioinCloud = False Then
             If MsgBox("Eseguire una copia dell'archivio in uso nella cartella selezionata?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-            If System.IO.Directory.Exists(FolderBrowserDialog1.SelectedPath & "\" & g_DBNome) = True Then
+            If System.IO.Directory.Exists(FolderBrowserDialog1.SelectedPath & "\" & If(Trim(NomeBackup.Text) <> "", Trim(NomeBackup.Text), g_DBNome)) = True Then
                 If MsgBox("Attenzione un file con lo stesso nome esiste già nel percorso selezionato, continuando verrà sovrascritto." & Chr(13) & "Continuare?" _
                           , MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
@@ -106,6 +107,10 @@ Public Class F_Backup
                 End If
                 ImpostaIconaDatabase(FolderBrowserDialog1.SelectedPath, g_DBNome)
             End If
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             MsgBox("Backup eseguito correttamente!", MsgBoxStyle.Information)
         End If
 
@@ -119,8 +124,10 @@ Public Class F_Backup
             End If
 
             Me.Cursor = Cursors.WaitCursor
+            BackupInCloudEseguito = False
             BackupDBinCloud()
             Me.Cursor = Cursors.Default
+            If BackupInCloudEseguito = False Then Exit Sub
         End If
 
         If g_DisabilitaLogOperazioni = False Then
@@ -154,6 +161,7 @@ Public Class F_Backup
 
         ' The form stays disabled while DoEvents repaints progress, so the user cannot start a
         ' second backup during the copy.
+        On Error GoTo ErroreBackup
         Me.Enabled = False
 
         g_AggiornamentoCreazioneDBLocaledaDBinCloud = True
@@ -256,9 +264,19 @@ Public Class F_Backup
         ProgressBar2.Value = 0
         ProgressBar2.Maximum = Val(RecordTotaliDaEsportare.Text)
 
+        BackupInCloudEseguito = True
         MsgBox("Backup eseguito correttamente!", MsgBoxStyle.Information)
 
         Me.Close()
+        Exit Sub
+
+ErroreBackup:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        TipoDB = "SQL"
+        g_AggiornamentoCreazioneDBLocaledaDBinCloud = False
+        ConnessioneDBLocale.Close()
+        ConnessioneDBinCloud.Close()
+        Me.Enabled = True
     End Sub
 
     ''' <summary>
@@ -369,7 +387,7 @@ Public Class F_Backup
                                     g_Comando = g_Comando & "'" & ConvertiInStringa(Rd1(Rd1.GetName(c))) & "', "
                                 Case Is = "DateTime"
                                     g_Comando = g_Comando & "'" & Rd1(Rd1.GetName(c)) & "', "
-                                Case Is = "Double"
+                                Case Is = "Double", "Decimal"
                                     g_Comando = g_Comando & Str(Rd1(Rd1.GetName(c))) & ", "
                                 Case Else
                                     g_Comando = g_Comando & Rd1(Rd1.GetName(c)) & ", "
@@ -384,7 +402,7 @@ Public Class F_Backup
                                     g_Comando = g_Comando & "'" & ConvertiInStringa(Rd1(Rd1.GetName(c))) & "' ) "
                                 Case Is = "DateTime"
                                     g_Comando = g_Comando & "'" & Rd1(Rd1.GetName(c)) & "' ) "
-                                Case Is = "Double"
+                                Case Is = "Double", "Decimal"
                                     g_Comando = g_Comando & Str(Rd1(Rd1.GetName(c))) & " )"
                                 Case Else
                                     g_Comando = g_Comando & Rd1(Rd1.GetName(c)) & " ) "
