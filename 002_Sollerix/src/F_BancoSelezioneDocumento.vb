@@ -27,6 +27,7 @@ Public Class F_BancoSelezioneDocumento
         Pcmd.CommandText = DichiarazioniGenerali.g_Comando
         Pcmd.Connection = DichiarazioniGenerali.ConnessioneDB
         Preader = Pcmd.ExecuteReader
+        If Preader Is Nothing Then Exit Sub
         If Preader.HasRows Then
             ' Both lists are filled in the same loop, so index N in Doc matches index N in
             ' CodiceDocumento; the two selection handlers rely on this.
