@@ -48,9 +48,9 @@ Public Class F_Banco_Configurazioni
     ''' Cliente_SelectedIndexChanged depends on this, so any new list must be filled the same way.
     ''' </summary>
     Sub CaricaClienti()
-        ' Errors are not raised to the caller. A failing statement is skipped and the lists keep
+        ' Errors are not raised to the caller. A failure is shown to the user and the lists keep
         ' whatever was added before it.
-        On Error Resume Next
+        On Error GoTo ErroreCaricaClienti
         Dim CmdDb As New OleDbCommand
         Cliente.Text = ""
         ' This also drops the price list labels set in the designer, so the hidden boxes hold
@@ -119,6 +119,10 @@ Public Class F_Banco_Configurazioni
         End If
         RsTemp.Close()
         On Error GoTo 0
+        Exit Sub
+ErroreCaricaClienti:
+        MsgBox(Err.Description)
+        If RsTemp IsNot Nothing Then RsTemp.Close()
     End Sub
     ''' <summary>
     ''' "Carica" loads the choice into the radio buttons; any other value saves it. The labels must
