@@ -56,8 +56,8 @@ Public Class F_CercaAnagrafica
     End Sub
 
     ''' <summary>
-    ''' Reads from ConnessioneDB and inserts row by row on the local connection. The same command
-    ''' object is switched between the two connections.
+    ''' Reads from ConnessioneDB and inserts row by row on the local connection, with a separate
+    ''' command object for each insert.
     ''' </summary>
     Sub CaricaAnagraficheInDBLocaleDaCloud()
 
@@ -70,24 +70,29 @@ Public Class F_CercaAnagrafica
         Comando.Connection = ConnessioneDB
         Lettore = Comando.ExecuteReader
 
-        If Lettore.HasRows Then
-            Do While Lettore.Read
-                g_Comando = "INSERT INTO TabellaRicercaAnagrafiche (Indice, Codice, RagioneSociale, PartitaIva, Attiva)"
-                g_Comando += "VALUES (?, ?, ?, ?, ?)"
+        Try
+            If Lettore.HasRows Then
+                Do While Lettore.Read
+                    g_Comando = "INSERT INTO TabellaRicercaAnagrafiche (Indice, Codice, RagioneSociale, PartitaIva, Attiva)"
+                    g_Comando += "VALUES (?, ?, ?, ?, ?)"
 
-                Comando.CommandText = g_Comando
-                Comando.Connection = ConnessioneDBLSollerix
-                Comando.Parameters.Clear()
-                Comando.Parameters.AddWithValue("@Indice", Lettore("Indice"))
-                Comando.Parameters.AddWithValue("@Codice", CStr(Lettore("Codice")))
-                Comando.Parameters.AddWithValue("@RagioneSociale", CStr(Lettore("RagioneSociale")))
-                Comando.Parameters.AddWithValue("@PartitaIva", CStr(Lettore("PartitaIva")))
-                Comando.Parameters.AddWithValue("@Attiva", Lettore("Attiva"))
-                Comando.ExecuteNonQuery()
-                Comando.Dispose()
-            Loop
-        End If
-        Lettore.Close()
+                    Dim ComandoInserimento As New OleDbCommand
+                    ComandoInserimento.CommandText = g_Comando
+                    ComandoInserimento.Connection = ConnessioneDBLSollerix
+                    ComandoInserimento.Parameters.Clear()
+                    ComandoInserimento.Parameters.AddWithValue("@Indice", Lettore("Indice"))
+                    ComandoInserimento.Parameters.AddWithValue("@Codice", CStr(Lettore("Codice")))
+                    ComandoInserimento.Parameters.AddWithValue("@RagioneSociale", CStr(Lettore("RagioneSociale")))
+                    ComandoInserimento.Parameters.AddWithValue("@PartitaIva", CStr(Lettore("PartitaIva")))
+                    ComandoInserimento.Parameters.AddWithValue("@Attiva", Lettore("Attiva"))
+                    ComandoInserimento.ExecuteNonQuery()
+                    ComandoInserimento.Dispose()
+                Loop
+            End If
+        Finally
+            Lettore.Close()
+            Comando.Dispose()
+        End Try
 
     End Sub
 
@@ -109,8 +114,11 @@ Public Class F_CercaAnagrafica
         Dim oCmd As New OleDbCommand(sABC, oConn)
 
         oConn.Open()
-        oCmd.ExecuteNonQuery()
-        oConn.Close()
+        Try
+            oCmd.ExecuteNonQuery()
+        Finally
+            oConn.Close()
+        End Try
 
     End Sub
 
@@ -201,6 +209,7 @@ Public Class F_CercaAnagrafica
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
         End Try
 
