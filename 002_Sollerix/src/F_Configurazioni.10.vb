@@ -140,9 +140,11 @@ Partial Public Class F_Configurazioni
             ' Images larger than 4000 x 3000 pixels are rejected before the file size is checked.
             ' Nothing is changed on the form when either limit fails.
             If Immagine.Width > 4000 Or Immagine.Height > 3000 Then
+                Immagine.Dispose()
                 MsgBox("Risoluzione immagine troppo grande!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            Immagine.Dispose()
             Dim InfoImmagine As New FileInfo(OpenFileDialog1.FileName)
             ' ^ binds before /, so the divisor is 1048576. For example, a 6,291,456-byte file
             ' gives 6.0 and is rejected, while 5,242,880 bytes gives exactly 5 and passes.
@@ -191,17 +193,16 @@ Partial Public Class F_Configurazioni
         End If
 
         If PercorsoImmagineFinePagina.Text = "" Then Exit Sub
+        ' File.Copy overwrites any temporary file already there. The bytes are
+        ' copied unchanged whatever the real image format is.
+        File.Copy(PercorsoImmagineFinePagina.Text, g_CartellaCondivisa & "\immagineTMP2.bmp", True) 'scrive su disco il file 
+        Dim FS As New System.IO.FileStream(g_CartellaCondivisa & "\immagineTMP2.bmp", IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
+        Dim Byteimmagine(CInt(FS.Length) - 1) As Byte
+        FS.Read(Byteimmagine, 0, System.Convert.ToInt32(FS.Length))
+        FS.Close()
         ' Existing rows are removed before the insert so the table holds a single image. The
         ' loader reads only the first row it gets back.
         CancellaImmagineDBFinePaginaDocumenti()
-        ' File.Copy without the overwrite flag throws if the temporary file already exists. The
-        ' delete at the end of this method is what lets the next save copy again. The bytes are
-        ' copied unchanged whatever the real image format is.
-        File.Copy(PercorsoImmagineFinePagina.Text, g_CartellaCondivisa & "\immagineTMP2.bmp") 'scrive su disco il file 
-        Dim FS As New System.IO.FileStream(g_CartellaCondivisa & "\immagineTMP2.bmp", IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-        Dim Byteimmagine(CInt(FS.Length)) As Byte
-        FS.Read(Byteimmagine, 0, System.Convert.ToInt32(FS.Length))
-        FS.Close()
         Dim Sql As String = "SELECT * FROM TabellaImmagineFinePaginaDocumenti"
         Dim Connessione As OleDbConnection = New OleDbConnection(g_StringaConnessioneDB)
         Try
@@ -307,9 +308,11 @@ Partial Public Class F_Configurazioni
             Dim Immagine As Image = Bitmap.FromFile(OpenFileDialog1.FileName)
 
             If Immagine.Width > 4000 Or Immagine.Height > 3000 Then
+                Immagine.Dispose()
                 MsgBox("Risoluzione immagine troppo grande!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            Immagine.Dispose()
             Dim InfoImmagine As New FileInfo(OpenFileDialog1.FileName)
             Dim DimensioneMB As Double = InfoImmagine.Length / 1024 ^ 2
             If DimensioneMB > 5 Then
@@ -350,14 +353,14 @@ Partial Public Class F_Configurazioni
 
         If PercorsoImmagineFinePaginaA5.Text = "" Then Exit Sub
 
-        CancellaImmagineDBFinePaginaDocumentiA5()
-
-        File.Copy(PercorsoImmagineFinePaginaA5.Text, g_CartellaCondivisa & "\immagineTMP3.bmp") 'scrive su disco il file 
+        File.Copy(PercorsoImmagineFinePaginaA5.Text, g_CartellaCondivisa & "\immagineTMP3.bmp", True) 'scrive su disco il file 
         Dim FS As New System.IO.FileStream(g_CartellaCondivisa & "\immagineTMP3.bmp", IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-        Dim Byteimmagine(CInt(FS.Length)) As Byte
+        Dim Byteimmagine(CInt(FS.Length) - 1) As Byte
 
         FS.Read(Byteimmagine, 0, System.Convert.ToInt32(FS.Length))
         FS.Close()
+
+        CancellaImmagineDBFinePaginaDocumentiA5()
 
         Dim Sql As String = "SELECT * FROM TabellaImmagineFinePaginaDocumentiA5"
         Dim Connessione As OleDbConnection = New OleDbConnection(g_StringaConnessioneDB)
