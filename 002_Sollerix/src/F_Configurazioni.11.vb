@@ -447,6 +447,8 @@ Partial Public Class F_Configurazioni
         Catch ex As Exception
 
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
 
         Finally
 
