@@ -568,8 +568,10 @@ Errore:
         ComandoLocaleDB.CommandText = Comando
         ComandoLocaleDB.Connection = ConnessioneDB
 
+        Dim ComandiInsert As New System.Collections.Generic.List(Of String)
         Dim MyReader As OleDbDataReader
         MyReader = ComandoLocaleDB.ExecuteReader
+        Try
         If MyReader.HasRows Then
 
             Do While MyReader.Read
@@ -585,14 +587,23 @@ Errore:
                 g_Comando = g_Comando & "" & "1"
                 g_Comando = g_Comando & ")"
 
-                updLocaleDB.CommandText = g_Comando
-                updLocaleDB.Connection = ConnessioneDB
-                updLocaleDB.ExecuteNonQuery()
-                updLocaleDB.Dispose()
+                ComandiInsert.Add(g_Comando)
 
             Loop
         End If
         MyReader.Close()
+
+        ' The inserts run after MyReader is closed, so the reader no longer holds the connection.
+        For Each ComandoInsert As String In ComandiInsert
+            updLocaleDB.CommandText = ComandoInsert
+            updLocaleDB.Connection = ConnessioneDB
+            updLocaleDB.ExecuteNonQuery()
+            updLocaleDB.Dispose()
+        Next
+        Finally
+            MyReader.Close()
+            Cursor = Cursors.Default
+        End Try
 
         Cursor = Cursors.Default
 
