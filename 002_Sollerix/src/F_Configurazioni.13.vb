@@ -495,9 +495,11 @@ Partial Public Class F_Configurazioni
 
             ' Images wider than 15000 or taller than 3000 pixels are rejected.
             If PicTMP.Width > 15000 Or PicTMP.Height > 3000 Then
+                PicTMP.Dispose()
                 MsgBox("Risoluzione immagine troppo grande!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            PicTMP.Dispose()
 
             Dim DimFile As New IO.FileInfo(OpenFileDialog1.FileName)
             ' Size in megabytes, e.g. 6291456 bytes / 1024 / 1024 = 6, which is over the 5 limit.
