@@ -7,9 +7,9 @@ Partial Public Class F_Configurazioni
     Inherits System.Windows.Forms.Form
 
     Public Sub CaricaComboIncaricati()
-        ' With On Error Resume Next, a failed query or read skips silently and can leave only the
-        ' blank entry in the list.
-        On Error Resume Next
+        ' A failed query or read jumps to ErroreCaricamento, which closes the reader, puts the
+        ' choice back and reports the error.
+        On Error GoTo ErroreCaricamento
         Dim cmd As New OleDbCommand
         Dim rd_Incaricati As OleDbDataReader
         Dim OrdinamentoCombo As String
@@ -38,6 +38,11 @@ Partial Public Class F_Configurazioni
         rd_Incaricati.Close()
         PermessiCloudInterventiIncaricato.Text = OrdinamentoCombo
         On Error GoTo 0
+        Exit Sub
+ErroreCaricamento:
+        If rd_Incaricati IsNot Nothing AndAlso Not rd_Incaricati.IsClosed Then rd_Incaricati.Close()
+        PermessiCloudInterventiIncaricato.Text = OrdinamentoCombo
+        MessageBox.Show("Impossibile caricare l'elenco degli incaricati: " & Err.Description)
     End Sub
 
     Private Sub PermessiCloudScadenzario_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PermessiCloudScadenzario.CheckedChanged
