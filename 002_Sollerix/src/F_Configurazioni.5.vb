@@ -381,7 +381,7 @@ Partial Public Class F_Configurazioni
         If RagioneSocialeInCorsivo.Checked = False And RagioneSocialeGrassetto.Checked = True Then EsempioRagioneSociale.Font = New Font(FontRagioneSociale.Text, Dimensione, FontStyle.Bold)
         If RagioneSocialeInCorsivo.Checked = True And RagioneSocialeGrassetto.Checked = True Then EsempioRagioneSociale.Font = New Font(FontRagioneSociale.Text, Dimensione, FontStyle.Bold Or FontStyle.Italic)
 
-        EsempioRagioneSociale.ForeColor = ColoreRagioneSociale.BackColor
+        If EsempioRagioneSociale.Text <> "Carattere Non Supportato" Then EsempioRagioneSociale.ForeColor = ColoreRagioneSociale.BackColor
 
         ' From here on, errors go to the second handler, so a failure while building the address
         ' block marks only EsempioRighe. Earlier failures mark only EsempioRagioneSociale.
@@ -402,7 +402,7 @@ Partial Public Class F_Configurazioni
         If RigheInCorsivo.Checked = False And RigheGrassetto.Checked = True Then EsempioRighe.Font = New Font(FontRighe.Text, Dimensione, FontStyle.Bold)
         If RigheInCorsivo.Checked = True And RigheGrassetto.Checked = True Then EsempioRighe.Font = New Font(FontRighe.Text, Dimensione, FontStyle.Bold Or FontStyle.Italic)
 
-        EsempioRighe.ForeColor = ColoreRighe.BackColor
+        If EsempioRighe.Text <> "Carattere Non Supportato" Then EsempioRighe.ForeColor = ColoreRighe.BackColor
         LineaIntestazione.BackColor = ColoreLinea.BackColor
 
         If VisualizzaLineaInStampa.Checked = False Then
