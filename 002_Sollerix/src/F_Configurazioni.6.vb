@@ -300,6 +300,9 @@ Partial Public Class F_Configurazioni
 
         If g_EsistenzaLogoAzienda = True Or g_EsistenzaImmagineFinePaginaDocumenti = True Or g_EsistenzaImmagineFinePaginaDocumentiA5 = True Then
             F_PrimoAvvio.BackgroundWorkerCaricaDati.CancelAsync()
+            Do While F_PrimoAvvio.BackgroundWorkerCaricaDati.IsBusy
+                Application.DoEvents()
+            Loop
             F_PrimoAvvio.BackgroundWorkerCaricaDati.RunWorkerAsync()
         End If
 
