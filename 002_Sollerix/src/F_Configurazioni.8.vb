@@ -299,6 +299,8 @@ Partial Public Class F_Configurazioni
         Catch ex As Exception
 
             MessageBox.Show(ex.Message)
+            GrigliaUtenti.Visible = True
+            Exit Sub
 
         Finally
 
