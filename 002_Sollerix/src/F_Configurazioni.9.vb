@@ -396,10 +396,11 @@ Partial Public Class F_Configurazioni
     End Sub
 
     ''' <summary>
-    ''' Unlike the other company fields, a change here only refreshes the font samples and leaves
-    ''' Modificato untouched.
+    ''' Like the other company fields, a change here sets Modificato and refreshes the font
+    ''' samples.
     ''' </summary>
     Private Sub Nazione_TextChanged(sender As Object, e As EventArgs) Handles Nazione.TextChanged
+        Modificato = True
         CaricaEsempiFont()
     End Sub
 
