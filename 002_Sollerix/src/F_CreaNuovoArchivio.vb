@@ -28,11 +28,10 @@ Public Class F_CreaNuovoArchivio
     End Sub
 
     Private Sub CreaArchivio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreaArchivio.Click
-        ' Errors from here on do not stop the method: a failed folder, INI write, copy or default
-        ' insert moves on to the next statement. The form still reloads the list, logs the
-        ' creation and closes.
-        On Error Resume Next
-        If NomeArchivio.Text = "" Then
+        ' Errors from here on stop the method: the controls are enabled again, the error is shown
+        ' and the form stays open.
+        On Error GoTo ErroreCreazioneArchivio
+        If Trim(NomeArchivio.Text) = "" Then
             MsgBox("Attenzione, inserire il nome del database!", MsgBoxStyle.Critical)
             NomeArchivio.Focus()
             Return
@@ -200,13 +199,22 @@ Public Class F_CreaNuovoArchivio
         'resetto la versione database in modo da eseguire l'aggiornamento al prossimo avvio
         Call ResettaVersioneDB(F_SelezioneDatabase.CartellaArchivi.Text & "\" & Me.NomeArchivio.Text)
 
-        ' The log line is written even if earlier steps failed, because errors are skipped.
+        ' The log line is written only when every earlier step succeeded.
         ScriviLogGenericoSuTXT(Now() & " - Creazione nuovo DBA """ & Me.NomeArchivio.Text & """")
 
         Me.Cursor = Cursors.Default
         ' Closing raises FormClosing, which disposes the form.
         Me.Close()
         On Error GoTo 0
+        Exit Sub
+
+ErroreCreazioneArchivio:
+        Me.Cursor = Cursors.Default
+        CreaArchivio.Enabled = True
+        Annulla.Enabled = True
+        ImportaDatiDaArchivioEsistente.Enabled = True
+        GroupBoxOpzioniCreazioneNuovoArchivio.Enabled = ImportaDatiDaArchivioEsistente.Checked
+        MsgBox("Attenzione, errore durante la creazione del database: " & Err.Description, MsgBoxStyle.Critical)
 
     End Sub
 
@@ -222,22 +230,31 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDb As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDb As New OleDb.OleDbCommand(StringaComandoSQL, cnnOLEDb)
         cnnOLEDb.Open()
-        cmdOLEDb.ExecuteNonQuery()
-        cnnOLEDb.Close()
+        Try
+            cmdOLEDb.ExecuteNonQuery()
+        Finally
+            cnnOLEDb.Close()
+        End Try
 
         Dim StringaComandoSQLt As String = "INSERT INTO TabellaUtenti SELECT * From TabellaUtenti IN '' [MS Access;PWD=PASSWORD_PLACEHOLDER;DATABASE=" & ArchivioOrigine & "]"
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
 
         Dim StringaComandoSQLDiketoObsolete As String = "INSERT INTO TabellaLogoAzienda SELECT * From TabellaLogoAzienda IN '' [MS Access;PWD=PASSWORD_PLACEHOLDER;DATABASE=" & ArchivioOrigine & "]"
         Dim cnnOLEDbDiketoObsolete As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbDiketoObsolete As New OleDb.OleDbCommand(StringaComandoSQLDiketoObsolete, cnnOLEDbDiketoObsolete)
         cnnOLEDbDiketoObsolete.Open()
-        cmdOLEDbDiketoObsolete.ExecuteNonQuery()
-        cnnOLEDbDiketoObsolete.Close()
+        Try
+            cmdOLEDbDiketoObsolete.ExecuteNonQuery()
+        Finally
+            cnnOLEDbDiketoObsolete.Close()
+        End Try
 
     End Sub
 
@@ -246,8 +263,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciAnagraficheInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -255,8 +275,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciDestinazioniAnagraficheInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -264,8 +287,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciTabellaIVAInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -273,8 +299,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
 
     End Sub
 
@@ -283,8 +312,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciDistintaBase(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -292,8 +324,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciArticoliInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -302,23 +337,26 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
 
 
-        'Aggiornamento lista Articoli
-        g_Comando = "UPDATE TabellaArticoli SET "
-        ' Stock and ordered quantities are set to Null rather than 0, so copied items start with
-        ' no stock or pending orders. Only rows with Indice > 0 are touched.
-        g_Comando = g_Comando & "Qta = null, "
-        g_Comando = g_Comando & "OrdinatiPerCliente = null, "
-        g_Comando = g_Comando & "OrdinatiAFornitore = null "
-        g_Comando = g_Comando & "WHERE Indice > 0 "
-        ComandoOLEDb.CommandText = g_Comando
-        ComandoOLEDb.Connection = cnnOLEDbt
-        ComandoOLEDb.ExecuteNonQuery()
-        ComandoOLEDb.Dispose()
+            'Aggiornamento lista Articoli
+            g_Comando = "UPDATE TabellaArticoli SET "
+            ' Stock and ordered quantities are set to Null rather than 0, so copied items start with
+            ' no stock or pending orders. Only rows with Indice > 0 are touched.
+            g_Comando = g_Comando & "Qta = null, "
+            g_Comando = g_Comando & "OrdinatiPerCliente = null, "
+            g_Comando = g_Comando & "OrdinatiAFornitore = null "
+            g_Comando = g_Comando & "WHERE Indice > 0 "
+            ComandoOLEDb.CommandText = g_Comando
+            ComandoOLEDb.Connection = cnnOLEDbt
+            ComandoOLEDb.ExecuteNonQuery()
+            ComandoOLEDb.Dispose()
 
-        cnnOLEDbt.Close()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciMagazziniArticoliInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -328,21 +366,24 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
 
 
-        'Azzeramento quantità magazzini articoli
-        g_Comando = "UPDATE TabellaMagazziniAssociataArticoli SET "
-        ' Per-warehouse quantities of the copied items are cleared to Null in the same way,
-        ' limited to rows with Indice > 0.
-        g_Comando = g_Comando & "Qta = Null "
-        g_Comando = g_Comando & "WHERE Indice > 0 "
-        ComandoOLEDb.CommandText = g_Comando
-        ComandoOLEDb.Connection = cnnOLEDbt
-        ComandoOLEDb.ExecuteNonQuery()
-        ComandoOLEDb.Dispose()
+            'Azzeramento quantità magazzini articoli
+            g_Comando = "UPDATE TabellaMagazziniAssociataArticoli SET "
+            ' Per-warehouse quantities of the copied items are cleared to Null in the same way,
+            ' limited to rows with Indice > 0.
+            g_Comando = g_Comando & "Qta = Null "
+            g_Comando = g_Comando & "WHERE Indice > 0 "
+            ComandoOLEDb.CommandText = g_Comando
+            ComandoOLEDb.Connection = cnnOLEDbt
+            ComandoOLEDb.ExecuteNonQuery()
+            ComandoOLEDb.Dispose()
 
-        cnnOLEDbt.Close()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciTabellaMagazziniInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -350,9 +391,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciCodiciFornitoriSchedeArticoliInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -361,9 +404,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciCodiciAggiuntiviArticoliInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -372,9 +417,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     Sub InserisciCodiciFatturaPAArticoliInArchivio(ByVal ArchivioOrigine As String, ByVal ArchivioDestinazione As String)
@@ -383,9 +430,11 @@ Public Class F_CreaNuovoArchivio
         Dim cnnOLEDbt As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
         Dim cmdOLEDbt As New OleDb.OleDbCommand(StringaComandoSQLt, cnnOLEDbt)
         cnnOLEDbt.Open()
-        cmdOLEDbt.ExecuteNonQuery()
-
-        cnnOLEDbt.Close()
+        Try
+            cmdOLEDbt.ExecuteNonQuery()
+        Finally
+            cnnOLEDbt.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -408,9 +457,8 @@ Public Class F_CreaNuovoArchivio
 
         For Each Dir As System.IO.DirectoryInfo In dC
             Dim LV As New ListViewItem(Dir.Name, 0)
-            ' GetFileNameWithoutExtension drops the text after the last dot, e.g. a folder
-            ' "Ditta.2" is listed as "Ditta".
-            ListaArchiviOpzioniCreazioneNuovoArchivio.Items.Add(System.IO.Path.GetFileNameWithoutExtension(Dir.Name))
+            ' The folder name is listed whole, e.g. a folder "Ditta.2" is listed as "Ditta.2".
+            ListaArchiviOpzioniCreazioneNuovoArchivio.Items.Add(Dir.Name)
         Next
         On Error GoTo 0
     End Sub
@@ -436,6 +484,7 @@ Public Class F_CreaNuovoArchivio
     End Sub
 
     Private Sub ImportaDatiDaArchivioEsistente_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportaDatiDaArchivioEsistente.CheckedChanged
+        GroupBoxOpzioniCreazioneNuovoArchivio.Enabled = ImportaDatiDaArchivioEsistente.Checked
 
     End Sub
 End Class
