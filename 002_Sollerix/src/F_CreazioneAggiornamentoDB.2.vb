@@ -38,6 +38,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
             ' follows fails. If the file cannot be created, for example because the folder does
             ' not exist, the error is skipped and the open fails too.
             cat.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DichiarazioniGenerali.g_PercorsoDBLSollerix & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER")
+            CallByName(cat.ActiveConnection, "Close", CallType.Method)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(cat)
         End If
 
         ' Set in the shared field, so the same provider, path and password remain available after

@@ -8,11 +8,15 @@ Namespace ADOX
 
     <ProgId("ADOX.Catalog")>
     Public Class Catalog
+        ''' <summary>The connection Create leaves behind (in ADOX an open ADODB.Connection); here a closed one.</summary>
+        Public Property ActiveConnection As Object
+
         ''' <summary>Creates the empty archive named by the connection string's Data Source; fails when it exists.</summary>
         Public Function Create(connectString As String) As Object
             Dim f As String = OleDb.JetSql.JetFile(connectString)
             If File.Exists(f) Then Throw New Global.OleDbException("Database already exists.")
             OleDb.JetSql.CreateEmptyFile(f)
+            ActiveConnection = New Global.OleDbConnection(connectString)
             Return Nothing
         End Function
     End Class
