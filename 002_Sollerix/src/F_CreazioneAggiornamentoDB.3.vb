@@ -9,9 +9,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' Every failing statement below is skipped and execution continues with the next one. On
         ' an existing database this makes the routine work as an upgrade. CREATE TABLE fails for
         ' tables already present, and each ALTER fails only for a column that already exists, so
-        ' only missing tables and columns are added. By the same rule a failed Create or Open is
-        ' never reported: every later command then fails as well, and the method still returns
-        ' normally.
+        ' only missing tables and columns are added. A failed Create or Open is not skipped: it is
+        ' raised to the caller, because every later command would fail without the connection.
         On Error Resume Next
         Dim catalogo As ADOX.Catalog
         Dim comando As New OleDb.OleDbCommand
@@ -27,6 +26,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' The file is created only when it is missing, so an existing database keeps its data and
         ' schema. Create and the connection string below use the same provider, path and password;
         ' if they ever differ, Open fails on a file this routine has just made.
+        On Error GoTo 0
         If File.Exists(g_PercorsoDBFESollerix) = False Then
             catalogo.Create("Provider=" & "Microsoft.Jet.OLEDB.4.0" & ";" & "Data Source=" & g_PercorsoDBFESollerix & ";Jet OLEDB:Database Password=" & "DB_PASSWORD_PLACEHOLDER" & "")
         End If
@@ -34,6 +34,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         StringaConnessioneDBLSollerix = "Provider=" & "Microsoft.Jet.OLEDB.4.0" & ";" & "Data Source=" & g_PercorsoDBFESollerix & ";Jet OLEDB:Database Password=" & "DB_PASSWORD_PLACEHOLDER" & ""
         connessione.ConnectionString = StringaConnessioneDBLSollerix
         connessione.Open()
+        On Error Resume Next
 
         'Creazione Tabella TabellaVersioneSoftware
         comando = New OleDb.OleDbCommand
