@@ -61,10 +61,12 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 ParteComnando = ParteComnando & g_Comando & ";"
 
-                M_OleDbComandoEsecuzione.CommandText = g_Comando
-                M_OleDbComandoEsecuzione.Connection = ConnessioneDB
-                M_OleDbComandoEsecuzione.ExecuteNonQuery()
-                M_OleDbComandoEsecuzione.Dispose()
+                If g_ArchivioinCloud = False Then
+                    M_OleDbComandoEsecuzione.CommandText = g_Comando
+                    M_OleDbComandoEsecuzione.Connection = ConnessioneDB
+                    M_OleDbComandoEsecuzione.ExecuteNonQuery()
+                    M_OleDbComandoEsecuzione.Dispose()
+                End If
             End If
 
             If IsDBNull(M_OleDbLettore("RigheInCorsivo")) Then
