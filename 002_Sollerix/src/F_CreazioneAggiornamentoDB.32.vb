@@ -37,6 +37,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ' If TabellaRiba already holds any row, it is left as it is. The routine exits here
         ' without setting the flag, so this check repeats on every upgrade run.
         If QuiRiba.HasRows = True Then QuiRiba.Close() : Exit Sub
+        QuiRiba.Close()
 
         g_Comando = "Select * FROM TabellaDocumenti where CodicePagamento <> '' "
         DbAggiornaTabellaRiba1.CommandText = g_Comando
