@@ -420,7 +420,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         Dim CMD_SelectCodice As New OleDb.OleDbCommand
         Dim DR_Pagamenti As OleDb.OleDbDataReader
         Dim DR_TipoPagamento As OleDb.OleDbDataReader
-        Dim Codice As String = ""
+        Dim Codice As String = "1"
 
 
         ' The next free code is the highest numeric Codice plus one. val() sorts numerically, so
@@ -503,7 +503,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         Dim CMD_SelectCodice As New OleDb.OleDbCommand
         Dim DR_Pagamenti As OleDb.OleDbDataReader
         Dim DR_TipoPagamento As OleDb.OleDbDataReader
-        Dim Codice As String = ""
+        Dim Codice As String = "1"
 
         ' Codes are numbered as in InserisciPagamentoRiBa: the highest numeric Codice plus one.
         g_Comando = " select Codice from TabellaPagamenti where Indice > 0 ORDER BY val(Codice) desc "
