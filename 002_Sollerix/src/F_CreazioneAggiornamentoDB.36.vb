@@ -528,6 +528,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             ComandoUpDateInizializzazione.Connection = ConnessioneDB
             ComandoUpDateInizializzazione.ExecuteNonQuery()
             ComandoUpDateInizializzazione.Dispose()
+            StringaComandoInizializzazione = ""
         End If
 
         ' Settled due dates without a paid total get the paid total copied from their Avere or
@@ -604,6 +605,14 @@ Partial Public Class F_CreazioneAggiornamentoDB
         StringaComandoInizializzazione = StringaComandoInizializzazione & DichiarazioniGenerali.g_Comando & ";"
         If g_ArchivioinCloud = False Then
             ComandoUpDateInizializzazione.CommandText = DichiarazioniGenerali.g_Comando
+            ComandoUpDateInizializzazione.Connection = ConnessioneDB
+            ComandoUpDateInizializzazione.ExecuteNonQuery()
+            ComandoUpDateInizializzazione.Dispose()
+        End If
+
+        If g_ArchivioinCloud = True And StringaComandoInizializzazione <> "" Then
+            StringaComandoInizializzazione = FunzioniGenerali.TraduciQueryPerSQL(StringaComandoInizializzazione)
+            ComandoUpDateInizializzazione.CommandText = StringaComandoInizializzazione
             ComandoUpDateInizializzazione.Connection = ConnessioneDB
             ComandoUpDateInizializzazione.ExecuteNonQuery()
             ComandoUpDateInizializzazione.Dispose()
@@ -757,7 +766,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
                     ' One lookup per due date with no agent. When no document has that Indice, the
                     ' due date stays NULL and is read again on the next run, until the section
                     ' flag is written.
-                    StringaComando = "Select * FROM TabellaDocumenti where Indice = " & loc_rd1.Item("IndiceDocumentoAssociato") & " "
+                    StringaComando = "Select * FROM TabellaDocumenti where Indice = " & If(IsDBNull(loc_rd1.Item("IndiceDocumentoAssociato")), "NULL", loc_rd1.Item("IndiceDocumentoAssociato")) & " "
                     loc_comando2.CommandText = StringaComando
                     loc_comando2.Connection = ConnessioneDB
                     Dim loc_rd2 As OleDb.OleDbDataReader = loc_comando2.ExecuteReader
