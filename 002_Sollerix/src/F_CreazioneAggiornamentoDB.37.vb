@@ -346,10 +346,13 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 ' others fall back to DataDocumento. The chosen date goes onto every IVA row of
                 ' the document. And evaluates both sides, so TrovaParametriDocumento is called for
                 ' every document.
+                Comando2.Parameters.Clear()
                 If TrovaParametriDocumento(Tabella.Item("CodiceDocumento"), "DocumentoDaTerzi") = 1 And Not IsDBNull(Tabella.Item("DataRiferimento")) Then
-                    g_Comando = "UPDATE TabellaIvaDelDocumento SET DataRiferimento = '" & Tabella.Item("DataRiferimento") & "' where IndiceDocumento = " & Val(Tabella.Item("Indice")) & " "
+                    g_Comando = "UPDATE TabellaIvaDelDocumento SET DataRiferimento = ? where IndiceDocumento = " & Val(Tabella.Item("Indice")) & " "
+                    Comando2.Parameters.AddWithValue("?", Tabella.Item("DataRiferimento"))
                 Else
-                    g_Comando = "UPDATE TabellaIvaDelDocumento SET DataRiferimento = '" & Tabella.Item("DataDocumento") & "' where IndiceDocumento = " & Val(Tabella.Item("Indice")) & " "
+                    g_Comando = "UPDATE TabellaIvaDelDocumento SET DataRiferimento = ? where IndiceDocumento = " & Val(Tabella.Item("Indice")) & " "
+                    Comando2.Parameters.AddWithValue("?", Tabella.Item("DataDocumento"))
                 End If
 
                 Comando2.CommandText = g_Comando
