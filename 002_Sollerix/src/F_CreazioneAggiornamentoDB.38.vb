@@ -154,9 +154,11 @@ Partial Public Class F_CreazioneAggiornamentoDB
                     Query = Query & "0, "                   'IndiceDocumentoRiferimento
                     Query = Query & "'" & ConvertiInStringa(CStr(Lettore("Riferimento"))) & "', "
                     Query = Query & "'" & ConvertiInStringa(CStr(Lettore("NumeroRiferimento"))) & "', "
-                    ' The date is turned into text with the current culture's date format.
-                    Query = Query & "'" & DateValue(CStr(Lettore("DataRiferimento"))) & "' "
+                    ' The date is passed as a parameter, so the current culture's date format does not apply.
+                    Query = Query & "? "
                     Query += ")"
+                    Comando2.Parameters.Clear()
+                    Comando2.Parameters.AddWithValue("?", DateValue(CStr(Lettore("DataRiferimento"))))
                     Comando2.CommandText = Query
                     Comando2.Connection = ConnessioneDB
                     Comando2.ExecuteNonQuery()
