@@ -50,6 +50,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
             ' is, which is what lets the update path reuse it.
             If Not File.Exists(PercorsoIntegraleDB) Then
                 xCatalog.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + PercorsoIntegraleDB + ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER")
+                System.Runtime.InteropServices.Marshal.FinalReleaseComObject(xCatalog)
             End If
             ' This is the same string as the one passed to Create, so the file just created is the
             ' one opened below.
