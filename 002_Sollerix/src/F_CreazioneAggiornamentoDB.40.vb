@@ -17,7 +17,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         Dim Cmd4 As OleDbCommand = New OleDbCommand()
         Dim Cmd10 As OleDbCommand = New OleDbCommand()
 
-        If LeggiVarString("Funzione_AggiornaSituazioneLiquidazioneIva") = "Eseguita" Then Return
+        If LeggiVarString("Funzione_Funzione_AggiornaSituazioneLiquidazioneIva") = "Eseguita" Then Return
 
         ' No WHERE clause, so every row of TabellaRighe gets TotaleIva overwritten with Iva.
         Dim strSQL As String = "UPDATE TabellaRighe SET TotaleIva = Iva "
@@ -44,6 +44,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         Dim ImponibileTotale As Double = 0
 
+        Try
         If Rd.HasRows Then
             Do While Rd.Read
 
@@ -85,7 +86,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
             Loop
         End If
-        Rd.Close()
+        Finally
+            Rd.Close()
+        End Try
 
         ' Flushes the last document, which no index change follows. When the reader returned no
         ' rows the flag is still True and nothing is written.
@@ -218,7 +221,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
             'converto su big box
             If g_ArchivioinCloud = True Then
-                g_Comando = "UPDATE TabellaScadenze SET Descrizione255 = CAST(CAST(Descrizione AS TEXT) AS VARCHAR) "
+                g_Comando = "UPDATE TabellaScadenze SET Descrizione255 = CAST(CAST(Descrizione AS TEXT) AS VARCHAR(255)) "
                 If g_ArchivioinCloud = True Then g_Comando = TraduciQueryPerSQL(g_Comando)
             Else
                 ' Copies every row, so values already in Descrizione255 are replaced. The blanking
@@ -317,7 +320,11 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 ' the order of the two Add calls must match the column list.
                 Cmd.Parameters.Clear()
                 Cmd.Parameters.AddWithValue("@CodiceArticoloAssociato", CStr(Rd("Codice")))
-                Cmd.Parameters.AddWithValue("@Qta", Rd("TabellaArticoli.Qta"))
+                If g_ArchivioinCloud = True Then
+                    Cmd.Parameters.AddWithValue("@Qta", Rd("Qta"))
+                Else
+                    Cmd.Parameters.AddWithValue("@Qta", Rd("TabellaArticoli.Qta"))
+                End If
                 Cmd.ExecuteNonQuery()
                 Cmd.Dispose()
 
