@@ -372,7 +372,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         ReadOnly_Righe = Comando.ExecuteReader
         If ReadOnly_Righe.HasRows = True Then
             Do While ReadOnly_Righe.Read()
-                Stringa_Query1 = "SELECT * FROM TabellaArticoli Where Indice = " & ReadOnly_Righe.Item("IndiceArticoloAssociatoOK") & ""
+                Stringa_Query1 = "SELECT * FROM TabellaArticoli Where Indice = " & If(IsDBNull(ReadOnly_Righe.Item("IndiceArticoloAssociatoOK")), 0, ReadOnly_Righe.Item("IndiceArticoloAssociatoOK")) & ""
                 '
                 Comando1.CommandText = Stringa_Query1
 
@@ -568,6 +568,7 @@ Errore:
         '
         If DichiarazioniGenerali.g_ArchivioinCloud = True Then
             DichiarazioniGenerali.g_Comando = "UPDATE TabellaRighe SET TotaleEvasi = Qta Where Evaso = 1 and isnull(TotaleEvasi); UPDATE TabellaMovimentiArticoli SET TotaleEvasi = Qta Where Evaso = 1 and isnull(TotaleEvasi) "
+            DichiarazioniGenerali.g_Comando = FunzioniGenerali.TraduciQueryPerSQL(DichiarazioniGenerali.g_Comando)
             Comando.CommandText = DichiarazioniGenerali.g_Comando
             Comando.Connection = ConnessioneDB
             Comando.ExecuteNonQuery()
