@@ -417,9 +417,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
             Do While RDR_Documenti.Read = True
                 g_Comando = "UPDATE TabellaMovimentiArticoli SET "
                 If Not IsDBNull(RDR_Documenti("Carica")) Then
-                    g_Comando = g_Comando & "Qta = " & RDR_Documenti("Carica") & " "
+                    g_Comando = g_Comando & "Qta = " & Convert.ToString(RDR_Documenti("Carica"), System.Globalization.CultureInfo.InvariantCulture) & " "
                 Else
-                    g_Comando = g_Comando & "Qta = " & RDR_Documenti("Scarica") & " "
+                    g_Comando = g_Comando & "Qta = " & Convert.ToString(RDR_Documenti("Scarica"), System.Globalization.CultureInfo.InvariantCulture) & " "
                 End If
                 g_Comando = g_Comando & "WHERE Indice = " & RDR_Documenti("Indice") & " "
                 ' In the cloud branch the UPDATEs are not run inside the loop. They are joined
