@@ -147,6 +147,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         Rif = Cmd.ExecuteReader
         If Rif.HasRows = True Then
             'Già compilato
+            Rif.Close()
         Else
             ' The reader is closed before the UPDATE runs on the same connection.
             Rif.Close()
