@@ -593,6 +593,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         Reader = ComandoOFT.ExecuteReader
 
+        Try
+
         If Reader.HasRows Then
 
             While Reader.Read()
@@ -601,7 +603,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 ' address all match exactly. Postcode, town, province, country, phone and notes
                 ' are not compared, so a document differing only in those is not copied. Two
                 ' documents with the same three values produce a single row.
-                If Not DestinazioneGiaInseritaInAnagrafica(Reader("CodiceAnagrafica"), Reader("RagioneSocialeDestinazione"), Reader("IndirizzoDestinazione")) Then
+                If Not DestinazioneGiaInseritaInAnagrafica("" & Reader("CodiceAnagrafica"), Reader("RagioneSocialeDestinazione"), "" & Reader("IndirizzoDestinazione")) Then
 
                     g_Comando = "INSERT INTO TabellaDestinazioniAnagrafica (IndiceAnagrafica, CodiceAnagrafica, RagioneSocialeDestinazione, IndirizzoDestinazione, CapDestinazione, ComuneDestinazione, ProvinciaDestinazione, StatoDestinazione, TelefonoDestinazione, NoteDestinazione, Predefinita) "
 
@@ -615,15 +617,15 @@ Partial Public Class F_CreazioneAggiornamentoDB
                     ' column order of the INSERT.
                     ComandoSQL.Parameters.Clear()
                     ComandoSQL.Parameters.AddWithValue("@IndiceAnagrafica", Reader("IndiceAnagrafica"))
-                    ComandoSQL.Parameters.AddWithValue("@CodiceAnagrafica", ConvertiInStringa(Reader("CodiceAnagrafica")))
+                    ComandoSQL.Parameters.AddWithValue("@CodiceAnagrafica", ConvertiInStringa("" & Reader("CodiceAnagrafica")))
                     ComandoSQL.Parameters.AddWithValue("@RagioneSocialeDestinazione", ConvertiInStringa(Reader("RagioneSocialeDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@IndirizzoDestinazione", ConvertiInStringa(Reader("IndirizzoDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@CapDestinazione", ConvertiInStringa(Reader("CapDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@ComuneDestinazione", ConvertiInStringa(Reader("ComuneDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@ProvinciaDestinazione", ConvertiInStringa(Reader("ProvinciaDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@StatoDestinazione", ConvertiInStringa(Reader("StatoDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@TelefonoDestinazione", ConvertiInStringa(Reader("TelefonoDestinazione")))
-                    ComandoSQL.Parameters.AddWithValue("@NoteDestinazione", ConvertiInStringa(Reader("NoteDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@IndirizzoDestinazione", ConvertiInStringa("" & Reader("IndirizzoDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@CapDestinazione", ConvertiInStringa("" & Reader("CapDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@ComuneDestinazione", ConvertiInStringa("" & Reader("ComuneDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@ProvinciaDestinazione", ConvertiInStringa("" & Reader("ProvinciaDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@StatoDestinazione", ConvertiInStringa("" & Reader("StatoDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@TelefonoDestinazione", ConvertiInStringa("" & Reader("TelefonoDestinazione")))
+                    ComandoSQL.Parameters.AddWithValue("@NoteDestinazione", ConvertiInStringa("" & Reader("NoteDestinazione")))
 
                     ComandoSQL.CommandText = g_Comando
                     ComandoSQL.Connection = ConnessioneDB
@@ -638,7 +640,10 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
         End If
 
-        Reader.Close()
+        Finally
+            Reader.Close()
+            ComandoOFT.Dispose()
+        End Try
 
         ' Written after the reader is closed and only when no exception was raised. Documents
         ' added later are not copied on later runs.
