@@ -16,7 +16,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
     Sub SalvaOrdinamentoGrigliaArticoli(ByVal NomeForm As String, ByVal NomeGriglia As String, ByVal NumeroColonnaCliccata As Integer)
 
         Dim Comando As New OleDb.OleDbCommand
-        Dim Lettore As OleDb.OleDbDataReader
+        Dim Lettore As OleDb.OleDbDataReader = Nothing
 
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = ? and Griglia = ?"
 
@@ -25,6 +25,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Comando.Parameters.AddWithValue("@Form", ConvertiInStringa(NomeForm))
         Comando.Parameters.AddWithValue("@Griglia", ConvertiInStringa(NomeGriglia))
 
+        Try
         Lettore = Comando.ExecuteReader
         Lettore.Read()
 
@@ -76,7 +77,10 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Comando.Connection = ConnessioneDB
         Comando.ExecuteNonQuery()
 
-        Comando.Dispose()
+        Finally
+            If Lettore IsNot Nothing AndAlso Not Lettore.IsClosed Then Lettore.Close()
+            Comando.Dispose()
+        End Try
 
     End Sub
 
@@ -110,9 +114,9 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     Sub CaricaCampo1()
 
-        ' Any error skips to the next line, so a failed query leaves the list empty or partly
+        ' Any error jumps to the end, so a failed query leaves the list empty or partly
         ' filled without a message.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim Lettore As OleDb.OleDbDataReader
@@ -138,7 +142,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 Campo1.Items.Add(Lettore.Item("Campo1"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
 
         On Error GoTo 0
 
@@ -146,7 +151,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     Sub CaricaCampo2()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim Lettore As OleDb.OleDbDataReader
@@ -169,7 +174,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 Campo2.Items.Add(Lettore.Item("Campo2"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
 
         On Error GoTo 0
 
@@ -177,7 +183,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     Sub CaricaCampo3()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim Lettore As OleDb.OleDbDataReader
@@ -200,7 +206,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 Campo3.Items.Add(Lettore.Item("Campo3"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
 
         On Error GoTo 0
 
@@ -208,7 +215,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     Sub CaricaCampo4()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim Lettore As OleDb.OleDbDataReader
@@ -231,7 +238,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 Campo4.Items.Add(Lettore.Item("Campo4"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
 
         On Error GoTo 0
 
@@ -574,7 +582,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                     e.SuppressKeyPress = True 'Sopprimi l'invio dell'evento tastiera alla form.
 
                     If CodiceArticolo.Text = "" Then
-                        Codice = GrigliaArticoli.Rows(1).Cells(1).FormattedValue
+                        Codice = GrigliaArticoli.Rows(0).Cells(1).FormattedValue
                     Else
                         Codice = CodiceArticolo.Text
                     End If
@@ -669,14 +677,14 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
                 Case Else
 
-                    ' The range runs from Keys.D1 to Keys.Z, so Keys.D0 is outside it. Letters are
-                    ' appended in lowercase: Keys.A adds "a".
-                    If e.KeyCode >= Keys.D1 And e.KeyCode <= Keys.Z Then
+                    ' The range runs from Keys.D0 to Keys.Z. The key's character is appended in
+                    ' lowercase: Keys.A adds "a", Keys.D0 adds "0".
+                    If e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.Z Then
 
                         If ChiApreArticoli = "Codice" Or ChiApreArticoli = "" Then
 
                             CodiceRic.Focus()
-                            CodiceRic.Text = CodiceRic.Text & LCase(e.KeyCode.ToString)
+                            CodiceRic.Text = CodiceRic.Text & LCase(Chr(e.KeyCode))
                             CodiceRic.SelectionStart = Len(CodiceRic.Text)
 
                         End If
@@ -684,7 +692,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                         If ChiApreArticoli = "Descrizione" Or ChiApreArticoli = "" Then
 
                             DescrizioneRic.Focus()
-                            DescrizioneRic.Text = DescrizioneRic.Text & LCase(e.KeyCode.ToString)
+                            DescrizioneRic.Text = DescrizioneRic.Text & LCase(Chr(e.KeyCode))
                             DescrizioneRic.SelectionStart = Len(DescrizioneRic.Text)
 
                         End If
