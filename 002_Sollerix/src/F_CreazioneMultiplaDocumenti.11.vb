@@ -165,7 +165,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         If GrigliaArticoli.RowCount = 0 Then
             Exit Sub
         End If
-        If Not TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, GrigliaArticoli.CurrentRow.Index) Then
+        If Not TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, RigaAttuale) Then
             Inserici = True
         Else
             If MsgBox("Attenzione, l'articolo è già presente nel documento, inserirlo ugualmente?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -179,7 +179,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
             If RigaAttuale < 0 Then RigaAttuale = 0
             If (RigheCreazioneMultiplaDocumenti.RowCount - 1) = RigaAttuale Then
                 RigheCreazioneMultiplaDocumenti.Rows.Add(1)
-                If RigaAttuale > 0 Then RigaAttuale = RigaAttuale - 1
+                RigaAttuale = RigheCreazioneMultiplaDocumenti.RowCount - 2
                 RigheCreazioneMultiplaDocumenti.ClearSelection()
                 RigaAggiunta = True
             End If
