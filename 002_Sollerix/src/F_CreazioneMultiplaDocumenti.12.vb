@@ -43,6 +43,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         ' DoEvents runs inside the loop, so the form is disabled to block clicks and grid edits
         ' until the run ends.
         Me.Enabled = False
+        Try
 
         ' Closing any open editor first means the run starts from a fresh editor, not from the
         ' document that was open.
@@ -140,8 +141,11 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         F_Documenti.NonSalvareDimensioniFormInChiusura = True
         If VerificaFormAperto("F_Documenti") = True Then F_Documenti.Close()
 
-        Enabled = True
-        Cursor = Cursors.Default
+        Finally
+            g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = False
+            Enabled = True
+            Cursor = Cursors.Default
+        End Try
 
         If Not g_DisabilitaLogOperazioni Then
 
