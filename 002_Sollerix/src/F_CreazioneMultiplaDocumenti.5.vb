@@ -39,6 +39,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Dim CodiceMagazzino As Integer
         Dim Totale As String
         Dim Imponibile As String
+        Dim Magazzino As Object
+        Dim Seriale As Object
 
         ' The test reads CurrentRow, which fails when the grid has no current row, so errors are
         ' ignored for this test only. Nothing moves when the current row is the last one or the
@@ -85,6 +87,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
                 Scarica = RigheCreazioneMultiplaDocumenti.Rows(Indice + 1).Cells(NumColScarica).FormattedValue
                 Imponibile = RigheCreazioneMultiplaDocumenti.Rows(Indice + 1).Cells(NumColImponibile).FormattedValue
+                Magazzino = RigheCreazioneMultiplaDocumenti.Rows(Indice + 1).Cells(NumColCodiceMagazzino).Value
+                Seriale = RigheCreazioneMultiplaDocumenti.Rows(Indice + 1).Cells(NumColSeriale).Value
 
                 RigheCreazioneMultiplaDocumenti.Rows.RemoveAt(Indice + 1)
                 'Sostiuisci a quella sopra
@@ -102,6 +106,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 RigheCreazioneMultiplaDocumenti.Rows(Indice - 1).Cells(NumColArticolo).Value = CodiceMagazzino
                 RigheCreazioneMultiplaDocumenti.Rows(Indice - 1).Cells(NumColScarica).Value = Scarica
                 RigheCreazioneMultiplaDocumenti.Rows(Indice - 1).Cells(NumColImponibile).Value = Imponibile
+                RigheCreazioneMultiplaDocumenti.Rows(Indice - 1).Cells(NumColCodiceMagazzino).Value = Magazzino
+                RigheCreazioneMultiplaDocumenti.Rows(Indice - 1).Cells(NumColSeriale).Value = Seriale
             End If
             ' The form is marked changed whenever the up column is clicked, also on the first row
             ' where nothing moves.
@@ -137,6 +143,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
                 Scarica = RigheCreazioneMultiplaDocumenti.Rows(Indice + 2).Cells(NumColScarica).FormattedValue
                 Imponibile = RigheCreazioneMultiplaDocumenti.Rows(Indice + 2).Cells(NumColImponibile).FormattedValue
+                Magazzino = RigheCreazioneMultiplaDocumenti.Rows(Indice + 2).Cells(NumColCodiceMagazzino).Value
+                Seriale = RigheCreazioneMultiplaDocumenti.Rows(Indice + 2).Cells(NumColSeriale).Value
 
                 RigheCreazioneMultiplaDocumenti.Rows.RemoveAt(Indice + 2)
                 'Sostiuisci a quella sopra
@@ -154,6 +162,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 RigheCreazioneMultiplaDocumenti.Rows(Indice).Cells(NumColArticolo).Value = CodiceMagazzino
                 RigheCreazioneMultiplaDocumenti.Rows(Indice).Cells(NumColScarica).Value = Scarica
                 RigheCreazioneMultiplaDocumenti.Rows(Indice).Cells(NumColImponibile).Value = Imponibile
+                RigheCreazioneMultiplaDocumenti.Rows(Indice).Cells(NumColCodiceMagazzino).Value = Magazzino
+                RigheCreazioneMultiplaDocumenti.Rows(Indice).Cells(NumColSeriale).Value = Seriale
             End If
             Modificato = True
         End If
@@ -247,8 +257,8 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         DatiLettiCollegati = CmdArticoliCollegati.ExecuteReader
 
         ' With the kit's code and description hidden, the first component overwrites the kit row
-        ' itself (i = 0) and a row is appended after each write; otherwise components start on the
-        ' row below (i = 1) and a row is appended before each write. Kit on row 4: components on
+        ' itself (i = 0) and a row is inserted after each write; otherwise components start on the
+        ' row below (i = 1) and a row is inserted before each write. Kit on row 4: components on
         ' rows 4, 5, ... against 5, 6, ....
         If Val(TrovaDatiDistintaBaseArticolo(CodiceArticoloKIT, "NascondiCodiceEDescrizioneKIT")) = 1 Then
             Travasato = True
@@ -259,14 +269,14 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         End If
         TipoPrezzo = TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloKIT), "TipologiaPrezziDistinta")
 
-        If DatiLettiCollegati.HasRows = True Then
+        If Not DatiLettiCollegati Is Nothing AndAlso DatiLettiCollegati.HasRows = True Then
             Do While DatiLettiCollegati.Read = True
-                ' Writes go to the kit row plus i while Rows.Add appends at the end, so components
-                ' land on the added rows only when the kit row is the last filled row.
+                ' Writes go to the kit row plus i on rows inserted there, so the rows below the
+                ' kit move down instead of being overwritten.
                 RigaCorrente = NumeroRigaArticoloKIT + i
 
                 If Travasato = False Then
-                    Me.RigheCreazioneMultiplaDocumenti.Rows.Add(1)
+                    Me.RigheCreazioneMultiplaDocumenti.Rows.Insert(RigaCorrente, 1)
                 End If
                 Me.RigheCreazioneMultiplaDocumenti.Rows(RigaCorrente).Cells(0).Value = DatiLettiCollegati("CodiceArticolo")
                 Me.RigheCreazioneMultiplaDocumenti.Rows(RigaCorrente).Cells(1).Value = DatiLettiCollegati("DescrizioneArticolo")
@@ -312,7 +322,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
 
                 If Travasato = True Then
-                    Me.RigheCreazioneMultiplaDocumenti.Rows.Add(1)
+                    Me.RigheCreazioneMultiplaDocumenti.Rows.Insert(RigaCorrente + 1, 1)
                 End If
 
                 i = i + 1
@@ -321,10 +331,10 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
         DatiLettiCollegati.Close()
 
-        If Travasato = True Then
-            ' In the hidden case a row was appended after the last component; one row is removed
+        If Travasato = True And i > 0 Then
+            ' In the hidden case a row was inserted after the last component; one row is removed
             ' here to make up for it.
-            Me.RigheCreazioneMultiplaDocumenti.Rows.RemoveAt(Me.RigheCreazioneMultiplaDocumenti.RowCount - 2)
+            Me.RigheCreazioneMultiplaDocumenti.Rows.RemoveAt(NumeroRigaArticoloKIT + i)
         End If
 
         On Error GoTo 0
