@@ -32,7 +32,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Comm.Parameters.AddWithValue("@CodiceMagazzino", ConvertiInStringa(g_CodiceMagazzino))
         Comm.Connection = ConnessioneDB
         Read = Comm.ExecuteReader
-        If Read.HasRows Then
+        If Read IsNot Nothing AndAlso Read.HasRows Then
             ArticoloTrovato = True
             ' Only the first matching row is used.
             Read.Read()
@@ -88,7 +88,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                         If QtaCampoCalcolato <= 0 Then
                             QtaCampoCalcolato = 1
                         End If
-                        If Not IsDBNull(Read("DicituraAggiuntivaCampoCalcolato")) And Read("DicituraAggiuntivaCampoCalcolato") <> "" Then
+                        If Not IsDBNull(Read("DicituraAggiuntivaCampoCalcolato")) AndAlso Read("DicituraAggiuntivaCampoCalcolato") <> "" Then
                             ' The calculated total is appended on a new line of the description.
                             ' For example, ValoreCampoCalcolato 2.5 with quantity 4 adds "Totale "
                             ' & UMCampoCalcolato & " = 10".
@@ -303,7 +303,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                     If RigheCreazioneMultiplaDocumenti.Rows(n).Cells(0).Value <> "" And RigheCreazioneMultiplaDocumenti.Rows(n).Cells(NumColArticolo).Value = 1 Then
                         ' The entered code is treated as a barcode and resolved to its associated
                         ' article code, which is then compared with the code in each row.
-                        CodiceABarre = EsistenzaCodiceCodiceABarre(CodiceArticolo)
+                        CodiceABarre = UCase(EsistenzaCodiceCodiceABarre(CodiceArticolo))
                         If CodiceABarre = UCase(ConvertiInStringa(RigheCreazioneMultiplaDocumenti.Rows(n).Cells(0).Value)) Then
                             Trovato = True
                             Exit For
