@@ -348,7 +348,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                     ' one.
                     RigheCreazioneMultiplaDocumenti.Rows.Insert(RigaAttuale, 1)
                     RigheCreazioneMultiplaDocumenti.ClearSelection()
-                    RigheCreazioneMultiplaDocumenti.CurrentCell = RigheCreazioneMultiplaDocumenti.Item(0, RigaAttuale - 1)
+                    RigheCreazioneMultiplaDocumenti.CurrentCell = RigheCreazioneMultiplaDocumenti.Item(0, RigaAttuale)
 
                     Call CalcolaTotali()
                 Else
