@@ -357,6 +357,9 @@ Public Class F_DBSQLServer
         ' touched, so the form has to be re-enabled by hand here.
         If ConvertiInNumero(g_Versione) < ConvertiInNumero(VersioneArchivio) Then
             MsgBox("Attenzione l'archivio selezionato è stato utilizzato con una versione più recente di Sollerix, pertanto è necessario aggiornare Sollerix.", vbExclamation)
+            On Error Resume Next
+            ConnessioneDB.Open()
+            On Error GoTo 0
             Me.Cursor = Cursors.Default
             DatabaseAccessSelezionato.Enabled = True
             Me.Enabled = True
@@ -618,7 +621,7 @@ Errore:
                 ' Fill leaves rows Unchanged, and Update sends nothing for those. SetAdded marks
                 ' every row as new so Update runs one INSERT per row.
                 row.SetAdded()
-                ProgressBar1.Value = ProgressBar1.Value + 1
+                If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value = ProgressBar1.Value + 1
                 Label1.Text = "Record " & ProgressBar1.Value & " di"
                 Label1.Refresh()
                 ProgressBar1.Refresh()
@@ -650,6 +653,7 @@ Errore:
             End If
 
             MessageBox.Show("Errore: " & Environment.NewLine & Environment.NewLine & ex.ToString())
+            Throw
         End Try
     End Sub
 
@@ -715,13 +719,15 @@ Errore:
                                         ' 1900 instead of being sent as it is.
                                         DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "'" & DateValue("01/01/1900") & "',"
                                     End If
-                                Case "Double"
+                                Case "Double", "Decimal"
                                     ' Str always writes a period as the decimal separator and a
                                     ' leading space for non-negative values. For example, 12.5
                                     ' becomes " 12.5", whereas the Italian culture would give
                                     ' "12,5" and the comma would split the value into two SQL
                                     ' items.
                                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "" & Str(LoggerTMP(LoggerTMP.GetName(I))) & ","
+                                Case "Boolean"
+                                    DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & IIf(LoggerTMP.GetBoolean(I), "1", "0") & ","
                                 Case Else
                                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & LoggerTMP(LoggerTMP.GetName(I)) & ","
                             End Select
@@ -740,8 +746,10 @@ Errore:
                                     Else
                                         DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "'" & DateValue("01/01/1900") & "') "
                                     End If
-                                Case "Double"
+                                Case "Double", "Decimal"
                                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "" & Str(LoggerTMP(LoggerTMP.GetName(I))) & ")"
+                                Case "Boolean"
+                                    DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & IIf(LoggerTMP.GetBoolean(I), "1", "0") & ")"
                                 Case Else
                                     DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & LoggerTMP(LoggerTMP.GetName(I)) & ") "
                             End Select
@@ -839,6 +847,7 @@ Errore:
 
         Me.Cursor = Cursors.WaitCursor
         Me.Enabled = False
+        On Error GoTo Errore
 
         ' Predispone le variabili globali per la creazione del database tradotta
         g_AggiornamentoCreazioneDBLocaledaDBinCloud = True
@@ -1010,7 +1019,7 @@ Errore:
                     ' Aggiorna la progress bar
                     On Error Resume Next
                     ProgressBar2.Value = ProgressBar2.Value + 1
-                    On Error GoTo 0
+                    On Error GoTo Errore
 
                     Label1.Text = "Allegato " & ProgressBar2.Value & " di"
                     Label1.Refresh()
@@ -1045,6 +1054,19 @@ Errore:
         ' Unlike the opposite transfer, the program stays open and the main connection
         ' ConnessioneDB is left as it was.
         MsgBox("Esportazione dati effettuata!", vbInformation)
+        On Error GoTo 0
+        Exit Sub
+
+Errore:
+        MsgBox("Si è verificato un errore durante l'esportazione!" & vbCr & Err.Description, vbExclamation)
+        On Error Resume Next
+        ConnessioneDBLocale.Close()
+        ConnessioneDBSQLServerLocale.Close()
+        On Error GoTo 0
+        TipoDB = "SQL"
+        g_AggiornamentoCreazioneDBLocaledaDBinCloud = False
+        Me.Enabled = True
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Function PercorsoInterno(CartellaBase As String, PercorsoTMP As String) As Boolean
@@ -1208,7 +1230,7 @@ Errore:
                                             ' Dates go through as their default string form, with
                                             ' no replacement value for invalid dates.
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "'" & LoggerTMP(LoggerTMP.GetName(I)) & "', "
-                                        Case "Double"
+                                        Case "Double", "Decimal"
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "" & Str(LoggerTMP(LoggerTMP.GetName(I))) & ", "
                                         Case Else
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & LoggerTMP(LoggerTMP.GetName(I)) & ", "
@@ -1230,7 +1252,7 @@ Errore:
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "'" & ConvertiInStringa(LoggerTMP(LoggerTMP.GetName(I))) & "' ) "
                                         Case "DateTime"
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "'" & LoggerTMP(LoggerTMP.GetName(I)) & "' ) "
-                                        Case "Double"
+                                        Case "Double", "Decimal"
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "" & Str(LoggerTMP(LoggerTMP.GetName(I))) & " )"
                                         Case Else
                                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & LoggerTMP(LoggerTMP.GetName(I)) & " ) "
@@ -1265,6 +1287,7 @@ Errore:
 ' this one keeps only the rows inserted so far.
 Errore:
         MsgBox(Err.Description)
+        If Not LoggerTMP Is Nothing Then LoggerTMP.Close()
     End Sub
 
 End Class
