@@ -15,7 +15,7 @@ Public Class F_DiarioPresenze
     ''' <summary>
     ''' Asks whether to save pending changes and returns True when the caller may go on. With Yes
     ''' the result follows RegistrazioneCompletata; No returns True, and Cancel keeps the default
-    ''' False. A No also sets NonSalvareModificheInChiusura, so FormClosing does not save.
+    ''' False. A No also sets NonSalvareModificheInChiusura.
     ''' </summary>
     Public Function VerificaModificato() As Boolean
         NonSalvareModificheInChiusura = False
@@ -47,10 +47,6 @@ Public Class F_DiarioPresenze
                 If VerificaModificato() = False Then
                     e.Cancel = True
                     Exit Sub
-                Else
-                    If NonSalvareModificheInChiusura = False Then
-                        CreaSalvaMese_Click("", AcceptButton)
-                    End If
                 End If
             End If
             CliccatoSuX = True
@@ -285,6 +281,7 @@ Public Class F_DiarioPresenze
             ' to insert.
             NonMostrareConfermaRegistrazione = True
         End If
+        TempReader.Close()
 
         Modificato = False
         Griglia.AllowUserToAddRows = False
@@ -393,11 +390,16 @@ Public Class F_DiarioPresenze
     End Sub
 
     Private Sub Anno_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Anno.SelectedIndexChanged
+        If Modificato = True And FareSelectionChangeAnno = False Then
+            If Anno.Text <> CStr(Anno.Tag) Then Anno.Text = CStr(Anno.Tag)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         DimensionaGriglia()
         AggiornaPulsanti()
         AggiornaGrigliaRiepilogo()
         FareSelectionChangeAnno = False
+        Anno.Tag = Anno.Text
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -414,11 +416,16 @@ Public Class F_DiarioPresenze
     End Sub
 
     Private Sub Mese_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mese.SelectedIndexChanged
+        If Modificato = True And FareSelectionChangeMese = False Then
+            If Mese.Text <> CStr(Mese.Tag) Then Mese.Text = CStr(Mese.Tag)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         DimensionaGriglia()
         AggiornaPulsanti()
         AggiornaGrigliaRiepilogo()
         FareSelectionChangeMese = False
+        Mese.Tag = Mese.Text
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -427,6 +434,7 @@ Public Class F_DiarioPresenze
             If VerificaModificato() = False Then
                 Exit Sub
             End If
+            Modificato = False
         End If
 
         Mese.Text = ConvertiMeseInStringa(Now.Month)
@@ -581,6 +589,7 @@ Public Class F_DiarioPresenze
         ' Clears the progress bar one second later.
         TimerProgressBar.Start()
         Modificato = False
+        RegistrazioneCompletata = True
 
         Me.Cursor = Cursors.Default
 
@@ -951,7 +960,7 @@ Public Class F_DiarioPresenze
                 GrigliaRiepilogo.Columns.Insert(GrigliaRiepilogo.ColumnCount, ColonnaTipologia)
             End While
         End If
-        TempReader.Read()
+        TempReader.Close()
         GrigliaRiepilogo.Columns(0).Visible = False
         GrigliaRiepilogo.Visible = True
         GrigliaRiepilogo.ClearSelection()
@@ -1137,42 +1146,41 @@ Public Class F_DiarioPresenze
         Dim HaDovutoAggiungereTipologie As Boolean = False
         GrigliaRiepilogo.AllowUserToAddRows = True
         GrigliaRiepilogo.AllowUserToDeleteRows = True
+        ' The single ? of each query below takes the displayed year.
+        Comm.Parameters.AddWithValue("@Anno", Val(Anno.Text))
 
         ' Scans the types until the first empty name, as InserisciDipendenti does.
         For CiclaTipologia = 1 To 50
             If VTipologieDiarioPresenze(CiclaTipologia, 2) <> "" Then
-                ' The filter is on the month name only, not the year. A type counts as present if
-                ' any year holds it for this month.
-                g_Comando = "Select * From TabellaDiarioPresenze Where Tipologia = '" & ConvertiInStringa(VTipologieDiarioPresenze(CiclaTipologia, 2)) & "' and Mese = '" & Mese.Text & "' "
+                ' The filter is on the month name and the displayed year. A type counts as present
+                ' only if the displayed month holds it.
+                g_Comando = "Select * From TabellaDiarioPresenze Where Tipologia = '" & ConvertiInStringa(VTipologieDiarioPresenze(CiclaTipologia, 2)) & "' and Mese = '" & Mese.Text & "' and Anno = ? "
                 Comm.CommandText = g_Comando
                 Comm.Connection = ConnessioneDB
                 Dim TempReader As OleDb.OleDbDataReader = Comm.ExecuteReader()
                 If TempReader.HasRows = False Then
                     ' Column 1 of VTipologieDiarioPresenze is the 1-based position of this type
-                    ' inside each employee block, and a new row goes in every that many rows. It
-                    ' must be at least 1; with 0 the Mod below raises DivideByZeroException.
+                    ' inside each employee block. It must be at least 1.
                     Dim RigaInizialeModellaTipologie As Integer = Val(VTipologieDiarioPresenze(CiclaTipologia, 1))
+                    Dim RigheBlocco As Integer = 0
+                    If NumeroDipendentiPresentiInMese > 0 Then RigheBlocco = Griglia.RowCount \ NumeroDipendentiPresentiInMese
 
-                    ' The end value is worked out once, before any insertion. Adding
-                    ' NumeroDipendentiPresentiInMese covers the one row the loop inserts per
-                    ' employee. Example: 4 employees with 2 rows each and a position of 3 give an
-                    ' end of 12. Rows are then inserted at 2, 5, 8 and 11, and each block grows to
-                    ' 3 rows.
-                    For CiclaModellovoltolte = 0 To Griglia.RowCount + NumeroDipendentiPresentiInMese Step 1
-
-                        If CiclaModellovoltolte Mod RigaInizialeModellaTipologie = 0 Then
-                            If CiclaModellovoltolte <> 0 Then
-                                Griglia.Rows.Insert(CiclaModellovoltolte - 1, 1)
-                                ' The new type row takes the index of the row just above it, which
-                                ' is in the same employee block. Code and name stay empty, as on
-                                ' every type row.
-                                Griglia.Rows(CiclaModellovoltolte - 1).Cells(0).Value = Griglia.Rows(CiclaModellovoltolte - 2).Cells(0).Value
-                                Griglia.Rows(CiclaModellovoltolte - 1).Cells(1).Value = ""
-                                Griglia.Rows(CiclaModellovoltolte - 1).Cells(2).Value = ""
-                                Griglia.Rows(CiclaModellovoltolte - 1).Cells(3).Value = VTipologieDiarioPresenze(CiclaTipologia, 2)
-                                HaDovutoAggiungereTipologie = True
-                            End If
-                        End If
+                    ' One row is inserted per employee. Blocks already handled have grown by one
+                    ' row, so block k starts at k * (RigheBlocco + 1). Example: 4 employees with 2
+                    ' rows each and a position of 2 give insertions at 1, 4, 7 and 10, and each
+                    ' block grows to 3 rows.
+                    For CiclaModellovoltolte = 0 To NumeroDipendentiPresentiInMese - 1 Step 1
+                        Dim RigaInizioBlocco As Integer = CiclaModellovoltolte * (RigheBlocco + 1)
+                        Dim RigaNuova As Integer = RigaInizioBlocco + RigaInizialeModellaTipologie - 1
+                        Dim IndiceBlocco As Object = Griglia.Rows(RigaInizioBlocco).Cells(0).Value
+                        Griglia.Rows.Insert(RigaNuova, 1)
+                        ' The new type row takes the index of its employee block. Code and name
+                        ' stay empty, as on every type row.
+                        Griglia.Rows(RigaNuova).Cells(0).Value = IndiceBlocco
+                        Griglia.Rows(RigaNuova).Cells(1).Value = ""
+                        Griglia.Rows(RigaNuova).Cells(2).Value = ""
+                        Griglia.Rows(RigaNuova).Cells(3).Value = VTipologieDiarioPresenze(CiclaTipologia, 2)
+                        HaDovutoAggiungereTipologie = True
                     Next
                 End If
                 TempReader.Close()
@@ -1192,10 +1200,11 @@ Public Class F_DiarioPresenze
     End Sub
 
     ''' <summary>
-    ''' Every resize rebuilds the grid and reloads the month from the database. Grid values not yet
-    ''' saved are replaced by the stored ones, and Modificato goes back to False.
+    ''' Every resize rebuilds the grid and reloads the month from the database, unless the grid
+    ''' holds changes not yet saved; then the grid is left as it is.
     ''' </summary>
     Private Sub F_DiarioPresenze_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        If Modificato = True Then Exit Sub
         DimensionaGriglia()
         CaricaMese()
     End Sub
