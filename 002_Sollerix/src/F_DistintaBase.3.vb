@@ -248,9 +248,11 @@ Partial Public Class F_DistintaBase
         End Try
 
         ' Indice and the single discounts are hidden but stay readable for MouseUp.
-        GrigliaArticoli.Columns(0).Visible = False
-        GrigliaArticoli.Columns(7).Visible = False
-        GrigliaArticoli.Columns(8).Visible = False
+        If GrigliaArticoli.ColumnCount > 8 Then
+            GrigliaArticoli.Columns(0).Visible = False
+            GrigliaArticoli.Columns(7).Visible = False
+            GrigliaArticoli.Columns(8).Visible = False
+        End If
 
         ' Clicking a header cannot re-sort the rows.
         For i = 0 To GrigliaArticoli.ColumnCount - 1
@@ -312,9 +314,11 @@ Partial Public Class F_DistintaBase
         Sconto = FormatNumber(CalcolaSconto(ConvertiInNumero(GrigliaArticoli.Rows.Item(GrigliaArticoli.CurrentRow.Index).Cells(5).FormattedValue), ConvertiInNumero(Sconto1), ConvertiInNumero(Sconto2)), g_DecimaliPrezzo)
 
         Dim Pos As Point = GrigliaArticoli.CurrentCellAddress
+        Dim Hit As DataGridView.HitTestInfo = If(e Is Nothing, Nothing, GrigliaArticoli.HitTest(e.X, e.Y))
         ' This handler runs on every mouse-up in the grid, so the reads above happen for any
-        ' click. Only column 9, the Aggiungi button, adds a component.
-        If Pos.X = 9 Then
+        ' click. Only column 9, the Aggiungi button, adds a component, when the mouse is released
+        ' on it; a call with no mouse data goes by the current cell.
+        If Pos.X = 9 AndAlso (Hit Is Nothing OrElse (Hit.Type = DataGridViewHitTestType.Cell AndAlso Hit.ColumnIndex = 9 AndAlso Hit.RowIndex = Pos.Y)) Then
             Dim Riga As Integer
             For Riga = 0 To GrigliaComponenti.RowCount - 1
                 ' Matching uses the hidden IndiceArticolo cell. Clicking the same article again
@@ -327,9 +331,9 @@ Partial Public Class F_DistintaBase
                     GrigliaComponenti.Rows(Riga).Cells(2).Value = CodicePadre
                     GrigliaComponenti.Rows(Riga).Cells(3).Value = DescrizionePadre
                     GrigliaComponenti.Rows(Riga).Cells(4).Value = UM
-                    ' Val of an empty cell is 0, so a quantity of 2 becomes 3 and an empty one
+                    ' An empty cell reads as 0, so a quantity of 2,5 becomes 3,5 and an empty one
                     ' becomes 1.
-                    GrigliaComponenti.Rows(Riga).Cells(5).Value = Val(GrigliaComponenti.Rows(Riga).Cells(5).Value) + 1
+                    GrigliaComponenti.Rows(Riga).Cells(5).Value = ConvertiInNumero(GrigliaComponenti.Rows(Riga).Cells(5).FormattedValue) + 1
                     ' A discounted price of zero leaves the price cell empty instead of showing 0.
                     If ConvertiInNumero(Sconto) = 0 Then
                         GrigliaComponenti.Rows(Riga).Cells(7).Value = ""
