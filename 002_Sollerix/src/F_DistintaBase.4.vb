@@ -27,10 +27,10 @@ Partial Public Class F_DistintaBase
 
         'Diminuisci quantità riga
         If GrigliaComponenti.CurrentCellAddress.X = 11 Then     'Questo controllo funziona solo se nel Designer la colonna è "TextBox"
-            ' Val reads only the leading number. A quantity of 1 or less, or text that Val reads
-            ' as 0, removes the row instead of going to zero.
-            If Val(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value) > 1 Then
-                GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value = Val(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value) - 1
+            ' A quantity of 1 or less, or text that ConvertiInNumero reads as 0, removes the row
+            ' instead of going to zero.
+            If ConvertiInNumero(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).FormattedValue) > 1 Then
+                GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value = ConvertiInNumero(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).FormattedValue) - 1
             Else
                 GrigliaComponenti.Rows.RemoveAt(GrigliaComponenti.CurrentRow.Index)
             End If
@@ -40,7 +40,7 @@ Partial Public Class F_DistintaBase
 
         'Aumenta quantità riga
         If GrigliaComponenti.CurrentCellAddress.X = 10 Then     'Questo controllo funziona solo se nel Designer la colonna è "TextBox"
-            GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value = Val(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value) + 1
+            GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).Value = ConvertiInNumero(GrigliaComponenti.Rows(GrigliaComponenti.CurrentRow.Index).Cells(5).FormattedValue) + 1
             CalcolaTotaleArticoloComposto()
             Modificato = True
         End If
@@ -240,9 +240,9 @@ Partial Public Class F_DistintaBase
     ''' <remarks>Questa procedura non ha parametri in ingresso</remarks>
     Sub CaricaCampo1()
 
-        ' With On Error Resume Next, a failing connection or reader skips each failing statement
+        ' With On Error GoTo FineCaricamento, a failing connection or reader jumps to the end
         ' without any message. The combo can then stay empty or partly filled.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim SalvaCampoCorrsTMP As String
         Dim DtrCampoCorrs As OleDb.OleDbDataReader
@@ -266,7 +266,8 @@ Partial Public Class F_DistintaBase
                 Call Campo1.Items.Add(DtrCampoCorrs.Item("Campo1"))
             Loop
         End If
-        DtrCampoCorrs.Close()
+FineCaricamento:
+        If DtrCampoCorrs IsNot Nothing Then DtrCampoCorrs.Close()
 
         On Error GoTo 0
 
@@ -278,7 +279,7 @@ Partial Public Class F_DistintaBase
     ''' <remarks>Questa procedura non ha parametri in ingresso</remarks>
     Sub CaricaCampo2()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim SalvaCampoCorrsTMP As String
         Dim DtrCampoCorrs As OleDb.OleDbDataReader
@@ -298,7 +299,8 @@ Partial Public Class F_DistintaBase
                 Call Campo2.Items.Add(DtrCampoCorrs.Item("Campo2"))
             Loop
         End If
-        DtrCampoCorrs.Close()
+FineCaricamento:
+        If DtrCampoCorrs IsNot Nothing Then DtrCampoCorrs.Close()
 
         On Error GoTo 0
 
@@ -310,7 +312,7 @@ Partial Public Class F_DistintaBase
     ''' <remarks>Questa procedura non ha parametri in ingresso</remarks>
     Sub CaricaCampo3()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim SalvaCampoCorrsTMP As String
         Dim DtrCampoCorrs As OleDb.OleDbDataReader
@@ -330,7 +332,8 @@ Partial Public Class F_DistintaBase
                 Call Campo3.Items.Add(DtrCampoCorrs.Item("Campo3"))
             Loop
         End If
-        DtrCampoCorrs.Close()
+FineCaricamento:
+        If DtrCampoCorrs IsNot Nothing Then DtrCampoCorrs.Close()
 
         On Error GoTo 0
 
@@ -342,7 +345,7 @@ Partial Public Class F_DistintaBase
     ''' <remarks>Questa procedura non ha parametri in ingresso</remarks>
     Sub CaricaCampo4()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim SalvaCampoCorrsTMP As String
         Dim DtrCampoCorrs As OleDb.OleDbDataReader
@@ -362,7 +365,8 @@ Partial Public Class F_DistintaBase
                 Call Campo4.Items.Add(DtrCampoCorrs.Item("Campo4"))
             Loop
         End If
-        DtrCampoCorrs.Close()
+FineCaricamento:
+        If DtrCampoCorrs IsNot Nothing Then DtrCampoCorrs.Close()
 
         On Error GoTo 0
 
