@@ -14,6 +14,7 @@ Partial Public Class F_Documenti
 		Dim MyStopWatch As New Stopwatch
 		Dim SalvaConMovimentoIva As Boolean
 		Dim MostratoErrore As Boolean = False
+		Dim RegistrazioneRiprovata As Boolean = False
 
 		Righe.Focus()
 		Righe.CurrentCell = Righe.Item(0, Righe.RowCount - 1)
@@ -188,7 +189,7 @@ BloccoRegistrazione:
 			On Error Resume Next
 			BackgroundWorker1.CancelAsync()
 			BackgroundWorker1.RunWorkerAsync()
-			On Error GoTo 0
+			On Error GoTo Canc
 		End If
 
         Dim RegistraDocumento As Boolean
@@ -1049,19 +1050,31 @@ BloccoRegistrazione:
 
 Canc:
 
-		If Err.Number = 5 Then
+		' Error 5 (e.g. a failed command) goes back once to the number check; a second one ends
+		' the save below instead of retrying for ever.
+		If Err.Number = 5 And RegistrazioneRiprovata = False Then
+			RegistrazioneRiprovata = True
 			Me.Cursor = Cursors.Default
+			NonAggiornareMenu = False
+			Enabled = True
 			If g_ArchivioinCloud Then
 				Semaforo("Verde")
 				If g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = False Then g_ChiudiFormComunicazioneDatabaseWeb = True
 			End If
-			GoTo BloccoRegistrazione
+			Resume BloccoRegistrazione
 		Else
 			If MostratoErrore = False Then
 				MsgBox("Errore durante la registrazione del documento, ripetere l'operazione!", MsgBoxStyle.Exclamation)
 				MostratoErrore = True
 			End If
-			Resume Next
+			Me.Cursor = Cursors.Default
+			If g_ArchivioinCloud Then
+				Semaforo("Verde")
+				If g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti = False Then g_ChiudiFormComunicazioneDatabaseWeb = True
+			End If
+			NonAggiornareMenu = False
+			Enabled = True
+			Exit Sub
 		End If
 
 	End Sub
