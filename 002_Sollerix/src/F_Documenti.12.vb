@@ -56,6 +56,7 @@ Partial Public Class F_Documenti
         ' A different count is enough to report a difference, so rows are only compared one by one
         ' when both counts are equal.
         If NumeroRateTrovate <> NumRate Then
+            DR.Close()
             Bloccare = True
         Else
             ' The first reader must be closed before CMDTemp opens the second one on the same
@@ -72,14 +73,14 @@ Partial Public Class F_Documenti
 
                     If DateValue(DR1("Data")) <> DateValue(GrigliaScadenze.Rows(Cont).Cells(0).FormattedValue) Then
                         Bloccare = True
-                        Return Bloccare
+                        Exit While
                     End If
 
                     'HO TROVATO SCADENZE DI UN CREDITO
                     If DareAvere = "Credito" Then
                         If ConvertiInNumero(DR1("Avere").ToString) <> ConvertiInNumero(GrigliaScadenze.Rows(Cont).Cells(1).FormattedValue) Then
                             Bloccare = True
-                            Return Bloccare
+                            Exit While
                         End If
                     End If
 
@@ -87,7 +88,7 @@ Partial Public Class F_Documenti
                     If DareAvere = "Debito" Then
                         If ConvertiInNumero(DR1("Dare").ToString) <> ConvertiInNumero(GrigliaScadenze.Rows(Cont).Cells(1).FormattedValue) Then
                             Bloccare = True
-                            Return Bloccare
+                            Exit While
                         End If
                     End If
 
@@ -95,7 +96,7 @@ Partial Public Class F_Documenti
                     If DareAvere = "DebitoCredito" Then
                         If ConvertiInNumero(DR1("Dare").ToString) <> ConvertiInNumero(GrigliaScadenze.Rows(Cont).Cells(1).FormattedValue) Then
                             Bloccare = True
-                            Return Bloccare
+                            Exit While
                         End If
                     End If
 
@@ -145,8 +146,12 @@ Partial Public Class F_Documenti
         ' In cloud mode the worker is restarted and the red Semaforo state stays set until the
         ' green one after logging.
         If g_ArchivioinCloud Then
+            ' The worker does not support cancellation and may still be busy; both calls are
+            ' then ignored, as in SalvaDocumento_Click.
+            On Error Resume Next
             BackgroundWorker1.CancelAsync()
             BackgroundWorker1.RunWorkerAsync()
+            On Error GoTo 0
         End If
 
         If g_ArchivioinCloud Then Semaforo("Rosso")
@@ -511,7 +516,7 @@ Partial Public Class F_Documenti
         Application.DoEvents()
 
         If Modificato Then
-            If MsgBox("Attenzione, il documento è stato modificato, salvarlo prima di stampare!", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Cancel Then
+            If MsgBox("Attenzione, il documento è stato modificato, salvarlo prima di stampare!", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical) = MsgBoxResult.Cancel Then
                 Exit Sub
             Else
                 ' The flag suppresses the save confirmation only for this save, then it is
