@@ -135,6 +135,7 @@ Partial Public Class F_Documenti
 
 ErroreStampa:
 
+        Me.Cursor = Cursors.Default
         MsgBox(Err.Description)
 
     End Sub
@@ -714,9 +715,11 @@ ErroreStampa:
         ' This flag lets code fill the combo without reloading the customer record.
         If NonAggiornareAnagrafica = True Then Exit Sub
 
+        ' SelectedIndex is -1 when the text is typed or cleared rather than picked: nothing to load.
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
+
         ' IndiceAnagrafica holds one item per RagioneSociale item at the same index, so both lists
-        ' must be filled and reordered together. Under On Error Resume Next a SelectedIndex of -1
-        ' makes this line fail silently, and IndiceAnagrafica keeps its old text.
+        ' must be filled and reordered together.
         IndiceAnagrafica.Text = IndiceAnagrafica.Items(RagioneSociale.SelectedIndex)
 
         ' Index 0 means no stored record. The fields are reset and a new code is assigned, except
