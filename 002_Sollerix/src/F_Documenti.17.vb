@@ -122,9 +122,9 @@ Partial Public Class F_Documenti
         If Rs.HasRows Then
             Rs.Read()
 
-            CapTrovato2.Text = Rs("Cap")
+            CapTrovato2.Text = Rs("Cap").ToString
             ComuneTrovato2.Text = Rs("Comune")           'Metto in attesa perchè ho bisogno di trovare tutti i cap che fanno riferimento allo stessso comune
-            ProvinciaTrovata2.Text = Rs("Provincia")     'Metto in attesa perchè ho bisogno di trovare tutte le provincie che fanno riferimento allo stessso comune
+            ProvinciaTrovata2.Text = Rs("Provincia").ToString     'Metto in attesa perchè ho bisogno di trovare tutte le provincie che fanno riferimento allo stessso comune
 
             ComuneTrovato2.Visible = True
             ProvinciaTrovata2.Visible = True
@@ -764,7 +764,7 @@ Partial Public Class F_Documenti
 
     Private Sub CodiceIvaSpeseIncasso_GotFocus(sender As Object, e As System.EventArgs) Handles CodiceIvaSpeseIncasso.GotFocus
         LabelCodiceIvaSpeseIncasso.Visible = False
-        If DescrizioneSpeseIncasso.Text <> "" Then DescrizioneSpeseIncasso.SelectAll()
+        If CodiceIvaSpeseIncasso.Text <> "" Then CodiceIvaSpeseIncasso.SelectAll()
     End Sub
 
     Private Sub CodiceIvaSpeseIncasso_LostFocus(sender As Object, e As System.EventArgs) Handles CodiceIvaSpeseIncasso.LostFocus
