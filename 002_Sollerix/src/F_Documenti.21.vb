@@ -130,6 +130,8 @@ Partial Class F_Documenti
     Private Sub GrigliaRiferimenti_Click(sender As Object, e As EventArgs) Handles GrigliaRiferimenti.Click
         On Error Resume Next
         Dim i As Integer = 0
+        Dim PuntoClic As System.Drawing.Point = GrigliaRiferimenti.PointToClient(Control.MousePosition)
+        Dim Colpito As DataGridView.HitTestInfo = GrigliaRiferimenti.HitTest(PuntoClic.X, PuntoClic.Y)
 
         For i = 0 To GrigliaRiferimenti.ColumnCount - 1
             GrigliaRiferimenti.Columns(i).DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
@@ -143,7 +145,7 @@ Partial Class F_Documenti
             Next
         End If
 
-        If GrigliaRiferimenti.CurrentCellAddress.X = 6 Then
+        If GrigliaRiferimenti.CurrentCellAddress.X = 6 And Colpito.Type = DataGridViewHitTestType.Cell And Colpito.ColumnIndex = 6 And Colpito.RowIndex = GrigliaRiferimenti.CurrentCellAddress.Y Then
 
             'Msgbox qui qua
             If MsgBox("Cancellare il riferimento selezionato?", vbQuestion + vbYesNo) = vbYes Then
