@@ -377,7 +377,7 @@ Partial Public Class F_Documenti
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
         If Codicetasto = NumColArticolo Then
-            TipoSottraiAggiungi.Focus()
+            ImportoSottraiAggiungi.Focus()
         End If
 
         e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
