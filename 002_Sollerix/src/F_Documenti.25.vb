@@ -172,6 +172,7 @@ Partial Public Class F_Documenti
         Dim StringaWEB As String = ""
         Dim Conta As Integer
         Dim RisultatoControllo As String
+        Dim ChiaveLotto As String = ""
 
         ' A grid with a single row is skipped entirely.
         If Righe.RowCount > 1 Then
@@ -187,6 +188,7 @@ Partial Public Class F_Documenti
                         ' does not end the SQL literal early.
                         Stringa = Stringa & "'" & Replace(Trim(ConvertiInStringa(Righe.Rows(Conta).Cells(0).FormattedValue)), "'", "''") & "', "
                         Stringa = Stringa & "'" & Replace(Trim(ConvertiInStringa(Righe.Rows(Conta).Cells(NumColNumeroLotto).FormattedValue)), "'", "''") & "', "
+                        ChiaveLotto = Stringa
                         ' An expiry date is written as a quoted date string only when it
                         ' validates. Otherwise the column gets Null.
                         If IsDateCris(Righe.Rows(Conta).Cells(NumColScadenzaLotto).FormattedValue) Then
@@ -206,7 +208,7 @@ Partial Public Class F_Documenti
                             Comando.Connection = ConnessioneDB
                             Comando.ExecuteNonQuery()
                             Comando.Dispose()
-                        Else
+                        ElseIf InStr(StringaWEB, ChiaveLotto) = 0 Then
                             StringaWEB = StringaWEB & Stringa & ";"
                         End If
                     End If
