@@ -58,6 +58,8 @@ Partial Public Class F_Documenti
         Comando.Connection = ConnessioneDB
         Cursore2 = Comando.ExecuteReader()
 
+        Try
+
         If Cursore2.HasRows Then
 
             Do While Cursore2.Read
@@ -90,7 +92,9 @@ Partial Public Class F_Documenti
 
         End If
 
-        Cursore2.Close()
+        Finally
+            Cursore2.Close()
+        End Try
 
         'Qui inizio a salvare le nuove righe di movimento articoli
         For i = 0 To (Righe.RowCount - 2)
@@ -99,7 +103,7 @@ Partial Public Class F_Documenti
 
             If (Righe.Rows(i).Cells(NumColArticolo).Value = 1) Then
 
-                If (FunzioniGenerali.ArticoloCheNonMovimentaMagazzino(Codice) = False) And AppPrezzoUnitario >= 0 Then
+                If (FunzioniGenerali.ArticoloCheNonMovimentaMagazzino(Codice) = False) And FunzioniGenerali.ConvertiInNumeroPerDB(Righe.Rows(i).Cells(4).Value) >= 0 Then
 
                     AppQta = FunzioniGenerali.ConvertiInNumeroPerDB(Righe.Rows(i).Cells(3).Value)
 
