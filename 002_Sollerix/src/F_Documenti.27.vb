@@ -26,7 +26,7 @@ Partial Public Class F_Documenti
         Dim CaricaT As Integer
         Dim Colonna16T As Integer
         Dim EnasarcoT As Integer
-        Dim Evaso2aT As Integer
+        Dim Evaso2aT As Double
         Dim OrdinaPerCliente2aT As Integer
         Dim OrdinaAFornitore2aT As Integer
         Dim RitenutaT As Integer
@@ -105,7 +105,7 @@ Partial Public Class F_Documenti
                 Colonna16T = Val(Righe.Rows(IndiceTemp + 1).Cells(16).Value)
                 OrdinaPerCliente2aT = Val(Righe.Rows(IndiceTemp + 1).Cells(NumColOrdinaPerCliente).Value)
                 OrdinaAFornitore2aT = Val(Righe.Rows(IndiceTemp + 1).Cells(NumColOrdinaAFornitore).Value)
-                Evaso2aT = Val(Righe.Rows(IndiceTemp + 1).Cells(NumColEvaso).Value)
+                Evaso2aT = ConvertiInNumero(Righe.Rows(IndiceTemp + 1).Cells(NumColEvaso).FormattedValue)
 
                 ' Text columns are copied through FormattedValue, so the new row receives the
                 ' displayed text, not the underlying cell value.
@@ -173,6 +173,8 @@ Partial Public Class F_Documenti
                         ' its new index, or it will point at a different line.
                         If Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = IndiceTemp Then
                             GrigliaAltriDati.Rows(R).Cells(6).Value = Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) - 1
+                        ElseIf Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = IndiceTemp - 1 Then
+                            GrigliaAltriDati.Rows(R).Cells(6).Value = IndiceTemp
                         End If
                     Next
                     'Colora il pulsante degli Altri Dati nella griglia Righe Documento.
@@ -216,7 +218,7 @@ Partial Public Class F_Documenti
                 Colonna16T = Val(Righe.Rows(IndiceTemp + 2).Cells(16).Value)
                 OrdinaPerCliente2aT = Val(Righe.Rows(IndiceTemp + 2).Cells(NumColOrdinaPerCliente).Value)
                 OrdinaAFornitore2aT = Val(Righe.Rows(IndiceTemp + 2).Cells(NumColOrdinaAFornitore).Value)
-                Evaso2aT = Val(Righe.Rows(IndiceTemp + 2).Cells(NumColEvaso).Value)
+                Evaso2aT = ConvertiInNumero(Righe.Rows(IndiceTemp + 2).Cells(NumColEvaso).FormattedValue)
 
                 Seriale1aT = Righe.Rows(IndiceTemp + 2).Cells(NumColSeriale).FormattedValue
 
@@ -279,6 +281,8 @@ Partial Public Class F_Documenti
                         ' lower.
                         If Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = IndiceTemp Then
                             GrigliaAltriDati.Rows(R).Cells(6).Value = Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) + 1
+                        ElseIf Val(GrigliaAltriDati.Rows(R).Cells(6).FormattedValue) = IndiceTemp + 1 Then
+                            GrigliaAltriDati.Rows(R).Cells(6).Value = IndiceTemp
                         End If
                     Next
                     'Colora il pulsante degli Altri Dati nella griglia Righe Documento.
