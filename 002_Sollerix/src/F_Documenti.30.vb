@@ -210,6 +210,8 @@ Partial Public Class F_Documenti
             If ValorePercentualeScontoMULTIPLO > 0 Then
                 ValoreScontoTEXTMULTIPLO = PulisciStringaCampoScontoTEXT(StringaPercentuali)
                 If ValoreScontoTEXTMULTIPLO = "" Then ValorePercentualeScontoMULTIPLO = 0
+            Else
+                ValorePercentualeScontoMULTIPLO = 0
             End If
         Else
             Cursor = Cursors.Default
