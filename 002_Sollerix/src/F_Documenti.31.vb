@@ -499,6 +499,9 @@ Partial Public Class F_Documenti
         ' Only one detail column is shown. Serials take precedence over warehouses, and warehouses
         ' over lots.
         If VisualizzaSeriali.Checked Or VisualizzaMagazziniInRighe.Checked Or VisualizzaLotti.Checked Then
+            Righe.Columns(NumColSeriale).Visible = False
+            Righe.Columns(NumColCodiceMagazzino).Visible = False
+            Righe.Columns(NumColNumeroLotto).Visible = False
             If VisualizzaSeriali.Checked Then
                 Righe.Columns(NumColSeriale).Visible = True
                 Righe.Columns(NumColSeriale).Width = 110
