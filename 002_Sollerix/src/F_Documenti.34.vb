@@ -218,7 +218,7 @@ Partial Public Class F_Documenti
             ' 3000: the base is cut to 2000, and at rate 8.5 and share 100 the contribution
             ' becomes 170.
             If g_MassimaleEnasarco < TotaleImponibileEnasarcoGenerale + TotaleEnasarcoAnnoAnagrafica And g_MassimaleEnasarco > 0 Then
-                TotaleImponibileEnasarcoGenerale = g_MassimaleEnasarco - TotaleEnasarcoAnnoAnagrafica
+                TotaleImponibileEnasarcoGenerale = Math.Max(0.0, g_MassimaleEnasarco - TotaleEnasarcoAnnoAnagrafica)
                 If RiferimentoCalcoloEnasarco = 100 Then
                     'Storicamente l'erario calcola la ritenuta sull'imponibile (rivalsa del calcolo sull'iva), lasciamo la possibilità all'utente di personalizzarla a piacimento
                     TotaleEnasarcoGenerale = TotaleImponibileEnasarcoGenerale / 100 * RiferimentoEnasarco
