@@ -24,7 +24,7 @@ Partial Public Class F_Documenti
 
         'Aggiorno i valori delle celle messe a 0
         For I = 0 To Righe.RowCount - 1
-            CodIva = Righe.Item(9, I).FormattedValue
+            CodIva = Righe.Item(9, I).GetEditedFormattedValue(I, DataGridViewDataErrorContexts.CurrentCellChange)
             If CodIva <> "" Then
                 'controllo nella griglia inserimento iva se è già presente il codice preso dalla riga documento
                 For j = 0 To GrigliaIvaDocumento.RowCount - 1
@@ -40,7 +40,7 @@ Partial Public Class F_Documenti
                     GrigliaIvaDocumento.Rows(GrigliaIvaDocumento.RowCount - 1).Cells(0).Value = CodIva
                     GrigliaIvaDocumento.Rows(GrigliaIvaDocumento.RowCount - 1).Cells(1).Value = TrovaValoreCodiceIva(CodIva)
                     For Riga = 0 To Righe.RowCount - 1
-                        If Righe.Item(9, Riga).FormattedValue = CodIva Then
+                        If Righe.Item(9, Riga).GetEditedFormattedValue(Riga, DataGridViewDataErrorContexts.CurrentCellChange) = CodIva Then
                             If IvaInclusa.Checked = False Then
                                 ' The cell may hold an uncommitted combo choice. When its edited
                                 ' value differs from the stored one, the edited value decides, so
