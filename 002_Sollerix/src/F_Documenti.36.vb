@@ -233,15 +233,16 @@ Partial Public Class F_Documenti
         End If
         TipologiaPrezziDistinta = TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloKIT), "TipologiaPrezziDistinta")
 
-        If Lettore.HasRows = True Then
+        If Not Lettore Is Nothing AndAlso Lettore.HasRows = True Then
             Do While Lettore.Read
 
-                ' Components are written at kit row + Contatore, while Rows.Add appends at the
-                ' end. The two line up only when the kit row is the last filled row.
+                ' Components are written at kit row + Contatore, on rows inserted there, so the
+                ' rows below the kit move down instead of being overwritten.
                 NumeroRiga = NumeroRigaArticoloKIT + Contatore
 
                 If ArticoloInRigaUnica = False Then
-                    Righe.Rows.Add(1)
+                    RiallineaNumeriRiga("Inserimento", NumeroRiga)
+                    Righe.Rows.Insert(NumeroRiga, 1)
                 End If
 
                 Righe.Rows(NumeroRiga).Cells(0).Value = Lettore("CodiceArticolo") 'CodiceArticolo
@@ -277,14 +278,21 @@ Partial Public Class F_Documenti
                 If ConvertiInNumero(Righe.Rows(NumeroRiga).Cells(NumColPrezzoTotale).Value) = 0 Then Righe.Rows(NumeroRiga).Cells(NumColPrezzoTotale).Value = ""
                 Righe.Rows(NumeroRiga).Cells(NumColArticolo).Value = 1  'Articolo
                 Righe.Rows(NumeroRiga).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino.Text & " - " & TrovaDescrizioneCodiceMagazzino(CodiceMagazzino.Text) 'CodiceMagazzino
-                If ArticoloInRigaUnica = True Then Righe.Rows.Add(1)
+                If ArticoloInRigaUnica = True Then
+                    RiallineaNumeriRiga("Inserimento", NumeroRiga + 1)
+                    Righe.Rows.Insert(NumeroRiga + 1, 1)
+                End If
                 Contatore = Contatore + 1
             Loop
         End If
         Lettore.Close()
-        ' Removes the spare row added by the last pass of the loop. RowCount - 2 leaves the grid's
-        ' last row in place and removes the one before it.
-        If ArticoloInRigaUnica = True Then Righe.Rows.RemoveAt(Righe.RowCount - 2)
+        ' Removes the spare row inserted by the last pass of the loop, just below the last
+        ' component.
+        If ArticoloInRigaUnica = True And Contatore > 0 Then
+            RiallineaNumeriRiga("Cancellazione", NumeroRigaArticoloKIT + Contatore)
+            Righe.Rows.RemoveAt(NumeroRigaArticoloKIT + Contatore)
+        End If
+        ColoraPulsanteAltriDati()
         On Error GoTo 0
 
     End Sub
