@@ -57,7 +57,7 @@ checkcod:
         Dim MyReader As OleDbDataReader
         MyReader = MiaConnessione.ExecuteReader()
         ' Only the first matching row is used.
-        If MyReader.HasRows Then
+        If MyReader IsNot Nothing AndAlso MyReader.HasRows Then
             ArticoloTrovato = True
             MyReader.Read()
             ' A kit gets only code, description and the article flag. Its component lines are
@@ -121,7 +121,7 @@ checkcod:
                         If MoltiplicatorePerCampoCalcolato <= 0 Then
                             MoltiplicatorePerCampoCalcolato = 1
                         End If
-                        If IsDBNull(MyReader.Item("DicituraAggiuntivaCampoCalcolato")) = False And MyReader.Item("DicituraAggiuntivaCampoCalcolato") <> "" Then
+                        If IsDBNull(MyReader.Item("DicituraAggiuntivaCampoCalcolato")) = False AndAlso MyReader.Item("DicituraAggiuntivaCampoCalcolato") <> "" Then
                             Righe.Rows(Riga).Cells(1).Value = Righe.Rows(Riga).Cells(1).FormattedValue & vbCr & vbLf & _
                         "Totale " & MyReader.Item("UMCampoCalcolato") & " = " & Format(MyReader.Item("ValoreCampoCalcolato") * MoltiplicatorePerCampoCalcolato, "###,###,##0.##") & " " & MyReader.Item("DicituraAggiuntivaCampoCalcolato")
                         Else
@@ -428,6 +428,7 @@ checkcod:
         ' code of the current registry, Codice becomes the internal code and the whole fill
         ' repeats from checkcod, overwriting the row.
         If CodiceAssociatoCercato = False Then
+            CodiceAssociatoCercato = True
             If InserisciCodiceArticoloFornitore.Checked Or (DaTerzi.Checked And Val(IndiceAnagrafica.Text) > 0) Then
                 Dim MyReader2 As OleDbDataReader
                 g_Comando = "Select CodiceArticoloAssociato from TabellaFornitoriArticoli" & _
@@ -448,8 +449,8 @@ checkcod:
             End If
         End If
         If CodiceAssociatoTrovato Then
-            ' Cleared before jumping back, so the next pass repeats only if the mapped code itself
-            ' has a mapping.
+            ' Cleared before jumping back. The mapping is looked up only once, so the next pass
+            ' does not repeat.
             CodiceAssociatoTrovato = False
             GoTo checkcod
         End If
