@@ -43,7 +43,7 @@ Partial Public Class F_Documenti
                     If Righe.Rows(I).Cells(0).Value <> "" Then
                         ' The barcode table is queried again for every non-empty row, because the
                         ' call sits inside the loop.
-                        If EsistenzaCodiceCodiceABarre(CodiceArticolo) = UCase(ConvertiInStringa(Righe.Rows(I).Cells(0).Value)) Then
+                        If UCase(EsistenzaCodiceCodiceABarre(CodiceArticolo)) = UCase(ConvertiInStringa(Righe.Rows(I).Cells(0).Value)) Then
                             Trovato = True
                             Exit For
                         End If
