@@ -30,6 +30,7 @@ Partial Public Class F_Documenti
         Com.Parameters.AddWithValue("@Griglia", ConvertiInStringa(NomeGriglia))
 
         Row = Com.ExecuteReader
+        Try
         Row.Read()
 
         ' HasRows reports whether the lookup matched, whatever Read returned.
@@ -73,7 +74,10 @@ Partial Public Class F_Documenti
         Com.CommandText = g_Comando
         Com.Connection = ConnessioneDB
         Com.ExecuteNonQuery()
-        Com.Dispose()
+        Finally
+            Row.Close()
+            Com.Dispose()
+        End Try
 
     End Sub
 
