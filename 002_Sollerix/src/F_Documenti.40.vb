@@ -43,7 +43,7 @@ Partial Public Class F_Documenti
             End If
         Next
 
-        If EsistenzaArticoliDaAggiungere = False Then
+        If EsistenzaArticoliDaAggiungere = True Then
             ' The price list is stored per document code. It must be exactly "Acquisto" or
             ' "Vendita 1" to "Vendita 5". For any other value no price block below adds its six
             ' values, so the VALUES list no longer matches the column list and the INSERT fails.
