@@ -20,7 +20,7 @@ Partial Public Class F_Documenti
     ''' partial without a message.
     ''' </summary>
     Sub CaricaCampo1()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Cmd As New OleDb.OleDbCommand
         Dim Rec As OleDb.OleDbDataReader
         ' The current text is kept aside while the items are cleared and then put back, so the
@@ -40,11 +40,12 @@ Partial Public Class F_Documenti
                 Campo1.Items.Add(Rec("Campo1"))
             Loop
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
     Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Cmd As New OleDb.OleDbCommand
         Dim Rec As OleDb.OleDbDataReader
         Dim txt As String = Campo2.Text
@@ -60,11 +61,12 @@ Partial Public Class F_Documenti
                 Campo2.Items.Add(Rec("Campo2"))
             Loop
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
     Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Cmd As New OleDb.OleDbCommand
         Dim Rec As OleDb.OleDbDataReader
         Dim txt As String = Campo3.Text
@@ -80,11 +82,12 @@ Partial Public Class F_Documenti
                 Campo3.Items.Add(Rec("Campo3"))
             Loop
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
     Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Cmd As New OleDb.OleDbCommand
         Dim Rec As OleDb.OleDbDataReader
         Dim txt As String = Campo4.Text
@@ -100,7 +103,8 @@ Partial Public Class F_Documenti
                 Campo4.Items.Add(Rec("Campo4"))
             Loop
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
     ''' <summary>
@@ -342,9 +346,9 @@ Partial Public Class F_Documenti
                 Select Case e.KeyCode
                     Case Keys.Enter
                         e.SuppressKeyPress = True
-                        ' With no code chosen yet, the code is read from the grid row at index 1.
+                        ' With no code chosen yet, the code is read from the grid row at index 0.
                         If CodiceArticolo.Text = "" Then
-                            Codice = GrigliaArticoli.Rows(1).Cells(1).FormattedValue
+                            Codice = GrigliaArticoli.Rows(0).Cells(1).FormattedValue
                         Else
                             Codice = CodiceArticolo.Text
                         End If
@@ -407,9 +411,9 @@ Partial Public Class F_Documenti
                             DescrizioneRic.SelectionStart = Len(DescrizioneRic.Text)
                         End If
                     Case Else
-                        ' Key codes 49..90 run from Keys.D1 to Keys.Z. The key's enum name is
+                        ' Key codes 48..90 run from Keys.D0 to Keys.Z. The key's character is
                         ' lowercased and appended, so the Z key adds "z".
-                        If e.KeyCode.GetHashCode >= 49 And e.KeyCode.GetHashCode <= 90 Then
+                        If e.KeyCode.GetHashCode >= 48 And e.KeyCode.GetHashCode <= 90 Then
                             ' An empty ChiApreArticoli means neither search box has had focus yet,
                             ' so the typed key goes into both boxes.
                             If ChiApreArticoli = "Codice" Or ChiApreArticoli = "" Then
@@ -417,12 +421,12 @@ Partial Public Class F_Documenti
                                 ' The search box text is changed directly rather than by a
                                 ' forwarded key press, so the caret is moved to the end
                                 ' afterwards.
-                                CodiceRic.Text = CodiceRic.Text & LCase(e.KeyCode.ToString)
+                                CodiceRic.Text = CodiceRic.Text & LCase(Chr(e.KeyCode.GetHashCode))
                                 CodiceRic.SelectionStart = Len(CodiceRic.Text)
                             End If
                             If ChiApreArticoli = "Descrizione" Or ChiApreArticoli = "" Then
                                 DescrizioneRic.Focus()
-                                DescrizioneRic.Text = DescrizioneRic.Text & LCase(e.KeyCode.ToString)
+                                DescrizioneRic.Text = DescrizioneRic.Text & LCase(Chr(e.KeyCode.GetHashCode))
                                 DescrizioneRic.SelectionStart = Len(DescrizioneRic.Text)
                             End If
                         End If
