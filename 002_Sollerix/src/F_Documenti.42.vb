@@ -48,7 +48,7 @@ Partial Public Class F_Documenti
         If GrigliaArticoli.RowCount = 0 Then
             Exit Sub
         End If
-        If TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, GrigliaArticoli.CurrentRow.Index) = False Then
+        If TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, Righe.RowCount - 1) = False Then
             InserisciArticolo = True
         Else
             If MsgBox("Attenzione, l'articolo è già presente nel documento, inserirlo ugualmente?", vbQuestion + vbYesNo) = vbNo Then
@@ -62,7 +62,7 @@ Partial Public Class F_Documenti
             If RigaAttuale < 0 Then RigaAttuale = 0
             If Righe.RowCount - 1 = RigaAttuale Then
                 Righe.Rows.Add(1)
-                If RigaAttuale > 0 Then RigaAttuale = RigaAttuale - 1
+                RigaAttuale = Righe.RowCount - 2
                 Righe.ClearSelection() 'CancellaSelezione dellariga sottosELEZIONANATA
                 ' Marks that the row was added here, so a No answer below can take it out again.
                 AggiuntaRiga = True 'abbiamo aggiunto la riga per cui se rispondo che non voglio sostituire l'articolo devo togliere la riga
