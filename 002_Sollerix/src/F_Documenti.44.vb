@@ -5,7 +5,7 @@ Partial Public Class F_Documenti
 
     Private Sub InviaEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InviaEmail.Click
         ' With Resume Next in the handler, any statement that fails is skipped and the method
-        ' carries on. For example, a failed export still goes on to launch the mail client.
+        ' carries on. Rendering and export use their own handler, which stops before any mail client.
         On Error GoTo Errore
         VisualizzaAnteprima.Checked = False
         Application.DoEvents()
@@ -62,6 +62,7 @@ Partial Public Class F_Documenti
             TestoTMP1 = EliminaSpazi(TipoDocumento.Text + " n° " + NumeroDocumento.Text + SerieDocumento.Text + " del " + DataDocumento.Text)
         End If
         Me.Cursor = Cursors.WaitCursor
+        On Error GoTo ErroreEsportazione
         ' If the text matches none of the three cases, no report is run and whatever document is
         ' already in Viewer1 is exported.
         Select Case FormatoStampa.Text
@@ -103,6 +104,7 @@ Partial Public Class F_Documenti
         End Select
         ' This path must match the attachment path passed to every client below.
         PdfExport1.Export(Viewer1.Document, g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook)
+        On Error GoTo Errore
         Dim EmailAnagrafica As String = TrovaEmailAnagrafica(CodiceAnagrafica.Text)
         Me.Cursor = Cursors.Default
         'apertura con outlook
@@ -229,6 +231,10 @@ Errore:
         ' continues with the next statement.
         Me.Cursor = Cursors.Default
         Resume Next
+ErroreEsportazione:
+        Me.Cursor = Cursors.Default
+        MsgBox("Errore durante la creazione del documento PDF: " + Err.Description, MsgBoxStyle.Critical)
+        Exit Sub
     End Sub
 
     ''' <summary>
