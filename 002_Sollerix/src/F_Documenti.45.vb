@@ -145,7 +145,7 @@ Partial Public Class F_Documenti
         Dim Col As New DataGridViewTextBoxColumn
         Col.HeaderText = ""
         Col.DefaultCellStyle.SelectionForeColor = ColoreSelezioneSezione.BackColor
-        Col.Width = NumColSeriale
+        Col.Width = 20
 
         Dim Col2 As New DataGridViewTextBoxColumn
         Col2.HeaderText = ""
@@ -324,9 +324,6 @@ Partial Public Class F_Documenti
     Private Sub PulsanteCancellaRigaOFT_Click(sender As Object, e As System.EventArgs) Handles PulsanteCancellaRigaOFT.Click
         If MsgBox("Sicuri di voler cancellare la sezione selezionata?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
         CancellaRigaOFT(ScrollBarRigheOFT.Value)
-        If ScrollBarRigheOFT.Value <> ScrollBarRigheOFT.Maximum Then
-            RiordinaRigheOFT()
-        End If
         CaricaRigaOFT(ScrollBarRigheOFT.Value)
         CompilaGrigliaIvaOFT()
         CalcolaTotaleOFT()
@@ -338,6 +335,7 @@ Partial Public Class F_Documenti
     ''' </summary>
     Public Sub CancellaRigaOFT(RigaDaCancellareTMP As Integer)
         PulisciRigaOFT(ScrollBarRigheOFT.Value)
+        If ScrollBarRigheOFT.Value <> ScrollBarRigheOFT.Maximum Then RiordinaRigheOFT()
         If ScrollBarRigheOFT.Maximum > 1 Then ScrollBarRigheOFT.Maximum = ScrollBarRigheOFT.Maximum - 1
         AggiornaGrigliaOFT()
     End Sub
