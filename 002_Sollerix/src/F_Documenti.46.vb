@@ -211,7 +211,7 @@ Partial Public Class F_Documenti
     ''' </summary>
     Private Sub Griglia_CellMouseLeave(sender As Object, e As DataGridViewCellEventArgs) Handles GrigliaOFT.CellMouseLeave
         GrigliaOFT.DefaultCellStyle.SelectionBackColor = Color.White
-        GrigliaOFT.Rows(e.RowIndex).Cells(1).Selected = False
+        If e.RowIndex >= 0 Then GrigliaOFT.Rows(e.RowIndex).Cells(1).Selected = False
         Me.Cursor = Cursors.Default
         ColoraSezioniOFT()
     End Sub
@@ -221,7 +221,7 @@ Partial Public Class F_Documenti
     ''' </summary>
     Private Sub GrigliaOFT_CellMouseMove(sender As Object, e As DataGridViewCellMouseEventArgs) Handles GrigliaOFT.CellMouseMove
         GrigliaOFT.DefaultCellStyle.SelectionBackColor = Color.LightGray
-        GrigliaOFT.Rows(e.RowIndex).Cells(1).Selected = True
+        If e.RowIndex >= 0 Then GrigliaOFT.Rows(e.RowIndex).Cells(1).Selected = True
         Me.Cursor = Cursors.Hand
     End Sub
 
