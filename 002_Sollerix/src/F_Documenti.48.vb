@@ -136,8 +136,8 @@ Partial Public Class F_Documenti
 
     Private Sub VisualizzaAnteprima_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisualizzaAnteprima.CheckedChanged
 
-        ' Any failing statement is skipped, so the cursor is still reset at the end even if a
-        ' report fails to run.
+        ' Failing statements are skipped; a failed save or report run is reported and ends the
+        ' preview.
         On Error Resume Next
 
         If Modificato Then
@@ -147,6 +147,10 @@ Partial Public Class F_Documenti
             NoMSGConfermaOperazione = True
             SalvaDocumento_Click("", AcceptButton)
             NoMSGConfermaOperazione = False
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
         End If
 
         ' Unactivated copies stop here once g_NumeroDocumentiCreatiTMP exceeds NumColPrezzoTotale
@@ -189,6 +193,7 @@ Partial Public Class F_Documenti
 
             ' A format text matching no Case leaves Viewer1.Document as Nothing, and an empty
             ' viewer is shown.
+            Err.Clear()
             Select Case FormatoStampa.Text
 
                 Case "A4 - Completo"
@@ -221,6 +226,13 @@ Partial Public Class F_Documenti
                     Viewer1.Document = objReport.Document
 
             End Select
+
+            If Err.Number <> 0 Then
+                Me.Cursor = Cursors.Default
+                Viewer1.Visible = False
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
             Viewer1.Location = New Point(4, 272)
             ' The viewer keeps fixed margins from the form edges. For example, a 1280x725 form
@@ -258,9 +270,9 @@ Partial Public Class F_Documenti
             Righe.Focus()
             Exit Sub
         End If
-        ' When macros are enabled but neither the INPS nor the cassa macro flag is set, this exits
-        ' silently for every choice, including "Rivalsa INPS" and "Contributo cassa".
-        If g_AbilitaMacro Then If Not g_InserisciCassaMacro And Not g_InserisciINPSMacro Then Exit Sub
+        ' When macros are enabled but neither the INPS nor the cassa macro flag is set, choosing
+        ' the macro exits silently.
+        If g_AbilitaMacro And AggiungiRigaCalcolataTMP = "Inserisci macro ..." Then If Not g_InserisciCassaMacro And Not g_InserisciINPSMacro Then Exit Sub
 
         Dim AggiungiRigheOk As Boolean
         ' With a single row and RigaAttuale at 0, a row is appended and filled in place. Otherwise
@@ -288,6 +300,7 @@ Partial Public Class F_Documenti
         End Select
 
         If MsgBox("Inserire la riga calcolata: """ & NomeRigaCalcolata & """ al documento?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+            If Not AggiungiRigheOk Then Righe.Rows.RemoveAt(AggiungiRiga)
             Righe.ClearSelection()
             Righe.CurrentCell = Righe(0, Righe.RowCount - 1)
             Righe.Focus()
