@@ -533,10 +533,10 @@ InizioQuery:
             ' The flag is raised around this write so SelectedIndexChanged does not reload the
             ' job.
             NonAggiornareCommessa = True
-            DescrizioneCommessa.Text = ReadParametriGenerali("Descrizione")
+            DescrizioneCommessa.Text = ReadParametriGenerali("Descrizione").ToString()
             NonAggiornareCommessa = False
 
-            AnnotazioniCommessa.Text = ReadParametriGenerali("Annotazioni")
+            AnnotazioniCommessa.Text = ReadParametriGenerali("Annotazioni").ToString()
         Else
             PulisciCampiCommessa()
         End If
