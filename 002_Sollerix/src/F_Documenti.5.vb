@@ -76,10 +76,12 @@ Partial Public Class F_Documenti
 
         If LetturaTMP.HasRows = True Then
             While LetturaTMP.Read
+                If Err.Number <> 0 Then Exit While
                 ' Rows with an empty Descrizione are not added.
                 If LetturaTMP("Descrizione") <> "" Then
                     ComboRiferimentoDocumento.Items.Add(LetturaTMP("Descrizione"))
                 End If
+                Err.Clear()
             End While
         End If
 
@@ -170,6 +172,7 @@ Partial Public Class F_Documenti
         TestoProvvisorio = CodiceDocumento.Text
         CodiceDocumento.Text = ""
         CodiceDocumento.Items.Clear()
+        Doc.Items.Clear()
         CodiceDocumento.Text = TestoProvvisorio
         GruppoNumerazione.Text = ""
         ReportDocumento.Text = ""
@@ -201,6 +204,7 @@ Partial Public Class F_Documenti
         ComandoTMP1.Connection = DichiarazioniGenerali.ConnessioneDB
 
         LetturaTMP1 = ComandoTMP1.ExecuteReader
+        If LetturaTMP1 Is Nothing Then Exit Sub
 
         Dim Predefinito As Boolean
 
