@@ -37,16 +37,16 @@ Partial Public Class F_Documenti
                 ' Label price is the line price (column 4) after both discounts (columns 7 and 8),
                 ' rounded to the document's price decimals.
                 F_StampaEtichette.GrigliaStampaEtichette.Rows(F_StampaEtichette.GrigliaStampaEtichette.RowCount - 2).Cells(5).Value = FormatNumber(CalcolaSconto(ConvertiInNumeroPerDB(Righe.Rows(i).Cells(4).FormattedValue), ConvertiInNumeroPerDB(Righe.Rows(i).Cells(7).FormattedValue), ConvertiInNumeroPerDB(Righe.Rows(i).Cells(8).FormattedValue)), DecimaliPrezzoDocumento)
-                ' Val reads only leading digits and uses '.' as decimal separator, then Int
-                ' truncates: "3.9" gives 3 labels and "2,5" gives 2.
-                F_StampaEtichette.GrigliaStampaEtichette.Rows(F_StampaEtichette.GrigliaStampaEtichette.RowCount - 2).Cells(6).Value = Int(Val(Righe.Rows(i).Cells(3).FormattedValue))
+                ' The quantity is converted as in the check above, then Int
+                ' truncates: a quantity of 3.9 gives 3 labels.
+                F_StampaEtichette.GrigliaStampaEtichette.Rows(F_StampaEtichette.GrigliaStampaEtichette.RowCount - 2).Cells(6).Value = Int(Val(ConvertiInNumeroPerDB(Righe.Rows(i).Cells(3).FormattedValue)))
                 F_StampaEtichette.GrigliaStampaEtichette.Rows(F_StampaEtichette.GrigliaStampaEtichette.RowCount - 2).Cells(7).Value = TrovaCodiceABarreArticolo(Trim(Righe.Rows(i).Cells(0).FormattedValue))
                 ' Column 4 is always left empty for rows added from a document.
                 F_StampaEtichette.GrigliaStampaEtichette.Rows(F_StampaEtichette.GrigliaStampaEtichette.RowCount - 2).Cells(4).Value = ""
 
                 ' Adds to the window's running total rather than resetting it, so the count covers
                 ' every row added by this loop.
-                F_StampaEtichette.NumeroEtichetteDaStampareTMP = F_StampaEtichette.NumeroEtichetteDaStampareTMP + Int(Val(Righe.Rows(i).Cells(3).FormattedValue))
+                F_StampaEtichette.NumeroEtichetteDaStampareTMP = F_StampaEtichette.NumeroEtichetteDaStampareTMP + Int(Val(ConvertiInNumeroPerDB(Righe.Rows(i).Cells(3).FormattedValue)))
                 F_StampaEtichette.LabelEtichetteDaStampare.Text = F_StampaEtichette.NumeroEtichetteDaStampareTMP & " Etichette da stampare"
             End If
         Next
