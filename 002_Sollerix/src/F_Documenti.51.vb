@@ -14,7 +14,7 @@ Partial Public Class F_Documenti
                         Righe.Rows.Insert(RigaAttuale, 1)
                         ColoraPulsanteAltriDati()
                         Righe.ClearSelection()
-                        Righe.CurrentCell = Righe.Item(0, RigaAttuale - 1)
+                        Righe.CurrentCell = Righe.Item(0, RigaAttuale)
                         Righe.Focus()
                         CalcolaTotali()
                     Else
