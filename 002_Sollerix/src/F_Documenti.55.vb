@@ -498,7 +498,9 @@ Partial Public Class F_Documenti
         Dim Stringa1 As String = ""
 
         Dim Stringa As String
+        Dim Transazione As OleDbTransaction = Nothing
 
+        Try
         g_Comando = "DELETE from TabellaAltriDatiRigheDocumento where IndiceAssociatoDocumento = " & Val(Indice.Text) & " "
 
         ' In cloud mode the statements are joined with ";" and sent once, after
@@ -507,8 +509,10 @@ Partial Public Class F_Documenti
         If g_ArchivioinCloud = True Then
             Stringa1 += g_Comando + ";"
         Else
+            Transazione = ConnessioneDB.BeginTransaction()
             cmd0.CommandText = g_Comando
             cmd0.Connection = ConnessioneDB
+            cmd0.Transaction = Transazione
             cmd0.ExecuteNonQuery()
             cmd0.Dispose()
         End If
@@ -543,11 +547,18 @@ Partial Public Class F_Documenti
             Else
                 cmd0.CommandText = g_Comando
                 cmd0.Connection = ConnessioneDB
+                cmd0.Transaction = Transazione
                 cmd0.ExecuteNonQuery()
                 cmd0.Dispose()
             End If
 
         Next Riga
+
+        If Transazione IsNot Nothing Then Transazione.Commit()
+        Catch
+            If Transazione IsNot Nothing Then Transazione.Rollback()
+            Throw
+        End Try
 
         If g_ArchivioinCloud = True Then
             Stringa = TraduciQueryPerSQL(Stringa1)
