@@ -365,6 +365,7 @@ Partial Public Class F_Documenti
                     Indice.Text = LettoreTMPAvanti.Item("IndiceTMP")
                     CaricaDocumento()
                 End If
+                LettoreTMPAvanti.Close()
             Else
                 LettoreTMPAvantiUltimo.Close()
             End If
@@ -473,6 +474,7 @@ Partial Public Class F_Documenti
                     Indice.Text = LettoreTMPAvanti.Item("IndiceTMP")
                     CaricaDocumento()
                 End If
+                LettoreTMPAvanti.Close()
             Else
                 LettoreTMPAvantiUltimo.Close()
             End If
