@@ -286,6 +286,7 @@ Partial Public Class F_Documenti
         Comm.Connection = ConnessioneDB
 
         myReader = Comm.ExecuteReader()
+        If myReader Is Nothing Then Exit Sub
 
         If myReader.HasRows = True Then
 
@@ -535,6 +536,7 @@ Partial Public Class F_Documenti
 
                 ' In ModelloX mode one rate applies to the whole document, less collection
                 ' expenses: (1000 - 5) / 100 * 3 = 29.85.
+                TotaleImponibile = CalcolaTotaleImponibileOFT() - ConvertiInNumero(ImportoSpeseIncasso.Text)
                 Provvigione = ((CalcolaTotaleImponibileOFT() - ConvertiInNumero(ImportoSpeseIncasso.Text)) / 100 * ConvertiInNumeroPerDB(PercentualeProvvigioneAgente.Text))
 
             End If
@@ -735,6 +737,7 @@ Partial Public Class F_Documenti
 
                     Else
 
+                        myReader.Close()
                         Exit Sub
 
                     End If
