@@ -112,6 +112,7 @@ Public Class F_E_ElencoArticoli
             MsgBox("Attenzione il servizio di pubblicazione e modifica annunci è in manutenzione, riprovare più tardi!", MsgBoxStyle.Critical)
             ConnessioneDBeSollerix.Close()
             Me.Close()
+            Exit Sub
         End If
 
         AggiornaGriglia()
@@ -230,6 +231,8 @@ Public Class F_E_ElencoArticoli
 
         Catch exce As Exception
             MessageBox.Show(exce.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
         End Try
 
@@ -266,7 +269,7 @@ Public Class F_E_ElencoArticoli
             Me.Cursor = Cursors.WaitCursor
 
             g_PrimaRigaVisualizzata = Griglia.FirstDisplayedScrollingRowIndex
-            g_RigaSelezionataElencoDocumenti = Griglia.CurrentRow.Index
+            g_RigaSelezionataElencoArticoliESollerix = Griglia.CurrentRow.Index
             g_IndiceArticoloeSollerix = Val(Indice.Text)
 
             ' Closing the default instance first makes Show create a new form, which loads the
