@@ -332,7 +332,8 @@ Partial Public Class F_E_SchedaArticolo
     End Sub
 
     Private Sub PrezzoImponibile_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoImponibile.KeyUp
-        CalcolaPrezzi()
+        PrezzoIvato.Text = FormatNumber(AggiungiIva(ConvertiInNumero(PrezzoImponibile.Text), ConvertiInNumero(ValoreIva.Text)), g_DecimaliValuta)
+        If Imponibile.Checked = True Then Prezzo.Text = FormatNumber(ConvertiInNumero(PrezzoImponibile.Text), g_DecimaliValuta) Else Prezzo.Text = PrezzoIvato.Text
         AggiornaAnteprimaAnnuncio()
         Modificato = True
     End Sub
@@ -346,7 +347,8 @@ Partial Public Class F_E_SchedaArticolo
     End Sub
 
     Private Sub PrezzoIvato_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PrezzoIvato.KeyUp
-        CalcolaPrezzi()
+        PrezzoImponibile.Text = FormatNumber(SottraiIva(ConvertiInNumero(PrezzoIvato.Text), ConvertiInNumero(ValoreIva.Text)), g_DecimaliValuta)
+        If Imponibile.Checked = True Then Prezzo.Text = PrezzoImponibile.Text Else Prezzo.Text = FormatNumber(ConvertiInNumero(PrezzoIvato.Text), g_DecimaliValuta)
         AggiornaAnteprimaAnnuncio()
         Modificato = True
     End Sub
