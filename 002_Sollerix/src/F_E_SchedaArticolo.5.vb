@@ -178,7 +178,7 @@ Partial Public Class F_E_SchedaArticolo
         If NuovoInserimento = True Then
 
             'Leggo il nuovo code dell'annuncio
-            g_Comando = "Select Indice from Inserzioni where indice > 0 order by indice desc"
+            g_Comando = "SELECT @@IDENTITY AS Indice"
             Comando.CommandText = g_Comando
             Comando.Connection = ConnessioneDBeSollerix
             Tabella2 = Comando.ExecuteReader
@@ -245,7 +245,7 @@ Partial Public Class F_E_SchedaArticolo
             'Record Esistente: AGGIORNAMENTO
 
             g_Comando = "UPDATE ConfigurazionieSollerix SET "
-            g_Comando = g_Comando & "NumeroAnnunciInseriti = " & Tabella("NumeroAnnunciInseriti") + 1 & ", "
+            g_Comando = g_Comando & "NumeroAnnunciInseriti = NumeroAnnunciInseriti + 1, "
             g_Comando = g_Comando & "DataUltimoAnnuncioInserito = '" & DateValue(Now.Date) & "' "
             g_Comando = g_Comando & "WHERE indice = 1 "
 
