@@ -10,6 +10,7 @@ Partial Public Class F_E_SchedaArticolo
         Dim ComandoDB As New OleDb.OleDbCommand
 
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         '# Controllo se sono già ricevuti dei Click all'annuncio
         DichiarazioniGenerali.g_Comando = "Select * from Inserzioni where indice = " & Val(Indice.Text) & ""
@@ -18,6 +19,7 @@ Partial Public Class F_E_SchedaArticolo
         ComandoDB.Connection = DichiarazioniGenerali.ConnessioneDBeSollerix
         Reader = ComandoDB.ExecuteReader
 
+        Try
         If Reader.HasRows = True Then
             Reader.Read()
 
@@ -70,11 +72,15 @@ Partial Public Class F_E_SchedaArticolo
             End If
 
         End If
+        Finally
         Reader.Close()
+        End Try
 
         DownloadImmagine()
 
+        Finally
         Me.Cursor = Cursors.Default
+        End Try
 
         ' Filling the text boxes above fires their TextChanged handlers, which set Modificato. It
         ' must be cleared last, or a freshly loaded ad would count as edited.
