@@ -340,7 +340,7 @@ Partial Public Class F_ElencoAnagrafiche
 
             Dim colonna23 As New DataGridViewTextBoxColumn
             colonna23.DataPropertyName = "CellulareUfficio"
-            colonna23.HeaderText = "Cell. Priv."
+            colonna23.HeaderText = "Cell. Uff."
             colonna23.Name = "CellulareUfficio"
             colonna23.MinimumWidth = 90
 
@@ -512,8 +512,10 @@ Partial Public Class F_ElencoAnagrafiche
 
         Catch ex As System.Exception
 
-            ' After the message, execution carries on to the visibility settings below.
+            ' After the message, the grid is shown again and the rest of the setup is skipped.
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
 
         Finally
 
