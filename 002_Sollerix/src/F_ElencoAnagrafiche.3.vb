@@ -148,11 +148,10 @@ Partial Public Class F_ElencoAnagrafiche
 
     Public Function TrovaRowSelezionata(ByVal IndiceTMP As Integer) As Integer
         On Error Resume Next
-        Dim ValoreInd As Integer = 0
+        Dim ValoreInd As Integer = -1
         Dim i As Integer
         For i = 0 To Griglia.RowCount - 1
-            ' Returns 0 when no row matches, which is the same as the first row, so an unknown
-            ' index selects row 0.
+            ' Returns -1 when no row matches, so an unknown index selects no row.
             If Griglia.Rows(i).Cells(0).FormattedValue = IndiceTMP Then
                 ValoreInd = i
                 Exit For
@@ -166,6 +165,9 @@ Partial Public Class F_ElencoAnagrafiche
         Dim ConnessioneLocale As New OleDb.OleDbCommand
         Dim LettoreDati As OleDb.OleDbDataReader
         Dim ValoriParametri As New List(Of String)
+
+        If Griglia.SortedColumn Is Nothing Then Exit Sub
+
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = ? and Griglia = ?"
 
         ConnessioneLocale.CommandText = g_Comando
@@ -176,7 +178,9 @@ Partial Public Class F_ElencoAnagrafiche
         ' Read is called before HasRows, so only the presence of a row for this form and grid is
         ' checked, not its content.
         LettoreDati.Read()
-        If LettoreDati.HasRows = False Then
+        Dim EsisteRiga As Boolean = LettoreDati.HasRows
+        LettoreDati.Close()
+        If EsisteRiga = False Then
             '---------------------------------
             ' PREPARO IL COMANDO SQL
             '---------------------------------
@@ -245,6 +249,7 @@ Partial Public Class F_ElencoAnagrafiche
             Exit Sub
         End If
 
+        Try
         ' Records still used as the holder of documents are never deleted; the user is told to
         ' mark them inactive instead.
         If EsistenzaAnagraficaNeiDocumenti(IndiceAnagraficaSelezionata) Then
@@ -263,6 +268,11 @@ Partial Public Class F_ElencoAnagrafiche
         ConnessioneLocale.CommandText = g_Comando
         ConnessioneLocale.Connection = ConnessioneDB
         ConnessioneLocale.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            ConnessioneLocale.Dispose()
+            Exit Sub
+        End Try
         ConnessioneLocale.Dispose()
 
         ' Images are linked to the record only through its index and the type
