@@ -138,9 +138,16 @@ Partial Public Class F_ElencoAnagrafiche
 ErroreEsporta:
 
         ' Error number 57 is reported as a file in use and ends the procedure at once, without
-        ' resuming. Every other error number lets the export continue.
+        ' resuming. A file that could not be created also ends it. Every other error lets the
+        ' export continue.
         If Err.Number = 57 Then
             MsgBox("File in uso!", MsgBoxStyle.Critical, Nothing)
+            Me.Cursor = Cursors.Default
+            If Scrivi IsNot Nothing Then Scrivi.Close()
+            Exit Sub
+        ElseIf Scrivi Is Nothing And NomeFileEstesoEsportazione <> "" Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Nothing)
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             ' The warning appears only for the first error of an export. Later errors find
@@ -267,7 +274,7 @@ ErroreEsporta:
         Rs = mycomm.ExecuteReader
         ' Only agents with Attivo = 1 are returned, sorted by Agente. With no rows, both lists
         ' keep just the blank entry.
-        If Rs.HasRows Then
+        If Rs IsNot Nothing AndAlso Rs.HasRows Then
             Do While Rs.Read = True
                 ' Code and name are added in the same pass, so index i in CodiceAgente and in
                 ' Agente always comes from the same row. Values are added as the reader returns
