@@ -344,27 +344,26 @@ Partial Public Class F_ElencoAnagrafiche
 
 
         'scrivo per ogni riga l'apposito file di testo
-        If ReaderDati.HasRows = True Then
+        If ReaderDati IsNot Nothing AndAlso ReaderDati.HasRows = True Then
 
             While (ReaderDati.Read())
 
                 ' Email1 and Email2 are checked and written separately. One record can
                 ' therefore give zero, one or two lines, and repeated addresses across records
                 ' are all written.
-                If FormatoEmailCorretto(ReaderDati("Email1")) = True Then
+                If Not IsDBNull(ReaderDati("Email1")) AndAlso FormatoEmailCorretto(ReaderDati("Email1")) = True Then
                     RigaDaScrivere = ReaderDati("Email1") & CarattereSeparatore
                     PercorsoFile.WriteLine(Trim(RigaDaScrivere))
                 End If
-                If FormatoEmailCorretto(ReaderDati("Email2")) = True Then
+                If Not IsDBNull(ReaderDati("Email2")) AndAlso FormatoEmailCorretto(ReaderDati("Email2")) = True Then
                     RigaDaScrivere = ReaderDati("Email2") & CarattereSeparatore
                     PercorsoFile.WriteLine(Trim(RigaDaScrivere))
                 End If
 
                 ' This advances once per record read, whether or not an address was written.
-                ' The bar's maximum is the grid row count, so a query returning more records
-                ' than the grid shows pushes Value past Maximum. That raises an error which
-                ' the handler reports once before resuming.
-                ProgressBarMenu.Value = ProgressBarMenu.Value + 1
+                ' The bar's maximum is the grid row count, so when a query returns more records
+                ' than the grid shows the bar stays full once it reaches Maximum.
+                If ProgressBarMenu.Value < ProgressBarMenu.Maximum Then ProgressBarMenu.Value = ProgressBarMenu.Value + 1
 
             End While
 
@@ -398,9 +397,11 @@ Partial Public Class F_ElencoAnagrafiche
         Exit Sub
 Errore:
 
-        ' Error 57 shows its own message and leaves without resuming. Closing the reader and
-        ' the file, logging, restoring the cursor and starting the timer are all skipped.
+        ' Error 57 shows its own message, closes the reader and the file, restores the cursor
+        ' and leaves without resuming. Logging and starting the timer are skipped.
         If Err.Number = 57 Then
+            ChiudiEsportazione(ReaderDati, PercorsoFile)
+            Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -416,6 +417,16 @@ Errore:
         ' loses only that address, and the export goes on to the remaining records.
         Resume Next
 
+    End Sub
+
+    Private Sub ChiudiEsportazione(ReaderDati As OleDbDataReader, PercorsoFile As StreamWriter)
+        If ReaderDati IsNot Nothing Then ReaderDati.Close()
+        If PercorsoFile IsNot Nothing Then
+            Try
+                PercorsoFile.Close()
+            Catch ex As IOException
+            End Try
+        End If
     End Sub
 
 End Class
