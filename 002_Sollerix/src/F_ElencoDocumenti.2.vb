@@ -171,7 +171,7 @@ Partial Public Class F_ElencoDocumenti
         cmd.CommandText = g_Comando
         cmd.Connection = ConnessioneDB
         dr = cmd.ExecuteReader
-        If dr.HasRows Then
+        If dr IsNot Nothing AndAlso dr.HasRows Then
             While dr.Read
                 CodiceAgente.Items.Add(dr.Item("Codice"))
                 Agente.Items.Add(dr.Item("Agente"))
@@ -207,7 +207,7 @@ Partial Public Class F_ElencoDocumenti
         Dim dr As OleDbDataReader = cmd.ExecuteReader
 
 
-        If dr.HasRows Then
+        If dr IsNot Nothing AndAlso dr.HasRows Then
             While dr.Read
                 CodiceVettore.Items.Add(dr.Item("Codice"))
                 Vettore.Items.Add(dr.Item("RagioneSociale"))
