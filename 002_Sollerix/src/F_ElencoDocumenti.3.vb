@@ -106,6 +106,7 @@ Partial Public Class F_ElencoDocumenti
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        If Lettore Is Nothing Then Exit Sub
 
         If Lettore.HasRows Then
             Do While Lettore.Read
@@ -142,6 +143,7 @@ Partial Public Class F_ElencoDocumenti
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        If Lettore Is Nothing Then Exit Sub
 
         If Lettore.HasRows Then
             Do While Lettore.Read
@@ -179,6 +181,7 @@ Partial Public Class F_ElencoDocumenti
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        If Lettore Is Nothing Then Exit Sub
 
         If Lettore.HasRows Then
             Do While Lettore.Read
