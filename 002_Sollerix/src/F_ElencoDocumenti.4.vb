@@ -492,8 +492,11 @@ Partial Public Class F_ElencoDocumenti
             ' one passed to Fill.
             Griglia.DataSource = ds.Tables("TabellaDocumenti").DefaultView
         Catch ex As Exception
-            ' The error is only shown. The column hiding, sort and count below still run after it.
+            ' The error is shown and the method ends here, with the grid shown and the cursor restored.
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
         Finally
         End Try
 
@@ -528,7 +531,7 @@ Partial Public Class F_ElencoDocumenti
 
         ' Without this the first row would appear selected after binding.
         Griglia.ClearSelection()
-        ' The cursor is restored only here, at the very end of the method.
+        ' The cursor is restored here, at the very end of the method, or in the Catch above.
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
