@@ -144,6 +144,8 @@ Partial Public Class F_ElencoDocumenti
         Dim Comando1 As New OleDbCommand
         Dim RsTemp As OleDbDataReader
 
+        If Griglia.SortedColumn Is Nothing Then Exit Sub
+
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = ? and Griglia = ?"
         Comando1.CommandText = g_Comando
         Comando1.Connection = ConnessioneDB
@@ -312,6 +314,7 @@ Partial Public Class F_ElencoDocumenti
         Comando1.CommandText = g_Comando
         Comando1.Connection = ConnessioneDB
         RsAnagrafiche = Comando1.ExecuteReader()
+        Try
 
         If RsAnagrafiche.HasRows Then
             RsAnagrafiche.Read()
@@ -324,15 +327,16 @@ Partial Public Class F_ElencoDocumenti
 
             CodiceAnagrafica.Text = RsAnagrafiche("Codice")
             RagioneSociale.Text = RsAnagrafiche("RagioneSociale")
-            PartitaIva.Text = RsAnagrafiche("PartitaIva")
-            CodiceFiscale.Text = RsAnagrafiche("CodiceFiscale")
+            PartitaIva.Text = RsAnagrafiche("PartitaIva").ToString()
+            CodiceFiscale.Text = RsAnagrafiche("CodiceFiscale").ToString()
 
         End If
 
         ' The grid is refreshed even when no record matched.
         AggiornaGriglia()
-
+        Finally
         RsAnagrafiche.Close()
+        End Try
 
     End Sub
 
@@ -363,8 +367,9 @@ Partial Public Class F_ElencoDocumenti
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? "
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? or PartitaIva = ?"
             Comando1.Parameters.AddWithValue("@PartitaIva", PartitaIva.Text)
+            Comando1.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
         End If
         If CercaDa = "CodiceFiscale" Then
             g_Comando = " select Indice from TabellaAnagrafiche where CodiceFiscale = ? "
@@ -755,6 +760,8 @@ Gestione_Err:
 
         ' Error 57 ends the export with only this message.
         If Err.Number = 57 Then
+            Cursor = Cursors.Default
+            If sw IsNot Nothing Then sw.Close()
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
