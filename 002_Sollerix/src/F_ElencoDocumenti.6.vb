@@ -21,13 +21,16 @@ Partial Public Class F_ElencoDocumenti
         ' The connection stays open only while the print table is rebuilt, and it is closed again
         ' after the preview is shown.
         ConnessioneDBLSollerix.Open()
-        ' The report name goes into the shared variable before the preview form is shown.
-        g_ReportStampa = "StampaElencoDocumenti"
-        Cursor = Cursors.WaitCursor
-        PreparaStampa()
-        F_AnteprimaDiStampa.Show()
-        Cursor = Cursors.Default
-        ConnessioneDBLSollerix.Close()
+        Try
+            ' The report name goes into the shared variable before the preview form is shown.
+            g_ReportStampa = "StampaElencoDocumenti"
+            Cursor = Cursors.WaitCursor
+            PreparaStampa()
+            F_AnteprimaDiStampa.Show()
+        Finally
+            Cursor = Cursors.Default
+            ConnessioneDBLSollerix.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -102,10 +105,10 @@ Partial Public Class F_ElencoDocumenti
                 End With
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                ' This lets the progress bar repaint during the loop. Any other queued form
-                ' events, such as the KeyUp and SelectedIndexChanged handlers that call
-                ' AggiornaGriglia, also run here while Griglia is being read.
-                Application.DoEvents()
+                ' This lets the progress bar repaint during the loop. Other queued form events,
+                ' such as the KeyUp and SelectedIndexChanged handlers that call AggiornaGriglia,
+                ' do not run here while Griglia is being read.
+                ProgressBarMenu.Refresh()
             Next i
         End If
 
