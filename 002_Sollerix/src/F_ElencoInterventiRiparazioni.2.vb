@@ -61,7 +61,9 @@ Partial Public Class F_ElencoInterventiRiparazioni
     End Sub
 
     Public Sub CaricaComboIncaricati()
-        On Error Resume Next
+        ' A failed query or read jumps to ErroreCaricamento, which closes the reader, puts the
+        ' choice back and reports the error.
+        On Error GoTo ErroreCaricamento
 
         Dim ComandoTemporaneo As New OleDbCommand
         Dim RecordsetTemporaneo As OleDbDataReader
@@ -92,6 +94,11 @@ Partial Public Class F_ElencoInterventiRiparazioni
         Me.Incaricato.Text = VecchioValore
 
         On Error GoTo 0
+        Exit Sub
+ErroreCaricamento:
+        If RecordsetTemporaneo IsNot Nothing AndAlso Not RecordsetTemporaneo.IsClosed Then RecordsetTemporaneo.Close()
+        Me.Incaricato.Text = VecchioValore
+        MessageBox.Show("Impossibile caricare l'elenco degli incaricati: " & Err.Description)
     End Sub
 
     Private Sub Stampa_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stampa.Click
@@ -197,7 +204,7 @@ Partial Public Class F_ElencoInterventiRiparazioni
                             ' Centering pads the left by half the spare width, then LSet fills the
                             ' rest. With a width of 14 and "OK", that is 6 spaces, "OK", then 6
                             ' more.
-                            Frase = Frase & LSet(Space(((VariabileRiOr - Len(VariabileTemporanea)) / 2)) & VariabileTemporanea, VariabileRiOr) & "|"
+                            Frase = Frase & LSet(Space(Math.Max(0, ((VariabileRiOr - Len(VariabileTemporanea)) / 2))) & VariabileTemporanea, VariabileRiOr) & "|"
                         End If
                     End If
                 Next
@@ -386,6 +393,7 @@ Partial Public Class F_ElencoInterventiRiparazioni
 ' message is skipped.
 PrendiErrore:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -514,6 +522,7 @@ PrendiErrore:
         AppoggioRicercaAnagraficaDa.CommandText = g_Comando
         AppoggioRicercaAnagraficaDa.Connection = ConnessioneDB
         AppoggioDataReader = AppoggioRicercaAnagraficaDa.ExecuteReader
+        Try
 
         ' Only the first matching customer is used. The grid is refreshed even when nothing
         ' matched.
@@ -530,12 +539,14 @@ PrendiErrore:
             End If
             CodiceAnagrafica.Text = AppoggioDataReader("Codice")
             RagioneSociale.Text = AppoggioDataReader("RagioneSociale")
-            PartitaIva.Text = AppoggioDataReader("PartitaIva")
-            CodiceFiscale.Text = AppoggioDataReader("CodiceFiscale")
+            PartitaIva.Text = AppoggioDataReader("PartitaIva").ToString()
+            CodiceFiscale.Text = AppoggioDataReader("CodiceFiscale").ToString()
         End If
 
         AggiornaGriglia()
+        Finally
         AppoggioDataReader.Close()
+        End Try
     End Sub
 
     Private Sub PartitaIva_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartitaIva.KeyUp
@@ -563,8 +574,9 @@ PrendiErrore:
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? "
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? or PartitaIva = ?"
             AppoggioComandoAnagraficaDa.Parameters.AddWithValue("@PartitaIva", PartitaIva.Text)
+            AppoggioComandoAnagraficaDa.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
         End If
 
         If CercaDa = "CodiceFiscale" Then
