@@ -475,10 +475,12 @@ Partial Public Class F_ElencoInterventiRiparazioni
         End Try
 
         'Nascondo le colonne Indice, Codice e Tipo
-        Griglia.Columns(0).Visible = False
-        ' Hiding by position depends on the insertion order above.
-        Griglia.Columns(1).Visible = False
-        Griglia.Columns(2).Visible = False
+        If Griglia.ColumnCount > 2 Then
+            Griglia.Columns(0).Visible = False
+            ' Hiding by position depends on the insertion order above.
+            Griglia.Columns(1).Visible = False
+            Griglia.Columns(2).Visible = False
+        End If
 
         ' Sorting is disabled so rows stay in the query's ORDER BY order.
         For I = 0 To Griglia.ColumnCount - 1
