@@ -48,6 +48,7 @@ Public Class F_ElencoInventari
             Griglia.Rows(g_RigaSelezionataElencoSchedeProduzione).Selected = True
             Indice.Text = Griglia.Rows(g_RigaSelezionataElencoSchedeProduzione).Cells(0).FormattedValue
             Griglia.Focus()
+            g_RigaSelezionataElencoSchedeProduzione = 0
         End If
         On Error GoTo 0
     End Sub
@@ -186,7 +187,7 @@ Public Class F_ElencoInventari
             MessageBox.Show(ex.Message)
         Finally
         End Try
-        Griglia.Columns(0).Visible = False
+        If Griglia.ColumnCount > 0 Then Griglia.Columns(0).Visible = False
         ' Disabling sorting keeps the descending reference-date order of the query.
         For i As Integer = 0 To Griglia.ColumnCount -    1
             Griglia.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
@@ -366,7 +367,7 @@ Public Class F_ElencoInventari
                             ' Centred cells get half of the spare space in front. For example, a
                             ' 10-character value in a 14-character column gets 2 leading spaces,
                             ' and LSet pads the rest to 14.
-                            Testo 		= Testo & LSet(Space((Dimensione - Len(Valore)) / 2) & Valore, Dimensione) & "|"
+                            Testo 		= Testo & LSet(Space(Math.Max(0, (Dimensione - Len(Valore)) / 2)) & Valore, Dimensione) & "|"
                         End If 	
                     End If
                 Next
@@ -484,6 +485,8 @@ Public Class F_ElencoInventari
 ' suppressed.
 ExportError_EsportaFileTXT:
         If Err.Number = 57 Then
+            ChiudiFileEsportazione(file_esportazione)
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -572,6 +575,7 @@ ExportError_EsportaFileTXT:
 
 ExportError_EsportaFileTXT:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -584,6 +588,12 @@ ExportError_EsportaFileTXT:
         On Error Resume Next
         g_TestoInformazioni = "I file in formato testo (*.txt) possono essere importati da diversi programmi (Excel, Access, ecc.)"
         F_Informazioni.ShowDialog()
+        On Error GoTo 0
+    End Sub
+
+    Private Sub ChiudiFileEsportazione(ByVal file As StreamWriter)
+        On Error Resume Next
+        If file IsNot Nothing Then file.Close()
         On Error GoTo 0
     End Sub
 
