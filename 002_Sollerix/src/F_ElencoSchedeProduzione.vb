@@ -57,6 +57,7 @@ Public Class F_ElencoSchedeProduzione
             Griglia.Rows(g_RigaSelezionataElencoSchedeProduzione).Selected = True
             Indice.Text = Griglia.Rows(g_RigaSelezionataElencoSchedeProduzione).Cells(0).FormattedValue
             Griglia.Focus()
+            g_RigaSelezionataElencoSchedeProduzione = 0
         End If
         On Error GoTo 0
     End Sub
@@ -274,6 +275,8 @@ Public Class F_ElencoSchedeProduzione
             Griglia.DataSource = mydataset.Tables("TabellaSchedaProduzione").DefaultView
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         End Try
 
         Griglia.Columns(0).Visible = False  'Col. Indice
@@ -532,7 +535,7 @@ Public Class F_ElencoSchedeProduzione
                             ' Centering pads half the spare width in front. A width of 13 and a
                             ' 10-character value give 1.5 spaces, rounded to 2, then LSet pads or
                             ' trims the result to 13.
-                            ElementoDaStampare = ElementoDaStampare & LSet(Space(((Larghezza - Len(Valore)) / 2)) & Valore, Larghezza) & "|"
+                            ElementoDaStampare = ElementoDaStampare & LSet(Space(Math.Max(0, ((Larghezza - Len(Valore)) / 2))) & Valore, Larghezza) & "|"
                         End If
                     End If
                 Next i
@@ -644,6 +647,8 @@ Public Class F_ElencoSchedeProduzione
         Exit Sub
 ErrExportTxt:
         If Err.Number = 57 Then 'Un programma sta utilizzando il file
+            If myFile IsNot Nothing Then myFile.Close()
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -717,6 +722,8 @@ ErrExportTxt:
         Exit Sub
 ErrExportTxt:
         If Err.Number = 57 Then 'Un programma sta utilizzando il file
+            If myFile IsNot Nothing Then myFile.Close()
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
