@@ -58,10 +58,13 @@ Partial Public Class F_EsportazioneInvioXML
             ' "F_EsportazioneXML_EtichettaCodiceArticoloCliente_C001". With no customer code there
             ' is no key suffix, so nothing is written.
             If CodiceAnagrafica.Text <> "" Then
-                ' The default label "CodArt" is not stored. Surrounding spaces are ignored in this
-                ' comparison, but the untrimmed text is what gets saved.
+                ' The default label "CodArt" is stored as exactly "CodArt", replacing any earlier
+                ' custom label. Surrounding spaces are ignored in this comparison, but for any
+                ' other label the untrimmed text is what gets saved.
                 If Trim(EtichettaCodiceArticoloCliente.Text) <> "CodArt" Then
                     ScriviVarString("F_EsportazioneXML_EtichettaCodiceArticoloCliente_" & CodiceAnagrafica.Text, EtichettaCodiceArticoloCliente.Text)
+                Else
+                    ScriviVarString("F_EsportazioneXML_EtichettaCodiceArticoloCliente_" & CodiceAnagrafica.Text, "CodArt")
                 End If
             End If
 
