@@ -29,6 +29,7 @@ Partial Public Class F_EsportazioneInvioXML
         ' An index of 0 means no invoice was chosen.
         If g_IndiceFatturaDaEsportareInviare = 0 Then
             Me.Close()
+            Exit Sub
         End If
 
         GrigliaErrori.DefaultCellStyle.Font = New Font("Arial", 8, FontStyle.Regular)
@@ -204,7 +205,7 @@ Partial Public Class F_EsportazioneInvioXML
         ComuneDestinazione.Text = ""
         ProvinciaDestinazione.Text = ""
         StatoDestinazione.Text = ""
-        DescrizioneSpese.Text = 2
+        DescrizioneSpese.Text = ""
         ImportoSpese.Text = ""
         IvaSpese.Text = ""
         DescrizioneBollo.Text = ""
@@ -418,6 +419,7 @@ Partial Public Class F_EsportazioneInvioXML
 
         ' The reader stays open until Query.Close below.
         Query = ComandoSql.ExecuteReader()
+        Try
         If Query.HasRows = True Then
 
             Query.Read()
@@ -514,7 +516,9 @@ Partial Public Class F_EsportazioneInvioXML
 
         End If
 
+        Finally
         Query.Close()
+        End Try
 
     End Sub
 
