@@ -14,6 +14,7 @@ Partial Public Class F_EsportazioneInvioXML
         COMMAND.Parameters.AddWithValue("@Codice", CStr(CodiceDocumento.Text))
         Dim Lettore As OleDbDataReader
         Lettore = COMMAND.ExecuteReader
+        Try
 
         ' With no match, every control keeps its current state.
         If (Lettore.HasRows) Then
@@ -55,6 +56,8 @@ Partial Public Class F_EsportazioneInvioXML
                 Me.FatturaIntegrazione.Checked = False
             End If
         End If
+        Finally
         Lettore.Close()
+        End Try
     End Sub
 End Class
