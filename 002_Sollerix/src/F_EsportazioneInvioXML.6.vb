@@ -200,7 +200,7 @@ Partial Public Class F_EsportazioneInvioXML
 
             If (Len(Trim(IDCodiceRappresentanteFiscale.Text)) < 1) Or (Len(Trim(IDCodiceRappresentanteFiscale.Text)) > 28) Then InserisciMessaggio("- Identificativo fiscale rappresentante legale non valido, modificare in ""Dati Aziendali""...")
 
-            If PersonaGiuridica.Checked Then
+            If Not PersonaFisicaRappresentanteFiscale.Checked Then
 
                 'ragione sociale rappresentante fiscale
 
