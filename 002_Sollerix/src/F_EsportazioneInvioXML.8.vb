@@ -11,7 +11,7 @@ Partial Public Class F_EsportazioneInvioXML
 
     Public Sub InserisciRiferimentoFatturaSeNotaDiCredito()
 
-        On Error Resume Next
+        On Error GoTo ErroreInserimentoRiferimentoFattura
 
         Dim Comando As New OleDbCommand
 
@@ -65,6 +65,14 @@ Partial Public Class F_EsportazioneInvioXML
         End If
 
         On Error GoTo 0
+        Exit Sub
+
+ErroreInserimentoRiferimentoFattura:
+        If g_InviaEsportaFattura <> "" Then
+            ScriviErroreInTXT((g_DescrizionwFatturaDaEsportareInviare), "- Riferimento fattura collegata non salvato: " & Err.Description)
+        Else
+            MsgBox("Attenzione, non è stato possibile salvare il riferimento alla fattura collegata!" & vbCrLf & Err.Description, MsgBoxStyle.Critical)
+        End If
 
     End Sub
 
@@ -73,15 +81,15 @@ Partial Public Class F_EsportazioneInvioXML
         On Error Resume Next
 
         Dim Comando As New OleDbCommand
+        Dim InserimentiDDTFalliti As Integer = 0
 
         For RiferimentoDocumento As Integer = 0 To GrigliaRiferimenti.RowCount - 1
             'DDT
 
             If UCase(GrigliaRiferimenti.Rows(RiferimentoDocumento).Cells.Item(3).FormattedValue) = "DDT" Or UCase(GrigliaRiferimenti.Rows(RiferimentoDocumento).Cells.Item(3).FormattedValue) = "D.D.T." Then
 
-                ' Duplicates are matched on type and number. The saved grid is reloaded only after
-                ' the loop, so this check sees references saved before the click. Two equal DDT
-                ' rows in one run are both inserted.
+                ' Duplicates are matched on type and number. The saved grid is reloaded after each
+                ' insert, so this check also sees references saved earlier in this run.
                 If EsistenzaDocumentoInGrigliaRiferimenti("DDT", Trim(GrigliaRiferimenti.Rows(RiferimentoDocumento).Cells.Item(4).FormattedValue)) = True Then
                     'Abbiamo già inserito il riferimento
                 Else
@@ -121,14 +129,25 @@ Partial Public Class F_EsportazioneInvioXML
 
                     Comando.Dispose()
 
+                    AggiornaGrigliaRiferimentiDocumenti(g_IndiceFatturaDaEsportareInviare)
+
                 End If
 
+            End If
+
+            If Err.Number <> 0 Then
+                InserimentiDDTFalliti = InserimentiDDTFalliti + 1
+                Err.Clear()
             End If
 
         Next
 
         AggiornaGrigliaRiferimentiDocumenti(g_IndiceFatturaDaEsportareInviare)
         ControllaErrori()
+
+        If InserimentiDDTFalliti > 0 Then
+            MsgBox("Attenzione, non è stato possibile importare " & InserimentiDDTFalliti & " riferimenti DDT!", MsgBoxStyle.Exclamation)
+        End If
 
         On Error GoTo 0
 
@@ -222,6 +241,8 @@ Partial Public Class F_EsportazioneInvioXML
         Cursor = Cursors.WaitCursor
         EsportaFileXML(PercorsoFile.Text)
         Cursor = Cursors.Default
+
+        If ErroreCreazioneXML = True Then Exit Sub
 
         If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, DateTime.Now, "Esportazione in XML del documento (" & TipoDocumento.Text & " N° " & NumeroDocumento.Text & " " & SerieDocumento.Text & " del " & DataDocumento.Text & ")", False)
 
