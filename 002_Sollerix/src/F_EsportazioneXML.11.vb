@@ -24,7 +24,7 @@ Partial Public Class F_EsportazioneXML
         GrigliaFatture.Refresh()
 
         Dim Colonna1 As New DataGridViewTextBoxColumn
-        Colonna1.HeaderText = "Data" : Colonna1.Width = DataOrdini.Width
+        Colonna1.HeaderText = "Data" : Colonna1.Width = DataFatture.Width
         Dim Colonna2 As New DataGridViewTextBoxColumn
         Colonna2.HeaderText = "N°" : Colonna2.Width = NumeroFatture.Width
         Dim Colonna3 As New DataGridViewTextBoxColumn
