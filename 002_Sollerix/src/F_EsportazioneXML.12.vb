@@ -38,7 +38,11 @@ Partial Public Class F_EsportazioneXML
                 ' only value that tells them apart, so changing it splits the stored rows from the
                 ' grid they came from.
                 g_Comando += "'" & "GrigliaDDT" & "', "
-                g_Comando += "'" & DateValue(GrigliaDDT.Rows(c).Cells(0).FormattedValue) & "' "
+                If IsDateCris(GrigliaDDT.Rows(c).Cells(0).FormattedValue) = True Then
+                    g_Comando += "'" & DateValue(GrigliaDDT.Rows(c).Cells(0).FormattedValue) & "' "
+                Else
+                    g_Comando += "Null "
+                End If
                 g_Comando += ")"
                 If g_ArchivioinCloud = False Then
                     Comando.CommandText = g_Comando
