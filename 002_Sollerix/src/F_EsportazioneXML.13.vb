@@ -15,6 +15,7 @@ Partial Public Class F_EsportazioneXML
         CmdRecupero.Connection = DichiarazioniGenerali.ConnessioneDB
         Dim RecuperaDati As OleDbDataReader
         RecuperaDati = CmdRecupero.ExecuteReader
+        Try
         If RecuperaDati.HasRows = True Then
             Do While RecuperaDati.Read()
                 ' Tipo must equal a grid's name exactly. A record with any other Tipo is read and
@@ -114,8 +115,10 @@ Partial Public Class F_EsportazioneXML
                 End If
             Loop
         End If
+        Finally
         ' The reader must be closed before the shared connection runs another command.
         RecuperaDati.Close()
+        End Try
     End Sub
 
     ''' <summary>
