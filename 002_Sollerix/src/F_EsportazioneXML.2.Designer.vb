@@ -494,7 +494,7 @@ Partial Class F_EsportazioneXML
         Me.GrigliaRicezione.Name = "GrigliaRicezione"
         Me.GrigliaRicezione.RowHeadersVisible = False
         Me.GrigliaRicezione.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.GrigliaRicezione.Size = New System.Drawing.Size(682, 113)
+        Me.GrigliaRicezione.Size = New System.Drawing.Size(682, 85)
         Me.GrigliaRicezione.TabIndex = 162
         Me.GrigliaRicezione.TabStop = False
         '
