@@ -121,9 +121,9 @@ Partial Public Class F_EsportazioneXML
         Else
             EsportaRigheDescrittive.Enabled = True
             EsportaRigheDescrittive.Checked = F_Documenti.EsportaInXMLRigheDescrittive
-            GroupBox10.Enabled = True
+            GroupBox10.Enabled = Not FatturaContoTerzi
             GroupBox21.Enabled = True
-            GroupBox13.Enabled = True
+            GroupBox13.Enabled = Not FatturaContoTerzi
             GroupBox17.Enabled = True
         End If
 
