@@ -180,7 +180,7 @@ Partial Public Class F_EsportazioneXML
         If Trim(DenominazioneRappresentanteFiscale.Text) <> "" Then
             If Len(Trim(IDPaeseRappresentanteFiscale.Text)) <> 2 Then InserisciMessaggio("- Sigla paese rappresentante fiscale non valida (es. IT)")
             If Len(Trim(IDCodiceRappresentanteFiscale.Text)) < 1 Or Len(Trim(IDCodiceRappresentanteFiscale.Text)) > 28 Then InserisciMessaggio("- Identificativo fiscale rappresentante legale non valido")
-            If PersonaGiuridica.Checked = True Then
+            If PersonaFisicaRappresentanteFiscale.Checked = False Then
                 If Len(Trim(DenominazioneRappresentanteFiscale.Text)) < 1 Or Len(Trim(DenominazioneRappresentanteFiscale.Text)) > 80 Then InserisciMessaggio("- La ragione sociale del rappresentante fiscale non può esser vuota o più lunga di 80 caratteri")
             End If
             If PersonaFisicaRappresentanteFiscale.Checked Then
