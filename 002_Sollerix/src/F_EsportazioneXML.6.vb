@@ -78,6 +78,10 @@ Partial Public Class F_EsportazioneXML
 
         Me.Cursor = Cursors.Default
 
+        If ErroreCreazioneXML = True Then
+            Exit Sub
+        End If
+
         '---Scrittura xls LOG---
         If g_DisabilitaLogOperazioni = False Then
             ScriviLog(g_Utente, My.Computer.Name, System.DateTime.Now, "Esportazione in XML del documento (" & F_Documenti.TipoDocumento.Text & " N° " & F_Documenti.NumeroDocumento.Text & " " & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text & ")", False)
