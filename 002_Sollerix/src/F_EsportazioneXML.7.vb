@@ -44,7 +44,8 @@ Partial Public Class F_EsportazioneXML
         ' user. If none is stored, the dialog opens on the desktop.
         Dim PercorsoInizialeRicerca As String = FunzioniGenerali.LeggiVarString("F_EsportazioneXML_PercorsoInizialeRicercaAllegato_" & My.Computer.Name & "_" & g_Utente)
 
-        ' In this method, only the attachment size checks set ErroreCreazioneXML back to True.
+        ' In this method, only the attachment size checks and ErrorHandler set ErroreCreazioneXML
+        ' back to True.
         ErroreCreazioneXML = False
         PresenteDatiTrasportoPerXML = False
 
@@ -1208,7 +1209,7 @@ Partial Public Class F_EsportazioneXML
 
                     '----------------------------------------------------------------------
                     If AbilitaSezioneAltriDatiGestionali.Checked And Trim(TipoDato.Text) <> "" Then
-                        If LineaAltriDatiGestionali.Text = "« Associa a tutte le righe »" Or Val(Mid(LineaAltriDatiGestionali.Text, 1, 3)) = i + 1 Then
+                        If LineaAltriDatiGestionali.Text = "« Associa a tutte le righe »" Or Val(Mid(LineaAltriDatiGestionali.Text, 1, 3)) = i Then
                             XmlTextWriter.WriteStartElement("AltriDatiGestionali")
                             XmlTextWriter.WriteElementString("TipoDato", UCase(Trim(FunzioniGenerali.PulisciStringaFeXml(TipoDato.Text))))
                             If Trim(RiferimentoTesto.Text) <> "" Then
@@ -1258,14 +1259,14 @@ Partial Public Class F_EsportazioneXML
 
                                 '----------------------------------------------------------------------
                                 If AbilitaSezioneAltriDatiGestionali.Checked And Trim(TipoDato.Text) <> "" Then
-                                    If LineaAltriDatiGestionali.Text = "« Associa a tutte le righe »" Or Val(Mid(LineaAltriDatiGestionali.Text, 1, 3)) = i + 1 Then
+                                    If LineaAltriDatiGestionali.Text = "« Associa a tutte le righe »" Or Val(Mid(LineaAltriDatiGestionali.Text, 1, 3)) = i Then
                                         XmlTextWriter.WriteStartElement("AltriDatiGestionali")
                                         XmlTextWriter.WriteElementString("TipoDato", UCase(Trim(FunzioniGenerali.PulisciStringaFeXml(TipoDato.Text))))
                                         If Trim(RiferimentoTesto.Text) <> "" Then
                                             XmlTextWriter.WriteElementString("RiferimentoTesto", Trim(FunzioniGenerali.PulisciStringaFeXml(RiferimentoTesto.Text)))
                                         End If
                                         If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
-                                            XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(Math.Abs(ConvertiInNumero(RiferimentoNumero.Text))))
+                                            XmlTextWriter.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2)))
                                         End If
                                         If IsDateCris(RiferimentoData.Text) = True Then
                                             XmlTextWriter.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(Month(DateValue(Trim(RiferimentoData.Text))), "00") & "-" & Format(DateAndTime.Day(DateValue(Trim(RiferimentoData.Text))), "00"))
@@ -1581,6 +1582,10 @@ Partial Public Class F_EsportazioneXML
         On Error GoTo 0
         Exit Sub
 ErrorHandler:
+        ErroreCreazioneXML = True
+        If XmlTextWriter IsNot Nothing Then
+            XmlTextWriter.Close()
+        End If
         MsgBox("Si è verificato un errore durante l'esportazione!" & vbCr & "Errore: " & Err.Number & " - " & Err.Description, MsgBoxStyle.Critical)
         ' Close here refers to this form's own Close method, not the XmlTextWriter.
         Close()
