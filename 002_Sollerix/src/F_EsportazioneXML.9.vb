@@ -688,7 +688,7 @@ Partial Public Class F_EsportazioneXML
 
         Dim ColDataContratto As New DataGridViewTextBoxColumn
         ColDataContratto.HeaderText = "Data"
-        ColDataContratto.Width = DataOrdini.Width
+        ColDataContratto.Width = DataContratto.Width
 
         Dim ColNumeroContratto As New DataGridViewTextBoxColumn
         ColNumeroContratto.HeaderText = "N°"
