@@ -130,8 +130,8 @@ Partial Public Class F_GestioneEvasi
 
         Aggiorna()
         ProgressBarMenu.Value = 0
-        ' With KeyPreview off, the form's KeyPress only receives keys sent to the form itself.
-        KeyPreview = False
+        ' With KeyPreview on, the form's KeyPress also receives keys sent to its controls.
+        KeyPreview = True
     End Sub
 
     Private Sub Chiudi_Click(sender As Object, e As EventArgs) Handles Chiudi.Click
