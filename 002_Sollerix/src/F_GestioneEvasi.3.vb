@@ -154,7 +154,7 @@ Partial Public Class F_GestioneEvasi
 
         Next i
         'Aggiunge l'ultima riga che visualizza il totale parziale.
-        If GrigliaEvasioneArticoli.RowCount > 0 Then
+        If GrigliaEvasioneArticoli.RowCount > 1 Then
 
             GrigliaEvasioneArticoli.Rows.Add()
             ' AllowUserToAddRows is still True here, so the empty new-row placeholder is always
@@ -227,6 +227,7 @@ Partial Public Class F_GestioneEvasi
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        If Lettore Is Nothing Then Exit Sub
 
         If Lettore.HasRows = True Then
             While Lettore.Read = True
@@ -272,6 +273,7 @@ Partial Public Class F_GestioneEvasi
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        If Lettore Is Nothing Then Exit Sub
 
         If Lettore.HasRows = True Then
             While Lettore.Read = True
@@ -375,7 +377,7 @@ Partial Public Class F_GestioneEvasi
 
     Private Sub GrigliaEvasioneArticoli_CellMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles GrigliaEvasioneArticoli.CellMouseMove
 
-        If GrigliaEvasioneArticoli.Rows(GrigliaEvasioneArticoli.CurrentRow.Index).Cells(0).FormattedValue = "" Then
+        If e.RowIndex < 0 OrElse GrigliaEvasioneArticoli.Rows(e.RowIndex).Cells(0).FormattedValue = "" Then
             Cursor = Cursors.Default
             Exit Sub
         End If
@@ -392,7 +394,7 @@ Partial Public Class F_GestioneEvasi
 
     Private Sub GrigliaEvasioneArticoli_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GrigliaEvasioneArticoli.CellEnter
 
-        ' KeyPreview is on only while a cell is being entered, and CellEndEdit turns it off again.
+        ' KeyPreview is on from Load and whenever a cell is entered; CellEndEdit turns it off.
         KeyPreview = True
 
     End Sub
