@@ -130,8 +130,8 @@ Partial Public Class F_GestioneEvasi
     End Sub
 
     Private Sub RagioneSociale_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
-        ' SelectedIndex is -1 when the text is typed rather than picked. Any error from the item
-        ' lookup is ignored by On Error Resume Next.
+        ' SelectedIndex is -1 when the text is typed rather than picked; then nothing is loaded.
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
         On Error Resume Next
         IndiceAnagrafica.Text = IndiceAnagrafica.Items(RagioneSociale.SelectedIndex)
         CaricaDatiAnagrafica("Indice")
@@ -199,9 +199,9 @@ Partial Public Class F_GestioneEvasi
             If CaricaDa = "PartitaIva" Then
                 IndiceAnagrafica.Text = RowSel.Item("Indice")
             End If
-            CodiceAnagrafica.Text = RowSel.Item("Codice")
-            RagioneSociale.Text = RowSel.Item("RagioneSociale")
-            PartitaIva.Text = RowSel.Item("PartitaIva")
+            CodiceAnagrafica.Text = RowSel.Item("Codice").ToString()
+            RagioneSociale.Text = RowSel.Item("RagioneSociale").ToString()
+            PartitaIva.Text = RowSel.Item("PartitaIva").ToString()
         End If
         ' The grid is refreshed even when no customer matched.
         Aggiorna()
@@ -237,10 +237,10 @@ Partial Public Class F_GestioneEvasi
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            ' This check matches the typed number exactly, without the "IT" variant that
-            ' CaricaDatiAnagrafica also accepts.
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? "
+            ' A value stored with the "IT" prefix is found too, as in CaricaDatiAnagrafica.
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? or PartitaIva = ? "
             SelQuery.Parameters.AddWithValue("@PartitaIva", PartitaIva.Text)
+            SelQuery.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
         End If
 
         SelQuery.CommandText = g_Comando
