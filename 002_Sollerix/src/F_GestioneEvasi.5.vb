@@ -242,6 +242,8 @@ Partial Public Class F_GestioneEvasi
 ' the final "completata" message is not shown.
 gesterrori:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
+            ProgressBarMenu.Value = 0
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -341,6 +343,7 @@ gesterrori:
 ' skipped so the loop goes on.
 gesterrori:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -569,9 +572,9 @@ gesterrori:
     End Sub
 
     Sub CaricaCampo1()
-        ' With Resume Next, a failing query or connection leaves the list empty or partly filled,
+        ' On any error, a failing query or connection leaves the list empty or partly filled,
         ' and no message is shown.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CmdOleDb As New OleDb.OleDbCommand
         Dim LettoreDB As OleDb.OleDbDataReader
         Dim VariabileTemporanea As String
@@ -595,12 +598,13 @@ gesterrori:
                 Campo1.Items.Add(LettoreDB.Item("Campo1"))
             Loop
         End If
-        LettoreDB.Close()
+FineCaricamento:
+        If LettoreDB IsNot Nothing Then LettoreDB.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CmdOleDb As New OleDb.OleDbCommand
         Dim LettoreDB As OleDb.OleDbDataReader
         Dim VariabileTemporanea As String
@@ -620,12 +624,13 @@ gesterrori:
                 Campo2.Items.Add(LettoreDB.Item("Campo2"))
             Loop
         End If
-        LettoreDB.Close()
+FineCaricamento:
+        If LettoreDB IsNot Nothing Then LettoreDB.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CmdOleDb As New OleDb.OleDbCommand
         Dim LettoreDB As OleDb.OleDbDataReader
         Dim VariabileTemporanea As String
@@ -645,12 +650,13 @@ gesterrori:
                 Campo3.Items.Add(LettoreDB.Item("Campo3"))
             Loop
         End If
-        LettoreDB.Close()
+FineCaricamento:
+        If LettoreDB IsNot Nothing Then LettoreDB.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CmdOleDb As New OleDb.OleDbCommand
         Dim LettoreDB As OleDb.OleDbDataReader
         Dim VariabileTemporanea As String
@@ -670,12 +676,13 @@ gesterrori:
                 Campo4.Items.Add(LettoreDB.Item("Campo4"))
             Loop
         End If
-        LettoreDB.Close()
+FineCaricamento:
+        If LettoreDB IsNot Nothing Then LettoreDB.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo5()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CmdOleDb As New OleDb.OleDbCommand
         Dim LettoreDB As OleDb.OleDbDataReader
         Dim VariabileTemporanea As String
@@ -695,7 +702,8 @@ gesterrori:
                 Campo5.Items.Add(LettoreDB.Item("Campo5"))
             Loop
         End If
-        LettoreDB.Close()
+FineCaricamento:
+        If LettoreDB IsNot Nothing Then LettoreDB.Close()
         On Error GoTo 0
     End Sub
 
