@@ -16,7 +16,7 @@ Partial Public Class F_InserimentoScadenza
                 Dim e3 As EventArgs
                 V3 = ""
                 ' Runs the same save routine as the insert button, so the usual checks apply.
-                e3 = CType(AcceptButton, EventArgs)
+                e3 = EventArgs.Empty
                 Inserisci_Click(V3, e3)
 
                 ' Set only on a Yes answer; Cancella_Click clears it beforehand so that No and
