@@ -228,7 +228,7 @@ Partial Public Class F_InserimentoScadenza
 
         If CreatoNuovoRecord Then
             '/// --- Prendo il numero della scadenza appena inserita
-            g_Comando = "Select Indice from TabellaScadenze where indice > 0 order by indice desc"
+            g_Comando = "Select @@IDENTITY AS Indice"
             Comando.CommandText = g_Comando
             Comando.Connection = ConnessioneDB
             RecordSet = Comando.ExecuteReader
