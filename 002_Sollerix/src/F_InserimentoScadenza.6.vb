@@ -525,9 +525,9 @@ Partial Public Class F_InserimentoScadenza
             IndiceCommessa.Text = DR("Indice")
             CodiceCommessa.Text = DR("Codice")
             NonAggiornareCommessa = True
-            DescrizioneCommessa.Text = DR("Descrizione")
+            DescrizioneCommessa.Text = DR("Descrizione").ToString()
             NonAggiornareCommessa = False
-            AnnotazioniCommessa.Text = DR("Annotazioni")
+            AnnotazioniCommessa.Text = DR("Annotazioni").ToString()
         Else
             ' No match clears all job fields.
             PulisciCampiCommessa()
