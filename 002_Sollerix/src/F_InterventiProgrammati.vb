@@ -1023,7 +1023,7 @@ Public Class F_InterventiProgrammati
             End If
         Next
 
-        If DichiarazioniGenerali.g_ArchivioinCloud = True Then
+        If DichiarazioniGenerali.g_ArchivioinCloud = True And QueryDaInviarePerCloud <> "" Then
             'Invia al database il comando di modifica
             ComandoOleDb.CommandText = QueryDaInviarePerCloud
             ComandoOleDb.Connection = DichiarazioniGenerali.ConnessioneDB
@@ -1137,6 +1137,7 @@ Public Class F_InterventiProgrammati
 ControllaErrore:
         ' Error 57 is reported as the file being in use and ends the export.
         If Err.Number = 57 Then 'il file è in uso
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -1225,7 +1226,7 @@ ControllaErrore:
 
                 'Avanza la progressBar
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
             Next
         End If
     End Sub
@@ -1240,7 +1241,7 @@ ControllaErrore:
         Dim I As Integer
         Dim Query As String = ""
 
-        If MsgBox("Attenzione, questa operazione cancellerà tutti gli interventi programmati visualizzati.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Cancel Then Exit Sub
+        If MsgBox("Attenzione, questa operazione cancellerà tutti gli interventi programmati visualizzati.", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Cancel Then Exit Sub
 
         If MsgBox("Procedere con la cancellazione?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
 
