@@ -106,8 +106,8 @@ Partial Public Class F_Inventario
 
         Me.Cursor = Cursors.WaitCursor
 
-        ' The Rosso/Verde pair surrounds only the header write. The article insert runs after the
-        ' state is back to Verde.
+        ' The Rosso/Verde pair surrounds only the header write and the read of the new Indice. The
+        ' article insert runs after the state is back to Verde.
         If g_ArchivioinCloud = True Then
             Semaforo("Rosso")
         End If
@@ -155,10 +155,6 @@ Partial Public Class F_Inventario
         Comando.ExecuteNonQuery()
         Comando.Dispose()
 
-        If g_ArchivioinCloud = True Then
-            Semaforo("Verde")
-        End If
-
         ''Recupera Indice Inserito
         ''Al salvataggio prendo l'indice (perché mi serve per gli articoli e lo stampo sulla videata)
         If Nuovo = True Then
@@ -174,6 +170,14 @@ Partial Public Class F_Inventario
                 Indice.Text = Reader1("Indice")
             End If
             Reader1.Close()
+
+        End If
+
+        If g_ArchivioinCloud = True Then
+            Semaforo("Verde")
+        End If
+
+        If Nuovo = True Then
 
             ' Article rows are created only for a new inventory. Saving an existing one updates
             ' the header only.
@@ -630,6 +634,8 @@ Partial Public Class F_Inventario
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         End Try
 
         Griglia.Columns(0).Visible = False
