@@ -164,7 +164,7 @@ Partial Public Class F_Inventario
             GiacenzaInventario = ConvertiInNumero(Griglia.Rows.Item(r).Cells(11).FormattedValue)
             If GiacenzaContabile <> GiacenzaInventario Then AggiornaSaldoArticolo(CStr(Griglia.Rows(r).Cells(1).Value), CodiceMagazzino.Text)
 
-            Label7.Text = "Riallineamento saldi articoli in corso ... (" & r & " / " & Griglia.RowCount & ")"
+            Label7.Text = "Riallineamento saldi articoli in corso ... (" & r + 1 & " / " & Griglia.RowCount & ")"
             Label7.Refresh()
 
 
@@ -390,9 +390,12 @@ Partial Public Class F_Inventario
                     Dr4.Read()
                     PulisciCampi()
                     Indice.Text = Dr4.Item("Indice")
+                    Dr4.Close()
                     CaricaInventario()
 
                 End If
+
+                If Not Dr4.IsClosed Then Dr4.Close()
 
             Else
                 Dr3.Close()
@@ -498,9 +501,12 @@ Partial Public Class F_Inventario
                     Dr4.Read()
                     PulisciCampi()
                     Indice.Text = Dr4.Item("Indice")
+                    Dr4.Close()
                     CaricaInventario()
 
                 End If
+
+                If Not Dr4.IsClosed Then Dr4.Close()
 
             Else
                 Dr3.Close()
