@@ -38,6 +38,8 @@ Partial Public Class F_Inventario
         ProgressBar1.Maximum = Griglia.RowCount
         ProgressBar1.Value = 0
 
+        Dim Completato As Boolean = False
+        Try
         Cursor = Cursors.WaitCursor
 
         BloccaSblocca("Blocca", "")
@@ -164,7 +166,7 @@ Partial Public Class F_Inventario
                 End If
             End If
 
-            Label7.Text = "Riallineamento quantità magazzino in corso ... (" & TempVar & " / " & Griglia.RowCount & ")"
+            Label7.Text = "Riallineamento quantità magazzino in corso ... (" & (TempVar + 1) & " / " & Griglia.RowCount & ")"
             Label7.Refresh()
 
             ProgressBar1.Value = ProgressBar1.Value + 1
@@ -203,8 +205,19 @@ Partial Public Class F_Inventario
         RiallineaMagazzino.Enabled = False
         BloccaSblocca("Sblocca", "RiallineamentoGiacenza")
         Griglia.ClearSelection()
+        Completato = True
 
         F_MsgBox.Show()
+        Finally
+            If Not Completato Then
+                If g_ArchivioinCloud = True Then
+                    Semaforo("Verde")
+                End If
+                Label7.Visible = False
+                Cursor = Cursors.Default
+                BloccaSblocca("Sblocca", "")
+            End If
+        End Try
     End Sub
 
     Public Sub InserisciGiacenzaArticolo(ByVal CodiceArticoloTMP As String, ByVal QtaTMP As Double)
@@ -519,6 +532,7 @@ Partial Public Class F_Inventario
         Dim Comando As New OleDbCommand
         Dim Rec As OleDbDataReader
         Dim Esiste As Boolean
+        If Griglia.SortedColumn Is Nothing Then Exit Sub
         Comando.CommandText = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = ? and Griglia = ?"
         Comando.Parameters.AddWithValue("Form", NomeForm)
         Comando.Parameters.AddWithValue("Griglia", NomeGriglia)
