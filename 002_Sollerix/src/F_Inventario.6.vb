@@ -163,7 +163,7 @@ Partial Public Class F_Inventario
         Dim Comm As New OleDb.OleDbCommand, Comm3 As New OleDb.OleDbCommand, NumRes As Integer
         Dim NuovoPrezzoAcquisto As Double, Totale As String
 
-        If MsgBox("Attenzione, prima di procedere con l'operazione è necessario terminare le eventuali sessioni di lavoro avviate in altri pc che accedono allo stesso database!" & vbCr & "Continuare?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
+        If MsgBox("Attenzione, prima di procedere con l'operazione è necessario terminare le eventuali sessioni di lavoro avviate in altri pc che accedono allo stesso database!" & vbCr & "Continuare?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
 
         ' The filters are cleared and the grid reloaded first, so the realignment covers every
         ' item of the inventory and not only the rows left visible by a search.
@@ -256,7 +256,14 @@ Partial Public Class F_Inventario
 
             Comm3.CommandText = Totale
             Comm3.Connection = ConnessioneDB
-            Comm3.ExecuteNonQuery()
+            Try
+                Comm3.ExecuteNonQuery()
+            Catch
+                Semaforo("Verde")
+                Me.Cursor = Cursors.Default
+                BloccaSblocca("Sblocca", "")
+                Throw
+            End Try
             Comm3.Dispose()
 
         End If
@@ -617,6 +624,8 @@ Errore:
 
         ' Error 57 stops the export at once with its own message instead of resuming.
         If Err.Number = 57 Then
+            If Stream_Writer IsNot Nothing Then Stream_Writer.Close()
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -720,6 +729,8 @@ Errore:
 Errore:
 
         If Err.Number = 57 Then
+            If Stream_Writer IsNot Nothing Then Stream_Writer.Close()
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
