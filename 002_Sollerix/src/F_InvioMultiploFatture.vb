@@ -330,7 +330,7 @@ Public Class F_InvioMultiploFatture
         End Try
 
 
-        Griglia.Columns(0).Visible = False
+        If Griglia.ColumnCount > 0 Then Griglia.Columns(0).Visible = False
 
         '''''Dichiaro i Sort Mode
         For Colonnina = 0 To Griglia.ColumnCount - 1
@@ -377,10 +377,10 @@ Public Class F_InvioMultiploFatture
 
     ''' <summary>
     ''' IndiceAnagrafica holds the record indexes at the same positions as the names. With
-    ''' SelectedIndex at -1 the lookup throws and the error is skipped, so the load runs with the
-    ''' index already in IndiceAnagrafica.
+    ''' SelectedIndex at -1 (text typed or cleared, not picked) nothing is loaded.
     ''' </summary>
     Private Sub RagioneSociale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
         On Error Resume Next
         IndiceAnagrafica.Text = IndiceAnagrafica.Items(RagioneSociale.SelectedIndex)
         CaricaDatiAnagrafica("Indice")
@@ -450,6 +450,7 @@ Public Class F_InvioMultiploFatture
         Cmd.Connection = ConnessioneDB
         RsCmb = Cmd.ExecuteReader
 
+        Try
         If RsCmb.HasRows Then
             RsCmb.Read()
             'nn è un errore ripetuto sopra, lasciare
@@ -468,12 +469,14 @@ Public Class F_InvioMultiploFatture
             ' Setting these texts raises only TextChanged, which just toggles the placeholder
             ' labels. The lookups run from KeyUp and KeyPress, so filling the fields does not
             ' start another search.
-            PartitaIva.Text = RsCmb("PartitaIva")
-            CodiceFiscale.Text = RsCmb("CodiceFiscale")
+            PartitaIva.Text = RsCmb("PartitaIva").ToString()
+            CodiceFiscale.Text = RsCmb("CodiceFiscale").ToString()
         End If
         ' The grid is refreshed even when no record matched.
         AggiornaGriglia()
-        RsCmb.Close()
+        Finally
+            RsCmb.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -487,7 +490,7 @@ Public Class F_InvioMultiploFatture
 
     ''' <summary>
     ''' The lookup runs on every key release. It loads data only when the text exactly matches a
-    ''' stored PartitaIva. The "IT" form accepted by CaricaDatiAnagrafica is not checked here.
+    ''' stored PartitaIva, with or without the "IT" prefix, as CaricaDatiAnagrafica accepts.
     ''' </summary>
     Private Sub PartitaIva_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartitaIva.KeyUp
         If PartitaIva.Text <> "" Then
@@ -516,7 +519,8 @@ Public Class F_InvioMultiploFatture
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' "
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' or PartitaIva = ? "
+            Cmd.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
         End If
 
         If CercaDa = "CodiceFiscale" Then
