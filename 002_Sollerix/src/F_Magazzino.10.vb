@@ -32,7 +32,7 @@ Partial Public Class F_Magazzino
         MaxRiga = Griglia.RowCount
 
         ' With DefaultButton2, Cancel and No are preselected, so pressing Enter aborts.
-        If MsgBox("Attenzione, questa operazione è irreversibile, pertanto se non è stato effettuato un backup del database è consigliato annullare l'operazione!", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = vbCancel Then
+        If MsgBox("Attenzione, questa operazione è irreversibile, pertanto se non è stato effettuato un backup del database è consigliato annullare l'operazione!", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2) = vbCancel Then
             Exit Sub
         End If
 
@@ -202,7 +202,7 @@ Partial Public Class F_Magazzino
                     ListaComandi &= g_Comando & ";"
 
                     'cancellazione immagini associate in TabellaImmagini
-                    g_Comando = Qry & "DELETE FROM TabellaImmagini WHERE IndiceAssociato = " & Val(Griglia.Rows(I).Cells(0).FormattedValue) & ""
+                    g_Comando = Qry & "DELETE FROM TabellaImmagini WHERE IndiceAssociato = " & Val(Griglia.Rows(I).Cells(0).FormattedValue) & " and tipo = 'ImmagineArticolo' "
                     ListaComandi &= g_Comando & ";"
 
                     TotaleDaEliminare += 1
@@ -245,7 +245,7 @@ Partial Public Class F_Magazzino
 
             End If
 
-            LabelContatore.Text = I & " di " & Griglia.RowCount
+            LabelContatore.Text = I + 1 & " di " & Griglia.RowCount
             ' The loop runs on the UI thread without pumping messages, so the label and bar are
             ' repainted explicitly.
             LabelContatore.Refresh()
