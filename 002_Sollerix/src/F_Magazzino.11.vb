@@ -28,7 +28,7 @@ Partial Public Class F_Magazzino
 
         ' Three separate confirmations guard the bulk delete: OK/Cancel with Cancel as default,
         ' then Yes/No with No as default, then typing the word.
-        If MsgBox("Attenzione, questa operazione è irreversibile, pertanto se non è stato effettuato un backup del database è consigliato annullare l'operazione!", vbOKCancel + vbCritical + vbQuestion + vbDefaultButton2) = vbCancel Then
+        If MsgBox("Attenzione, questa operazione è irreversibile, pertanto se non è stato effettuato un backup del database è consigliato annullare l'operazione!", vbOKCancel + vbCritical + vbDefaultButton2) = vbCancel Then
             Exit Sub
         End If
         If MsgBox("Attenzione, questa operazione cancellerà tutti gli articoli visualizzati in modo irreversibile, continuare?", vbYesNo + vbQuestion + vbDefaultButton2) = vbNo Then
@@ -164,7 +164,7 @@ Partial Public Class F_Magazzino
                 g_Comando = "DELETE FROM TabellaLotti WHERE CodiceArticoloAssociato = '" & ConvertiInStringa(Griglia.Rows(I).Cells(1).FormattedValue) & "'"
                 Queries = Queries & g_Comando & ";"
                 '
-                g_Comando = "DELETE FROM TabellaImmagini WHERE IndiceAssociato = " & Val(Griglia.Rows(I).Cells(0).FormattedValue) & ""
+                g_Comando = "DELETE FROM TabellaImmagini WHERE IndiceAssociato = " & Val(Griglia.Rows(I).Cells(0).FormattedValue) & " and tipo = 'ImmagineArticolo' "
                 Queries = Queries & g_Comando & ";"
                 '
                 g_Comando = "UPDATE TabellaRighe SET Articolo = 0 WHERE Codice = '" & ConvertiInStringa(Griglia.Rows(I).Cells(1).FormattedValue) & "' "
@@ -195,7 +195,7 @@ Partial Public Class F_Magazzino
 
             End If
 
-            LabelContatore.Text = I & " di " & Griglia.RowCount
+            LabelContatore.Text = I + 1 & " di " & Griglia.RowCount
             LabelContatore.Refresh()
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ProgressBarMenu.Refresh()
@@ -426,8 +426,8 @@ Partial Public Class F_Magazzino
                 cmd2.Dispose()
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                ' DoEvents lets the form repaint the progress bar between inserts.
-                Application.DoEvents()
+                ' The progress bar repaints between inserts; other form events do not run here.
+                ProgressBarMenu.Refresh()
             Next
         End If
     End Sub
