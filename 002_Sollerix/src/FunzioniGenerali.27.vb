@@ -609,7 +609,7 @@ Partial Module FunzioniGenerali
 
                                 ' Str always writes a dot as the decimal separator, whatever the
                                 ' current culture.
-                                Case "Double"
+                                Case "Double", "Decimal"
                                     g_Comando = g_Comando & "" & Str(Tabella.Item(Tabella.GetName(Conta))) & ", "
 
                                 Case Else
@@ -632,7 +632,7 @@ Partial Module FunzioniGenerali
                                 Case "DateTime"
                                     g_Comando = g_Comando & "'" & Tabella.Item(Tabella.GetName(Conta)) & "' ) "
 
-                                Case "Double"
+                                Case "Double", "Decimal"
                                     g_Comando = g_Comando & "" & Str(Tabella.Item(Tabella.GetName(Conta))) & " )"
 
                                 Case Else
