@@ -11,7 +11,8 @@ Public Class AnalysisTests
         g_CartellaCondivisa = Archivio.Nuovo()
         Dim Anno As Integer = Now.Year
         For Each Documento In {New Object() {"FA", New Date(Anno, 3, 5), 1000.0, 1220.0, 1},
-                               New Object() {"FAF", New Date(Anno, 5, 20), 400.0, 488.0, -1}}
+                               New Object() {"FAF", New Date(Anno, 5, 20), 400.0, 488.0, -1},
+                               New Object() {"FA", New Date(Anno - 1, 4, 7), 500.0, 610.0, 1}}
             Leggi("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, DataRiferimento, IndiceAnagrafica, " &
                   "TotaleImponibile, TotaleDocumento, TotaleDaVisualizzareInCercaDocumenti, TotaleImponibileConSegno, TotaleDaVisualizzareInCercaDocumentiConSegno) VALUES (?, ?, 1, '', ?, ?, 0, ?, ?, ?, ?, ?)",
                   Documento(0), Documento(0), Documento(1), Documento(1), Documento(2), Documento(3), Documento(3), Documento(2) * Documento(4), Documento(3) * Documento(4))
@@ -41,6 +42,15 @@ Public Class AnalysisTests
             Assert.Equal(0.0, Vendite(4).YValues(0), 2)
             Assert.Equal(488.0, Acquisti(4).YValues(0), 2)
             Assert.Equal(0.0, Acquisti(2).YValues(0), 2)
+
+            ' The yearly comparison with the year box empty (as .NET leaves it when the year saved
+            ' last time is no longer listed): each year's row shows that year's own totals.
+            F.Anno.SelectedIndex = -1
+            F.Tipo.Text = "Confronto anni"
+            Assert.Equal("< " & (Anno - 1) & " >", F.Griglia.Rows(0).Cells(1).FormattedValue)
+            Assert.Equal("610,00 €", F.Griglia.Rows(0).Cells(3).FormattedValue)
+            Assert.Equal("", F.Griglia.Rows(0).Cells(4).FormattedValue)
+            Assert.Equal("1.220,00 €", F.Griglia.Rows(1).Cells(3).FormattedValue)
         Finally
             F.Close()
             ConnessioneDB.Close()
