@@ -185,6 +185,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         DBTMP = Comando.ExecuteReader
+        If DBTMP Is Nothing Then Exit Sub
         If DBTMP.HasRows Then
             Do While DBTMP.Read()
                 ' "Fattura Conto Terzi" types are left out of both combos, so the two lists stay
