@@ -222,6 +222,7 @@ Partial Public Class F_ProvvigioniAgenti
         cmd.CommandText = g_Comando
         cmd.Connection = ConnessioneDB
         reader = cmd.ExecuteReader()
+        If reader Is Nothing Then Exit Sub
 
         If reader.HasRows Then
             Do While reader.Read
