@@ -525,6 +525,7 @@ Partial Public Class F_RaggruppamentoDocumenti
         AppoggioPerLaQuery.Connection = ConnessioneDB
 
         MiaCollezioneDiRecord = AppoggioPerLaQuery.ExecuteReader
+        If MiaCollezioneDiRecord Is Nothing Then Exit Sub
 
         If MiaCollezioneDiRecord.HasRows Then
             Do While MiaCollezioneDiRecord.Read()
