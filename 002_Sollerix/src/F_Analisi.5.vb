@@ -258,6 +258,7 @@ ErroreCaricamento:
         Command.CommandText = g_Comando
         Command.Connection = ConnessioneDB
         Reader = Command.ExecuteReader()
+        If Reader Is Nothing Then Exit Sub
         If Reader.HasRows Then
             While Reader.Read()
                 If Not IsDBNull(Reader("PrimoComboRiferimentoDocumento")) Then
