@@ -87,9 +87,11 @@ Partial Public Class F_Configurazioni
 
             ' Both limits are checked. A 4001 x 100 image is rejected just as a 100 x 3001 one is.
             If immagine.Width > 4000 Or immagine.Height > 3000 Then
+                immagine.Dispose()
                 MsgBox("Risoluzione immagine troppo grande!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            immagine.Dispose()
 
             DimensioneByte = New FileInfo(OpenFileDialog1.FileName)
             ' Bytes are divided by 1,048,576. A 6,291,456-byte file gives 6.0 and is rejected,
@@ -287,28 +289,27 @@ Partial Public Class F_Configurazioni
             If Me.PercorsoImmagineFull.Text = "" Then Exit Sub
         End If
 
-        ' Existing rows are deleted before the insert, so the table holds only the new logo.
-        ' CaricaImmagine reads just the first row it gets back.
-        CancellaImmagineDB()
-
         If Me.LogoStandard.Checked = True Then
             ' The copy is named immagineTMP.bmp whatever the source format, and its bytes are
-            ' stored unchanged. File.Copy without overwrite throws if this file already exists,
-            ' and this call sits outside the Try below.
-            File.Copy(PercorsoImmagine.Text, g_CartellaCondivisa & "\immagineTMP.bmp")
+            ' stored unchanged. File.Copy overwrites a temporary file left by an earlier save.
+            File.Copy(PercorsoImmagine.Text, g_CartellaCondivisa & "\immagineTMP.bmp", True)
         Else
-            File.Copy(PercorsoImmagineFull.Text, g_CartellaCondivisa & "\immagineTMP.bmp")
+            File.Copy(PercorsoImmagineFull.Text, g_CartellaCondivisa & "\immagineTMP.bmp", True)
         End If
 
         Dim immagine As FileStream
         immagine = New FileStream(g_CartellaCondivisa & "\immagineTMP.bmp", FileMode.OpenOrCreate, FileAccess.Read)
 
         Dim TestoImmagine As Byte()
-        ReDim TestoImmagine(immagine.Length)
+        ReDim TestoImmagine(immagine.Length - 1)
         ' For a file chosen through SelezionaImmagine, the 5 MB limit keeps the length well inside
         ' Int32.
         immagine.Read(TestoImmagine, 0, Convert.ToInt32(immagine.Length))
         immagine.Close()
+
+        ' Existing rows are deleted only once the new logo is read, so the table holds only the
+        ' new logo. CaricaImmagine reads just the first row it gets back.
+        CancellaImmagineDB()
 
         '==================================================================================================
         'Salvo i dati nel database
