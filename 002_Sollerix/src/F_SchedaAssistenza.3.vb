@@ -339,7 +339,7 @@ Partial Public Class F_SchedaAssistenza
 
     Public Sub CaricaComboIncaricati()
 
-        On Error Resume Next
+        On Error GoTo ErroreCaricamento
 
 
         Dim DbCmd As OleDb.OleDbCommand
@@ -349,7 +349,7 @@ Partial Public Class F_SchedaAssistenza
         DbCmd = New OleDb.OleDbCommand
 
         ' The flag stays True while the list is cleared, refilled and the old text put back.
-        ' Errors resume at the next line, so it is still reset below if the query fails.
+        ' If the query fails, the handler at the end puts the old text back and resets it.
         NonEseguireSelectIndexChangedIncaricato = True
 
         IncaricatoAttuale = Incaricato.Text
@@ -380,8 +380,12 @@ Partial Public Class F_SchedaAssistenza
         NonEseguireSelectIndexChangedIncaricato = False
 
         On Error GoTo 0
-
-
+        Exit Sub
+ErroreCaricamento:
+        If DbRead IsNot Nothing AndAlso Not DbRead.IsClosed Then DbRead.Close()
+        Incaricato.Text = IncaricatoAttuale
+        NonEseguireSelectIndexChangedIncaricato = False
+        MessageBox.Show("Impossibile caricare l'elenco degli incaricati: " & Err.Description)
     End Sub
 
     Public Sub CaricaComboDescrizioneArticolo()
