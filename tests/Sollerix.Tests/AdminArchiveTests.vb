@@ -101,6 +101,48 @@ Public Class AdminArchiveTests
     End Sub
 
     ''' <summary>
+    ''' S2: a name of spaces only is refused and nothing is written in the archives' folder; an
+    ''' archive whose folder name holds a dot is listed whole and its customers are copied.
+    ''' </summary>
+    <Fact>
+    Public Sub NuovoArchivioNomeDiSpaziESorgenteConPunto()
+        Dim Sorgente As String = "Ditta." & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Selezione As F_SelezioneDatabase = Sollerix.My.MyProject.Forms.F_SelezioneDatabase
+        Selezione.Show()
+        Application.DoEvents()
+        Dim Crea As F_CreaNuovoArchivio = Sollerix.My.MyProject.Forms.F_CreaNuovoArchivio
+        Using Risposte As New RispostaAutomatica()
+            Crea.Show()
+            Crea.NomeArchivio.Text = "   "
+            Crea.CreaArchivio.PerformClick()
+            Assert.False(File.Exists(Path.Combine(Selezione.CartellaArchivi.Text, "dbms.mdb")))
+            Assert.Single(Risposte.Testi)
+            Crea.NomeArchivio.Text = Sorgente
+            Crea.CreaArchivio.PerformClick()
+        End Using
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Selezione.CartellaArchivi.Text, Sorgente, "dbms.mdb"))
+            Connessione.Open()
+            Dim Comando As New OleDb.OleDbCommand("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente) VALUES ('C0002', 'Verdi Snc', 1)", Connessione)
+            Comando.ExecuteNonQuery()
+        End Using
+
+        Crea = Sollerix.My.MyProject.Forms.F_CreaNuovoArchivio
+        Crea.Show()
+        Crea.NomeArchivio.Text = "Copia" & Sorgente.Replace(".", "")
+        Crea.ImportaDatiDaArchivioEsistente.Checked = True
+        Crea.ListaArchiviOpzioniCreazioneNuovoArchivio.Text = Sorgente
+        Crea.ImportaAnagrafiche.Checked = True
+        Using Risposte As New RispostaAutomatica()
+            Crea.CreaArchivio.PerformClick()
+            Assert.Empty(Risposte.Testi)
+        End Using
+        Using Connessione As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Selezione.CartellaArchivi.Text, "Copia" & Sorgente.Replace(".", ""), "dbms.mdb"))
+            Connessione.Open()
+            Assert.Equal("Verdi Snc", New OleDb.OleDbCommand("SELECT RagioneSociale FROM TabellaAnagrafiche WHERE Codice = 'C0002'", Connessione).ExecuteScalar())
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' S6: Opzioni, Configurazioni. The company header, the price decimals and the withholding
     ''' rate are saved to TabellaConfigurazioni row 1 and shown again when the form is reopened;
     ''' with a logo the save also restarts the main window's image loader and goes on to the end.
@@ -176,6 +218,34 @@ Public Class AdminArchiveTests
         Assert.Equal(8.5, CDbl(Leggi("SELECT EnasarcoProposto FROM TabellaMassimaliEnasarco WHERE AnnoEnasarco = ?", 2024)))
         Assert.Contains("8,5", Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(Riga) CStr(Riga.Cells("EnasarcoProposto").FormattedValue)))
         Assert.InRange(Griglia.Left + Griglia.GetColumnDisplayRectangle(Griglia.Columns("MassimaleEnasarco").Index, False).X - Configurazioni.MassimaleEnasarco.Left, -3, 3)
+        Configurazioni.Close()
+    End Sub
+
+    ''' <summary>
+    ''' S6: the logo and the footer image chosen in F_Configurazioni are stored byte for byte by the
+    ''' save, also when an earlier save left their temporary files behind.
+    ''' </summary>
+    <Fact>
+    Public Sub ImmaginiSalvateIntere()
+        Dim Cartella As String = Archivio.Nuovo()
+        Dim Immagine As String = Path.Combine(Cartella, "Piede.png")
+        Using Disegno As New Bitmap(40, 10)
+            Disegno.Save(Immagine, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Directory.CreateDirectory(g_CartellaCondivisa)
+        File.WriteAllText(Path.Combine(g_CartellaCondivisa, "immagineTMP.bmp"), "")
+        File.WriteAllText(Path.Combine(g_CartellaCondivisa, "immagineTMP2.bmp"), "")
+        Dim Configurazioni As F_Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+        Configurazioni.Show()
+        Application.DoEvents()
+        Configurazioni.LogoStandard.Checked = True
+        Configurazioni.PercorsoImmagine.Text = Immagine
+        Configurazioni.PercorsoImmagineFinePagina.Text = Immagine
+        ' The save button's image steps, without the company data its checks ask for.
+        Configurazioni.SalvaImmagine()
+        Configurazioni.SalvaImmagineFinePaginaDocumenti()
+        Assert.Equal(File.ReadAllBytes(Immagine), CType(Leggi("SELECT LogoAzienda FROM TabellaLogoAzienda"), Byte()))
+        Assert.Equal(File.ReadAllBytes(Immagine), CType(Leggi("SELECT ImmagineFinePaginaDocumenti FROM TabellaImmagineFinePaginaDocumenti"), Byte()))
         Configurazioni.Close()
     End Sub
 
