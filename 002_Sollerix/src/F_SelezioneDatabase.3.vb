@@ -17,7 +17,7 @@ Partial Public Class F_SelezioneDatabase
         End If
 
         F_Password.Titolo.Text = "Nome database:"
-        F_Password.ValoreProposto.Text = Path.GetFileNameWithoutExtension(DatabaseAccessSelezionato.Text)
+        F_Password.ValoreProposto.Text = DatabaseAccessSelezionato.Text
         F_Password.AbilitaPasswordChar.Checked = False
         F_Password.ShowDialog()
 
