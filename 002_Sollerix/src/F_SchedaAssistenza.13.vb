@@ -44,7 +44,7 @@ Partial Public Class F_SchedaAssistenza
 
         TipoPrezziArticoloKIT = TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloKIT), "TipologiaPrezziDistinta")
 
-        If RSRowSelect.HasRows = True Then
+        If Not RSRowSelect Is Nothing AndAlso RSRowSelect.HasRows = True Then
             Do While RSRowSelect.Read = True
                 Dim RigaAggiunta As Integer
                 ' Kit at row 5: if shown, components go to rows 6, 7, 8. If hidden, the offset
@@ -52,9 +52,9 @@ Partial Public Class F_SchedaAssistenza
                 RigaAggiunta = NumeroRigaArticoloKIT + NonNascondiDettagli
 
                 If NascondiCodiceETesto = False Then
-                    ' When the kit row stays visible, a row is added before writing so the target
-                    ' index exists.
-                    RigheAssistenza.Rows.Add(1)
+                    ' When the kit row stays visible, a row is inserted at the target before
+                    ' writing, so the rows below the kit move down instead of being overwritten.
+                    RigheAssistenza.Rows.Insert(RigaAggiunta, 1)
                 End If
 
                 RigheAssistenza.Rows(RigaAggiunta).Cells(0).Value = RSRowSelect("CodiceArticolo")
@@ -96,10 +96,10 @@ Partial Public Class F_SchedaAssistenza
                 RigheAssistenza.Rows(RigaAggiunta).Cells(NumColArticolo).Value = 1
                 RigheAssistenza.Rows(RigaAggiunta).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino.Text & " - " & TrovaDescrizioneCodiceMagazzino(CodiceMagazzino.Text)
 
-                ' When the kit is hidden, the row for the next component is added after writing
-                ' this one.
+                ' When the kit is hidden, the row for the next component is inserted after
+                ' writing this one.
                 If NascondiCodiceETesto = True Then
-                    RigheAssistenza.Rows.Add(1)
+                    RigheAssistenza.Rows.Insert(RigaAggiunta + 1, 1)
                 End If
 
                 NonNascondiDettagli = NonNascondiDettagli + 1
@@ -108,8 +108,8 @@ Partial Public Class F_SchedaAssistenza
 
         RSRowSelect.Close()
 
-        If NascondiCodiceETesto = True Then
-            RigheAssistenza.Rows.RemoveAt(RigheAssistenza.RowCount - 2)
+        If NascondiCodiceETesto = True And NonNascondiDettagli > 0 Then
+            RigheAssistenza.Rows.RemoveAt(NumeroRigaArticoloKIT + NonNascondiDettagli)
         End If
         On Error GoTo 0
     End Sub
