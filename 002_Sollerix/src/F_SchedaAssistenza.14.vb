@@ -49,7 +49,7 @@ Partial Public Class F_SchedaAssistenza
         ArticoliLet = ArticoliCom.ExecuteReader
 
         ' With no matching row the grid is left unchanged and the function returns False.
-        If ArticoliLet.HasRows Then
+        If ArticoliLet IsNot Nothing AndAlso ArticoliLet.HasRows Then
 
             ArticoloDaInserire = True
 
@@ -109,7 +109,7 @@ Partial Public Class F_SchedaAssistenza
                         ' The description gets an extra line with the derived total, e.g.
                         ' ValoreCampoCalcolato 2.5 and quantity 3 give "Totale" followed by the
                         ' unit, then 7.5, with at most two decimals.
-                        If Not IsDBNull(ArticoliLet.Item("DicituraAggiuntivaCampoCalcolato")) And ArticoliLet.Item("DicituraAggiuntivaCampoCalcolato") <> "" Then
+                        If Not IsDBNull(ArticoliLet.Item("DicituraAggiuntivaCampoCalcolato")) AndAlso ArticoliLet.Item("DicituraAggiuntivaCampoCalcolato") <> "" Then
                             RigheAssistenza.Rows(Riga).Cells(1).Value = RigheAssistenza.Rows(Riga).Cells(1).FormattedValue & vbCrLf & "Totale " & ArticoliLet.Item("UMCampoCalcolato") & " = " & Format(ArticoliLet.Item("ValoreCampoCalcolato") * QtaCampoCalcolato, "###,###,##0.##") & " " & ArticoliLet.Item("DicituraAggiuntivaCampoCalcolato")
                         Else
                             RigheAssistenza.Rows(Riga).Cells(1).Value = RigheAssistenza.Rows(Riga).Cells(1).FormattedValue & vbCrLf & "Totale " & ArticoliLet.Item("UMCampoCalcolato") & " = " & Format(ArticoliLet.Item("ValoreCampoCalcolato") * QtaCampoCalcolato, "###,###,##0.##")
