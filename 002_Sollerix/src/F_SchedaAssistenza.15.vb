@@ -43,7 +43,7 @@ Partial Public Class F_SchedaAssistenza
             For X As Integer = 0 To RigheAssistenza.RowCount - 1
                 If X <> NumeroRiga Then
                     If RigheAssistenza.Rows(X).Cells(0).Value <> "" And RigheAssistenza.Rows(X).Cells(NumColArticolo).Value = 1 Then
-                        If EsistenzaCodiceCodiceABarre(CodiceArticolo) = UCase(ConvertiInStringa(RigheAssistenza.Rows(X).Cells(0).Value)) Then
+                        If UCase(EsistenzaCodiceCodiceABarre(CodiceArticolo)) = UCase(ConvertiInStringa(RigheAssistenza.Rows(X).Cells(0).Value)) Then
                             TrovatoArticoloGiaInDocumento = True
                             Exit For
                         End If
