@@ -31,6 +31,7 @@ Partial Public Class F_SchedaAssistenza
         Comm.CommandText = g_Comando
         Comm.Connection = ConnessioneDB
         Rec1 = Comm.ExecuteReader()
+        Try
         Rec1.Read()
 
         ' One row is kept per Form and Griglia pair. The first click inserts it and every later
@@ -70,7 +71,10 @@ Partial Public Class F_SchedaAssistenza
         Comm.Connection = ConnessioneDB
 
         Comm.ExecuteNonQuery()
-        Comm.Dispose()
+        Finally
+            Rec1.Close()
+            Comm.Dispose()
+        End Try
 
     End Sub
 
@@ -456,7 +460,7 @@ Partial Public Class F_SchedaAssistenza
                     e.SuppressKeyPress = True
                     '__Inserisci del codice dalla griglia: è stato impostato dal mouse_click associato all'evento DoubleClick
                     If Me.CodiceArticolo.Text = "" Then
-                        CodiceDaInserire = Me.GrigliaArticoli.Rows(1).Cells(1).FormattedValue
+                        CodiceDaInserire = Me.GrigliaArticoli.Rows(0).Cells(1).FormattedValue
                     Else
                         CodiceDaInserire = Me.CodiceArticolo.Text
                     End If
@@ -524,18 +528,18 @@ Partial Public Class F_SchedaAssistenza
                         Me.DescrizioneRic.SelectionStart = Len(Me.DescrizioneRic.Text)
                     End If
 
-                ' For letter keys (Keys.A = 65 to Keys.Z = 90) the enum name is one letter, so
-                ' pressing A appends "a". The text goes to the search box that opened the grid, or
-                ' to both boxes when ChiApreArticoli is empty.
-                Case 49 To 90
+                ' For digit and letter keys (Keys.D0 = 48 to Keys.Z = 90) the key's character is
+                ' appended in lowercase, so pressing A appends "a". The text goes to the search box
+                ' that opened the grid, or to both boxes when ChiApreArticoli is empty.
+                Case 48 To 90
                     If ChiApreArticoli = "Codice" Or ChiApreArticoli = "" Then
                         Me.CodiceRic.Focus()
-                        Me.CodiceRic.Text = Me.CodiceRic.Text & LCase(e.KeyCode.ToString)
+                        Me.CodiceRic.Text = Me.CodiceRic.Text & LCase(Chr(e.KeyCode))
                         Me.CodiceRic.SelectionStart = Len(Me.CodiceRic.Text)
                     End If
                     If ChiApreArticoli = "Descrizione" Or ChiApreArticoli = "" Then
                         Me.DescrizioneRic.Focus()
-                        Me.DescrizioneRic.Text = Me.DescrizioneRic.Text & LCase(e.KeyCode.ToString)
+                        Me.DescrizioneRic.Text = Me.DescrizioneRic.Text & LCase(Chr(e.KeyCode))
                         Me.DescrizioneRic.SelectionStart = Len(Me.DescrizioneRic.Text)
                     End If
 
