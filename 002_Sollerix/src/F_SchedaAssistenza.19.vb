@@ -189,7 +189,7 @@ Partial Public Class F_SchedaAssistenza
         If GrigliaArticoli.RowCount = 0 Then Exit Sub
         Dim RigaVuota As Boolean
         Dim InserireDocumento As Boolean
-        If TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, GrigliaArticoli.CurrentRow.Index) = False Then
+        If TrovatoArticoloGiaInDocumento(GrigliaArticoli.Rows(GrigliaArticoli.CurrentRow.Index).Cells(1).Value, RigaAttuale) = False Then
             InserireDocumento = True
         Else
             If MsgBox("Attenzione, l'articolo è già presente nel documento, inserirlo ugualmente?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -202,11 +202,11 @@ Partial Public Class F_SchedaAssistenza
         If InserireDocumento = True Then
             ' RigaAttuale is clamped at 0 so a negative position never indexes the rows.
             If RigaAttuale < 0 Then RigaAttuale = 0
-            ' Inserting at the last row first adds a row and moves the target back by one.
+            ' Inserting at the last row first adds a row and makes it the target.
             ' RigaVuota remembers the added row so it can be removed if the user declines.
             If RigheAssistenza.RowCount - 1 = RigaAttuale Then
                 RigheAssistenza.Rows.Add(1)
-                If RigaAttuale > 0 Then RigaAttuale -= 1
+                RigaAttuale = RigheAssistenza.RowCount - 2
                 RigheAssistenza.ClearSelection()
                 RigaVuota = True
             End If
