@@ -136,7 +136,7 @@ Partial Public Class F_SpostamentoArticoli
             For RiferimentoRicerca1 = 0 To GrigliaSpostamento.RowCount - 1
                 If RiferimentoRicerca1 <> NumeroRiga Then
                     If GrigliaSpostamento.Rows(RiferimentoRicerca1).Cells(0).Value <> "" Then
-                        If EsistenzaCodiceCodiceABarre(CodiceArticolo) = UCase(ConvertiInStringa(CStr(GrigliaSpostamento.Rows(RiferimentoRicerca1).Cells(0).Value))) Then
+                        If UCase(EsistenzaCodiceCodiceABarre(CodiceArticolo)) = UCase(ConvertiInStringa(CStr(GrigliaSpostamento.Rows(RiferimentoRicerca1).Cells(0).Value))) Then
                             TrovatoArticoloGiaInDocumento = True
                             Exit For
                         End If
