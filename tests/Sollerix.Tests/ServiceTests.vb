@@ -258,6 +258,20 @@ Public Class ServiceTests
         Assert.Equal(8.0, CDbl(Leggi("Select G01 FROM TabellaDiarioPresenze WHERE CodiceDipendente = 'D01' and Tipologia = 'Ordinario'")))
         ' The types' window: the caption "Ordine" leaves "Tipologia" readable.
         Assert.True(Sollerix.My.MyProject.Forms.F_TipologieDiarioPresenze.LabelOrdinamento.Right <= Sollerix.My.MyProject.Forms.F_TipologieDiarioPresenze.LabelTipologia.Left)
+
+        ' A new type placed second is added to the saved month once per employee, second in each block.
+        Leggi("UPDATE TabellaTipologieDiarioPresenze SET Ordinamento = Ordinamento + 1 WHERE Ordinamento > 1")
+        Leggi("INSERT INTO TabellaTipologieDiarioPresenze (Ordinamento, Tipologia, Attiva) VALUES (2, 'Permesso', 1)")
+        CaricaVettoriTipologieDiarioPresenze()
+        Diario = Sollerix.My.MyProject.Forms.F_DiarioPresenze
+        Using Risposte As New RispostaAutomatica()
+            Diario.Show()
+            Diario.AggiornaTipologieMeseToolStripMenuItem.PerformClick()
+        End Using
+        Dim Tipologie = Diario.Griglia.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(3).Value)).ToArray()
+        Diario.Close()
+        Assert.Equal({"Ordinario", "Permesso", "Malattia", "Ferie", "Ordinario", "Permesso", "Malattia", "Ferie"}, Tipologie)
+        Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaDiarioPresenze WHERE Tipologia = 'Permesso'")))
         ConnessioneDB.Close()
     End Sub
 
