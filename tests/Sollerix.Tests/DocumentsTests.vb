@@ -396,6 +396,17 @@ Public Class DocumentsTests
             Loop
             ScriviCella(Righe, F_CreazioneMultiplaDocumenti.NumColQta, 1, "3")
             Assert.Equal("Libro tecnico", Righe.Rows(1).Cells(F_CreazioneMultiplaDocumenti.NumColDescrizione).FormattedValue)
+            ' Placed from the item list on the empty last row, an item goes into a row added there and
+            ' the lines above stay; F9 then takes that row out again.
+            Righe.CurrentCell = Righe.Rows(2).Cells(F_CreazioneMultiplaDocumenti.NumColCodice)
+            F.ApriMagazzino.PerformClick()
+            F.GrigliaArticoli.CurrentCell = F.GrigliaArticoli.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells(1).FormattedValue) = "ART22").Cells(1)
+            F.InserisciArticolo.PerformClick()
+            F.ApriMagazzino.PerformClick()
+            Assert.Equal({"ART22", "ART10", "ART22"}, From R As DataGridViewRow In Righe.Rows Take 3 Select CStr(R.Cells(F_CreazioneMultiplaDocumenti.NumColCodice).Value))
+            Righe.CurrentCell = Righe.Rows(2).Cells(F_CreazioneMultiplaDocumenti.NumColCodice)
+            GetType(Form).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {New KeyEventArgs(Keys.F9)})
+            Assert.Equal(3, Righe.RowCount)
             F.CodicePrimoDocumento.SelectedIndex = F.CodicePrimoDocumento.Items.IndexOf(CodiceFattura())
             F.CreaDocumenti.PerformClick()
         End Using
