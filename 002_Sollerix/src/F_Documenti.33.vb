@@ -179,7 +179,7 @@ Partial Public Class F_Documenti
             ' 500, a 100 calculation share and an 8.5 rate, the base becomes 200 and the
             ' contribution 17. A ceiling of zero or less applies no cap.
             If DichiarazioniGenerali.g_MassimaleEnasarco < (TotaleImponibileEnasarcoDocs + TotaleEnasarcoAnnoAnagrafica) And DichiarazioniGenerali.g_MassimaleEnasarco > 0 Then
-                TotaleImponibileEnasarcoDocs = DichiarazioniGenerali.g_MassimaleEnasarco - TotaleEnasarcoAnnoAnagrafica
+                TotaleImponibileEnasarcoDocs = Math.Max(0.0, DichiarazioniGenerali.g_MassimaleEnasarco - TotaleEnasarcoAnnoAnagrafica)
                 If PercentualeEnasarcoCalcolo = 100 Then
                     TotaleEnasarcoDocs = (TotaleImponibileEnasarcoDocs / 100) * PercentualeEnasarcoDocumento
                 Else
