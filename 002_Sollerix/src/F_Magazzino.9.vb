@@ -229,6 +229,7 @@ ControlloErrore:
         ' Error 57 leaves at once, so no further rows are written and the message boxes below are
         ' not shown.
         If Err.Number = 57 Then '  Device I/O error.
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -351,6 +352,7 @@ ControlloErrore:
 ControlloErrore:
 
         If Err.Number = 57 Then '  Device I/O error.
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
