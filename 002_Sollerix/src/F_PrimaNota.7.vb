@@ -294,6 +294,7 @@ Partial Public Class F_PrimaNota
 ' only the first time, sets Errore, and resumes with the next statement, so the export carries on.
 EsportaIn_errore:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -394,6 +395,7 @@ EsportaIn_errore:
 ' Errore, and resumes, so the success message is then skipped.
 EsportaIn_errore:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         End If
