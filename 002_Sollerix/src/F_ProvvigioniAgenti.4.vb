@@ -379,6 +379,7 @@ Errore:
         ' warning only once, sets NonSalvare and resumes at the next statement, so the export goes
         ' on and the final "completed" message is suppressed.
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -487,6 +488,7 @@ Errore:
 
 Errore:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
