@@ -94,6 +94,7 @@ Partial Public Class F_RegistroIva
 ' Error 57 means the file is in use. It stops the export with its own message.
 ErrorHandler:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", vbCritical)
             Exit Sub
         End If
