@@ -341,6 +341,7 @@ GestioneErrori:
         ' once, and Resume Next carries on, so a failing cell or row is skipped and the export
         ' continues.
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Exit Sub
         Else
@@ -416,6 +417,7 @@ GestioneErrori:
         Exit Sub
 GestioneErrori:
         If Err.Number = 57 Then
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Exit Sub
         Else
