@@ -202,11 +202,11 @@ Public Class F_ProgrammazioneInterventi
         End If
     End Sub
     Private Sub RagioneSociale_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
         On Error Resume Next
 
         ' IndiceAnagrafica holds the customer Indice at the same position as each name in
-        ' RagioneSociale. With SelectedIndex -1 the lookup error is skipped, and the load then
-        ' uses whatever IndiceAnagrafica already holds.
+        ' RagioneSociale. With SelectedIndex -1 (text typed or list cleared) nothing is loaded.
         IndiceAnagrafica.Text = IndiceAnagrafica.Items(RagioneSociale.SelectedIndex)
         CaricaDatiAnagrafica("Indice")
         On Error GoTo 0
