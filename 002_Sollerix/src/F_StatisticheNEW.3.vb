@@ -428,10 +428,11 @@ Partial Public Class F_StatisticheNEW
 
     ''' <summary>
     ''' IndiceAnagrafica.Items lines up with RagioneSociale.Items because both are filled row by row
-    ''' from the same query. SelectedIndex -1 raises an error, which is ignored.
+    ''' from the same query. With SelectedIndex -1 nothing is loaded or refreshed.
     ''' </summary>
     Private Sub RagioneSociale_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
 
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
         On Error Resume Next
 
         ' Setting this text also fires IndiceAnagrafica_TextChanged, which calls Aggiorna before
