@@ -327,6 +327,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
     Private Sub RagioneSociale_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
 
+        If RagioneSociale.SelectedIndex < 0 Then Exit Sub
         On Error Resume Next
         ' IndiceAnagrafica.Items is filled alongside RagioneSociale.Items, so the same index gives
         ' that customer's Indice. A SelectedIndex of -1 raises an error, which On Error Resume
