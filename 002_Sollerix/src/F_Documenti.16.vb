@@ -553,7 +553,7 @@ Partial Public Class F_Documenti
                     ComuniTrovati2.Items.Add(MyDataReader.Item("Comune"))
 
                     CapTrovato2.Text = MyDataReader.Item("Cap")
-                    ProvinciaTrovata2.Text = MyDataReader.Item("Provincia")
+                    ProvinciaTrovata2.Text = MyDataReader.Item("Provincia").ToString
 
                     ComuneTrovato2.Visible = False
                     ProvinciaTrovata2.Visible = True
@@ -573,7 +573,7 @@ Partial Public Class F_Documenti
 
                 CapTrovato2.Text = MyDataReader.Item("Cap")
                 ComuneTrovato2.Text = MyDataReader.Item("Comune")
-                ProvinciaTrovata2.Text = MyDataReader.Item("Provincia")
+                ProvinciaTrovata2.Text = MyDataReader.Item("Provincia").ToString
 
                 ComuneTrovato2.Visible = True
                 ProvinciaTrovata2.Visible = True
@@ -693,7 +693,7 @@ Partial Public Class F_Documenti
 
             MyDataReader.Read()
 
-            CapDestinazione.Text = MyDataReader.Item("Cap")
+            CapDestinazione.Text = MyDataReader.Item("Cap").ToString
 
         End If
 
