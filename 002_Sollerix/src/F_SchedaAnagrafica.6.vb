@@ -483,7 +483,7 @@ Partial Public Class F_SchedaAnagrafica
                     ' values of the last row in town order, and choosing from the list uses these
                     ' rather than values tied to the chosen town.
                     CapTrovato.Text = rs("Cap")
-                    ProvinciaTrovata.Text = rs("Provincia")
+                    ProvinciaTrovata.Text = rs("Provincia").ToString
                     ComuneTrovato.Visible = False
                     ProvinciaTrovata.Visible = True
                     CapTrovato.Visible = True
@@ -494,7 +494,7 @@ Partial Public Class F_SchedaAnagrafica
                 rs.Read()
                 CapTrovato.Text = rs("Cap")
                 ComuneTrovato.Text = rs("Comune")
-                ProvinciaTrovata.Text = rs("Provincia")
+                ProvinciaTrovata.Text = rs("Provincia").ToString
                 ComuneTrovato.Visible = True
                 ProvinciaTrovata.Visible = True
                 CapTrovato.Visible = True
@@ -580,7 +580,7 @@ Partial Public Class F_SchedaAnagrafica
 
         If rs.HasRows Then
             rs.Read()
-            Cap.Text = rs("Cap")
+            Cap.Text = rs("Cap").ToString
         End If
         rs.Close()
         ConnessioneDBCOMUNI.Close()
@@ -723,9 +723,9 @@ Partial Public Class F_SchedaAnagrafica
 
         If rs.HasRows Then
             rs.Read()
-            CapTrovato.Text = rs("Cap")
+            CapTrovato.Text = rs("Cap").ToString
             ComuneTrovato.Text = rs("Comune")
-            ProvinciaTrovata.Text = rs("Provincia")
+            ProvinciaTrovata.Text = rs("Provincia").ToString
             ComuneTrovato.Visible = True
             ProvinciaTrovata.Visible = True
             CapTrovato.Visible = True
