@@ -182,6 +182,20 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' D1: the first line's price turned negative (-10 for the 2 ART22): that line moves no stock,
+    ''' and the ART10 line after it still unloads its 3 pieces.
+    ''' </summary>
+    <Fact>
+    Public Sub RigaConPrezzoNegativoNonFermaLaSeguente()
+        Dim F = FatturaCompilata()
+        ScriviCella(F.Righe, F_Documenti.NumColPrezzoUnitario, 0, "-10")
+        Assert.True(SalvaConCliente(F) > 0, "the document was not saved")
+        Assert.Equal(50.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
+        F.Close()
+    End Sub
+
+    ''' <summary>
     ''' D5: the saved invoice is listed in F_ElencoDocumenti, the item filter keeps or drops it, and a
     ''' double click opens it again in F_Documenti.
     ''' </summary>
