@@ -196,6 +196,22 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' D1: in an order, the ART22 line moved down (its button clicked) below the ART10 line, of
+    ''' which 1,5 are delivered: the ART10 line is saved with 1,5 delivered.
+    ''' </summary>
+    <Fact>
+    Public Sub RigaSpostataTieneEvasoDecimale()
+        Dim F = FatturaCompilata("OC")
+        F.Righe.Rows(1).Cells(F_Documenti.NumColEvaso).Value = "1,50"
+        F.Righe.CurrentCell = F.Righe(F_Documenti.NumColPulsanteGiu, 0)
+        GetType(F_Documenti).GetMethod("Righe_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {F.Righe, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        Assert.Equal("ART10", F.Righe.Rows(0).Cells(F_Documenti.NumColCodice).FormattedValue)
+        Dim Ordine As Integer = SalvaConCliente(F)
+        Assert.Equal(1.5, CDbl(Leggi("Select TotaleEvasi FROM TabellaRighe WHERE IndiceDocumento = ? and Codice = 'ART10'", Ordine)), 2)
+        F.Close()
+    End Sub
+
+    ''' <summary>
     ''' D5: the saved invoice is listed in F_ElencoDocumenti, the item filter keeps or drops it, and a
     ''' double click opens it again in F_Documenti.
     ''' </summary>
