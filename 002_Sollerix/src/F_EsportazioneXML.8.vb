@@ -49,8 +49,8 @@ Partial Public Class F_EsportazioneXML
         MemorizzaNomeFileAllegato = ""
         MemorizzaEstensione = ""
         MemorizzaDescrizioneAllegato = ""
-        ' Reset on every run so the caller sees only this export's outcome. It is set to True only
-        ' on an oversized attachment.
+        ' Reset on every run so the caller sees only this export's outcome. It is set to True on an
+        ' oversized attachment or a runtime error.
         ErroreCreazioneXML = False
 
         FilePA = False
@@ -476,6 +476,8 @@ Partial Public Class F_EsportazioneXML
 ' Any runtime error after On Error GoTo lands here. It shows the error number and description and
 ' closes the whole form.
 Errore:
+        ErroreCreazioneXML = True
+        If writer IsNot Nothing Then writer.Close()
         MsgBox("Si è verificato un errore durante l'esportazione!" & Chr(13) & "Errore: " & Err.Number & " - " & Err.Description, 16)
         Me.Close()
         Exit Sub
