@@ -1199,11 +1199,7 @@ Partial Public Class F_EsportazioneInvioXML
                                         XMLFile.WriteElementString("RiferimentoTesto", Trim(PulisciStringaFeXml(RiferimentoTesto.Text))) '</RiferimentoTesto>
                                     End If
                                     If ConvertiInNumero(RiferimentoNumero.Text) <> 0 Then
-                                        ' In this branch RiferimentoNumero is written as an
-                                        ' absolute value, and without the 2-decimal FormatNumber
-                                        ' used by the other branches. For example, -3.5 is passed
-                                        ' on as 3.5.
-                                        XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(Math.Abs(ConvertiInNumero(RiferimentoNumero.Text)))) '</RiferimentoNumero>
+                                        XMLFile.WriteElementString("RiferimentoNumero", ConvertiInNumeroPerXML(FormatNumber(ConvertiInNumero(RiferimentoNumero.Text), 2))) '</RiferimentoNumero>
                                     End If
                                     If IsDateCris(RiferimentoData.Text) Then
                                         XMLFile.WriteElementString("RiferimentoData", Year(DateValue(Trim(RiferimentoData.Text))) & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Month, "00") & "-" & Format(DateValue(Trim(RiferimentoData.Text)).Day, "00")) '</Data>
