@@ -42,7 +42,7 @@ Partial Public Class F_EsportazioneInvioXML
         Dim k As Integer
 
         ' Reset at the start so the caller sees only this run's outcome. In this method it becomes
-        ' True only when the attachment is too large.
+        ' True when the attachment is too large or a runtime error reaches Errore.
         ErroreCreazioneXML = False
 
         Dim EsportaXMLComunque As Boolean = False
@@ -1518,8 +1518,10 @@ Partial Public Class F_EsportazioneInvioXML
         On Error GoTo 0
         Exit Sub
 ' Reached only through On Error. It shows the error number and text, then closes the form.
-' ErroreCreazioneXML is not set on this path.
+' ErroreCreazioneXML is set, so a send of this run is refused.
 Errore:
+        ErroreCreazioneXML = True
+        If XMLFile IsNot Nothing Then XMLFile.Close()
         MsgBox("Si è verificato un errore durante l'esportazione!" & Chr(13) & "Errore: " & Err.Number & " - " & Err.Description, MsgBoxStyle.Critical)
         Me.Close()
         Exit Sub
