@@ -28,8 +28,8 @@ Partial Public Class F_EsportazioneInvioXML
         Dim EsisteIvato As Boolean
 
         ' Any runtime error below jumps to the handler at the end, which shows the message and
-        ' closes the form. ErroreCreazioneXML stays False on that path, because only the
-        ' attachment size checks set it.
+        ' closes the form. ErroreCreazioneXML is set on that path, as by the attachment size
+        ' checks.
         On Error GoTo ErroreCreazioneFileXML
 
         PercorsoDellAllegatoDaInserire = ""
@@ -414,6 +414,8 @@ Partial Public Class F_EsportazioneInvioXML
         Exit Sub
 
 ErroreCreazioneFileXML:
+        ErroreCreazioneXML = True
+        If ScriviXmlSemplificato IsNot Nothing Then ScriviXmlSemplificato.Close()
         MsgBox("Si è verificato un errore durante l'esportazione!" & Chr(13) & "Errore: " & Err.Number & " - " & Err.Description, vbCritical)
         Me.Close()
 
