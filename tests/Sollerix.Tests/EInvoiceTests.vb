@@ -460,12 +460,16 @@ Public Class EInvoiceTests
     ''' <summary>
     ''' E3: two invoices ticked in F_InvioMultiploFatture (Fatture elettroniche, Invio multiplo) and
     ''' sent at once, as its Invia button does once confirmed: the hub holds both files, each with
-    ''' its own progressive, and each document records the progressive it was sent with.
+    ''' its own progressive, and each document records the progressive it was sent with. The
+    ''' invoices are chosen by their customer, whose code is typed and confirmed with Enter; the
+    ''' customer has a VAT number but no tax code.
     ''' </summary>
     <Fact>
     Public Sub FattureInviateInBlocco()
         Dim Cartella As String = NuovoArchivio()
         Dim Indici As Long() = {NuovaFattura(7), NuovaFattura(8)}
+        Esegui("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Cliente, PartitaIva, PredefinitoEmail1, PredefinitoEmail2) VALUES ('C0007', 'Bianchi Spa', 1, '07643520567', 0, 0)")
+        Esegui("UPDATE TabellaDocumenti SET CodiceAnagrafica = 'C0007'")
         Dim DatiHub As String = ""
         Dim Hub As Process = HubConAccount(Cartella, DatiHub)
         Try
@@ -476,6 +480,9 @@ Public Class EInvoiceTests
                 System.Windows.Forms.Application.DoEvents()
                 Moduli.F_InvioMultiploFatture.Dal.Text = "01/01/2024"
                 Moduli.F_InvioMultiploFatture.AggiornaGriglia()
+                Moduli.F_InvioMultiploFatture.CodiceAnagrafica.Text = "C0007"
+                GetType(F_InvioMultiploFatture).GetMethod("CodiceAnagrafica_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Moduli.F_InvioMultiploFatture, {Nothing, New KeyPressEventArgs(Chr(13))})
+                Assert.Equal("07643520567", Moduli.F_InvioMultiploFatture.PartitaIva.Text)
                 Righe = Moduli.F_InvioMultiploFatture.Griglia.RowCount
                 ' "Seleziona tutti" ticks both rows and counts them.
                 Moduli.F_InvioMultiploFatture.SelezionaTutti.PerformClick()
