@@ -319,8 +319,8 @@ Partial Public Class F_SchedaAssistenza
             Cap.Text = InfoCom("Cap")
             Comune.Text = InfoCom("Comune")
             Provincia.Text = InfoCom("Provincia")
-            PartitaIva.Text = InfoCom("PartitaIva")
-            CodiceFiscale.Text = InfoCom("CodiceFiscale")
+            PartitaIva.Text = InfoCom("PartitaIva").ToString()
+            CodiceFiscale.Text = InfoCom("CodiceFiscale").ToString()
 
             If IsDBNull(InfoCom("Stato")) = False Then
                 Stato.Text = InfoCom("Stato")
