@@ -417,8 +417,8 @@ Partial Public Class F_RaggruppamentoDocumenti
             Cap.Text = MiaCollezioneDiRecord("Cap")
             Comune.Text = MiaCollezioneDiRecord("Comune")
             Provincia.Text = MiaCollezioneDiRecord("Provincia")
-            PartitaIva.Text = MiaCollezioneDiRecord("PartitaIva")
-            CodiceFiscale.Text = MiaCollezioneDiRecord("CodiceFiscale")
+            PartitaIva.Text = MiaCollezioneDiRecord("PartitaIva").ToString()
+            CodiceFiscale.Text = MiaCollezioneDiRecord("CodiceFiscale").ToString()
             Stato.Text = MiaCollezioneDiRecord("Stato")
 
             ' Office code and PEC may be null, and they fall back to blank.
