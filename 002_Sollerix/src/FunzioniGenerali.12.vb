@@ -404,7 +404,7 @@ Partial Module FunzioniGenerali
         cmd1.ExecuteNonQuery()
         cmd1.Dispose()
 
-        g_Comando = "Select Indice from TabellaScadenze where indice > 0 order by indice desc"
+        g_Comando = "Select @@IDENTITY AS Indice"
         cmd1.CommandText = g_Comando
         cmd1.Connection = ConnessioneDB
         Dim dtr1 As OleDbDataReader
