@@ -439,7 +439,7 @@ Partial Public Class F_RaggruppamentoDocumenti
 
             IndiceCommessa.Text = Categoria("Indice")
             CodiceCommessa.Text = Categoria("Codice")
-            DescrizioneCommessa.Text = Categoria("Descrizione")
+            DescrizioneCommessa.Text = Categoria("Descrizione").ToString()
 
         Else
 
