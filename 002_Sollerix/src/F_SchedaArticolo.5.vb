@@ -324,6 +324,7 @@ Partial Public Class F_SchedaArticolo
     Public Sub SalvaOrdinamentoGriglia(NomeForm As String, NomeGriglia As String, NumeroColonnaCliccata As Integer)
         Dim ComandoOrdinamento As New OleDbCommand
         Dim TabellaInseriOrdinamento As OleDbDataReader
+        If GrigliaCodiciABarre.SortedColumn Is Nothing Then Exit Sub
 
 
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = '" & ConvertiInStringa(NomeForm) & "' and Griglia = '" & ConvertiInStringa(NomeGriglia) & "'"
