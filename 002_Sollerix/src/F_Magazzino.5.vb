@@ -313,6 +313,7 @@ Partial Public Class F_Magazzino
     Public Sub SalvaOrdinamentoGriglia(ByVal NomeForm As String, ByVal NomeGriglia As String, ByVal NumeroColonnaCliccata As Integer)
         Dim Comando As New OleDbCommand
         Dim Rec As OleDbDataReader
+        If Griglia.SortedColumn Is Nothing Then Exit Sub
         'Apparentemente non esiste l'impostazione di ordinamento per questa form e griglia, inseriscila
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE Form = '" & FunzioniGenerali.ConvertiInStringa(NomeForm) & "' and Griglia = '" & FunzioniGenerali.ConvertiInStringa(NomeGriglia) & "'"
         Comando.CommandText = g_Comando
