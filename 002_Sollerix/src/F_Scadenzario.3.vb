@@ -94,6 +94,7 @@ Partial Public Class F_Scadenzario
     Sub SalvaOrdinamentoGriglia(NomeForm As String, NomeGriglia As String, NumeroColonnaCliccata As Integer)
         Dim GrigliaG As New OleDb.OleDbCommand
         Dim RecordsetG As OleDb.OleDbDataReader
+        If Griglia.SortedColumn Is Nothing Then Exit Sub
 
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia " & _
                 "WHERE Form = '" & ConvertiInStringa(NomeForm) & "' and Griglia = '" & ConvertiInStringa(NomeGriglia) & "'"
