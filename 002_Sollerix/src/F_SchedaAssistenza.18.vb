@@ -22,6 +22,7 @@ Partial Public Class F_SchedaAssistenza
 
         Dim Comm As New OleDbCommand
         Dim Rec1 As OleDbDataReader
+        If GrigliaArticoli.SortedColumn Is Nothing Then Exit Sub
 
         g_Comando = "Select Indice from TabellaOrdinamentoGriglia WHERE " & _
         "Form = '" & ConvertiInStringa(NomeForm) & "' and " & _
