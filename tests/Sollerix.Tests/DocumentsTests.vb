@@ -167,6 +167,23 @@ Public Class DocumentsTests
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
         Assert.Equal(47.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
 
+        ' With "Crea anagrafica articolo" ticked, a line typed with an item not yet in the register
+        ' (code, description, quantity, price, VAT) adds the item when the document is saved; the
+        ' labels of its 1.000 pieces are 1000.
+        F.NuovoDocumento.PerformClick()
+        F.CreaAutomaticamenteAnagraficaArticolo.Checked = True
+        For Each Cella In {New Object() {F_Documenti.NumColCodice, "NUOVO1"}, New Object() {F_Documenti.NumColDescrizione, "Articolo nuovo"},
+                           New Object() {F_Documenti.NumColQta, "1000"}, New Object() {F_Documenti.NumColPrezzoUnitario, "15"}, New Object() {F_Documenti.NumColCodiceIva, "22"}}
+            ScriviCella(F.Righe, CInt(Cella(0)), 0, CStr(Cella(1)))
+        Next
+        SalvaConCliente(F, "C00003", "Verdi Srl")
+        Assert.Equal("Articolo nuovo", Leggi("Select Descrizione FROM TabellaArticoli WHERE Codice = 'NUOVO1'"))
+        Using Risposte As New RispostaAutomatica(DialogResult.OK)
+            GetType(F_Documenti).GetMethod("StampaEtichetteToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Nothing, EventArgs.Empty})
+        End Using
+        Assert.Equal(1000, Sollerix.My.MyProject.Forms.F_StampaEtichette.NumeroEtichetteDaStampareTMP)
+        Sollerix.My.MyProject.Forms.F_StampaEtichette.Close()
+
         ' "Iva Inclusa €" chosen in the invoice, then a new invoice opened: the box shows the mode
         ' that the restored tick holds.
         Using Risposte As New RispostaAutomatica(DialogResult.OK)
@@ -178,6 +195,38 @@ Public Class DocumentsTests
         F.Show()
         Assert.True(F.IvaInclusa.Checked)
         Assert.Equal("Iva Inclusa €", F.ComboPrezziIvaInclusa.Text)
+
+        ' A line typed, the cursor on the empty row below it, an item picked in the item list and
+        ' inserted there (Yes to both questions): it takes the empty row and the typed line stays.
+        ScriviRiga(F, "ART22", 1)
+        F.Righe.CurrentCell = F.Righe(0, F.Righe.RowCount - 1)
+        F.ApriMagazzino.PerformClick()
+        F.GrigliaArticoli.CurrentCell = F.GrigliaArticoli.Rows.Cast(Of DataGridViewRow)().First(Function(Riga) CStr(Riga.Cells(1).FormattedValue) = "ART10").Cells(1)
+        GetType(F_Documenti).GetMethod("GrigliaArticoli_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {Nothing, EventArgs.Empty})
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            F.InserisciArticolo.PerformClick()
+        End Using
+        Assert.Equal({"ART22", "ART10"}, {F.Righe(0, 0).FormattedValue, F.Righe(0, 1).FormattedValue})
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            F.Close()
+        End Using
+
+        ' The simplified layout: three sections typed, the middle one deleted; the third moves up.
+        Leggi("UPDATE TabellaTipiDiDocumenti SET ModelloDocumento = 'Semplificato' WHERE Codice = ?", CodiceFattura())
+        F = Sollerix.My.MyProject.Forms.F_Documenti
+        F.Show()
+        Assert.True(F.ModelloX.Checked)
+        For Each Sezione In {"Prima sezione", "Seconda sezione", "Terza sezione"}
+            If Sezione <> "Prima sezione" Then F.PulsanteAggiungiRigaOFT.PerformClick()
+            F.RigaOFT.Text = Sezione
+        Next
+        F.ScrollBarRigheOFT.Value = 2
+        Using Risposte As New RispostaAutomatica(DialogResult.Yes)
+            F.PulsanteCancellaRigaOFT.PerformClick()
+        End Using
+        Assert.Equal(2, F.GrigliaOFT.RowCount)
+        F.ScrollBarRigheOFT.Value = 2
+        Assert.Equal("Terza sezione", F.RigaOFT.Text.Trim())
         F.Close()
     End Sub
 
