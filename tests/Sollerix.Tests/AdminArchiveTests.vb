@@ -35,6 +35,11 @@ Public Class AdminArchiveTests
         Esegui("INSERT INTO TabellaVersione (Versione) VALUES (?)", "5.0.0")
         Esegui("ALTER TABLE TabellaAnagrafiche DROP COLUMN Bic")
         Assert.ThrowsAny(Of Exception)(Function() Leggi("SELECT COUNT(Bic) FROM TabellaAnagrafiche"))
+        ' A manual movement of 1,5 pieces; no payments yet, and a document paid by Ri.Ba. to the
+        ' customer's bank whose destination has a name but no address.
+        Esegui("INSERT INTO TabellaMovimentiArticoli (Codice, TipoMovimento, Carica) VALUES (?, 'Manuale', ?)", "A1", 1.5)
+        Esegui("DELETE FROM TabellaPagamenti")
+        Esegui("INSERT INTO TabellaDocumenti (IndiceAnagrafica, CodiceAnagrafica, RagioneSocialeDestinazione, BancaCliente, Banca, CodicePagamento, Pagamento) VALUES (1, ?, ?, 1, ?, '', ?)", "C0001", "Sede di Bologna", "Banca X", "Ri.Ba. 30 gg")
 
         Using Risposte As New RispostaAutomatica()
             Assert.True(ControllaVersione())
@@ -43,6 +48,9 @@ Public Class AdminArchiveTests
         Assert.Equal(g_Versione, Leggi("SELECT Versione FROM TabellaVersione"))
         Assert.Equal(0, CInt(Leggi("SELECT COUNT(Bic) FROM TabellaAnagrafiche")))
         Assert.True(g_EseguitoAggiornamentoDatabase)
+        Assert.Equal(1.5, CDbl(Leggi("SELECT Qta FROM TabellaMovimentiArticoli WHERE Codice = ?", "A1")))
+        Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaDestinazioniAnagrafica WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna")))
+        Assert.Equal("1", Leggi("SELECT CodicePagamento FROM TabellaDocumenti WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna"))
     End Sub
 
     ''' <summary>
