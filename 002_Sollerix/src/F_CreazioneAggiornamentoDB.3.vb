@@ -29,6 +29,7 @@ Partial Public Class F_CreazioneAggiornamentoDB
         On Error GoTo 0
         If File.Exists(g_PercorsoDBFESollerix) = False Then
             catalogo.Create("Provider=" & "Microsoft.Jet.OLEDB.4.0" & ";" & "Data Source=" & g_PercorsoDBFESollerix & ";Jet OLEDB:Database Password=" & "DB_PASSWORD_PLACEHOLDER" & "")
+            CallByName(catalogo.ActiveConnection, "Close", CallType.Method)
         End If
         ' Set on every call, whether or not the file was just created.
         StringaConnessioneDBLSollerix = "Provider=" & "Microsoft.Jet.OLEDB.4.0" & ";" & "Data Source=" & g_PercorsoDBFESollerix & ";Jet OLEDB:Database Password=" & "DB_PASSWORD_PLACEHOLDER" & ""
