@@ -294,6 +294,12 @@ Public Class DocumentsTests
         Assert.Equal("Rossi Mario Srl", F.RagioneSociale.Text)
         Assert.Equal(310.0, ConvertiInNumero(F.TotaleDocumento.Text), 2)
         F.Close()
+
+        ' A customer whose VAT number is stored with "IT" is found by the number typed without it.
+        Leggi("UPDATE TabellaAnagrafiche SET PartitaIva = 'IT01234567890' WHERE Codice = 'C00001'")
+        Elenco.PartitaIva.Text = "01234567890"
+        GetType(F_ElencoDocumenti).GetMethod("PartitaIva_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Elenco, {Nothing, New KeyEventArgs(Keys.D0)})
+        Assert.Equal("Rossi Mario Srl", Elenco.RagioneSociale.Text)
         Elenco.Close()
     End Sub
 
