@@ -384,6 +384,14 @@ Public Class RegistryTests
             Dim Attiva = Function(Codice As String) F.Griglia.Rows.Cast(Of DataGridViewRow)().Single(Function(R) CStr(R.Cells("Codice").Value) = Codice).Cells("Attiva").FormattedValue
             Assert.Equal(Of Object)(True, Attiva("CLI001"))
             Assert.Equal(Of Object)(False, Attiva("CLI002"))
+            ' The mailing list holds the valid addresses only; an empty (Null) one writes no line.
+            Leggi("UPDATE TabellaAnagrafiche SET Email1 = 'rossi@example.com', Email2 = Null WHERE Codice = 'CLI001'")
+            Dim Lista As String = Path.Combine(g_CartellaCondivisa, "Mailing.txt")
+            g_Attivato = True
+            SalvaConNome(Lista, Sub() F.MailingListToolStripMenuItem.PerformClick())
+            g_Attivato = False
+            Assert.Equal("Esportazione mailing list completata!", Risposte.Testi.Last())
+            Assert.Equal({"rossi@example.com;"}, File.ReadAllLines(Lista))
 
             F.RagioneSociale.Text = "Nessuno"
             F.AggiornaGriglia()
