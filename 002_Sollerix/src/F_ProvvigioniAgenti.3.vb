@@ -444,8 +444,9 @@ Partial Public Class F_ProvvigioniAgenti
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? "
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = ? or PartitaIva = ? "
             cmd.Parameters.AddWithValue("?", PartitaIva.Text)
+            cmd.Parameters.AddWithValue("?", "IT" & PartitaIva.Text)
         End If
         If CercaDa = "CodiceFiscale" Then
             g_Comando = " select Indice from TabellaAnagrafiche where CodiceFiscale = ? "
