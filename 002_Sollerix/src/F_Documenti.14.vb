@@ -453,9 +453,9 @@ Partial Public Class F_Documenti
         CercaAnagraficaDa = False
 
         If CercaDa = "PartitaIva" Then
-            ' This is an exact match, so a value stored with the "IT" prefix is not found, unlike
-            ' the lookup in CaricaDatiAnagrafica.
-            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' "
+            ' A value stored with the "IT" prefix is found too, as in CaricaDatiAnagrafica.
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' or PartitaIva = ? "
+            Comando.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
         End If
 
         If CercaDa = "CodiceFiscale" Then
