@@ -453,7 +453,10 @@ Partial Public Class F_SchedaAssistenza
 
         CercaAnagraficaDa = False
 
-        If CercaDa = "PartitaIva" Then g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' "
+        If CercaDa = "PartitaIva" Then
+            g_Comando = " select Indice from TabellaAnagrafiche where PartitaIva = '" & ConvertiInStringa(PartitaIva.Text) & "' or PartitaIva = ? "
+            Comando.Parameters.AddWithValue("@PartitaIvaIT", "IT" & PartitaIva.Text)
+        End If
         If CercaDa = "CodiceFiscale" Then g_Comando = " select Indice from TabellaAnagrafiche where CodiceFiscale = '" & ConvertiInStringa(CodiceFiscale.Text) & "' "
 
         Comando.CommandText = g_Comando
