@@ -313,7 +313,7 @@ Partial Public Class F_StampaEtichetteNEW
             Colonna_CellulareUfficio = New DataGridViewTextBoxColumn()
             With Colonna_CellulareUfficio
                 .DataPropertyName = "CellulareUfficio"
-                .HeaderText = "Cell. Priv."
+                .HeaderText = "Cell. Uff."
                 .Name = "CellulareUfficio"
                 .MinimumWidth = 90
             End With
