@@ -150,7 +150,7 @@ Partial Public Class F_ProvvigioniAgenti
         cmd.Connection = ConnessioneDB
         reader = cmd.ExecuteReader()
 
-        If reader.HasRows Then
+        If reader IsNot Nothing AndAlso reader.HasRows Then
             Do While reader.Read
 
                 CodiceAgente.Items.Add(reader.Item("Codice"))
