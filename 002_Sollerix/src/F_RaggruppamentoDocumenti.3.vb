@@ -125,7 +125,7 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         MiaCollezioneDiRecord = AppoggioPerLaQuery.ExecuteReader
 
-        If MiaCollezioneDiRecord.HasRows Then
+        If MiaCollezioneDiRecord IsNot Nothing AndAlso MiaCollezioneDiRecord.HasRows Then
             Do While MiaCollezioneDiRecord.Read()
                 CodiceAgente.Items.Add(MiaCollezioneDiRecord("Codice"))
                 Agente.Items.Add(MiaCollezioneDiRecord("Agente"))
