@@ -509,7 +509,7 @@ Partial Public Class F_Scadenzario
 
         Reader = Comm.ExecuteReader
 
-        If Reader.HasRows Then
+        If Reader IsNot Nothing AndAlso Reader.HasRows Then
             Do While Reader.Read
                 CodiceAgente.Items.Add(Reader("Codice"))
                 Agente.Items.Add(Reader("Agente"))
