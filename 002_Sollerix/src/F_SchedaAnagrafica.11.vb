@@ -33,7 +33,7 @@ Partial Public Class F_SchedaAnagrafica
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         reader = Comando.ExecuteReader
-        If reader.HasRows Then
+        If reader IsNot Nothing AndAlso reader.HasRows Then
             Do While reader.Read()
 
                 CodiceAgente.Items.Add(reader.Item("Codice"))
