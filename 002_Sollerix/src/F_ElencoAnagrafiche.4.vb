@@ -308,9 +308,10 @@ Partial Public Class F_ElencoAnagrafiche
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
 
-                ' This lets the form repaint and move the progress bar while a long grid is
-                ' processed.
-                Application.DoEvents()
+                ' This repaints the progress bar while a long grid is processed. Other queued
+                ' form events, such as the filter handlers that call AggiornaGriglia, do not run
+                ' here while Griglia is being read.
+                ProgressBarMenu.Refresh()
 
             Next
         End If
