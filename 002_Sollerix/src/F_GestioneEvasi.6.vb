@@ -49,7 +49,7 @@ Partial Public Class F_GestioneEvasi
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 ' Lets the progress bar repaint while the loop holds the UI thread.
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
             Next
         End If
     End Sub
