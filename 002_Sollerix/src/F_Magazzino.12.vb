@@ -54,9 +54,9 @@ Partial Public Class F_Magazzino
                 End If
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                ' Lets the bar repaint during a long list. Other events on the form can also run
+                ' Lets the bar repaint during a long list. Other events on the form do not run
                 ' between inserts.
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
 
             Next
         End If
