@@ -298,9 +298,9 @@ Partial Public Class F_MovimentiMagazzino
                 End If
 
                 ' Maximum equals RowCount and there is one step per row, so Value never exceeds
-                ' it. DoEvents lets the form repaint and handle events during the loop.
+                ' it. Refresh repaints the bar during the loop.
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
 
             Next Riga
         End If
@@ -407,7 +407,7 @@ Partial Public Class F_MovimentiMagazzino
                 End If
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
 
             Next Riga
         End If
