@@ -102,9 +102,9 @@ Partial Public Class F_StatisticheNEW
 
                 ' Maximum is the row count and the bar advances once per row, so it ends full.
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                ' Lets the form repaint and take input while the loop runs, so other event
-                ' handlers can run before it finishes.
-                Application.DoEvents()
+                ' Repaints the bar while the loop runs; other event handlers wait until it
+                ' finishes.
+                ProgressBarMenu.Refresh()
 
             Next
 
@@ -198,7 +198,7 @@ Partial Public Class F_StatisticheNEW
                 End If
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
 
             Next
 
