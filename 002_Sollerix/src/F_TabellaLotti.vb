@@ -1021,8 +1021,8 @@ Public Class F_TabellaLotti
                 MDBTMP.Close()
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                ' DoEvents lets the progress bar repaint during a long loop over many lots.
-                System.Windows.Forms.Application.DoEvents()
+                ' Refresh lets the progress bar repaint during a long loop over many lots.
+                ProgressBarMenu.Refresh()
 
             Next j
 
