@@ -597,7 +597,7 @@ Partial Public Class F_StatisticheNEW
         cmd.Connection = ConnessioneDB
         MyReader = cmd.ExecuteReader
 
-        If MyReader.HasRows Then
+        If MyReader IsNot Nothing AndAlso MyReader.HasRows Then
 
             Do While MyReader.Read
 
