@@ -168,7 +168,7 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         MiaCollezioneDiRecord = AppoggioPerLaQuery.ExecuteReader
 
-        If MiaCollezioneDiRecord.HasRows Then
+        If MiaCollezioneDiRecord IsNot Nothing AndAlso MiaCollezioneDiRecord.HasRows Then
             Do While MiaCollezioneDiRecord.Read()
                 ' Null and empty reasons are skipped because the blank choice is already the first
                 ' item.
