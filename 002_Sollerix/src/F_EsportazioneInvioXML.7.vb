@@ -265,6 +265,8 @@ Partial Public Class F_EsportazioneInvioXML
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaRiferimentiDocumenti.Visible = True
+            Exit Sub
         Finally
 
         End Try
