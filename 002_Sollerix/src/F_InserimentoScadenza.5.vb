@@ -737,6 +737,8 @@ Partial Public Class F_InserimentoScadenza
         Catch ex As Exception
 
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
 
         Finally
 
