@@ -881,6 +881,9 @@ Partial Public Class F_Magazzino
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Me.Cursor = Cursors.Default
+            Exit Sub
         Finally
 
         End Try
