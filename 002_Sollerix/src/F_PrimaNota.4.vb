@@ -307,6 +307,8 @@ Partial Public Class F_PrimaNota
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
 
         End Try
