@@ -898,6 +898,8 @@ Public Class F_ProgrammazioneInterventi
             GrigliaProgrammazioni.DataSource = SQLDS.Tables("TabellaProgrammazioneInterventi").DefaultView
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaProgrammazioni.Visible = True
+            Exit Sub
         End Try
         ' Hidden columns still carry the indexes, the site address and the cadence that the click
         ' handler copies into the form.
