@@ -214,6 +214,8 @@ Partial Public Class F_ProvvigioniAgenti
             Griglia.DataSource = ds.Tables("TabellaMovimentiAgenti").DefaultView
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
 
         End Try
