@@ -244,6 +244,8 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaDocumenti.Visible = True
+            Exit Sub
         Finally
 
         End Try
@@ -592,6 +594,8 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaDocumenti.Visible = True
+            Exit Sub
         Finally
 
         End Try
