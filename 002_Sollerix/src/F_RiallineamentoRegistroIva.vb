@@ -733,6 +733,7 @@ Public Class F_RiallineamentoRegistroIva
         Catch ex As Exception
             'raccolta degli eventuali errori. Li visualizza e basta
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
         End Try
 
