@@ -593,6 +593,8 @@ Partial Public Class F_SchedaArticolo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaLotti.Visible = True
+            Exit Sub
         Finally
 
         End Try
