@@ -223,6 +223,8 @@ Partial Public Class F_SchedaArticolo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaCodiciABarre.Visible = True
+            Exit Sub
         Finally
         End Try
 
