@@ -231,6 +231,8 @@ Partial Public Class F_SchedaArticolo
             GrigliaCodiciFatturaPA.DataMember = "TabellaCodiciFatturaPA"
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaCodiciFatturaPA.Visible = True
+            Exit Sub
         Finally
         End Try
 
