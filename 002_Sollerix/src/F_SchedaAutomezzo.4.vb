@@ -453,6 +453,8 @@ Partial Public Class F_SchedaAutomezzo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
 
         End Try
