@@ -109,6 +109,7 @@ Partial Public Class F_SchedaAutomezzo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
@@ -527,6 +528,7 @@ Partial Public Class F_SchedaAutomezzo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Exit Sub
         Finally
 
         End Try
