@@ -204,6 +204,8 @@ Public Class F_TabellaLotti
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
         End Try
 
