@@ -306,6 +306,8 @@ Public Class F_TabellaMagazzini
 
         Catch ex As System.Exception
             MessageBox.Show(ex.Message)
+            Griglia.Visible = True
+            Exit Sub
         Finally
             'Inserire eventuali commenti aggiuntivi
         End Try
