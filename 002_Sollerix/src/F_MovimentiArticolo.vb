@@ -600,7 +600,7 @@ Public Class F_MovimentiArticolo
                             ' Centring pads with half the spare width. For example, the 50 px N°
                             ' column is 7 characters; "12" gives Space(2.5), which rounds to 2
                             ' spaces, and LSet then fills the field to 7.
-                            StringaScrittura &= LSet(Space((Larghezza - Len(StringaStampa)) / 2) & StringaStampa, Larghezza) & "|"
+                            StringaScrittura &= LSet(Space(Math.Max(0, (Larghezza - Len(StringaStampa)) / 2)) & StringaStampa, Larghezza) & "|"
                         End If
                     End If
                 Next NumeroColonna
