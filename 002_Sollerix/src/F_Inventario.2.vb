@@ -129,7 +129,7 @@ Partial Public Class F_Inventario
     ''' F_MovimentiMagazzino.CaricaCampo1), keeping the typed text.
     ''' </summary>
     Sub CaricaCampo(ByVal Combo As ComboBox, ByVal NomeCampo As String)
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim MyCommand As New OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
         Dim ValoreAttuale As String = Combo.Text
@@ -141,7 +141,8 @@ Partial Public Class F_Inventario
         Do While MyReader.Read
             Combo.Items.Add(MyReader.Item(NomeCampo))
         Loop
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
         On Error GoTo 0
     End Sub
 
