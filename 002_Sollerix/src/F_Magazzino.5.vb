@@ -16,7 +16,7 @@ Partial Public Class F_Magazzino
         '******************************************************************
         'Caricamento dinamico del campo Campo1 da TabellaArticoli
         '******************************************************************
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando1 As New OleDbCommand
         'Svuota il controllo ComboBox
         Dim Rec As OleDbDataReader
@@ -35,7 +35,8 @@ Partial Public Class F_Magazzino
                 Campo1.Items.Add(Rec("Campo1"))
             End While
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
 
@@ -43,7 +44,7 @@ Partial Public Class F_Magazzino
         '******************************************************************
         'Caricamento dinamico del campo Campo2 da TabellaArticoli
         '******************************************************************
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando1 As New OleDbCommand
         'Svuota il controllo ComboBox
         Dim Rec As OleDbDataReader
@@ -62,7 +63,8 @@ Partial Public Class F_Magazzino
                 Campo2.Items.Add(Rec("Campo2"))
             End While
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
 
@@ -70,7 +72,7 @@ Partial Public Class F_Magazzino
         '******************************************************************
         'Caricamento dinamico del campo Campo3 da TabellaArticoli
         '******************************************************************
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando1 As New OleDbCommand
         'Svuota il controllo ComboBox
         Dim Rec As OleDbDataReader
@@ -89,7 +91,8 @@ Partial Public Class F_Magazzino
                 Campo3.Items.Add(Rec("Campo3"))
             End While
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
 
@@ -97,7 +100,7 @@ Partial Public Class F_Magazzino
         '******************************************************************
         'Caricamento dinamico del campo Campo4 da TabellaArticoli
         '******************************************************************
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando1 As New OleDbCommand
         'Svuota il controllo ComboBox
         Dim Rec As OleDbDataReader
@@ -116,7 +119,8 @@ Partial Public Class F_Magazzino
                 Campo4.Items.Add(Rec("Campo4"))
             End While
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
 
@@ -124,7 +128,7 @@ Partial Public Class F_Magazzino
         '******************************************************************
         'Caricamento dinamico del campo Campo5 da TabellaArticoli
         '******************************************************************
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando1 As New OleDbCommand
         'Svuota il controllo ComboBox
         Dim Rec As OleDbDataReader
@@ -143,7 +147,8 @@ Partial Public Class F_Magazzino
                 Campo5.Items.Add(Rec("Campo5"))
             End While
         End If
-        Rec.Close()
+FineCaricamento:
+        If Rec IsNot Nothing Then Rec.Close()
         On Error GoTo 0
     End Sub
 
