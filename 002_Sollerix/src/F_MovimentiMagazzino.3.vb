@@ -432,11 +432,11 @@ Partial Public Class F_MovimentiMagazzino
     End Sub
     ''' <summary>
     ''' Reloads Campo1 with the distinct non-empty values from TabellaArticoli, sorted. On Error
-    ''' Resume Next skips any failing statement, so a failed query leaves an empty or partly filled
+    ''' GoTo FineCaricamento ends the load, so a failed query leaves an empty or partly filled
     ''' list with no message.
     ''' </summary>
     Public Sub CaricaCampo1()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim MyCommand As New OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
 
@@ -457,7 +457,8 @@ Partial Public Class F_MovimentiMagazzino
                 Campo1.Items.Add(MyReader.Item("Campo1"))
             Loop
         End If
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
         On Error GoTo 0
     End Sub
     ''' <summary>
@@ -465,7 +466,7 @@ Partial Public Class F_MovimentiMagazzino
     ''' text.
     ''' </summary>
     Public Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim MyCommand As New OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
 
@@ -484,14 +485,15 @@ Partial Public Class F_MovimentiMagazzino
                 Campo2.Items.Add(MyReader.Item("Campo2"))
             Loop
         End If
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
         On Error GoTo 0
     End Sub
     ''' <summary>
     ''' Same pattern as CaricaCampo1, for Campo3.
     ''' </summary>
     Public Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim MyCommand As New OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
 
@@ -510,14 +512,15 @@ Partial Public Class F_MovimentiMagazzino
                 Campo3.Items.Add(MyReader.Item("Campo3"))
             Loop
         End If
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
         On Error GoTo 0
     End Sub
     ''' <summary>
     ''' Same pattern as CaricaCampo1, for Campo4.
     ''' </summary>
     Public Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim MyCommand As New OleDb.OleDbCommand
         Dim MyReader As OleDb.OleDbDataReader
 
@@ -536,7 +539,8 @@ Partial Public Class F_MovimentiMagazzino
                 Campo4.Items.Add(MyReader.Item("Campo4"))
             Loop
         End If
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
         On Error GoTo 0
     End Sub
     ''' <summary>
