@@ -731,9 +731,9 @@ Errore:
     ''' Carica Campo1 con lista di tutti i Campo1 nella tabella anagrafica articoli senza duplicazioni (nuovo giro)
     ''' </summary>
     Sub CaricaCampo1()
-        ' Errors are skipped statement by statement; if ConnessioneDB isn't open the list stays
+        ' Any error jumps to the end; if ConnessioneDB isn't open the list stays
         ' empty and the typed text is kept.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
         Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
@@ -761,7 +761,8 @@ Errore:
             Loop
         End If
 
-        TabellaTemp.Close()
+FineCaricamento:
+        If TabellaTemp IsNot Nothing Then TabellaTemp.Close()
 
         On Error GoTo 0
 
@@ -771,7 +772,7 @@ Errore:
     ''' Carica Campo2 con lista di tutti i Campo2 nella tabella anagrafica articoli senza duplicazioni (nuovo giro)
     ''' </summary>
     Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
         Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
@@ -796,7 +797,8 @@ Errore:
             Loop
         End If
 
-        TabellaTemp.Close()
+FineCaricamento:
+        If TabellaTemp IsNot Nothing Then TabellaTemp.Close()
 
         On Error GoTo 0
 
@@ -806,7 +808,7 @@ Errore:
     ''' Carica Campo3 con lista di tutti i Campo3 nella tabella anagrafica articoli senza duplicazioni (nuovo giro)
     ''' </summary>
     Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim NewComandoConnessioneDB As New OleDb.OleDbCommand
         Dim TabellaTemp As OleDb.OleDbDataReader, Testo As String
@@ -831,7 +833,8 @@ Errore:
             Loop
         End If
 
-        TabellaTemp.Close()
+FineCaricamento:
+        If TabellaTemp IsNot Nothing Then TabellaTemp.Close()
 
         On Error GoTo 0
 
