@@ -8,7 +8,7 @@ Partial Public Class F_PrimoAvvio
     ''' sorted order. Any error is skipped, so the list can be left empty.
     ''' </summary>
     Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDbCommand
         Dim Lettore As OleDbDataReader
@@ -29,7 +29,8 @@ Partial Public Class F_PrimoAvvio
                 Campo4.Items.Add(Lettore("Campo4"))
             Loop
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
         On Error GoTo 0
     End Sub
 
