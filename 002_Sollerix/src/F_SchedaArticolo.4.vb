@@ -326,7 +326,7 @@ Partial Public Class F_SchedaArticolo
 
     Public Sub CaricaCampo1()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim TrovatoRecord As OleDb.OleDbDataReader
@@ -345,7 +345,8 @@ Partial Public Class F_SchedaArticolo
                 Campo1.Items.Add((TrovatoRecord.Item("Campo1")))
             Loop
         End If
-        TrovatoRecord.Close()
+FineCaricamento:
+        If TrovatoRecord IsNot Nothing Then TrovatoRecord.Close()
 
         On Error GoTo 0
 
@@ -353,7 +354,7 @@ Partial Public Class F_SchedaArticolo
 
     Public Sub CaricaCampo2()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim TrovatoRecord As OleDb.OleDbDataReader
@@ -371,7 +372,8 @@ Partial Public Class F_SchedaArticolo
                 Campo2.Items.Add((TrovatoRecord.Item("Campo2")))
             Loop
         End If
-        TrovatoRecord.Close()
+FineCaricamento:
+        If TrovatoRecord IsNot Nothing Then TrovatoRecord.Close()
 
         On Error GoTo 0
 
@@ -379,7 +381,7 @@ Partial Public Class F_SchedaArticolo
 
     Public Sub CaricaCampo3()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim TrovatoRecord As OleDb.OleDbDataReader
@@ -397,7 +399,8 @@ Partial Public Class F_SchedaArticolo
                 Campo3.Items.Add((TrovatoRecord.Item("Campo3")))
             Loop
         End If
-        TrovatoRecord.Close()
+FineCaricamento:
+        If TrovatoRecord IsNot Nothing Then TrovatoRecord.Close()
 
         On Error GoTo 0
 
@@ -405,7 +408,7 @@ Partial Public Class F_SchedaArticolo
 
     Public Sub CaricaCampo4()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim TrovatoRecord As OleDb.OleDbDataReader
@@ -423,7 +426,8 @@ Partial Public Class F_SchedaArticolo
                 Campo4.Items.Add((TrovatoRecord.Item("Campo4")))
             Loop
         End If
-        TrovatoRecord.Close()
+FineCaricamento:
+        If TrovatoRecord IsNot Nothing Then TrovatoRecord.Close()
 
         On Error GoTo 0
 
@@ -431,7 +435,7 @@ Partial Public Class F_SchedaArticolo
 
     Public Sub CaricaCampo5()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDb.OleDbCommand
         Dim TrovatoRecord As OleDb.OleDbDataReader
@@ -449,7 +453,8 @@ Partial Public Class F_SchedaArticolo
                 Campo5.Items.Add((TrovatoRecord.Item("Campo5")))
             Loop
         End If
-        TrovatoRecord.Close()
+FineCaricamento:
+        If TrovatoRecord IsNot Nothing Then TrovatoRecord.Close()
 
         On Error GoTo 0
 
