@@ -98,7 +98,7 @@ Partial Public Class F_SchedaAssistenza
     Sub CaricaCampo1()
         ' Any error while loading, such as a failed query, leaves the list empty or partly filled,
         ' and no message is shown.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comm As New OleDbCommand
         Dim Rec1 As OleDbDataReader
@@ -123,13 +123,14 @@ Partial Public Class F_SchedaAssistenza
                 Me.Campo1.Items.Add(Rec1.Item("Campo1"))
             End While
         End If
-        Rec1.Close()
+FineCaricamento:
+        If Rec1 IsNot Nothing Then Rec1.Close()
 
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comm As New OleDbCommand
         Dim Rec1 As OleDbDataReader
@@ -149,13 +150,14 @@ Partial Public Class F_SchedaAssistenza
                 Me.Campo2.Items.Add(Rec1.Item("Campo2"))
             End While
         End If
-        Rec1.Close()
+FineCaricamento:
+        If Rec1 IsNot Nothing Then Rec1.Close()
 
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comm As New OleDbCommand
         Dim Rec1 As OleDbDataReader
@@ -175,13 +177,14 @@ Partial Public Class F_SchedaAssistenza
                 Me.Campo3.Items.Add(Rec1.Item("Campo3"))
             End While
         End If
-        Rec1.Close()
+FineCaricamento:
+        If Rec1 IsNot Nothing Then Rec1.Close()
 
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comm As New OleDbCommand
         Dim Rec1 As OleDbDataReader
@@ -201,7 +204,8 @@ Partial Public Class F_SchedaAssistenza
                 Me.Campo4.Items.Add(Rec1.Item("Campo4"))
             End While
         End If
-        Rec1.Close()
+FineCaricamento:
+        If Rec1 IsNot Nothing Then Rec1.Close()
 
         On Error GoTo 0
     End Sub
