@@ -280,7 +280,7 @@ Partial Public Class F_SpostamentoArticoli
     End Sub
 
     Sub CaricaCampo1()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CampoApp As String
 
         Dim Comando As New OleDbCommand
@@ -308,12 +308,13 @@ Partial Public Class F_SpostamentoArticoli
                 Me.Campo1.Items.Add(Lettore.Item("Campo1"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo2()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CampoApp As String
 
         Dim Comando As New OleDbCommand
@@ -337,12 +338,13 @@ Partial Public Class F_SpostamentoArticoli
                 Me.Campo2.Items.Add(Lettore.Item("Campo2"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo3()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CampoApp As String
 
         Dim Comando As New OleDbCommand
@@ -366,12 +368,13 @@ Partial Public Class F_SpostamentoArticoli
                 Me.Campo3.Items.Add(Lettore.Item("Campo3"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
         On Error GoTo 0
     End Sub
 
     Sub CaricaCampo4()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim CampoApp As String
 
         Dim Comando As New OleDbCommand
@@ -395,7 +398,8 @@ Partial Public Class F_SpostamentoArticoli
                 Me.Campo4.Items.Add(Lettore.Item("Campo4"))
             End While
         End If
-        Lettore.Close()
+FineCaricamento:
+        If Lettore IsNot Nothing Then Lettore.Close()
         On Error GoTo 0
     End Sub
 
