@@ -670,7 +670,7 @@ Partial Public Class F_StatisticheNEW
 
     Public Sub CaricaCampo1()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim cmd As New OleDbCommand
         Dim MyReader As OleDbDataReader
@@ -702,7 +702,8 @@ Partial Public Class F_StatisticheNEW
 
         End If
 
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
 
         On Error GoTo 0
 
@@ -710,7 +711,7 @@ Partial Public Class F_StatisticheNEW
 
     Public Sub CaricaCampo2()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim cmd As New OleDbCommand
         Dim MyReader As OleDbDataReader
@@ -740,7 +741,8 @@ Partial Public Class F_StatisticheNEW
 
         End If
 
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
 
         On Error GoTo 0
 
@@ -748,7 +750,7 @@ Partial Public Class F_StatisticheNEW
 
     Public Sub CaricaCampo3()
 
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim cmd As New OleDbCommand
         Dim MyReader As OleDbDataReader
@@ -778,7 +780,8 @@ Partial Public Class F_StatisticheNEW
 
         End If
 
-        MyReader.Close()
+FineCaricamento:
+        If MyReader IsNot Nothing Then MyReader.Close()
 
         On Error GoTo 0
 
