@@ -7,9 +7,9 @@ Partial Public Class F_StatisticheNEW
 #Region "Procedure combo boxes"
 
     Public Sub CaricaCampo4()
-        ' Errors here are ignored and execution goes on at the next statement until On Error GoTo
+        ' Errors here are ignored and execution jumps to FineCaricamento until On Error GoTo
         ' 0.
-        On Error Resume Next
+        On Error GoTo FineCaricamento
         Dim Comando As New OleDbCommand
         Dim Reader As OleDbDataReader
         Dim TestoPresente As String
@@ -37,12 +37,13 @@ Partial Public Class F_StatisticheNEW
             End While
         End If
 
-        Reader.Close()
+FineCaricamento:
+        If Reader IsNot Nothing Then Reader.Close()
 
         On Error GoTo 0
     End Sub
     Public Sub CaricaCampo5()
-        On Error Resume Next
+        On Error GoTo FineCaricamento
 
         Dim Comando As New OleDbCommand
         Dim Reader As OleDbDataReader
@@ -66,7 +67,8 @@ Partial Public Class F_StatisticheNEW
             End While
         End If
 
-        Reader.Close()
+FineCaricamento:
+        If Reader IsNot Nothing Then Reader.Close()
 
         On Error GoTo 0
     End Sub
