@@ -351,7 +351,7 @@ Partial Public Class F_MovimentiMagazzino
         Dim MyCommand As New OleDb.OleDbCommand
 
         ' Answering No leaves everything untouched. From here on the deletes below are not undone.
-        If MsgBox("ATTENZIONE COMANDO IRREVERSIBILE!" & vbCr & "Verificare e riallineare le giacenze degli articoli visualizzati?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.No Then
+        If MsgBox("ATTENZIONE COMANDO IRREVERSIBILE!" & vbCr & "Verificare e riallineare le giacenze degli articoli visualizzati?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.No Then
             'Risposto No al messaggio
             Exit Sub
         End If
