@@ -356,7 +356,7 @@ Partial Public Class F_SpostamentoArticoli
                 Comando.Dispose()
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-                Application.DoEvents()
+                ProgressBarMenu.Refresh()
             Next
         End If
 
