@@ -231,6 +231,33 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' A kit KIT (1 ART22 and 1 ART10, its own code shown) added to the register and typed over the
+    ''' first of a grid's two lines ART22 and ART10 (3 pieces): its components go right under its
+    ''' row and the line of 3 ART10 stays below them.
+    ''' </summary>
+    Private Shared Sub KitSullaPrimaRiga(Griglia As DataGridView, Attesa As Timer)
+        Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione, Descrizione255, UM, CodiceIva, ArticoloAttivo, Tipologia, TipologiaPrezziDistinta) VALUES ('KIT', 'Kit ufficio', 'Kit ufficio', 'pz', '22', 1, 'ArticoloCompostoKit', 'Manuali')")
+        Leggi("INSERT INTO TabellaMagazziniAssociataArticoli (CodiceArticoloAssociato, CodiceMagazzino, Qta, Attivo) VALUES ('KIT', ?, 50, 1)", g_CodiceMagazzino)
+        Leggi("INSERT INTO TabellaDistintaBase (CodiceArticoloComposto, CodiceArticolo, DescrizioneArticolo, UMArticolo, QuantitaArticolo, PrezzoArticolo, Listino, Ordinamento, NascondiCodiceEDescrizioneKIT) SELECT 'KIT', Codice, Descrizione, UM, 1, PrezzoVendita1, '', Indice, 0 FROM TabellaArticoli WHERE Codice IN ('ART22', 'ART10')")
+        ScriviCella(Griglia, 0, 0, "KIT")
+        Do While Attesa.Enabled
+            Application.DoEvents()
+        Loop
+        Assert.Equal({"Kit ufficio", "Trapano a percussione", "Libro tecnico", "Libro tecnico"}, From R As DataGridViewRow In Griglia.Rows Take 4 Select CStr(R.Cells(1).Value))
+        Assert.Equal(3.0, ConvertiInNumero(Griglia(3, 3).Value))
+    End Sub
+
+    ''' <summary>D1: a kit typed over the first line of the invoice keeps the line below it.</summary>
+    <Fact>
+    Public Sub KitSullaPrimaRigaTieneLaSeguente()
+        Dim F = FatturaCompilata()
+        KitSullaPrimaRiga(F.Righe, F.TimerColonnaQta)
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            F.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' D1: the first line's price turned negative (-10 for the 2 ART22): that line moves no stock,
     ''' and the ART10 line after it still unloads its 3 pieces.
     ''' </summary>
@@ -448,7 +475,7 @@ Public Class DocumentsTests
     ''' D8: F_CreazioneMultiplaDocumenti makes one invoice for each of the two customers listed, with
     ''' the same two lines (22% added from its item list, 10% typed into the grid with Invio), each
     ''' saved with its total and its stock movements. Its captions are readable and its controls
-    ''' stand apart, the item list too.
+    ''' stand apart, the item list too. A kit then typed over the first line keeps the line below it.
     ''' </summary>
     <Fact>
     Public Sub CreazioneMultiplaFatture()
@@ -503,6 +530,7 @@ Public Class DocumentsTests
             Assert.Equal(2, CInt(Leggi("Select count(*) FROM TabellaRighe WHERE IndiceDocumento = ?", Indice)))
         Next
         Assert.Equal(46.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
+        KitSullaPrimaRiga(F.RigheCreazioneMultiplaDocumenti, F.TimerColonnaQta)
         F.Close()
         ConnessioneDB.Close()
     End Sub
