@@ -9,16 +9,14 @@ Public Class F_DiarioPresenze
     Dim NumeroDipendentiPresentiInMese As Integer
     Dim ValoreIngressoCella As String
     Dim FareSelectionChangeAnno, FareSelectionChangeMese As Boolean
-    Dim NonSalvareModificheInChiusura As Boolean
     Dim CliccatoSuX As Boolean
 
     ''' <summary>
     ''' Asks whether to save pending changes and returns True when the caller may go on. With Yes
     ''' the result follows RegistrazioneCompletata; No returns True, and Cancel keeps the default
-    ''' False. A No also sets NonSalvareModificheInChiusura.
+    ''' False.
     ''' </summary>
     Public Function VerificaModificato() As Boolean
-        NonSalvareModificheInChiusura = False
         Select Case MsgBox("Salvare le modifiche apportate?", vbQuestion + vbYesNoCancel)
             Case vbYes 'SÌ
                 NoMSGConfermaOperazione = True
@@ -32,7 +30,6 @@ Public Class F_DiarioPresenze
 
             Case vbNo 'NO
                 VerificaModificato = True
-                NonSalvareModificheInChiusura = True
 
             Case vbCancel 'ANNULLA
                 Exit Function
