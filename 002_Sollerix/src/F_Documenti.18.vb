@@ -480,8 +480,6 @@ Partial Public Class F_Documenti
         ' From here on, any error in the removal, the dialog or the reload is skipped and
         ' execution continues with the next statement.
         On Error Resume Next
-        Dim PuntoClic As System.Drawing.Point = GrigliaScadenze.PointToClient(Control.MousePosition)
-        Dim Colpito As DataGridView.HitTestInfo = GrigliaScadenze.HitTest(PuntoClic.X, PuntoClic.Y)
 
         ''''''''''''''''''
         ' No click sume le righe
@@ -493,7 +491,7 @@ Partial Public Class F_Documenti
 
         ''''''''''''''''''''''''
         'CANCELLA LA SCADENZA DALLA GRIGLIA
-        If GrigliaScadenze.CurrentCellAddress.X = 2 And UtilizzaScadenzeManuali.Checked = True And Colpito.Type = DataGridViewHitTestType.Cell And Colpito.ColumnIndex = 2 And Colpito.RowIndex = GrigliaScadenze.CurrentCellAddress.Y Then
+        If GrigliaScadenze.CurrentCellAddress.X = 2 And UtilizzaScadenzeManuali.Checked = True And ClicSullaCellaCorrente(GrigliaScadenze, 2) Then
             NoGrigliaScadenzeClick = True
             GrigliaScadenze.Rows.RemoveAt(GrigliaScadenze.CurrentRow.Index)
             Modificato = True

@@ -127,11 +127,19 @@ Partial Class F_Documenti
     End Sub
 
 
+    ''' <summary>
+    ''' True when the mouse stands on the grid's current cell and that cell is in column Colonna, so a
+    ''' click on empty grid space does not act on the cell left current.
+    ''' </summary>
+    Function ClicSullaCellaCorrente(ByVal Griglia As DataGridView, ByVal Colonna As Integer) As Boolean
+        Dim PuntoClic As System.Drawing.Point = Griglia.PointToClient(Control.MousePosition)
+        Dim Colpito As DataGridView.HitTestInfo = Griglia.HitTest(PuntoClic.X, PuntoClic.Y)
+        Return Colpito.Type = DataGridViewHitTestType.Cell And Colpito.ColumnIndex = Colonna And Colpito.RowIndex = Griglia.CurrentCellAddress.Y
+    End Function
+
     Private Sub GrigliaRiferimenti_Click(sender As Object, e As EventArgs) Handles GrigliaRiferimenti.Click
         On Error Resume Next
         Dim i As Integer = 0
-        Dim PuntoClic As System.Drawing.Point = GrigliaRiferimenti.PointToClient(Control.MousePosition)
-        Dim Colpito As DataGridView.HitTestInfo = GrigliaRiferimenti.HitTest(PuntoClic.X, PuntoClic.Y)
 
         For i = 0 To GrigliaRiferimenti.ColumnCount - 1
             GrigliaRiferimenti.Columns(i).DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
@@ -145,7 +153,7 @@ Partial Class F_Documenti
             Next
         End If
 
-        If GrigliaRiferimenti.CurrentCellAddress.X = 6 And Colpito.Type = DataGridViewHitTestType.Cell And Colpito.ColumnIndex = 6 And Colpito.RowIndex = GrigliaRiferimenti.CurrentCellAddress.Y Then
+        If GrigliaRiferimenti.CurrentCellAddress.X = 6 And ClicSullaCellaCorrente(GrigliaRiferimenti, 6) Then
 
             'Msgbox qui qua
             If MsgBox("Cancellare il riferimento selezionato?", vbQuestion + vbYesNo) = vbYes Then
