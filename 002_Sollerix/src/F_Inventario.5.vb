@@ -38,7 +38,6 @@ Partial Public Class F_Inventario
         ProgressBar1.Maximum = Griglia.RowCount
         ProgressBar1.Value = 0
 
-        Dim Completato As Boolean = False
         Try
         Cursor = Cursors.WaitCursor
 
@@ -205,19 +204,17 @@ Partial Public Class F_Inventario
         RiallineaMagazzino.Enabled = False
         BloccaSblocca("Sblocca", "RiallineamentoGiacenza")
         Griglia.ClearSelection()
-        Completato = True
+        Catch
+            If g_ArchivioinCloud = True Then
+                Semaforo("Verde")
+            End If
+            Label7.Visible = False
+            Cursor = Cursors.Default
+            BloccaSblocca("Sblocca", "")
+            Throw
+        End Try
 
         F_MsgBox.Show()
-        Finally
-            If Not Completato Then
-                If g_ArchivioinCloud = True Then
-                    Semaforo("Verde")
-                End If
-                Label7.Visible = False
-                Cursor = Cursors.Default
-                BloccaSblocca("Sblocca", "")
-            End If
-        End Try
     End Sub
 
     Public Sub InserisciGiacenzaArticolo(ByVal CodiceArticoloTMP As String, ByVal QtaTMP As Double)
