@@ -393,9 +393,9 @@ Partial Public Class F_Inventario
                     Dr4.Close()
                     CaricaInventario()
 
+                Else
+                    Dr4.Close()
                 End If
-
-                If Not Dr4.IsClosed Then Dr4.Close()
 
             Else
                 Dr3.Close()
@@ -504,9 +504,9 @@ Partial Public Class F_Inventario
                     Dr4.Close()
                     CaricaInventario()
 
+                Else
+                    Dr4.Close()
                 End If
-
-                If Not Dr4.IsClosed Then Dr4.Close()
 
             Else
                 Dr3.Close()
