@@ -13,7 +13,6 @@ Partial Public Class F_Documenti
 		Dim MySqlCom2 As New OleDb.OleDbCommand
 		Dim MyStopWatch As New Stopwatch
 		Dim SalvaConMovimentoIva As Boolean
-		Dim MostratoErrore As Boolean = False
 		Dim RegistrazioneRiprovata As Boolean = False
 
 		Righe.Focus()
@@ -1063,10 +1062,7 @@ Canc:
 			End If
 			Resume BloccoRegistrazione
 		Else
-			If MostratoErrore = False Then
-				MsgBox("Errore durante la registrazione del documento, ripetere l'operazione!", MsgBoxStyle.Exclamation)
-				MostratoErrore = True
-			End If
+			MsgBox("Errore durante la registrazione del documento, ripetere l'operazione!", MsgBoxStyle.Exclamation)
 			Me.Cursor = Cursors.Default
 			If g_ArchivioinCloud Then
 				Semaforo("Verde")
