@@ -79,7 +79,6 @@ Public Class F_CercaAnagrafica
                     Dim ComandoInserimento As New OleDbCommand
                     ComandoInserimento.CommandText = g_Comando
                     ComandoInserimento.Connection = ConnessioneDBLSollerix
-                    ComandoInserimento.Parameters.Clear()
                     ComandoInserimento.Parameters.AddWithValue("@Indice", Lettore("Indice"))
                     ComandoInserimento.Parameters.AddWithValue("@Codice", CStr(Lettore("Codice")))
                     ComandoInserimento.Parameters.AddWithValue("@RagioneSociale", CStr(Lettore("RagioneSociale")))
