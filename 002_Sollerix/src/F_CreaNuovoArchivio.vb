@@ -463,18 +463,6 @@ ErroreCreazioneArchivio:
         On Error GoTo 0
     End Sub
 
-    ''' <summary>
-    ''' Runs on mouse release, after Checked has already changed, and enables the options only while
-    ''' the box is ticked.
-    ''' </summary>
-    Private Sub ImportaDatiDaArchivioEsistente_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ImportaDatiDaArchivioEsistente.MouseUp
-        If ImportaDatiDaArchivioEsistente.Checked = True Then
-            GroupBoxOpzioniCreazioneNuovoArchivio.Enabled = True
-        Else
-            GroupBoxOpzioniCreazioneNuovoArchivio.Enabled = False
-        End If
-    End Sub
-
     Private Sub NomeArchivio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NomeArchivio.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         ' Enter (13) in the name box starts the same creation as the button.
