@@ -605,8 +605,6 @@ Errore:
             Cursor = Cursors.Default
         End Try
 
-        Cursor = Cursors.Default
-
         MsgBox("Comando Eseguito!", MsgBoxStyle.Information)
 
     End Sub
