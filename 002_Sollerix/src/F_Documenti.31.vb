@@ -498,10 +498,10 @@ Partial Public Class F_Documenti
 
         ' Only one detail column is shown. Serials take precedence over warehouses, and warehouses
         ' over lots.
+        Righe.Columns(NumColSeriale).Visible = False
+        Righe.Columns(NumColCodiceMagazzino).Visible = False
+        Righe.Columns(NumColNumeroLotto).Visible = False
         If VisualizzaSeriali.Checked Or VisualizzaMagazziniInRighe.Checked Or VisualizzaLotti.Checked Then
-            Righe.Columns(NumColSeriale).Visible = False
-            Righe.Columns(NumColCodiceMagazzino).Visible = False
-            Righe.Columns(NumColNumeroLotto).Visible = False
             If VisualizzaSeriali.Checked Then
                 Righe.Columns(NumColSeriale).Visible = True
                 Righe.Columns(NumColSeriale).Width = 110
@@ -526,9 +526,6 @@ Partial Public Class F_Documenti
             Righe.Columns(0).Resizable = DataGridViewTriState.False
             ComboPrezziIvaInclusa.Enabled = False
         Else
-            Righe.Columns(NumColSeriale).Visible = False
-            Righe.Columns(NumColCodiceMagazzino).Visible = False
-            Righe.Columns(NumColNumeroLotto).Visible = False
             If LeggiVarDouble("F_Documenti_DimColonna1") <> 0 Then
                 Righe.Columns(1).Width = CInt(LeggiVarDouble("F_Documenti_DimColonna1"))
             Else
