@@ -537,7 +537,7 @@ Partial Public Class F_Documenti
                 ' In ModelloX mode one rate applies to the whole document, less collection
                 ' expenses: (1000 - 5) / 100 * 3 = 29.85.
                 TotaleImponibile = CalcolaTotaleImponibileOFT() - ConvertiInNumero(ImportoSpeseIncasso.Text)
-                Provvigione = ((CalcolaTotaleImponibileOFT() - ConvertiInNumero(ImportoSpeseIncasso.Text)) / 100 * ConvertiInNumeroPerDB(PercentualeProvvigioneAgente.Text))
+                Provvigione = (TotaleImponibile / 100 * ConvertiInNumeroPerDB(PercentualeProvvigioneAgente.Text))
 
             End If
 
