@@ -42,25 +42,12 @@ Partial Public Class F_Documenti
                     For Riga = 0 To Righe.RowCount - 1
                         If Righe.Item(9, Riga).GetEditedFormattedValue(Riga, DataGridViewDataErrorContexts.CurrentCellChange) = CodIva Then
                             If IvaInclusa.Checked = False Then
-                                ' The cell may hold an uncommitted combo choice. When its edited
-                                ' value differs from the stored one, the edited value decides, so
-                                ' the summary follows a code that was picked but not yet
-                                ' committed. The row counts here only if that pending code equals
-                                ' CodIva.
-                                If Righe.Item(9, Riga).GetEditedFormattedValue(Riga, DataGridViewDataErrorContexts.CurrentCellChange) <> Righe.Item(9, Riga).Value Then
-                                    If Righe.Item(9, Riga).GetEditedFormattedValue(Riga, DataGridViewDataErrorContexts.CurrentCellChange) = CodIva Then
-                                        ' Tax is price total / 100 * rate and is not rounded here.
-                                        ' For example, 200 at a rate of 22 gives 44. Rounding
-                                        ' happens in the final pass.
-                                        IvaTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value) / 100 * TrovaValoreCodiceIva(Righe.Item(9, Riga).GetEditedFormattedValue(Riga, DataGridViewDataErrorContexts.CurrentCellChange))
-                                        ImpTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value)
-                                    End If
-                                Else
-                                    If Righe.Item(9, Riga).Value = CodIva Then
-                                        IvaTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value) / 100 * TrovaValoreCodiceIva(Righe.Item(9, Riga).Value)
-                                        ImpTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value)
-                                    End If
-                                End If
+                                ' The cell may hold an uncommitted combo choice; its edited value,
+                                ' tested above, decides the row's code. Tax is price total / 100 *
+                                ' rate and is not rounded here. For example, 200 at a rate of 22
+                                ' gives 44. Rounding happens in the final pass.
+                                IvaTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value) / 100 * TrovaValoreCodiceIva(CodIva)
+                                ImpTot += ConvertiInNumero(Righe.Item(NumColPrezzoTotale, Riga).Value)
                             Else
                                 ' With VAT included, the totals come from the Imponibile and Iva
                                 ' columns filled by ValorizzaColonnePerCalcoli, so that must run
