@@ -61,11 +61,7 @@ Partial Public Class F_EsportazioneInvioXML
                 ' The default label "CodArt" is stored as exactly "CodArt", replacing any earlier
                 ' custom label. Surrounding spaces are ignored in this comparison, but for any
                 ' other label the untrimmed text is what gets saved.
-                If Trim(EtichettaCodiceArticoloCliente.Text) <> "CodArt" Then
-                    ScriviVarString("F_EsportazioneXML_EtichettaCodiceArticoloCliente_" & CodiceAnagrafica.Text, EtichettaCodiceArticoloCliente.Text)
-                Else
-                    ScriviVarString("F_EsportazioneXML_EtichettaCodiceArticoloCliente_" & CodiceAnagrafica.Text, "CodArt")
-                End If
+                ScriviVarString("F_EsportazioneXML_EtichettaCodiceArticoloCliente_" & CodiceAnagrafica.Text, If(Trim(EtichettaCodiceArticoloCliente.Text) = "CodArt", "CodArt", EtichettaCodiceArticoloCliente.Text))
             End If
 
         End If
