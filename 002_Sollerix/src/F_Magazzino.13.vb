@@ -258,11 +258,11 @@ Partial Public Class F_Magazzino
 
 
         If NascondiPrezziZero.Checked = True Then
-            sSQL = sSQL & " and not isnull(" & PrezzoDaQuery & ")"
+            sSQL = sSQL & " and not isnull(" & PrezzoDaQuery & ") and " & PrezzoDaQuery & " <> 0"
         End If
 
         If NascondiPrezziDiversiDaZero.Checked = True Then
-            sSQL = sSQL & " and isnull(" & PrezzoDaQuery & ")"
+            sSQL = sSQL & " and (isnull(" & PrezzoDaQuery & ") or " & PrezzoDaQuery & " = 0)"
         End If
 
         ' A value of zero means no lower bound. Str always writes a period as the decimal point,
@@ -343,7 +343,7 @@ Partial Public Class F_Magazzino
         ' it meanwhile.
         Ris_ElencoArticoli = cmd_ElencoArticoli.ExecuteReader
 
-        If Ris_ElencoArticoli.HasRows Then
+        If Ris_ElencoArticoli IsNot Nothing AndAlso Ris_ElencoArticoli.HasRows Then
 
             While Ris_ElencoArticoli.Read
 
@@ -460,17 +460,17 @@ Partial Public Class F_Magazzino
 
                     ' The price is formatted with g_DecimaliPrezzo decimals. Its digits land
                     ' between quotes, so a decimal comma does not split the field.
-                    riga = riga & FormatNumber(CalcolaSconto(Prezzo, Sconto1, 0), g_DecimaliPrezzo) & Separatore
+                    riga = riga & FormatNumber(CalcolaSconto(Prezzo, Sconto1, Sconto2), g_DecimaliPrezzo) & Separatore
 
 
 
-                    ' With a warehouse chosen, the value is the sum of the joined warehouse rows.
+                    ' With a warehouse chosen, the value is that warehouse's quantity for the article.
                     ' Otherwise it is the article's own total. A null is written as a formatted
                     ' zero.
                     If CodiceMagazzino.Text <> "Tutti" Then
 
-                        If IsDBNull(Ris_ElencoArticoli("SommaDiQtaMagazzino")) = False Then
-                            riga = riga & FormatNumber(Ris_ElencoArticoli("SommaDiQtaMagazzino"), g_DecimaliQta) & Separatore
+                        If IsDBNull(Ris_ElencoArticoli("QtaMagazzino")) = False Then
+                            riga = riga & FormatNumber(Ris_ElencoArticoli("QtaMagazzino"), g_DecimaliQta) & Separatore
 
                         Else
 
@@ -555,6 +555,8 @@ l_Errore:
         If Err.Number = 57 Then
 
             MsgBox("File in uso!", MsgBoxStyle.Critical)
+            ChiudiEsportazione(Ris_ElencoArticoli, g_StreamElencoArt)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -568,6 +570,17 @@ l_Errore:
         Resume Next
 
 
+    End Sub
+
+    Private Sub ChiudiEsportazione(ByVal Lettore As OleDbDataReader, ByVal Flusso As StreamWriter)
+        Try
+            If Lettore IsNot Nothing Then Lettore.Close()
+        Catch
+        End Try
+        Try
+            If Flusso IsNot Nothing Then Flusso.Close()
+        Catch
+        End Try
     End Sub
 
 
