@@ -296,10 +296,10 @@ Partial Public Class F_Magazzino
                     End If
                 End If
 
-                Reader_Griglia.Close()
 
 
             End If
+            Reader_Griglia.Close()
 
             ' Advances for every row, including codes not found, so the value ends at Maximum,
             ' which is RowCount.
