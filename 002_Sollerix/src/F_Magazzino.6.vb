@@ -546,6 +546,7 @@ Partial Public Class F_Magazzino
         ' The form stays disabled while the rows are read, so filters cannot refresh the grid and
         ' change RowCount in the middle of the loop.
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         'Attiva il semaforo.
         If g_ArchivioinCloud = True Then Semaforo("Rosso")
@@ -579,7 +580,7 @@ Partial Public Class F_Magazzino
                 CMD.Dispose()
             End If
 
-            LabelContatore.Text = i & " di " & Griglia.RowCount
+            LabelContatore.Text = (i + 1) & " di " & Griglia.RowCount
             LabelContatore.Refresh()
 
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
@@ -595,21 +596,21 @@ Partial Public Class F_Magazzino
             CMD2.Dispose()
         End If
 
+        Finally
         'Disattiva il semaforo.
         If g_ArchivioinCloud = True Then Semaforo("Verde")
-
-        If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato articoli di magazzino", False)
-
         LabelContatore.Text = ""
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
+        Me.Cursor = Cursors.Default
+        End Try
+
+        If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato articoli di magazzino", False)
 
         ' Refreshed after the update because an active-state filter may now hide the rows that
         ' were changed.
         AggiornaGrigliaArticoli()
 
         ProgressBarMenu.Value = 0
-
-        Me.Cursor = Cursors.Default
 
         F_MsgBox.Show()
 
