@@ -25,6 +25,7 @@ Partial Public Class F_Magazzino
         LabelContatore.Text = "1 di " & Griglia.RowCount
         Cursor = Cursors.WaitCursor
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         ' Cloud mode is bracketed by Semaforo "Rosso" here and "Verde" after the batch is sent.
         If g_ArchivioinCloud Then Semaforo("Rosso")
@@ -58,7 +59,7 @@ Partial Public Class F_Magazzino
                 Comando.Dispose()
             End If
 
-            LabelContatore.Text = RigaCorrente & " di " & Griglia.RowCount
+            LabelContatore.Text = (RigaCorrente + 1) & " di " & Griglia.RowCount
             ' The loop runs on the UI thread without yielding, so the label and bar are repainted
             ' explicitly to show progress.
             LabelContatore.Refresh()
@@ -75,17 +76,19 @@ Partial Public Class F_Magazzino
             ComandoInCloud.Dispose()
         End If
 
+        Finally
         If g_ArchivioinCloud Then Semaforo("Verde")
+        LabelContatore.Text = ""
+        BloccaSbloccaFormPerCalcoloListini("Sblocca")
+        Cursor = Cursors.Default
+        End Try
         ' The log entry is written only when operation logging has not been disabled.
         If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato articoli di magazzino (Check: ... non movimentare le giacenze...)", False)
 
-        LabelContatore.Text = ""
-        BloccaSbloccaFormPerCalcoloListini("Sblocca")
         ' The grid is reloaded only after the loop, because the loop reads each article from the
         ' grid rows by index.
         AggiornaGrigliaArticoli()
         ProgressBarMenu.Value = 0
-        Cursor = Cursors.Default
 
         F_MsgBox.Show()
 
@@ -111,6 +114,7 @@ Partial Public Class F_Magazzino
         LabelContatore.Text = "1 di " & Griglia.RowCount
         Cursor = Cursors.WaitCursor
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         If g_ArchivioinCloud Then Semaforo("Rosso")
         ComInCloud = ""
@@ -122,7 +126,7 @@ Partial Public Class F_Magazzino
             If ScortaMinima = 0 Then
                 g_Comando = g_Comando & "ScortaMinima = Null "
             Else
-                g_Comando = g_Comando & "ScortaMinima = " & ScortaMinima & " "
+                g_Comando = g_Comando & "ScortaMinima = " & Str(ScortaMinima) & " "
             End If
             g_Comando = g_Comando & "WHERE indice = " & Val(Griglia.Rows(RigaCorrente).Cells(0).FormattedValue) & " "
 
@@ -135,7 +139,7 @@ Partial Public Class F_Magazzino
                 Comando.Dispose()
             End If
 
-            LabelContatore.Text = RigaCorrente & " di " & Griglia.RowCount
+            LabelContatore.Text = (RigaCorrente + 1) & " di " & Griglia.RowCount
             LabelContatore.Refresh()
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ProgressBarMenu.Refresh()
@@ -149,12 +153,14 @@ Partial Public Class F_Magazzino
             ComandoInCloud.Dispose()
         End If
 
+        Finally
         If g_ArchivioinCloud Then Semaforo("Verde")
         LabelContatore.Text = ""
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
+        Cursor = Cursors.Default
+        End Try
         AggiornaGrigliaArticoli()
         ProgressBarMenu.Value = 0
-        Cursor = Cursors.Default
 
         F_MsgBox.Show()
 
@@ -180,6 +186,7 @@ Partial Public Class F_Magazzino
         LabelContatore.Text = "1 di " & Griglia.RowCount
         Cursor = Cursors.WaitCursor
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         If g_ArchivioinCloud Then Semaforo("Rosso")
         ComInCloud = ""
@@ -191,7 +198,7 @@ Partial Public Class F_Magazzino
             If QuantitaRiordino = 0 Then
                 g_Comando = g_Comando & "QuantitaRiordino = Null "
             Else
-                g_Comando = g_Comando & "QuantitaRiordino = " & QuantitaRiordino & " "
+                g_Comando = g_Comando & "QuantitaRiordino = " & Str(QuantitaRiordino) & " "
             End If
             g_Comando = g_Comando & "WHERE indice = " & Val(Griglia.Rows(RigaCorrente).Cells(0).FormattedValue) & " "
 
@@ -204,7 +211,7 @@ Partial Public Class F_Magazzino
                 Comando.Dispose()
             End If
 
-            LabelContatore.Text = RigaCorrente & " di " & Griglia.RowCount
+            LabelContatore.Text = (RigaCorrente + 1) & " di " & Griglia.RowCount
             LabelContatore.Refresh()
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ProgressBarMenu.Refresh()
@@ -218,12 +225,14 @@ Partial Public Class F_Magazzino
             ComandoInCloud.Dispose()
         End If
 
+        Finally
         If g_ArchivioinCloud Then Semaforo("Verde")
         LabelContatore.Text = ""
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
+        Cursor = Cursors.Default
+        End Try
         AggiornaGrigliaArticoli()
         ProgressBarMenu.Value = 0
-        Cursor = Cursors.Default
 
         F_MsgBox.Show()
 
@@ -249,6 +258,7 @@ Partial Public Class F_Magazzino
         LabelContatore.Text = "1 di " & Griglia.RowCount
         Cursor = Cursors.WaitCursor
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         If g_ArchivioinCloud Then Semaforo("Rosso")
         ComInCloud = ""
@@ -280,7 +290,7 @@ Partial Public Class F_Magazzino
                 Comando.Dispose()
             End If
 
-            LabelContatore.Text = RigaCorrente & " di " & Griglia.RowCount
+            LabelContatore.Text = (RigaCorrente + 1) & " di " & Griglia.RowCount
             LabelContatore.Refresh()
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ProgressBarMenu.Refresh()
@@ -294,14 +304,16 @@ Partial Public Class F_Magazzino
             ComandoInCloud.Dispose()
         End If
 
+        Finally
         If g_ArchivioinCloud Then Semaforo("Verde")
-        If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato articoli di magazzino (Check: ... non movimentare le giacenze...)", False)
-
         LabelContatore.Text = ""
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
+        Cursor = Cursors.Default
+        End Try
+        If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato articoli di magazzino (Check: ... non movimentare le giacenze...)", False)
+
         AggiornaGrigliaArticoli()
         ProgressBarMenu.Value = 0
-        Cursor = Cursors.Default
 
         F_MsgBox.Show()
 
