@@ -70,7 +70,7 @@ Partial Public Class F_Magazzino
 
         writerXML.Formatting = System.Xml.Formatting.Indented
         writerXML.WriteStartDocument()
-        writerXML.WriteStartElement("Elenco Articoli di Magazzino")
+        writerXML.WriteStartElement("ElencoArticoliDiMagazzino")
 
         ' The date is written as a string formatted with the current culture.
         writerXML.WriteElementString("Data", DateValue(Now.Date))
@@ -95,8 +95,8 @@ Partial Public Class F_Magazzino
 
         ' Each article appears once per joined warehouse row, barcode and image, so the joins can
         ' multiply rows. Grouping by Indice brings it back to one row per article, and every other
-        ' column must therefore be wrapped in First() or SUM(). SommaDiQtaMagazzino adds up every
-        ' joined warehouse row, while QtaMagazzino takes only the first.
+        ' column must therefore be wrapped in First() or SUM(). SommaDiQtaMagazzino and QtaMagazzino
+        ' both take the first joined warehouse row, since barcode and image rows repeat it.
         QueryComuneXLSRMS = "Select First(TabellaArticoli.Indice) as Indice, " & _
         "first(TabellaArticoli.Codice) as Codice, " & _
         "first(TabellaArticoli.Descrizione) as Descrizione, " & _
@@ -144,7 +144,7 @@ Partial Public Class F_Magazzino
         "first(TabellaArticoli.ValoreIva) as ValoreIva, " & _
         "first(TabellaMagazziniAssociataArticoli.Qta) as QtaMagazzino, " & _
         "first(TabellaArticoli.Qta) as QtaTotale, " & _
-        "SUM(TabellaMagazziniAssociataArticoli.Qta) as SommaDiQtaMagazzino, " & _
+        "first(TabellaMagazziniAssociataArticoli.Qta) as SommaDiQtaMagazzino, " & _
         "first(TabellaArticoli.OrdinatiPerCliente) as PrimoDiOrdinatiPerCliente, " & _
         "first(TabellaArticoli.OrdinatiAFornitore) as PrimoDiOrdinatiAFornitore, " & _
         "first(TabellaArticoli.ArticoloAttivo) as PrimoDiArticoloAttivo, " & _
@@ -207,13 +207,13 @@ Partial Public Class F_Magazzino
 
         'Prezzo
         If NascondiPrezziZero.Checked = True Then
-            ' Only NULL counts as "no price" here. A price stored as 0 is not removed by this
-            ' filter and not kept by the opposite one.
-            QueryComuneXLSRMS = QueryComuneXLSRMS & " and not isnull(" & CampoAssociatoInQuery & ")"
+            ' NULL and a price stored as 0 both count as "no price" here, in this filter and in
+            ' the opposite one.
+            QueryComuneXLSRMS = QueryComuneXLSRMS & " and not isnull(" & CampoAssociatoInQuery & ") and " & CampoAssociatoInQuery & " <> 0"
         End If
 
         If NascondiPrezziDiversiDaZero.Checked = True Then
-            QueryComuneXLSRMS = QueryComuneXLSRMS & " and isnull(" & CampoAssociatoInQuery & ")"
+            QueryComuneXLSRMS = QueryComuneXLSRMS & " and (isnull(" & CampoAssociatoInQuery & ") or " & CampoAssociatoInQuery & " = 0)"
         End If
 
 
@@ -266,8 +266,9 @@ Partial Public Class F_Magazzino
         If RDR.HasRows Then
             While RDR.Read
 
-                ' One element per article, named after its code, closed before the next row.
-                writerXML.WriteStartElement(RDR.Item("Codice"))
+                ' One element per article, named after its code encoded as a valid XML name,
+                ' closed before the next row.
+                writerXML.WriteStartElement(System.Xml.XmlConvert.EncodeName(RDR.Item("Codice")))
 
                 writerXML.WriteElementString("Descrizione", RDR.Item("Descrizione"))
 
@@ -282,7 +283,7 @@ Partial Public Class F_Magazzino
                     writerXML.WriteElementString("ValoreIva", RDR.Item("ValoreIva"))
                 End If
 
-                If RDR.Item("PrimoDiNote") <> "" Then
+                If IsDBNull(RDR.Item("PrimoDiNote")) = False AndAlso RDR.Item("PrimoDiNote") <> "" Then
                     writerXML.WriteElementString("Note", RDR.Item("PrimoDiNote"))
                 End If
 
@@ -487,7 +488,7 @@ Partial Public Class F_Magazzino
                     writerXML.WriteElementString("QuantitaRiordino", RDR.Item("QuantitaRiordino"))
                 End If
 
-                ' Giacenza follows the same split as the quantity filters: the warehouse sum when
+                ' Giacenza follows the same split as the quantity filters: the warehouse quantity when
                 ' one warehouse is chosen, otherwise the article total. A NULL is written as "0",
                 ' so the element is always present.
                 If CodiceMagazzino.Text <> "Tutti" Then
@@ -546,6 +547,9 @@ Partial Public Class F_Magazzino
 errore:
         MsgBox("Si è verificato un errore durante l'esportazione!" & vbCr & _
                "Errore: " & Err.Number & " - " & Err.Description, MsgBoxStyle.Critical)
+        If RDR IsNot Nothing AndAlso Not RDR.IsClosed Then
+            RDR.Close()
+        End If
         ' The writer is Nothing if the error happened before it was created. Otherwise it is
         ' closed so the file handle is released, and the partial file stays on disk.
         If writerXML IsNot Nothing Then
