@@ -166,20 +166,17 @@ Public Class F_Memo
                 C.Dispose()
 
                 If Inseriscimemo = True Then
-                    ' The new memo's ID is read back as the highest Indice above 0. Writing it
-                    ' into IndiceMemo switches the window to "Modifica" mode.
-                    g_Comando = "Select Indice from TabellaMemo where indice > 0 order by indice desc"
+                    ' The new memo's ID is read back as the last identity generated on this
+                    ' connection. Writing it into IndiceMemo switches the window to "Modifica" mode.
+                    g_Comando = "SELECT @@IDENTITY"
 
                     C.CommandText = g_Comando
                     C.Connection = ConnessioneDB
 
-                    Dim RD As OleDbDataReader
-                    RD = C.ExecuteReader
-                    If RD.HasRows = True Then
-                        RD.Read()
-                        IndiceMemo.Text = RD.Item("Indice")
+                    Dim NuovoIndice As Object = C.ExecuteScalar
+                    If NuovoIndice IsNot Nothing AndAlso IsDBNull(NuovoIndice) = False Then
+                        IndiceMemo.Text = CLng(NuovoIndice)
                     End If
-                    RD.Close()
                 End If
 
                 g_MemoInseritaModificata = True
