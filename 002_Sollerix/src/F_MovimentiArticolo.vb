@@ -32,14 +32,14 @@ Public Class F_MovimentiArticolo
         Call AggiornaGrigliaMovimentiArticolo()
         ' A saved value of 0 means nothing to restore. The first-row value is cleared once used;
         ' the selected row stays set until FormClosing.
-        If g_PrimaRigaVisualizzataMovimentiArticolo <> 0 Then
+        If g_PrimaRigaVisualizzataMovimentiArticolo <> 0 And g_PrimaRigaVisualizzataMovimentiArticolo < GrigliaMovimentiArticolo.RowCount Then
             GrigliaMovimentiArticolo.FirstDisplayedScrollingRowIndex = g_PrimaRigaVisualizzataMovimentiArticolo
             g_PrimaRigaVisualizzataMovimentiArticolo = 0
         End If
-        If g_RigaSelezionataMovimentiArticolo <> 0 Then
+        If g_RigaSelezionataMovimentiArticolo <> 0 And g_RigaSelezionataMovimentiArticolo < GrigliaMovimentiArticolo.RowCount Then
             GrigliaMovimentiArticolo.Focus()
             GrigliaMovimentiArticolo.Rows(g_RigaSelezionataMovimentiArticolo).Selected = True
-            IndiceDocumento.Text = GrigliaMovimentiArticolo.Rows(g_RigaSelezionataMovimentiArticolo).Cells(0).FormattedValue
+            IndiceDocumento.Text = GrigliaMovimentiArticolo.Rows(g_RigaSelezionataMovimentiArticolo).Cells(1).FormattedValue
             GrigliaMovimentiArticolo.Focus()
         End If
     End Sub
@@ -300,6 +300,8 @@ Public Class F_MovimentiArticolo
             Me.GrigliaMovimentiArticolo.DataSource = Dataset.Tables("TabellaMovimentiArticoli").DefaultView
         Catch exc As Exception
             MessageBox.Show(exc.Message)
+            Me.GrigliaMovimentiArticolo.Visible = True
+            Exit Sub
         Finally
         End Try
         Me.GrigliaMovimentiArticolo.Columns(0).Visible = False
@@ -759,8 +761,7 @@ Public Class F_MovimentiArticolo
                     End If
                 End If
             Next NumeroColonna
-            ' Each exported line is cut to 255 characters.
-            ObjWriter.WriteLine(Mid(StringaPerFileTesto, 1, 255))
+            ObjWriter.WriteLine(StringaPerFileTesto)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during a long export.
             System.Windows.Forms.Application.DoEvents()
@@ -845,7 +846,7 @@ fine:
                     End If
                 End If
             Next NumeroColonna
-            ObjWriter.WriteLine(Mid(StringaPerFileTesto, 1, 255))
+            ObjWriter.WriteLine(StringaPerFileTesto)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             System.Windows.Forms.Application.DoEvents()
         Next NumeroRiga
