@@ -83,7 +83,7 @@ Partial Public Class F_MovimentiMagazzino
                     ' A changed item code closes the previous item: its header row gets the load
                     ' and unload totals padded out to column 102. With a 40-character header, 62
                     ' spaces come before " (C: 10,00    S: 4,00)".
-                    Griglia.Rows(RigaCancellazione).Cells(0).Value = Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue & Space(102 - Len(Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue)) & " (C: " & FormatNumber(d_QtaCarica, g_DecimaliQta) & "    S: " & FormatNumber(d_QtaScarica, g_DecimaliQta) & ")"
+                    Griglia.Rows(RigaCancellazione).Cells(0).Value = Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue & Space(Math.Max(0, 102 - Len(Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue))) & " (C: " & FormatNumber(d_QtaCarica, g_DecimaliQta) & "    S: " & FormatNumber(d_QtaScarica, g_DecimaliQta) & ")"
 
                     d_QtaCarica = 0
                     d_QtaScarica = 0
@@ -224,7 +224,7 @@ Partial Public Class F_MovimentiMagazzino
             ' The last row never sees a code change, so the final item's totals are appended here
             ' instead.
             If N = GrigliaTemp.RowCount - 1 Then
-                Griglia.Rows(RigaCancellazione).Cells(0).Value = Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue & Space(102 - Len(Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue)) & " (C: " & FormatNumber(d_QtaCarica, g_DecimaliQta) & "    S: " & FormatNumber(d_QtaScarica, g_DecimaliQta) & ")"
+                Griglia.Rows(RigaCancellazione).Cells(0).Value = Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue & Space(Math.Max(0, 102 - Len(Griglia.Rows(RigaCancellazione).Cells(0).FormattedValue))) & " (C: " & FormatNumber(d_QtaCarica, g_DecimaliQta) & "    S: " & FormatNumber(d_QtaScarica, g_DecimaliQta) & ")"
             End If
 
             Secondario = False
