@@ -73,6 +73,7 @@ Partial Public Class F_MovimentiMagazzino
         g_ComandoSql.CommandText = g_Comando
         g_ComandoSql.Connection = ConnessioneDB
         g_Rs = g_ComandoSql.ExecuteReader
+        Try
         If g_Rs.HasRows Then
             g_Rs.Read()
             ' With "Indice" the index field already holds the key, so only the other lookups copy
@@ -84,7 +85,9 @@ Partial Public Class F_MovimentiMagazzino
             CodiceRagioneSociale.Text = g_Rs("Codice")
             RagioneSociale.Text = g_Rs("RagioneSociale") 'Visualizzo sulla scheda
         End If
-        g_Rs.Close()
+        Finally
+            g_Rs.Close()
+        End Try
     End Sub
     Private Sub RagioneSociale_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged
         ' A SelectedIndex of -1, or one past the end of IndiceAnagrafica, raises an error here.
