@@ -75,7 +75,7 @@ Partial Public Class F_MovimentiMagazzino
         ' Disposes any preview still open; the error from there being none is ignored.
         On Error Resume Next 'Chiude la form se già aperta
         F_AnteprimaDiStampa.Dispose()
-        On Error GoTo -1
+        On Error GoTo 0
 
         ConnessioneDBLSollerix.Open()
 
@@ -97,7 +97,7 @@ Partial Public Class F_MovimentiMagazzino
         End If
         On Error Resume Next 'Chiude la form se già aperta
         F_AnteprimaDiStampa.Dispose()
-        On Error GoTo -1
+        On Error GoTo 0
 
         ConnessioneDBLSollerix.Open()
 
