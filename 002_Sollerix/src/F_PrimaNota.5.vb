@@ -339,6 +339,8 @@ Partial Public Class F_PrimaNota
         Catch w As Exception
 
             MessageBox.Show(w.Message)
+            GrigliaConti.Visible = True
+            Return
 
         Finally
 
