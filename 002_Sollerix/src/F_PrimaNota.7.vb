@@ -93,8 +93,8 @@ Partial Public Class F_PrimaNota
         ' The bar's range is the sum of both counts. For example, 40 documents with a down payment
         ' and 60 due dates give a Maximum of 100.
         ProgressBarMenu.Maximum = TotaliDocumenti
-        ' The bar starts at 1, not 0, so each full pass adds one more step than the rows it reads.
-        ProgressBarMenu.Value = 1
+        ' The bar starts at 0, so each full pass adds one step for each row it reads.
+        ProgressBarMenu.Value = 0
 
         ' Only documents with a positive down payment and a payment code are posted. This filter
         ' is stricter than the one used for the count above.
@@ -129,7 +129,7 @@ Partial Public Class F_PrimaNota
                 ' Documents classed as debit are described by their reference number and date. A
                 ' document that is neither is skipped but still advances the bar.
                 If DocumentoCreaDebitoCredito(RdrLoc("CodiceDocumento")) = "Debito" Then
-                    InserisciMovimentoInPrimaNota(Val(RdrLoc("Indice")), 0, DateValue(RdrLoc("DataDocumento")), CodicePagamentoAcconto, RdrLoc("Riferimento") & " N° " & RdrLoc("NumeroRiferimento") & " del " & RdrLoc("DataRiferimento") & "  " & RdrLoc("DescrizioneAcconto"), RdrLoc("CodicePagamentoAcconto"), RdrLoc("RagioneSociale"), RdrLoc("ImportoAcconto"), "Entrate", 0, 0)
+                    InserisciMovimentoInPrimaNota(Val(RdrLoc("Indice")), 0, DateValue(RdrLoc("DataDocumento")), CodicePagamentoAcconto, RdrLoc("Riferimento") & " N° " & RdrLoc("NumeroRiferimento") & " del " & RdrLoc("DataRiferimento") & "  " & RdrLoc("DescrizioneAcconto"), RdrLoc("CodicePagamentoAcconto"), RdrLoc("RagioneSociale"), RdrLoc("ImportoAcconto"), "Uscite", 0, 0)
                 End If
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 Application.DoEvents()
@@ -149,9 +149,9 @@ Partial Public Class F_PrimaNota
         If RdrLoc.HasRows Then
             While RdrLoc.Read()
                 Call AllineaSituazioneScadenzaInPrimaNota(RdrLoc("Indice"))
-                ' Setting Value past Maximum raises an error. Value starts at 1, and the documents
-                ' counted in the total may not match the rows the first loop reads, so this guard
-                ' keeps the rebuild going and leaves the bar as it is.
+                ' Setting Value past Maximum raises an error. The documents counted in the total
+                ' may not match the rows the first loop reads, so this guard keeps the rebuild
+                ' going and leaves the bar as it is.
                 On Error Resume Next
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 On Error GoTo 0
@@ -265,9 +265,7 @@ Partial Public Class F_PrimaNota
                     End If
                 End If
             Next
-            ' Each row is cut to its first 255 characters. A 300-character row loses its last 45
-            ' characters, which can include whole trailing fields.
-            objWriter.WriteLine(Mid(j, 1, 255))
+            objWriter.WriteLine(j)
 
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
@@ -374,9 +372,7 @@ EsportaIn_errore:
                     End If
                 End If
             Next
-            ' Each row is cut to its first 255 characters, so trailing fields of long rows are
-            ' lost.
-            objWriter.WriteLine(Mid(j, 1, 255))
+            objWriter.WriteLine(j)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
