@@ -140,7 +140,7 @@ Partial Public Class F_PrimaNota
                 If DocumentoCreaDebitoCredito(LlDrDocumenti.Item("CodiceDocumento")) = "Debito" Then
                     InserisciMovimentoInPrimaNota(Val(LlDrDocumenti.Item("Indice")), 0, DateValue(LlDrDocumenti.Item("DataDocumento")), DescrizioneMovimento,
                                                        LlDrDocumenti.Item("Riferimento") & " N° " & LlDrDocumenti.Item("NumeroRiferimento") & " del " & LlDrDocumenti.Item("DataRiferimento") & "  " & LlDrDocumenti.Item("DescrizioneAcconto"), LlDrDocumenti.Item("CodicePagamentoAcconto"),
-                                                       LlDrDocumenti.Item("RagioneSociale"), LlDrDocumenti.Item("ImportoAcconto"), "Entrate", 0, 0)
+                                                       LlDrDocumenti.Item("RagioneSociale"), LlDrDocumenti.Item("ImportoAcconto"), "Uscite", 0, 0)
 
                 End If
 
