@@ -190,12 +190,10 @@ Partial Public Class F_PrimoAvvio
 
         Catch costanteEx As System.Exception
             MessageBox.Show(costanteEx.Message)
+            Exit Sub
         Finally
+            ConnessioneDBLSollerix.Close()
         End Try
-
-        ' Placed after the Try block so the connection is closed even when Fill fails and the
-        ' message is shown.
-        ConnessioneDBLSollerix.Close()
 
         GrigliaStart.Columns(0).Visible = False
         GrigliaStart.Columns(3).Visible = False
