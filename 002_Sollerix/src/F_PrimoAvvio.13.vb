@@ -256,11 +256,11 @@ Partial Public Class F_PrimoAvvio
 
             If Not ColoreTestoBannerGenerico = "" Then LabelTestoBannerGenerico.ForeColor = ColorTranslator.FromHtml(ColoreTestoBannerGenerico)
 
-            If GrassettoTestoBannerGenerico = "si" Then LabelTestoBannerGenerico.Font = New System.Drawing.Font(LabelTestoBannerGenerico.Text, 9, FontStyle.Bold)
+            If GrassettoTestoBannerGenerico = "si" Then LabelTestoBannerGenerico.Font = New System.Drawing.Font(LabelTestoBannerGenerico.Font.FontFamily, 9, FontStyle.Bold)
 
             If Not ColoreTitoloBannerGenerico = "" Then LabelTitoloBannerGenerico.ForeColor = ColorTranslator.FromHtml(ColoreTitoloBannerGenerico)
 
-            If GrassettoTitoloBannerGenerico = "si" Then LabelTitoloBannerGenerico.Font = New System.Drawing.Font(LabelTitoloBannerGenerico.Text, 9, FontStyle.Bold)
+            If GrassettoTitoloBannerGenerico = "si" Then LabelTitoloBannerGenerico.Font = New System.Drawing.Font(LabelTitoloBannerGenerico.Font.FontFamily, 9, FontStyle.Bold)
 
             If Not g_LinkBannerGenerico = "" Then
                 LabelTestoBannerGenerico.Cursor = Cursors.Hand
