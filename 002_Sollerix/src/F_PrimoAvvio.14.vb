@@ -248,7 +248,7 @@ Partial Public Class F_PrimoAvvio
 
         Ricerca = Comandino.ExecuteReader
 
-        If Ricerca.HasRows = True Then
+        If Ricerca IsNot Nothing AndAlso Ricerca.HasRows = True Then
             Do While Ricerca.Read()
                 Documenti = New ToolStripMenuItem(Ricerca.Item("Codice") & " - " & Ricerca.Item("Documento"), Nothing, New EventHandler(AddressOf ApriNuovoDocumentoSelezionato_Click))
                 ' Name holds the document code. The fixed entries below use the names
@@ -322,7 +322,7 @@ Partial Public Class F_PrimoAvvio
 
         Ricerca = Comandino.ExecuteReader
 
-        If Ricerca.HasRows = True Then
+        If Ricerca IsNot Nothing AndAlso Ricerca.HasRows = True Then
             Do While Ricerca.Read()
                 Documenti = New ToolStripMenuItem(Ricerca.Item("Codice") & " - " & Ricerca.Item("Documento"), Nothing, New EventHandler(AddressOf ApriNuovoDocumentoSelezionato_Click))
                 Documenti.Name = Ricerca.Item("Codice")
@@ -441,7 +441,7 @@ Partial Public Class F_PrimoAvvio
     End Sub
 
     Private Sub BackgroundWorkerCaricaDati_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorkerCaricaDati.DoWork
-        F_CaricaDati.Show()
+        Me.BeginInvoke(New MethodInvoker(Sub() F_CaricaDati.Show()))
     End Sub
 
     Private Sub TimerTooltipCloud_Tick(sender As Object, e As EventArgs) Handles TimerTooltipCloud.Tick
