@@ -115,9 +115,12 @@ Rinnova:
         If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.LogoAziendale.ImageLocation = Me.OpenFileDialog1.FileName
             Me.Cursor = Cursors.WaitCursor
-            On Error Resume Next
-            SalvaImmagineLogoAziendale(Me.OpenFileDialog1.FileName)
-            On Error GoTo 0
+            Try
+                SalvaImmagineLogoAziendale(Me.OpenFileDialog1.FileName)
+            Catch ex As Exception
+                If ConnessioneDBLSollerix.State = ConnectionState.Open Then ConnessioneDBLSollerix.Close()
+                MessageBox.Show("Errore: " & ex.Message)
+            End Try
             Me.Cursor = Cursors.Default
         End If
 
@@ -134,6 +137,7 @@ Rinnova:
 
         ConnessioneDBLSollerix.Open()
 
+        Try
         If g_ArchivioinCloud = True Then
             If g_ArchivioSQLLocale = True Then
                 Eliminazione = "DELETE from TabellaLogoAziendale where NomeDatabase = '" & Replace(g_NomeDatabaseSQLLocale, "'", "''") & "'"
@@ -165,7 +169,7 @@ Rinnova:
         CmdTmpEliminazione.Dispose()
 
         Dim Immagine As New System.IO.FileStream(PercorsoImmagineTMP, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-        Dim Buffer(Immagine.Length) As Byte
+        Dim Buffer(Immagine.Length - 1) As Byte
 
         Dim sSQL As String
 
@@ -249,7 +253,7 @@ Rinnova:
         Application.DoEvents()
 
         Dim Immagine1 As New System.IO.FileStream(PercorsoImmagineTMP, IO.FileMode.OpenOrCreate, IO.FileAccess.Read)
-        Dim Buffer1(Immagine1.Length) As Byte
+        Dim Buffer1(Immagine1.Length - 1) As Byte
 
         Dim sSQL1 As String
 
@@ -329,7 +333,9 @@ Rinnova:
             End If
         End Try
 
-        ConnessioneDBLSollerix.Close()
+        Finally
+            If ConnessioneDBLSollerix.State = ConnectionState.Open Then ConnessioneDBLSollerix.Close()
+        End Try
 
         If g_DisabilitaLogOperazioni = False Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica sezione logo (selezionata nuova immagine)", False)
 
@@ -369,7 +375,10 @@ Rinnova:
         End If
         drTmpAggiornamento.Close()
 
-        If IndiceImmagine <= 0 Then Exit Sub
+        If IndiceImmagine <= 0 Then
+            ConnessioneDBLSollerix.Close()
+            Exit Sub
+        End If
 
         TmpStringaRicerca = "UPDATE TabellaConfigurazioni SET "
         TmpStringaRicerca = TmpStringaRicerca & "IndiceLogoAziendale = " & IndiceImmagine & " "
@@ -434,6 +443,7 @@ Rinnova:
                     ' Creo uno stream per caricare i dati dal buffer
                     Dim MemoryStreamReader As New System.IO.MemoryStream(ReadBuffer, True)
                     MemoryStreamReader.Write(ReadBuffer, 0, ReadBuffer.Length)
+                    MemoryStreamReader.Position = 0
 
                     Dim Immagine As New System.Drawing.Bitmap(MemoryStreamReader)
                     Me.LogoAziendale.Image = Immagine
@@ -458,7 +468,7 @@ Rinnova:
 
     Sub AggiornaLogoSuDBL()
 
-        On Error Resume Next
+        Try
         Dim cmd As New OleDbCommand
         Dim cmdCancellazione As New OleDbCommand
         Dim ValoreTMPSQLAzienda As Integer
@@ -481,7 +491,9 @@ Rinnova:
             End If
         End If
 
-        ConnessioneDBLSollerix.Open()
+        dr.Close()
+
+        If ConnessioneDBLSollerix.State = ConnectionState.Closed Then ConnessioneDBLSollerix.Open()
 
         TmpStringaRicerca = "Select IndiceLogoAziendale from TabellaConfigurazioni "
 
@@ -611,8 +623,11 @@ Rinnova:
 
         dr.Close()
         drDatab.Close()
-        If ConnessioneDBLSollerix.State = ConnectionState.Open Then ConnessioneDBLSollerix.Close()
-        On Error GoTo 0
+        Catch ex As Exception
+            MessageBox.Show("Errore: " & ex.Message)
+        Finally
+            If ConnessioneDBLSollerix.State = ConnectionState.Open Then ConnessioneDBLSollerix.Close()
+        End Try
 
     End Sub
 
