@@ -23,6 +23,9 @@ Partial Public Class F_PrimoAvvio
 
         ComandoNumeroAnnunciDB.CommandText = g_Comando
         ComandoNumeroAnnunciDB.Connection = ConnessioneDBeSollerix
+        If ConnessioneDBeSollerix.State = ConnectionState.Closed Then
+            ConnessioneDBeSollerix.Open()
+        End If
         ReaderNumeroAnnunciDB = ComandoNumeroAnnunciDB.ExecuteReader()
 
         ' If the server has no row, NumeroAnnunciDB stays 0 and 0 is written locally.
@@ -35,6 +38,7 @@ Partial Public Class F_PrimoAvvio
         End If
 
         ReaderNumeroAnnunciDB.Close()
+        ConnessioneDBeSollerix.Close()
 
         Dim ComandoNumeroAnnunciDBLocale_insert As New OleDbCommand()
         Dim ReaderNumeroAnnunciDBLocale_insert As OleDb.OleDbDataReader
@@ -204,7 +208,8 @@ Partial Public Class F_PrimoAvvio
 
     Private Sub GrigliaAvvisi_Click(sender As Object, e As EventArgs) Handles GrigliaAvvisi.Click
 
-        ' This also covers a click on an empty grid, where CurrentRow is Nothing.
+        ' A click on an empty grid, where CurrentRow is Nothing, does nothing.
+        If GrigliaAvvisi.CurrentRow Is Nothing Then Exit Sub
         On Error Resume Next
         If GrigliaAvvisi.Rows(GrigliaAvvisi.CurrentRow.Index).Cells(1).FormattedValue = "DisallineamentoPrezzi" Then
 
@@ -389,7 +394,7 @@ Partial Public Class F_PrimoAvvio
         For IndiceRiferimento = 1 To 200
 
             Randomize()
-            Rnd = New System.Random
+            Rnd = New System.Random(Environment.TickCount + IndiceRiferimento)
 
             Descrizione = ""
 
