@@ -75,7 +75,7 @@ Partial Public Class F_PrimoAvvio
         System.Threading.Thread.Sleep(3000)
         For CiclicizzazioneDati = 1 To Int_NumeroDocumentiDaCreareAutomaticamente
             Randomize()
-            GeneratoreNumero = New Random()
+            GeneratoreNumero = New Random(GeneratoreNumero.Next())
             ' The first 10 documents get a random type. After that every tenth is a Corrispettivo,
             ' because the counter restarts at 0 and is then raised to 1.
             If CiclicizzazioneDoc < 10 Then
@@ -124,7 +124,7 @@ Partial Public Class F_PrimoAvvio
 
             ' Setta il magazzino (1 o 2)
             Randomize()
-            GeneratoreNumero = New Random()
+            GeneratoreNumero = New Random(GeneratoreNumero.Next())
             ' The flag is raised only around the CodiceMagazzino assignment and lowered right
             ' after it.
             NonChiedereDiModificareIMgazziniDiOgniArticolo = True
@@ -135,7 +135,7 @@ Partial Public Class F_PrimoAvvio
 
             ' Setta il codice Anagrafica
             Randomize()
-            GeneratoreNumero = New Random()
+            GeneratoreNumero = New Random(GeneratoreNumero.Next())
             If F_Documenti.CodiceDocumento.Text = "FAF" Then
                 ' The purchase range is 2 to 17 and the other range is 19 to 663.
                 F_Documenti.IndiceAnagrafica.Text = GeneratoreNumero.Next(2, 18) ' Maggiore di 18 i fornitori
@@ -147,8 +147,8 @@ Partial Public Class F_PrimoAvvio
 
             ' Modifica in modo ciclico la commessa del documento
             Randomize()
-            GeneratoreNumero = New Random()
-            Select Case GeneratoreNumero.Next(1, 3)
+            GeneratoreNumero = New Random(GeneratoreNumero.Next())
+            Select Case GeneratoreNumero.Next(1, 4)
                 Case 1
                     ' Setta la commessa
                     F_Documenti.CodiceCommessa.Text = Format(GeneratoreNumero.Next(1, 200), "0000")
@@ -165,7 +165,7 @@ Partial Public Class F_PrimoAvvio
 
             ' Modifica in modo ciclico il Tipo di Pagamento e Id bancario
             Randomize()
-            GeneratoreNumero = New Random()
+            GeneratoreNumero = New Random(GeneratoreNumero.Next())
             ' The index runs from 0 to Count-2. The list needs at least one item.
             F_Documenti.Pagamento.Text = F_Documenti.Pagamento.Items(GeneratoreNumero.Next(F_Documenti.Pagamento.Items.Count - 1))
             F_Documenti.CaricaCodicePagamento()
@@ -196,7 +196,7 @@ Partial Public Class F_PrimoAvvio
             For Riga = 0 To CiclicizzazioneRighe
                 ' Setta il codice dell'Articolo
                 Randomize()
-                GeneratoreNumero = New Random()
+                GeneratoreNumero = New Random(GeneratoreNumero.Next())
                 ' The draw repeats until the index exists. At least one article must exist between
                 ' 1 and 5834, or the loop never ends.
                 Do
@@ -224,7 +224,7 @@ Partial Public Class F_PrimoAvvio
 
                 ' Setta la quantità
                 Randomize()
-                GeneratoreNumero = New Random()
+                GeneratoreNumero = New Random(GeneratoreNumero.Next())
                 If CodDoc = "FAF" Or CodDoc = "DDTF" Then
                     Quantita = GeneratoreNumero.Next(5, 20)
                 Else
@@ -279,7 +279,7 @@ Partial Public Class F_PrimoAvvio
                 If CodDoc = "OF" Then
                     If DateDiff(DateInterval.Day, DataFine, DateValue(F_Documenti.DataDocumento.Text)) < 30 And DateValue(F_Documenti.DataDocumento.Text) < DataFine Then  ' Data di inserimento evasione: in un determinato intervallo di giorni
                         Randomize()
-                        GeneratoreNumero = New Random()
+                        GeneratoreNumero = New Random(GeneratoreNumero.Next())
                         CiclicizzazioneEvasione = GeneratoreNumero.Next(1, 2)
                         Select Case CiclicizzazioneEvasione
                             Case Is < 2
@@ -347,17 +347,17 @@ Partial Public Class F_PrimoAvvio
 
     ''' <summary>
     ''' Marks due dates paid from the first grid row onward. Example: 10 rows with 3 entered pays
-    ''' rows 0 to 7 and leaves 2 open.
+    ''' rows 0 to 6 and leaves 3 open.
     ''' </summary>
     Private Sub Step3CreazioneAutomaticaDati_Click(sender As Object, e As EventArgs) Handles Step3CreazioneAutomaticaDati.Click
-        ' A minimum of 1 keeps the upper bound at RowCount-1 at most.
+        ' A minimum of 1 keeps at least one due date open.
         If Val(NumeroDiScadenzeDaLasciareAperte.Text) < 1 Then ' Ha senso che se uno lo mette deve essere almeno un valore pari a 1
             NumeroDiScadenzeDaLasciareAperte.Text = "1"
         End If
         Dim Int_NumeroDiScadenzeDaLasciareAperte As Integer = Val(NumeroDiScadenzeDaLasciareAperte.Text)
         F_Scadenzario.Show()
         System.Threading.Thread.Sleep(5000)
-        For i As Integer = 0 To F_Scadenzario.Griglia.RowCount - Int_NumeroDiScadenzeDaLasciareAperte
+        For i As Integer = 0 To F_Scadenzario.Griglia.RowCount - Int_NumeroDiScadenzeDaLasciareAperte - 1
             ' F_InserimentoScadenza reads g_IndiceScadenza when it is shown, so the global is set
             ' first.
             g_IndiceScadenza = Val(F_Scadenzario.Griglia.Rows(i).Cells(0).FormattedValue)
