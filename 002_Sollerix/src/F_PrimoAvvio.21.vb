@@ -268,7 +268,7 @@ Partial Public Class F_PrimoAvvio
         GrigliaAnniMesi.Columns.Insert(4, ColonnaAcquisti)
         GrigliaAnniMesi.Columns.Insert(5, saldoColonna)
 
-        For j = 0 To GrigliaPerGrafico.ColumnCount - 1
+        For j = 0 To GrigliaAnniMesi.ColumnCount - 1
             GrigliaAnniMesi.Columns(j).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
@@ -296,7 +296,7 @@ Partial Public Class F_PrimoAvvio
         Comando.CommandText = ParoleQuery
         Comando.Connection = ConnessioneDB
         rs_SommaFatturatoAnni = Comando.ExecuteReader()
-        If rs_SommaFatturatoAnni.HasRows Then
+        If rs_SommaFatturatoAnni IsNot Nothing AndAlso rs_SommaFatturatoAnni.HasRows Then
             Do While rs_SommaFatturatoAnni.Read()
 
                 GrigliaPerGrafico.Rows.Add()
