@@ -32,6 +32,7 @@ Partial Public Class F_PrimoAvvio
 
             If GrigliaPerGrafico.Rows(index).Cells(0).Value = 1 Then
                 ProgMese = 0
+                Err.Clear()
 
                 ' Year cells read as "< 2024 >", the same format written below, so four characters
                 ' from position 3 give the year, e.g. "2024".
@@ -48,8 +49,9 @@ Partial Public Class F_PrimoAvvio
                 Cmd.Connection = ConnessioneDB
                 Tabella = Cmd.ExecuteReader
 
-                If Tabella.HasRows = True Then
+                If Err.Number = 0 AndAlso Tabella.HasRows = True Then
                     Do While Tabella.Read
+                        If Err.Number <> 0 Then Exit Do
                         ProgMese = ProgMese + 1
                         If Month(DateValue(Tabella.Item("Data"))) <> ProgMese Then
                             DifferenzaMeseInEs = Month(DateValue(Tabella.Item("Data"))) - ProgMese
@@ -85,6 +87,7 @@ Partial Public Class F_PrimoAvvio
                         If Math.Abs(Tabella.Item("SommaTotale")) > ValoreMassimoGrafico Then
                             ValoreMassimoGrafico = Math.Abs(Tabella.Item("SommaTotale"))
                         End If
+                        Err.Clear()
                     Loop
                 End If
                 ' The reader is closed before the next selected year runs a new ExecuteReader on
