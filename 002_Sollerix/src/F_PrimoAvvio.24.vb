@@ -34,9 +34,9 @@ Partial Public Class F_PrimoAvvio
             ' From here to On Error GoTo 0, a failing statement is skipped and the next one runs.
             ' This lets the cursor reset at the end still run after a bad file.
             On Error Resume Next
-            ' The comparison is case-sensitive: only a lower-case .p7m is unwrapped. Any other
+            ' The comparison ignores case: only a .p7m file is unwrapped. Any other
             ' file is copied unchanged and must already be XML.
-            If Path.GetExtension(OpenFileDialog1.FileName) = ".p7m" Then
+            If String.Equals(Path.GetExtension(OpenFileDialog1.FileName), ".p7m", StringComparison.OrdinalIgnoreCase) Then
                 Dim f As New SignedCms
                 If File.Exists(OpenFileDialog1.FileName) Then
                     ' Decoding the CMS envelope exposes the signed payload in ContentInfo.Content,
@@ -61,8 +61,9 @@ Partial Public Class F_PrimoAvvio
 
             contenuto = PulisciTestoFatturaXML(contenuto)
             ' WriteAllText overwrites an earlier preview file with the same base name.
+            Err.Clear()
             File.WriteAllText(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml", contenuto)
-            If File.Exists(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml") Then
+            If Err.Number = 0 AndAlso File.Exists(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml") Then
                 ' Disposing the default form instance makes the next access create a fresh one, so
                 ' no state from a previous preview survives.
                 F_AnteprimaXML.Dispose()
@@ -94,7 +95,7 @@ Partial Public Class F_PrimoAvvio
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
             On Error Resume Next
-            If Path.GetExtension(OpenFileDialog1.FileName) = ".p7m" Then
+            If String.Equals(Path.GetExtension(OpenFileDialog1.FileName), ".p7m", StringComparison.OrdinalIgnoreCase) Then
                 Dim f As New SignedCms
                 If File.Exists(OpenFileDialog1.FileName) Then
                     f.Decode(File.ReadAllBytes(OpenFileDialog1.FileName))
@@ -125,8 +126,9 @@ Partial Public Class F_PrimoAvvio
                 Exit Sub
             End If
 
+            Err.Clear()
             File.WriteAllText(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml", contenuto)
-            If File.Exists(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml") Then
+            If Err.Number = 0 AndAlso File.Exists(g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml") Then
                 F_AnteprimaDiSTampaVisualizzatoreXML.Dispose()
                 F_AnteprimaDiSTampaVisualizzatoreXML.PercorsoFile.Text = g_CartellaCondivisaFileTemporanei & "\" & NomeFileXMLSenzaEstensione & ".xml"
                 F_AnteprimaDiSTampaVisualizzatoreXML.AggiornaTreeview()
@@ -232,11 +234,12 @@ Partial Public Class F_PrimoAvvio
 
         CaricaElencoBackupManuali()
 
-        ' At most 100 archives are kept. With 103 entries, i runs 0 to 2 and deletes the first
-        ' three in list order.
+        ' At most 100 archives are kept. With 103 entries, i runs 0 to 2 and deletes the
+        ' three oldest by last write time.
         If ElencoBackupManuali.Items.Count > 100 Then
+            Dim BackupOrdinati() As String = ElencoBackupManuali.Items.Cast(Of Object)().Select(Function(x) x.ToString).OrderBy(Function(x) File.GetLastWriteTime(x)).ToArray()
             For i = 0 To ElencoBackupManuali.Items.Count - 100 - 1
-                File.Delete(ElencoBackupManuali.Items(i).ToString)
+                File.Delete(BackupOrdinati(i))
             Next
         End If
         ' The list is reloaded so it reflects the deletions.
@@ -305,7 +308,7 @@ Err_Deb:
         ' If the query fails, errors are skipped, both flags stay False, and both panels are
         ' hidden.
         Db = ConsultaDB.ExecuteReader
-        If Db.HasRows Then
+        If Db IsNot Nothing AndAlso Db.HasRows Then
             Do While Db.Read
                 ' A null or empty Tipo counts as an appointment. Any other unknown value is
                 ' ignored.
