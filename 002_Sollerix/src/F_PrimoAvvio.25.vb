@@ -22,6 +22,7 @@ Partial Public Class F_PrimoAvvio
         End If
 
         DimensionaGrigliaNotifiche()
+        Try
         If NewConnessioneDBFESollerix.State = ConnectionState.Closed Then
             ' The Jet 4.0 provider exists only for 32-bit processes, so the program has to run as
             ' 32-bit to open this file.
@@ -88,9 +89,14 @@ Partial Public Class F_PrimoAvvio
         ' The grid only displays notices; together with the MouseUp and SelectionChanged handlers
         ' no row stays selected.
         GrigliaNotificheFE.ClearSelection()
+        Finally
+        If TabellaArticoliTemp IsNot Nothing AndAlso TabellaArticoliTemp.IsClosed = False Then
+            TabellaArticoliTemp.Close()
+        End If
         If NewConnessioneDBFESollerix.State = ConnectionState.Open Then
             NewConnessioneDBFESollerix.Close()
         End If
+        End Try
 
     End Sub
 
@@ -242,7 +248,7 @@ Partial Public Class F_PrimoAvvio
         NewComandoConnessioneDBNSOSollerix.Connection = NewConnessioneDBNSOSollerix
         TabellaTemp = NewComandoConnessioneDBNSOSollerix.ExecuteReader
 
-        If TabellaTemp.HasRows = True Then
+        If TabellaTemp IsNot Nothing AndAlso TabellaTemp.HasRows = True Then
             Do While TabellaTemp.Read
 
 
