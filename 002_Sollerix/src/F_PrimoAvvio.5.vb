@@ -42,6 +42,7 @@ Uscita:
         LineaSeparazioneAreaDatiRivenditore.Visible = False
         LabelRagioneSocialeRivenditore.Visible = False
         LabelDatiRivenditore.Visible = False
+        Label13.Visible = False
     End Sub
 
     Public Sub AggiornaSezioneInformazioniSoftwareRivenditore()
