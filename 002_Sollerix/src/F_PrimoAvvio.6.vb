@@ -224,6 +224,13 @@ Partial Public Class F_PrimoAvvio
 
     Private Sub GrigliaSezioni_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GrigliaSezioni.MouseUp
 
+        ' Only a release over a grid cell acts. Elsewhere the current cell is left over from an
+        ' earlier click.
+        If Me.GrigliaSezioni.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell Then
+            CliccatoSuPredefinito = False
+            Exit Sub
+        End If
+
         ' For the first row, only a click on the default column continues past this point, so
         ' its arrows do nothing.
         If Me.GrigliaSezioni.CurrentRow.Index = 0 And Not Me.GrigliaSezioni.CurrentCellAddress.X = 3 Then Exit Sub
