@@ -47,6 +47,7 @@ Partial Public Class F_PrimoAvvio
         Comando.Connection = ConnessioneDB
 
         Lettore = Comando.ExecuteReader
+        On Error GoTo ChiudiLettore
 
         If Lettore.HasRows Then
             Do While Lettore.Read
@@ -222,6 +223,7 @@ Partial Public Class F_PrimoAvvio
                 End If
             Loop
         End If
+        On Error GoTo 0
         ' The reader holds the shared ConnessioneDB busy. It must be closed before any other
         ' command runs on that connection.
         Lettore.Close()
@@ -245,6 +247,13 @@ Partial Public Class F_PrimoAvvio
         On Error Resume Next
         If GrigliaScadenzeAutomezziAziendali.RowCount > 2 Then GrigliaScadenzeAutomezziAziendali.FirstDisplayedScrollingRowIndex = GrigliaScadenzeAutomezziAziendali.RowCount - 2
         On Error GoTo 0
+        Exit Sub
+
+ChiudiLettore:
+        ' An error while reading closes the reader, then passes the error on to the caller.
+        Dim ErroreLettura As Exception = Err.GetException()
+        Lettore.Close()
+        Throw ErroreLettura
 
     End Sub
 
