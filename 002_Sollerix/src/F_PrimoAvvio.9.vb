@@ -82,7 +82,7 @@ Partial Public Class F_PrimoAvvio
         DRC.Close()
 
         ' Elenco crediti
-        g_Comando = "Select * from TabellaScadenze where data <= datevalue('" & Now.Date & "') and not isnull(avere) and aperta = 1 order by data, Indice Desc " ' mostra solo le Quote aperte
+        g_Comando = "Select * from TabellaScadenze where data <= datevalue('" & Now.Date & "') and not isnull(avere) and aperta = 1 and Visibile = 1 order by data, Indice Desc " ' mostra solo le Quote aperte
         If g_ArchivioinCloud = True Then
             g_Comando = FunzioniGenerali.TraduciQueryPerSQL(g_Comando)
         End If
