@@ -65,6 +65,7 @@ Public Class F_PrivacyPolicy
 
 		Connessione.ConnectionString = "provider=sqloledb;Data Source=" & IPServerPrincipaleSQL & ";Initial Catalog=DBUtenti;User Id=YOUR_DB_USER;Password=YOUR_DB_PASSWORD;"
 		Connessione.Open()
+		Try
 
 		' The three acceptance columns are literal 1s, because Continua_Click calls this only when
 		' all boxes are checked.
@@ -94,9 +95,11 @@ Public Class F_PrivacyPolicy
 		Comando.Parameters.AddWithValue("@DataEOraAccettazioneTerminiECondizioni", CStr(Now))
 		Comando.Parameters.AddWithValue("@DataEOraAccettazioneNominaResponsabile", CStr(Now))
 		Comando.ExecuteNonQuery()
-		Comando.Dispose()
+		Finally
+			Comando.Dispose()
 
-		Connessione.Close()
+			Connessione.Close()
+		End Try
 	End Sub
 
 
