@@ -23,12 +23,16 @@ Partial Public Class F_ProvvigioniAgenti
             If Griglia.Rows(Griglia.CurrentRow.Index).Cells(7).Value = 1 Then
                 ' The database is written first, then the checkbox cell is flipped and the change
                 ' logged. Column 0 holds the Indice of the TabellaMovimentiAgenti row.
+                Err.Clear()
                 ImpostaProvvigioneComeNonPagata(Val(Griglia.Rows(Griglia.CurrentRow.Index).Cells(0).FormattedValue))
+                If Err.Number <> 0 Then Exit Sub
 
                 Griglia.Rows(Griglia.CurrentRow.Index).Cells(7).Value = 0
                 If Not g_DisabilitaLogOperazioni Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato provvigione agente (""NON PAGATA"" - " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(1).FormattedValue & " - " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(3).FormattedValue & " € " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(5).FormattedValue & ")", False)
             Else
+                Err.Clear()
                 ImpostaProvvigioneComePagata(Val(Griglia.Rows(Griglia.CurrentRow.Index).Cells(0).FormattedValue))
+                If Err.Number <> 0 Then Exit Sub
 
                 Griglia.Rows(Griglia.CurrentRow.Index).Cells(7).Value = 1
                 If Not g_DisabilitaLogOperazioni Then ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Modifica stato provvigione agente (""PAGATA"" - " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(1).FormattedValue & " - " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(3).FormattedValue & " € " & Griglia.Rows(Griglia.CurrentRow.Index).Cells(5).FormattedValue & ")", False)
@@ -403,6 +407,7 @@ Partial Public Class F_ProvvigioniAgenti
             reader.Read()
             If CaricaDa = "Codice" Then IndiceAnagrafica.Text = reader.Item("Indice")
             If CaricaDa = "PartitaIva" Then IndiceAnagrafica.Text = reader.Item("Indice")
+            If CaricaDa = "CodiceFiscale" Then IndiceAnagrafica.Text = reader.Item("Indice")
 
             CodiceAnagrafica.Text = reader.Item("Codice")
             RagioneSociale.Text = reader.Item("RagioneSociale")
