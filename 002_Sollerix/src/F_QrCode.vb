@@ -70,7 +70,7 @@ Public Class F_QrCode
         ' begins at index 9 and stops before the next quote.
         SearchString = "denom" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceI = indexDB + SearchString.Length
+        IndiceI = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceI To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -82,7 +82,7 @@ Public Class F_QrCode
 
         SearchString = "ind" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceI = indexDB + SearchString.Length
+        IndiceI = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceI To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -94,7 +94,7 @@ Public Class F_QrCode
 
         SearchString = "cap" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceC = indexDB + SearchString.Length
+        IndiceC = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceP = StringaLetta.Length - 1
         For i = IndiceC To IndiceP
             If StringaLetta(i) <> Chr(34) Then
@@ -106,7 +106,7 @@ Public Class F_QrCode
 
         SearchString = "com" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceI = indexDB + SearchString.Length
+        IndiceI = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceI To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -118,7 +118,7 @@ Public Class F_QrCode
 
         SearchString = "prov" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceI = indexDB + SearchString.Length
+        IndiceI = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceI To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -130,7 +130,7 @@ Public Class F_QrCode
 
         SearchString = "piva" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndicePiva = indexDB + SearchString.Length
+        IndicePiva = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndicePiva To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -148,7 +148,7 @@ Public Class F_QrCode
 
         SearchString = "cf" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceCf = indexDB + SearchString.Length
+        IndiceCf = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceCf To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -160,7 +160,7 @@ Public Class F_QrCode
 
         SearchString = "cod" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndiceCod = indexDB + SearchString.Length
+        IndiceCod = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndiceCod To IndiceF
             If StringaLetta(i) <> Chr(34) Then
@@ -172,7 +172,7 @@ Public Class F_QrCode
 
         SearchString = "pec" & Chr(34) & ":" & Chr(34)
         indexDB = StringaLetta.IndexOf(SearchString)
-        IndicePec = indexDB + SearchString.Length
+        IndicePec = If(indexDB < 0, StringaLetta.Length, indexDB + SearchString.Length)
         IndiceF = StringaLetta.Length - 1
         For i = IndicePec To IndiceF
             If StringaLetta(i) <> Chr(34) Then
