@@ -86,8 +86,9 @@ Partial Public Class F_RaggruppamentoDocumenti
     Private Sub GrigliaDocumentiDaRaggruppare_Click(sender As Object, e As System.EventArgs) Handles GrigliaDocumentiDaRaggruppare.Click
         ' Column 7 is the image column, so a click on it removes that row from the list to merge.
         ' Clicks on any other column only clear the selection.
-        If GrigliaDocumentiDaRaggruppare.CurrentCellAddress.X = 7 Then
-            GrigliaDocumentiDaRaggruppare.Rows.RemoveAt(GrigliaDocumentiDaRaggruppare.CurrentRow.Index)
+        Dim Colpito As DataGridView.HitTestInfo = GrigliaDocumentiDaRaggruppare.HitTest(GrigliaDocumentiDaRaggruppare.PointToClient(Control.MousePosition).X, GrigliaDocumentiDaRaggruppare.PointToClient(Control.MousePosition).Y)
+        If Colpito.Type = DataGridViewHitTestType.Cell AndAlso Colpito.ColumnIndex = 7 Then
+            GrigliaDocumentiDaRaggruppare.Rows.RemoveAt(Colpito.RowIndex)
         End If
         GrigliaDocumentiDaRaggruppare.ClearSelection()
     End Sub
