@@ -376,7 +376,7 @@ Partial Public Class F_RaggruppamentoDocumenti
         ComandoSql.Connection = ConnessioneDB
 
         Dim Modello As OleDb.OleDbDataReader = ComandoSql.ExecuteReader
-        If Modello.HasRows = True Then
+        If Modello IsNot Nothing AndAlso Modello.HasRows = True Then
             Do While Modello.Read
                 IndiceCommessa.Items.Add(Modello("Indice"))
                 DescrizioneCommessa.Items.Add(Modello("Descrizione"))
@@ -433,6 +433,7 @@ Partial Public Class F_RaggruppamentoDocumenti
 
         Dim Categoria As OleDb.OleDbDataReader = ComandoSQL.ExecuteReader
 
+        Try
         If Categoria.HasRows = True Then
 
             Categoria.Read()
@@ -446,8 +447,9 @@ Partial Public Class F_RaggruppamentoDocumenti
             PulisciCampiCommessa()
 
         End If
-
-        Categoria.Close()
+        Finally
+            Categoria.Close()
+        End Try
 
     End Sub
 
