@@ -87,26 +87,26 @@ Partial Public Class F_RegistroIva
 
             Select Case ConvertiInStringa(Me.Trimestre.Text)
 
-                ' This runs after the month step whatever the mode is. A recognised quarter
-                ' therefore sets the year last, overriding the month's year. Unmatched text leaves
-                ' Trimestre1 empty.
+                ' This runs after the month step whatever the mode is. Outside monthly mode a
+                ' recognised quarter therefore sets the year last, overriding the month's year.
+                ' Unmatched text leaves Trimestre1 empty.
                 Case "1° Trimestre"
                     Trimestre1 = "2° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 Case "2° Trimestre"
                     Trimestre1 = "3° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 Case "3° Trimestre"
                     Trimestre1 = "4° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 Case "4° Trimestre"
                     Trimestre1 = "1° Trimestre"
                     ' The fourth quarter rolls into the first quarter of the next year. For
                     ' example "4° Trimestre" 2023 becomes "1° Trimestre" 2024.
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Val(Me.Anno.Text) + 1)
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Val(Me.Anno.Text) + 1)
 
             End Select
 
@@ -274,20 +274,20 @@ Partial Public Class F_RegistroIva
 
                 Case "1° Trimestre"
                     Trimestre1 = "2° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 Case "2° Trimestre"
                     Trimestre1 = "3° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 Case "3° Trimestre"
                     Trimestre1 = "4° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Me.Anno.Text) ' trimestre successivo l'anno non cambia
 
                 ' The fourth quarter rolls into the first quarter of the next year.
                 Case "4° Trimestre"
                     Trimestre1 = "1° Trimestre"
-                    AnnoPeriodoSuccessivo = ConvertiInStringa(Val(Me.Anno.Text) + 1)
+                    If Not Me.Mensile.Checked Then AnnoPeriodoSuccessivo = ConvertiInStringa(Val(Me.Anno.Text) + 1)
 
             End Select
 
