@@ -135,6 +135,7 @@ Partial Public Class F_RegistroIva
         Comando.Connection = ConnessioneDB
 
         Dim Leggi As OleDbDataReader = Comando.ExecuteReader
+        Try
         ' The header row is added only when the query returns rows, so an empty category leaves no
         ' trace in the grid.
         If Leggi.HasRows = True Then
@@ -209,7 +210,9 @@ Partial Public Class F_RegistroIva
                 Griglia.Rows(Griglia.RowCount - 1).Cells(9).Value = "Acquisto"
             Loop
         End If
+        Finally
         Leggi.Close()
+        End Try
     End Sub
 
     '**********************************************************************************************************************************************
@@ -233,6 +236,7 @@ Partial Public Class F_RegistroIva
         Comando.Connection = ConnessioneDB
 
         Dim Leggi As OleDbDataReader = Comando.ExecuteReader
+        Try
         If Leggi.HasRows = True Then
             Griglia.Rows.Add(1)
             If Tipo = "Immediata" Then
@@ -300,7 +304,9 @@ Partial Public Class F_RegistroIva
                 Griglia.Rows(Griglia.RowCount - 1).Cells(9).Value = "Vendita"
             Loop
         End If
+        Finally
         Leggi.Close()
+        End Try
     End Sub
 
     '**********************************************************************************************************************************************
