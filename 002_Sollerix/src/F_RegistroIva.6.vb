@@ -120,7 +120,7 @@ Partial Public Class F_RegistroIva
                 'Mi ricavo il totale pagato e su quella base vado a calcolarmi l'iva a debito visto
                 'che è ad esigibilità differita.
                 '*******************************************************************************
-                IvaDestinata = FormatNumber((AliquotaIva / 100) * AliquotaIvaTMP, 4)
+                IvaDestinata = FormatNumber((AliquotaIva / 100) * AliquotaIvaTMP, 2)
 
                 '*******************************************************************************
                 'Cotrollo che cosa devo mettere come riferimento nella tabella liquidazione iva.
@@ -320,7 +320,7 @@ Partial Public Class F_RegistroIva
                 End If
 
                 ' An empty Descrizione255 leaves out the " - description" part.
-                If AcquistiPagatiReader.Item("Descrizione255") = "" Then
+                If IsDBNull(AcquistiPagatiReader.Item("Descrizione255")) OrElse AcquistiPagatiReader.Item("Descrizione255") = "" Then
                     Griglia.Rows(Griglia.RowCount - 1).Cells(2).Value = Riferimento1 & " (" & AcquistiPagatiReader.Item("DataPagamento") & " - " & AcquistiPagatiReader.Item("DescrizionePagamento") & ") - " & AcquistiPagatiReader.Item("Anagrafica")
                 Else
                     Griglia.Rows(Griglia.RowCount - 1).Cells(2).Value = Riferimento1 & " - " & AcquistiPagatiReader.Item("Descrizione255") & " (" & AcquistiPagatiReader.Item("DataPagamento") & " - " & AcquistiPagatiReader.Item("DescrizionePagamento") & ") - " & AcquistiPagatiReader.Item("Anagrafica")
