@@ -348,6 +348,9 @@ Partial Public Class F_Scadenzario
         Catch es As Exception
 
             MessageBox.Show(es.Message)
+            Griglia.Visible = True
+            Cursor = Cursors.Default
+            Exit Sub
 
         Finally
 
