@@ -181,6 +181,7 @@ Partial Public Class F_Scadenzario
         Scadenza.Dispose()
 
         CancellaMovimentiInPrimaNota(Val(Indice.Text), 0)
+        Indice.Text = ""
 
         ' The grid is refreshed before the closing message so the deleted row is already gone when
         ' the message shows.
