@@ -167,10 +167,10 @@ Partial Public Class F_Scadenzario
                     ' is executed, so the entry still holds its previous state at this point.
                     AllineaSituazioneScadenzaInPrimaNota(TMPRs!Indice)
 
-                End If
+                    If IsDBNull(TMPRs!IndiceDocumentoAssociato) = False Then
+                        IndiceDocumenAssociato = TMPRs!IndiceDocumentoAssociato
+                    End If
 
-                If IsDBNull(TMPRs!IndiceDocumentoAssociato) = False Then
-                    IndiceDocumenAssociato = TMPRs!IndiceDocumentoAssociato
                 End If
                 ' The reader is closed before the same command object runs the UPDATE, because a
                 ' command cannot be executed again while its reader is still open.
