@@ -434,7 +434,7 @@ Partial Public Class F_Scadenzario
 
                     ' The name is added independently of the code, so when a name is empty the two
                     ' lists can go out of step by index.
-                    If Reader("Banca") <> "" Then
+                    If Not IsDBNull(Reader("Banca")) AndAlso Reader("Banca") <> "" Then
                         Banca.Items.Add(Reader("Banca"))
                     End If
                 End If
