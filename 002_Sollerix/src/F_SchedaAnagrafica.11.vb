@@ -535,7 +535,7 @@ Partial Public Class F_SchedaAnagrafica
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         reader = Comando.ExecuteReader
-        If reader.HasRows Then
+        If reader IsNot Nothing AndAlso reader.HasRows Then
             Do While reader.Read()
 
                 If reader.Item("DescrizioneSpese") <> "" And reader.Item("DescrizioneSpese") <> "Spese di Trasporto" Then
@@ -730,6 +730,7 @@ Partial Public Class F_SchedaAnagrafica
                             If g_CodiceDestinatarioQRCode.Length = 7 Then
                                 AziendaPrivata.Checked = True
                                 PubblicaAmministrazione.Checked = False
+                                UtentePrivato.Checked = False
                             End If
                             If g_CodiceDestinatarioQRCode.Length = 6 Then
                                 AziendaPrivata.Checked = False
@@ -765,6 +766,7 @@ Partial Public Class F_SchedaAnagrafica
                 AziendaPrivata.Checked = False
                 PubblicaAmministrazione.Checked = True
             End If
+            AggiornaSituazioneCampiPA()
             CodiceUfficio.Text = g_CodiceDestinatarioQRCode
         End If
         PEC.Text = g_PECQRCode
