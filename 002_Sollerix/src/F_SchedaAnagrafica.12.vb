@@ -242,7 +242,7 @@ Partial Public Class F_SchedaAnagrafica
 
         MyRead = Comando.ExecuteReader()
 
-        If MyRead.HasRows = True Then
+        If MyRead IsNot Nothing AndAlso MyRead.HasRows = True Then
             Do While (MyRead.Read())
                 ' Rows with an empty description are skipped.
                 If MyRead("Descrizione") <> "" Then ZonaDestinazione.Items.Add(MyRead("Descrizione"))
