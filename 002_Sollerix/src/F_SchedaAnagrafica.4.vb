@@ -97,6 +97,7 @@ Partial Public Class F_SchedaAnagrafica
 
         MieDbDataReader = MieDbCommand.ExecuteReader()
 
+        Try
         If MieDbDataReader.HasRows Then
             'Spostamento dalla prima riga ( col(0) , col(1) , col(2) ... )
             '------------------------------------------------------
@@ -431,9 +432,11 @@ Partial Public Class F_SchedaAnagrafica
 
         End If
 
+        Finally
         ' The reader is closed before the helpers run, so that any queries they make on the same
         ' connection can proceed.
         MieDbDataReader.Close()
+        End Try
 
         '-------------------------------------------------
         CaricaDatiBancaDaCodice()
