@@ -453,13 +453,14 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Public Sub TrovaComuniDaCap()
         Dim sqlcmd As New OleDbCommand
-        Dim rs As OleDbDataReader
+        Dim rs As OleDbDataReader = Nothing
         Dim Numero As Integer
 
 
         ComuniTrovati.Items.Clear()
         ConnessioneDBCOMUNI.ConnectionString = g_StringaConnessioneDBCOMUNI
         ConnessioneDBCOMUNI.Open()
+        Try
 
         g_Comando = ("Select count(*) FROM Comuni where Cap = ? ")
         sqlcmd.CommandText = g_Comando
@@ -503,8 +504,10 @@ Partial Public Class F_SchedaAnagrafica
         Else
             ChiudiCampiRiceraComuni()
         End If
-        rs.Close()
-        ConnessioneDBCOMUNI.Close()
+        Finally
+            If rs IsNot Nothing Then rs.Close()
+            ConnessioneDBCOMUNI.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -534,6 +537,7 @@ Partial Public Class F_SchedaAnagrafica
 
         If Not (Numero = 0) Then
             If Numero > 1 Then
+                CapTrovato.Text = ""
                 While rs.Read()
                     ComuniTrovati.Items.Add(rs("Comune"))
                     ProvinciaTrovata.Text = rs("Provincia")
