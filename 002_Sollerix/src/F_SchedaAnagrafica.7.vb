@@ -95,26 +95,20 @@ Partial Public Class F_SchedaAnagrafica
             Exit Sub
         End If
 
-        ' Removes any earlier photo of this contact before adding the new row. CaricaImmagine
-        ' reads only the first matching row, so without this it could keep showing the old
-        ' picture.
-        CancellaImmagine(Indice.Text)
-
-        'apre il fileStream dal file
-        InStream = New FileStream(PercorsoImmagine.Text, FileMode.OpenOrCreate, FileAccess.Read)
-        'crea un vettore abbastanza grande da contenere il file
-        ReDim img(InStream.Length)
-        'legge il file
-        InStream.Read(img, 0, InStream.Length)
-        'chiude il filestream
-        InStream.Close()
-
         ' definisco l'istruzione per prendere i dati
         connString = "SELECT * FROM TabellaImmagini "
 
 
         ' gestire eventuali eccezioni 
         Try
+            'apre il fileStream dal file
+            InStream = New FileStream(PercorsoImmagine.Text, FileMode.Open, FileAccess.Read)
+            'crea un vettore abbastanza grande da contenere il file
+            ReDim img(InStream.Length - 1)
+            'legge il file
+            InStream.Read(img, 0, InStream.Length)
+            'chiude il filestream
+            InStream.Close()
 
             ' creo il data adapter e command builder
             Dim adapter As OleDbDataAdapter = New OleDbDataAdapter(connString, ConnessioneDB)
@@ -142,6 +136,11 @@ Partial Public Class F_SchedaAnagrafica
             ' inserisco una linea al DataSet
             images.Tables("TabellaImmagini").Rows.Add(DR)
 
+            ' Removes any earlier photo of this contact before adding the new row. CaricaImmagine
+            ' reads only the first matching row, so without this it could keep showing the old
+            ' picture.
+            CancellaImmagine(Indice.Text)
+
             ' aggiorno la tabella su Database Access
             adapter.Update(images, "TabellaImmagini")
 
@@ -164,6 +163,7 @@ Partial Public Class F_SchedaAnagrafica
         Dim connString As String = "SELECT * FROM TabellaImmagini " & _
           "where indiceassociato = " & Val(Indice.Text) & " and tipo = 'ImmagineAnagrafica' "
 
+        Dim reader As OleDbDataReader = Nothing
         ' gestire eventuali eccezioni 
         Try
             ' creo un Command con la connessione Database gi aperta
@@ -173,7 +173,7 @@ Partial Public Class F_SchedaAnagrafica
             Dim outbyte(bufferSize - 1) As Byte
 
             ' eseguo il reader
-            Dim reader As OleDbDataReader = CmdLeggiDB.ExecuteReader(CommandBehavior.SequentialAccess)
+            reader = CmdLeggiDB.ExecuteReader(CommandBehavior.SequentialAccess)
 
 
             ' controllo se ho dati
@@ -190,8 +190,11 @@ Partial Public Class F_SchedaAnagrafica
                     ' con un MemoryStream ricostruisco un'immagine
                     Dim ms As New MemoryStream(retval, True)
                     ms.Write(retval, 0, retval.Length)
+                    ms.Position = 0
 
-                    Dim bmpTemp As Bitmap = New Bitmap(ms)
+                    Dim bmpSorgente As Bitmap = New Bitmap(ms)
+                    Dim bmpTemp As Bitmap = New Bitmap(bmpSorgente)
+                    bmpSorgente.Dispose()
                     Immagine.Image = bmpTemp
                     Immagine.SizeMode = PictureBoxSizeMode.StretchImage
                     ' chiudo il MemoryStream
@@ -213,6 +216,7 @@ Partial Public Class F_SchedaAnagrafica
             ' was.
             Immagine.Image = ImmagineNoImage.Image
         Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
     End Sub
 
