@@ -23,7 +23,7 @@ Partial Public Class F_SchedaAnagrafica
                  UCase(Elem.name) <> UCase(NomeOggettoSelezionato) Then         'Verifico Tabpage4
                 ' The last character of the caption is dropped before comparing, so the caption
                 ' "Note:" matches the name "Note".
-                If UCase(Mid(Elem.text, 1, Len(Elem.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(Elem.text, 1, Math.Max(Len(Elem.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     Ok = False
                     Return Ok
@@ -34,7 +34,7 @@ Partial Public Class F_SchedaAnagrafica
         For Each Elem In TabPage1.Controls
             If Elem.GetType.Name = "Label" And _
                  UCase(Elem.name) <> UCase(NomeOggettoSelezionato) Then         'Verifico Tabpage1
-                If UCase(Mid(Elem.text, 1, Len(Elem.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(Elem.text, 1, Math.Max(Len(Elem.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     Ok = False
                     Return Ok
@@ -45,7 +45,7 @@ Partial Public Class F_SchedaAnagrafica
         For Each Elem In GroupBox1.Controls
             If Elem.GetType.Name = "Label" And _
                  UCase(Elem.name) <> UCase(NomeOggettoSelezionato) Then     'Verifico GroupBox1
-                If UCase(Mid(Elem.text, 1, Len(Elem.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(Elem.text, 1, Math.Max(Len(Elem.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     Ok = False
                     Return Ok
@@ -56,7 +56,7 @@ Partial Public Class F_SchedaAnagrafica
         For Each Elem In GroupBox13.Controls
             If Elem.GetType.Name = "Label" And _
                  UCase(Elem.name) <> UCase(NomeOggettoSelezionato) Then     'Verifico GroupBox13
-                If UCase(Mid(Elem.text, 1, Len(Elem.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(Elem.text, 1, Math.Max(Len(Elem.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     Ok = False
                     Return Ok
@@ -67,7 +67,7 @@ Partial Public Class F_SchedaAnagrafica
         For Each Elem In GroupBox9.Controls
             If Elem.GetType.Name = "Label" And _
                  UCase(Elem.name) <> UCase(NomeOggettoSelezionato) Then     'Verifico GroupBox9
-                If UCase(Mid(Elem.text, 1, Len(Elem.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(Elem.text, 1, Math.Max(Len(Elem.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     Ok = False
                     Return Ok
