@@ -499,6 +499,7 @@ Partial Public Class F_SchedaAnagrafica
     ''' applies to later new records too.
     ''' </summary>
     Private Sub ProponiCodiceAutomaticamente_MouseUp(sender As Object, e As MouseEventArgs) Handles ProponiCodiceAutomaticamente.MouseUp
+        Dim ModificatoPrecedente As Boolean = Modificato
         ScriviVarInteger("F_SchedaAnagrafica_ProponiCodiceAutomaticamente", ConvertiTrueFalse(ProponiCodiceAutomaticamente.Checked))
 
         ' A code is proposed only for a new record with an empty code, so an existing or typed
@@ -513,9 +514,9 @@ Partial Public Class F_SchedaAnagrafica
             Codice.Focus()
         End If
 
-        ' Writing Codice.Text above sets Modificato through Codice_TextChanged. The reset must
+        ' Writing Codice.Text above sets Modificato through Codice_TextChanged. The restore must
         ' come after it so that proposing or clearing a code does not count as an unsaved edit.
-        Modificato = 0
+        Modificato = ModificatoPrecedente
         g_ProponiCodiceAnagraficaAutomaticamente = ProponiCodiceAutomaticamente.Checked
         If g_DisabilitaLogOperazioni = False Then
             If ProponiCodiceAutomaticamente.Checked = True Then
@@ -758,6 +759,7 @@ Partial Public Class F_SchedaAnagrafica
     Private Sub GrigliaTipologiaAnagrafica_MouseUp(sender As Object, e As MouseEventArgs) Handles GrigliaTipologiaAnagrafica.MouseUp
         ' Errors are skipped, for example when there is no current row.
         On Error Resume Next
+        If GrigliaTipologiaAnagrafica.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If GrigliaTipologiaAnagrafica.Rows(GrigliaTipologiaAnagrafica.CurrentRow.Index).Cells(1).Value = True Then
             GrigliaTipologiaAnagrafica.Rows(GrigliaTipologiaAnagrafica.CurrentRow.Index).Cells(1).Value = False
         Else
