@@ -3,7 +3,7 @@ Partial Public Class F_SchedaArticolo
     Inherits System.Windows.Forms.Form
 
     Private Sub RicaricoVendita3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RicaricoVendita3.TextChanged
-        Dim toolTip1 As New ToolTip
+        Static toolTip1 As New ToolTip
 
         toolTip1.SetToolTip(ApplicaRicaricoVendita3, "Calcola il prezzo di vendita 3 ricaricando il prezzo d'acquisto del " & RicaricoVendita3.Text & " %")
 
@@ -21,7 +21,7 @@ Partial Public Class F_SchedaArticolo
     End Sub
 
     Private Sub RicaricoVendita4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RicaricoVendita4.TextChanged
-        Dim toolTip1 As New ToolTip
+        Static toolTip1 As New ToolTip
 
         toolTip1.SetToolTip(ApplicaRicaricoVendita4, "Calcola il prezzo di vendita 4 ricaricando il prezzo d'acquisto del " & RicaricoVendita4.Text & " %")
 
@@ -36,7 +36,7 @@ Partial Public Class F_SchedaArticolo
     End Sub
 
     Private Sub RicaricoVendita5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RicaricoVendita5.TextChanged
-        Dim toolTip1 As New ToolTip
+        Static toolTip1 As New ToolTip
 
         toolTip1.SetToolTip(ApplicaRicaricoVendita5, "Calcola il prezzo di vendita 5 ricaricando il prezzo d'acquisto del " & RicaricoVendita5.Text & " %")
 
