@@ -169,6 +169,8 @@ Partial Public Class F_SchedaArticolo
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            GrigliaUltimiAcquisti.Visible = True
+            Exit Sub
         Finally
 
         End Try
