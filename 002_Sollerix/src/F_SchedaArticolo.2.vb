@@ -329,7 +329,7 @@ Partial Public Class F_SchedaArticolo
             ' If the save above failed silently, the file may not exist. OpenOrCreate then creates
             ' it empty instead of throwing.
             Dim FileStream As New FileStream(g_CartellaCondivisa & "\immagineTMP.bmp", System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
-            Dim Buffer(CInt(FileStream.Length)) As Byte
+            Dim Buffer(CInt(FileStream.Length) - 1) As Byte
 
             FileStream.Read(Buffer, 0, CInt(FileStream.Length))
             FileStream.Close()
@@ -375,12 +375,13 @@ Partial Public Class F_SchedaArticolo
     ''' </summary>
     Public Sub CaricaImmagine(ByVal IndiceTMP As Long)
         Dim SQL As String = "SELECT * FROM TabellaImmagini where indiceAssociato = " & IndiceTMP & " and tipo = 'ImmagineArticolo' "
+        Dim SQLReader As OleDb.OleDbDataReader = Nothing
         Try
             Dim ComandoSQL As New OleDb.OleDbCommand(SQL, ConnessioneDB)
             Dim BufferLength As Integer = 300000
             Dim ByteBuffer(299999) As Byte
             ' With SequentialAccess, columns must be read in order. Only Immagine is read here.
-            Dim SQLReader As OleDb.OleDbDataReader = ComandoSQL.ExecuteReader(CommandBehavior.SequentialAccess)
+            SQLReader = ComandoSQL.ExecuteReader(CommandBehavior.SequentialAccess)
             If SQLReader.HasRows Then
                 SQLReader.Read()
                 Dim Immagine() As Byte
@@ -390,6 +391,7 @@ Partial Public Class F_SchedaArticolo
                 If Immagine.Length > 0 Then
                     Dim MS As New MemoryStream(Immagine, True)
                     MS.Write(Immagine, 0, Immagine.Length)
+                    MS.Position = 0
                     ' A Bitmap built from a stream needs the stream to stay open for as long as
                     ' the Bitmap is used, so MS is not closed here.
                     Dim Bmp As New System.Drawing.Bitmap(MS)
@@ -403,7 +405,9 @@ Partial Public Class F_SchedaArticolo
         Catch ex As Exception
 
         Finally
-
+            If SQLReader IsNot Nothing Then
+                SQLReader.Close()
+            End If
         End Try
     End Sub
 
