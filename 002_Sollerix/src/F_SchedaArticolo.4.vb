@@ -179,6 +179,7 @@ Partial Public Class F_SchedaArticolo
         Comando.CommandText = ComandoSQL
         Comando.Connection = ConnessioneDB
         TrovatoRecord = Comando.ExecuteReader
+        Try
 
         If TrovatoRecord.HasRows = True Then
 
@@ -237,7 +238,9 @@ Partial Public Class F_SchedaArticolo
 
         End If
 
+        Finally
         TrovatoRecord.Close()
+        End Try
 
     End Sub
 
