@@ -16,7 +16,7 @@ Partial Public Class F_SchedaArticolo
             Exit Sub
         End If
         ' On a clash the called function has already warned the user and cleared the fields.
-        If EsistenzaCodiceABarre(Val(Indice.Text), Val(IndiceCodiceABarre.Text), CodiceABarre.Text) Then
+        If EsistenzaCodiceABarre(Val(Indice.Text), Val(IndiceCodiceABarre.Text), Trim(CodiceABarre.Text)) Then
             NoAggiornaActivate = False
             Exit Sub
         End If
