@@ -133,6 +133,9 @@ Partial Public Class F_SchedaArticolo
 
         Catch myerror As Exception
             MessageBox.Show(myerror.Message)
+            GrigliaFornitori.Visible = True
+            NonFareClickGrigliaFornitori = False
+            Exit Sub
         Finally
 
         End Try
