@@ -350,6 +350,8 @@ Partial Public Class F_SchedaArticolo
             FunzioniGenerali.Semaforo("Rosso")
         End If
 
+        Try
+
         ' Each statement runs at once on a local archive. It is also appended with ";" to
         ' ComandoWeb, which the cloud archive sends as one translated batch below.
         g_Comando = "DELETE from TabellaArticoli where Codice = '" & FunzioniGenerali.ConvertiInStringa(Trim(Codice.Text)) & "'"
@@ -450,9 +452,11 @@ Partial Public Class F_SchedaArticolo
             AggiornareContenutiGroupBoxInfoAvvio = True
         End If
 
+        Finally
         If g_ArchivioinCloud Then
             Semaforo("Verde")
         End If
+        End Try
 
         If Not g_DisabilitaLogOperazioni = True Then
             FunzioniGenerali.ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Cancellazione scheda articolo (" & Me.Codice.Text & " - " & Me.Descrizione.Text & ")", False)
