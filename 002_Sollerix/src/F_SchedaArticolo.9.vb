@@ -297,7 +297,7 @@ Partial Public Class F_SchedaArticolo
 
                 ' Mid drops the last character, the trailing ":", before comparing. The comparison
                 ' ignores case, so "colore" clashes with a label reading "Colore:".
-                If UCase(Mid(c.text, 1, Len(c.text) - 1)) = UCase(NomeDaAssegnare) Then
+                If UCase(Mid(c.text, 1, Math.Max(Len(c.text) - 1, 0))) = UCase(NomeDaAssegnare) Then
 
                     MsgBox("Già esiste un campo con questo nome, impossibile memorizzare!", vbCritical)
                     ok = False
@@ -460,7 +460,7 @@ Partial Public Class F_SchedaArticolo
 
     Private Sub ScontoRicaricoAcquisto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScontoRicaricoAcquisto.TextChanged
 
-        Dim TP As New ToolTip
+        Static TP As New ToolTip
         TP.SetToolTip(ApplicaRicaricoAcquisto, "Applica un ricarico del " & ConvertiInNumero(ScontoRicaricoAcquisto.Text) & " % al prezzo d'acquisto")
         TP.SetToolTip(ApplicaScontoAcquisto, "Applica uno sconto del " & ConvertiInNumero(ScontoRicaricoAcquisto.Text) & " % al prezzo d'acquisto")
 
@@ -478,7 +478,7 @@ Partial Public Class F_SchedaArticolo
 
     Private Sub RicaricoVendita1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RicaricoVendita1.TextChanged
 
-        Dim TP As New ToolTip
+        Static TP As New ToolTip
         TP.SetToolTip(ApplicaRicaricoVendita1, "Calcola il prezzo di vendita 1 ricaricando il prezzo d'acquisto del " & RicaricoVendita1.Text & " %")
 
         ' This enable rule mirrors the zero check at the top of ApplicaRicaricoVendita1_Click.
@@ -493,7 +493,7 @@ Partial Public Class F_SchedaArticolo
 
     Private Sub RicaricoVendita2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RicaricoVendita2.TextChanged
 
-        Dim TP As New ToolTip
+        Static TP As New ToolTip
         TP.SetToolTip(ApplicaRicaricoVendita2, "Calcola il prezzo di vendita 2 ricaricando il prezzo d'acquisto del " & RicaricoVendita2.Text & " %")
 
         If ConvertiInNumero(RicaricoVendita2.Text) = 0 Then
