@@ -397,6 +397,7 @@ Partial Public Class F_SchedaAssistenza
                 Dim Scarica As String
                 Dim Imponibile As String
                 Dim CodiceMagazzino As String
+                Dim ImportoIva As String, Ivato As String
                 If indice > 0 Then
                     ' Moving up works in three steps: a blank row goes in at indice - 1, which
                     ' pushes the chosen row to indice + 1; its values are copied, that row is
@@ -422,6 +423,8 @@ Partial Public Class F_SchedaAssistenza
                     Scarica = RigheAssistenza.Rows(indice + 1).Cells(NumColScarica).FormattedValue
                     Seriale = RigheAssistenza.Rows(indice + 1).Cells(NumColSeriale).FormattedValue
                     Imponibile = RigheAssistenza.Rows(indice + 1).Cells(NumColImponibile).FormattedValue
+                    ImportoIva = RigheAssistenza.Rows(indice + 1).Cells(16).FormattedValue
+                    Ivato = RigheAssistenza.Rows(indice + 1).Cells(NumColIvato).FormattedValue
                     CodiceMagazzino = RigheAssistenza.Rows(indice + 1).Cells(NumColCodiceMagazzino).FormattedValue
 
                     .Rows.RemoveAt(indice + 1)
@@ -440,6 +443,8 @@ Partial Public Class F_SchedaAssistenza
                     RigheAssistenza.Rows(indice - 1).Cells(NumColScarica).Value = Scarica
                     RigheAssistenza.Rows(indice - 1).Cells(NumColSeriale).Value = Seriale
                     RigheAssistenza.Rows(indice - 1).Cells(NumColImponibile).Value = Imponibile
+                    RigheAssistenza.Rows(indice - 1).Cells(16).Value = ImportoIva
+                    RigheAssistenza.Rows(indice - 1).Cells(NumColIvato).Value = Ivato
                     RigheAssistenza.Rows(indice - 1).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino
                 End If
                 Modificato = True
@@ -462,6 +467,7 @@ Partial Public Class F_SchedaAssistenza
                 Dim Scarica As String
                 Dim CodiceMagazzino As String
                 Dim Imponibile As String
+                Dim ImportoIva As String, Ivato As String
                 ' RowCount - 1 is the new-row placeholder, so the last real row is RowCount - 2
                 ' and can't move down. Example: with 5 rows, indice must be below 3.
                 If indice < RigheAssistenza.RowCount - 2 Then
@@ -486,6 +492,8 @@ Partial Public Class F_SchedaAssistenza
                     Scarica = RigheAssistenza.Rows(indice + 2).Cells(NumColScarica).FormattedValue
                     Seriale = RigheAssistenza.Rows(indice + 2).Cells(NumColSeriale).FormattedValue
                     Imponibile = RigheAssistenza.Rows(indice + 2).Cells(NumColImponibile).FormattedValue
+                    ImportoIva = RigheAssistenza.Rows(indice + 2).Cells(16).FormattedValue
+                    Ivato = RigheAssistenza.Rows(indice + 2).Cells(NumColIvato).FormattedValue
                     CodiceMagazzino = RigheAssistenza.Rows(indice + 2).Cells(NumColCodiceMagazzino).FormattedValue
 
                     .Rows.RemoveAt(indice + 2)
@@ -504,6 +512,8 @@ Partial Public Class F_SchedaAssistenza
                     RigheAssistenza.Rows(indice).Cells(NumColScarica).Value = Scarica
                     RigheAssistenza.Rows(indice).Cells(NumColSeriale).Value = Seriale
                     RigheAssistenza.Rows(indice).Cells(NumColImponibile).Value = Imponibile
+                    RigheAssistenza.Rows(indice).Cells(16).Value = ImportoIva
+                    RigheAssistenza.Rows(indice).Cells(NumColIvato).Value = Ivato
                     RigheAssistenza.Rows(indice).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino
 
                     Modificato = True
