@@ -14,7 +14,7 @@ Partial Public Class F_SchedaAssistenza
         'funzione che aggiunge gli articoli collegati al codice articolo KIT e che vengono
         'selezionati da finestra
         '-------------------------------------------------------------------------------------
-        On Error Resume Next
+        On Error GoTo GestioneErrore
         Dim RSInserimento As New OleDbCommand
 
         Dim NascondiCodiceETesto As Boolean
@@ -75,7 +75,7 @@ Partial Public Class F_SchedaAssistenza
                 ' The stored component price is used for manual pricing, or when the component
                 ' names no price list.
                 If TipoPrezziArticoloKIT = "Manuali" Or (TipoPrezziArticoloKIT = "Da Listino" And RSRowSelect("Listino") = "") Then
-                    RigheAssistenza.Rows(RigaAggiunta).Cells(4).Value = FormatNumber(RSRowSelect("PrezzoArticolo"), g_DecimaliPrezzo)
+                    RigheAssistenza.Rows(RigaAggiunta).Cells(4).Value = If(IsDBNull(RSRowSelect("PrezzoArticolo")), "", FormatNumber(RSRowSelect("PrezzoArticolo"), g_DecimaliPrezzo))
                 Else
                     RigheAssistenza.Rows(RigaAggiunta).Cells(4).Value = FormatNumber(TrovaPrezzoArticoloDaCodice(ConvertiInStringa(RSRowSelect("CodiceArticolo")), ConvertiInStringa(RSRowSelect("Listino")), False, ""), g_DecimaliPrezzo)
                 End If
@@ -112,6 +112,13 @@ Partial Public Class F_SchedaAssistenza
             RigheAssistenza.Rows.RemoveAt(NumeroRigaArticoloKIT + NonNascondiDettagli)
         End If
         On Error GoTo 0
+        Exit Sub
+
+GestioneErrore:
+        If RSRowSelect IsNot Nothing AndAlso Not RSRowSelect.IsClosed Then
+            RSRowSelect.Close()
+        End If
+        MsgBox("Errore durante l'inserimento degli articoli collegati al KIT: " & Err.Description, MsgBoxStyle.Critical)
     End Sub
 
 End Class
