@@ -55,14 +55,14 @@ Partial Public Class F_SchedaAssistenza
 
     Public Function EsistenzaCodiceCodiceABarre(ByVal CodiceArticolo As String) As String
         EsistenzaCodiceCodiceABarre = ""
-        Dim Comm = New OleDbCommand
+        Using Comm As New OleDbCommand
         ' OleDb binds "?" placeholders by position, so the parameter name given below plays no
         ' part in matching.
         g_Comando = "Select CodiceArticoloAssociato FROM TabellaCodiciABarre where CodiceABarre = ? "
         Comm.CommandText = g_Comando
         Comm.Parameters.AddWithValue("@CodiceABarre", ConvertiInStringa(CodiceArticolo))
         Comm.Connection = ConnessioneDB
-        Dim Rs As OleDb.OleDbDataReader = Comm.ExecuteReader
+        Using Rs As OleDb.OleDbDataReader = Comm.ExecuteReader
         ' Only the first matching barcode row is read. No match gives an empty string, which the
         ' callers take as "not a barcode".
         If Rs.HasRows Then
@@ -72,6 +72,8 @@ Partial Public Class F_SchedaAssistenza
             EsistenzaCodiceCodiceABarre = ""
         End If
         Rs.Close()
+        End Using
+        End Using
     End Function
     '
     ' Serve ad inserire una dicitura dopo aver digitato un determinato codice. Ad esempio { Vado ad inserire una dicitura personalizzata com' è composta} come una riga di descrizione
