@@ -198,7 +198,7 @@ Partial Public Class F_SchedaAssistenza
         ' The last row is never touched. With one row only, the method has already returned above.
         For r = 0 To RigheAssistenza.RowCount - 2
             ' Only rows whose price is not zero are changed.
-            If RigheAssistenza.Rows.Item(r).Cells(4).FormattedValue <> 0 Then
+            If ConvertiInNumero(RigheAssistenza.Rows.Item(r).Cells(4).FormattedValue) <> 0 Then
                 If ScontoTot = 0 Then
                     RigheAssistenza.Rows.Item(r).Cells(5).Value = ""
                     RigheAssistenza.Rows.Item(r).Cells(6).Value = ""
