@@ -371,6 +371,15 @@ Partial Public Class F_SchedaAssistenza
             Exit Sub
         End If
 
+        ' The user declined to discard the unsaved changes, so the previous code is selected again.
+        ' A change made through the type combo already moved that combo, and is left to its handler.
+        If Modificato = True And FareSelectionChangeTipoDocumento = False And CodiceSchedaAssistenza.SelectedIndex <> TipoSchedaAssistenza.SelectedIndex Then
+            NonFareSelectChangeTipoDocumento = True
+            CodiceSchedaAssistenza.SelectedIndex = TipoSchedaAssistenza.SelectedIndex
+            NonFareSelectChangeTipoDocumento = False
+            Exit Sub
+        End If
+
         ' The code and type combos are parallel lists: the same index means the same kind of
         ' ticket. Both must keep the same items in the same order, or the pairing goes wrong or
         ' the index falls outside the other list.
