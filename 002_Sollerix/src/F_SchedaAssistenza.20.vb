@@ -209,6 +209,7 @@ Partial Public Class F_SchedaAssistenza
         MysqlComando.CommandText = g_Comando
         MysqlComando.Connection = ConnessioneDB
         Dim Rs2 As OleDb.OleDbDataReader = MysqlComando.ExecuteReader()
+        Try
         If Rs2.HasRows Then
             Do While Rs2.Read()
                 I = I + 1
@@ -236,7 +237,9 @@ Partial Public Class F_SchedaAssistenza
 
         End If
 
-        Rs2.Close()
+        Finally
+            Rs2.Close()
+        End Try
 
         'altrimenti..... inizio a caricare tutte le  righe articolo
         For Z = 0 To RigheAssistenza.RowCount - 2
