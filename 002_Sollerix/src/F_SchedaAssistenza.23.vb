@@ -235,7 +235,7 @@ Partial Public Class F_SchedaAssistenza
                         ' 90 with Intervallo 30 gives 90 / 30 - 1 = 2, so three rows are filled.
                         ' The Double result is rounded on assignment, so 45 with 30 gives 0.5,
                         ' rounded to 0, and only one row is filled.
-                        Indice = Val(GrigliaTemp.Rows(IndiceRigaTemp).Cells(4).FormattedValue) / Val(Intervallo.Text) - 1
+                        Indice = Val(GrigliaTemp.Rows(IndiceRigaTemp).Cells(4).FormattedValue) / IIf(Val(Intervallo.Text) = 0, 60, Val(Intervallo.Text)) - 1
 
                         For IndiceRigaDurata = 0 To Indice
                             ' Column 0 gets the appointment Indice on every covered slot. A
@@ -353,7 +353,7 @@ Partial Public Class F_SchedaAssistenza
 
     ''' <summary>
     ''' Fills Griglia with one row per slot from OraInizio to OraFine, Intervallo minutes apart.
-    ''' Nothing changes if OraInizio is not a time.
+    ''' Nothing changes if OraInizio or OraFine is not a time.
     ''' </summary>
     Sub AggiornaIntervalloGriglia()
 
@@ -364,7 +364,7 @@ Partial Public Class F_SchedaAssistenza
         Dim OraInizioGiorno As DateTime
         Dim OraFineGiorno As DateTime
 
-        If Not IsDate(OraInizio.Text) Then Exit Sub
+        If Not IsDate(OraInizio.Text) Or Not IsDate(OraFine.Text) Then Exit Sub
 
         ' The start and end times are appended to the intervention date as "yyyy-MM-ddT" text
         ' before conversion, so both fall on the repair day.
