@@ -156,6 +156,8 @@ Partial Public Class F_SchedaAssistenza
         On Error GoTo 0
         Exit Sub
 Errore:
+        Esegui.Dispose()
+        Connessione.Close()
         MsgBox(Err.Description)
     End Sub
 
@@ -192,6 +194,8 @@ Errore:
         On Error GoTo 0
         Exit Sub
 Errore:
+        Esegui.Dispose()
+        Connessione.Close()
         MsgBox(Err.Description)
     End Sub
 
