@@ -268,7 +268,7 @@ Partial Public Class F_SchedaAssistenza
         DbCmd.Parameters.AddWithValue("@RiferimentoCombo", "F_SchedaAssistenza_Stati_" & CodiceSchedaAssistenza.Text)
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 ' Rows with an empty Descrizione are skipped.
@@ -305,7 +305,7 @@ Partial Public Class F_SchedaAssistenza
         DbCmd.Parameters.AddWithValue("@RiferimentoCombo", "F_SchedaAssistenza_StatiAvanzamento_" & CodiceSchedaAssistenza.Text)
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 If DbRead!Descrizione <> "" Then
@@ -409,7 +409,7 @@ ErroreCaricamento:
         DbCmd.CommandText = g_Comando
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 If DbRead!Descrizione <> "" Then
@@ -449,7 +449,7 @@ ErroreCaricamento:
         DbCmd.CommandText = g_Comando
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 If DbRead!Descrizione <> "" Then
@@ -489,7 +489,7 @@ ErroreCaricamento:
         DbCmd.CommandText = g_Comando
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 If DbRead!Descrizione <> "" Then
@@ -543,7 +543,7 @@ ErroreCaricamento:
         DbCmd.CommandText = g_Comando
         DbCmd.Connection = ConnessioneDB
         DbRead = DbCmd.ExecuteReader
-        If DbRead.HasRows = True Then
+        If DbRead IsNot Nothing AndAlso DbRead.HasRows = True Then
 
             Do While DbRead.Read()
                 ' Both lists are filled in the same order, so one index points to the same
