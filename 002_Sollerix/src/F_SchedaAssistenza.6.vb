@@ -218,6 +218,7 @@ Partial Public Class F_SchedaAssistenza
                     Me.Indice.Text = d_rdrAssistenza3.Item("Indice")
                     CaricaSchedaAssistenza()
                 End If
+                d_rdrAssistenza3.Close()
             Else
                 d_rdrAssistenza2.Close()
             End If
@@ -309,6 +310,7 @@ Partial Public Class F_SchedaAssistenza
                     Me.Indice.Text = d_rdrAssistenza3.Item("Indice")
                     CaricaSchedaAssistenza()
                 End If
+                d_rdrAssistenza3.Close()
             Else
                 d_rdrAssistenza2.Close()
             End If
@@ -480,6 +482,7 @@ Partial Public Class F_SchedaAssistenza
             ChiudiCampiRiceraComuni()
 
         ElseIf Conteggio > 1 Then
+            Me.CapTrovato.Text = ""
             While d_reader.Read
                 Me.ComuniTrovati.Items.Add(d_reader.Item("Comune"))
                 ' With several towns, this field ends up holding the last row's province, which
