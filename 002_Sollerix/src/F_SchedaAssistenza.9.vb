@@ -83,9 +83,9 @@ Partial Public Class F_SchedaAssistenza
 
         IndiceDestinazione.Text = IndiceDestinazione.Items.Item(RagioneSocialeDestinazione.SelectedIndex)
 
-        CaricaDatiDestinazione()
-
         On Error GoTo 0
+
+        CaricaDatiDestinazione()
     End Sub
 
     Public Sub CaricaDatiDestinazione()
@@ -98,6 +98,7 @@ Partial Public Class F_SchedaAssistenza
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         DatoLetto = Comando.ExecuteReader()
+        Try
 
         If DatoLetto.HasRows = True Then
 
@@ -109,15 +110,15 @@ Partial Public Class F_SchedaAssistenza
                 CodiceDestinazione.Text = ""
             End If
 
-            RagioneSocialeDestinazione.Text = DatoLetto("RagioneSocialeDestinazione")
-            IndirizzoDestinazione.Text = DatoLetto("IndirizzoDestinazione")
-            CapDestinazione.Text = DatoLetto("CapDestinazione")
-            ComuneDestinazione.Text = DatoLetto("ComuneDestinazione")
-            ProvinciaDestinazione.Text = DatoLetto("ProvinciaDestinazione")
-            StatoDestinazione.Text = DatoLetto("StatoDestinazione")
-            TelefonoDestinazione.Text = DatoLetto("TelefonoDestinazione")
-            NoteDestinazione.Text = DatoLetto("NoteDestinazione")
-            ZonaDestinazione.Text = DatoLetto("ZonaDestinazione")
+            RagioneSocialeDestinazione.Text = DatoLetto("RagioneSocialeDestinazione").ToString()
+            IndirizzoDestinazione.Text = DatoLetto("IndirizzoDestinazione").ToString()
+            CapDestinazione.Text = DatoLetto("CapDestinazione").ToString()
+            ComuneDestinazione.Text = DatoLetto("ComuneDestinazione").ToString()
+            ProvinciaDestinazione.Text = DatoLetto("ProvinciaDestinazione").ToString()
+            StatoDestinazione.Text = DatoLetto("StatoDestinazione").ToString()
+            TelefonoDestinazione.Text = DatoLetto("TelefonoDestinazione").ToString()
+            NoteDestinazione.Text = DatoLetto("NoteDestinazione").ToString()
+            ZonaDestinazione.Text = DatoLetto("ZonaDestinazione").ToString()
 
         Else
 
@@ -134,7 +135,9 @@ Partial Public Class F_SchedaAssistenza
 
         End If
 
-        DatoLetto.Close()
+        Finally
+            DatoLetto.Close()
+        End Try
 
 
     End Sub
@@ -268,6 +271,7 @@ Partial Public Class F_SchedaAssistenza
             If QuantiComuniTrovati > 1 Then
                 ' No cap is set in this branch. Picking a town then relies on TrovaCapDaComune2
                 ' filling the cap when CapTrovato2 is empty.
+                CapTrovato2.Text = ""
                 While DatoLetto2.Read()
                     ComuniTrovati2.Items.Add(DatoLetto2("Comune"))
                     ProvinciaTrovata2.Text = DatoLetto2("Provincia")
