@@ -142,7 +142,7 @@ Partial Public Class F_SchedaAutomezzo
 
         Dim Tip As New ToolTip()
         Tip.SetToolTip(InfoAnnoDiRiferimento, "Inserire l'anno di riferimento e cliccare su ""Filtra"" " & vbCrLf & "per visualizzare solo i movimenti relativi all'anno scelto ...")
-        Tip.SetToolTip(AnnoDiRiferimento, "Reset anno di riferimento")
+        Tip.SetToolTip(PulisciAnnoDiRiferimento, "Reset anno di riferimento")
 
         Griglia.ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Bold)
         Griglia.DefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Regular)
@@ -202,7 +202,7 @@ Partial Public Class F_SchedaAutomezzo
         Comm.Connection = ConnessioneDB
 
         Data1 = Comm.ExecuteReader()
-        If Data1.HasRows Then
+        If Data1 IsNot Nothing AndAlso Data1.HasRows Then
             While Data1.Read()
                 Tipologia.Items.Add(Data1.Item("Tipologia"))
             End While
@@ -273,6 +273,8 @@ Partial Public Class F_SchedaAutomezzo
             Data1.Read()
 
             Attivo.Checked = Converti10(Data1.Item("Attivo"))
+
+            If Tramite = "Codice" Or Tramite = "Targa" Then Indice.Text = Data1.Item("Indice")
 
             If Tramite <> "Codice" Then Codice.Text = Data1.Item("Codice")
             Tipologia.Text = Data1.Item("Tipologia")
