@@ -416,14 +416,14 @@ Partial Public Class F_SchedaAutomezzo
         Comando.Dispose()
 
         If Inserimento Then
-            ' The new card's Indice is read back as the highest Indice in the table.
-            g_Comando = "Select Indice from TabellaAutomezziAziendali where indice > 0 order by indice desc"
+            ' The new card's Indice is read back as the last value generated on this connection.
+            g_Comando = "Select @@IDENTITY"
             Comando.CommandText = g_Comando
             Comando.Connection = ConnessioneDB
             Reader = Comando.ExecuteReader
             If Reader.HasRows Then
                 Reader.Read()
-                Indice.Text = Reader("Indice")
+                Indice.Text = Reader(0)
             End If
             Reader.Close()
         End If
