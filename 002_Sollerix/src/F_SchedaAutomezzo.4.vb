@@ -641,10 +641,10 @@ Partial Public Class F_SchedaAutomezzo
     End Sub
 
     Private Sub Imponibile_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Imponibile.LostFocus
-        ' The amount is formatted with g_DecimaliValuta decimals. When Val of the formatted text
-        ' gives 0, the field is left empty.
+        ' The amount is formatted with g_DecimaliValuta decimals. When the formatted text converts
+        ' to 0, the field is left empty.
         Imponibile.Text = FormatNumber(ConvertiInNumero(Imponibile.Text), g_DecimaliValuta)
-        If Val(Imponibile.Text) = 0 Then
+        If ConvertiInNumero(Imponibile.Text) = 0 Then
             Imponibile.Text = ""
         End If
     End Sub
