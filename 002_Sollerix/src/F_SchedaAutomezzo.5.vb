@@ -211,7 +211,7 @@ Partial Public Class F_SchedaAutomezzo
         NoGrigliaClick = False
         ' Column 12 is the delete column. The fields are loaded first, because
         ' CancellaManutenzione reads IndiceManutenzione.
-        If Griglia.CurrentCellAddress.X() = 12 Then
+        If Griglia.CurrentCellAddress.X() = 12 AndAlso sender Is Griglia Then
             CancellaManutenzione()
             ' Deleting reloads the grid and changes the selection, and the flag stops that change
             ' from loading the fields again.
