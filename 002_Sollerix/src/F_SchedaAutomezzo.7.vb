@@ -110,11 +110,14 @@ Partial Public Class F_SchedaAutomezzo
         ' After a delete, the flag stays set, so later click or selection events only clear the
         ' selection instead of reloading a row. The next MouseDown on the grid resets it.
         NoGrigliaBolloClick = False
-        If GrigliaBollo.CurrentCellAddress.X = 5 Then
+        On Error GoTo ErroreCancellazione
+        If GrigliaBollo.CurrentCellAddress.X = 5 AndAlso sender Is GrigliaBollo Then
             CancellaBollo()
             NoGrigliaBolloClick = True
         End If
-        On Error GoTo 0
+        Exit Sub
+ErroreCancellazione:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub GrigliaBollo_CellMouseLeave(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GrigliaBollo.CellMouseLeave
