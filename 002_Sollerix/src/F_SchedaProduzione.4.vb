@@ -34,6 +34,7 @@ Partial Public Class F_SchedaProduzione
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         LeggiDatiArticolo = Comando.ExecuteReader
+        Try
         If LeggiDatiArticolo.HasRows = True Then
             Do While LeggiDatiArticolo.Read
                 PrezzoAcquistoArticolo = ConvertiInNumero(TrovaDatiArticolo(LeggiDatiArticolo("CodiceArticolo"), "PrezzoAcquisto"))
@@ -104,7 +105,10 @@ Partial Public Class F_SchedaProduzione
 
             Loop
         End If
-        LeggiDatiArticolo.Close()
+        Finally
+            LeggiDatiArticolo.Close()
+            Comando.Dispose()
+        End Try
     End Sub
 
     Sub ImpegnaArticoli()
