@@ -119,7 +119,7 @@ Partial Public Class F_SchedaProduzione
             g_Comando = g_Comando & "'" & ConvertiInStringa(DescrizioneArticoloDaProdurre.Text) & "',"
             g_Comando = g_Comando & "'" & ConvertiInStringa(TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloDaProdurre.Text), "UM")) & "',"
             g_Comando = g_Comando & "" & Str(ConvertiInNumero(QuantitaArticoloDaProdurre.Text)) & ","
-            g_Comando = g_Comando & "" & Str(ConvertiInNumero(CostoProduzione.Text) / ConvertiInNumero(QuantitaArticoloDaProdurre.Text)) & ","
+            g_Comando = g_Comando & "" & Str(If(ConvertiInNumero(QuantitaArticoloDaProdurre.Text) = 0, 0, ConvertiInNumero(CostoProduzione.Text) / ConvertiInNumero(QuantitaArticoloDaProdurre.Text))) & ","
             g_Comando = g_Comando & "" & Str(ConvertiInNumero(CostoProduzione.Text)) & ","
             g_Comando = g_Comando & "'" & ConvertiInStringa(TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloDaProdurre.Text), "CodiceIva")) & "',"
             g_Comando = g_Comando & "" & Str(ConvertiInNumero(TrovaValoreCodiceIva(ConvertiInStringa(TrovaDatiArticolo(ConvertiInStringa(CodiceArticoloDaProdurre.Text), "CodiceIva"))))) & ","
