@@ -141,7 +141,7 @@ Partial Public Class F_SelezioneDatabase
         g_Attivato = False
         g_Versione = "10.2.8"
         g_VersioneApp = "9.0.0"
-        g_DataEseguibile = DateValue("17/07/2023")
+        g_DataEseguibile = DateSerial(2023, 7, 17)
         g_GiorniAvvisoAggiornamenti = 90
         g_PrimoAvvio = True
         g_DataFinePeriodoTestCloud = "09/06/2014"
