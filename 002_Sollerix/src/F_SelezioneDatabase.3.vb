@@ -6,8 +6,8 @@ Partial Public Class F_SelezioneDatabase
     Inherits System.Windows.Forms.Form
 
     Private Sub RinominaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RinominaToolStripMenuItem.Click
-        ' Any failure below, such as a target name that already exists, is ignored and the next
-        ' line runs. The list is still reloaded.
+        ' Any failure below is ignored and the next line runs, except a failed rename, such as a
+        ' target name that already exists, which is reported and ends the method.
         On Error Resume Next
 
         ' Each archive is a folder under CartellaArchivi, named by the selected text.
@@ -25,7 +25,12 @@ Partial Public Class F_SelezioneDatabase
         ' unchanged.
         If Not g_PasswordValore = "" Then
             ' The folder gets the trimmed name, while the log line records the value as typed.
+            Err.Clear()
             Directory.Move(CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text, CartellaArchivi.Text & "\" & Trim(g_PasswordValore))
+            If Err.Number <> 0 Then
+                MsgBox("Attenzione, impossibile rinominare il database: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             ScriviLogGenericoSuTXT(Date.Now & " - DBA """ & DatabaseAccessSelezionato.Text & """ rinominato in """ & g_PasswordValore & "")
         End If
 
@@ -49,7 +54,13 @@ Partial Public Class F_SelezioneDatabase
 
         If MsgBox("Attenzione cancellare il database: """ & Path.GetFileNameWithoutExtension(DatabaseAccessSelezionato.Text) & """?", MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' Recursive delete removes the whole archive folder and everything inside it.
+            Err.Clear()
             Directory.Delete(CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text, True)
+            If Err.Number <> 0 Then
+                MsgBox("Attenzione, cancellazione del database non riuscita: " & Err.Description, MsgBoxStyle.Critical)
+                CaricaDatabaseAccess()
+                Exit Sub
+            End If
             ScriviLogGenericoSuTXT(Date.Now & " - DBA """ & DatabaseAccessSelezionato.Text & """ cancellato")
             ' The selection is cleared before reloading, so the deleted folder is not left
             ' selected.
@@ -73,8 +84,7 @@ Partial Public Class F_SelezioneDatabase
 
         FolderBrowserDialog1.ShowNewFolderButton = False
         FolderBrowserDialog1.Description = "Selezionare la cartella in cui esportare il database ..."
-        FolderBrowserDialog1.ShowDialog()
-        If Not FolderBrowserDialog1.SelectedPath = "" Then
+        If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso Not FolderBrowserDialog1.SelectedPath = "" Then
             ' Files of the same name already in the destination are overwritten.
             My.Computer.FileSystem.CopyDirectory(CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text, FolderBrowserDialog1.SelectedPath & "\" & DatabaseAccessSelezionato.Text, True)
             CaricaDatabaseAccess()
@@ -119,16 +129,25 @@ Partial Public Class F_SelezioneDatabase
             ' and a destination that differ, and the destination must not already exist. The moved
             ' copy is named "dbms" plus 14 timestamp digits and is not deleted here, so each run
             ' leaves one such file in ArchiviTMP.
+            Err.Clear()
             Rename(PercorsoArchivi, ArchivioTemporaneo)
+            If Err.Number <> 0 Then
+                MsgBox("Attenzione, impossibile ottimizzare il database: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
             ' The JetEngine is created through COM from its CLSID. This works only if that class
             ' is registered on the machine.
             Dim ClassType = Type.GetTypeFromCLSID(New Guid("DE88C160-FF2C-11D1-BB6F-00C04FAE22DA"))
             JetEngine = CType(CreateObject("JRO.JetEngine"), JRO.JetEngine)
-            ' Under On Error Resume Next a failed compaction does not stop the method. The only
-            ' copy of the data is then the timestamped file in ArchiviTMP, and the steps below
-            ' still run against a path that may hold no file.
+            ' A failed compaction stops the method. If the original path then holds no file, the
+            ' timestamped file in ArchiviTMP is moved back to it.
             JetEngine.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArchivioTemporaneo & ";Jet OLEDB:Database Password=<PASSWORD_DATABASE>", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text & "\" & NomeArchivio & ".mdb;Jet OLEDB:Database Password=<PASSWORD_DATABASE>")
+            If Err.Number <> 0 Then
+                If Not File.Exists(PercorsoArchivi) Then Rename(ArchivioTemporaneo, PercorsoArchivi)
+                MsgBox("Attenzione, ottimizzazione del database non riuscita!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
             ''Installazione e modifiche
             ResettaVersioneDB(PercorsoArchivi)
@@ -169,11 +188,21 @@ Partial Public Class F_SelezioneDatabase
         If System.IO.Directory.Exists(g_PercorsoCartellaZip) Then CancellaContenutoCartella(g_PercorsoCartellaZip)
 
         Dim ArchivioTemporaneo As String = PercorsoArchiviOttimizzazione & "\" & NomeArchivio & Format(Now, "ddMMyyyyHHmmss") & ".mdb"
+        Err.Clear()
         Rename(PercorsoArchivi, ArchivioTemporaneo)
+        If Err.Number <> 0 Then
+            ScriviLogGenericoSuTXT(Date.Now & " - DBA (" & Trim(DatabaseAccessSelezionato.Text) & ") ottimizzazione non riuscita")
+            Exit Sub
+        End If
 
         Dim ClassType = Type.GetTypeFromCLSID(New Guid("DE88C160-FF2C-11D1-BB6F-00C04FAE22DA"))
         JetEngine = CType(CreateObject("JRO.JetEngine"), JRO.JetEngine)
         JetEngine.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArchivioTemporaneo & ";Jet OLEDB:Database Password=<PASSWORD_DATABASE>", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Text & "\" & NomeArchivio & ".mdb;Jet OLEDB:Database Password=<PASSWORD_DATABASE>")
+        If Err.Number <> 0 Then
+            If Not File.Exists(PercorsoArchivi) Then Rename(ArchivioTemporaneo, PercorsoArchivi)
+            ScriviLogGenericoSuTXT(Date.Now & " - DBA (" & Trim(DatabaseAccessSelezionato.Text) & ") ottimizzazione non riuscita")
+            Exit Sub
+        End If
 
         ''Installazione e modifiche
         ResettaVersioneDB(PercorsoArchivi)
@@ -190,8 +219,7 @@ Partial Public Class F_SelezioneDatabase
 
         FolderBrowserDialog1.ShowNewFolderButton = False
         FolderBrowserDialog1.Description = "Selezionare il database da importare ..."
-        FolderBrowserDialog1.ShowDialog()
-        If Not FolderBrowserDialog1.SelectedPath = "" Then
+        If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso Not FolderBrowserDialog1.SelectedPath = "" Then
 
             ' An import is accepted only if dbms.mdb sits directly in the chosen folder.
             If Not System.IO.File.Exists(FolderBrowserDialog1.SelectedPath & "\dbms.mdb") Then
@@ -273,8 +301,8 @@ Partial Public Class F_SelezioneDatabase
     ''' <summary>
     ''' Removes rows whose key fields are empty, on the archive just compacted. There is no
     ''' transaction, so each DELETE stands on its own. There is no error handler either: a failing
-    ''' statement ends the method, which skips the remaining deletes, the Close and the file
-    ''' removals, and the caller goes on with its next line.
+    ''' statement ends the method after closing the connection, which skips the remaining deletes
+    ''' and the file removals, and the caller goes on with its next line.
     ''' </summary>
     Sub FunzioniAggiuntiveDiOttimizzazione(ByVal PercorsoArchivio As String)
 
@@ -284,6 +312,7 @@ Partial Public Class F_SelezioneDatabase
 
         cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PercorsoArchivio & ";Jet OLEDB:Database Password=<PASSWORD_DATABASE>"
         cn.Open()
+        Try
 
         '**************************************************************************************************
 
@@ -365,8 +394,10 @@ Partial Public Class F_SelezioneDatabase
         '**************************************************************************************************
 
 
-        'Chiusura della connessione
-        cn.Close()
+        Finally
+            'Chiusura della connessione
+            cn.Close()
+        End Try
 
         'Cancellazioni file di configurazione
         If (File.Exists(g_CartellaCondivisa & "\ResizeForm.ini")) Then
@@ -386,21 +417,22 @@ Partial Public Class F_SelezioneDatabase
 
     Private Sub CambiaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambiaToolStripMenuItem.Click
         FolderBrowserDialog1.ShowNewFolderButton = False
-        FolderBrowserDialog1.ShowDialog()
-        If Not FolderBrowserDialog1.SelectedPath = "" Then
+        If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso Not FolderBrowserDialog1.SelectedPath = "" Then
+            Dim NuovaCartella As String = FolderBrowserDialog1.SelectedPath
+            ' If the chosen folder is itself an archive (it holds dbms.mdb), its parent is used
+            ' instead. For example, picking "Archivi\Ditta" stores "Archivi".
+            If File.Exists(NuovaCartella & "\dbms.mdb") Then
+                NuovaCartella = Path.GetDirectoryName(NuovaCartella)
+            End If
+
             ' The archive folder and the backup folder must always differ. Each of the four
             ' handlers enforces this against the other setting.
-            If PercorsoBackupArchivi.Text = FolderBrowserDialog1.SelectedPath Then
+            If PercorsoBackupArchivi.Text = NuovaCartella Then
                 MsgBox("Attenzione, la cartella dei database e quella dei backup non possono coincidere!", MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton1)
                 Exit Sub
             End If
 
-            CartellaArchivi.Text = FolderBrowserDialog1.SelectedPath
-            ' If the chosen folder is itself an archive (it holds dbms.mdb), its parent is used
-            ' instead. For example, picking "Archivi\Ditta" stores "Archivi".
-            If File.Exists(CartellaArchivi.Text & "\dbms.mdb") Then
-                CartellaArchivi.Text = Path.GetDirectoryName(CartellaArchivi.Text)
-            End If
+            CartellaArchivi.Text = NuovaCartella
             ScriviSuIni(g_CartellaCondivisa & "\" & g_FileConfigurazioni, "Configurazioni", "PercorsoDB", CartellaArchivi.Text, False)
 
             DatabaseAccessSelezionato.Text = ""
@@ -430,9 +462,9 @@ Partial Public Class F_SelezioneDatabase
     Private Sub CambiaToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CambiaToolStripMenuItem1.Click
         ' FolderBrowserDialog1 is shared by all handlers. The flag below takes effect only the
         ' next time the dialog opens, and Description keeps whatever text was set last.
-        FolderBrowserDialog1.ShowDialog()
+        Dim EsitoDialogo As System.Windows.Forms.DialogResult = FolderBrowserDialog1.ShowDialog()
         FolderBrowserDialog1.ShowNewFolderButton = False
-        If Not FolderBrowserDialog1.SelectedPath = "" Then
+        If EsitoDialogo = System.Windows.Forms.DialogResult.OK AndAlso Not FolderBrowserDialog1.SelectedPath = "" Then
             If CartellaArchivi.Text = FolderBrowserDialog1.SelectedPath Then
                 MsgBox("Attenzione, la cartella dei database e quella dei backup non possono coincidere!", MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton1)
                 Exit Sub
