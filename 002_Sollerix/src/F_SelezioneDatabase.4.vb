@@ -374,7 +374,15 @@ Partial Public Class F_SelezioneDatabase
 
         'Apro il database
         ConnessioneDB.ConnectionString = g_StringaConnessioneDB
-        ConnessioneDB.Open()
+        Try
+            ConnessioneDB.Open()
+        Catch ex As Exception
+            MsgBox("Attenzione, impossibile accedere al database: " & ex.Message, vbCritical)
+            LabelInfoAccesso.ForeColor = Color.Silver
+            LabelInfoAccesso.Text = "Per accedere al database cliccare su ""Accedi""..."
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
 
         'Ottimizzo il database se previsto
         If OttimizzaToolStripMenuItem.Checked And TipoDatabase.Text <> "MS Access" Then
@@ -495,14 +503,16 @@ Partial Public Class F_SelezioneDatabase
         Directory.CreateDirectory(CartellaBackup)
 
         'Copio ogni database nella cartella di backup del giorno
+        g_BackupAutomaticoAndatoABuonFine = True
         For i = 0 To DatabaseAccessSelezionato.Items.Count - 1
+            Err.Clear()
             My.Computer.FileSystem.CopyDirectory(CartellaArchivi.Text & "\" & DatabaseAccessSelezionato.Items(i).ToString(), CartellaBackup & "\" & DatabaseAccessSelezionato.Items(i).ToString(), True)
+            If Err.Number <> 0 Then g_BackupAutomaticoAndatoABuonFine = False
             ImpostaIconaDatabase(CartellaBackup, DatabaseAccessSelezionato.Items(i).ToString())
         Next
 
         'Elimino i backup più vecchi
-        CancellaBackupVecchi()
-        g_BackupAutomaticoAndatoABuonFine = True
+        If g_BackupAutomaticoAndatoABuonFine Then CancellaBackupVecchi()
         On Error GoTo 0
     End Sub
 
