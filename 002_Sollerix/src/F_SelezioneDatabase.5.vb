@@ -284,7 +284,6 @@ Partial Public Class F_SelezioneDatabase
         Dim ConnessioneDBTMP As New OleDbConnection
         ControllaConnessioneServer = True
         ConnessioneDBTMP.ConnectionString = "provider=sqloledb;Data Source=" & IP & ";Initial Catalog=Master;User Id=YOUR_DB_USER;Password=YOUR_DB_PASSWORD; Connection Timeout=20;"
-        ConnessioneDBTMP.ConnectionString = "provider=sqloledb;Data Source=" & IP & ";Initial Catalog=Master;User Id=sa; Connect Timeout=5"
         ConnessioneDBTMP.Close()
         ConnessioneDBTMP.Open()
         ConnessioneDBTMP.Close()
