@@ -160,7 +160,7 @@ Partial Public Class F_SelezioneDatabase
     End Sub
 
     Private Sub RecuperoPasswordCloudToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecuperoPasswordCloudToolStripMenuItem.Click
-        On Error Resume Next
+        On Error GoTo ERR_RecuperoPasswordCloud
 
         'RECUPERO PASSWORD CLOUD CODE...
 
@@ -178,7 +178,6 @@ Partial Public Class F_SelezioneDatabase
             End If
 
             If MsgBox("Richiedere la password associata al Cloud Code corrente?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-                WebBrowser1.Url = New Uri("https://www.vendor.example/services/recuperopassword/c/" & Trim(CloudCode.Text))
                 WebBrowser1.Navigate("https://www.vendor.example/services/recuperopassword/c/" & Trim(CloudCode.Text))
                 Application.DoEvents()
                 ScriviDataEOraRichiestaPassword()
@@ -190,6 +189,10 @@ Partial Public Class F_SelezioneDatabase
             End If
         End If
         On Error GoTo 0
+        Exit Sub
+
+ERR_RecuperoPasswordCloud:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Public Function AccessoNegatoCloud(ByVal CloudCodeTMP As String) As Boolean
@@ -201,6 +204,7 @@ Partial Public Class F_SelezioneDatabase
 
         Cn.ConnectionString = "provider=sqloledb;Data Source=" & IPServerPrincipaleSQL & ";Initial Catalog=DBUtenti;User Id=<DB_USER>;Password=<DB_PASSWORD>;"
         Cn.Open()
+        Try
 
         'MANUTENZIONE (QUESTA VERIFICA VIENE SEMPRE FATTA CONSULTANDO IL DATABASE PRINCIPALE ED IN BASE AL VALORE RISCONTRATO SI CONSENTE O NO L'ACCESSO SUL DATABASE CORRETTO)
         g_Comando = "Select InManutenzione FROM Server WHERE IP = ?"
@@ -257,6 +261,9 @@ Partial Public Class F_SelezioneDatabase
 
         Dr.Close()
         Cn.Close()
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     Private Sub StatoDataBaseInCloud_TextChanged(sender As Object, e As EventArgs) Handles StatoDataBaseInCloud.TextChanged
@@ -539,6 +546,7 @@ ERRORE_ControllaCorrettezzaDatabaseSQLServerLocale:
 
         If Err.Number = 5 Then
             ControllaCorrettezzaDatabaseSQLServerLocale = False
+            Cn.Close()
             Exit Function
         Else
             Resume Next
