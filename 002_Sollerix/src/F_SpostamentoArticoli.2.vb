@@ -214,8 +214,8 @@ Partial Public Class F_SpostamentoArticoli
             rd.Read()
             Me.NumeroSpostamentoArticoli.Text = rd.Item("NumeroSpostamentoArticoli")
             Me.DataSpostamentoArticoli.Text = rd.Item("DataSpostamentoArticoli")
-            Me.DataRiferimentoSpostamentoArticoli.Text = rd.Item("DataRiferimentoSpostamentoArticoli")
-            Me.Annotazioni.Text = rd.Item("Annotazioni")
+            Me.DataRiferimentoSpostamentoArticoli.Text = rd.Item("DataRiferimentoSpostamentoArticoli") & ""
+            Me.Annotazioni.Text = rd.Item("Annotazioni") & ""
         End If
         rd.Close()
 
