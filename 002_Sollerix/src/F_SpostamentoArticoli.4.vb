@@ -70,6 +70,7 @@ Partial Public Class F_SpostamentoArticoli
                     Indice.Text = LettoreDettaglio("Indice")
                     CaricaSpostamentoArticoli()
                 End If
+                LettoreDettaglio.Close()
             Else
                 Lettore.Close()
             End If
@@ -140,6 +141,7 @@ Partial Public Class F_SpostamentoArticoli
                     Indice.Text = LettoreDettaglio("Indice")
                     CaricaSpostamentoArticoli()
                 End If
+                LettoreDettaglio.Close()
             Else
                 Lettore.Close()
             End If
