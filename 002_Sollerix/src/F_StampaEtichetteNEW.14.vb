@@ -24,6 +24,8 @@ Partial Public Class F_StampaEtichetteNEW
                 g_Comando = "Select * FROM TabellaVariabiliNEW WHERE IndiceTEXT = 'F_StampaEtichetteNEW_SelezionePredefinitaIntestatarioDocumento' "
             Case "Documento_StampaDestinazione"
                 g_Comando = "Select * FROM TabellaVariabiliNEW WHERE IndiceTEXT = 'F_StampaEtichetteNEW_SelezionePredefinitaDestinazioneDocumento' "
+            Case Else
+                Exit Sub
         End Select
 
         If g_ArchivioinCloud = True Then
@@ -82,6 +84,8 @@ Partial Public Class F_StampaEtichetteNEW
                 g_Comando = "DELETE FROM TabellaVariabiliNEW WHERE IndiceTEXT = 'F_StampaEtichetteNEW_SelezionePredefinitaIntestatarioDocumento' "
             Case "Documento_StampaDestinazione"
                 g_Comando = "DELETE FROM TabellaVariabiliNEW WHERE IndiceTEXT = 'F_StampaEtichetteNEW_SelezionePredefinitaDestinazioneDocumento' "
+            Case Else
+                Exit Sub
         End Select
 
         '----------------------------------------------
