@@ -57,7 +57,7 @@ Partial Public Class F_StampaEtichetteNEW
         Comando.CommandText = g_Comando
         Comando.Connection = ConnessioneDB
         Rs = Comando.ExecuteReader()
-        If Rs.HasRows = True Then
+        If Rs IsNot Nothing AndAlso Rs.HasRows = True Then
             While Rs.Read
                 Indice.Items.Add(Rs("IndiceTEXT"))
                 NomeEtichetta.Items.Add(Rs("ValoreString"))
@@ -396,7 +396,7 @@ Partial Public Class F_StampaEtichetteNEW
         End If
 
 
-        If NomeEtichetta.Items.Count = 0 Then
+        If NomeEtichetta.Items.Count <= 1 Then
             If MsgBox("Non sono state trovate configurazioni legate a questa stampante, configurare ora?", vbYesNoCancel + vbInformation) = vbYes Then
                 ' Disposing first gives a new default instance, so ShowDialog never runs on a form
                 ' that is already open.
