@@ -188,11 +188,11 @@ Partial Public Class F_StampaEtichetteNEW
             End If
 
             If (F_Magazzino.NascondiPrezziZero.Checked = True) Then
-                SQLString = SQLString & " and not isnull(" & campoPrezzoRicerca & ")"
+                SQLString = SQLString & " and not isnull(" & campoPrezzoRicerca & ") and " & campoPrezzoRicerca & " <> 0"
             End If
 
           If (F_Magazzino.NascondiPrezziDiversiDaZero.Checked = True) Then
-                SQLString = SQLString & " and isnull(" & campoPrezzoRicerca & ")"
+                SQLString = SQLString & " and (isnull(" & campoPrezzoRicerca & ") or " & campoPrezzoRicerca & " = 0)"
             End If
 
             If ConvertiInNumero(F_Magazzino.PrezzoDa.Text) <> 0 Then
@@ -306,7 +306,7 @@ Partial Public Class F_StampaEtichetteNEW
             PrimoDiPrezzoAcquisto.Width = 91
             Dim PrimoDiPrezzoAcquistoIvaInclusa As New DataGridViewTextBoxColumn()
             PrimoDiPrezzoAcquistoIvaInclusa.DataPropertyName = "PrimoDiPrezzoAcquistoIvaInclusa"
-            PrimoDiPrezzoAcquistoIvaInclusa.HeaderText = "Acquisto"
+            PrimoDiPrezzoAcquistoIvaInclusa.HeaderText = "Acquisto i.i."
             PrimoDiPrezzoAcquistoIvaInclusa.Name = "PrimoDiPrezzoAcquistoIvaInclusa"
             PrimoDiPrezzoAcquistoIvaInclusa.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             PrimoDiPrezzoAcquistoIvaInclusa.DefaultCellStyle.Format = g_FormatoNumeri
