@@ -364,8 +364,10 @@ FineCaricamento:
     Private Sub TuttiDocumenti_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         NonFareSelectChangeCodiceDocumentoUscita = True
         CaricaDocumentiUscita()
-        CaricaDocumentiIngresso()
         NonFareSelectChangeCodiceDocumentoUscita = False
+        NonFareSelectChangeCodiceDocumentoIngresso = True
+        CaricaDocumentiIngresso()
+        NonFareSelectChangeCodiceDocumentoIngresso = False
         Aggiorna()
     End Sub
 
