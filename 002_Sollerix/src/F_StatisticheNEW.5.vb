@@ -425,7 +425,7 @@ Partial Public Class F_StatisticheNEW
 
         End Try
 
-        GrigliaUscita.Columns(0).Visible = False
+        If GrigliaUscita.ColumnCount > 0 Then GrigliaUscita.Columns(0).Visible = False
         GrigliaUscita.PerformLayout() ' Mono: the Ragione Sociale fill column is sized again only on a layout
 
         Dim iColIndex As Integer
