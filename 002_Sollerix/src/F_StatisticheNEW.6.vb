@@ -134,6 +134,7 @@ Partial Public Class F_StatisticheNEW
 
         'Definizione di Variabili locali.
         Dim Lavora As Boolean
+        Dim LetturaFILE As StreamWriter = Nothing
         On Error GoTo CtrlError
         Dim ValoreCella As String
         Dim Riga As Integer
@@ -172,7 +173,7 @@ Partial Public Class F_StatisticheNEW
             End If
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
-            Dim LetturaFILE As StreamWriter = File.CreateText(PercorsoSalvataggioTXT)
+            LetturaFILE = File.CreateText(PercorsoSalvataggioTXT)
             For Riga = 0 To GrigliaUscita.RowCount - 1
                 RecordDaScrivere = ""
                 ValoreCella = ""
@@ -197,9 +198,7 @@ Partial Public Class F_StatisticheNEW
                         End If
                     End If
                 Next
-                ' Each line is cut to 255 characters. For example, a 300-character record writes
-                ' only its first 255.
-                LetturaFILE.WriteLine(Mid(RecordDaScrivere, 1, 255))
+                LetturaFILE.WriteLine(RecordDaScrivere)
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 ' Lets the progress bar repaint during a long export. Other UI events are also
                 ' processed while the loop runs.
@@ -221,7 +220,8 @@ CtrlError:
         ' first time, and Resume Next carries on with the next statement, so the remaining rows
         ' are still written.
         If Err.Number = 57 Then
-
+            ChiudiFileEsportazione(LetturaFILE)
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -240,6 +240,7 @@ CtrlError:
 
         'Definizione di Variabili locali.
         Dim Lavora As Boolean
+        Dim LetturaFILE As StreamWriter = Nothing
         On Error GoTo CtrlError
         Dim ValoreCella As String
         Dim Riga As Integer
@@ -275,7 +276,7 @@ CtrlError:
             End If
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
-            Dim LetturaFILE As StreamWriter = File.CreateText(PercorsoSalvataggioTXT)
+            LetturaFILE = File.CreateText(PercorsoSalvataggioTXT)
             For Riga = 0 To GrigliaIngresso.RowCount - 1
                 RecordDaScrivere = ""
                 ValoreCella = ""
@@ -297,7 +298,7 @@ CtrlError:
                         End If
                     End If
                 Next
-                LetturaFILE.WriteLine(Mid(RecordDaScrivere, 1, 255))
+                LetturaFILE.WriteLine(RecordDaScrivere)
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 Application.DoEvents()
             Next
@@ -312,7 +313,8 @@ CtrlError:
 
 CtrlError:
         If Err.Number = 57 Then
-
+            ChiudiFileEsportazione(LetturaFILE)
+            Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
@@ -321,6 +323,15 @@ CtrlError:
             Resume Next
         End If
 
+    End Sub
+
+    Private Sub ChiudiFileEsportazione(ByVal Scrittore As StreamWriter)
+        ' Closes the export file; an error raised while flushing is ignored.
+        If Scrittore Is Nothing Then Exit Sub
+        Try
+            Scrittore.Close()
+        Catch
+        End Try
     End Sub
 
     Private Sub InformazioneEsportazione_Click(sender As Object, e As EventArgs) Handles InformazioneEsportazione.Click
