@@ -43,9 +43,9 @@ Partial Public Class F_StatisticheNEW
         ' built from the month list.
         Dal.Text = "01/" & Now.Month & "/" & Now.Year
         Al.Text = GiorniMese(Now.Month, Now.Year) & "/" & Now.Month & "/" & Now.Year
-        Mese.Text = ConvertiMeseInStringa(Now.Month)
         ' The integer year is converted implicitly to text.
         Anno.Text = Now.Year
+        Mese.Text = ConvertiMeseInStringa(Now.Month)
         Aggiorna()
     End Sub
 
