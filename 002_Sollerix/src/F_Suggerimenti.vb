@@ -2,6 +2,8 @@ Imports System.Data.OleDb
 
 Public Class F_Suggerimenti
 
+    Private TransazioneInvio As OleDbTransaction
+
     Private Sub F_ConsigliClienti_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         If g_IconaFormImposta = True Then
@@ -106,8 +108,10 @@ Public Class F_Suggerimenti
         With GrigliaSuggerimenti
             ' Column 1 is the image column and acts as the remove button. RowsRemoved then updates
             ' the send button.
-            If .CurrentCellAddress.X = 1 Then
-                .Rows.RemoveAt(.CurrentRow.Index)
+            Dim PuntoClic As Point = .PointToClient(Control.MousePosition)
+            Dim Colpito As DataGridView.HitTestInfo = .HitTest(PuntoClic.X, PuntoClic.Y)
+            If Colpito.Type = DataGridViewHitTestType.Cell AndAlso Colpito.ColumnIndex = 1 Then
+                .Rows.RemoveAt(Colpito.RowIndex)
                 .ClearSelection()
             End If
         End With
@@ -257,13 +261,16 @@ Public Class F_Suggerimenti
         GrigliaSuggerimenti.ClearSelection()
 
         Cn.ConnectionString = "provider=sqloledb;Data Source=" & IPServerPrincipaleSQL & ";Initial Catalog=DBSuggerimenti;User Id=YOUR_USER_ID;Password=YOUR_PASSWORD;"
+        Try
         Cn.Open()
+        TransazioneInvio = Cn.BeginTransaction()
 
         ' Existing rows for this VAT number are deleted before the current list is inserted, so
         ' each send replaces what was sent before instead of adding to it.
         StrSQL = "DELETE from Suggerimenti where PartitaIva = ?"
         Cmd.CommandText = StrSQL
         Cmd.Connection = Cn
+        Cmd.Transaction = TransazioneInvio
         ' Appending an empty string turns Nothing into "", so the query always has a value to
         ' bind.
         Cmd.Parameters.AddWithValue("@PartitaIva", g_PartitaIvaInseritaInConfigurazioni & "")
@@ -284,7 +291,13 @@ Public Class F_Suggerimenti
             Next i
         End If
 
-        Cn.Close()
+        TransazioneInvio.Commit()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        Finally
+            Cn.Close()
+        End Try
 
         ' The log is written and the confirmation shown only after every database step has
         ' finished without throwing.
@@ -298,6 +311,7 @@ Public Class F_Suggerimenti
     Private Sub InserisciSuggerimento(Cn As OleDbConnection, Tipo As String, Suggerimento As String)
 
         Using CmdInserimento As New OleDbCommand("INSERT INTO Suggerimenti (Data, RagioneSociale, Provincia, PartitaIva, Tipo, Suggerimento) VALUES (?, ?, ?, ?, ?, ?)", Cn)
+            CmdInserimento.Transaction = TransazioneInvio
             ' The date is stored as text, so its format follows the current culture.
             CmdInserimento.Parameters.AddWithValue("@Data", CStr(Now.Date))
             CmdInserimento.Parameters.AddWithValue("@RagioneSociale", g_RagioneSocialeInseritaInConfigurazioni & "")
@@ -316,6 +330,7 @@ Public Class F_Suggerimenti
 
         Cn.ConnectionString = "provider=sqloledb;Data Source=" & IPServerPrincipaleSQL & ";Initial Catalog=DBSuggerimenti;User Id=YOUR_USER_ID;Password=YOUR_PASSWORD;"
         Cn.Open()
+        Try
 
         StrSQL = "Select * FROM Suggerimenti where PartitaIva = ?"
         Cmd.CommandText = StrSQL : Cmd.Connection = Cn
@@ -337,8 +352,12 @@ Public Class F_Suggerimenti
                 End If
             Loop
         End If
-        Rec.Close()
-        Cn.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If Rec IsNot Nothing Then Rec.Close()
+            Cn.Close()
+        End Try
 
     End Sub
 
