@@ -494,9 +494,9 @@ Public Class F_TabellaMagazzini
             MsgBox("Attenzione non è possibile disattivare il Magazzino '01'!", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        ' RowCount is checked before knowing whether this is an insert or an edit. With 99 rows,
-        ' saves are refused in both cases.
-        If Griglia.RowCount >= 99 Then
+        ' RowCount limits only new warehouses. With 99 rows, edits of a selected warehouse are
+        ' still allowed.
+        If Griglia.RowCount >= 99 And Val(IndiceSelezione.Text) = 0 Then
             MsgBox("Attenzione non è possibile inserire più di 99 Magazzini!", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -940,6 +940,14 @@ Public Class F_TabellaMagazzini
                     Comando.CommandText = g_Comando
                     Comando.Connection = ConnessioneDB
                     Comando.ExecuteNonQuery()
+                    Comando.Dispose()
+
+                    g_Comando = "DELETE from TabellaMagazziniAssociataArticoli where CodiceMagazzino = ?"
+                    Comando.CommandText = g_Comando
+                    Comando.Parameters.AddWithValue("@CodiceMagazzino", CStr(Griglia.Rows(Cicla).Cells(1).FormattedValue))
+                    Comando.Connection = ConnessioneDB
+                    Comando.ExecuteNonQuery()
+                    Comando.Parameters.Clear()
                     Comando.Dispose()
                     If g_DisabilitaLogOperazioni = False Then
                         ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Cancellazione magazzino (" & Griglia.Rows(Cicla).Cells(1).FormattedValue & " - " & Griglia.Rows(Cicla).Cells(2).FormattedValue & ")", False)
