@@ -37,10 +37,9 @@ Partial Module FunzioniGenerali
                                 ' Str always writes a period as decimal separator, so the number
                                 ' stays a valid SQL literal whatever the regional settings.
                                 DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigioneMaturata = " & Str(ReaderMov("Provvigione")) & " "
-                                ' The WHERE matches every movement of this document, not only the
-                                ' row being read, so all of them receive the value computed from
-                                ' this row's Provvigione.
-                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " "
+                                ' The WHERE matches only the movement being read, so it receives
+                                ' the value computed from its own Provvigione.
+                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                                 ComandoMovModifica.CommandText = DichiarazioniGenerali.g_Comando
                                 ComandoMovModifica.Connection = DichiarazioniGenerali.ConnessioneDB
                                 ComandoMovModifica.ExecuteNonQuery()
@@ -58,7 +57,7 @@ Partial Module FunzioniGenerali
                                 ' A partly paid document also clears the paid flag, so the next
                                 ' run can still recompute its matured commission.
                                 DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigionePagata = 0 "
-                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " "
+                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                                 ComandoMovPagNull.CommandText = DichiarazioniGenerali.g_Comando
                                 ComandoMovPagNull.Connection = DichiarazioniGenerali.ConnessioneDB
                                 ComandoMovPagNull.ExecuteNonQuery()
@@ -71,7 +70,7 @@ Partial Module FunzioniGenerali
                                 ' An unpaid document keeps no matured commission; null is written
                                 ' rather than zero.
                                 DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigioneMaturata = null "
-                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " "
+                                DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoTMP) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                                 ComandoMovModifica.CommandText = DichiarazioniGenerali.g_Comando
                                 ComandoMovModifica.Connection = DichiarazioniGenerali.ConnessioneDB
                                 ComandoMovModifica.ExecuteNonQuery()
@@ -90,9 +89,9 @@ Partial Module FunzioniGenerali
             ComandoMov.Connection = DichiarazioniGenerali.ConnessioneDB
             Dim ReaderMov As OleDbDataReader = ComandoMov.ExecuteReader()
             If ReaderMov.HasRows Then
-                ' Only the first movement of the document is read; its agent alone decides whether
-                ' the update runs.
-                ReaderMov.Read()
+                ' Every movement of the document is read; each movement's agent decides whether
+                ' that movement is updated.
+                Do While ReaderMov.Read()
                 If Not MovimentoProvvigioneAgenteEsistenteEPagato(Val(IndiceDocumentoSituazioneDaAggiornare)) Then 'devo aggiornare le provvigioni maturate agente solo se non esiste una provvigione pagata
                     If TrovaTipoPercentualeAgente(ReaderMov("CodiceAgente")) = "Al saldo del documento" Then
                         StatoPagamentoDocumento = ControllaStatoPagamentoDocumento(IndiceDocumentoSituazioneDaAggiornare)
@@ -100,7 +99,7 @@ Partial Module FunzioniGenerali
                             'se documento pagato lato giroconto devo aggiornare la provvigione maturata dall'agente
                             DichiarazioniGenerali.g_Comando = "UPDATE TabellaMovimentiAgenti SET "
                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigioneMaturata = " & Str(ReaderMov("Provvigione")) & " "
-                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " "
+                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                             ComandoMovModifica.CommandText = DichiarazioniGenerali.g_Comando
                             ComandoMovModifica.Connection = DichiarazioniGenerali.ConnessioneDB
                             ComandoMovModifica.ExecuteNonQuery()
@@ -113,7 +112,7 @@ Partial Module FunzioniGenerali
                             DichiarazioniGenerali.g_Comando = "UPDATE TabellaMovimentiAgenti SET "
                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigioneMaturata = " & Str(ConvertiInNumero(FormatNumber(ReaderMov("Provvigione") / 100 * PercentualePagataTMP, 2))) & ", "
                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigionePagata = 0 "
-                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " "
+                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                             ComandoMovPagNull.CommandText = DichiarazioniGenerali.g_Comando
                             ComandoMovPagNull.Connection = DichiarazioniGenerali.ConnessioneDB
                             ComandoMovPagNull.ExecuteNonQuery()
@@ -124,7 +123,7 @@ Partial Module FunzioniGenerali
                             'se documento non pagato lato giroconto devo annullare la provvigione maturata dall'agente
                             DichiarazioniGenerali.g_Comando = "UPDATE TabellaMovimentiAgenti SET "
                             DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "ProvvigioneMaturata = null "
-                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " "
+                            DichiarazioniGenerali.g_Comando = DichiarazioniGenerali.g_Comando & "WHERE IndiceDocumento = " & Val(IndiceDocumentoSituazioneDaAggiornare) & " and Indice = " & Val(ReaderMov("Indice")) & " "
                             ComandoMovModifica.CommandText = DichiarazioniGenerali.g_Comando
                             ComandoMovModifica.Connection = DichiarazioniGenerali.ConnessioneDB
                             ComandoMovModifica.ExecuteNonQuery()
@@ -133,6 +132,7 @@ Partial Module FunzioniGenerali
 
                     End If
                 End If
+                Loop
             End If
             ReaderMov.Close()
         End If
@@ -236,10 +236,11 @@ Partial Module FunzioniGenerali
         Dim Comando As New OleDbCommand
         Dim EsitoControllo As Boolean = False
         Dim EsitoControlloSaldoAPrevisione As Boolean = False
+        Dim ScadenzaNonSaldataLetta As Boolean = False
         ControllaStatoPagamentoDocumento = ""
 
-        ' There is no ORDER BY, so the outcome depends on the order in which the instalments come
-        ' back.
+        ' There is no ORDER BY; the outcome does not depend on the order in which the instalments
+        ' come back.
         DichiarazioniGenerali.g_Comando = "Select Saldata from TabellaScadenze where IndiceDocumentoAssociato = " & Val(IndiceDocumentoTMP) & ""
         Comando.CommandText = DichiarazioniGenerali.g_Comando
         Comando.Connection = DichiarazioniGenerali.ConnessioneDB
@@ -248,14 +249,17 @@ Partial Module FunzioniGenerali
             Do While ReaderScadenze.Read()
                 ' EsitoControllo ends up reflecting only the last instalment read.
                 If ReaderScadenze("Saldata") = 1 Then
+                    If ScadenzaNonSaldataLetta Then
+                        EsitoControlloSaldoAPrevisione = True
+                    End If
                     EsitoControllo = True
                 Else
-                    ' The partial flag is raised only when an unsettled instalment follows a
-                    ' settled one; a settled instalment read last after unsettled ones still gives
-                    ' "Pagata".
+                    ' The partial flag is raised when settled and unsettled instalments are both
+                    ' present, whatever order they are read in.
                     If EsitoControllo = True Then
                         EsitoControlloSaldoAPrevisione = True
                     End If
+                    ScadenzaNonSaldataLetta = True
                     EsitoControllo = False
                 End If
             Loop
