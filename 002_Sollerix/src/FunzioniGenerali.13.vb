@@ -150,6 +150,7 @@ Partial Module FunzioniGenerali
         RicercaCommand08.CommandText = Stringa_SQL
         RicercaCommand08.Connection = ConnessioneDB
         SQLReaderRicerca08 = RicercaCommand08.ExecuteReader
+        Try
         If SQLReaderRicerca08.HasRows = True Then
             SQLReaderRicerca08.Read()
             ' CosaTrovare is used directly as the column name, so it must name a column of
@@ -157,7 +158,9 @@ Partial Module FunzioniGenerali
             ' returning "".
             TrovaDatiSchedaProduzione = SQLReaderRicerca08(CosaTrovare)
         End If
-        SQLReaderRicerca08.Close()
+        Finally
+            SQLReaderRicerca08.Close()
+        End Try
     End Function
     Public Function TrovaDatiConfigurazioni(ByVal CosaTrovare As String) As String
         Dim RicercaCommand08 As New OleDbCommand
@@ -210,7 +213,7 @@ Partial Module FunzioniGenerali
             ' address is checked again here because the WHERE clause accepts a row when either one
             ' qualifies, so the other may still be empty or a PEC address.
             Do While SQLReaderRicerca08.Read()
-                If Trim(SQLReaderRicerca08("Email1")) <> "" Then
+                If IsDBNull(SQLReaderRicerca08("Email1")) = False AndAlso Trim(SQLReaderRicerca08("Email1")) <> "" Then
                     ' The pattern is anchored at both ends, so leading or trailing spaces would
                     ' fail it. That is why the value is trimmed first.
                     If FormatoEmailCorretto(Trim(SQLReaderRicerca08("Email1"))) Then
@@ -220,7 +223,7 @@ Partial Module FunzioniGenerali
                         If Trim(UCase(SQLReaderRicerca08("Email1"))).Contains("PEC") = False Then TrovaNumeroEmailInseriteInDB = TrovaNumeroEmailInseriteInDB + 1
                     End If
                 End If
-                If Trim(SQLReaderRicerca08("Email2")) <> "" Then
+                If IsDBNull(SQLReaderRicerca08("Email2")) = False AndAlso Trim(SQLReaderRicerca08("Email2")) <> "" Then
                     If FormatoEmailCorretto(Trim(SQLReaderRicerca08("Email2"))) Then
                         If Trim(UCase(SQLReaderRicerca08("Email2"))).Contains("PEC") = False Then TrovaNumeroEmailInseriteInDB = TrovaNumeroEmailInseriteInDB + 1
                     End If
@@ -245,10 +248,11 @@ Partial Module FunzioniGenerali
         Dim Stringa_SQL As String
         Dim SQLReaderRicerca08 As OleDbDataReader
         TrovaCodiceArticoloInternoDaCodiceArticoloFornitore = ""
-        ' Returns the internal code of the first article linked to this supplier article code, or
-        ' "" when none is linked.
-        Stringa_SQL = "Select TabellaArticoli.Codice FROM TabellaArticoli INNER JOIN TabellaFornitoriArticoli ON TabellaFornitoriArticoli.CodiceArticoloAssociato = TabellaArticoli.Codice WHERE TabellaFornitoriArticoli.CodiceArticoloFornitore = '" & ConvertiInStringa(CodiceArticoloFornitoreTMP) & "'"
+        ' Returns the internal code of the first article linked to this supplier article code of
+        ' this supplier, or "" when none is linked.
+        Stringa_SQL = "Select TabellaArticoli.Codice FROM TabellaArticoli INNER JOIN TabellaFornitoriArticoli ON TabellaFornitoriArticoli.CodiceArticoloAssociato = TabellaArticoli.Codice WHERE TabellaFornitoriArticoli.CodiceArticoloFornitore = '" & ConvertiInStringa(CodiceArticoloFornitoreTMP) & "' and TabellaFornitoriArticoli.CodiceFornitore = ?"
         RicercaCommand08.CommandText = Stringa_SQL
+        RicercaCommand08.Parameters.AddWithValue("@CodiceFornitore", CodiceFornitoreTMP & "")
         RicercaCommand08.Connection = ConnessioneDB
         SQLReaderRicerca08 = RicercaCommand08.ExecuteReader
         If SQLReaderRicerca08.HasRows = True Then
