@@ -643,7 +643,7 @@ Partial Module FunzioniGenerali
         RisultatoQuery = Comando.ExecuteReader
         If RisultatoQuery.HasRows = True Then
             RisultatoQuery.Read()
-            TrovaDescrizioneArticoloDaCodice = RisultatoQuery("Descrizione")
+            If IsDBNull(RisultatoQuery("Descrizione")) = False Then TrovaDescrizioneArticoloDaCodice = RisultatoQuery("Descrizione")
         End If
         RisultatoQuery.Close()
 
