@@ -677,23 +677,26 @@ Partial Module FunzioniGenerali
         MyCommand.Parameters.AddWithValue("@Codice", If(CodiceTMP, ""))
         MyCommand.Connection = ConnessioneDB
         DataReader = MyCommand.ExecuteReader
+        Try
 
         If DataReader.HasRows = True Then
             DataReader.Read()
 
             ' The two checks are independent, not exclusive. If both flags are 1, Email2
             ' overwrites Email1 and wins.
-            If DataReader.Item("PredefinitoEmail1") = 1 Then
-                TrovaEmailAnagrafica = DataReader.Item("Email1")
+            If IsDBNull(DataReader.Item("PredefinitoEmail1")) = False AndAlso DataReader.Item("PredefinitoEmail1") = 1 Then
+                TrovaEmailAnagrafica = DataReader.Item("Email1").ToString()
             End If
-            If DataReader.Item("PredefinitoEmail2") = 1 Then
-                TrovaEmailAnagrafica = DataReader.Item("Email2")
+            If IsDBNull(DataReader.Item("PredefinitoEmail2")) = False AndAlso DataReader.Item("PredefinitoEmail2") = 1 Then
+                TrovaEmailAnagrafica = DataReader.Item("Email2").ToString()
             End If
 
         End If
 
+        Finally
         ' The reader must be closed before ConnessioneDB can serve another command.
         DataReader.Close()
+        End Try
 
         Exit Function
 
@@ -726,7 +729,7 @@ Partial Module FunzioniGenerali
                 ' one to keep. It is closed separately below, after the other forms.
                 If Form.Name <> FormDaNonChiudere And Form.Name <> "F_PrimoAvvio" Then
                     Form.Close()
-                    Trovato = True
+                    If Form.IsDisposed Then Trovato = True
                 Else
                     Trovato = False
                 End If
