@@ -38,11 +38,14 @@ Partial Module FunzioniGenerali
             End If
         End If
         Corrente = 0
-        ' Totale and the bar maximum come from NumeroArticoli("Tutti") whatever scope was chosen
-        ' above. Corrente counts only the rows actually read in this run.
-        Totale = NumeroArticoli("Tutti")
+        ' Totale and the bar maximum count the rows of the scope chosen above. Corrente counts
+        ' only the rows actually read in this run.
+        Ccomm2.CommandText = Replace(StringaSql, "Select *", "Select Count(*)", 1, 1)
+        Ccomm2.Connection = ConnessioneDB
+        Totale = CInt(Ccomm2.ExecuteScalar)
+        Ccomm2.Dispose()
         If AggiornaProgressBar = True Then
-            F_RiallineamentoPrezziArticoli.ProgressBar1.Maximum = NumeroArticoli("Tutti")
+            F_RiallineamentoPrezziArticoli.ProgressBar1.Maximum = Totale
             F_RiallineamentoPrezziArticoli.ProgressBar1.Value = 0
         End If
         Ccomm.CommandText = StringaSql
