@@ -55,6 +55,7 @@ Partial Module FunzioniGenerali
         OleDbSelectCommand22.CommandText = Comando
         OleDbSelectCommand22.Connection = ConnessioneDB
         OleDbReader22 = OleDbSelectCommand22.ExecuteReader()
+        Try
 
         ' With no matching rows nothing is updated, and the bar stays at zero.
         If OleDbReader22.HasRows Then
@@ -215,7 +216,9 @@ Partial Module FunzioniGenerali
                 End If
             Loop
         End If
-        OleDbReader22.Close()
+        Finally
+            OleDbReader22.Close()
+        End Try
     End Sub
 
 End Module
