@@ -43,6 +43,7 @@ Partial Module FunzioniGenerali
         ' updates never change Indice or CodiceIva, so the rows the filter selects stay the same
         ' during the read.
         LettoreDati = Comando.ExecuteReader
+        Try
 
         If LettoreDati.HasRows = True Then
             Do While LettoreDati.Read = True
@@ -305,7 +306,10 @@ Partial Module FunzioniGenerali
             Loop
         End If
 
+        Finally
         LettoreDati.Close()
+        Comando.Dispose()
+        End Try
 
     End Sub
 
