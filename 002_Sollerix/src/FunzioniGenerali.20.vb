@@ -71,38 +71,38 @@ Partial Module FunzioniGenerali
         ' flags switched by the second statement.
         CmdTransfer = " UPDATE TabellaArticoli SET "
         If ImponibileAcquisto Then
-            ' Only the target column is tested for Null, so a value is written only where one was
-            ' already stored. Empty targets stay empty.
-            CmdTransfer &= " PrezzoAcquistoIvaInclusa = IIF(ISNULL(PrezzoAcquistoIvaInclusa), Null, PrezzoAcquisto * (1 + ValoreIva / 100)), "
+            ' Only the source column is tested for Null, so a value is written wherever the kept
+            ' side is stored. An empty source gives an empty target.
+            CmdTransfer &= " PrezzoAcquistoIvaInclusa = IIF(ISNULL(PrezzoAcquisto), Null, PrezzoAcquisto * (1 + ValoreIva / 100)), "
         Else
-            CmdTransfer &= " PrezzoAcquisto = IIF(ISNULL(PrezzoAcquisto), Null, PrezzoAcquistoIvaInclusa / (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoAcquisto = IIF(ISNULL(PrezzoAcquistoIvaInclusa), Null, PrezzoAcquistoIvaInclusa / (1 + ValoreIva / 100)), "
         End If
         If ImponibileVendita1 Then
-            CmdTransfer &= " PrezzoVendita1IvaInclusa = IIF(ISNULL(PrezzoVendita1IvaInclusa), Null, PrezzoVendita1 * (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita1IvaInclusa = IIF(ISNULL(PrezzoVendita1), Null, PrezzoVendita1 * (1 + ValoreIva / 100)), "
         Else
-            CmdTransfer &= " PrezzoVendita1 = IIF(ISNULL(PrezzoVendita1), Null, PrezzoVendita1IvaInclusa / (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita1 = IIF(ISNULL(PrezzoVendita1IvaInclusa), Null, PrezzoVendita1IvaInclusa / (1 + ValoreIva / 100)), "
         End If
         If ImponibileVendita2 Then
-            CmdTransfer &= " PrezzoVendita2IvaInclusa = IIF(ISNULL(PrezzoVendita2IvaInclusa), Null, PrezzoVendita2 * (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita2IvaInclusa = IIF(ISNULL(PrezzoVendita2), Null, PrezzoVendita2 * (1 + ValoreIva / 100)), "
         Else
-            CmdTransfer &= " PrezzoVendita2 = IIF(ISNULL(PrezzoVendita2), Null, PrezzoVendita2IvaInclusa / (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita2 = IIF(ISNULL(PrezzoVendita2IvaInclusa), Null, PrezzoVendita2IvaInclusa / (1 + ValoreIva / 100)), "
         End If
         If ImponibileVendita3 Then
-            CmdTransfer &= " PrezzoVendita3IvaInclusa = IIF(ISNULL(PrezzoVendita3IvaInclusa), Null, PrezzoVendita3 * (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita3IvaInclusa = IIF(ISNULL(PrezzoVendita3), Null, PrezzoVendita3 * (1 + ValoreIva / 100)), "
         Else
-            CmdTransfer &= " PrezzoVendita3 = IIF(ISNULL(PrezzoVendita3), Null, PrezzoVendita3IvaInclusa / (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita3 = IIF(ISNULL(PrezzoVendita3IvaInclusa), Null, PrezzoVendita3IvaInclusa / (1 + ValoreIva / 100)), "
         End If
         If ImponibileVendita4 Then
-            CmdTransfer &= " PrezzoVendita4IvaInclusa = IIF(ISNULL(PrezzoVendita4IvaInclusa), Null, PrezzoVendita4 * (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita4IvaInclusa = IIF(ISNULL(PrezzoVendita4), Null, PrezzoVendita4 * (1 + ValoreIva / 100)), "
         Else
-            CmdTransfer &= " PrezzoVendita4 = IIF(ISNULL(PrezzoVendita4), Null, PrezzoVendita4IvaInclusa / (1 + ValoreIva / 100)), "
+            CmdTransfer &= " PrezzoVendita4 = IIF(ISNULL(PrezzoVendita4IvaInclusa), Null, PrezzoVendita4IvaInclusa / (1 + ValoreIva / 100)), "
         End If
         ' The list 5 fragments have no trailing comma because they close the SET list. A column
         ' appended after them needs that comma added.
         If ImponibileVendita5 Then
-            CmdTransfer &= " PrezzoVendita5IvaInclusa = IIF(ISNULL(PrezzoVendita5IvaInclusa), Null, PrezzoVendita5 * (1 + ValoreIva / 100)) "
+            CmdTransfer &= " PrezzoVendita5IvaInclusa = IIF(ISNULL(PrezzoVendita5), Null, PrezzoVendita5 * (1 + ValoreIva / 100)) "
         Else
-            CmdTransfer &= " PrezzoVendita5 = IIF(ISNULL(PrezzoVendita5), Null, PrezzoVendita5IvaInclusa / (1 + ValoreIva / 100)) "
+            CmdTransfer &= " PrezzoVendita5 = IIF(ISNULL(PrezzoVendita5IvaInclusa), Null, PrezzoVendita5IvaInclusa / (1 + ValoreIva / 100)) "
         End If
         CmdTransfer &= " WHERE Indice > 0"
         If g_ArchivioinCloud Then CmdTransfer = TraduciQueryPerSQL(CmdTransfer)
