@@ -56,6 +56,7 @@ Partial Module FunzioniGenerali
         RecordSetInterno.Connection = ConnessioneDB
 
         Letture = RecordSetInterno.ExecuteReader
+        Try
         ' When the selection matches no rows, nothing is updated, the default flags are not
         ' written and the progress bar stays at zero. The reader is still closed afterwards.
         If Letture.HasRows Then
@@ -332,8 +333,10 @@ Partial Module FunzioniGenerali
 
             Loop
         End If
+        Finally
         ' The reader is closed whether or not any rows were found.
         Letture.Close()
+        End Try
     End Sub
 
 End Module
