@@ -21,13 +21,14 @@ Partial Module FunzioniGenerali
         If Lettore.HasRows = True Then
             Lettore.Read()
 
-            ' Avere is examined only when Dare is null. If neither column holds a positive value,
-            ' SegnoMovimento stays "".
+            ' Avere is examined only when Dare holds no positive value. If neither column holds a
+            ' positive value, SegnoMovimento stays "".
             If Not IsDBNull(Lettore.Item("Dare")) = True Then
                 If Lettore.Item("Dare") > 0 Then
                     SegnoMovimento = "Uscite"
                 End If
-            ElseIf Not IsDBNull(Lettore.Item("Avere")) = True Then
+            End If
+            If SegnoMovimento = "" AndAlso Not IsDBNull(Lettore.Item("Avere")) = True Then
                 If Lettore.Item("Avere") > 0 Then
                     SegnoMovimento = "Entrate"
                 End If
