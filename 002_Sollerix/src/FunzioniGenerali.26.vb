@@ -194,6 +194,8 @@ Partial Module FunzioniGenerali
                 rTMP = "Liguria"
             Case "SI"
                 rTMP = "Toscana"
+            Case "SU"
+                rTMP = "Sardegna"
             Case "SR"
                 rTMP = "Sicilia"
             Case "SO"
