@@ -515,10 +515,10 @@ Partial Module FunzioniGenerali
 
     End Function
 
-    Public Sub CopiaTabellaConfigurazioniInDBLSollerix()
+    Public Function CopiaTabellaConfigurazioniInDBLSollerix() As Boolean
 
-        ' Any failing statement is skipped and execution goes on. If the copy fails after the
-        ' DELETE, the local table is left empty and no error reaches the caller.
+        ' Up to the DELETE, any failing statement is skipped and execution goes on. If the copy
+        ' fails after the DELETE, the reader and the connection are closed and False is returned.
         On Error Resume Next
 
         Dim ComandoCrea As OleDb.OleDbCommand = New OleDb.OleDbCommand()
@@ -535,6 +535,8 @@ Partial Module FunzioniGenerali
         ComandoCrea.Connection = ConnessioneDBLSollerix
         ComandoCrea.ExecuteNonQuery()
         ComandoCrea.Dispose()
+
+        On Error GoTo ErroreCopia
 
         If g_ArchivioinCloud = False Then
 
@@ -665,7 +667,16 @@ Partial Module FunzioniGenerali
         End If
 
         On Error GoTo 0
+        Return True
 
-    End Sub
+ErroreCopia:
+        On Error Resume Next
+        If Tabella IsNot Nothing Then Tabella.Close()
+        If ConnessioneDBLSollerix.State = ConnectionState.Open Then
+            ConnessioneDBLSollerix.Close()
+        End If
+        On Error GoTo 0
+
+    End Function
 
 End Module
