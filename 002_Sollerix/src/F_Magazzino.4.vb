@@ -206,14 +206,14 @@ Partial Public Class F_Magazzino
             TestoQuery += " and campo5 = '" + ConvertiInStringa(Campo5.Text) + "'"
         End If
 
-        ' Only a NULL price counts as empty here. A price stored as 0 is kept by
-        ' NascondiPrezziZero and dropped by NascondiPrezziDiversiDaZero.
+        ' A NULL price and a price stored as 0 both count as empty here. They are dropped by
+        ' NascondiPrezziZero and kept by NascondiPrezziDiversiDaZero.
         If NascondiPrezziZero.Checked = True Then
-            TestoQuery += " and not isnull(" + TestoQueryPrezzo + ")"
+            TestoQuery += " and not isnull(" + TestoQueryPrezzo + ") and " + TestoQueryPrezzo + " <> 0"
         End If
 
         If NascondiPrezziDiversiDaZero.Checked = True Then
-            TestoQuery += " and isnull(" + TestoQueryPrezzo + ")"
+            TestoQuery += " and (isnull(" + TestoQueryPrezzo + ") or " + TestoQueryPrezzo + " = 0)"
         End If
 
         ' Zero in either box means no bound, so a range cannot start or end at exactly 0. Str
