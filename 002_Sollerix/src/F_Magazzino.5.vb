@@ -331,7 +331,7 @@ FineCaricamento:
             g_Comando = g_Comando & "'" & FunzioniGenerali.ConvertiInStringa(NomeForm) & "',"
             g_Comando = g_Comando & "'" & FunzioniGenerali.ConvertiInStringa(NomeGriglia) & "',"
             g_Comando = g_Comando + "" & Val(Griglia.Columns(NumeroColonnaCliccata).DataGridView.SortedColumn.Index) & ","
-            g_Comando = g_Comando & "'" & FunzioniGenerali.ConvertiInStringa(Griglia.Columns(NumeroColonnaCliccata).DataPropertyName) & "',"
+            g_Comando = g_Comando & "'" & FunzioniGenerali.ConvertiInStringa(Griglia.SortedColumn.DataPropertyName) & "',"
             g_Comando = g_Comando & "" & Val(Griglia.Columns(NumeroColonnaCliccata).DataGridView.SortOrder) - 1 & ""
             g_Comando = g_Comando & ")"
         Else
@@ -339,7 +339,7 @@ FineCaricamento:
             g_Comando = g_Comando & "Form = '" & FunzioniGenerali.ConvertiInStringa(NomeForm) & "', "
             g_Comando = g_Comando & "Griglia = '" & FunzioniGenerali.ConvertiInStringa(NomeGriglia) & "', "
             g_Comando = g_Comando & "Colonna = " & Val(Griglia.Columns(NumeroColonnaCliccata).DataGridView.SortedColumn.Index) & ", "
-            g_Comando = g_Comando & "NomeColonnaDB = '" & FunzioniGenerali.ConvertiInStringa(Griglia.Columns(NumeroColonnaCliccata).DataPropertyName) & "', "
+            g_Comando = g_Comando & "NomeColonnaDB = '" & FunzioniGenerali.ConvertiInStringa(Griglia.SortedColumn.DataPropertyName) & "', "
             g_Comando = g_Comando & "Ordinamento = " & Val(Griglia.Columns(NumeroColonnaCliccata).DataGridView.SortOrder) - 1 & " "
             g_Comando = g_Comando & "WHERE Form = '" & FunzioniGenerali.ConvertiInStringa(NomeForm) & "' and Griglia = '" & FunzioniGenerali.ConvertiInStringa(NomeGriglia) & "'"
         End If
@@ -383,6 +383,7 @@ FineCaricamento:
         QueryTutte = ""
         Cursor = Cursors.WaitCursor
         If g_ArchivioinCloud Then Semaforo("Rosso")
+        Try
         'Cancella record principale da TabellaArticoli
         g_Comando = "DELETE from TabellaArticoli where Codice = '" & FunzioniGenerali.ConvertiInStringa(Trim(CodiceArticoloSelezionato)) & "'"
         QueryTutte = QueryTutte & g_Comando & ";"
@@ -478,6 +479,12 @@ FineCaricamento:
         CancellaAllegati()
         'Cancella l'immagine dell'articolo
         CancellaImmagine(Val(Indice.Text))
+        Catch ex As Exception
+            If g_ArchivioinCloud Then Semaforo("Verde")
+            Cursor = Cursors.Default
+            MsgBox("Errore durante la cancellazione dell'articolo: " & ex.Message, vbCritical)
+            Exit Sub
+        End Try
         If g_ArchivioinCloud Then Semaforo("Verde")
         If g_DisabilitaLogOperazioni = False Then FunzioniGenerali.ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Cancellazione scheda articolo (" & FunzioniGenerali.ConvertiInStringa(Trim(CodiceArticoloSelezionato)) & ") da elenco", False)
         AggiornaGrigliaArticoli()
