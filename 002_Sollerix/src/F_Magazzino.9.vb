@@ -17,12 +17,13 @@ Partial Public Class F_Magazzino
     Public Function ConvertiImmagineArticoloInDBInStringaBase64(ByVal IndiceTMP As Long) As String
         Dim Sql As String = "SELECT * FROM TabellaImmagini where indiceAssociato = " & IndiceTMP & " and tipo = 'ImmagineArticolo' "
         Dim Risultato As String = ""
+        Dim Leggi As OleDbDataReader = Nothing
 
         Try
             Dim Com As OleDbCommand = New OleDbCommand(Sql, ConnessioneDB)
             Dim BufferSize As Integer = 300000
             Dim Buffer(BufferSize - 1) As Byte
-            Dim Leggi As OleDbDataReader = Com.ExecuteReader(CommandBehavior.SequentialAccess)
+            Leggi = Com.ExecuteReader(CommandBehavior.SequentialAccess)
 
 
             If Leggi.HasRows Then
@@ -46,7 +47,7 @@ Partial Public Class F_Magazzino
         Catch ex As Exception
 
         Finally
-
+            If Leggi IsNot Nothing Then Leggi.Close()
         End Try
 
         Return Risultato
@@ -64,7 +65,7 @@ Partial Public Class F_Magazzino
 
 
         Dim Sql As String = "SELECT * FROM TabellaImmagini where indiceAssociato = ? and tipo = 'ImmagineArticolo' "
-
+        Dim Leggi As OleDbDataReader = Nothing
 
         Try
             Dim Com As OleDbCommand = New OleDbCommand(Sql, ConnessioneDB)
@@ -73,7 +74,7 @@ Partial Public Class F_Magazzino
             Com.Parameters.AddWithValue("?", CLng(NomeImmagine))
             Dim BufferSize As Integer = 300000
             Dim Buffer(BufferSize - 1) As Byte
-            Dim Leggi As OleDbDataReader = Com.ExecuteReader(CommandBehavior.SequentialAccess)
+            Leggi = Com.ExecuteReader(CommandBehavior.SequentialAccess)
 
 
             If Leggi.HasRows Then
@@ -95,7 +96,7 @@ Partial Public Class F_Magazzino
         Catch ex As Exception
 
         Finally
-
+            If Leggi IsNot Nothing Then Leggi.Close()
         End Try
 
     End Sub
@@ -195,9 +196,7 @@ Partial Public Class F_Magazzino
                 End If
             Next
 
-            ' Each output line is cut to its first 255 characters; a row that joins to 300
-            ' characters loses its last 45.
-            objWriter.WriteLine(Mid(NomeCampoTMP, 1, 255))
+            objWriter.WriteLine(NomeCampoTMP)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' Lets the progress bar repaint during a long export; other UI events can also run
             ' here.
@@ -229,6 +228,7 @@ ControlloErrore:
         ' Error 57 leaves at once, so no further rows are written and the message boxes below are
         ' not shown.
         If Err.Number = 57 Then '  Device I/O error.
+            ChiudiEsportazione(Nothing, objWriter)
             Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
@@ -331,7 +331,7 @@ ControlloErrore:
                 End If
             Next
 
-            objWriter.WriteLine(Mid(NomeCampoTMP, 1, 255))
+            objWriter.WriteLine(NomeCampoTMP)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
@@ -352,6 +352,7 @@ ControlloErrore:
 ControlloErrore:
 
         If Err.Number = 57 Then '  Device I/O error.
+            ChiudiEsportazione(Nothing, objWriter)
             Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
