@@ -269,6 +269,8 @@ Public Class RegistryTests
             ' Without a date or customer filter each header shows the item's balance.
             Assert.Contains("SALDO:      100,00", Testo)
             Assert.Contains("SALDO:       40,00", Testo)
+            ' After the balance, each header also shows the item's load and unload totals.
+            Assert.Contains("SALDO:      100,00 (C: 100,00    S: 0,00)", Testo)
             Assert.Contains("   CARICO   »              100,00   Prz. Un.", Testo)
             Assert.Contains("   CARICO   »               40,00   Prz. Un.", Testo)
         End Using
