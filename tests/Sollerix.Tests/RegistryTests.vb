@@ -455,6 +455,9 @@ Public Class RegistryTests
             g_Attivato = False
             Assert.Equal("Esportazione completata!", Risposte.Testi.Last())
             Assert.All(File.ReadAllLines(Txt), Sub(Linea) Assert.EndsWith(vbTab & "1", Linea))
+            ' The XML export (into a folder named after the file) is well-formed, one element per item.
+            SalvaConNome(Path.Combine(g_CartellaCondivisa, "ElencoArticoli.xml"), Sub() F.InXMLToolStripMenuItem.PerformClick())
+            Assert.NotNull(Xml.Linq.XDocument.Load(Path.Combine(g_CartellaCondivisa, "ElencoArticoli", "ElencoArticoli.xml")).Root.Element("ART002"))
 
             F.Descrizione.Text = "Vite"
             F.AggiornaGrigliaArticoli()
