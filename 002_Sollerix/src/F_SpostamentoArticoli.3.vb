@@ -81,7 +81,7 @@ Partial Public Class F_SpostamentoArticoli
         Comando.Dispose()
 
         If NuovoSpostamento = True Then
-            g_Comando = "Select Indice from TabellaSpostamentoArticoli where indice > 0 order by indice desc"
+            g_Comando = "Select @@IDENTITY AS Indice"
             Comando.CommandText = g_Comando
             Comando.Connection = ConnessioneDB
 
