@@ -384,7 +384,24 @@ Public Class DocumentsTests
         Assert.Equal(310.0, CDbl(Leggi("Select sum(Dare) FROM TabellaScadenze WHERE IndiceDocumentoAssociato = ?", Indice)), 2)
         Assert.Equal(52.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaAnagrafiche WHERE RagioneSociale = 'Rossi Mario Srl' and Fornitore = 1")))
+        ' A down payment of 50 to the supplier is an expense in the cash book (A1), also once the
+        ' book is rebuilt there from the documents.
+        F.DataRiferimento.Text = FormatDateTime(Now.Date.AddDays(-2), DateFormat.ShortDate)
+        F.ImportoAcconto.Text = "50"
+        F.PagamentoAcconto.SelectedIndex = 1
+        Using New RispostaAutomatica()
+            F.SalvaDocumento_Click(Nothing, EventArgs.Empty)
+        End Using
         F.Close()
+        Dim PrimaNota = Sollerix.My.MyProject.Forms.F_PrimaNota
+        Using Risposte As New RispostaAutomatica()
+            PrimaNota.Show()
+            Application.DoEvents()
+            PrimaNota.CreaMovimenti.PerformClick()
+            Assert.Contains(Risposte.Testi, Function(T) T.StartsWith("Sono stati inseriti"))
+        End Using
+        Assert.Equal(50.0, CDbl(Leggi("Select sum(Uscite) FROM TabellaPrimaNota")), 2)
+        PrimaNota.Close()
     End Sub
 
     ''' <summary>
