@@ -130,8 +130,8 @@ Partial Public Class F_ProvvigioniAgenti
 
         End Try
         ' Sorting is turned off so the grid keeps the order from the ORDER BY clause. This runs
-        ' after the Try, so it expects the eight columns to have been inserted.
-        For k As Integer = 0 To 7
+        ' after the Try, so it covers only the columns that were actually inserted.
+        For k As Integer = 0 To GrigliaDettaglio.ColumnCount - 1
             GrigliaDettaglio.Columns(k).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         GrigliaDettaglio.Visible = True
@@ -246,7 +246,7 @@ Partial Public Class F_ProvvigioniAgenti
         Finally
 
         End Try
-        For k As Integer = 0 To 7
+        For k As Integer = 0 To GrigliaDettaglio.ColumnCount - 1
             GrigliaDettaglio.Columns(k).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
         GrigliaDettaglio.Visible = True
@@ -348,9 +348,8 @@ Partial Public Class F_ProvvigioniAgenti
 
             Next
 
-            ' Each written line is cut to its first 255 characters. A 300-character row loses its
-            ' last 45 characters, so trailing fields can be dropped or split.
-            objWriter.WriteLine(Mid(Riga, 1, 255))
+            ' Each row is written whole as one line, with all of its fields.
+            objWriter.WriteLine(Riga)
             ProgressBarMenu.Value += 1
             ' DoEvents lets the progress bar repaint during the loop. It also lets other UI events
             ' run mid-export.
@@ -375,7 +374,8 @@ Partial Public Class F_ProvvigioniAgenti
         Exit Sub
 
 Errore:
-        ' Error 57 stops the export with a "file in use" message. Any other error shows the
+        ' Error 57 stops the export with a "file in use" message. Any error raised while no file
+        ' has been created also stops the export. Any other error shows the
         ' warning only once, sets NonSalvare and resumes at the next statement, so the export goes
         ' on and the final "completed" message is suppressed.
         If Err.Number = 57 Then
@@ -383,6 +383,11 @@ Errore:
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
+            If objWriter Is Nothing Then
+                Me.Cursor = Cursors.Default
+                MsgBox("Esportazione non riuscita!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If Not NonSalvare Then
                 MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
             End If
@@ -470,7 +475,7 @@ Errore:
 
             Next
 
-            objWriter.WriteLine(Mid(Riga, 1, 255))
+            objWriter.WriteLine(Riga)
             ProgressBarMenu.Value += 1
             Windows.Forms.Application.DoEvents()
 
@@ -492,6 +497,11 @@ Errore:
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
+            If objWriter Is Nothing Then
+                Me.Cursor = Cursors.Default
+                MsgBox("Esportazione non riuscita!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If Not NonSalvare Then
                 MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
             End If
