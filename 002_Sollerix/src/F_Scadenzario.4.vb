@@ -324,9 +324,7 @@ Partial Public Class F_Scadenzario
 
 
             End If
-            ' Each line is cut to its first 255 characters, so the last fields of a wide row can
-            ' be lost or truncated.
-            objWriter.WriteLine(Mid(StringaInserimento, 1, 255))
+            objWriter.WriteLine(StringaInserimento)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
@@ -405,7 +403,7 @@ GestioneErrori:
                     End If
                 End If
             Next
-            objWriter.WriteLine(Mid(StringaInserimento, 1, 255))
+            objWriter.WriteLine(StringaInserimento)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
