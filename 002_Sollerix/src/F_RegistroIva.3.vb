@@ -67,9 +67,7 @@ Partial Public Class F_RegistroIva
                 End If
             Next
 
-            ' Each exported line is cut to 255 characters, so columns at the end of a long row can
-            ' be lost.
-            MyStream.WriteLine(Mid(SottoStringa, 1, 255))
+            MyStream.WriteLine(SottoStringa)
 
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during the loop.
@@ -94,6 +92,7 @@ Partial Public Class F_RegistroIva
 ' Error 57 means the file is in use. It stops the export with its own message.
 ErrorHandler:
         If Err.Number = 57 Then
+            If MyStream IsNot Nothing Then MyStream.Close()
             Me.Cursor = Cursors.Default
             MsgBox("File in uso!", vbCritical)
             Exit Sub
