@@ -411,15 +411,15 @@ Partial Public Class F_RaggruppamentoDocumenti
             If CaricaDa = "PartitaIva" Then IndiceAnagrafica.Text = MiaCollezioneDiRecord("Indice")
             If CaricaDa = "CodiceFiscale" Then IndiceAnagrafica.Text = MiaCollezioneDiRecord("Indice")
 
-            CodiceAnagrafica.Text = MiaCollezioneDiRecord("Codice")
-            RagioneSociale.Text = MiaCollezioneDiRecord("RagioneSociale")
-            Indirizzo.Text = MiaCollezioneDiRecord("Indirizzo")
-            Cap.Text = MiaCollezioneDiRecord("Cap")
-            Comune.Text = MiaCollezioneDiRecord("Comune")
-            Provincia.Text = MiaCollezioneDiRecord("Provincia")
+            CodiceAnagrafica.Text = MiaCollezioneDiRecord("Codice") & ""
+            RagioneSociale.Text = MiaCollezioneDiRecord("RagioneSociale") & ""
+            Indirizzo.Text = MiaCollezioneDiRecord("Indirizzo") & ""
+            Cap.Text = MiaCollezioneDiRecord("Cap") & ""
+            Comune.Text = MiaCollezioneDiRecord("Comune") & ""
+            Provincia.Text = MiaCollezioneDiRecord("Provincia") & ""
             PartitaIva.Text = MiaCollezioneDiRecord("PartitaIva").ToString()
             CodiceFiscale.Text = MiaCollezioneDiRecord("CodiceFiscale").ToString()
-            Stato.Text = MiaCollezioneDiRecord("Stato")
+            Stato.Text = MiaCollezioneDiRecord("Stato") & ""
 
             ' Office code and PEC may be null, and they fall back to blank.
             If Not IsDBNull(MiaCollezioneDiRecord("CodiceUfficio")) Then
