@@ -376,6 +376,7 @@ Public Class F_ProgrammazioneInterventi
         g_Comando = " select * from TabellaDestinazioniAnagrafica where Indice = " & Val(IndiceDestinazione.Text) & " "
         MyCommand.CommandText = g_Comando : MyCommand.Connection = ConnessioneDB
         MyDr = MyCommand.ExecuteReader
+        Try
         If MyDr.HasRows = True Then
             MyDr.Read()
             ' The flag must be cleared right after the name is set, or picking a site from the
@@ -386,19 +387,21 @@ Public Class F_ProgrammazioneInterventi
             Else
                 LabelCodiceDestinazione.Text = "..."
             End If
-            RagioneSocialeDestinazione.Text = MyDr.Item("RagioneSocialeDestinazione")
+            RagioneSocialeDestinazione.Text = MyDr.Item("RagioneSocialeDestinazione") & ""
             NonEffetturaSelectIndexChangedRagiorneSocialeDestinazione = False
-            IndirizzoDestinazione.Text = MyDr.Item("IndirizzoDestinazione")
-            CapDestinazione.Text = MyDr.Item("CapDestinazione")
-            ComuneDestinazione.Text = MyDr.Item("ComuneDestinazione")
-            ProvinciaDestinazione.Text = MyDr.Item("ProvinciaDestinazione")
-            StatoDestinazione.Text = MyDr.Item("StatoDestinazione")
-            TelefonoDestinazione.Text = MyDr.Item("TelefonoDestinazione")
-            ZonaDestinazione.Text = MyDr.Item("ZonaDestinazione")
+            IndirizzoDestinazione.Text = MyDr.Item("IndirizzoDestinazione") & ""
+            CapDestinazione.Text = MyDr.Item("CapDestinazione") & ""
+            ComuneDestinazione.Text = MyDr.Item("ComuneDestinazione") & ""
+            ProvinciaDestinazione.Text = MyDr.Item("ProvinciaDestinazione") & ""
+            StatoDestinazione.Text = MyDr.Item("StatoDestinazione") & ""
+            TelefonoDestinazione.Text = MyDr.Item("TelefonoDestinazione") & ""
+            ZonaDestinazione.Text = MyDr.Item("ZonaDestinazione") & ""
         Else
             PulisciCampiDestinazione()
         End If
-        MyDr.Close()
+        Finally
+            MyDr.Close()
+        End Try
         MyDr = Nothing
     End Sub
 
