@@ -413,7 +413,8 @@ Public Class DocumentsDialogTests
 
     ''' <summary>
     ''' D13: Utility, QR code: the scan of a customer's QR code (ended by Enter) fills the new
-    ''' document's header with its name, address and VAT number.
+    ''' document's header with its name, address and VAT number; the PEC, which the scan lacks,
+    ''' stays empty.
     ''' </summary>
     <Fact>
     Public Sub QrCodeCompilaIntestatario()
@@ -432,6 +433,7 @@ Public Class DocumentsDialogTests
         Assert.Equal("Bianchi Srl", F.RagioneSociale.Text)
         Assert.Equal("Torino", F.Comune.Text)
         Assert.Equal("01234567897", F.PartitaIva.Text)
+        Assert.Equal("", F.PEC.Text)
         F.Close()
         ' The customer card's QR code fills the new card the same way.
         Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaAnagrafica
