@@ -175,7 +175,7 @@ Partial Public Class F_DistintaBase
                             Celle.Add(PulisciStringaPerEsportazioniInTXT(Trim(GrigliaComponenti.Rows(Riga).Cells(Colonna).FormattedValue)))
                         End If
                     Next
-                    Scrittore.WriteLine(Mid(String.Join(Delimitatore, Celle), 1, 255))
+                    Scrittore.WriteLine(String.Join(Delimitatore, Celle))
                     ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 Next
             End Using
