@@ -78,9 +78,7 @@ Partial Public Class F_ElencoAnagrafiche
                 End If
 
             Next
-            ' Each row is cut to its first 255 characters, so fields past that point are dropped
-            ' from the file.
-            Panello.WriteLine(Mid(Risultato, 1, 255))
+            Panello.WriteLine(Risultato)
             Me.ProgressBarMenu.Value = Me.ProgressBarMenu.Value + 1
             ' This lets the progress bar repaint while the loop runs on the UI thread.
             Application.DoEvents()
