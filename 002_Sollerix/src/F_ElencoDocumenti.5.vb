@@ -735,8 +735,7 @@ Partial Public Class F_ElencoDocumenti
                     End If
                 End If
             Next
-            ' Each exported line keeps only its first 255 characters.
-            sw.WriteLine(Mid(StringaOutput, 1, 255))
+            sw.WriteLine(StringaOutput)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar and window repaint during a long export.
             Application.DoEvents()
