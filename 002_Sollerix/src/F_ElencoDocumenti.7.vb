@@ -366,7 +366,7 @@ Partial Public Class F_ElencoDocumenti
 
     ''' <summary>
     ''' Exports the visible grid to a tab-separated text file. Hidden columns and image cells are
-    ''' skipped, check boxes are written as 1 or 0, and each line is cut to 255 characters.
+    ''' skipped, and check boxes are written as 1 or 0.
     ''' </summary>
     Private Sub ElencoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ElencoToolStripMenuItem.Click
 
@@ -470,9 +470,7 @@ Partial Public Class F_ElencoDocumenti
 
             Next k
 
-            ' Fields past the 255th character are dropped. With ten 30-character fields, the line
-            ' is cut partway through the ninth.
-            sw.WriteLine(Mid(linee, 1, 255))
+            sw.WriteLine(linee)
 
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during a long export.
@@ -612,7 +610,7 @@ CathError:
                 linee = linee & "Email" & Intestazione
                 linee = linee & "Cellulare" & Intestazione
 
-                sw.WriteLine(Mid(linee, 1, 255))
+                sw.WriteLine(linee)
 
             End If
 
@@ -652,8 +650,7 @@ CathError:
 
                 linee = linee & PulisciStringaPerEsportazioniInTXT(Trim(Griglia.Rows(k).Cells(29).FormattedValue)) & Intestazione
 
-                ' Rows with long addresses lose their trailing fields at the 255-character cut.
-                sw.WriteLine(Mid(linee, 1, 255))
+                sw.WriteLine(linee)
 
 
             End If
