@@ -362,8 +362,7 @@ ErroreCaricamento:
 
             Next
 
-            ' Each exported row is cut to 255 characters, like the printed lines.
-            NomeFile.WriteLine(Mid(Frase, 1, 255))
+            NomeFile.WriteLine(Frase)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during long exports. The form can still take
             ' input meanwhile.
