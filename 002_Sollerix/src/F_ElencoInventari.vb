@@ -467,8 +467,7 @@ Public Class F_ElencoInventari
                 End If
 
             Next
-            ' Each exported line is cut to 255 characters, like the printed lines.
-            file_esportazione.WriteLine(Mid(delimitatore, 1, 255))
+            file_esportazione.WriteLine(delimitatore)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
@@ -562,7 +561,7 @@ ExportError_EsportaFileTXT:
                 End If
 
             Next
-            file_esportazione.WriteLine(Mid(delimitatore, 1, 255))
+            file_esportazione.WriteLine(delimitatore)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
