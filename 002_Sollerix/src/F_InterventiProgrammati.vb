@@ -1113,9 +1113,7 @@ Public Class F_InterventiProgrammati
                 End If
             Next
 
-            ' Each line is cut to its first 255 characters, so a 300-character row loses its last
-            ' 45.
-            objWriter.WriteLine(Mid(RigaDaEsportare, 1, 255))
+            objWriter.WriteLine(RigaDaEsportare)
 
             'Avanza la progressBar
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
