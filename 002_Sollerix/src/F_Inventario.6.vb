@@ -593,8 +593,7 @@ Partial Public Class F_Inventario
 
             Next
 
-            ' Each output line is cut to its first 255 characters.
-            Stream_Writer.WriteLine(Mid(Stringa, 1, 255))
+            Stream_Writer.WriteLine(Stringa)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during a long export.
             Application.DoEvents()
@@ -706,7 +705,7 @@ Errore:
 
             Next
 
-            Stream_Writer.WriteLine(Mid(Stringa, 1, 255))
+            Stream_Writer.WriteLine(Stringa)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
 
