@@ -145,7 +145,7 @@ Public Class RegistryTests
 
     ''' <summary>
     ''' R3: on a saved item the user types a VAT-inclusive price (its hint label goes) and a
-    ''' discount, adds a lot and removes it from the lots grid's button column, stores a generated
+    ''' discount, picks a VAT rate with decimals, adds a lot and removes it from the lots grid's button column, stores a generated
     ''' EAN13 barcode and loads 5 pieces by the manual stock change. With two rows in each grid
     ''' with a red cross (barcodes, e-invoice codes, suppliers), pressing the cross of the row not
     ''' selected deletes that row.
@@ -157,6 +157,7 @@ Public Class RegistryTests
                                       Leggi("UPDATE TabellaParametriDocumenti SET Lotti = 1")
                                       Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR1', 'Alfa Srl', 1, 1)")
                                       Leggi("INSERT INTO TabellaAnagrafiche (Codice, RagioneSociale, Fornitore, Attiva) VALUES ('FOR2', 'Beta Srl', 1, 1)")
+                                      Leggi("INSERT INTO TabellaIva (Codice, Valore, DicituraInStampa, Annotazioni, Attiva, Predefinita, Detraibilita, Classe) VALUES ('C64', 6.4, 'Compensazione 6,4%', '', 1, 0, 100, 'Imponibile')")
                                   End Sub)
         Dim Clic = Sub(Controllo As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controllo, {EventArgs.Empty})
         Using Risposte As New RispostaAutomatica()
@@ -177,6 +178,10 @@ Public Class RegistryTests
             F.ScontoVendita1TEXT.Text = "10+5"
             F.SalvaArticolo.PerformClick()
             Assert.Equal(14.5, CDbl(Leggi("select Sconto1Vendita1 from TabellaArticoli where Codice = ?", "ART010")), 3)
+            ' A VAT rate with decimals (6,4) is saved as such.
+            F.CodiceIva.Text = "C64"
+            F.SalvaArticolo.PerformClick()
+            Assert.Equal(6.4, CDbl(Leggi("select ValoreIva from TabellaArticoli where Codice = ?", "ART010")), 3)
 
             F.NumeroLotto.Text = "L001"
             F.ScadenzaLotto.Text = "31/12/2027"
