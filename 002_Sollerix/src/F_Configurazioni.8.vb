@@ -193,7 +193,7 @@ Partial Public Class F_Configurazioni
         Comando.Dispose()
 
         If NuovoUt Then
-            g_Comando = "Select Indice from TabellaUtenti where indice > 0 order by indice desc"
+            g_Comando = "Select @@IDENTITY AS Indice"
             Comando.CommandText = g_Comando
             Comando.Connection = ConnessioneDB
             Comando.Parameters.Clear()
