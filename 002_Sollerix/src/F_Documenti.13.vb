@@ -482,6 +482,7 @@ ErroreStampa:
         If ContaRecord <> 0 Then
 
             If ContaRecord > 1 Then
+                CapTrovato.Text = ""
                 With DatiAnagrafici
                     Do While .Read = True
                         ComuniTrovati.Items.Add(DatiAnagrafici!Comune)
