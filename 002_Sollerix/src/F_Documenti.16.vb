@@ -624,6 +624,7 @@ Partial Public Class F_Documenti
 
             If Occorrenze > 1 Then
 
+                CapTrovato2.Text = ""
                 While MyDataReader.Read()
 
                     ComuniTrovati2.Items.Add(MyDataReader.Item("Comune"))
