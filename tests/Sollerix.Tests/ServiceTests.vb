@@ -149,6 +149,14 @@ Public Class ServiceTests
         Next
         Assert.Equal(8.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART22'")), 2)
         Assert.Equal(7.0, CDbl(Leggi("Select Qta FROM TabellaMagazziniAssociataArticoli WHERE CodiceArticoloAssociato = 'ART10'")), 2)
+        ' An edit that the user refuses to lose, when asked at the click on the code, stays there.
+        Using New RispostaAutomatica(DialogResult.No)
+            Scheda.Annotazioni.Text = "Da richiamare"
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Scheda.CodiceSchedaAssistenza, {EventArgs.Empty})
+            Scheda.CodiceSchedaAssistenza.SelectedIndex = Scheda.CodiceSchedaAssistenza.FindStringExact("INT")
+        End Using
+        Assert.Equal("RIP", Scheda.CodiceSchedaAssistenza.Text)
+        Assert.Equal("Da richiamare", Scheda.Annotazioni.Text)
         Scheda.Close()
         ConnessioneDB.Close()
     End Sub
