@@ -198,7 +198,7 @@ Partial Public Class F_SpostamentoArticoli
         RiferimentoComando.Parameters.AddWithValue("@Codice", ConvertiInStringa(Codice))
         RiferimentoComando.Connection = ConnessioneDB
         RiferimentoDatReader = RiferimentoComando.ExecuteReader()
-        If RiferimentoDatReader.HasRows = True Then
+        If Err.Number = 0 AndAlso RiferimentoDatReader.HasRows = True Then
             InserisciArticoloInRiga = True
             RiferimentoDatReader.Read()
             GrigliaSpostamento.Rows(Riga).Cells(0).Value = RiferimentoDatReader.Item("Codice")
@@ -259,6 +259,8 @@ Partial Public Class F_SpostamentoArticoli
                             End If
 
 
+                        Else
+                            TimerColonnaQta.Start()
                         End If
                     Else
                         ' On Yes the duplicate goes through the same insert and barcode fallback.
