@@ -670,12 +670,12 @@ Public Class AdminArchiveTests
         Dim Destinazione As String = Path.Combine(Path.GetTempPath(), "SollerixEsportazione_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Destinazione)
 
-        ' The user picks the folder in the folder dialog (the code reads its SelectedPath) and
-        ' types the new name in F_Password.
+        ' The user picks the folder in the folder dialog and confirms it (the code reads its
+        ' SelectedPath) and types the new name in F_Password.
         Dim Digitazione As New Timer With {.Interval = 200}
         AddHandler Digitazione.Tick, Sub()
                                          For Each Finestra As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then Finestra.Close()
+                                             If Finestra.GetType().FullName.EndsWith("+DialogForm") Then Finestra.DialogResult = DialogResult.OK
                                          Next
                                          Dim Richiesta = Sollerix.My.MyProject.Forms.F_Password
                                          If Richiesta.Visible Then

@@ -60,6 +60,14 @@ Public Class ServiceTests
         End Try
         Assert.Equal("Ordinaria", CStr(Scheda.Griglia.Rows(0).Cells("TipoManutenzione").Value))
         Assert.Equal(1, Scheda.GrigliaBollo.RowCount)
+        ' Moving with the keyboard onto the maintenance's delete column asks nothing and deletes nothing.
+        Using Risposte As New RispostaAutomatica()
+            Scheda.Griglia.ClearSelection()
+            Scheda.Griglia.CurrentCell = Scheda.Griglia(12, 0)
+            Application.DoEvents()
+            Assert.Empty(Risposte.Testi)
+        End Using
+        Assert.Equal(1, Scheda.Griglia.RowCount)
         Scheda.Nuovo.PerformClick()
         Assert.Equal("", Scheda.Targa.Text)
         Assert.Equal(0, Scheda.Griglia.RowCount)
