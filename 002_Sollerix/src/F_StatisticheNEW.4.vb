@@ -187,7 +187,7 @@ FineCaricamento:
         Comando.Connection = ConnessioneDB
         Reader = Comando.ExecuteReader()
 
-        If Reader.HasRows Then
+        If Reader IsNot Nothing AndAlso Reader.HasRows Then
             While Reader.Read
                 CodiceDocumentoUscita.Items.Add(Reader("Codice"))
                 ' Display text is the description, two spaces, then the code in brackets. For
@@ -285,7 +285,7 @@ FineCaricamento:
         Comando.Connection = ConnessioneDB
         Reader = Comando.ExecuteReader()
 
-        If Reader.HasRows Then
+        If Reader IsNot Nothing AndAlso Reader.HasRows Then
             While Reader.Read
                 CodiceDocumentoIngresso.Items.Add(Reader("Codice"))
                 DocIngresso.Items.Add(Reader("Documento") & "  (" & Reader("Codice") & ")")
