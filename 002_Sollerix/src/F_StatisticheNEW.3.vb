@@ -538,9 +538,9 @@ Partial Public Class F_StatisticheNEW
 
             End If
 
-            CodiceAnagrafica.Text = MyReader.Item("Codice")
-            RagioneSociale.Text = MyReader.Item("RagioneSociale")
-            PartitaIva.Text = MyReader.Item("PartitaIva")
+            CodiceAnagrafica.Text = MyReader.Item("Codice") & ""
+            RagioneSociale.Text = MyReader.Item("RagioneSociale") & ""
+            PartitaIva.Text = MyReader.Item("PartitaIva") & ""
 
         End If
 
