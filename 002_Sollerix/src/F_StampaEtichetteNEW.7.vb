@@ -519,7 +519,8 @@ Partial Public Class F_StampaEtichetteNEW
         ' in the same order as the list. The lookup uses the saved value, so changing a column
         ' Name above can stop that column being found. This step must run after the DataSource is
         ' set, because sorting a bound grid works through its data source.
-        Griglia.Sort(Griglia.Columns(CaricaOrdinamentoGriglia(F_ElencoAnagrafiche.Name, F_ElencoAnagrafiche.Griglia.Name, "Colonna")), CaricaOrdinamentoGriglia(F_ElencoAnagrafiche.Name, F_ElencoAnagrafiche.Griglia.Name, "Ordinamento"))
+        Dim ColonnaOrdinata As Integer = CaricaOrdinamentoGriglia(F_ElencoAnagrafiche.Name, F_ElencoAnagrafiche.Griglia.Name, "Colonna")
+        If ColonnaOrdinata < Griglia.ColumnCount Then Griglia.Sort(Griglia.Columns(ColonnaOrdinata), CaricaOrdinamentoGriglia(F_ElencoAnagrafiche.Name, F_ElencoAnagrafiche.Griglia.Name, "Ordinamento"))
 
         ' Binding normally selects the first cell. Clearing the selection leaves no row
         ' preselected when the grid is shown.
