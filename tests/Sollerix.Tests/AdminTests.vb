@@ -70,6 +70,15 @@ Public Class AdminTests
             Premi(Magazzini.Griglia, 1, 12)
         End Using
         Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaMagazzini Where Codice = ?", "02")))
+
+        ' "Delete all" also drops the links that a new warehouse gets to the items (ARTGEN).
+        Using Messaggi As New RispostaAutomatica()
+            Magazzini.Descrizione.Text = "Deposito"
+            Magazzini.Inserisci.PerformClick()
+            Magazzini.CancellaTutto.PerformClick()
+        End Using
+        Assert.Equal(1, Magazzini.Griglia.RowCount)
+        Assert.Equal(0L, CLng(Leggi("Select Count(*) From TabellaMagazziniAssociataArticoli Where CodiceMagazzino = ?", "02")))
         Magazzini.Close()
 
         ' A new customer document type saved in Tabelle, Documenti is in the main window's "new
