@@ -810,11 +810,10 @@ Partial Module FunzioniGenerali
 
         g_EsistenzaImmagineFinePaginaDocumentiA5 = EsistenzaImmagineFineDocumentiA5()
 
-        ' The flag is cleared after the copy, so later calls to this routine do not copy the table
-        ' again.
+        ' The flag is cleared after a copy that succeeded, so later calls to this routine do not copy
+        ' the table again; a failed copy is tried again by the next call.
         If g_EseguiCopiaTabellaConfigurazioniInDBLSollerix = True Then
-            CopiaTabellaConfigurazioniInDBLSollerix()
-            g_EseguiCopiaTabellaConfigurazioniInDBLSollerix = False
+            If CopiaTabellaConfigurazioniInDBLSollerix() Then g_EseguiCopiaTabellaConfigurazioniInDBLSollerix = False
         End If
 
         g_EsistenzaAgenti = ControllaEsistenzaAgenti()
