@@ -148,7 +148,8 @@ Public Class AccountingTests
     ''' A8: two invoices of agent 01 this year give 10 and 6 of commission (the second not yet
     ''' matured: 0); one of last year is outside the default period. The commissions window shows
     ''' the year's totals; paying the matured one moves it from "to pay" to "paid" and out of the
-    ''' list of the unpaid.
+    ''' list of the unpaid. An invoice of an agent paid "Al saldo" matures in proportion to what is
+    ''' settled, whichever of its due dates is settled first.
     ''' </summary>
     <Fact>
     Public Sub ProvvigioniAgentiTotaliEPagamento()
@@ -182,6 +183,27 @@ Public Class AccountingTests
         GetType(F_ProvvigioniAgenti).GetMethod("NascondiProvvigioniPagate_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Provvigioni, {Nothing, Nothing})
         Assert.Equal("Bianchi Srl", CStr(Provvigioni.Griglia.Rows.Cast(Of DataGridViewRow)().Single().Cells("DescrizioneLungaCliente").Value))
         Provvigioni.Close()
+
+        ' Agent 02 matures "Al saldo del documento": of invoice 4 (200, commission 10, two due dates
+        ' of 100) only the second is settled in F_SaldaPiuScadenze, so half the commission matures.
+        Leggi("INSERT INTO TabellaAgenti (Codice, Agente, TipoProvvigione) VALUES ('02', 'Gialli Ugo', 'Al saldo del documento')")
+        Leggi("INSERT INTO TabellaDocumenti (Indice, CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, NettoDaPagare) VALUES (10, 'FA', 'Fattura', 4, '', ?, 'Gialli Spa', 200, 200)", New Date(Today.Year, 2, 1))
+        Leggi("INSERT INTO TabellaMovimentiAgenti (CodiceAgente, Agente, IndiceDocumento, CodiceDocumento, NumeroDocumento, DataDocumento, RagioneSociale, BaseDiCalcolo, Provvigione, ProvvigionePagata) VALUES ('02', 'Gialli Ugo', 10, 'FA', 4, ?, 'Gialli Spa', 200, 10, 0)", New Date(Today.Year, 2, 1))
+        For Each Mese In {3, 4}
+            Leggi("INSERT INTO TabellaScadenze (Data, Anagrafica, Riferimento, Avere, ResiduoDaPagare, TotaleImportoPagato, Aperta, Saldata, Insoluta, Visibile, CodiceBanca, CodicePagamento, EsigibilitaIva, IndiceDocumentoAssociato) VALUES (?, 'Gialli Spa', 'FT 4', 100, 100, 0, 1, 0, 0, 1, '', '', 'I', 10)", New Date(Today.Year, Mese, 1))
+        Next
+        Dim Scadenzario = Sollerix.My.MyProject.Forms.F_Scadenzario
+        Scadenzario.Show()
+        Scadenzario.PagaScadenzeClienteToolStripMenuItem.PerformClick()
+        Dim Salda = Sollerix.My.MyProject.Forms.F_SaldaPiuScadenze
+        Salda.Anagrafica.SelectedItem = "Gialli Spa"
+        Salda.Griglia.Rows(1).Cells("Seleziona").Value = True
+        Using New RispostaAutomatica(DialogResult.Yes)
+            Salda.Salda.PerformClick()
+        End Using
+        Salda.Close()
+        Scadenzario.Close()
+        Assert.Equal(5.0, CDbl(Leggi("Select ProvvigioneMaturata FROM TabellaMovimentiAgenti WHERE CodiceAgente = '02'")), 2)
         ConnessioneDB.Close()
     End Sub
 
