@@ -91,6 +91,8 @@ Public Module Archivio
         g_StringaConnessioneDB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_DBNome & ";Jet OLEDB:Database Password=<DATABASE_PASSWORD>"
         ConnessioneDB.ConnectionString = g_StringaConnessioneDB
         ConnessioneDB.Open()
+        ' As Accedi does next, the local print archive is checked, and made again when missing.
+        ControllaVersioneDatabaseDBL()
         If PrimaDellAccesso IsNot Nothing Then PrimaDellAccesso()
         Accedi()
         Return Cartella
