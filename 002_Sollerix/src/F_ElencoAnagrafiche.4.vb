@@ -203,11 +203,11 @@ Partial Public Class F_ElencoAnagrafiche
                                         Else
                                             RigaStampaTelefono = "Cell. Casa " & Griglia.Rows(j).Cells(i).FormattedValue
                                         End If
-                                    Case "Cell. Priv."
+                                    Case "Cell. Uff."
                                         If RigaStampaTelefono <> "" Then
-                                            RigaStampaTelefono = RigaStampaTelefono & " - Cell. Priv. " & Griglia.Rows(j).Cells(i).FormattedValue
+                                            RigaStampaTelefono = RigaStampaTelefono & " - Cell. Uff. " & Griglia.Rows(j).Cells(i).FormattedValue
                                         Else
-                                            RigaStampaTelefono = "Cell. Priv. " & Griglia.Rows(j).Cells(i).FormattedValue
+                                            RigaStampaTelefono = "Cell. Uff. " & Griglia.Rows(j).Cells(i).FormattedValue
                                         End If
                                     Case "Fax"
                                         If RigaStampaTelefono <> "" Then
