@@ -13,7 +13,7 @@ Public Class F_CaricaDati
 
     Private Sub F_CaricaDati_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Refresh()
-        ' Shown from a worker thread that has no message loop: the pause runs on that thread only.
+        ' Shown on the main window's thread, through BeginInvoke: the pause holds that thread.
         System.Threading.Thread.Sleep(1500)
         Me.Close()
     End Sub
