@@ -109,10 +109,8 @@ Partial Public Class F_ElencoAnagrafiche
                     End If
                 End If
             Next
-            ' Each line is cut to its first 255 characters. A record of 300 characters keeps
-            ' characters 1 to 255 and loses the rest, including any later delimiters and fields.
             ' An empty record still writes an empty line, so the file keeps one line per grid row.
-            Scrivi.WriteLine(Mid(Record, 1, 255))
+            Scrivi.WriteLine(Record)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint and the form handle other events while the
             ' loop runs.
