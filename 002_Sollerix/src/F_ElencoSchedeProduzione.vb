@@ -631,8 +631,7 @@ Public Class F_ElencoSchedeProduzione
                 End If
             Next
 
-            ' Lines longer than 255 characters are cut at 255.
-            myFile.WriteLine(Mid(DaMettere, 1, 255))
+            myFile.WriteLine(DaMettere)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar repaint during the loop.
             System.Windows.Forms.Application.DoEvents()
@@ -710,7 +709,7 @@ ErrExportTxt:
                     End If
                 End If
             Next
-            myFile.WriteLine(Mid(DaMettere, 1, 255))
+            myFile.WriteLine(DaMettere)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             System.Windows.Forms.Application.DoEvents()
         Next i
