@@ -216,9 +216,7 @@ Partial Public Class F_GestioneEvasi
                 End If
             Next
 
-            ' Each exported line is cut to its first 255 characters. Mid is 1-based, so a
-            ' 300-character row keeps characters 1 to 255 and loses the rest, delimiters included.
-            FileNumber.WriteLine(Mid(ArticoloEsporta, 1, 255))
+            FileNumber.WriteLine(ArticoloEsporta)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             ' DoEvents lets the progress bar and the form repaint while the loop runs on the UI
             ' thread.
@@ -325,9 +323,7 @@ gesterrori:
                 End If
             Next
 
-            ' Same 255-character cut as the menu export: a longer row is written truncated, with
-            ' no message.
-            FileNumber.WriteLine(Mid(ArticoloEsporta, 1, 255))
+            FileNumber.WriteLine(ArticoloEsporta)
             ProgressBarMenu.Value = ProgressBarMenu.Value + 1
             Application.DoEvents()
         Next
