@@ -97,7 +97,7 @@ Public Class F_ProgrammazioneInterventi
         MyCommand.CommandText = g_Comando : MyCommand.Connection = ConnessioneDB
         MyDR = MyCommand.ExecuteReader
 
-        If MyDR.HasRows = True Then
+        If MyDR IsNot Nothing AndAlso MyDR.HasRows = True Then
             Do While MyDR.Read() = True
 
                 If MyDR.Item("Descrizione") <> "" Then
