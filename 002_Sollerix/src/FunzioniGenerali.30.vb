@@ -282,7 +282,7 @@ Partial Module FunzioniGenerali
         scrivilogonline1.Parameters.AddWithValue("@NomeDatabase", NomeDatabaseAppoggio)
         scrivilogonline1.Connection = ConnessioneDBLSollerix
         letturalog = scrivilogonline1.ExecuteReader()
-        If letturalog.HasRows = True Then
+        If letturalog IsNot Nothing AndAlso letturalog.HasRows = True Then
             ' The target insert has no NomeDatabase column, so copied rows lose that field.
             While letturalog.Read()
                 StringaSql1 = "INSERT INTO TabellaLog (Utente, NomeComputer, DataEdOra, [Descrizione], Release) "
