@@ -36,7 +36,7 @@ Partial Module FunzioniGenerali
         ComandoOleDB.Connection = ConnessioneDB
         Dim Riutrno As OleDbDataReader = ComandoOleDB.ExecuteReader()
 
-        If Riutrno.HasRows Then
+        If Riutrno IsNot Nothing AndAlso Riutrno.HasRows Then
             While Riutrno.Read()
                 If Not IsDBNull(Riutrno("ValoreInteger")) Then
                     ScriviVarInteger(Riutrno("NomeVariabile"), Riutrno("ValoreInteger"))
