@@ -63,12 +63,14 @@ Partial Module FunzioniGenerali
             Contatore = 1
             Do While Contatore <= 99
                 If VMagazzini(Contatore, 1) <> "" Then
-                    StringaQueryTMP = "UPDATE TabellaMagazziniAssociataArticoli SET Qta = Null WHERE RiallineaGiacenzePerCloud = 1 and CodiceMagazzino = '" & ConvertiInStringa(VMagazzini(Contatore, 1)) & "'"
-                    StringaQueryTMP = TraduciQueryPerSQL(StringaQueryTMP)
-                    CmdSQL.CommandText = StringaQueryTMP
-                    CmdSQL.Connection = ConnessioneDB
-                    CmdSQL.ExecuteNonQuery()
-                    CmdSQL.Dispose()
+                    If CodiceMagazzinoTMP = "" Or VMagazzini(Contatore, 1) = CodiceMagazzinoTMP Then
+                        StringaQueryTMP = "UPDATE TabellaMagazziniAssociataArticoli SET Qta = Null WHERE RiallineaGiacenzePerCloud = 1 and CodiceMagazzino = '" & ConvertiInStringa(VMagazzini(Contatore, 1)) & "'"
+                        StringaQueryTMP = TraduciQueryPerSQL(StringaQueryTMP)
+                        CmdSQL.CommandText = StringaQueryTMP
+                        CmdSQL.Connection = ConnessioneDB
+                        CmdSQL.ExecuteNonQuery()
+                        CmdSQL.Dispose()
+                    End If
                 Else
                     Exit Do
                 End If
