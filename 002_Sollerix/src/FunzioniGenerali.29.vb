@@ -158,8 +158,12 @@ Partial Module FunzioniGenerali
 
             ' Any row in TabellaCodiciABarre counts as taken, active or not. On a clash the random
             ' digits are drawn again from ParteFissa, and the loop only ends on an unused code.
+            ' A ParteFissa with no room for random digits returns "" on a clash.
             ControllaDoppio = ControllaEsistenzaCodiceABarre(BarCodeEAN13)
             If ControllaDoppio = True Then
+                If Len(ParteFissa) >= 12 Then
+                    Return ""
+                End If
                 BarCodeEAN13 = ParteFissa
                 ControllaDoppio = True
             Else
