@@ -7,7 +7,7 @@ Partial Module FunzioniGenerali
 #Region "GESTIONE CLOUD"
     ''' <summary>
     ''' Two steps run on a connection that logs in with the old password, so a wrong old password
-    ''' makes Open throw before anything is changed. The two steps are not in a transaction.
+    ''' makes Open throw before anything is changed. The two steps run in one transaction.
     ''' </summary>
     Public Sub SalvaPasswordCloudSuServer(ByVal CloudCodeTMP As String, ByVal PasswordOLD As String, ByVal PasswordNEW As String)
         Dim cnn As New OleDbConnection
@@ -48,6 +48,8 @@ Partial Module FunzioniGenerali
         'end19-05-2021 
 
         cnn.Open()
+        Dim tx As OleDbTransaction = cnn.BeginTransaction()
+        Try
 
         Dim ValorePasswordNEW As String
         Dim ValoreLogin As String
@@ -70,8 +72,8 @@ Partial Module FunzioniGenerali
                 ValorePasswordNEW = "SollerixPWD0_" & PasswordNEW
                 ValoreLogin = "WFLG_" & CloudCodeTMP
         End Select
-        ' The table row is updated first. If the ALTER LOGIN below then fails, the row already
-        ' holds the new password.
+        ' The table row is updated first. If the ALTER LOGIN below then fails, the transaction is
+        ' rolled back and the row keeps the old password.
         g_Comando = "UPDATE AccessoCloud SET WF_Password = ?" & _
         " WHERE WF_Login = ? "
         'end19-05-2021 
@@ -80,6 +82,7 @@ Partial Module FunzioniGenerali
         cms.Connection = cnn
         cms.Parameters.AddWithValue("?", ValorePasswordNEW)
         cms.Parameters.AddWithValue("?", ValoreLogin)
+        cms.Transaction = tx
         cms.ExecuteNonQuery()
 
 
@@ -115,11 +118,14 @@ Partial Module FunzioniGenerali
 
         cms.CommandText = g_Comando
         cms.Connection = cnn
+        cms.Transaction = tx
         cms.ExecuteNonQuery()
+        tx.Commit()
 
-
+        Finally
         cms.Dispose()
         cnn.Close()
+        End Try
     End Sub
     Public Sub CancellaPasswordCloudSuServer(ByVal CloudCodeTMP As String)
         Dim cnn As New OleDbConnection
@@ -133,6 +139,7 @@ Partial Module FunzioniGenerali
                          "Password=" & PasswordServerSQL & ";"
 
         cnn.Open()
+        Try
 
         g_Comando = "UPDATE Attivazioni SET "
         g_Comando = g_Comando & "Password = null "
@@ -145,9 +152,10 @@ Partial Module FunzioniGenerali
         cms.Parameters.AddWithValue("?", If(CloudCodeTMP, String.Empty))
         cms.ExecuteNonQuery()
 
-
+        Finally
         cms.Dispose()
         cnn.Close()
+        End Try
     End Sub
     Public Sub LeggiParametriCloud()
         Dim cms As New OleDbCommand
@@ -167,6 +175,7 @@ Partial Module FunzioniGenerali
                          "User Id=" & UserServerSQL & ";" & _
                          "Password=" & PasswordServerSQL & ";"
         cnn.Open()
+        Try
         g_Comando = "Select TitoloMessaggio, LinkTitoloMessaggio, Messaggio " & _
                     "FROM Parametri " & _
                     "WHERE Indice = 1 "
@@ -193,8 +202,10 @@ Partial Module FunzioniGenerali
                 g_MessaggioPerUtentiCloud = ""
             End If
         End If
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         cnn.Close()
+        End Try
 
 
     End Sub
