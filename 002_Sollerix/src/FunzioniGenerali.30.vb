@@ -178,10 +178,13 @@ Partial Module FunzioniGenerali
             letturalog = scrivilog.ExecuteReader()
             If letturalog.HasRows = True Then
                 letturalog.Read()
+                Dim DescrizioneUltima As Object
+                DescrizioneUltima = letturalog("Descrizione")
+                letturalog.Close()
                 ' The newest row for this database shows how the previous session ended. Any text
                 ' other than these three closing descriptions means no normal exit was logged, so
                 ' an abnormal-close row is written before the new access row.
-                If letturalog("Descrizione") <> "Termina sessione" And letturalog("Descrizione") <> "Disconnessione" And letturalog("Descrizione") <> "Aggiornamento database completato correttamente" Then
+                If DescrizioneUltima <> "Termina sessione" And DescrizioneUltima <> "Disconnessione" And DescrizioneUltima <> "Aggiornamento database completato correttamente" Then
                     'In questo caso versione applicativo termina sessione in anomalia
                     'Scrivo record su tabella Log per indicare la chiusura del applicativo in anomalia
                     Dim StringaSql As String
@@ -206,6 +209,8 @@ Partial Module FunzioniGenerali
 
                     ScriviLogGenericoSuTXT(DataEdOra & " - " & SuffissoNomeDatabase & " - " & "« Chiusura anomala applicazione »")
                 End If
+            Else
+                letturalog.Close()
             End If
         End If
         '-----------------------------------------
@@ -241,7 +246,7 @@ Partial Module FunzioniGenerali
 
     ''' <summary>
     ''' Copies this database's rows from TabellaLog on ConnessioneDBLSollerix to TabellaLog on
-    ''' ConnessioneDB, then clears them from the first.
+    ''' ConnessioneDB, then clears them from the first only when every row was copied.
     ''' </summary>
     Sub ScriviLogSuDatabase()
         On Error Resume Next
@@ -253,6 +258,7 @@ Partial Module FunzioniGenerali
         NomeDatabaseAppoggio = ""
         Dim SqlCloud As String
         Dim StringaSql1 As String
+        Dim CopiaCompleta As Boolean = True
 
         '--------------------------------------------------------------------------------------
         'Legge nome database utilizzato su CLOUD
@@ -297,14 +303,17 @@ Partial Module FunzioniGenerali
                 scrivilogAccess.Parameters.AddWithValue("@Descrizione", ConvertiInStringa(letturalog("Descrizione")))
                 scrivilogAccess.Parameters.AddWithValue("@Release", letturalog("Release") & "")
                 scrivilogAccess.Connection = ConnessioneDB
+                Err.Clear()
                 scrivilogAccess.ExecuteNonQuery()
+                If Err.Number <> 0 Then CopiaCompleta = False
                 scrivilogAccess.Dispose()
             End While
         End If
+        letturalog.Close()
 
         ' Clearing comes after the copy loop. Reversing the order would delete rows before they
         ' are transferred.
-        PulisciLog()
+        If CopiaCompleta Then PulisciLog()
         ConnessioneDBLSollerix.Close()
         On Error GoTo 0
     End Sub
@@ -459,8 +468,13 @@ Partial Module FunzioniGenerali
         Dim zip1 = shObj.NameSpace(inputFolder)
         Dim zip2 = shObj.NameSpace(outputZip)
         zip2.CopyHere(zip1.Items, 4)
-        ' There is a fixed one-second pause before returning. This Sub gives callers no other
-        ' completion signal.
+        ' It waits, at most a minute, until the archive lists as many entries as the folder, then
+        ' pauses one second before returning. This Sub gives callers no other completion signal.
+        Dim Attese As Integer = 0
+        Do While zip2.Items.Count < zip1.Items.Count And Attese < 600
+            Threading.Thread.Sleep(100)
+            Attese += 1
+        Loop
         Threading.Thread.Sleep(1000)
     End Sub
 

@@ -30,6 +30,21 @@ Namespace WindowsShell
             Return Me
         End Function
 
+        ' The number of top-level items: files and folders, or the zip's first path segments.
+        Public ReadOnly Property Count As Integer
+            Get
+                If Not IsZip Then Return Directory.GetFileSystemEntries(Path).Length
+                If Not File.Exists(Path) OrElse New FileInfo(Path).Length <= 22 Then Return 0
+                Dim Primi As New HashSet(Of String)
+                Using zip As ZipArchive = ZipFile.OpenRead(Path)
+                    For Each entry As ZipArchiveEntry In zip.Entries
+                        Primi.Add(entry.FullName.Split("/"c)(0))
+                    Next
+                End Using
+                Return Primi.Count
+            End Get
+        End Property
+
         ' Copies every item of the source folder (a folder or a zip) into this folder or zip.
         Public Sub CopyHere(source As Object, Optional options As Object = Nothing)
             Dim src As ShellFolder = CType(source, ShellFolder)
