@@ -578,6 +578,8 @@ Partial Module FunzioniGenerali
 
                 g_EsitoRichiestaDatiAnagraficiWebService = "Negativo"
 
+                WebResponseTMP.Close()
+
                 Exit Sub
 
             End If
@@ -586,7 +588,7 @@ Partial Module FunzioniGenerali
 
             'Ragione sociale
             ChiaveTMP = "RagioneSociale" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -604,7 +606,7 @@ Partial Module FunzioniGenerali
 
             'Indirizzo
             ChiaveTMP = "Indirizzo" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -629,7 +631,7 @@ Partial Module FunzioniGenerali
 
             'CAP
             ChiaveTMP = "Cap" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -647,7 +649,7 @@ Partial Module FunzioniGenerali
 
             'Comune
             ChiaveTMP = "Comune" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -665,7 +667,7 @@ Partial Module FunzioniGenerali
 
             'Provincia
             ChiaveTMP = "Provincia" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -685,7 +687,7 @@ Partial Module FunzioniGenerali
             ChiaveTMP = "PartitaIva" & Chr(34) & ": " & Chr(34)
             ' Unlike the name, address, postcode, town and province, the VAT number and tax code
             ' aren't passed through PulisciStringaDaCaratteriSpeciali after extraction.
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -701,7 +703,7 @@ Partial Module FunzioniGenerali
 
             'Codice fiscale
             ChiaveTMP = "CodiceFiscale" & Chr(34) & ": " & Chr(34)
-            For IndiceCarattere = StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length To StringaTMP.Length - 1
+            For IndiceCarattere = If(StringaTMP.IndexOf(ChiaveTMP) < 0, StringaTMP.Length, StringaTMP.IndexOf(ChiaveTMP) + ChiaveTMP.Length) To StringaTMP.Length - 1
 
                 If StringaTMP(IndiceCarattere) <> Chr(34) Then
 
@@ -715,7 +717,12 @@ Partial Module FunzioniGenerali
 
             Next
 
-            g_EsitoRichiestaDatiAnagraficiWebService = "Positivo"
+            ' A reply without the company name key holds no record for the VAT number.
+            If StringaTMP.IndexOf("RagioneSociale" & Chr(34) & ": " & Chr(34)) < 0 Then
+                g_EsitoRichiestaDatiAnagraficiWebService = "Negativo"
+            Else
+                g_EsitoRichiestaDatiAnagraficiWebService = "Positivo"
+            End If
 
         Else
 
@@ -723,11 +730,15 @@ Partial Module FunzioniGenerali
 
         End If
 
+        WebResponseTMP.Close()
+
         On Error GoTo 0
 
         Exit Sub
 
 ErroreRichiestaDatiAnagraficiWebServie:
+
+        If WebResponseTMP IsNot Nothing Then WebResponseTMP.Close()
 
         g_EsitoRichiestaDatiAnagraficiWebService = "Negativo"
 
