@@ -518,6 +518,7 @@ Partial Module FunzioniGenerali
 Err_:
         ' This also runs when Open itself failed, in which case the connection is not open when
         ' Close is called.
+        If Not RS Is Nothing AndAlso Not RS.IsClosed Then RS.Close()
         Connessione.Close()
     End Sub
 
