@@ -137,7 +137,7 @@ Partial Module FunzioniGenerali
                     g_Comando &= "0,"
                 End If
 
-                If Not IsNothing(VTabellaVariabiliNEW(Indice, 7)) And Not VTabellaVariabiliNEW(Indice, 7) = "" Then
+                If IsDateCris(VTabellaVariabiliNEW(Indice, 7)) And Not VTabellaVariabiliNEW(Indice, 7) = "" Then
                     g_Comando &= "?"
                     Comando.Parameters.AddWithValue("@ValoreDate" & Indice, DateValue(VTabellaVariabiliNEW(Indice, 7)))
                 Else
@@ -155,7 +155,9 @@ Partial Module FunzioniGenerali
             Comando.Connection = ConnessioneDB
             Comando.CommandText = g_Comando
 
-            Comando.ExecuteNonQuery()
+            If g_Comando <> "" Then
+                Comando.ExecuteNonQuery()
+            End If
 
             Comando.Dispose()
 
