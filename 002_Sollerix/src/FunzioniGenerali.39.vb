@@ -66,12 +66,13 @@ Partial Module FunzioniGenerali
 
         Dim ConnessioneDBSollerixFE As New OleDbConnection
         Dim CmdSollerixFE As New OleDbCommand
-        Dim RecSolleRixFE As OleDb.OleDbDataReader
+        Dim RecSolleRixFE As OleDb.OleDbDataReader = Nothing
         Dim ComandoSollerixFE As String
         Dim SommaFE As Integer = 0
 
         ConnessioneDBSollerixFE.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & g_PercorsoDBFESollerix & ";" & "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
 
+        Try
         ConnessioneDBSollerixFE.Open()
 
         ComandoSollerixFE = "Select Count(*) as SommaRecord FROM TabellaFEInviate WHERE Year(DataSdi) = " & Anno & " and CodiceUtente2C = ?"
@@ -103,7 +104,10 @@ Partial Module FunzioniGenerali
         End If
         RecSolleRixFE.Close()
 
-        ConnessioneDBSollerixFE.Close()
+        Finally
+            If RecSolleRixFE IsNot Nothing Then RecSolleRixFE.Close()
+            ConnessioneDBSollerixFE.Close()
+        End Try
 
         CalcolaFEConservateAnno = SommaFE
 
@@ -244,17 +248,17 @@ Partial Module FunzioniGenerali
         Dim sendToAddress As String = "https://api.fatturab2b.net/v1/emails"
         Dim request As HttpWebRequest = WebRequest.Create(sendToAddress)
 
-        ' Field values are placed between quotes as given. Only the two company names go through
-        ' PulisciStringaPerWeb.
-        parameters = "{" & Chr(34) & "IdSdiFattura" & Chr(34) & ": " & Chr(34) & IDFattura & Chr(34) & "," _
-        & Chr(34) & "RagioneSocialeMittente" & Chr(34) & ": " & Chr(34) & PulisciStringaPerWeb(RagioneSocialeMittente) & Chr(34) & "," _
-        & Chr(34) & "PartitaIvaMittente" & Chr(34) & ": " & Chr(34) & PartitaIvaMittente & Chr(34) & "," _
-        & Chr(34) & "RagioneSocialeDestinatario" & Chr(34) & ": " & Chr(34) & PulisciStringaPerWeb(CalcolaMaxDimensione(RagioneSocialeDestinatario, 200)) & Chr(34) & "," _
-        & Chr(34) & "PartitaIvaDestinatario" & Chr(34) & ": " & Chr(34) & PartitaIvaDestinatario & Chr(34) & "," _
-        & Chr(34) & "CodiceFiscaleDestinatario" & Chr(34) & ": " & Chr(34) & CodiceFiscaleDestinatario & Chr(34) & "," _
-        & Chr(34) & "EmailDestinatario" & Chr(34) & ": " & Chr(34) & EmailDestinatario & Chr(34) & "," _
-        & Chr(34) & "DescrizioneFattura" & Chr(34) & ": " & Chr(34) & DescrizioneFattura & Chr(34) & "," _
-        & Chr(34) & "NomeSoftware" & Chr(34) & ": " & Chr(34) & NomeSoftware & Chr(34) & "}"
+        ' Field values are escaped for JSON and placed between quotes. The two company names go
+        ' through PulisciStringaPerWeb first.
+        parameters = "{" & Chr(34) & "IdSdiFattura" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(IDFattura) & Chr(34) & "," _
+        & Chr(34) & "RagioneSocialeMittente" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PulisciStringaPerWeb(RagioneSocialeMittente)) & Chr(34) & "," _
+        & Chr(34) & "PartitaIvaMittente" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PartitaIvaMittente) & Chr(34) & "," _
+        & Chr(34) & "RagioneSocialeDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PulisciStringaPerWeb(CalcolaMaxDimensione(RagioneSocialeDestinatario, 200))) & Chr(34) & "," _
+        & Chr(34) & "PartitaIvaDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PartitaIvaDestinatario) & Chr(34) & "," _
+        & Chr(34) & "CodiceFiscaleDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(CodiceFiscaleDestinatario) & Chr(34) & "," _
+        & Chr(34) & "EmailDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(EmailDestinatario) & Chr(34) & "," _
+        & Chr(34) & "DescrizioneFattura" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(DescrizioneFattura) & Chr(34) & "," _
+        & Chr(34) & "NomeSoftware" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(NomeSoftware) & Chr(34) & "}"
 
         post_data = Encoding.UTF8.GetBytes(parameters)
         request.ContentType = "application/json"
@@ -275,6 +279,26 @@ Partial Module FunzioniGenerali
         On Error GoTo 0
 
     End Sub
+
+    Private Function EscapeTestoJson(Testo As String) As String
+        If Testo Is Nothing Then Return ""
+        Dim sb As New StringBuilder
+        For Each c As Char In Testo
+            Select Case c
+                Case """"c
+                    sb.Append("\""")
+                Case "\"c
+                    sb.Append("\\")
+                Case Else
+                    If AscW(c) < 32 Then
+                        sb.Append("\u" & AscW(c).ToString("x4"))
+                    Else
+                        sb.Append(c)
+                    End If
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
     ''' <summary>
     ''' Returns True only for the five listed codes. Matching is exact and case-sensitive.
