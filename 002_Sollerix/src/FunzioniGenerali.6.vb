@@ -56,7 +56,7 @@ Partial Module FunzioniGenerali
             ' Both columns are compared even when the first already matches, because Or does not
             ' short-circuit. Either placeholder text marks the company header as not yet filled
             ' in.
-            If Lettore("PIva") = "P.Iva..." Or Lettore("RagioneSociale") = "Ragione Sociale..." Then
+            If Lettore("PIva").ToString() = "P.Iva..." Or Lettore("RagioneSociale").ToString() = "Ragione Sociale..." Then
                 g_IntestazioneConfigurata = False
             Else
                 g_IntestazioneConfigurata = True
