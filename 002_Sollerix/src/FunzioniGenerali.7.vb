@@ -531,9 +531,10 @@ Partial Module FunzioniGenerali
         Conn.Close()
         On Error GoTo 0
         Return PassaCorrettezza
-' Any error, such as a failed Open or a missing table, jumps here and falls through to End
-' Function, which returns the default False.
+' Any error, such as a failed Open or a missing table, jumps here, closes the connection and
+' falls through to End Function, which returns the default False.
 errore:
+        Conn.Close()
 
     End Function
 
