@@ -208,13 +208,13 @@ SecondaVolta:
         If Rs.HasRows = True Then
             Rs.Read()
             VersioneDatabase = Rs.Item("Versione")
-            If Rs.Item("Versione") < g_Versione Then
+            If ConvertiInNumero(Rs.Item("Versione")) < ConvertiInNumero(g_Versione) Then
                 AggiornatoBehaviourDB = True
             End If
             Rs.Close()
             ConnessioneDBLSollerix.Close()
             If AggiornatoBehaviourDB = True Then
-                If VersioneDatabase < g_Versione Then
+                If ConvertiInNumero(VersioneDatabase) < ConvertiInNumero(g_Versione) Then
                     F_CreazioneAggiornamentoDB.CreaDBLSollerix()
                 End If
                 AggiornaVersioneDatabaseDBL()
@@ -232,7 +232,7 @@ SecondaVolta:
         Exit Sub
 NoFile:
         ' Error 5 rebuilds the DBL file and retries from SecondaVolta. UnaVolta allows only one
-        ' retry. Any other error number ends the sub without doing anything else.
+        ' retry. Any other error number closes the reader and the connection and ends the sub.
         If Err.Number = 5 Then
             ConnessioneDBLSollerix.Close()
             F_CreazioneAggiornamentoDB.CreaDBLSollerix()
@@ -241,7 +241,11 @@ NoFile:
             End If
             UnaVolta = True
             GoTo SecondaVolta
-
+        Else
+            If Rs IsNot Nothing Then
+                Rs.Close()
+            End If
+            ConnessioneDBLSollerix.Close()
         End If
     End Sub
 
@@ -694,6 +698,7 @@ NoDatabase:
         ' Error 5 means the database could not be reached and returns False. Any other error
         ' resumes at the next line, so the function still returns True.
         If Err.Number = 5 Then
+            ConnessioneDBSQLTMP.Close()
             ControllaEsistenzaDataBaseSQL = False
             Exit Function
         Else

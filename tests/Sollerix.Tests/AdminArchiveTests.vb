@@ -51,6 +51,18 @@ Public Class AdminArchiveTests
         Assert.Equal(1.5, CDbl(Leggi("SELECT Qta FROM TabellaMovimentiArticoli WHERE Codice = ?", "A1")))
         Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaDestinazioniAnagrafica WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna")))
         Assert.Equal("1", Leggi("SELECT CodicePagamento FROM TabellaDocumenti WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna"))
+
+        ' The local print archive stamped 9.9.8, older than the program too, is stamped again by
+        ' the check Accedi runs next.
+        Dim Dbl As New OleDb.OleDbCommand("UPDATE TabellaVersione SET Versione = '9.9.8'", ConnessioneDBLSollerix)
+        ConnessioneDBLSollerix.Open()
+        Dbl.ExecuteNonQuery()
+        ConnessioneDBLSollerix.Close()
+        ControllaVersioneDatabaseDBL()
+        ConnessioneDBLSollerix.Open()
+        Dbl.CommandText = "SELECT Versione FROM TabellaVersione"
+        Assert.Equal(g_Versione, Dbl.ExecuteScalar())
+        ConnessioneDBLSollerix.Close()
     End Sub
 
     ''' <summary>
