@@ -19,22 +19,23 @@ Imports Newtonsoft.Json
 Partial Module FunzioniGenerali
 
     Public Sub CaricaVariabiliDaDBaIni()
-        ' With Resume Next, a failing file, query or write is skipped, and execution carries on
-        ' with the next statement.
+        ' A failing query ends the sub and leaves the INI files as they are. With Resume Next, a
+        ' failing file or write is skipped, and execution carries on with the next statement.
         On Error Resume Next
         Dim ComandoOleDB As New OleDbCommand
         ComandoOleDB = New OleDbCommand
-
-        ' The files are deleted first so that after the loop they hold only what the table holds.
-        ' A row with several non-null value columns is written to each matching file.
-        File.Delete(g_PercorsoFileIniVariabiliDouble)
-        File.Delete(g_PercorsoFileIniVariabiliInteger)
-        File.Delete(g_PercorsoFileIniVariabiliString)
 
         g_Comando = "Select * FROM TabellaVariabili where Indice > 0 "
         ComandoOleDB.CommandText = g_Comando
         ComandoOleDB.Connection = ConnessioneDB
         Dim Riutrno As OleDbDataReader = ComandoOleDB.ExecuteReader()
+        If Riutrno Is Nothing Then Exit Sub
+
+        ' The files are deleted once the query has run, so that after the loop they hold only what the table holds.
+        ' A row with several non-null value columns is written to each matching file.
+        File.Delete(g_PercorsoFileIniVariabiliDouble)
+        File.Delete(g_PercorsoFileIniVariabiliInteger)
+        File.Delete(g_PercorsoFileIniVariabiliString)
 
         If Riutrno IsNot Nothing AndAlso Riutrno.HasRows Then
             While Riutrno.Read()
@@ -62,9 +63,9 @@ Partial Module FunzioniGenerali
         g_Comando = ""
         Dim StringaTotale As String
 
-        Dim FileChiocioleIni() As String = Nothing
-        Dim FileIntegerIni() As String = Nothing
-        Dim FileDoubleIni() As String = Nothing
+        Dim FileChiocioleIni() As String = New String() {}
+        Dim FileIntegerIni() As String = New String() {}
+        Dim FileDoubleIni() As String = New String() {}
 
         If File.Exists(g_PercorsoFileIniVariabiliString) Then
             FileChiocioleIni = File.ReadAllLines(g_PercorsoFileIniVariabiliString)
@@ -77,11 +78,16 @@ Partial Module FunzioniGenerali
         If File.Exists(g_PercorsoFileIniVariabiliDouble) Then
             FileDoubleIni = File.ReadAllLines(g_PercorsoFileIniVariabiliDouble)
         End If
+        If Err.Number <> 0 Then Exit Sub
 
         'ripulisco tutto
+        Dim TransazioneTMP As OleDbTransaction = ConnessioneDB.BeginTransaction()
+        If TransazioneTMP Is Nothing Then Exit Sub
+        On Error GoTo AnnullaSalvataggio
         g_Comando = "DELETE from TabellaVariabili "
         ComandoOleDB.CommandText = g_Comando
         ComandoOleDB.Connection = ConnessioneDB
+        ComandoOleDB.Transaction = TransazioneTMP
         ComandoOleDB.ExecuteNonQuery()
         ComandoOleDB.Dispose()
         'ripulisco tutto
@@ -107,6 +113,7 @@ Partial Module FunzioniGenerali
                         g_Comando = g_Comando & ")"
                         ComandoOleDB.CommandText = g_Comando
                         ComandoOleDB.Connection = ConnessioneDB
+                        ComandoOleDB.Transaction = TransazioneTMP
                         ComandoOleDB.ExecuteNonQuery()
                         ComandoOleDB.Dispose()
                     End If
@@ -126,6 +133,7 @@ Partial Module FunzioniGenerali
                         g_Comando = g_Comando & ")"
                         ComandoOleDB.CommandText = g_Comando
                         ComandoOleDB.Connection = ConnessioneDB
+                        ComandoOleDB.Transaction = TransazioneTMP
                         ComandoOleDB.ExecuteNonQuery()
                         ComandoOleDB.Dispose()
                     End If
@@ -144,6 +152,7 @@ Partial Module FunzioniGenerali
                         g_Comando = g_Comando & ")"
                         ComandoOleDB.CommandText = g_Comando
                         ComandoOleDB.Connection = ConnessioneDB
+                        ComandoOleDB.Transaction = TransazioneTMP
                         ComandoOleDB.ExecuteNonQuery()
                         ComandoOleDB.Dispose()
                     End If
@@ -200,10 +209,16 @@ Partial Module FunzioniGenerali
                 StringaTotale = TraduciQueryPerSQL(StringaTotale)
                 ComandoOleDB.CommandText = StringaTotale
                 ComandoOleDB.Connection = ConnessioneDB
+                ComandoOleDB.Transaction = TransazioneTMP
                 ComandoOleDB.ExecuteNonQuery()
                 ComandoOleDB.Dispose()
             End If
         End If
+        TransazioneTMP.Commit()
+        On Error GoTo 0
+        Exit Sub
+AnnullaSalvataggio:
+        TransazioneTMP.Rollback()
         On Error GoTo 0
     End Sub
 
