@@ -8,9 +8,9 @@ Partial Module FunzioniGenerali
         On Error GoTo ErrorHandler
 
         Dim myHttpWebRequest As HttpWebRequest = Nothing
-        Dim myHttpWebResponse As HttpWebResponse
+        Dim myHttpWebResponse As HttpWebResponse = Nothing
         Dim SRResponse As IO.Stream
-        Dim SRReader As IO.StreamReader
+        Dim SRReader As IO.StreamReader = Nothing
         Dim PartitaIvaCriptata As String
         Dim PartitaIvaAziendaLoggatacriptata As String
         Dim StringaJson As String
@@ -76,6 +76,8 @@ Partial Module FunzioniGenerali
 
             If Trim(risultato.ToString) = "" Then
                 g_EsitoRichiestaReportAnagraficiWebService = "Negativo"
+                SRReader.Close()
+                myHttpWebResponse.Close()
                 Return
             End If
 
@@ -153,7 +155,8 @@ Partial Module FunzioniGenerali
             g_RischioValore = PulisciStringaDaCaratteriSpeciali(g_RischioValore)
 
             Dim RatingRicerca As String = "providerValue"":{""maxValue"":""100"",""" & "minValue"":""0"",""value"":"""
-            Posizione = StringaJson.IndexOf(RatingRicerca) + RatingRicerca.Length
+            Posizione = StringaJson.IndexOf(RatingRicerca)
+            If Posizione < 0 Then Posizione = StringaJson.Length Else Posizione += RatingRicerca.Length
 
             For IndiceCarattere = Posizione To StringaJson.Length - 1
                 If Not IndiceCarattere > 50 Then
@@ -177,11 +180,15 @@ Partial Module FunzioniGenerali
             g_EsitoRichiestaReportAnagraficiWebService = "Negativo"
         End If
 
+        If Not SRReader Is Nothing Then SRReader.Close()
+        If Not myHttpWebResponse Is Nothing Then myHttpWebResponse.Close()
         On Error GoTo 0
         Exit Sub
 
 ErrorHandler:
         g_EsitoRichiestaReportAnagraficiWebService = "Negativo"
+        If Not SRReader Is Nothing Then SRReader.Close()
+        If Not myHttpWebResponse Is Nothing Then myHttpWebResponse.Close()
         Exit Sub
 
     End Sub
@@ -303,16 +310,19 @@ ErrorHandler:
         ' accented letters would make the header disagree with the body.
         request.ContentLength = ByteArray.Length
         request.Headers.Add("Authorization", "Bearer <API_TOKEN>")
-        Dim dataStream As IO.Stream = request.GetRequestStream()
-        dataStream.Write(ByteArray, 0, ByteArray.Length)
-        dataStream.Close()
-        Dim response As Net.WebResponse = request.GetResponse()
-        Using responseStream As IO.Stream = response.GetResponseStream
-            Dim reader As New IO.StreamReader(responseStream)
-            responseBody = reader.ReadToEnd
-            InviaNotificaPushApp = responseBody.ToString
+        Using dataStream As IO.Stream = request.GetRequestStream()
+            dataStream.Write(ByteArray, 0, ByteArray.Length)
+            dataStream.Close()
         End Using
-        response.Close()
+        Using response As Net.WebResponse = request.GetResponse()
+            Using responseStream As IO.Stream = response.GetResponseStream
+                Using reader As New IO.StreamReader(responseStream)
+                    responseBody = reader.ReadToEnd
+                    InviaNotificaPushApp = responseBody.ToString
+                End Using
+            End Using
+            response.Close()
+        End Using
 
     End Function
 
@@ -356,6 +366,7 @@ ErrorHandler:
         ' ConnessioneDB.
         MyConnessione.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & g_PercorsoDBNSOSollerix & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
 
+        Try
         MyConnessione.Open()
 
         OggiTMP = "Select count(Indice) as NumeroRecord From TabellaOrdiniRicevuti WHERE CodiceUtente2C = ? "
@@ -401,7 +412,9 @@ ErrorHandler:
 
         AppoggioReader.Close()
 
-        MyConnessione.Close()
+        Finally
+            MyConnessione.Close()
+        End Try
     End Function
 
     ''' <summary>
