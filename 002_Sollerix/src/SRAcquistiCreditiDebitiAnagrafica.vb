@@ -30,6 +30,12 @@ Public Class SRAcquistiCreditiDebitiAnagrafica
     Me.DataSource = reader
   End Sub
 
+  Private Sub StampaGenericaV_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportEnd
+    If reader IsNot Nothing AndAlso Not reader.IsClosed Then
+      reader.Close()
+    End If
+  End Sub
+
   Private Sub PageHeader1_Format(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
 
   End Sub
