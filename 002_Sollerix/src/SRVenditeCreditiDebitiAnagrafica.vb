@@ -42,6 +42,10 @@ Public Class SRVenditeCreditiDebitiAnagrafica
     End Sub
 
 
+    Private Sub StampaGenericaV_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportEnd
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+    End Sub
+
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
 
     End Sub
