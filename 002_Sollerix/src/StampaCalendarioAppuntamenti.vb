@@ -7,14 +7,15 @@ Public Class StampaCalendarioAppuntamenti
     Private reader As OleDb.OleDbDataReader
 
     ''' <summary>
-    ''' Clears both pictures at the end of the run so the controls no longer hold the images loaded
-    ''' in ReportStart.
+    ''' Disposes and clears the images loaded in ReportStart, so the logo file is released, and
+    ''' closes the reader of the report's rows at the end of the run.
     ''' </summary>
     Private Sub StampaInventario_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
-        Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
-        LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         ' Errors are ignored only for the logo load. A missing or unreadable g_FileLogoTmp leaves
@@ -110,6 +111,10 @@ Public Class StampaCalendarioAppuntamenti
         cmd.CommandText = g_Comando
         cmd.Connection = ConnessioneDB
         reader = cmd.ExecuteReader
+        If Not reader.HasRows Then
+            reader.Close()
+            Exit Sub
+        End If
         If reader.HasRows Then
             reader.Read()
             ' With no logo, the heading blocks move to 0.1 inch from the left margin, where the
