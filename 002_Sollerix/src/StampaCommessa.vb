@@ -13,12 +13,15 @@ Public Class StampaCommessa
     Dim SottoReportCommesseArticoli As New SRCommesseArticoli
 
     ''' <summary>
-    ''' Drops the references to the bitmaps loaded from g_FileLogoTmp and disposes both picture
-    ''' controls once the report has finished.
+    ''' Closes the reader of the job order row, disposes the bitmaps loaded from g_FileLogoTmp and
+    ''' both picture controls once the report has finished.
     ''' </summary>
     Private Sub StampaSituazioneCreditiDebitiAnagrafica_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If reader IsNot Nothing Then reader.Close()
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
     End Sub
@@ -106,6 +109,10 @@ Public Class StampaCommessa
         cmd.CommandText = g_Comando
         cmd.Connection = ConnessioneDB
         rs = cmd.ExecuteReader
+        If rs.HasRows = False Then
+            rs.Close()
+            Exit Sub
+        End If
 
 
         If rs.HasRows = True Then
