@@ -11,13 +11,21 @@ Public Class StampaDettaglioLotti
     Dim reader As OleDbDataReader
     Dim UltimoDocumentoInserito As String
     Dim DocumentoLocationY As Double
+    Dim DocumentoDesignerY As Single
+    Dim RagioneSocialeDesignerY As Single
+    Dim CaricatiDesignerY As Single
+    Dim ScaricatiDesignerY As Single
+    Dim AltezzaDettaglio As Single
     Private Sub StampaListinoPrezzi_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
-        ' Clears the images loaded from g_FileLogoTmp at ReportStart before the picture controls
-        ' are disposed.
+        ' Disposes the images loaded from g_FileLogoTmp at ReportStart before the picture controls
+        ' are disposed, then closes the reader of the rows.
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         ' Errors while loading the logo are ignored, so a missing or unreadable g_FileLogoTmp
@@ -50,6 +58,11 @@ Public Class StampaDettaglioLotti
         ' Taken from the designer layout before any detail row is formatted. It is the Y the other
         ' fields move to when the lot text is not printed on a row.
         Me.DocumentoLocationY = NumeroLotto.Location.Y
+        Me.DocumentoDesignerY = Me.Documento.Location.Y
+        Me.RagioneSocialeDesignerY = Me.RagioneSociale.Location.Y
+        Me.CaricatiDesignerY = Me.Caricati.Location.Y
+        Me.ScaricatiDesignerY = Me.Scaricati.Location.Y
+        Me.AltezzaDettaglio = Me.Detail1.Height
     End Sub
     ''' <summary>
     ''' Applies the letterhead settings from the first TabellaConfigurazioni row with indice &gt; 0.
@@ -62,6 +75,7 @@ Public Class StampaDettaglioLotti
         Coman.CommandText = g_Comando
         Coman.Connection = ConnessioneDB
         Rs = Coman.ExecuteReader()
+        Try
         If Rs.HasRows = True Then
             Rs.Read()
             ' With the logo hidden, the heading text and line move to the left margin (0.1) to
@@ -102,7 +116,7 @@ Public Class StampaDettaglioLotti
                 Intestazione_Riga5.Visible = False
             End If
         End If
-
+        If Rs.HasRows = False Then Exit Sub
         ' The whole report header is dropped only when logo, full logo and heading are all 0.
         If Rs.Item("VisualizzaLogoInStampa") = 0 And
             Rs.Item("LogoFull") = 0 And
@@ -185,7 +199,9 @@ Public Class StampaDettaglioLotti
         Intestazione_Riga3.ForeColor = Color.FromArgb(Rs.Item("ColoreRigheR"), Rs.Item("ColoreRigheG"), Rs.Item("ColoreRigheB"))
         Intestazione_Riga4.ForeColor = Color.FromArgb(Rs.Item("ColoreRigheR"), Rs.Item("ColoreRigheG"), Rs.Item("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = Color.FromArgb(Rs.Item("ColoreRigheR"), Rs.Item("ColoreRigheG"), Rs.Item("ColoreRigheB"))
-        Rs.Close()
+        Finally
+            Rs.Close()
+        End Try
     End Sub
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
     End Sub
@@ -194,6 +210,13 @@ Public Class StampaDettaglioLotti
     ''' fields up to the lot line. A row with an empty lot hides both the lot and the separator.
     ''' </summary>
     Private Sub Detail1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail1.Format
+        ' Every row starts from the designer layout, so a row moved up or shrunk below does not
+        ' carry its layout over to the next ones.
+        Me.Detail1.Height = Me.AltezzaDettaglio
+        Me.Documento.Location = New PointF(Me.Documento.Location.X, Me.DocumentoDesignerY)
+        Me.RagioneSociale.Location = New PointF(Me.RagioneSociale.Location.X, Me.RagioneSocialeDesignerY)
+        Me.Caricati.Location = New PointF(Me.Caricati.Location.X, Me.CaricatiDesignerY)
+        Me.Scaricati.Location = New PointF(Me.Scaricati.Location.X, Me.ScaricatiDesignerY)
         NumeroLotto.Visible = True
         ' An empty value means no lot has been seen yet, so the first row always gets the
         ' separator.
