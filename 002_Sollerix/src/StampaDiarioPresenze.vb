@@ -16,9 +16,13 @@ Public Class StampaDiarioPresenze
     ''' </summary>
     Private Sub StampaGenericaV_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
 
+        If reader IsNot Nothing Then reader.Close()
+
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
 
@@ -141,6 +145,11 @@ Public Class StampaDiarioPresenze
                 Intestazione_Riga4.Visible = False
                 Intestazione_Riga5.Visible = False
             End If
+        End If
+
+        If Not reader.HasRows Then
+            reader.Close()
+            Exit Sub
         End If
 
         ' The whole header is hidden only when the logo, the full logo and the header text are all
