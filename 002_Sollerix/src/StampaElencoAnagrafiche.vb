@@ -19,11 +19,15 @@ Public Class StampaElencoAnagrafiche
     ''' disposed.
     ''' </summary>
     Private Sub StampaElencoClientiFornitori_ReportEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+
+        If reader IsNot Nothing Then reader.Close()
     End Sub
 
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
