@@ -24,6 +24,10 @@ Partial Public Class StampaElencoClientiFornitori
         LogoFull.Image = Nothing
         LogoFull.Dispose()
 
+        If reader IsNot Nothing Then
+            reader.Close()
+        End If
+
     End Sub
 
 
@@ -57,7 +61,7 @@ Partial Public Class StampaElencoClientiFornitori
         ' DataField names set in the designer, or the detail text boxes stay empty. Documents with
         ' neither a VAT number nor a tax code never reach the list.
         sqlString = "Select First(TabellaDocumenti.CodiceDocumento) as PrimoDiCodiceDocumento, First(TabellaDocumenti.CodiceAnagrafica) as PrimoDiCodiceAnagrafica, First(TabellaDocumenti.RagioneSociale) as PrimoDiRagioneSociale, First(TabellaDocumenti.PartitaIva) as PrimoDiPartitaIva, First(TabellaDocumenti.CodiceFiscale) as PrimoDiCodiceFiscale,  sum(TabellaDocumenti.TotaleImponibileAssoluto) as SommaDiTotaleImponibile, sum(TabellaDocumenti.TotaleIvaAssoluto) as SommaDiTotaleIva, sum(TabellaDocumenti.TotaleDocumentoAssoluto) as SommaDiTotaleDocumento " & _
-        " FROM (TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice) INNER JOIN TabellaDocumenti ON TabellaDocumenti.CodiceDocumento = TabellaTipiDiDocumenti.Codice, TabellaConfigurazioni" & _
+        " FROM (TabellaTipiDiDocumenti INNER JOIN TabellaParametriDocumenti ON TabellaParametriDocumenti.CodiceDocumentoAssociato = TabellaTipiDiDocumenti.Codice) INNER JOIN TabellaDocumenti ON TabellaDocumenti.CodiceDocumento = TabellaTipiDiDocumenti.Codice" & _
             " WHERE (TabellaDocumenti.PartitaIva <> '' or TabellaDocumenti.CodiceFiscale <> '') "
 
         ' Each type filter applies only on an exact text match. Any other Tipologia text adds no
