@@ -15,11 +15,15 @@ Public Class StampaEnasarco
 	''' </summary>
 	Private Sub StampaSituazionePagamenti_ReportEnd(sender As Object, e As EventArgs) Handles Me.ReportEnd
 
+		If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
 		Logo.Image = Nothing
 		Logo.Dispose()
 
+		If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
 		LogoFull.Image = Nothing
 		LogoFull.Dispose()
+
+		If reader IsNot Nothing Then reader.Close()
 
 	End Sub
 
@@ -146,6 +150,11 @@ Public Class StampaEnasarco
 				Intestazione_Riga4.Visible = False
 				Intestazione_Riga5.Visible = False
 			End If
+		End If
+
+		If Not myreader.HasRows Then
+			myreader.Close()
+			Exit Sub
 		End If
 
 		' The whole page header is hidden only when logo, full logo and letterhead are all off.
