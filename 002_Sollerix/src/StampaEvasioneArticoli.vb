@@ -6,16 +6,21 @@ Public Class StampaEvasioneArticoli
     Dim reader As OleDbDataReader
     Dim UltimoDocumentoInserito As String
     Dim DocumentoLocationY As Double
+    Dim ArticoliLocationY() As Single
+    Dim AltezzaDettaglio As Single
     ''' <summary>
     ''' Image.FromFile keeps the logo file locked until the image is released. Clearing and
     ''' disposing both pictures here lets go of the file.
     ''' </summary>
     Private Sub StampaListinoPrezzi_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
 
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
 
     End Sub
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
@@ -57,6 +62,8 @@ Public Class StampaEvasioneArticoli
         ' This is read before any detail row is formatted, so it holds the designer's position for
         ' Documento. Detail1_Format uses it to move fields up.
         DocumentoLocationY = Documento.Location.Y
+        ArticoliLocationY = New Single() {CodiceArticolo.Location.Y, DescrizioneArticolo.Location.Y, UMArticolo.Location.Y, OC.Location.Y, OFArticolo.Location.Y, Imponibile.Location.Y}
+        AltezzaDettaglio = Detail1.Height
     End Sub
     ''' <summary>
     ''' The heading's layout, text, fonts and colours all come from the first configuration row with
@@ -68,6 +75,7 @@ Public Class StampaEvasioneArticoli
         comando.CommandText = g_Comando
         comando.Connection = ConnessioneDB
         Dim reader As OleDbDataReader = comando.ExecuteReader()
+        Try
         If reader.HasRows Then
             reader.Read()
             ' With the logo turned off, the heading fields move to 0.1 inch from the left so they
@@ -108,6 +116,8 @@ Public Class StampaEvasioneArticoli
                 Intestazione_Riga4.Visible = False
                 Intestazione_Riga5.Visible = False
             End If
+        Else
+            Exit Sub
         End If
         ' The whole report header is hidden only when the logo, the full logo and the heading are
         ' all turned off.
@@ -185,8 +195,10 @@ Public Class StampaEvasioneArticoli
         Intestazione_Riga5.ForeColor = Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
 
 
+        Finally
         ' This closes only the configuration reader. The report's data reader stays open.
         reader.Close()
+        End Try
 
 
     End Sub
@@ -204,6 +216,13 @@ Public Class StampaEvasioneArticoli
         ' visible again.
         Documento.Visible = True
         RagioneSociale.Visible = True
+        Detail1.Height = AltezzaDettaglio
+        CodiceArticolo.Location = New PointF(CodiceArticolo.Location.X, ArticoliLocationY(0))
+        DescrizioneArticolo.Location = New PointF(DescrizioneArticolo.Location.X, ArticoliLocationY(1))
+        UMArticolo.Location = New PointF(UMArticolo.Location.X, ArticoliLocationY(2))
+        OC.Location = New PointF(OC.Location.X, ArticoliLocationY(3))
+        OFArticolo.Location = New PointF(OFArticolo.Location.X, ArticoliLocationY(4))
+        Imponibile.Location = New PointF(Imponibile.Location.X, ArticoliLocationY(5))
         ' While no document has been recorded, this branch runs. If the first rows have an empty
         ' document, the marker stays empty and they take this branch too.
         If UltimoDocumentoInserito = "" Then
@@ -213,8 +232,8 @@ Public Class StampaEvasioneArticoli
             If Me.Documento.Text <> "" Then
                 If UltimoDocumentoInserito = Me.Documento.Text Then
                     Line1.Visible = False
-                    ' Locations set here are not moved back anywhere in this handler, so they
-                    ' carry over to the rows that follow.
+                    ' Locations set here are moved back to the designer's at the start of each
+                    ' row.
                     CodiceArticolo.Location = New PointF(CodiceArticolo.Location.X, DocumentoLocationY)
                     DescrizioneArticolo.Location = New PointF(DescrizioneArticolo.Location.X, DocumentoLocationY)
                     UMArticolo.Location = New PointF(UMArticolo.Location.X, DocumentoLocationY)
