@@ -19,8 +19,11 @@ Partial Public Class StampaGenericaV
     ''' logo once the run ends.
     ''' </summary>
     Private Sub StampaGenericaV_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If reader IsNot Nothing Then reader.Close()
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
     End Sub
@@ -68,6 +71,7 @@ Partial Public Class StampaGenericaV
         dbCmd.CommandText = g_Comando
         dbCmd.Connection = ConnessioneDB
         DBReader = dbCmd.ExecuteReader()
+        Try
 
         ' Everything after this block reads the current row, so it relies on the query returning
         ' at least one row.
@@ -223,8 +227,10 @@ Partial Public Class StampaGenericaV
 
         Intestazione_Riga5.ForeColor = System.Drawing.Color.FromArgb(DBReader("ColoreRigheR"), DBReader("ColoreRigheG"), DBReader("ColoreRigheB"))
 
+        Finally
         ' Closed here so the next page's header can run its query again.
         DBReader.Close()
+        End Try
 
     End Sub
 
