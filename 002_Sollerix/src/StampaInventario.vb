@@ -110,6 +110,7 @@ Public Class StampaInventario
         SQL_Comando.Connection = ConnessioneDB
 
         SQL_Reader = SQL_Comando.ExecuteReader
+        Try
 
         If SQL_Reader.HasRows Then
             SQL_Reader.Read()
@@ -252,7 +253,9 @@ Public Class StampaInventario
 
 
 
-        SQL_Reader.Close()
+        Finally
+            SQL_Reader.Close()
+        End Try
 
     End Sub
 
