@@ -18,8 +18,10 @@ Public Class StampaLiquidazioneIva
     ''' keeps the loaded logo image.
     ''' </summary>
     Private Sub StampaLiquidazioneIva_ReportEnd(sender As Object, e As System.EventArgs) Handles Me.ReportEnd
+        If Me.Logo.Image IsNot Nothing Then Me.Logo.Image.Dispose()
         Me.Logo.Image = Nothing
         Me.Logo.Dispose()
+        If Me.LogoFull.Image IsNot Nothing Then Me.LogoFull.Image.Dispose()
         Me.LogoFull.Image = Nothing
         Me.LogoFull.Dispose()
     End Sub
@@ -65,6 +67,7 @@ Public Class StampaLiquidazioneIva
         cmdCf.CommandText = g_Comando
         cmdCf.Connection = ConnessioneDB
         Dim Rd As OleDb.OleDbDataReader = cmdCf.ExecuteReader()
+        Try
         If (Rd.HasRows = True) Then
             Rd.Read()
             ' When the logo is hidden, the header text and line move left to 0.1 to use the space
@@ -104,6 +107,7 @@ Public Class StampaLiquidazioneIva
                 Intestazione_Riga5.Visible = False
             End If
         End If
+        If Not Rd.HasRows Then Exit Sub
         ' The whole header is hidden only when the logo, the full logo and the heading are all
         ' turned off.
         If (Rd.Item("VisualizzaLogoInStampa") = 0 And Rd.Item("LogoFull") = 0 And Rd.Item("VisualizzaIntestazioneInStampa") = 0) Then PageHeader1.Visible = False
@@ -163,7 +167,9 @@ Public Class StampaLiquidazioneIva
         Me.Intestazione_Riga3.ForeColor = System.Drawing.Color.FromArgb(Rd.Item("ColoreRigheR"), Rd.Item("ColoreRigheG"), Rd.Item("ColoreRigheB"))
         Me.Intestazione_Riga4.ForeColor = System.Drawing.Color.FromArgb(Rd.Item("ColoreRigheR"), Rd.Item("ColoreRigheG"), Rd.Item("ColoreRigheB"))
         Me.Intestazione_Riga5.ForeColor = System.Drawing.Color.FromArgb(Rd.Item("ColoreRigheR"), Rd.Item("ColoreRigheG"), Rd.Item("ColoreRigheB"))
-        Rd.Close()
+        Finally
+            Rd.Close()
+        End Try
     End Sub
 
     ''' <summary>
