@@ -9,9 +9,11 @@ Public Class StampaListinoPrezzi
     ''' </summary>
     Private Sub StampaListinoPrezzi_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
         'REM per liberare le risorse di logo
+        If Me.Logo.Image IsNot Nothing Then Me.Logo.Image.Dispose()
         Me.Logo.Image = Nothing
         Me.Logo.Dispose()
 
+        If Me.LogoFull.Image IsNot Nothing Then Me.LogoFull.Image.Dispose()
         Me.LogoFull.Image = Nothing
         Me.LogoFull.Dispose()
         'REM fine
@@ -122,7 +124,6 @@ Public Class StampaListinoPrezzi
 
             End If
 
-        End If
         ' The whole header is hidden only when the logo, the full logo and the header text are all
         ' turned off.
         If ReaderConfig.Item("VisualizzaLogoInStampa") = 0 And ReaderConfig.Item("LogoFull") = 0 And ReaderConfig.Item("VisualizzaIntestazioneInStampa") = 0 Then
@@ -197,6 +198,7 @@ Public Class StampaListinoPrezzi
         Me.Intestazione_Riga3.ForeColor = Color.FromArgb(ReaderConfig.Item("ColoreRigheR"), ReaderConfig.Item("ColoreRigheG"), ReaderConfig.Item("ColoreRigheB"))
         Me.Intestazione_Riga4.ForeColor = Color.FromArgb(ReaderConfig.Item("ColoreRigheR"), ReaderConfig.Item("ColoreRigheG"), ReaderConfig.Item("ColoreRigheB"))
         Me.Intestazione_Riga5.ForeColor = Color.FromArgb(ReaderConfig.Item("ColoreRigheR"), ReaderConfig.Item("ColoreRigheG"), ReaderConfig.Item("ColoreRigheB"))
+        End If
         ReaderConfig.Close()
 
     End Sub
