@@ -45,6 +45,8 @@ Public Class StampaMagazzino
         command.CommandText = g_Comando
         command.Connection = ConnessioneDB
         Dim reader As OleDbDataReader = command.ExecuteReader()
+        Try
+        If Not reader.HasRows Then Exit Sub
         If (reader.HasRows) Then
             reader.Read()
             If reader.Item("VisualizzaLogoInStampa") = 0 Then
@@ -148,7 +150,9 @@ Public Class StampaMagazzino
         Me.Intestazione_Riga3.ForeColor = Color.FromArgb(reader.Item("ColoreRigheR"), reader.Item("ColoreRigheG"), reader.Item("ColoreRigheB"))
         Me.Intestazione_Riga4.ForeColor = Color.FromArgb(reader.Item("ColoreRigheR"), reader.Item("ColoreRigheG"), reader.Item("ColoreRigheB"))
         Me.Intestazione_Riga5.ForeColor = Color.FromArgb(reader.Item("ColoreRigheR"), reader.Item("ColoreRigheG"), reader.Item("ColoreRigheB"))
+        Finally
         reader.Close()
+        End Try
     End Sub
 
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
