@@ -10,10 +10,13 @@ Public Class StampaMovimentiMagazzino
     Private Sub StampaMovimentiMagazzino_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
         ' The images loaded in ReportStart are dropped here so they are not kept once the report
         ' has finished.
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If Me.reader IsNot Nothing Then Me.reader.Close()
     End Sub
 
     Dim reader As OleDbDataReader
@@ -60,6 +63,7 @@ Public Class StampaMovimentiMagazzino
         dataAdapter.CommandText = g_Comando
         dataAdapter.Connection = ConnessioneDB
         reader = dataAdapter.ExecuteReader
+        Try
         ' Only the first settings row with indice above 0 is used.
         If reader.HasRows Then
             reader.Read()
@@ -91,9 +95,9 @@ Public Class StampaMovimentiMagazzino
                 Else
                     Me.Intestazione_Riga2.Text = "P.Iva " & reader("PIva") & " - C.F. " & reader("CodiceFiscale")
                 End If
-                Me.Intestazione_Riga3.Text = reader("Riga1")
-                Me.Intestazione_Riga4.Text = reader("Riga2")
-                Me.Intestazione_Riga5.Text = reader("Riga3")
+                Me.Intestazione_Riga3.Text = reader("Riga1").ToString
+                Me.Intestazione_Riga4.Text = reader("Riga2").ToString
+                Me.Intestazione_Riga5.Text = reader("Riga3").ToString
             Else
                 Me.Intestazione_RagioneSociale.Visible = False
                 Me.LineaIntestazione.Visible = False
@@ -105,6 +109,7 @@ Public Class StampaMovimentiMagazzino
             End If
 
         End If
+        If Not reader.HasRows Then Exit Sub
         ' The header section takes no space only when the logo, full logo and heading flags are
         ' all 0.
         If reader("VisualizzaLogoInStampa") = 0 And reader("LogoFull") = 0 And reader("VisualizzaIntestazioneInStampa") = 0 Then
@@ -183,8 +188,10 @@ Public Class StampaMovimentiMagazzino
         Me.Intestazione_Riga3.ForeColor = Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
         Me.Intestazione_Riga4.ForeColor = Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
         Me.Intestazione_Riga5.ForeColor = Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
+        Finally
         ' Closing the reader frees ConnessioneDB before the next page runs this query again.
         reader.Close()
+        End Try
     End Sub
 
 
