@@ -10,10 +10,13 @@ Public Class StampaMovimentiMagazzinoO
     '
     Private Sub StampaMovimentiMagazzino_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
         ' The pictures loaded in ReportStart are cleared once the report has finished.
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     '
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
@@ -93,6 +96,9 @@ Public Class StampaMovimentiMagazzinoO
                 Me.Intestazione_Riga4.Visible = False
                 Me.Intestazione_Riga5.Visible = False
             End If
+        Else
+            Lettore.Close()
+            Exit Sub
         End If
         ' The whole page header is hidden only when the logo, the full logo and the letterhead are
         ' all switched off.
