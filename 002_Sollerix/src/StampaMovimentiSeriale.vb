@@ -7,8 +7,11 @@ Public Class StampaMovimentiSeriale
     Private Sub StampaMovimentiSeriale_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
 
         ' Releases the pictures loaded in ReportStart once the report has finished.
+        If reader IsNot Nothing Then reader.Close()
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
     End Sub
@@ -33,7 +36,7 @@ Public Class StampaMovimentiSeriale
         ' From here on, errors, including those from the query, are raised normally.
         On Error GoTo 0 ' reset error handling
 
-        sqlString = "Select * FROM TabellaRighe, TabellaConfigurazioni Where TabellaRighe.Seriale = ?"
+        sqlString = "Select * FROM TabellaRighe, TabellaConfigurazioni Where TabellaConfigurazioni.Indice = (Select Min(Indice) From TabellaConfigurazioni) And TabellaRighe.Seriale = ?"
         sqlString = sqlString & " ORDER BY TabellaRighe.DataDocumento "
         Dim objCommand As New OleDb.OleDbCommand(sqlString, ConnessioneDB)
         ' OleDb binds "?" placeholders by position, so the parameter name is ignored. Nothing is
@@ -55,6 +58,7 @@ Public Class StampaMovimentiSeriale
         comando.CommandText = g_Comando
         comando.Connection = ConnessioneDB
         Dim myReader As OleDb.OleDbDataReader = comando.ExecuteReader()
+        Try
         ' Only the first configuration row with indice above 0 is used.
         If myReader.HasRows Then
             myReader.Read()
@@ -96,7 +100,6 @@ Public Class StampaMovimentiSeriale
                 Intestazione_Riga4.Visible = False
                 Intestazione_Riga5.Visible = False
             End If
-        End If
 
         ' The whole header is hidden only when logo, full logo and company heading are all
         ' switched off.
@@ -166,8 +169,11 @@ Public Class StampaMovimentiSeriale
         Intestazione_Riga3.ForeColor = System.Drawing.Color.FromArgb(myReader("ColoreRigheR"), myReader("ColoreRigheG"), myReader("ColoreRigheB"))
         Intestazione_Riga4.ForeColor = System.Drawing.Color.FromArgb(myReader("ColoreRigheR"), myReader("ColoreRigheG"), myReader("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = System.Drawing.Color.FromArgb(myReader("ColoreRigheR"), myReader("ColoreRigheG"), myReader("ColoreRigheB"))
+        End If
 
+        Finally
         myReader.Close()
+        End Try
 
     End Sub
 
