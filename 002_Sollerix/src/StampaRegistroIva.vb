@@ -31,6 +31,7 @@ Public Class StampaRegistroIva
         Logo.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
 
     Private Sub StampaRegistroIva_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
@@ -89,6 +90,7 @@ Public Class StampaRegistroIva
         Dim ReaderReportInt As OleDbDataReader
 
         ReaderReportInt = CommandReportInt.ExecuteReader
+        Try
         If ReaderReportInt.HasRows Then
             ReaderReportInt.Read()
 
@@ -132,6 +134,8 @@ Public Class StampaRegistroIva
                 Intestazione_Riga5.Visible = False
             End If
         End If
+
+        If Not ReaderReportInt.HasRows Then Return
 
         ' The whole page header is hidden only when logo, full logo and heading are all switched
         ' off.
@@ -221,9 +225,11 @@ Public Class StampaRegistroIva
         Intestazione_Riga4.ForeColor = Color.FromArgb(ReaderReportInt("ColoreRigheR"), ReaderReportInt("ColoreRigheG"), ReaderReportInt("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = Color.FromArgb(ReaderReportInt("ColoreRigheR"), ReaderReportInt("ColoreRigheG"), ReaderReportInt("ColoreRigheB"))
 
+        Finally
         ' The header opens a new reader on each page, so each one is closed here at the end of its
         ' pass.
-        ReaderReportInt.Close()
+            ReaderReportInt.Close()
+        End Try
 
     End Sub
 
