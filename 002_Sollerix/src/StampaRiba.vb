@@ -24,6 +24,8 @@ Public Class StampaRiba
 
         LogoFull.Dispose()
 
+        If reader IsNot Nothing Then reader.Close()
+
     End Sub
 
 
