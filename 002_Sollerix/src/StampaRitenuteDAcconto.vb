@@ -13,8 +13,11 @@ Public Class StampaRitenuteDAcconto
     ''' Clears and releases both logo pictures loaded at ReportStart.
     ''' </summary>
     Private Sub StampaSituazionePagamenti_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If reader IsNot Nothing Then reader.Close()
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
     End Sub
@@ -128,7 +131,7 @@ Public Class StampaRitenuteDAcconto
                 Intestazione_Riga5.Left = 0.1
             Else
                 Logo.Left = 0.1
-                Logo.Visible = True
+                Logo.Visible = (g_LogoFullAzienda = False)
             End If
             ' Any value other than 1 hides all letterhead lines.
             If lettura("VisualizzaIntestazioneInStampa") = 1 Then
@@ -153,7 +156,6 @@ Public Class StampaRitenuteDAcconto
                 Intestazione_Riga4.Visible = False
                 Intestazione_Riga5.Visible = False
             End If
-        End If
         ' The page header is dropped only when logo, full logo and letterhead are all off.
         If lettura("VisualizzaLogoInStampa") = 0 And lettura("LogoFull") = 0 And lettura("VisualizzaIntestazioneInStampa") = 0 Then
             PageHeader1.Visible = False
@@ -229,6 +231,7 @@ Public Class StampaRitenuteDAcconto
         Intestazione_Riga3.ForeColor = Color.FromArgb(lettura("ColoreRigheR"), lettura("ColoreRigheG"), lettura("ColoreRigheB"))
         Intestazione_Riga4.ForeColor = Color.FromArgb(lettura("ColoreRigheR"), lettura("ColoreRigheG"), lettura("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = Color.FromArgb(lettura("ColoreRigheR"), lettura("ColoreRigheG"), lettura("ColoreRigheB"))
+        End If
 
         lettura.Close()
     End Sub
