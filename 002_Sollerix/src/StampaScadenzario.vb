@@ -6,6 +6,7 @@ Public Class StampaScadenzario
 
   Private sqlString As String
   Private reader As OleDbDataReader
+  Private com As OleDbCommand
 
   ''' <summary>
   ''' Image.FromFile keeps the file locked until the image is released. Clearing and disposing both
@@ -13,8 +14,12 @@ Public Class StampaScadenzario
   ''' </summary>
   Private Sub StampaScadenzario_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
 
+    If Me.Logo.Image IsNot Nothing Then Me.Logo.Image.Dispose()
     Me.Logo.Image = Nothing : Me.Logo.Dispose()
+    If Me.LogoFull.Image IsNot Nothing Then Me.LogoFull.Image.Dispose()
     Me.LogoFull.Image = Nothing : Me.LogoFull.Dispose()
+    If reader IsNot Nothing Then reader.Close()
+    If com IsNot Nothing Then com.Dispose()
 
   End Sub
 
@@ -72,7 +77,7 @@ Public Class StampaScadenzario
 
     ' The reader replaces the designer's OleDB source. It is kept in a field so it lives while the
     ' report reads its rows.
-    Dim com = New OleDbCommand(sqlString, ConnessioneDB)
+    com = New OleDbCommand(sqlString, ConnessioneDB)
     reader = com.ExecuteReader
     Me.DataSource = reader
     Me.DataDiStampa.Text = "Data di stampa: " & FormatDateTime(Now.Date, vbShortDate)
@@ -91,6 +96,7 @@ Public Class StampaScadenzario
     adocommand.Connection = ConnessioneDB
     Dim reader As OleDbDataReader
     reader = adocommand.ExecuteReader
+    Try
 
     If reader.HasRows Then
       reader.Read()
@@ -133,8 +139,6 @@ Public Class StampaScadenzario
         Me.Intestazione_Riga4.Visible = False
         Me.Intestazione_Riga5.Visible = False
       End If
-
-    End If
 
     ' The whole header is hidden only when logo, full logo and letterhead are all 0.
     If reader("VisualizzaLogoInStampa") = 0 And reader("LogoFull") = 0 And reader("VisualizzaIntestazioneInStampa") = 0 Then Me.ReportHeader1.Visible() = False
@@ -219,7 +223,11 @@ Public Class StampaScadenzario
     Me.Intestazione_Riga4.ForeColor = System.Drawing.Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
     Me.Intestazione_Riga5.ForeColor = System.Drawing.Color.FromArgb(reader("ColoreRigheR"), reader("ColoreRigheG"), reader("ColoreRigheB"))
 
-    reader.Close()
+    End If
+
+    Finally
+      reader.Close()
+    End Try
 
   End Sub
 
