@@ -7,10 +7,13 @@ Public Class StampaSchedaProduzione
     ''' This runs once rendering ends and clears both pictures loaded at ReportStart.
     ''' </summary>
     Private Sub StampaSchedaProduzione_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
 
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
@@ -92,6 +95,11 @@ Public Class StampaSchedaProduzione
         Cmd.CommandText = g_Comando
         Cmd.Connection = ConnessioneDB
         RsStampe = Cmd.ExecuteReader()
+
+        If RsStampe.HasRows = False Then
+            RsStampe.Close()
+            Exit Sub
+        End If
 
         If RsStampe.HasRows = True Then
 
