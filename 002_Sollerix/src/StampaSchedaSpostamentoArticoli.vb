@@ -11,9 +11,11 @@ Public Class StampaSchedaSpostamentoArticoli
     ''' long as the loaded image lives.
     ''' </summary>
     Private Sub StampaListinoPrezzi_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
     End Sub
@@ -64,6 +66,7 @@ Public Class StampaSchedaSpostamentoArticoli
         cm.Connection = ConnessioneDB
 
         dr = cm.ExecuteReader
+        Try
         If dr.HasRows = True Then
             dr.Read()
             ' This runs after ReportStart, so it can override the Logo visibility chosen there.
@@ -104,6 +107,7 @@ Public Class StampaSchedaSpostamentoArticoli
                 Intestazione_Riga5.Visible = False
             End If
         End If
+        If Not dr.HasRows Then Exit Sub
         ' The header section is hidden only when the logo, the full-width logo and the letterhead
         ' are all switched off in the configuration.
         If dr("VisualizzaLogoInStampa") = 0 And dr("LogoFull") = 0 And dr("VisualizzaIntestazioneInStampa") = 0 Then
@@ -182,7 +186,9 @@ Public Class StampaSchedaSpostamentoArticoli
         Intestazione_Riga4.ForeColor = System.Drawing.Color.FromArgb(dr("ColoreRigheR"), dr("ColoreRigheG"), dr("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = System.Drawing.Color.FromArgb(dr("ColoreRigheR"), dr("ColoreRigheG"), dr("ColoreRigheB"))
 
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
     End Sub
 
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
