@@ -13,11 +13,15 @@ Public Class StampaSituazionePagamenti
     ''' Once the report has finished, both logo picture controls are emptied and disposed.
     ''' </summary>
     Private Sub StampaSituazionePagamenti_ReportEnd(sender As Object, e As System.EventArgs) Handles Me.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+
+        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
 
     End Sub
 
