@@ -8,9 +8,11 @@ Partial Public Class StampaSollecitoPagamento
     ''' Releases the logo images that ReportStart loaded from g_FileLogoTmp.
     ''' </summary>
     Private Sub StampaPrimaNota_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
 
@@ -39,16 +41,16 @@ Partial Public Class StampaSollecitoPagamento
         ' With no matching record the address block prints blank. Only the first row is used.
         If L_Reader.HasRows Then
             L_Reader.Read()
-            DestinatarioRiga1.Text = L_Reader("RagioneSociale")
-            DestinatarioRiga2.Text = L_Reader("Indirizzo")
+            DestinatarioRiga1.Text = L_Reader("RagioneSociale").ToString
+            DestinatarioRiga2.Text = L_Reader("Indirizzo").ToString
             ' The province is added in brackets only when it is not blank, e.g. "20100 Milano
             ' (MI)" against "20100 Milano".
-            If Trim(L_Reader("Provincia")) <> "" Then
-                DestinatarioRiga3.Text = L_Reader("Cap") & " " & L_Reader("Comune") & " (" & L_Reader("Provincia") & ")"
+            If Trim(L_Reader("Provincia").ToString) <> "" Then
+                DestinatarioRiga3.Text = L_Reader("Cap").ToString & " " & L_Reader("Comune").ToString & " (" & L_Reader("Provincia").ToString & ")"
             Else
-                DestinatarioRiga3.Text = L_Reader("Cap") & " " & L_Reader("Comune")
+                DestinatarioRiga3.Text = L_Reader("Cap").ToString & " " & L_Reader("Comune").ToString
             End If
-            DestinatarioRiga4.Text = L_Reader("Stato")
+            DestinatarioRiga4.Text = L_Reader("Stato").ToString
         Else
             DestinatarioRiga1.Text = ""
             DestinatarioRiga2.Text = ""
@@ -159,8 +161,6 @@ Partial Public Class StampaSollecitoPagamento
             Intestazione_Riga4.Text = Reader0("Riga2")
             Intestazione_Riga5.Text = Reader0("Riga3")
 
-        End If
-
         ' Only the red component is tested for null, so green and blue must be set whenever red
         ' is.
         If Not IsDBNull(Reader0("ColoreLineaIntestazioneR")) Then
@@ -243,6 +243,8 @@ Partial Public Class StampaSollecitoPagamento
         Intestazione_Riga3.ForeColor = Color.FromArgb(Reader0("ColoreRigheR"), Reader0("ColoreRigheG"), Reader0("ColoreRigheB"))
         Intestazione_Riga4.ForeColor = Color.FromArgb(Reader0("ColoreRigheR"), Reader0("ColoreRigheG"), Reader0("ColoreRigheB"))
         Intestazione_Riga5.ForeColor = Color.FromArgb(Reader0("ColoreRigheR"), Reader0("ColoreRigheG"), Reader0("ColoreRigheB"))
+
+        End If
 
         ' The reader is closed before CaricaDestinatario runs its own command on ConnessioneDB.
         Reader0.Close()
