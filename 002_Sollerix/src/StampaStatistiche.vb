@@ -8,9 +8,11 @@ Public Class StampaStatistiche
     ''' is done.
     ''' </summary>
     Private Sub StampaMagazzino_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportEnd
+        If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         Logo.Dispose()
 
+        If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
 
@@ -163,7 +165,7 @@ Public Class StampaStatistiche
                 Totali2Articoli.Text = F_StatisticheNEW.TotaleImponibileUscita.Text
             Else
                 Totali1Articoli.Text = F_StatisticheNEW.TotaleQuantitaArticoliIngresso.Text
-                Totali2Articoli.Text = F_StatisticheNEW.TotaleIngresso.Text
+                Totali2Articoli.Text = F_StatisticheNEW.TotaleImponibileIngresso.Text
             End If
         End If
 

@@ -107,6 +107,21 @@ Public Class AnalysisTests
             Assert.Equal(0, F.GrigliaUscita.RowCount)
             Assert.Equal(0, F.GrigliaIngresso.RowCount)
             Assert.Equal("", F.TotaleUscita.Text)
+
+            ' Two items bought on the supplier invoice: the incoming articles' print totals their
+            ' taxable amounts in its footer.
+            Dim Fattura As Integer = CInt(Leggi("Select Indice FROM TabellaDocumenti WHERE CodiceDocumento = 'FAF'"))
+            For Each Riga In {New Object() {"A1", 150.0}, New Object() {"A2", 250.0}}
+                Leggi("INSERT INTO TabellaArticoli (Codice, Descrizione) VALUES (?, ?)", Riga(0), Riga(0))
+                Leggi("INSERT INTO TabellaRighe (IndiceDocumento, CodiceDocumento, Codice, CodiceMagazzino, Articolo, Qta, PrezzoUnitario, Imponibile) VALUES (?, 'FAF', ?, ?, 1, 1, ?, ?)", Fattura, Riga(0), g_CodiceMagazzino, Riga(1), Riga(1))
+            Next
+            F.Dal.Text = "01/01/" & Anno
+            F.Al.Text = "31/12/" & Anno
+            F.TipoVisualizzazione.Text = "Articoli (tutti)"
+            F.TabControl1.SelectedIndex = 1
+            Assert.Equal(2, F.GrigliaIngresso.RowCount)
+            F.Stampa.PerformClick()
+            Assert.Contains("400,00", TestoAnteprima("Statistiche"))
         Finally
             F.Close()
             ConnessioneDB.Close()
