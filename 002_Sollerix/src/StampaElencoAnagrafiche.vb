@@ -127,6 +127,10 @@ Public Class StampaElencoAnagrafiche
                 Intestazione_Riga5.Visible = False
             End If
         End If
+        If ReaderCO.HasRows = False Then
+            ReaderCO.Close()
+            Exit Sub
+        End If
 
         'NON CREO PIU' L'INTESTAZIONE QUEL FOGLIO DEVE ESSERE TRASPARENTE
         'Devo Visualizzare L'inetestazione ?
