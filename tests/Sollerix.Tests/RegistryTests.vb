@@ -621,12 +621,21 @@ Public Class RegistryTests
             F.NumeroLottoRic.Text = ""
             F.AggiornaGriglia()
             Assert.Equal(1, F.Griglia.RowCount)
+            ' Two more unloads of L001 (printed without the lot), then a lot L003 unloaded by Verdi Srl.
+            Leggi("INSERT INTO TabellaLotti (CodiceArticoloAssociato, NumeroLotto, Attivo) VALUES ('ART001', 'L003', 1)")
+            For Each Movimento In {New Object() {"L001", "Rossi Mario Srl"}, New Object() {"L001", "Rossi Mario Srl"}, New Object() {"L003", "Verdi Srl"}}
+                Leggi("INSERT INTO TabellaMovimentiArticoli (CodiceDocumento, TipoDocumento, NumeroDocumento, DataDocumento, RagioneSociale, Codice, Scarica, DataRiferimentoMovimentoArticoli, NumeroLotto) VALUES ('DDT', 'Documento di trasporto', 8, ?, ?, 'ART001', 1, ?, ?)", Today, Movimento(1), Today, Movimento(0))
+            Next
+            F.AggiornaGriglia()
             F.Stampa.PerformClick()
             Assert.Equal("StampaDettaglioLotti", g_ReportStampa)
             Dim Testo As String = TestoAnteprima("Lotti")
             Application.DoEvents()
             F.Close()
             Assert.Contains("Lotto: L001", Testo)
+            ' L003's row prints below its lot heading, not over it.
+            Dim Quota = Function(T As String) Val(System.Text.RegularExpressions.Regex.Match(Testo, "([\d.]+) Td \(" & T).Groups(1).Value)
+            Assert.True(Quota("Verdi Srl") < Quota("Lotto: L003"))
         End Using
         ConnessioneDB.Close()
     End Sub
