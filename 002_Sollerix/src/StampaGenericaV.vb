@@ -51,9 +51,9 @@ Partial Public Class StampaGenericaV
         ' Error trapping ends here, so a failing query below raises its error.
         On Error GoTo 0
 
-        ' The comma join pairs every print line with every configuration row, so each line prints
-        ' once per configuration row. Ordering by Indice keeps the lines in their stored sequence.
-        sqlString = "Select * FROM TabellaStampa, TabellaConfigurazioni ORDER BY TabellaStampa.Indice"
+        ' Each print line prints once, however many configuration rows there are. Ordering by
+        ' Indice keeps the lines in their stored sequence.
+        sqlString = "Select * FROM TabellaStampa ORDER BY TabellaStampa.Indice"
         Dim cmd As New OleDbCommand(sqlString, ConnessioneDB)
         reader = cmd.ExecuteReader()
         Me.DataSource = reader
