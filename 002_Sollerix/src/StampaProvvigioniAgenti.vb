@@ -50,7 +50,7 @@ Public Class StampaProvvigioniAgenti
         '+++++++++++++++ Carica Logo su pagina ++++++++++++++++++++++'
         '-------------------------------------------------------------'
 
-        sqlString = "Select * FROM TabellaMovimentiAgenti, TabellaConfigurazioni WHERE TabellaMovimentiAgenti.Indice > 0 "
+        sqlString = "Select * FROM TabellaMovimentiAgenti WHERE TabellaMovimentiAgenti.Indice > 0 "
 
         Dim command As OleDbCommand = New OleDbCommand()
 
