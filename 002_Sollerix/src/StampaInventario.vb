@@ -8,6 +8,7 @@ Public Class StampaInventario
         Logo.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ReportStart
         Dim SQL_Comando As OleDb.OleDbCommand
