@@ -192,6 +192,9 @@ Public Class StampaRiba
 
             End If
 
+        Else
+            reader1.Close()
+            Exit Sub
         End If
 
         ' The whole header is hidden only when the logo, the full logo and the letterhead are all
