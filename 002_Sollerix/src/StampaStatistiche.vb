@@ -266,6 +266,8 @@ Public Class StampaStatistiche
 
             End If
         End If
+        ' With no configuration row the header keeps its designer texts.
+        If Not rsConf.HasRows Then rsConf.Close() : Exit Sub
         ' The whole header is hidden only when the logo, the full logo and the heading are all
         ' off.
         If rsConf("VisualizzaLogoInStampa") = 0 And rsConf("LogoFull") = 0 And rsConf("VisualizzaIntestazioneInStampa") = 0 Then
