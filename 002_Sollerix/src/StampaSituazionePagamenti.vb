@@ -156,6 +156,8 @@ Public Class StampaSituazionePagamenti
 
         End If
 
+        ' With no configuration row the header keeps its designer texts.
+        If Not reader.HasRows Then reader.Close() : Exit Sub
 
         ' The page header is hidden only when the logo, the full logo and the heading settings are
         ' all 0.
