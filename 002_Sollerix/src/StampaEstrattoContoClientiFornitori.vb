@@ -114,6 +114,8 @@ Public Class StampaEstrattoContoClientiFornitori
                 Intestazione_Riga5.Visible = False
             End If
         End If
+        ' With no configuration row the header keeps its designer texts.
+        If Not Reader.HasRows Then Reader.Close() : Exit Sub
         ' The whole header is hidden only when the logo, the full logo and the heading are all
         ' switched off.
         If Reader("VisualizzaLogoInStampa") = 0 And Reader("LogoFull") = 0 And Reader("VisualizzaIntestazioneInStampa") = 0 Then
