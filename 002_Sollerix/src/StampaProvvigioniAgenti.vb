@@ -192,6 +192,8 @@ Public Class StampaProvvigioniAgenti
 
             End If
         End If
+        ' With no configuration row the header keeps its designer texts.
+        If Not ReaderConfigurazioni.HasRows Then ReaderConfigurazioni.Close() : Exit Sub
         ' With logo, full logo and header text all off, the whole page header is hidden.
         If ReaderConfigurazioni("VisualizzaLogoInStampa") = 0 And ReaderConfigurazioni("LogoFull") = 0 And ReaderConfigurazioni("VisualizzaIntestazioneInStampa") = 0 Then
             PageHeader1.Visible = False
