@@ -941,8 +941,6 @@ Public Class F_CompattazioneDatabase
         ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Disconnessione")
         'Scrive il Log su Database
         ScriviLogSuDatabase()
-        'Cancella Operazioni superiori ai 50 giorni dal Log su Database ... e settaggio iniziale
-        PulisciLog()
 
         Me.Enabled = True
         Me.Cursor = Cursors.Default
@@ -972,8 +970,6 @@ errore:
         MsgBox("La funzione di ottimizzazione / cancellazione dati è andata in errore, è consigliato ripristinare un backup del database.", MsgBoxStyle.Critical)
         'Scrive il Log su Database
         ScriviLogSuDatabase()
-        'Cancella Operazioni superiori ai 50 giorni dal Log su Database ... e settaggio iniziale
-        PulisciLog()
         End
     End Sub
 
