@@ -212,6 +212,8 @@ Partial Public Class StampaElencoClientiFornitori
                 Intestazione_Riga5.Visible = False
             End If
         End If
+        ' With no configuration row the header keeps its designer texts.
+        If Not r_righe.HasRows Then r_righe.Close() : Exit Sub
 
         ' The whole header is hidden only when logo, full logo and letterhead are all off.
         If (r_righe("VisualizzaLogoInStampa") = 0 And r_righe("LogoFull") = 0 And r_righe("VisualizzaIntestazioneInStampa") = 0) Then
