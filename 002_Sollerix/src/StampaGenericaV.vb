@@ -73,8 +73,7 @@ Partial Public Class StampaGenericaV
         DBReader = dbCmd.ExecuteReader()
         Try
 
-        ' Everything after this block reads the current row, so it relies on the query returning
-        ' at least one row.
+        ' With no configuration row the header keeps its designer texts.
         If DBReader.HasRows Then
             DBReader.Read()
 
@@ -129,6 +128,7 @@ Partial Public Class StampaGenericaV
             End If
 
         End If
+        If Not DBReader.HasRows Then Exit Sub
 
         ' The whole header is hidden only when the logo, the full-width logo and the letterhead
         ' flags are all 0.
