@@ -159,6 +159,8 @@ Public Class StampaInventario
 
             End If
         End If
+        ' With no configuration row the heading keeps its designer texts.
+        If Not SQL_Reader.HasRows Then Exit Sub
         ' The whole heading section is hidden only when the logo, the full logo and the heading
         ' are all switched off.
         If SQL_Reader("VisualizzaLogoInStampa") = 0 And SQL_Reader("LogoFull") = 0 And SQL_Reader("VisualizzaIntestazioneInStampa") = 0 Then
