@@ -248,17 +248,17 @@ Partial Module FunzioniGenerali
         Dim sendToAddress As String = "https://api.fatturab2b.net/v1/emails"
         Dim request As HttpWebRequest = WebRequest.Create(sendToAddress)
 
-        ' Field values are escaped for JSON and placed between quotes. The two company names go
-        ' through PulisciStringaPerWeb first.
-        parameters = "{" & Chr(34) & "IdSdiFattura" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(IDFattura) & Chr(34) & "," _
-        & Chr(34) & "RagioneSocialeMittente" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PulisciStringaPerWeb(RagioneSocialeMittente)) & Chr(34) & "," _
-        & Chr(34) & "PartitaIvaMittente" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PartitaIvaMittente) & Chr(34) & "," _
-        & Chr(34) & "RagioneSocialeDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PulisciStringaPerWeb(CalcolaMaxDimensione(RagioneSocialeDestinatario, 200))) & Chr(34) & "," _
-        & Chr(34) & "PartitaIvaDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(PartitaIvaDestinatario) & Chr(34) & "," _
-        & Chr(34) & "CodiceFiscaleDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(CodiceFiscaleDestinatario) & Chr(34) & "," _
-        & Chr(34) & "EmailDestinatario" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(EmailDestinatario) & Chr(34) & "," _
-        & Chr(34) & "DescrizioneFattura" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(DescrizioneFattura) & Chr(34) & "," _
-        & Chr(34) & "NomeSoftware" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(NomeSoftware) & Chr(34) & "}"
+        ' Field values are written as JSON strings. The two company names go through
+        ' PulisciStringaPerWeb first.
+        parameters = "{" & Chr(34) & "IdSdiFattura" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(IDFattura) & "," _
+        & Chr(34) & "RagioneSocialeMittente" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(PulisciStringaPerWeb(RagioneSocialeMittente)) & "," _
+        & Chr(34) & "PartitaIvaMittente" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(PartitaIvaMittente) & "," _
+        & Chr(34) & "RagioneSocialeDestinatario" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(PulisciStringaPerWeb(CalcolaMaxDimensione(RagioneSocialeDestinatario, 200))) & "," _
+        & Chr(34) & "PartitaIvaDestinatario" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(PartitaIvaDestinatario) & "," _
+        & Chr(34) & "CodiceFiscaleDestinatario" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(CodiceFiscaleDestinatario) & "," _
+        & Chr(34) & "EmailDestinatario" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(EmailDestinatario) & "," _
+        & Chr(34) & "DescrizioneFattura" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(DescrizioneFattura) & "," _
+        & Chr(34) & "NomeSoftware" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(NomeSoftware) & "}"
 
         post_data = Encoding.UTF8.GetBytes(parameters)
         request.ContentType = "application/json"
@@ -279,26 +279,6 @@ Partial Module FunzioniGenerali
         On Error GoTo 0
 
     End Sub
-
-    Private Function EscapeTestoJson(Testo As String) As String
-        If Testo Is Nothing Then Return ""
-        Dim sb As New StringBuilder
-        For Each c As Char In Testo
-            Select Case c
-                Case """"c
-                    sb.Append("\""")
-                Case "\"c
-                    sb.Append("\\")
-                Case Else
-                    If AscW(c) < 32 Then
-                        sb.Append("\u" & AscW(c).ToString("x4"))
-                    Else
-                        sb.Append(c)
-                    End If
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
 
     ''' <summary>
     ''' Returns True only for the five listed codes. Matching is exact and case-sensitive.

@@ -37,7 +37,7 @@ Partial Module FunzioniGenerali
         File.Delete(g_PercorsoFileIniVariabiliInteger)
         File.Delete(g_PercorsoFileIniVariabiliString)
 
-        If Riutrno IsNot Nothing AndAlso Riutrno.HasRows Then
+        If Riutrno.HasRows Then
             While Riutrno.Read()
                 If Not IsDBNull(Riutrno("ValoreInteger")) Then
                     ScriviVarInteger(Riutrno("NomeVariabile"), Riutrno("ValoreInteger"))

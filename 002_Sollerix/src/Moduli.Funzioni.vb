@@ -300,7 +300,7 @@ ErrorHandler:
                          Chr(34) & "Data" & Chr(34) & ": " & Chr(34) & DataSchedaTMP & Chr(34) & "," & _
                          Chr(34) & "Ora" & Chr(34) & ": " & Chr(34) & OraSchedaTMP & Chr(34) & "," & _
                          Chr(34) & "NomeSoftware" & Chr(34) & ": " & Chr(34) & "Sollerix" & Chr(34) & "," & _
-                         Chr(34) & "NomeTecnico" & Chr(34) & ": " & Chr(34) & EscapeTestoJson(IncaricatoTMP) & Chr(34) & _
+                         Chr(34) & "NomeTecnico" & Chr(34) & ": " & Newtonsoft.Json.JsonConvert.ToString(IncaricatoTMP) & _
                         "}"
 
         Dim ByteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(StringaJson)
