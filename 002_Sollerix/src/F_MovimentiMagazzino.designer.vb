@@ -124,7 +124,7 @@ Partial Class F_MovimentiMagazzino
         Me.Griglia.DefaultCellStyle = DataGridViewCellStyle1
         Me.Griglia.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.Griglia.GridColor = System.Drawing.Color.Gainsboro
-        Me.Griglia.Location = New System.Drawing.Point(4, NumeroColonnaDataDocumentoMovimenti)
+        Me.Griglia.Location = New System.Drawing.Point(4, 11)
         Me.Griglia.MultiSelect = False
         Me.Griglia.Name = "Griglia"
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -160,7 +160,7 @@ Partial Class F_MovimentiMagazzino
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.GrigliaTemp.DefaultCellStyle = DataGridViewCellStyle3
         Me.GrigliaTemp.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.GrigliaTemp.Location = New System.Drawing.Point(NumeroColonnaDataRiferimentoMovimenti, NumeroColonnaQtaMagazzino)
+        Me.GrigliaTemp.Location = New System.Drawing.Point(13, 20)
         Me.GrigliaTemp.MultiSelect = False
         Me.GrigliaTemp.Name = "GrigliaTemp"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -221,7 +221,7 @@ Partial Class F_MovimentiMagazzino
         Me.SoloMovimentati.ForeColor = System.Drawing.Color.Silver
         Me.SoloMovimentati.Location = New System.Drawing.Point(6, 33)
         Me.SoloMovimentati.Name = "SoloMovimentati"
-        Me.SoloMovimentati.Size = New System.Drawing.Size(113, NumeroColonnaTipoMovimento)
+        Me.SoloMovimentati.Size = New System.Drawing.Size(113, 21)
         Me.SoloMovimentati.TabIndex = 2
         Me.SoloMovimentati.Text = "Movimentati"
         Me.SoloMovimentati.UseVisualStyleBackColor = True
@@ -233,9 +233,9 @@ Partial Class F_MovimentiMagazzino
         Me.Tutti.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Tutti.Font = New System.Drawing.Font("Arial", 11.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Tutti.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Tutti.Location = New System.Drawing.Point(6, NumeroColonnaRagioneSocialeMovimenti)
+        Me.Tutti.Location = New System.Drawing.Point(6, 12)
         Me.Tutti.Name = "Tutti"
-        Me.Tutti.Size = New System.Drawing.Size(58, NumeroColonnaTipoMovimento)
+        Me.Tutti.Size = New System.Drawing.Size(58, 21)
         Me.Tutti.TabIndex = 0
         Me.Tutti.TabStop = True
         Me.Tutti.Text = "Tutti"
@@ -260,9 +260,9 @@ Partial Class F_MovimentiMagazzino
         Me.LabelAl.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.LabelAl.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelAl.ForeColor = System.Drawing.Color.Silver
-        Me.LabelAl.Location = New System.Drawing.Point(101, NumeroColonnaRagioneSocialeMovimenti)
+        Me.LabelAl.Location = New System.Drawing.Point(101, 12)
         Me.LabelAl.Name = "LabelAl"
-        Me.LabelAl.Size = New System.Drawing.Size(88, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelAl.Size = New System.Drawing.Size(88, 18)
         Me.LabelAl.TabIndex = 277
         Me.LabelAl.Text = "Al ..."
         Me.LabelAl.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -273,9 +273,9 @@ Partial Class F_MovimentiMagazzino
         Me.LabelDal.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.LabelDal.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelDal.ForeColor = System.Drawing.Color.Silver
-        Me.LabelDal.Location = New System.Drawing.Point(6, NumeroColonnaRagioneSocialeMovimenti)
+        Me.LabelDal.Location = New System.Drawing.Point(6, 12)
         Me.LabelDal.Name = "LabelDal"
-        Me.LabelDal.Size = New System.Drawing.Size(88, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelDal.Size = New System.Drawing.Size(88, 18)
         Me.LabelDal.TabIndex = 276
         Me.LabelDal.Text = "Dal ..."
         Me.LabelDal.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -284,9 +284,9 @@ Partial Class F_MovimentiMagazzino
         '
         Me.Al.BackColor = System.Drawing.Color.White
         Me.Al.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Al.Location = New System.Drawing.Point(98, NumeroColonnaDataDocumentoMovimenti)
+        Me.Al.Location = New System.Drawing.Point(98, 11)
         Me.Al.Name = "Al"
-        Me.Al.Size = New System.Drawing.Size(92, NumeroColonnaTipoMovimento)
+        Me.Al.Size = New System.Drawing.Size(92, 21)
         Me.Al.TabIndex = 183
         Me.Al.TabStop = False
         Me.Al.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -295,9 +295,9 @@ Partial Class F_MovimentiMagazzino
         '
         Me.Dal.BackColor = System.Drawing.Color.White
         Me.Dal.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Dal.Location = New System.Drawing.Point(5, NumeroColonnaDataDocumentoMovimenti)
+        Me.Dal.Location = New System.Drawing.Point(5, 11)
         Me.Dal.Name = "Dal"
-        Me.Dal.Size = New System.Drawing.Size(92, NumeroColonnaTipoMovimento)
+        Me.Dal.Size = New System.Drawing.Size(92, 21)
         Me.Dal.TabIndex = 182
         Me.Dal.TabStop = False
         Me.Dal.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -321,9 +321,9 @@ Partial Class F_MovimentiMagazzino
         Me.Label3.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Gray
-        Me.Label3.Location = New System.Drawing.Point(4, NumeroColonnaSerieDocumentoMovimenti)
+        Me.Label3.Location = New System.Drawing.Point(4, 10)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(186, NumeroColonnaScaricaMovimenti)
+        Me.Label3.Size = New System.Drawing.Size(186, 15)
         Me.Label3.TabIndex = 238
         Me.Label3.Text = "Articolo"
         '
@@ -335,7 +335,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelDescrizione.ForeColor = System.Drawing.Color.Silver
         Me.LabelDescrizione.Location = New System.Drawing.Point(6, 50)
         Me.LabelDescrizione.Name = "LabelDescrizione"
-        Me.LabelDescrizione.Size = New System.Drawing.Size(182, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelDescrizione.Size = New System.Drawing.Size(182, 18)
         Me.LabelDescrizione.TabIndex = 235
         Me.LabelDescrizione.Text = "Descrizione Articolo ..."
         Me.LabelDescrizione.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -348,7 +348,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCodice.ForeColor = System.Drawing.Color.Silver
         Me.LabelCodice.Location = New System.Drawing.Point(5, 28)
         Me.LabelCodice.Name = "LabelCodice"
-        Me.LabelCodice.Size = New System.Drawing.Size(66, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelCodice.Size = New System.Drawing.Size(66, 18)
         Me.LabelCodice.TabIndex = 234
         Me.LabelCodice.Text = "Codice ..."
         Me.LabelCodice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -359,7 +359,7 @@ Partial Class F_MovimentiMagazzino
         Me.DescrizioneArticolo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DescrizioneArticolo.Location = New System.Drawing.Point(4, 49)
         Me.DescrizioneArticolo.Name = "DescrizioneArticolo"
-        Me.DescrizioneArticolo.Size = New System.Drawing.Size(186, NumeroColonnaTipoMovimento)
+        Me.DescrizioneArticolo.Size = New System.Drawing.Size(186, 21)
         Me.DescrizioneArticolo.TabIndex = 233
         Me.DescrizioneArticolo.TabStop = False
         '
@@ -369,7 +369,7 @@ Partial Class F_MovimentiMagazzino
         Me.CodiceArticolo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CodiceArticolo.Location = New System.Drawing.Point(4, 27)
         Me.CodiceArticolo.Name = "CodiceArticolo"
-        Me.CodiceArticolo.Size = New System.Drawing.Size(68, NumeroColonnaTipoMovimento)
+        Me.CodiceArticolo.Size = New System.Drawing.Size(68, 21)
         Me.CodiceArticolo.TabIndex = 232
         Me.CodiceArticolo.TabStop = False
         '
@@ -379,7 +379,7 @@ Partial Class F_MovimentiMagazzino
         Me.CodiceRagioneSociale.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CodiceRagioneSociale.Location = New System.Drawing.Point(4, 27)
         Me.CodiceRagioneSociale.Name = "CodiceRagioneSociale"
-        Me.CodiceRagioneSociale.Size = New System.Drawing.Size(70, NumeroColonnaTipoMovimento)
+        Me.CodiceRagioneSociale.Size = New System.Drawing.Size(70, 21)
         Me.CodiceRagioneSociale.TabIndex = 230
         Me.CodiceRagioneSociale.TabStop = False
         '
@@ -389,7 +389,7 @@ Partial Class F_MovimentiMagazzino
         Me.IndiceAnagrafica.FormattingEnabled = True
         Me.IndiceAnagrafica.Location = New System.Drawing.Point(112, 26)
         Me.IndiceAnagrafica.Name = "IndiceAnagrafica"
-        Me.IndiceAnagrafica.Size = New System.Drawing.Size(48, NumeroColonnaDataLotto)
+        Me.IndiceAnagrafica.Size = New System.Drawing.Size(48, 23)
         Me.IndiceAnagrafica.TabIndex = 225
         Me.IndiceAnagrafica.TabStop = False
         Me.IndiceAnagrafica.Visible = False
@@ -401,11 +401,11 @@ Partial Class F_MovimentiMagazzino
         Me.RagioneSociale.FormattingEnabled = True
         Me.RagioneSociale.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.RagioneSociale.IntegralHeight = False
-        Me.RagioneSociale.ItemHeight = NumeroColonnaScaricaMovimenti
+        Me.RagioneSociale.ItemHeight = 15
         Me.RagioneSociale.Location = New System.Drawing.Point(4, 49)
         Me.RagioneSociale.MaxLength = 255
         Me.RagioneSociale.Name = "RagioneSociale"
-        Me.RagioneSociale.Size = New System.Drawing.Size(185, NumeroColonnaDataLotto)
+        Me.RagioneSociale.Size = New System.Drawing.Size(185, 23)
         Me.RagioneSociale.TabIndex = 223
         '
         'GroupBoxCampiRinominabili
@@ -431,9 +431,9 @@ Partial Class F_MovimentiMagazzino
         Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Gray
-        Me.Label2.Location = New System.Drawing.Point(4, NumeroColonnaSerieDocumentoMovimenti)
+        Me.Label2.Location = New System.Drawing.Point(4, 10)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(186, NumeroColonnaScaricaMovimenti)
+        Me.Label2.Size = New System.Drawing.Size(186, 15)
         Me.Label2.TabIndex = 237
         Me.Label2.Text = "Gruppi"
         '
@@ -445,7 +445,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCampo4.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo4.Location = New System.Drawing.Point(8, 104)
         Me.LabelCampo4.Name = "LabelCampo4"
-        Me.LabelCampo4.Size = New System.Drawing.Size(164, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelCampo4.Size = New System.Drawing.Size(164, 18)
         Me.LabelCampo4.TabIndex = 236
         Me.LabelCampo4.Text = "Campo 4 ..."
         Me.LabelCampo4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -458,7 +458,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCampo3.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo3.Location = New System.Drawing.Point(8, 80)
         Me.LabelCampo3.Name = "LabelCampo3"
-        Me.LabelCampo3.Size = New System.Drawing.Size(164, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelCampo3.Size = New System.Drawing.Size(164, 18)
         Me.LabelCampo3.TabIndex = 235
         Me.LabelCampo3.Text = "Campo 3 ..."
         Me.LabelCampo3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -471,7 +471,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCampo2.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo2.Location = New System.Drawing.Point(8, 54)
         Me.LabelCampo2.Name = "LabelCampo2"
-        Me.LabelCampo2.Size = New System.Drawing.Size(164, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelCampo2.Size = New System.Drawing.Size(164, 18)
         Me.LabelCampo2.TabIndex = 234
         Me.LabelCampo2.Text = "Campo 2 ..."
         Me.LabelCampo2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -484,7 +484,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCampo1.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo1.Location = New System.Drawing.Point(8, 29)
         Me.LabelCampo1.Name = "LabelCampo1"
-        Me.LabelCampo1.Size = New System.Drawing.Size(164, NumeroColonnaDataRiferimentoDocumento)
+        Me.LabelCampo1.Size = New System.Drawing.Size(164, 18)
         Me.LabelCampo1.TabIndex = 233
         Me.LabelCampo1.Text = "Campo 1 ..."
         Me.LabelCampo1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -496,7 +496,7 @@ Partial Class F_MovimentiMagazzino
         Me.Campo4.IntegralHeight = False
         Me.Campo4.Location = New System.Drawing.Point(4, 102)
         Me.Campo4.Name = "Campo4"
-        Me.Campo4.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Campo4.Size = New System.Drawing.Size(186, 23)
         Me.Campo4.TabIndex = 3
         '
         'Campo3
@@ -506,7 +506,7 @@ Partial Class F_MovimentiMagazzino
         Me.Campo3.IntegralHeight = False
         Me.Campo3.Location = New System.Drawing.Point(4, 77)
         Me.Campo3.Name = "Campo3"
-        Me.Campo3.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Campo3.Size = New System.Drawing.Size(186, 23)
         Me.Campo3.TabIndex = 2
         '
         'Campo2
@@ -516,7 +516,7 @@ Partial Class F_MovimentiMagazzino
         Me.Campo2.IntegralHeight = False
         Me.Campo2.Location = New System.Drawing.Point(4, 52)
         Me.Campo2.Name = "Campo2"
-        Me.Campo2.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Campo2.Size = New System.Drawing.Size(186, 23)
         Me.Campo2.TabIndex = 1
         '
         'Campo1
@@ -526,7 +526,7 @@ Partial Class F_MovimentiMagazzino
         Me.Campo1.IntegralHeight = False
         Me.Campo1.Location = New System.Drawing.Point(4, 27)
         Me.Campo1.Name = "Campo1"
-        Me.Campo1.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Campo1.Size = New System.Drawing.Size(186, 23)
         Me.Campo1.TabIndex = 0
         '
         'GroupBox7
@@ -549,9 +549,9 @@ Partial Class F_MovimentiMagazzino
         Me.Label1.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.Color.Gray
-        Me.Label1.Location = New System.Drawing.Point(4, NumeroColonnaSerieDocumentoMovimenti)
+        Me.Label1.Location = New System.Drawing.Point(4, 10)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(186, NumeroColonnaScaricaMovimenti)
+        Me.Label1.Size = New System.Drawing.Size(186, 15)
         Me.Label1.TabIndex = 271
         Me.Label1.Text = "Cliente / Fornitore"
         '
@@ -563,7 +563,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelRagioneSociale.ForeColor = System.Drawing.Color.Silver
         Me.LabelRagioneSociale.Location = New System.Drawing.Point(5, 50)
         Me.LabelRagioneSociale.Name = "LabelRagioneSociale"
-        Me.LabelRagioneSociale.Size = New System.Drawing.Size(166, NumeroColonnaTipoMovimento)
+        Me.LabelRagioneSociale.Size = New System.Drawing.Size(166, 21)
         Me.LabelRagioneSociale.TabIndex = 270
         Me.LabelRagioneSociale.Text = "Ragione Sociale ..."
         Me.LabelRagioneSociale.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -576,7 +576,7 @@ Partial Class F_MovimentiMagazzino
         Me.LabelCodiceRagioneSociale.ForeColor = System.Drawing.Color.Silver
         Me.LabelCodiceRagioneSociale.Location = New System.Drawing.Point(6, 28)
         Me.LabelCodiceRagioneSociale.Name = "LabelCodiceRagioneSociale"
-        Me.LabelCodiceRagioneSociale.Size = New System.Drawing.Size(65, NumeroColonnaCodiceMagazzino)
+        Me.LabelCodiceRagioneSociale.Size = New System.Drawing.Size(65, 19)
         Me.LabelCodiceRagioneSociale.TabIndex = 269
         Me.LabelCodiceRagioneSociale.Text = "Codice ..."
         Me.LabelCodiceRagioneSociale.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -603,7 +603,7 @@ Partial Class F_MovimentiMagazzino
         Me.CodiceMagazzino.FormattingEnabled = True
         Me.CodiceMagazzino.Location = New System.Drawing.Point(120, 34)
         Me.CodiceMagazzino.Name = "CodiceMagazzino"
-        Me.CodiceMagazzino.Size = New System.Drawing.Size(39, NumeroColonnaDataLotto)
+        Me.CodiceMagazzino.Size = New System.Drawing.Size(39, 23)
         Me.CodiceMagazzino.TabIndex = 263
         Me.CodiceMagazzino.Visible = False
         '
@@ -616,10 +616,10 @@ Partial Class F_MovimentiMagazzino
         Me.Magazzino.Enabled = False
         Me.Magazzino.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Magazzino.FormattingEnabled = True
-        Me.Magazzino.ItemHeight = NumeroColonnaScaricaMovimenti
+        Me.Magazzino.ItemHeight = 15
         Me.Magazzino.Location = New System.Drawing.Point(4, 33)
         Me.Magazzino.Name = "Magazzino"
-        Me.Magazzino.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Magazzino.Size = New System.Drawing.Size(186, 23)
         Me.Magazzino.TabIndex = 0
         Me.Magazzino.TabStop = False
         '
@@ -630,9 +630,9 @@ Partial Class F_MovimentiMagazzino
         Me.LabelMagazzino.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.LabelMagazzino.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelMagazzino.ForeColor = System.Drawing.Color.White
-        Me.LabelMagazzino.Location = New System.Drawing.Point(4, NumeroColonnaRagioneSocialeMovimenti)
+        Me.LabelMagazzino.Location = New System.Drawing.Point(4, 12)
         Me.LabelMagazzino.Name = "LabelMagazzino"
-        Me.LabelMagazzino.Size = New System.Drawing.Size(186, NumeroColonnaCodiceMagazzino)
+        Me.LabelMagazzino.Size = New System.Drawing.Size(186, 19)
         Me.LabelMagazzino.TabIndex = 149
         Me.LabelMagazzino.Text = "Magazzino"
         Me.LabelMagazzino.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -684,13 +684,13 @@ Partial Class F_MovimentiMagazzino
         'VerticaleToolStripMenuItem
         '
         Me.VerticaleToolStripMenuItem.Name = "VerticaleToolStripMenuItem"
-        Me.VerticaleToolStripMenuItem.Size = New System.Drawing.Size(134, NumeroColonnaNumeroLotto)
+        Me.VerticaleToolStripMenuItem.Size = New System.Drawing.Size(134, 22)
         Me.VerticaleToolStripMenuItem.Text = "Verticale"
         '
         'OrizzontaleToolStripMenuItem
         '
         Me.OrizzontaleToolStripMenuItem.Name = "OrizzontaleToolStripMenuItem"
-        Me.OrizzontaleToolStripMenuItem.Size = New System.Drawing.Size(134, NumeroColonnaNumeroLotto)
+        Me.OrizzontaleToolStripMenuItem.Size = New System.Drawing.Size(134, 22)
         Me.OrizzontaleToolStripMenuItem.Text = "Orizzontale"
         '
         'Aggiorna
@@ -783,9 +783,9 @@ Partial Class F_MovimentiMagazzino
         Me.VisualizzaDatiLotto.Cursor = System.Windows.Forms.Cursors.Hand
         Me.VisualizzaDatiLotto.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.VisualizzaDatiLotto.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.VisualizzaDatiLotto.Location = New System.Drawing.Point(6, NumeroColonnaDataRiferimentoMovimenti)
+        Me.VisualizzaDatiLotto.Location = New System.Drawing.Point(6, 13)
         Me.VisualizzaDatiLotto.Name = "VisualizzaDatiLotto"
-        Me.VisualizzaDatiLotto.Size = New System.Drawing.Size(135, NumeroColonnaCodiceMagazzino)
+        Me.VisualizzaDatiLotto.Size = New System.Drawing.Size(135, 19)
         Me.VisualizzaDatiLotto.TabIndex = 0
         Me.VisualizzaDatiLotto.Text = "Visualizza dati lotto"
         Me.VisualizzaDatiLotto.UseVisualStyleBackColor = True
@@ -809,9 +809,9 @@ Partial Class F_MovimentiMagazzino
         Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.Color.Gray
-        Me.Label4.Location = New System.Drawing.Point(4, NumeroColonnaSerieDocumentoMovimenti)
+        Me.Label4.Location = New System.Drawing.Point(4, 10)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(186, NumeroColonnaScaricaMovimenti)
+        Me.Label4.Size = New System.Drawing.Size(186, 15)
         Me.Label4.TabIndex = 272
         Me.Label4.Text = "Documento"
         '
@@ -822,11 +822,11 @@ Partial Class F_MovimentiMagazzino
         Me.CodiceDocumento.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CodiceDocumento.FormattingEnabled = True
         Me.CodiceDocumento.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CodiceDocumento.ItemHeight = NumeroColonnaScaricaMovimenti
+        Me.CodiceDocumento.ItemHeight = 15
         Me.CodiceDocumento.Location = New System.Drawing.Point(0, 75)
         Me.CodiceDocumento.MaxDropDownItems = 30
         Me.CodiceDocumento.Name = "CodiceDocumento"
-        Me.CodiceDocumento.Size = New System.Drawing.Size(78, NumeroColonnaDataLotto)
+        Me.CodiceDocumento.Size = New System.Drawing.Size(78, 23)
         Me.CodiceDocumento.TabIndex = 0
         Me.CodiceDocumento.TabStop = False
         Me.CodiceDocumento.Visible = False
@@ -839,7 +839,7 @@ Partial Class F_MovimentiMagazzino
         Me.TipoDocumento.Location = New System.Drawing.Point(5, 55)
         Me.TipoDocumento.Name = "TipoDocumento"
         Me.TipoDocumento.ReadOnly = True
-        Me.TipoDocumento.Size = New System.Drawing.Size(163, NumeroColonnaTipoMovimento)
+        Me.TipoDocumento.Size = New System.Drawing.Size(163, 21)
         Me.TipoDocumento.TabIndex = 1
         Me.TipoDocumento.TabStop = False
         Me.TipoDocumento.Visible = False
@@ -855,11 +855,11 @@ Partial Class F_MovimentiMagazzino
         Me.Doc.FormattingEnabled = True
         Me.Doc.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Doc.IntegralHeight = False
-        Me.Doc.ItemHeight = NumeroColonnaScaricaMovimenti
+        Me.Doc.ItemHeight = 15
         Me.Doc.Location = New System.Drawing.Point(4, 27)
-        Me.Doc.MaxDropDownItems = NumeroColonnaScaricaMovimenti
+        Me.Doc.MaxDropDownItems = 15
         Me.Doc.Name = "Doc"
-        Me.Doc.Size = New System.Drawing.Size(186, NumeroColonnaDataLotto)
+        Me.Doc.Size = New System.Drawing.Size(186, 23)
         Me.Doc.TabIndex = 0
         Me.Doc.TabStop = False
         '
