@@ -31,9 +31,9 @@ Partial Public Class F_MovimentiMagazzino
 
         'imposta dimensione colone massime
         CodArt_LunghezzaMassima = 5
-        TitoloDocumentoLunghezzaMassima = NumeroColonnaSerieDocumentoMovimenti
-        TitoloDocumentoProduzioneLunghezzaMassima = NumeroColonnaRagioneSocialeMovimenti
-        IntestazioneRigaPrezzoLunghezzaMassima = NumeroColonnaRagioneSocialeMovimenti
+        TitoloDocumentoLunghezzaMassima = 10
+        TitoloDocumentoProduzioneLunghezzaMassima = 12
+        IntestazioneRigaPrezzoLunghezzaMassima = 12
 
         Me.Cursor = Cursors.WaitCursor
 

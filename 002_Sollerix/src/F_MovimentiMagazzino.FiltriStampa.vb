@@ -109,10 +109,10 @@ Partial Public Class F_MovimentiMagazzino
     Private Sub RagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSociale.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
-        ' A key code equal to NumeroColonnaDataRiferimentoMovimenti leaves the partner fields
+        ' Enter (code 13) leaves the partner fields
         ' alone. Any other key means the name is being retyped, so the stored index and code no
         ' longer belong to it and are cleared.
-        If KeyAscii = NumeroColonnaDataRiferimentoMovimenti Then
+        If KeyAscii = 13 Then
             Exit Sub
         End If
 
@@ -126,7 +126,7 @@ Partial Public Class F_MovimentiMagazzino
 
         ' An unknown article code returns an empty description and clears both fields. A known
         ' code is replaced by the code the lookup returns for that article.
-        If KeyAscii = NumeroColonnaDataRiferimentoMovimenti Then
+        If KeyAscii = 13 Then
             DescrizioneArticolo.Text = TrovaDatiArticolo(ConvertiInStringa(CodiceArticolo.Text), "Descrizione")
             If DescrizioneArticolo.Text = "" Then
                 CodiceArticolo.Text = ""
@@ -589,7 +589,7 @@ Partial Public Class F_MovimentiMagazzino
     Private Sub CodiceRagioneSociale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceRagioneSociale.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
-        If KeyAscii = NumeroColonnaDataRiferimentoMovimenti Then
+        If KeyAscii = 13 Then
             ' The lookup by code runs only when no partner index is set yet. Focus then moves to
             ' the name either way.
             If Val(IndiceAnagrafica.Text) = 0 Then
