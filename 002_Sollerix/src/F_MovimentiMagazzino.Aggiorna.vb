@@ -77,7 +77,7 @@ Partial Public Class F_MovimentiMagazzino
 
             'controlla se siamo sul medesimo cod art
             If CodiceArticolo <> "" Then
-                If CodiceArticolo <> GrigliaTemp.Rows(N).Cells(1).FormattedValue Then
+                If CodiceArticolo <> GrigliaTemp.Rows(N).Cells(NumeroColonnaCodiceArticolo).FormattedValue Then
                     CambiatoNome = True
 
                     ' A changed item code closes the previous item: its header row gets the load
@@ -97,7 +97,7 @@ Partial Public Class F_MovimentiMagazzino
                 'metto il nome dell'articolo in grassetto
                 RigaCancellazione = Griglia.RowCount
                 Griglia.Rows.Add()
-                IntestazioneRiga = GrigliaTemp.Rows(N).Cells(1).FormattedValue & " - " & GrigliaTemp.Rows(N).Cells(2).FormattedValue
+                IntestazioneRiga = GrigliaTemp.Rows(N).Cells(NumeroColonnaCodiceArticolo).FormattedValue & " - " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDescrizioneArticolo).FormattedValue
 
                 ' This caps the header at 99 + "..." = 102 characters, so Space(102 - Len) never
                 ' goes negative. A 110-character header becomes exactly 102.
@@ -125,14 +125,14 @@ Partial Public Class F_MovimentiMagazzino
                 Griglia.Item(0, Griglia.RowCount - 1).Style.ForeColor = Color.DimGray
                 'fine metto il nome dell'articolo in grassetto
 
-                CodiceArticolo = GrigliaTemp.Rows(N).Cells(1).FormattedValue
+                CodiceArticolo = GrigliaTemp.Rows(N).Cells(NumeroColonnaCodiceArticolo).FormattedValue
 
                 Movimentato = False
             End If
 
-            TitoloDocumento = GrigliaTemp.Rows(N).Cells(5).FormattedValue
-            d_Descr = FormatNumber(ConvertiInNumero(GrigliaTemp.Rows(N).Cells(6).FormattedValue), g_DecimaliQta)
-            d_ValUni = FormatNumber(ConvertiInNumero(GrigliaTemp.Rows(N).Cells(7).FormattedValue), g_DecimaliPrezzo)
+            TitoloDocumento = GrigliaTemp.Rows(N).Cells(NumeroColonnaUMMovimenti).FormattedValue
+            d_Descr = FormatNumber(ConvertiInNumero(GrigliaTemp.Rows(N).Cells(NumeroColonnaQtaMovimenti).FormattedValue), g_DecimaliQta)
+            d_ValUni = FormatNumber(ConvertiInNumero(GrigliaTemp.Rows(N).Cells(NumeroColonnaPrezzoUnitarioMovimenti).FormattedValue), g_DecimaliPrezzo)
 
             NumeroLotto = GrigliaTemp.Rows(N).Cells(NumeroColonnaNumeroLotto).FormattedValue
             DataScadenzaLotto = GrigliaTemp.Rows(N).Cells(NumeroColonnaDataLotto).FormattedValue
@@ -142,13 +142,13 @@ Partial Public Class F_MovimentiMagazzino
             If GrigliaTemp.Rows(N).Cells(NumeroColonnaTipoMovimento).FormattedValue = "Documento" Or GrigliaTemp.Rows(N).Cells(NumeroColonnaTipoMovimento).FormattedValue = "Inventario" Or GrigliaTemp.Rows(N).Cells(NumeroColonnaTipoMovimento).FormattedValue = "Produzione" Or GrigliaTemp.Rows(N).Cells(NumeroColonnaTipoMovimento).FormattedValue = "Spostamento" Then
                 ' When cell 4 is "1", the reference comes from columns 16-18 instead of the
                 ' document columns 8-11.
-                If GrigliaTemp.Rows(N).Cells(4).FormattedValue = "1" Then
-                    Riferimento = GrigliaTemp.Rows(N).Cells(16).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(NumeroColonnaNumeroRiferimentoDocumento).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataRiferimentoDocumento).FormattedValue & " / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
+                If GrigliaTemp.Rows(N).Cells(NumeroColonnaDaTerzi).FormattedValue = "1" Then
+                    Riferimento = GrigliaTemp.Rows(N).Cells(NumeroColonnaRiferimentoDocumento).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(NumeroColonnaNumeroRiferimentoDocumento).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataRiferimentoDocumento).FormattedValue & " / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
                 Else
                     If TitoloDocumentoPrecedente <> "" Then
-                        Riferimento = GrigliaTemp.Rows(N).Cells(8).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(9).FormattedValue & GrigliaTemp.Rows(N).Cells(NumeroColonnaSerieDocumentoMovimenti).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataDocumentoMovimenti).FormattedValue & " (" & g_NomeCodiceIdentificativoArticolo & ": " & TitoloDocumentoPrecedente & ") / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
+                        Riferimento = GrigliaTemp.Rows(N).Cells(NumeroColonnaCodiceDocumentoMovimenti).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(NumeroColonnaNumeroDocumentoMovimenti).FormattedValue & GrigliaTemp.Rows(N).Cells(NumeroColonnaSerieDocumentoMovimenti).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataDocumentoMovimenti).FormattedValue & " (" & g_NomeCodiceIdentificativoArticolo & ": " & TitoloDocumentoPrecedente & ") / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
                     Else
-                        Riferimento = GrigliaTemp.Rows(N).Cells(8).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(9).FormattedValue & GrigliaTemp.Rows(N).Cells(NumeroColonnaSerieDocumentoMovimenti).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataDocumentoMovimenti).FormattedValue & " / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
+                        Riferimento = GrigliaTemp.Rows(N).Cells(NumeroColonnaCodiceDocumentoMovimenti).FormattedValue & " N° " & GrigliaTemp.Rows(N).Cells(NumeroColonnaNumeroDocumentoMovimenti).FormattedValue & GrigliaTemp.Rows(N).Cells(NumeroColonnaSerieDocumentoMovimenti).FormattedValue & " del " & GrigliaTemp.Rows(N).Cells(NumeroColonnaDataDocumentoMovimenti).FormattedValue & " / " & GrigliaTemp.Rows(N).Cells(NumeroColonnaRagioneSocialeMovimenti).FormattedValue
                     End If
                 End If
             Else

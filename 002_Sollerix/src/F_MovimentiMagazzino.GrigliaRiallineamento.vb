@@ -2,9 +2,9 @@ Partial Public Class F_MovimentiMagazzino
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Column positions in GrigliaTemp as built by AggiornaGrigliaTemp. They must equal the
-    ''' insertion order there, where positions 0 to 9 and 16 are written as literals, so moving one
-    ''' column means shifting the others too.
+    ''' Column positions in GrigliaTemp as built by AggiornaGrigliaTemp, with those of
+    ''' F_MovimentiMagazzino.vb (0 to 9 and 16). They must equal the insertion order there, so
+    ''' moving one column means shifting the others too.
     ''' </summary>
     Private Const NumeroColonnaSerieDocumentoMovimenti As Integer = 10
     Private Const NumeroColonnaDataDocumentoMovimenti As Integer = 11
@@ -235,23 +235,23 @@ Partial Public Class F_MovimentiMagazzino
 
             ' Inserting at 0, 1, 2 and so on in turn puts each column exactly at the index given,
             ' which is what the constants rely on.
-            GrigliaTemp.Columns.Insert(0, TextColumnIndice)
-            GrigliaTemp.Columns.Insert(1, TextColumnCodice)
-            GrigliaTemp.Columns.Insert(2, TextColumnDescrizione)
-            GrigliaTemp.Columns.Insert(3, TextColumnQtaArticoli)
-            GrigliaTemp.Columns.Insert(4, TextColumnDaTerzi)
-            GrigliaTemp.Columns.Insert(5, TextColumnUM)
-            GrigliaTemp.Columns.Insert(6, TextColumnQtaMovimentiArticoli)
-            GrigliaTemp.Columns.Insert(7, TextColumnPrezzoUnitario)
-            GrigliaTemp.Columns.Insert(8, TextColumnCodiceDocumento)
-            GrigliaTemp.Columns.Insert(9, TextColumnNumeroDocumento)
+            GrigliaTemp.Columns.Insert(NumeroColonnaIndiceArticolo, TextColumnIndice)
+            GrigliaTemp.Columns.Insert(NumeroColonnaCodiceArticolo, TextColumnCodice)
+            GrigliaTemp.Columns.Insert(NumeroColonnaDescrizioneArticolo, TextColumnDescrizione)
+            GrigliaTemp.Columns.Insert(NumeroColonnaQtaArticolo, TextColumnQtaArticoli)
+            GrigliaTemp.Columns.Insert(NumeroColonnaDaTerzi, TextColumnDaTerzi)
+            GrigliaTemp.Columns.Insert(NumeroColonnaUMMovimenti, TextColumnUM)
+            GrigliaTemp.Columns.Insert(NumeroColonnaQtaMovimenti, TextColumnQtaMovimentiArticoli)
+            GrigliaTemp.Columns.Insert(NumeroColonnaPrezzoUnitarioMovimenti, TextColumnPrezzoUnitario)
+            GrigliaTemp.Columns.Insert(NumeroColonnaCodiceDocumentoMovimenti, TextColumnCodiceDocumento)
+            GrigliaTemp.Columns.Insert(NumeroColonnaNumeroDocumentoMovimenti, TextColumnNumeroDocumento)
             GrigliaTemp.Columns.Insert(NumeroColonnaSerieDocumentoMovimenti, TextColumnSerieDocumento)
             GrigliaTemp.Columns.Insert(NumeroColonnaDataDocumentoMovimenti, TextColumnDataDocumento)
             GrigliaTemp.Columns.Insert(NumeroColonnaRagioneSocialeMovimenti, TextColumnRagioneSociale)
             GrigliaTemp.Columns.Insert(NumeroColonnaDataRiferimentoMovimenti, TextColumnDataRiferimentoMovimentoArticoli)
             GrigliaTemp.Columns.Insert(NumeroColonnaCaricaMovimenti, TextColumnCarica)
             GrigliaTemp.Columns.Insert(NumeroColonnaScaricaMovimenti, TextColumnScarica)
-            GrigliaTemp.Columns.Insert(16, TextColumnRiferimento)
+            GrigliaTemp.Columns.Insert(NumeroColonnaRiferimentoDocumento, TextColumnRiferimento)
             GrigliaTemp.Columns.Insert(NumeroColonnaNumeroRiferimentoDocumento, TextColumnNumeroRiferimento)
             GrigliaTemp.Columns.Insert(NumeroColonnaDataRiferimentoDocumento, TextColumnDataRiferimento)
             GrigliaTemp.Columns.Insert(NumeroColonnaCodiceMagazzino, TextColumnCodiceMagazzino)
