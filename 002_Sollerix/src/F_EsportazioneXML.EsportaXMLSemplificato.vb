@@ -478,7 +478,7 @@ Partial Public Class F_EsportazioneXML
 Errore:
         ErroreCreazioneXML = True
         If writer IsNot Nothing Then writer.Close()
-        MsgBox("Si è verificato un errore durante l'esportazione!" & Chr(13) & "Errore: " & Err.Number & " - " & Err.Description, 16)
+        MsgBox("Si è verificato un errore durante l'esportazione!" & Chr(13) & "Errore: " & Err.Number & " - " & Err.Description, MsgBoxStyle.Critical)
         Me.Close()
         Exit Sub
 

@@ -318,7 +318,7 @@ Partial Public Class F_RaggruppamentoDocumenti
                     GrigliaDocumentiDaRaggruppare.Rows((GrigliaDocumentiDaRaggruppare.RowCount - 1)).Cells(8).Value = IvaInclusa
                 Else
                     ' 48 shows the exclamation icon.
-                    MsgBox("Attenzione, documento già inserito!", 48)
+                    MsgBox("Attenzione, documento già inserito!", MsgBoxStyle.Exclamation)
                 End If
 
         End Select
