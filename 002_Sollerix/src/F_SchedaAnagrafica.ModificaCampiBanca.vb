@@ -8,17 +8,17 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Private Sub Campo5_GotFocus(sender As Object, e As EventArgs) Handles Campo5.GotFocus
         Dim Comando As New OleDb.OleDbCommand
-        Dim NumeroSelezioneDebutante As Long
+        Dim NumeroSelezioneInizio As Long
         Dim NumeroSelezioneLunghezza As Long
 
         ' Clearing Items can move the caret or selection, so both are saved here and put back
         ' after the clear.
-        NumeroSelezioneDebutante = Campo5.SelectionStart
+        NumeroSelezioneInizio = Campo5.SelectionStart
         NumeroSelezioneLunghezza = Campo5.SelectionLength
 
         Campo5.Items.Clear()
 
-        Campo5.SelectionStart = NumeroSelezioneDebutante
+        Campo5.SelectionStart = NumeroSelezioneInizio
         Campo5.SelectionLength = NumeroSelezioneLunghezza
 
         ' Gives up to 99 distinct values sorted from the typed text onward, not only the ones that
@@ -49,15 +49,15 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Private Sub Campo6_GotFocus(sender As Object, e As EventArgs) Handles Campo6.GotFocus
         Dim Comando As New OleDb.OleDbCommand
-        Dim NumeroSelezioneDebutante As Long
+        Dim NumeroSelezioneInizio As Long
         Dim NumeroSelezioneLunghezza As Long
 
-        NumeroSelezioneDebutante = Campo6.SelectionStart
+        NumeroSelezioneInizio = Campo6.SelectionStart
         NumeroSelezioneLunghezza = Campo6.SelectionLength
 
         Campo6.Items.Clear()
 
-        Campo6.SelectionStart = NumeroSelezioneDebutante
+        Campo6.SelectionStart = NumeroSelezioneInizio
         Campo6.SelectionLength = NumeroSelezioneLunghezza
 
         g_Comando = " select Top 99 Campo6 from TabellaAnagrafiche where Campo6 >= ? group by Campo6 ORDER by Campo6 "
@@ -80,15 +80,15 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Private Sub Campo7_GotFocus(sender As Object, e As EventArgs) Handles Campo7.GotFocus
         Dim Comando As New OleDb.OleDbCommand
-        Dim NumeroSelezioneDebutante As Long
+        Dim NumeroSelezioneInizio As Long
         Dim NumeroSelezioneLunghezza As Long
 
-        NumeroSelezioneDebutante = Campo7.SelectionStart
+        NumeroSelezioneInizio = Campo7.SelectionStart
         NumeroSelezioneLunghezza = Campo7.SelectionLength
 
         Campo7.Items.Clear()
 
-        Campo7.SelectionStart = NumeroSelezioneDebutante
+        Campo7.SelectionStart = NumeroSelezioneInizio
         Campo7.SelectionLength = NumeroSelezioneLunghezza
 
         g_Comando = " select Top 99 Campo7 from TabellaAnagrafiche where Campo7 >= ? group by Campo7 ORDER by Campo7 "
@@ -111,15 +111,15 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Private Sub Campo8_GotFocus(sender As Object, e As EventArgs) Handles Campo8.GotFocus
         Dim Comando As New OleDb.OleDbCommand
-        Dim NumeroSelezioneDebutante As Long
+        Dim NumeroSelezioneInizio As Long
         Dim NumeroSelezioneLunghezza As Long
 
-        NumeroSelezioneDebutante = Campo8.SelectionStart
+        NumeroSelezioneInizio = Campo8.SelectionStart
         NumeroSelezioneLunghezza = Campo8.SelectionLength
 
         Campo8.Items.Clear()
 
-        Campo8.SelectionStart = NumeroSelezioneDebutante
+        Campo8.SelectionStart = NumeroSelezioneInizio
         Campo8.SelectionLength = NumeroSelezioneLunghezza
 
         g_Comando = " select Top 99 Campo8 from TabellaAnagrafiche where Campo8 >= ? group by Campo8 ORDER by Campo8 "
@@ -142,15 +142,15 @@ Partial Public Class F_SchedaAnagrafica
     ''' </summary>
     Private Sub Campo9_GotFocus(sender As Object, e As EventArgs) Handles Campo9.GotFocus
         Dim Comando As New OleDb.OleDbCommand
-        Dim NumeroSelezioneDebutante As Long
+        Dim NumeroSelezioneInizio As Long
         Dim NumeroSelezioneLunghezza As Long
 
-        NumeroSelezioneDebutante = Campo9.SelectionStart
+        NumeroSelezioneInizio = Campo9.SelectionStart
         NumeroSelezioneLunghezza = Campo9.SelectionLength
 
         Campo9.Items.Clear()
 
-        Campo9.SelectionStart = NumeroSelezioneDebutante
+        Campo9.SelectionStart = NumeroSelezioneInizio
         Campo9.SelectionLength = NumeroSelezioneLunghezza
 
         g_Comando = " select Top 99 Campo9 from TabellaAnagrafiche where Campo9 >= ? group by Campo9 ORDER by Campo9 "
