@@ -19,8 +19,6 @@ Partial Public Class F_E_SchedaArticolo
     ''' </summary>
     Public Function VerificaModificato() As Boolean
 
-        Dim Rispsoggetto As MsgBoxResult
-
         Select Case MsgBox("Salvare le modifiche apportate?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
 
             Case MsgBoxResult.Yes
