@@ -133,8 +133,8 @@ Partial Public Class F_StatisticheNEW
         'Esportazione su file di testo.
 
         'Definizione di Variabili locali.
-        Dim Lavora As Boolean
-        Dim LetturaFILE As StreamWriter = Nothing
+        Dim ErroreSegnalato As Boolean
+        Dim ScritturaFile As StreamWriter = Nothing
         On Error GoTo CtrlError
         Dim ValoreCella As String
         Dim Riga As Integer
@@ -173,7 +173,7 @@ Partial Public Class F_StatisticheNEW
             End If
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
-            LetturaFILE = File.CreateText(PercorsoSalvataggioTXT)
+            ScritturaFile = File.CreateText(PercorsoSalvataggioTXT)
             For Riga = 0 To GrigliaUscita.RowCount - 1
                 RecordDaScrivere = ""
                 ValoreCella = ""
@@ -198,17 +198,17 @@ Partial Public Class F_StatisticheNEW
                         End If
                     End If
                 Next
-                LetturaFILE.WriteLine(RecordDaScrivere)
+                ScritturaFile.WriteLine(RecordDaScrivere)
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 ' Lets the progress bar repaint during a long export. Other UI events are also
                 ' processed while the loop runs.
                 Application.DoEvents()
             Next
-            LetturaFILE.Close()
+            ScritturaFile.Close()
             Me.Cursor = Cursors.Default
-            ' Lavora becomes True only in the error handler, so this message appears only when no
-            ' error was raised.
-            If Lavora = False Then MsgBox("Esportazione completata!", MsgBoxStyle.Information)
+            ' ErroreSegnalato becomes True only in the error handler, so this message appears only
+            ' when no error was raised.
+            If ErroreSegnalato = False Then MsgBox("Esportazione completata!", MsgBoxStyle.Information)
             TimerProgressBarEsportazione.Start()
         End If
 
@@ -220,13 +220,13 @@ CtrlError:
         ' first time, and Resume Next carries on with the next statement, so the remaining rows
         ' are still written.
         If Err.Number = 57 Then
-            ChiudiFileEsportazione(LetturaFILE)
+            ChiudiFileEsportazione(ScritturaFile)
             Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
-            If Lavora = False Then MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
-            Lavora = True
+            If ErroreSegnalato = False Then MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
+            ErroreSegnalato = True
             Resume Next
         End If
 
@@ -239,8 +239,8 @@ CtrlError:
         'Esportazione su file di testo.
 
         'Definizione di Variabili locali.
-        Dim Lavora As Boolean
-        Dim LetturaFILE As StreamWriter = Nothing
+        Dim ErroreSegnalato As Boolean
+        Dim ScritturaFile As StreamWriter = Nothing
         On Error GoTo CtrlError
         Dim ValoreCella As String
         Dim Riga As Integer
@@ -276,7 +276,7 @@ CtrlError:
             End If
             Me.Cursor = Cursors.WaitCursor
             Me.Refresh()
-            LetturaFILE = File.CreateText(PercorsoSalvataggioTXT)
+            ScritturaFile = File.CreateText(PercorsoSalvataggioTXT)
             For Riga = 0 To GrigliaIngresso.RowCount - 1
                 RecordDaScrivere = ""
                 ValoreCella = ""
@@ -298,13 +298,13 @@ CtrlError:
                         End If
                     End If
                 Next
-                LetturaFILE.WriteLine(RecordDaScrivere)
+                ScritturaFile.WriteLine(RecordDaScrivere)
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 Application.DoEvents()
             Next
-            LetturaFILE.Close()
+            ScritturaFile.Close()
             Me.Cursor = Cursors.Default
-            If Lavora = False Then MsgBox("Esportazione completata!", MsgBoxStyle.Information)
+            If ErroreSegnalato = False Then MsgBox("Esportazione completata!", MsgBoxStyle.Information)
             TimerProgressBarEsportazione.Start()
         End If
 
@@ -313,13 +313,13 @@ CtrlError:
 
 CtrlError:
         If Err.Number = 57 Then
-            ChiudiFileEsportazione(LetturaFILE)
+            ChiudiFileEsportazione(ScritturaFile)
             Me.Cursor = Cursors.Default
             MsgBox("File in uso!", MsgBoxStyle.Critical)
             Exit Sub
         Else
-            If Lavora = False Then MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
-            Lavora = True
+            If ErroreSegnalato = False Then MsgBox("Esportazione completata con errori!", MsgBoxStyle.Exclamation)
+            ErroreSegnalato = True
             Resume Next
         End If
 
