@@ -114,7 +114,7 @@ Partial Public Class F_EsportazioneXML
             Exit Sub
         End If
 
-        Dim DaProgressionaAInserito As String = ""
+        Dim ProgressivoPrecedente As String = ""
 
         ControllaErrori()
 
@@ -142,12 +142,12 @@ Partial Public Class F_EsportazioneXML
             If F_Documenti.LabelProgressivoInvioFEInviato.Text <> "" Then
                 '----Modifica Progressivo Invio fattura---
                 ProgressivoInvioTrasmissione.Text = TrovaNuovoProgressivoFE()
-                DaProgressionaAInserito = Trim(F_Documenti.LabelProgressivoInvioFEInviato.Text)
+                ProgressivoPrecedente = Trim(F_Documenti.LabelProgressivoInvioFEInviato.Text)
                 InserisciModificaCancellaProgressivo("Modifica", Trim(F_Documenti.LabelProgressivoFE.Text), Val(F_Documenti.Indice.Text), ProgressivoInvioTrasmissione.Text, F_Documenti.TipoDocumento.Text & " n° " & F_Documenti.NumeroDocumento.Text & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text)
                 '-----------------
             Else
                 'modifica progressivo inviofe di documento in progressivi generali
-                DaProgressionaAInserito = Trim(F_Documenti.LabelProgressivoFE.Text)
+                ProgressivoPrecedente = Trim(F_Documenti.LabelProgressivoFE.Text)
                 ' The stored number is changed to the current box value, and the old one is kept
                 ' for rollback.
                 InserisciModificaCancellaProgressivo("Modifica", Trim(F_Documenti.LabelProgressivoFE.Text), Val(F_Documenti.Indice.Text), ProgressivoInvioTrasmissione.Text, F_Documenti.TipoDocumento.Text & " n° " & F_Documenti.NumeroDocumento.Text & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text)
@@ -194,7 +194,7 @@ Partial Public Class F_EsportazioneXML
         If F_InviaFatturaXML2CSolution.InvioFEAvvenutoConSuccesso <> True Then
             ' On failure the number goes back to the saved value, which is still "" when the
             ' number was newly inserted above.
-            InserisciModificaCancellaProgressivo("Modifica", Trim(ProgressivoInvioTrasmissione.Text), Val(F_Documenti.Indice.Text), DaProgressionaAInserito, F_Documenti.TipoDocumento.Text & " n° " & F_Documenti.NumeroDocumento.Text & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text)
+            InserisciModificaCancellaProgressivo("Modifica", Trim(ProgressivoInvioTrasmissione.Text), Val(F_Documenti.Indice.Text), ProgressivoPrecedente, F_Documenti.TipoDocumento.Text & " n° " & F_Documenti.NumeroDocumento.Text & F_Documenti.SerieDocumento.Text & " del " & F_Documenti.DataDocumento.Text)
         Else
             ' The number is only marked as sent after the service reports success.
             InserisciModificaCancellaProgressivo("InserisciProgressivoInviato", Trim(ProgressivoInvioTrasmissione.Text), Val(F_Documenti.Indice.Text), "", "")
