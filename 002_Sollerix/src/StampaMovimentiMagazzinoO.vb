@@ -49,12 +49,12 @@ Public Class StampaMovimentiMagazzinoO
     Private Sub PageHeader1_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader1.Format
         ' This handler runs for every page, so the configuration is read again on each page,
         ' through ConnessioneDB rather than the data connection.
-        Dim Pippo As New OleDbCommand()
+        Dim Comando As New OleDbCommand()
         g_Comando = "Select * from TabellaConfigurazioni where indice > 0"
-        Pippo.CommandText = g_Comando
-        Pippo.Connection = ConnessioneDB 'Passaggio della connessione
+        Comando.CommandText = g_Comando
+        Comando.Connection = ConnessioneDB 'Passaggio della connessione
         Dim Lettore As OleDbDataReader 'DATAREADER
-        Lettore = Pippo.ExecuteReader 'ESECUZIONE DELLA QUERY E POPOLAMENTO DEL DATAREADER
+        Lettore = Comando.ExecuteReader 'ESECUZIONE DELLA QUERY E POPOLAMENTO DEL DATAREADER
         If Lettore.HasRows Then
             ' Only the first row with indice > 0 is used.
             Lettore.Read()
