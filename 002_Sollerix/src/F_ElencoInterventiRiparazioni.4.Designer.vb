@@ -1,4 +1,0 @@
-Partial Class F_ElencoInterventiRiparazioni
-    Inherits System.Windows.Forms.Form
-
-End Class
