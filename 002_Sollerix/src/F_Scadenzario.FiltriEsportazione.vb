@@ -112,9 +112,9 @@ Partial Public Class F_Scadenzario
     End Function
 
     Private Sub Anagrafica_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Anagrafica.KeyUp
-        ' Backspace (8) or Delete (46) clears the whole customer filter and its hidden index and
+        ' Backspace or Delete clears the whole customer filter and its hidden index and
         ' code, then reloads the grid.
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             IndiceAnagrafica.Text = ""
             CodiceAnagrafica.Text = ""
             Anagrafica.Text = ""
