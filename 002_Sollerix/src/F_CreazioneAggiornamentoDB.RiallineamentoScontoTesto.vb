@@ -126,12 +126,12 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'Somma gli sconti
                 g_Comando = "UPDATE TabellaAnagrafiche SET "
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
                     ' Str always writes a period as decimal separator and puts a leading space
                     ' before a positive number, e.g. Str(12.5) gives " 12.5". The SQL literal
                     ' therefore stays valid under any regional setting. Formatting with & or
                     ' ToString would give "12,5" under Italian settings and break the statement.
-                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     ' A combined value of 0 or less is stored as Null, never as 0.
                     g_Comando = g_Comando + "Sconto1 = Null, "
@@ -212,8 +212,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Acquisto")) = False Then Sconto1 = Sconto_DataReader("Sconto1Acquisto") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Acquisto")) = False Then Sconto2 = Sconto_DataReader("Sconto2Acquisto") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Acquisto = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Acquisto = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Acquisto = Null, "
                 End If
@@ -236,8 +236,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Vendita1")) = False Then Sconto1 = Sconto_DataReader("Sconto1Vendita1") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Vendita1")) = False Then Sconto2 = Sconto_DataReader("Sconto2Vendita1") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Vendita1 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Vendita1 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Vendita1 = Null, "
                 End If
@@ -260,8 +260,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Vendita2")) = False Then Sconto1 = Sconto_DataReader("Sconto1Vendita2") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Vendita2")) = False Then Sconto2 = Sconto_DataReader("Sconto2Vendita2") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Vendita2 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Vendita2 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Vendita2 = Null, "
                 End If
@@ -284,8 +284,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Vendita3")) = False Then Sconto1 = Sconto_DataReader("Sconto1Vendita3") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Vendita3")) = False Then Sconto2 = Sconto_DataReader("Sconto2Vendita3") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Vendita3 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Vendita3 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Vendita3 = Null, "
                 End If
@@ -308,8 +308,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Vendita4")) = False Then Sconto1 = Sconto_DataReader("Sconto1Vendita4") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Vendita4")) = False Then Sconto2 = Sconto_DataReader("Sconto2Vendita4") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Vendita4 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Vendita4 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Vendita4 = Null, "
                 End If
@@ -333,8 +333,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 If IsDBNull(Sconto_DataReader("Sconto1Vendita5")) = False Then Sconto1 = Sconto_DataReader("Sconto1Vendita5") Else Sconto1 = 0
                 If IsDBNull(Sconto_DataReader("Sconto2Vendita5")) = False Then Sconto2 = Sconto_DataReader("Sconto2Vendita5") Else Sconto2 = 0
 
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Vendita5 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Vendita5 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Vendita5 = Null, "
                 End If
@@ -446,8 +446,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'Somma gli sconti
                 g_Comando = "UPDATE TabellaRighe SET "
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1 = Null, "
                 End If
@@ -541,8 +541,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'Somma gli sconti
                 g_Comando = "UPDATE TabellaRigheInventario SET "
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Acquisto = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Acquisto = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Acquisto = Null, "
                 End If
@@ -623,8 +623,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'Somma gli sconti
                 g_Comando = "UPDATE TabellaFornitoriArticoli SET "
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1Fornitore = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1Fornitore = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1Fornitore = Null, "
                 End If
@@ -719,8 +719,8 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'Somma gli sconti
                 g_Comando = "UPDATE TabellaRigheSchedaAssistenza SET "
-                If CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2)) > 0 Then
-                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(CDbl(Sconto1), CDbl(Sconto2))) + ", "
+                If CalcolaSommaSconti(Sconto1, Sconto2) > 0 Then
+                    g_Comando = g_Comando + "Sconto1 = " + Str(CalcolaSommaSconti(Sconto1, Sconto2)) + ", "
                 Else
                     g_Comando = g_Comando + "Sconto1 = Null, "
                 End If
