@@ -116,7 +116,7 @@ Public Class StampaLiquidazioneIva
         If Not IsDBNull(Rd.Item("ColoreLineaIntestazioneR")) Then
             LineaIntestazione.LineColor = System.Drawing.Color.FromArgb(Rd.Item("ColoreLineaIntestazioneR"), Rd.Item("ColoreLineaIntestazioneG"), Rd.Item("ColoreLineaIntestazioneB"))
         Else
-            LineaIntestazione.LineColor = System.Drawing.Color.FromArgb(CInt(0), CInt(0), CInt(192))
+            LineaIntestazione.LineColor = System.Drawing.Color.FromArgb(0, 0, 192)
         End If
         If Rd.Item("VisualizzaIntestazioneInStampa") = 1 Then Me.LineaIntestazione.Visible = FunzioniGenerali.Converti10(Rd.Item("VisualizzaLineaInStampa"))
         ' The bold font is only a starting value. One of the four lines below replaces it when
