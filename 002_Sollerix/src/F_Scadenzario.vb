@@ -319,15 +319,15 @@ Partial Public Class F_Scadenzario
 
         Dim Comm As New OleDb.OleDbCommand
         Dim Reader As OleDb.OleDbDataReader
-        Dim Pagamento As String
-        Dim Banca As String
-        Dim CoPagamento As String
+        Dim IndiceAnagraficaSalvato As String
+        Dim AnagraficaSalvata As String
+        Dim CodiceAnagraficaSalvato As String
 
         ' Keeps the current selection across the reload. Text is put back even if that entry no
         ' longer appears in the new list.
-        Pagamento = IndiceAnagrafica.Text
-        Banca = Anagrafica.Text
-        CoPagamento = CodiceAnagrafica.Text
+        IndiceAnagraficaSalvato = IndiceAnagrafica.Text
+        AnagraficaSalvata = Anagrafica.Text
+        CodiceAnagraficaSalvato = CodiceAnagrafica.Text
         Anagrafica.Text = ""
         Anagrafica.Items.Clear()
         IndiceAnagrafica.Text = ""
@@ -392,27 +392,27 @@ Partial Public Class F_Scadenzario
             Loop
         End If
         Reader.Close()
-        IndiceAnagrafica.Text = Pagamento
-        Anagrafica.Text = Banca
-        CodiceAnagrafica.Text = CoPagamento
+        IndiceAnagrafica.Text = IndiceAnagraficaSalvato
+        Anagrafica.Text = AnagraficaSalvata
+        CodiceAnagrafica.Text = CodiceAnagraficaSalvato
     End Sub
 
     Public Sub CaricaBanche()
 
         Dim Comm As New OleDb.OleDbCommand
         Dim Reader As OleDb.OleDbDataReader
-        Dim macText As String
+        Dim TestoSalvato As String
 
         ' Each list's text is saved before Items.Clear and set back afterwards, so the user's
         ' choice survives a reload.
-        macText = CodiceBanca.Text
+        TestoSalvato = CodiceBanca.Text
         CodiceBanca.Text = ""
         CodiceBanca.Items.Clear()
-        CodiceBanca.Text = macText
-        macText = Banca.Text
+        CodiceBanca.Text = TestoSalvato
+        TestoSalvato = Banca.Text
         Banca.Text = ""
         Banca.Items.Clear()
-        Banca.Text = macText
+        Banca.Text = TestoSalvato
 
         ' A blank first entry lets the user clear the filter by picking it.
         CodiceBanca.Items.Add("")
@@ -488,17 +488,17 @@ Partial Public Class F_Scadenzario
         On Error Resume Next
         Dim Comm As New OleDb.OleDbCommand
         Dim Reader As OleDb.OleDbDataReader
-        Dim macText As String
+        Dim TestoSalvato As String
 
-        macText = Agente.Text
+        TestoSalvato = Agente.Text
         Agente.Text = ""
         Agente.Items.Clear()
-        Agente.Text = macText
+        Agente.Text = TestoSalvato
 
-        macText = CodiceAgente.Text
+        TestoSalvato = CodiceAgente.Text
         CodiceAgente.Text = ""
         CodiceAgente.Items.Clear()
-        CodiceAgente.Text = macText
+        CodiceAgente.Text = TestoSalvato
         CodiceAgente.Items.Add("")
         Agente.Items.Add("")
 
