@@ -921,8 +921,8 @@ Public Class F_TabellaMagazzini
 
         Dim Comando As New OleDb.OleDbCommand
         Dim Cicla As Integer
-        Dim CeUnoGriglia As Boolean
-        Dim CicciaDalListino1 As Boolean
+        Dim CancellatoAlmenoUno As Boolean
+        Dim SaltatoMagazzinoUtilizzato As Boolean
 
         If Griglia.RowCount = 0 Then
             MsgBox("Nessun Magazzino da cancellare!", MsgBoxStyle.Critical)
@@ -952,16 +952,16 @@ Public Class F_TabellaMagazzini
                     If g_DisabilitaLogOperazioni = False Then
                         ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Cancellazione magazzino (" & Griglia.Rows(Cicla).Cells(1).FormattedValue & " - " & Griglia.Rows(Cicla).Cells(2).FormattedValue & ")", False)
                     End If
-                    CeUnoGriglia = True
+                    CancellatoAlmenoUno = True
                 Else
                     If Griglia.Rows(Cicla).Cells(1).FormattedValue <> "01" And Griglia.Rows(Cicla).Cells(17).Value = 1 Then
-                        CicciaDalListino1 = True
+                        SaltatoMagazzinoUtilizzato = True
                     End If
                 End If
             Next
 
             ' Shown only when at least one used warehouse other than "01" was skipped.
-            If CicciaDalListino1 = True Then
+            If SaltatoMagazzinoUtilizzato = True Then
                 MsgBox("Attenzione, non è possibile cancellare i magazzini che sono stati utilizzati ed il magazzino principale (01)!", MsgBoxStyle.Exclamation)
             End If
 
