@@ -246,14 +246,14 @@ ErroreCreazioneArchivio:
             cnnOLEDbt.Close()
         End Try
 
-        Dim StringaComandoSQLDiketoObsolete As String = "INSERT INTO TabellaLogoAzienda SELECT * From TabellaLogoAzienda IN '' [MS Access;PWD=PASSWORD_PLACEHOLDER;DATABASE=" & ArchivioOrigine & "]"
-        Dim cnnOLEDbDiketoObsolete As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
-        Dim cmdOLEDbDiketoObsolete As New OleDb.OleDbCommand(StringaComandoSQLDiketoObsolete, cnnOLEDbDiketoObsolete)
-        cnnOLEDbDiketoObsolete.Open()
+        Dim StringaComandoSQLLogo As String = "INSERT INTO TabellaLogoAzienda SELECT * From TabellaLogoAzienda IN '' [MS Access;PWD=PASSWORD_PLACEHOLDER;DATABASE=" & ArchivioOrigine & "]"
+        Dim cnnOLEDbLogo As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & ArchivioDestinazione & ";Jet OLEDB:Database Password=PASSWORD_PLACEHOLDER")
+        Dim cmdOLEDbLogo As New OleDb.OleDbCommand(StringaComandoSQLLogo, cnnOLEDbLogo)
+        cnnOLEDbLogo.Open()
         Try
-            cmdOLEDbDiketoObsolete.ExecuteNonQuery()
+            cmdOLEDbLogo.ExecuteNonQuery()
         Finally
-            cnnOLEDbDiketoObsolete.Close()
+            cnnOLEDbLogo.Close()
         End Try
 
     End Sub
