@@ -359,11 +359,11 @@ ErroreLoad:
 
         Dim tempCartella As New DirectoryInfo(CartellaArchivi.Text)
         Dim listadir() As DirectoryInfo = tempCartella.GetDirectories
-        Dim acquaItem As ListViewItem
+        Dim VoceArchivio As ListViewItem
         Dim info As DirectoryInfo
 
         For Each info In listadir
-            acquaItem = New ListViewItem(info.Name, 0)
+            VoceArchivio = New ListViewItem(info.Name, 0)
 
             'MEM se trova la Cartella con dentro il giusto file dbms.mdb lo aggiunge ai database
             If File.Exists(info.FullName & "\dbms.mdb") And File.Exists(info.FullName & "\Configurazioni.ini") Then DatabaseAccessSelezionato.Items.Add(info.Name)
