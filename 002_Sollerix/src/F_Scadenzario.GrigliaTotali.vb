@@ -68,7 +68,7 @@ Partial Public Class F_Scadenzario
 
             AdapterCausali.Fill(DataSet, "TabellaScadenze")
 
-            Dim ColonnaDiTestoDiEstrema As DataGridViewTextBoxColumn
+            Dim ColonnaAnagrafica As DataGridViewTextBoxColumn
             Dim ColonnaDiImmagine As DataGridViewImageColumn
 
             Dim ColonnaDiCheck As DataGridViewCheckBoxColumn
@@ -146,13 +146,13 @@ Partial Public Class F_Scadenzario
             ColonnaData.Width = 70
 
             'Anagrafica
-            ColonnaDiTestoDiEstrema = New DataGridViewTextBoxColumn
+            ColonnaAnagrafica = New DataGridViewTextBoxColumn
 
-            ColonnaDiTestoDiEstrema.DataPropertyName = "Anagrafica"
-            ColonnaDiTestoDiEstrema.HeaderText = "Ragione Sociale"
-            ColonnaDiTestoDiEstrema.Name = "Anagrafica"
-            ColonnaDiTestoDiEstrema.Width = 240
-            ColonnaDiTestoDiEstrema.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            ColonnaAnagrafica.DataPropertyName = "Anagrafica"
+            ColonnaAnagrafica.HeaderText = "Ragione Sociale"
+            ColonnaAnagrafica.Name = "Anagrafica"
+            ColonnaAnagrafica.Width = 240
+            ColonnaAnagrafica.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
             'Descrizione
             ColonnaDescrizione255 = New DataGridViewTextBoxColumn
@@ -323,7 +323,7 @@ Partial Public Class F_Scadenzario
             Griglia.Columns.Insert(1, ColonnaIndiceDocumentoAssociato)
             Griglia.Columns.Insert(2, ColonnaIndiceAnagrafica)
             Griglia.Columns.Insert(3, ColonnaData)
-            Griglia.Columns.Insert(4, ColonnaDiTestoDiEstrema)
+            Griglia.Columns.Insert(4, ColonnaAnagrafica)
             Griglia.Columns.Insert(5, ColonnaDescrizione255)
             Griglia.Columns.Insert(6, ColonnaRiferimento)
             Griglia.Columns.Insert(7, ColonnaCodicePagamento)
