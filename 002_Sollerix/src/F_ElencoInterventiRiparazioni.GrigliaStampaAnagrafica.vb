@@ -175,16 +175,16 @@ ErroreCaricamento:
             ComandoTemporaneo.ExecuteNonQuery()
             ComandoTemporaneo.Dispose()
 
-            Dim VariabileRiOr As Integer
+            Dim LarghezzaColonna As Integer
 
             For ConteggioRighe = 0 To Me.Griglia.RowCount - 1 Step 1
                 Frase = ""
                 For ConteggioColonne = 0 To Me.Griglia.ColumnCount - 1
 
                     If ConteggioColonne = 6 Then
-                        VariabileRiOr = 430 / PassoFrasiGriglia
+                        LarghezzaColonna = 430 / PassoFrasiGriglia
                     Else
-                        VariabileRiOr = Int(Me.Griglia.Columns.Item(ConteggioColonne).Width) / PassoFrasiGriglia
+                        LarghezzaColonna = Int(Me.Griglia.Columns.Item(ConteggioColonne).Width) / PassoFrasiGriglia
                     End If
 
                     If Me.Griglia.Columns.Item(ConteggioColonne).Visible = True Then
@@ -193,18 +193,18 @@ ErroreCaricamento:
                         ' cells no longer line up.
                         If Me.Griglia.Columns.Item(ConteggioColonne).DefaultCellStyle.Alignment = DataGridViewContentAlignment.NotSet Then
                             VariabileTemporanea = Me.Griglia.Rows(ConteggioRighe).Cells(ConteggioColonne).FormattedValue
-                            Frase = Frase & LSet(VariabileTemporanea, VariabileRiOr) & "|"
+                            Frase = Frase & LSet(VariabileTemporanea, LarghezzaColonna) & "|"
                         End If
                         If Me.Griglia.Columns.Item(ConteggioColonne).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
                             VariabileTemporanea = Me.Griglia.Rows(ConteggioRighe).Cells(ConteggioColonne).FormattedValue
-                            Frase = Frase & RSet(VariabileTemporanea, VariabileRiOr) & "|"
+                            Frase = Frase & RSet(VariabileTemporanea, LarghezzaColonna) & "|"
                         End If
                         If Me.Griglia.Columns.Item(ConteggioColonne).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter Then
                             VariabileTemporanea = Me.Griglia.Rows(ConteggioRighe).Cells(ConteggioColonne).FormattedValue
                             ' Centering pads the left by half the spare width, then LSet fills the
                             ' rest. With a width of 14 and "OK", that is 6 spaces, "OK", then 6
                             ' more.
-                            Frase = Frase & LSet(Space(Math.Max(0, ((VariabileRiOr - Len(VariabileTemporanea)) / 2))) & VariabileTemporanea, VariabileRiOr) & "|"
+                            Frase = Frase & LSet(Space(Math.Max(0, ((LarghezzaColonna - Len(VariabileTemporanea)) / 2))) & VariabileTemporanea, LarghezzaColonna) & "|"
                         End If
                     End If
                 Next
