@@ -674,8 +674,8 @@ Partial Public Class F_ElencoDocumenti
 
         Dim stringaInput As String
         Dim StringaOutput As String = ""
-        Dim UAdd As Integer
-        Dim Uc As Integer
+        Dim Riga As Integer
+        Dim Colonna As Integer
         Dim StringaDelimitatore As String = ""
         Dim PathDestinazione As String
 
@@ -712,21 +712,21 @@ Partial Public Class F_ElencoDocumenti
         'Creo il file e apro il raccoglitore
         Dim sw As System.IO.StreamWriter = System.IO.File.CreateText(PathDestinazione)
 
-        For UAdd = 0 To Griglia.RowCount - 1
+        For Riga = 0 To Griglia.RowCount - 1
             StringaOutput = ""
             stringaInput = ""
-            For Uc = 0 To Griglia.ColumnCount - 1
+            For Colonna = 0 To Griglia.ColumnCount - 1
                 ' Hidden columns and image columns are skipped. Boolean cells are written as 1 or
                 ' 0.
-                If Griglia.Columns(Uc).Visible = True And Griglia.Rows(UAdd).Cells(Uc).FormattedValueType.Name <> "Image" Then
-                    If Griglia.Rows(UAdd).Cells(Uc).FormattedValueType.Name = "Boolean" Then
-                        If Griglia.Rows(UAdd).Cells(Uc).FormattedValue = "True" Then
+                If Griglia.Columns(Colonna).Visible = True And Griglia.Rows(Riga).Cells(Colonna).FormattedValueType.Name <> "Image" Then
+                    If Griglia.Rows(Riga).Cells(Colonna).FormattedValueType.Name = "Boolean" Then
+                        If Griglia.Rows(Riga).Cells(Colonna).FormattedValue = "True" Then
                             stringaInput = "1"
                         Else
                             stringaInput = "0"
                         End If
                     Else
-                        stringaInput = PulisciStringaPerEsportazioniInTXT(Trim(Griglia.Rows(UAdd).Cells(Uc).FormattedValue))
+                        stringaInput = PulisciStringaPerEsportazioniInTXT(Trim(Griglia.Rows(Riga).Cells(Colonna).FormattedValue))
                     End If
                     If StringaOutput = "" Then
                         StringaOutput = stringaInput

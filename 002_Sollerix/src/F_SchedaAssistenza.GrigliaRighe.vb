@@ -338,7 +338,7 @@ Partial Public Class F_SchedaAssistenza
     End Sub
     Public Sub CambiaMagazziniInRighe()
         Dim RispostaMsgBox As MsgBoxResult
-        Dim Os As Integer
+        Dim Riga As Integer
         ' With only the new-row placeholder present there is nothing to change, so no question is
         ' asked.
         If RigheAssistenza.RowCount > 1 Then
@@ -349,9 +349,9 @@ Partial Public Class F_SchedaAssistenza
         End If
         ' The loop stops at RowCount - 2, which skips the placeholder. Only rows that have a code
         ' and are flagged as articles get the new warehouse.
-        For Os = 0 To RigheAssistenza.RowCount - 2
-            If RigheAssistenza.Rows(Os).Cells(0).FormattedValue <> "" And RigheAssistenza.Rows(Os).Cells(NumColArticolo).Value = 1 Then
-                RigheAssistenza.Rows(Os).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino.Text & " - " & FunzioniGenerali.TrovaDescrizioneCodiceMagazzino(CodiceMagazzino.Text)
+        For Riga = 0 To RigheAssistenza.RowCount - 2
+            If RigheAssistenza.Rows(Riga).Cells(0).FormattedValue <> "" And RigheAssistenza.Rows(Riga).Cells(NumColArticolo).Value = 1 Then
+                RigheAssistenza.Rows(Riga).Cells(NumColCodiceMagazzino).Value = CodiceMagazzino.Text & " - " & FunzioniGenerali.TrovaDescrizioneCodiceMagazzino(CodiceMagazzino.Text)
             End If
         Next
     End Sub
