@@ -110,7 +110,7 @@ Public Class F_ElencoSchedeProduzione
     ''' It runs on every key release in the filter boxes, so each keystroke costs one query.
     ''' </summary>
     Sub AggiornaGriglia()
-        Dim Rsc As String
+        Dim Sql As String
 
         Griglia.Visible = False
 
@@ -128,12 +128,12 @@ Public Class F_ElencoSchedeProduzione
 
         ' The fixed Indice > 0 condition lets each optional filter be appended with a leading
         ' "and", whether or not another filter came before it.
-        Rsc = "Select * From TabellaSchedaProduzione WHERE Indice > 0 "
+        Sql = "Select * From TabellaSchedaProduzione WHERE Indice > 0 "
 
         ' Each text filter is a contains match, with the typed text wrapped in % on both sides.
-        If Trim(CodiceArticolo.Text) <> "" Then Rsc = Rsc & " and CodiceArticoloDaProdurre like " & "'%" & ConvertiInStringa(CodiceArticolo.Text) & "%' "
-        If Trim(DescrizioneArticolo.Text) <> "" Then Rsc = Rsc & " and DescrizioneArticoloDaProdurre like " & "'%" & ConvertiInStringa(DescrizioneArticolo.Text) & "%' "
-        If Trim(NumeroLotto.Text) <> "" Then Rsc = Rsc & " and NumeroLotto like " & "'%" & ConvertiInStringa(NumeroLotto.Text) & "%' "
+        If Trim(CodiceArticolo.Text) <> "" Then Sql = Sql & " and CodiceArticoloDaProdurre like " & "'%" & ConvertiInStringa(CodiceArticolo.Text) & "%' "
+        If Trim(DescrizioneArticolo.Text) <> "" Then Sql = Sql & " and DescrizioneArticoloDaProdurre like " & "'%" & ConvertiInStringa(DescrizioneArticolo.Text) & "%' "
+        If Trim(NumeroLotto.Text) <> "" Then Sql = Sql & " and NumeroLotto like " & "'%" & ConvertiInStringa(NumeroLotto.Text) & "%' "
 
         ' The date range filters on DataRiferimento (shown as "Data Prod."), while the sort below
         ' uses DataSchedaProduzione. Both bounds are inclusive, and only a valid bound is applied.
@@ -141,29 +141,29 @@ Public Class F_ElencoSchedeProduzione
         ' added. The text goes into datevalue as typed, so its day/month order must match what the
         ' database reads.
         If IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
-            Rsc = Rsc & " and DataRiferimento >= datevalue( '" & Dal.Text & "') " &
+            Sql = Sql & " and DataRiferimento >= datevalue( '" & Dal.Text & "') " &
                         " and DataRiferimento <= datevalue( '" & Al.Text & "') "
         End If
 
         If IsDateCris(Dal.Text) And Not IsDateCris(Al.Text) Then
-            Rsc = Rsc & " and DataRiferimento >= datevalue( '" & Dal.Text & "') "
+            Sql = Sql & " and DataRiferimento >= datevalue( '" & Dal.Text & "') "
         End If
 
         If Not IsDateCris(Dal.Text) And IsDateCris(Al.Text) Then
-            Rsc = Rsc & " and DataRiferimento <= datevalue( '" & Al.Text & "') "
+            Sql = Sql & " and DataRiferimento <= datevalue( '" & Al.Text & "') "
         End If
 
         ' Sorting is switched off on every column further down, so this order is the one shown,
         ' printed and exported. The row index saved on double-click refers to it.
-        Rsc = Rsc & " ORDER BY DataSchedaProduzione DESC, NumeroSchedaProduzione DESC "
+        Sql = Sql & " ORDER BY DataSchedaProduzione DESC, NumeroSchedaProduzione DESC "
 
         ' The statement is written with Access datevalue; for the cloud archive it is translated
         ' before running.
-        If g_ArchivioinCloud Then Rsc = TraduciQueryPerSQL(Rsc)
+        If g_ArchivioinCloud Then Sql = TraduciQueryPerSQL(Sql)
 
         Try
             Dim mydataset As New DataSet
-            Dim sqlAdapt As New OleDb.OleDbDataAdapter(Rsc, ConnessioneDB)
+            Dim sqlAdapt As New OleDb.OleDbDataAdapter(Sql, ConnessioneDB)
             Dim txtData, txtIndice, txtDoc, txtNumero, txtRif, txtStampata As DataGridViewTextBoxColumn
             Dim chkApprovata As DataGridViewCheckBoxColumn
 

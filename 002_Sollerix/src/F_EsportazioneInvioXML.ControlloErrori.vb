@@ -452,12 +452,12 @@ Partial Public Class F_EsportazioneInvioXML
     ''' </summary>
     Public Sub CaricaDatiVariAnagrafica()
 
-        Dim T As OleDb.OleDbCommand
-        T = New OleDb.OleDbCommand
-        T.CommandText = "Select CodiceIva, DicituraIva, IndirizzoStabileOrganizzazione, CapStabileOrganizzazione, ComuneStabileOrganizzazione, NazioneStabileOrganizzazione from TabellaAnagrafiche WHERE Indice = " & Val(IndiceAnagrafica.Text) & ""
-        T.Connection = ConnessioneDB
-        Dim Rk As OleDb.OleDbDataReader
-        Rk = T.ExecuteReader()
+        Dim Comando As OleDb.OleDbCommand
+        Comando = New OleDb.OleDbCommand
+        Comando.CommandText = "Select CodiceIva, DicituraIva, IndirizzoStabileOrganizzazione, CapStabileOrganizzazione, ComuneStabileOrganizzazione, NazioneStabileOrganizzazione from TabellaAnagrafiche WHERE Indice = " & Val(IndiceAnagrafica.Text) & ""
+        Comando.Connection = ConnessioneDB
+        Dim Lettore As OleDb.OleDbDataReader
+        Lettore = Comando.ExecuteReader()
 
         ' Fields are cleared before reading, so a customer with no matching row leaves them blank
         ' instead of keeping the previous customer's data.
@@ -468,24 +468,24 @@ Partial Public Class F_EsportazioneInvioXML
         CodiceIvaAnagrafica.Text = ""
         DicituraIvaAnagrafica.Text = ""
 
-        If Rk.HasRows Then
+        If Lettore.HasRows Then
 
             ' Only the first matching row is read.
-            Rk.Read()
+            Lettore.Read()
 
-            If Not IsDBNull(Rk("IndirizzoStabileOrganizzazione")) Then IndirizzoCessionarioStabileOrganizzazione.Text = Rk("IndirizzoStabileOrganizzazione") Else IndirizzoCessionarioStabileOrganizzazione.Text = ""
-            If Not IsDBNull(Rk("CapStabileOrganizzazione")) Then CapCessionarioStabileOrganizzazione.Text = Rk("CapStabileOrganizzazione") Else CapCessionarioStabileOrganizzazione.Text = ""
-            If Not IsDBNull(Rk("ComuneStabileOrganizzazione")) Then ComuneCessionarioStabileOrganizzazione.Text = Rk("ComuneStabileOrganizzazione") Else ComuneCessionarioStabileOrganizzazione.Text = ""
+            If Not IsDBNull(Lettore("IndirizzoStabileOrganizzazione")) Then IndirizzoCessionarioStabileOrganizzazione.Text = Lettore("IndirizzoStabileOrganizzazione") Else IndirizzoCessionarioStabileOrganizzazione.Text = ""
+            If Not IsDBNull(Lettore("CapStabileOrganizzazione")) Then CapCessionarioStabileOrganizzazione.Text = Lettore("CapStabileOrganizzazione") Else CapCessionarioStabileOrganizzazione.Text = ""
+            If Not IsDBNull(Lettore("ComuneStabileOrganizzazione")) Then ComuneCessionarioStabileOrganizzazione.Text = Lettore("ComuneStabileOrganizzazione") Else ComuneCessionarioStabileOrganizzazione.Text = ""
             ' Country, VAT code and VAT wording are upper-cased; address, postcode and town are
             ' kept as stored. A DBNull value leaves the field empty.
-            If Not IsDBNull(Rk("NazioneStabileOrganizzazione")) Then NazioneCessionarioStabileOrganizzazione.Text = UCase(Rk("NazioneStabileOrganizzazione")) Else NazioneCessionarioStabileOrganizzazione.Text = ""
+            If Not IsDBNull(Lettore("NazioneStabileOrganizzazione")) Then NazioneCessionarioStabileOrganizzazione.Text = UCase(Lettore("NazioneStabileOrganizzazione")) Else NazioneCessionarioStabileOrganizzazione.Text = ""
 
-            If Not IsDBNull(Rk("CodiceIva")) Then CodiceIvaAnagrafica.Text = UCase(Rk("CodiceIva")) Else CodiceIvaAnagrafica.Text = ""
-            If Not IsDBNull(Rk("DicituraIva")) Then DicituraIvaAnagrafica.Text = UCase(Rk("DicituraIva")) Else DicituraIvaAnagrafica.Text = ""
+            If Not IsDBNull(Lettore("CodiceIva")) Then CodiceIvaAnagrafica.Text = UCase(Lettore("CodiceIva")) Else CodiceIvaAnagrafica.Text = ""
+            If Not IsDBNull(Lettore("DicituraIva")) Then DicituraIvaAnagrafica.Text = UCase(Lettore("DicituraIva")) Else DicituraIvaAnagrafica.Text = ""
 
         End If
 
-        Rk.Close()
+        Lettore.Close()
 
     End Sub
 

@@ -195,10 +195,10 @@ Partial Public Class F_SchedaAssistenza
             GrigliaTemp.Columns.Insert(NumColCodiceMagazzino, ColumnIndiceIntervento)
 
             ' Assegno il datatable alla griglia
-            Dim TBPM As DataView
-            TBPM = Dt.Tables("TabellaAppuntamenti").DefaultView
+            Dim VistaAppuntamenti As DataView
+            VistaAppuntamenti = Dt.Tables("TabellaAppuntamenti").DefaultView
 
-            GrigliaTemp.DataSource = TBPM
+            GrigliaTemp.DataSource = VistaAppuntamenti
 
         Catch EX As Exception
             ' Codice per la gestione dell’eccezione trovata.
