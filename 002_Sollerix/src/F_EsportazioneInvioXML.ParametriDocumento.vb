@@ -11,7 +11,7 @@ Partial Public Class F_EsportazioneInvioXML
         COMMAND.CommandText = g_Comando
         COMMAND.Connection = ConnessioneDB
         ' OleDb binds the ? placeholders by position, not by this name.
-        COMMAND.Parameters.AddWithValue("@Codice", CStr(CodiceDocumento.Text))
+        COMMAND.Parameters.AddWithValue("@Codice", CodiceDocumento.Text)
         Dim Lettore As OleDbDataReader
         Lettore = COMMAND.ExecuteReader
         Try

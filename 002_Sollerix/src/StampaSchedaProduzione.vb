@@ -158,7 +158,7 @@ Public Class StampaSchedaProduzione
         If Not IsDBNull(RsStampe("ColoreLineaIntestazioneR")) Then
             LineaIntestazione.LineColor = Color.FromArgb(CInt(RsStampe("ColoreLineaIntestazioneR")), CInt(RsStampe("ColoreLineaIntestazioneG")), CInt(RsStampe("ColoreLineaIntestazioneB")))
         Else
-            LineaIntestazione.LineColor = Color.FromArgb(CInt(0), CInt(0), CInt(192)) 'Default Rgb: 0, 0, 192
+            LineaIntestazione.LineColor = Color.FromArgb(0, 0, 192) 'Default Rgb: 0, 0, 192
         End If
 
         ' The line follows VisualizzaLineaInStampa only while the heading is shown. Otherwise it
