@@ -221,7 +221,7 @@ Partial Public Class F_ElencoDocumenti
         End If
 
         ' This overwrites the value set above: true for Enter, false for every other key.
-        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
+        e.Handled = (Convert.ToInt32(e.KeyChar) = Keys.Enter)
 
     End Sub
 

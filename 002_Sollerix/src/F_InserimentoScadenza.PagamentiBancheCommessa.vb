@@ -550,7 +550,7 @@ Partial Public Class F_InserimentoScadenza
             DescrizioneCommessa.Focus()
         End If
         CarattereK = Convert.ToInt32(e.KeyChar)
-        e.Handled = (CarattereK = 13)
+        e.Handled = (CarattereK = Keys.Enter)
     End Sub
     Private Sub CodiceCommessa_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceCommessa.LostFocus
         ' The code is looked up only while no job index is set; once a job is loaded, editing the
@@ -742,7 +742,7 @@ Partial Public Class F_InserimentoScadenza
         ' Enter is discarded in this field; the other bank fields below do the same.
         If Carattere = 13 Then e.Handled = True
         CarattereK = Convert.ToInt32(e.KeyChar)
-        e.Handled = (CarattereK = 13)
+        e.Handled = (CarattereK = Keys.Enter)
     End Sub
     Private Sub BancaFornitore_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BancaFornitore.KeyPress
         Dim Carattere As Short
@@ -751,7 +751,7 @@ Partial Public Class F_InserimentoScadenza
         Carattere = Asc(e.KeyChar)
         If Carattere = 13 Then e.Handled = True
         CarattereK = Convert.ToInt32(e.KeyChar)
-        e.Handled = (CarattereK = 13)
+        e.Handled = (CarattereK = Keys.Enter)
     End Sub
     Private Sub IBANFornitore_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles IBANFornitore.KeyPress
         Dim Carattere As Short
@@ -760,7 +760,7 @@ Partial Public Class F_InserimentoScadenza
         Carattere = Asc(e.KeyChar)
         If Carattere = 13 Then e.Handled = True
         CarattereK = Convert.ToInt32(e.KeyChar)
-        e.Handled = (CarattereK = 13)
+        e.Handled = (CarattereK = Keys.Enter)
     End Sub
 
 End Class
