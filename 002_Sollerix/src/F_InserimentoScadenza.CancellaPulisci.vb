@@ -12,12 +12,8 @@ Partial Public Class F_InserimentoScadenza
     Function VerificaModificato() As Boolean
         Select Case MsgBox("Salvare le modifiche apportate alla scadenza?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
             Case MsgBoxResult.Yes
-                Dim V3 As Object
-                Dim e3 As EventArgs
-                V3 = ""
                 ' Runs the same save routine as the insert button, so the usual checks apply.
-                e3 = EventArgs.Empty
-                Inserisci_Click(V3, e3)
+                Inserisci_Click("", EventArgs.Empty)
 
                 ' Set only on a Yes answer; Cancella_Click clears it beforehand so that No and
                 ' Cancel leave it False.
