@@ -840,12 +840,12 @@ Public Class F_CompattazioneDatabase
     ''' swallowed, so one failure does not stop the run. Other exceptions reach the caller. The
     ''' response is closed in every case.
     ''' </summary>
-    Public Sub DeleteFileFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteFileFTP(ByVal URL As String, ByVal Utente As String, ByVal Password As String)
         Dim ftpRequest As FtpWebRequest = Nothing
         Dim ftpResponse As FtpWebResponse = Nothing
         Try
             ftpRequest = DirectCast(WebRequest.Create(URL), FtpWebRequest)
-            ftpRequest.Credentials = New NetworkCredential(bk, pw)
+            ftpRequest.Credentials = New NetworkCredential(Utente, Password)
             ftpRequest.Method = WebRequestMethods.Ftp.DeleteFile
             ftpResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
         Catch ex As UriFormatException
@@ -859,12 +859,12 @@ Public Class F_CompattazioneDatabase
     ''' <summary>
     ''' Same pattern as DeleteFileFTP, but removes a remote folder.
     ''' </summary>
-    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal Utente As String, ByVal Password As String)
         Dim ftpRequest As FtpWebRequest = Nothing
         Dim ftpResponse As FtpWebResponse = Nothing
         Try
             ftpRequest = DirectCast(WebRequest.Create(URL), FtpWebRequest)
-            ftpRequest.Credentials = New NetworkCredential(bk, pw)
+            ftpRequest.Credentials = New NetworkCredential(Utente, Password)
             ftpRequest.Method = WebRequestMethods.Ftp.RemoveDirectory
             ftpResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
         Catch ex As UriFormatException

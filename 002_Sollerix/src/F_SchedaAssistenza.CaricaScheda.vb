@@ -4,13 +4,13 @@ Imports System.IO
 Partial Public Class F_SchedaAssistenza
     Inherits System.Windows.Forms.Form
 
-    Public Sub DeleteFileFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteFileFTP(ByVal URL As String, ByVal Utente As String, ByVal Password As String)
         Dim request As System.Net.FtpWebRequest = Nothing
         Dim response As System.Net.FtpWebResponse = Nothing
 
         Try
             request = System.Net.WebRequest.Create(URL)
-            request.Credentials = New System.Net.NetworkCredential(bk, pw)
+            request.Credentials = New System.Net.NetworkCredential(Utente, Password)
             request.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
             response = request.GetResponse()
         Catch ex As UriFormatException
@@ -29,13 +29,13 @@ Partial Public Class F_SchedaAssistenza
     ''' Same behaviour as DeleteFileFTP but removes a folder; malformed URLs and FTP errors are
     ''' ignored the same way.
     ''' </summary>
-    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal Utente As String, ByVal Password As String)
         Dim request As System.Net.FtpWebRequest = Nothing
         Dim response As System.Net.FtpWebResponse = Nothing
 
         Try
             request = System.Net.WebRequest.Create(URL)
-            request.Credentials = New System.Net.NetworkCredential(bk, pw)
+            request.Credentials = New System.Net.NetworkCredential(Utente, Password)
             request.Method = System.Net.WebRequestMethods.Ftp.RemoveDirectory
             response = request.GetResponse()
         Catch ex As UriFormatException
