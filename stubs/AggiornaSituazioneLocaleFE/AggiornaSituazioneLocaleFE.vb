@@ -1,5 +1,5 @@
 ' Stand-in for AggiornaSituazioneLocaleFE.exe, the vendor's helper that the program starts from its own
-' folder with the argument 1 (EseguiAggiornamentoFESuDBLocale, FunzioniGenerali.35.vb: at the start
+' folder with the argument 1 (EseguiAggiornamentoFESuDBLocale, FunzioniGenerali.ProgressiviECredenzialiFE.vb: at the start
 ' and after each send) to bring the local e-invoice situation up to date. It reads the account from
 ' FE-Sollerix.ini [Parametri] (CodiceCliente2CSolution, PasswordCifrata2CSolution), asks the hub
 ' stand-in (stubs/Hub, FE_HUB_URL) for the sent invoices (GetElectronicInvoices) and the received
