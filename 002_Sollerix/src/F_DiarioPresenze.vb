@@ -1137,7 +1137,7 @@ Public Class F_DiarioPresenze
 
     Private Sub AggiornaTipologieMeseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornaTipologieMeseToolStripMenuItem.Click
         Dim Comm As New OleDb.OleDbCommand
-        Dim CiclaTipologia, CiclaModellovoltolte As Integer
+        Dim CiclaTipologia, CiclaDipendenti As Integer
 
         If MsgBox("Attenzione, aggiornare il mese visualizzato in base alle tipologie presenti nella ""Tabella Tipologie""?", vbYesNo + vbQuestion) = vbNo Then Exit Sub
         Dim HaDovutoAggiungereTipologie As Boolean = False
@@ -1158,7 +1158,7 @@ Public Class F_DiarioPresenze
                 If TempReader.HasRows = False Then
                     ' Column 1 of VTipologieDiarioPresenze is the 1-based position of this type
                     ' inside each employee block. It must be at least 1.
-                    Dim RigaInizialeModellaTipologie As Integer = Val(VTipologieDiarioPresenze(CiclaTipologia, 1))
+                    Dim RigaTipologiaNelBlocco As Integer = Val(VTipologieDiarioPresenze(CiclaTipologia, 1))
                     Dim RigheBlocco As Integer = 0
                     If NumeroDipendentiPresentiInMese > 0 Then RigheBlocco = Griglia.RowCount \ NumeroDipendentiPresentiInMese
 
@@ -1166,9 +1166,9 @@ Public Class F_DiarioPresenze
                     ' row, so block k starts at k * (RigheBlocco + 1). Example: 4 employees with 2
                     ' rows each and a position of 2 give insertions at 1, 4, 7 and 10, and each
                     ' block grows to 3 rows.
-                    For CiclaModellovoltolte = 0 To NumeroDipendentiPresentiInMese - 1 Step 1
-                        Dim RigaInizioBlocco As Integer = CiclaModellovoltolte * (RigheBlocco + 1)
-                        Dim RigaNuova As Integer = RigaInizioBlocco + RigaInizialeModellaTipologie - 1
+                    For CiclaDipendenti = 0 To NumeroDipendentiPresentiInMese - 1 Step 1
+                        Dim RigaInizioBlocco As Integer = CiclaDipendenti * (RigheBlocco + 1)
+                        Dim RigaNuova As Integer = RigaInizioBlocco + RigaTipologiaNelBlocco - 1
                         Dim IndiceBlocco As Object = Griglia.Rows(RigaInizioBlocco).Cells(0).Value
                         Griglia.Rows.Insert(RigaNuova, 1)
                         ' The new type row takes the index of its employee block. Code and name
