@@ -239,12 +239,12 @@ Partial Public Class F_SchedaAutomezzo
     End Sub
 
     Private Sub Griglia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Griglia.KeyPress
-        Dim kgacode As Short
+        Dim KeyAscii As Short
 
-        kgacode = Asc(e.KeyChar)
+        KeyAscii = Asc(e.KeyChar)
 
         ' Se viene premuto esc
-        If kgacode = 27 Then
+        If KeyAscii = 27 Then
             PulisciCampiManutenzioni()
         End If
 
