@@ -32,16 +32,16 @@ Partial Public Class F_StampaEtichetteNEW
 
         ' Val reads only leading digits, so "12abc" gives 12, and empty or non-numeric text gives
         ' 0. That 0 is used as the document index instead of raising an error.
-        Dim MRB80 As String = "Select * FROM TabellaRighe where IndiceDocumento = " & Val(F_Documenti.Indice.Text) & " order by indice "
+        Dim Query As String = "Select * FROM TabellaRighe where IndiceDocumento = " & Val(F_Documenti.Indice.Text) & " order by indice "
 
         ' The query text is rewritten only when g_ArchivioinCloud is True; otherwise it is sent as
         ' written.
-        If g_ArchivioinCloud = True Then MRB80 = TraduciQueryPerSQL(MRB80)
+        If g_ArchivioinCloud = True Then Query = TraduciQueryPerSQL(Query)
 
         Try
             Dim ds As New DataSet
 
-            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(MRB80, ConnessioneDB)
+            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(Query, ConnessioneDB)
             ' The table name given here has to match the one read back when binding below.
             dataAdapter1.Fill(ds, "TabellaRighe")
 
@@ -153,14 +153,14 @@ Partial Public Class F_StampaEtichetteNEW
 
         ' This reads the same row as AggiornaGrigliaDestinazioneDocumento; the two differ only in
         ' which fields become columns.
-        Dim MRB80 As String = "Select * FROM TabellaDocumenti where Indice = " & Val(F_Documenti.Indice.Text)
+        Dim Query As String = "Select * FROM TabellaDocumenti where Indice = " & Val(F_Documenti.Indice.Text)
 
-        If g_ArchivioinCloud = True Then MRB80 = TraduciQueryPerSQL(MRB80)
+        If g_ArchivioinCloud = True Then Query = TraduciQueryPerSQL(Query)
 
         Try
             Dim ds As New DataSet
 
-            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(MRB80, ConnessioneDB)
+            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(Query, ConnessioneDB)
             dataAdapter1.Fill(ds, "TabellaDocumenti")
 
             Dim ColDataCodice As New DataGridViewTextBoxColumn
@@ -251,14 +251,14 @@ Partial Public Class F_StampaEtichetteNEW
 
         ' An Indice of 0, from empty or non-numeric text, returns no row, so the grid shows
         ' headers only.
-        Dim MRB80 As String = "Select * FROM TabellaDocumenti where Indice = " & Val(F_Documenti.Indice.Text)
+        Dim Query As String = "Select * FROM TabellaDocumenti where Indice = " & Val(F_Documenti.Indice.Text)
 
-        If g_ArchivioinCloud = True Then MRB80 = TraduciQueryPerSQL(MRB80)
+        If g_ArchivioinCloud = True Then Query = TraduciQueryPerSQL(Query)
 
         Try
             Dim ds As New DataSet
 
-            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(MRB80, ConnessioneDB)
+            Dim dataAdapter1 As New OleDb.OleDbDataAdapter(Query, ConnessioneDB)
             dataAdapter1.Fill(ds, "TabellaDocumenti")
 
             Dim ColRagioneSocialeDestinazione As New DataGridViewTextBoxColumn
