@@ -183,27 +183,27 @@ Partial Module FunzioniGenerali
         CondizioneLegameDocumentiScadenze = "Select Saldata, Avere, Dare, ResiduoDaPagare FROM TabellaScadenze where IndiceDocumentoAssociato = " & IndiceDocumentoTMP
         Comando.CommandText = CondizioneLegameDocumentiScadenze
         Comando.Connection = DichiarazioniGenerali.ConnessioneDB
-        Dim ecco As OleDbDataReader = Comando.ExecuteReader()
-        If ecco.HasRows Then
-            Do While ecco.Read()
+        Dim LettoreScadenze As OleDbDataReader = Comando.ExecuteReader()
+        If LettoreScadenze.HasRows Then
+            Do While LettoreScadenze.Read()
                 ' Credit documents are measured on Avere, debit documents on Dare.
                 If CodiceDocumentoTMP = "Credito" Then
-                    If ecco("Saldata") = 1 Then
+                    If LettoreScadenze("Saldata") = 1 Then
                         'la scadenza è saldata
-                        NettoParziale1 = NettoParziale1 + ecco("Avere")
+                        NettoParziale1 = NettoParziale1 + LettoreScadenze("Avere")
                     Else
                         ' For an instalment not yet settled, only the part already received
                         ' counts: amount minus ResiduoDaPagare.
-                        NettoParziale1 = NettoParziale1 + (ecco("Avere") - ecco("ResiduoDaPagare"))
+                        NettoParziale1 = NettoParziale1 + (LettoreScadenze("Avere") - LettoreScadenze("ResiduoDaPagare"))
                     End If
                 End If
 
                 If CodiceDocumentoTMP = "Debito" Then
-                    If ecco("Saldata") = 1 Then
+                    If LettoreScadenze("Saldata") = 1 Then
                         'la scadenza è saldata
-                        NettoParziale1 = NettoParziale1 + ecco("Dare")
+                        NettoParziale1 = NettoParziale1 + LettoreScadenze("Dare")
                     Else
-                        NettoParziale1 = NettoParziale1 + (ecco("Dare") - ecco("ResiduoDaPagare"))
+                        NettoParziale1 = NettoParziale1 + (LettoreScadenze("Dare") - LettoreScadenze("ResiduoDaPagare"))
                     End If
                 End If
             Loop
@@ -223,7 +223,7 @@ Partial Module FunzioniGenerali
         End If
 
 
-        ecco.Close()
+        LettoreScadenze.Close()
 
         Return PercentualePagataTMP
     End Function

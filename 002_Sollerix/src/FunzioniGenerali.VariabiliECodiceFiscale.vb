@@ -28,8 +28,8 @@ Partial Module FunzioniGenerali
         g_Comando = "Select * FROM TabellaVariabili where Indice > 0 "
         ComandoOleDB.CommandText = g_Comando
         ComandoOleDB.Connection = ConnessioneDB
-        Dim Riutrno As OleDbDataReader = ComandoOleDB.ExecuteReader()
-        If Riutrno Is Nothing Then Exit Sub
+        Dim Lettore As OleDbDataReader = ComandoOleDB.ExecuteReader()
+        If Lettore Is Nothing Then Exit Sub
 
         ' The files are deleted once the query has run, so that after the loop they hold only what the table holds.
         ' A row with several non-null value columns is written to each matching file.
@@ -37,21 +37,21 @@ Partial Module FunzioniGenerali
         File.Delete(g_PercorsoFileIniVariabiliInteger)
         File.Delete(g_PercorsoFileIniVariabiliString)
 
-        If Riutrno.HasRows Then
-            While Riutrno.Read()
-                If Not IsDBNull(Riutrno("ValoreInteger")) Then
-                    ScriviVarInteger(Riutrno("NomeVariabile"), Riutrno("ValoreInteger"))
+        If Lettore.HasRows Then
+            While Lettore.Read()
+                If Not IsDBNull(Lettore("ValoreInteger")) Then
+                    ScriviVarInteger(Lettore("NomeVariabile"), Lettore("ValoreInteger"))
                 End If
-                If Not IsDBNull(Riutrno("ValoreDouble")) Then
-                    ScriviVarDouble(Riutrno("NomeVariabile"), Riutrno("ValoreDouble"))
+                If Not IsDBNull(Lettore("ValoreDouble")) Then
+                    ScriviVarDouble(Lettore("NomeVariabile"), Lettore("ValoreDouble"))
                 End If
-                If Not IsDBNull(Riutrno("ValoreString")) Then
-                    ScriviVarString(Riutrno("NomeVariabile"), Riutrno("ValoreString"))
+                If Not IsDBNull(Lettore("ValoreString")) Then
+                    ScriviVarString(Lettore("NomeVariabile"), Lettore("ValoreString"))
                 End If
             End While
         End If
 
-        Riutrno.Close()
+        Lettore.Close()
         On Error GoTo 0
     End Sub
 
@@ -433,26 +433,26 @@ AnnullaSalvataggio:
         g_Comando = "Select NomeCampo1, NomeCampo2, NomeCampo3, NomeCampo4, NomeCampo5, NomeCampo6, NomeCampo7, NomeCampo8, NomeCampo9, NomeCampo1Articoli, NomeCampo2Articoli, NomeCampo3Articoli, NomeCampo4Articoli FROM TabellaConfigurazioni where indice > 0 "
         ComandoOleDB.CommandText = g_Comando
         ComandoOleDB.Connection = ConnessioneDB
-        Dim Riutrno As OleDbDataReader = ComandoOleDB.ExecuteReader()
+        Dim Lettore As OleDbDataReader = ComandoOleDB.ExecuteReader()
 
         ' Only the first row is read. When no row matches, the field-name globals keep their
         ' previous values.
-        If Riutrno.HasRows Then
-            Riutrno.Read()
-            g_NomeCampo1Anagrafica = Riutrno("NomeCampo1")
-            g_NomeCampo2Anagrafica = Riutrno("NomeCampo2")
-            g_NomeCampo3Anagrafica = Riutrno("NomeCampo3")
-            g_NomeCampo4Anagrafica = Riutrno("NomeCampo4")
-            g_NomeCampo5Anagrafica = Riutrno("NomeCampo5")
-            g_NomeCampo6Anagrafica = Riutrno("NomeCampo6")
-            g_NomeCampo7Anagrafica = Riutrno("NomeCampo7")
-            g_NomeCampo8Anagrafica = Riutrno("NomeCampo8")
-            g_NomeCampo9Anagrafica = Riutrno("NomeCampo9")
-            g_NomeCampo1Articolo = Riutrno("NomeCampo1Articoli")
-            g_NomeCampo2Articolo = Riutrno("NomeCampo2Articoli")
-            g_NomeCampo3Articolo = Riutrno("NomeCampo3Articoli")
-            g_NomeCampo4Articolo = Riutrno("NomeCampo4Articoli")
+        If Lettore.HasRows Then
+            Lettore.Read()
+            g_NomeCampo1Anagrafica = Lettore("NomeCampo1")
+            g_NomeCampo2Anagrafica = Lettore("NomeCampo2")
+            g_NomeCampo3Anagrafica = Lettore("NomeCampo3")
+            g_NomeCampo4Anagrafica = Lettore("NomeCampo4")
+            g_NomeCampo5Anagrafica = Lettore("NomeCampo5")
+            g_NomeCampo6Anagrafica = Lettore("NomeCampo6")
+            g_NomeCampo7Anagrafica = Lettore("NomeCampo7")
+            g_NomeCampo8Anagrafica = Lettore("NomeCampo8")
+            g_NomeCampo9Anagrafica = Lettore("NomeCampo9")
+            g_NomeCampo1Articolo = Lettore("NomeCampo1Articoli")
+            g_NomeCampo2Articolo = Lettore("NomeCampo2Articoli")
+            g_NomeCampo3Articolo = Lettore("NomeCampo3Articoli")
+            g_NomeCampo4Articolo = Lettore("NomeCampo4Articoli")
         End If
-        Riutrno.Close()
+        Lettore.Close()
     End Sub
 End Module
