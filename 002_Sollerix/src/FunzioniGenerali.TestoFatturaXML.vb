@@ -41,28 +41,28 @@ Partial Module FunzioniGenerali
     ''' </summary>
     Public Function PulisciStringaFeXml(ByVal StringaIn As String)
 
-        Dim STRtmp3Li As String
+        Dim Carattere As String
         Dim STRPulito As String
         Dim ii As Long
 
         STRPulito = ""
 
         For ii = 1 To Len(StringaIn)
-            STRtmp3Li = Mid(StringaIn, ii, 1)
-            Select Case STRtmp3Li
+            Carattere = Mid(StringaIn, ii, 1)
+            Select Case Carattere
                 Case "a", "b", "c", "d", "e", "f", "g", "h", "i", "j", "k", "l", "m", "n", "o", "p", "q", "r", "s", "t", "u", "v", "w", "x", "y", "z", "A", "B", "C", "D", "E", "F", "G", "H", "I", "J", "K", "L", "M", "N", "O", "P", "Q", "R", "S", "T", "U", "V", "W", "X", "Y", "Z", "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "&", " ",  "\", "|", "!", """", "£", "$", "%", "/", "(", ")", "=", "?", "'", "ì", "^", "é", "è", "[", "*", "+", "]", "@", "ò", "à", "#", "°", "ù", "_", "-", ".", ":", ",", ";", "«", "»", "{", "}", "÷", "Ø", "ø", "µ"
                 ' Typographic apostrophe, euro sign and en dash are swapped for allowed
                 ' look-alikes rather than blanked.
                 Case "’"
-                    STRtmp3Li = "'"
+                    Carattere = "'"
                 Case "€"
-                    STRtmp3Li = "E"
+                    Carattere = "E"
                 Case "–"
-                    STRtmp3Li = "-"
+                    Carattere = "-"
                 Case Else
-                    STRtmp3Li = " "
+                    Carattere = " "
             End Select
-            STRPulito = STRPulito + STRtmp3Li
+            STRPulito = STRPulito + Carattere
         Next ii
 
         Return STRPulito
