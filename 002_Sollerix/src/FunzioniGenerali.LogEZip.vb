@@ -440,7 +440,7 @@ Partial Module FunzioniGenerali
 
     Sub SalvaDimensioniDelForm(NomeFormTMP As String, WidthTMP As String, HeightTMP As String, StatoFinestraTMP As Integer)
         ' Width and Height are saved in both branches. Any nonzero state is stored as Full=Si.
-        If StatoFinestraTMP = 0 Then
+        If StatoFinestraTMP = FormWindowState.Normal Then
             ScriviSuIni(g_CartellaCondivisa & "\ResizeForm.ini", NomeFormTMP, "Width", WidthTMP, False)
             ScriviSuIni(g_CartellaCondivisa & "\ResizeForm.ini", NomeFormTMP, "Height", HeightTMP, False)
             ScriviSuIni(g_CartellaCondivisa & "\ResizeForm.ini", NomeFormTMP, "Full", "No", False)
