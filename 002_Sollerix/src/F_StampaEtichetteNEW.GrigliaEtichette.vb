@@ -178,7 +178,7 @@ Partial Public Class F_StampaEtichetteNEW
         Dim TestoTroncato As String = ""
         BarCodeInseritoETrovatoInArticolo = ""
 
-        If e.ColumnIndex = 5 Then
+        If e.ColumnIndex = NumColQtaEtichette Then
             ContaColonne = 2
             ' The quantity is reformatted as a whole number. Zero or a negative value empties the
             ' cell.
@@ -248,7 +248,7 @@ Partial Public Class F_StampaEtichetteNEW
         Dim BarCodeDaInserire As String
         Dim QrCodeDaInserire As String
 
-        If GrigliaEtichette.CurrentCellAddress.X = 7 Then 'Cancella riga selezionata
+        If GrigliaEtichette.CurrentCellAddress.X = NumColPulsanteCancella Then 'Cancella riga selezionata
 
             ' Keeps LostFocus from clearing the selection while a message box or input box takes
             ' focus. It is set back at the end of this handler.
@@ -269,19 +269,19 @@ Partial Public Class F_StampaEtichetteNEW
             End If
 
         End If
-        If GrigliaEtichette.CurrentCellAddress.X = 8 Then 'Inserisci riga
+        If GrigliaEtichette.CurrentCellAddress.X = NumColCreaBarcode Then 'Inserisci riga
 
             If TipoColonnaBarcode.Text = "Barcode" Then
                 ' A random EAN13 is generated only for a real row whose barcode cell is empty. An
                 ' existing code is kept and reported.
-                If GrigliaEtichette.RowCount > 1 And GrigliaEtichette.CurrentRow.Index <> GrigliaEtichette.RowCount - 1 And Trim(GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(6).FormattedValue) = "" Then  'Inserisci barCode
+                If GrigliaEtichette.RowCount > 1 And GrigliaEtichette.CurrentRow.Index <> GrigliaEtichette.RowCount - 1 And Trim(GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(NumColBarCode).FormattedValue) = "" Then  'Inserisci barCode
                     BarCodeDaInserire = Trim(InputBox("Parte fissa barcode (max 7)", "Parte Fissa"))
                     If BarCodeDaInserire.Length > 7 Then
                         BarCodeDaInserire = Mid(BarCodeDaInserire, 1, 7)
                     End If
                     CodiceBarre = CreaBarcodeEAN13Random(Trim(BarCodeDaInserire))
-                    GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(6).Value = CodiceBarre
-                ElseIf Trim(GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(6).FormattedValue) <> "" Then
+                    GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(NumColBarCode).Value = CodiceBarre
+                ElseIf Trim(GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(NumColBarCode).FormattedValue) <> "" Then
                     MsgBox("Barcode già presente!", vbCritical)
                 End If
 
@@ -291,7 +291,7 @@ Partial Public Class F_StampaEtichetteNEW
                 QrCodeDaInserire = Trim(InputBox("Testo QR Code", "Qr Code"))
                 ' QR text replaces whatever the barcode cell already holds. An empty answer
                 ' empties the cell.
-                GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(6).Value = QrCodeDaInserire
+                GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(NumColBarCode).Value = QrCodeDaInserire
             End If
 
             ' With no type chosen, nothing is inserted and the type list is opened for the user.
@@ -336,7 +336,7 @@ Partial Public Class F_StampaEtichetteNEW
             ValoreCellaRighe = GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(e.ColumnIndex).FormattedValue
         End If
 
-        If e.ColumnIndex = 5 Then 'NumEtichette
+        If e.ColumnIndex = NumColQtaEtichette Then 'NumEtichette
             ' A real row entered with no valid quantity gets 1. The new-entry row is left alone
             ' because DefaultValuesNeeded gives it 1 when it is committed.
             If ConvertiInNumero(GrigliaEtichette.Rows(GrigliaEtichette.CurrentRow.Index).Cells(e.ColumnIndex).FormattedValue) <= 0 And GrigliaEtichette.CurrentRow.Index <> GrigliaEtichette.RowCount - 1 Then
@@ -454,7 +454,7 @@ Partial Public Class F_StampaEtichetteNEW
             F_StampaEtichetteNEWConfigurazione.Riga3.Text = GrigliaEtichette.Rows(ContaRighe).Cells(2).FormattedValue
             F_StampaEtichetteNEWConfigurazione.Riga4.Text = GrigliaEtichette.Rows(ContaRighe).Cells(3).FormattedValue
             F_StampaEtichetteNEWConfigurazione.Riga5.Text = GrigliaEtichette.Rows(ContaRighe).Cells(4).FormattedValue
-            F_StampaEtichetteNEWConfigurazione.CodiceABarre.Text = GrigliaEtichette.Rows(ContaRighe).Cells(6).FormattedValue
+            F_StampaEtichetteNEWConfigurazione.CodiceABarre.Text = GrigliaEtichette.Rows(ContaRighe).Cells(NumColBarCode).FormattedValue
 
             ' The configuration form's own print handler is called directly for each row, so its
             ' fields must be set just before the call.
@@ -514,13 +514,13 @@ Partial Public Class F_StampaEtichetteNEW
         For Indice = 0 To GrigliaEtichette.RowCount - 2
             ' Only rows with an empty barcode cell are filled. Each row gets its own random EAN13,
             ' while every row gets the same QR text.
-            If Trim(GrigliaEtichette.Rows(Indice).Cells(6).FormattedValue) = "" Then
+            If Trim(GrigliaEtichette.Rows(Indice).Cells(NumColBarCode).FormattedValue) = "" Then
                 If TipoColonnaBarcode.Text = "Barcode" Then
                     CodiceBarre = CreaBarcodeEAN13Random(Trim(BarCodeDaInserire))
-                    GrigliaEtichette.Rows(Indice).Cells(6).Value = CodiceBarre
+                    GrigliaEtichette.Rows(Indice).Cells(NumColBarCode).Value = CodiceBarre
                 Else
                     'inserisci qrcode
-                    GrigliaEtichette.Rows(Indice).Cells(6).Value = QrCodeDaInserire
+                    GrigliaEtichette.Rows(Indice).Cells(NumColBarCode).Value = QrCodeDaInserire
                 End If
             End If
             ProgressBarMenu.Value = Indice
