@@ -1,3 +1,0 @@
-Partial Public Class F_Configurazioni
-    Inherits System.Windows.Forms.Form
-End Class
