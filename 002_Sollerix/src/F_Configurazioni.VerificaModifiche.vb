@@ -14,9 +14,7 @@ Partial Public Class F_Configurazioni
     ''' </summary>
     Function VerificaModificato() As Boolean
 
-        ' OkCancel (1) plus AbortRetryIgnore (2) gives 3, the value of YesNoCancel, so the box
-        ' shows Yes, No and Cancel with the question icon.
-        Select Case MsgBox("Salvare le modifiche apportate?", (MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question))
+        Select Case MsgBox("Salvare le modifiche apportate?", (MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question))
             Case MsgBoxResult.Yes
                 SalvaConfigurazione_Click("", AcceptButton)
                 ' The save handler returns nothing, so its outcome is known only through this

@@ -99,13 +99,13 @@ Partial Public Class F_SchedaArticolo
 
         End If
 
-        ' 36 is vbYesNo (4) + vbQuestion (32), and 7 is vbNo. Only changes to an existing item ask
-        ' for confirmation, and only when NoMSGConfermaOperazione is False.
+        ' Only changes to an existing item ask for confirmation, and only when
+        ' NoMSGConfermaOperazione is False.
         If Not Val(Indice.Text) = 0 Then
 
             If NoMSGConfermaOperazione = False Then
 
-                If MsgBox("Attenzione salvare le modifiche apportate all'articolo selezionato?", 36) = 7 Then
+                If MsgBox("Attenzione salvare le modifiche apportate all'articolo selezionato?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
 
                     NoAggiornaActivate = False
 

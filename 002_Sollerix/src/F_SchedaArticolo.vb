@@ -40,7 +40,7 @@ Partial Public Class F_SchedaArticolo
 
         'Verifico la valorizzazione dei campi obbligatori.
         If Codice.Text = "" Then
-            MsgBox("Attenzione, il codice deve essere valorizzato!", 16)
+            MsgBox("Attenzione, il codice deve essere valorizzato!", MsgBoxStyle.Critical)
             Codice.Focus()
             ControllaCampi = False
             Exit Function
@@ -48,7 +48,7 @@ Partial Public Class F_SchedaArticolo
 
         'Verifico la valorizzazione dei campi obbligatori.
         If Descrizione.Text = "" Then
-            MsgBox("Attenzione, la descrizione deve essere valorizzata!", 16)
+            MsgBox("Attenzione, la descrizione deve essere valorizzata!", MsgBoxStyle.Critical)
             Descrizione.Focus()
             ControllaCampi = False
             Exit Function
@@ -56,7 +56,7 @@ Partial Public Class F_SchedaArticolo
 
         'Verifico la valorizzazione dei campi obbligatori.
         If UMCampoCalcolato.Text <> "" And ConvertiInNumero(ValoreCampoCalcolato.Text) = 0 Then
-            MsgBox("Attenzione, valorizzare il correttamente il campo calcolato!", 16)
+            MsgBox("Attenzione, valorizzare il correttamente il campo calcolato!", MsgBoxStyle.Critical)
             ValoreCampoCalcolato.Focus()
             ControllaCampi = False
             Exit Function
@@ -64,7 +64,7 @@ Partial Public Class F_SchedaArticolo
 
         'Verifico la valorizzazione dei campi obbligatori.
         If UMCampoCalcolato.Text = "" And ConvertiInNumero(ValoreCampoCalcolato.Text) <> 0 Then
-            MsgBox("Attenzione, valorizzare l'unità di misura del campo calcolato!", 16)
+            MsgBox("Attenzione, valorizzare l'unità di misura del campo calcolato!", MsgBoxStyle.Critical)
             UMCampoCalcolato.DroppedDown = True
             ControllaCampi = False
             Exit Function
