@@ -527,7 +527,7 @@ Partial Public Class F_Inventario
         If ConvertiInNumero(Qta) = 0 Then
             Comando.Parameters.AddWithValue("QtaEffettiva", DBNull.Value)
         Else
-            Comando.Parameters.AddWithValue("QtaEffettiva", CDbl(ConvertiInNumero(Qta)))
+            Comando.Parameters.AddWithValue("QtaEffettiva", ConvertiInNumero(Qta))
         End If
         Comando.Parameters.AddWithValue("Indice", Indice)
         Comando.Connection = ConnessioneDB

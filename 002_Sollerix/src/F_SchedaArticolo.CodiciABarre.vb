@@ -207,7 +207,7 @@ Partial Public Class F_SchedaArticolo
             ColonnaCancella.HeaderText = ""
             ColonnaCancella.Name = ""
             ColonnaCancella.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            ColonnaCancella.Width = CInt((CancellaTuttiCodiciABarre.Width))
+            ColonnaCancella.Width = CancellaTuttiCodiciABarre.Width
 
             ' Column positions are fixed and used elsewhere by number: 0 Indice, 2 code and 3
             ' Attivo in the click handler, and 4 as the delete image in the click and cursor

@@ -743,7 +743,7 @@ Partial Public Class F_SchedaArticolo
         Else
             Comando.Parameters.AddWithValue("ScadenzaLotto", DBNull.Value)
         End If
-        Comando.Parameters.AddWithValue("Attivo", CInt(LottoAttivo.CheckState.GetHashCode))
+        Comando.Parameters.AddWithValue("Attivo", LottoAttivo.CheckState.GetHashCode)
         If Val(IndiceSelezione.Text) <> 0 Then
             Comando.Parameters.AddWithValue("Indice", CLng(Val(IndiceSelezione.Text)))
         End If
