@@ -11,7 +11,7 @@ Partial Public Class F_GestioneEvasi
     ''' Descrizione9.
     ''' </summary>
     Public Sub PreparaStampa()
-        Dim xc As New OleDb.OleDbCommand
+        Dim ComandoStampa As New OleDb.OleDbCommand
         Dim ycA As New OleDb.OleDbCommand
 
         ' One progress step per inserted row, so the bar ends full. With an empty grid the maximum
@@ -22,10 +22,10 @@ Partial Public Class F_GestioneEvasi
         ' The table is emptied even when the grid has no rows, so the preview never shows rows
         ' left from an earlier print.
         g_Comando = "DELETE from TabellaStampa "
-        xc.CommandText = g_Comando
-        xc.Connection = ConnessioneDBLSollerix
-        xc.ExecuteNonQuery()
-        xc.Dispose()
+        ComandoStampa.CommandText = g_Comando
+        ComandoStampa.Connection = ConnessioneDBLSollerix
+        ComandoStampa.ExecuteNonQuery()
+        ComandoStampa.Dispose()
 
         If GrigliaEvasioneArticoli.Rows.Count > 0 Then
             For i As Integer = 0 To GrigliaEvasioneArticoli.RowCount - 1
@@ -42,10 +42,10 @@ Partial Public Class F_GestioneEvasi
                 g_Comando = g_Comando & "'" & ConvertiInStringa(CStr(GrigliaEvasioneArticoli.Rows(i).Cells(11).FormattedValue)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(CStr(GrigliaEvasioneArticoli.Rows(i).Cells(0).FormattedValue)) & "' "
                 g_Comando = g_Comando & ")"
-                xc.CommandText = g_Comando
-                xc.Connection = ConnessioneDBLSollerix
-                xc.ExecuteNonQuery()
-                xc.Dispose()
+                ComandoStampa.CommandText = g_Comando
+                ComandoStampa.Connection = ConnessioneDBLSollerix
+                ComandoStampa.ExecuteNonQuery()
+                ComandoStampa.Dispose()
 
                 ProgressBarMenu.Value = ProgressBarMenu.Value + 1
                 ' Lets the progress bar repaint while the loop holds the UI thread.

@@ -640,7 +640,7 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Public Sub DeleteFileFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteFileFTP(ByVal URL As String, ByVal UtenteFTP As String, ByVal pw As String)
 
         Dim RichiestaFTP As System.Net.FtpWebRequest = Nothing
         Dim ResponseFTP As System.Net.FtpWebResponse = Nothing
@@ -648,7 +648,7 @@ Partial Public Class F_SchedaArticolo
         ' A file that is already missing must not stop the loop in CancellaAllegati.
         Try
             RichiestaFTP = System.Net.WebRequest.Create(URL)
-            RichiestaFTP.Credentials = New System.Net.NetworkCredential(bk, pw)
+            RichiestaFTP.Credentials = New System.Net.NetworkCredential(UtenteFTP, pw)
             RichiestaFTP.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
             ResponseFTP = DirectCast(RichiestaFTP.GetResponse(), System.Net.FtpWebResponse)
         Catch ex As UriFormatException
@@ -659,14 +659,14 @@ Partial Public Class F_SchedaArticolo
 
     End Sub
 
-    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal bk As String, ByVal pw As String)
+    Public Sub DeleteCartellaFTP(ByVal URL As String, ByVal UtenteFTP As String, ByVal pw As String)
 
         Dim RichiestaFTP As System.Net.FtpWebRequest = Nothing
         Dim ResponseFTP As System.Net.FtpWebResponse = Nothing
 
         Try
             RichiestaFTP = System.Net.WebRequest.Create(URL)
-            RichiestaFTP.Credentials = New System.Net.NetworkCredential(bk, pw)
+            RichiestaFTP.Credentials = New System.Net.NetworkCredential(UtenteFTP, pw)
             RichiestaFTP.Method = System.Net.WebRequestMethods.Ftp.RemoveDirectory
             ResponseFTP = DirectCast(RichiestaFTP.GetResponse(), System.Net.FtpWebResponse)
         Catch ex As UriFormatException
