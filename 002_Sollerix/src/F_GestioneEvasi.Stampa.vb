@@ -12,7 +12,6 @@ Partial Public Class F_GestioneEvasi
     ''' </summary>
     Public Sub PreparaStampa()
         Dim ComandoStampa As New OleDb.OleDbCommand
-        Dim ycA As New OleDb.OleDbCommand
 
         ' One progress step per inserted row, so the bar ends full. With an empty grid the maximum
         ' is 0.
