@@ -383,7 +383,6 @@ Partial Public Class F_Configurazioni
             Dim AComando As OleDb.OleDbCommand
             AComando = New OleDb.OleDbCommand(StringaSql, Connessione)
 
-            Dim ADimensioneArray As Integer = 300000
             Dim Ablob(299999) As Byte
 
             Dim MioDataReader As OleDb.OleDbDataReader

@@ -8,7 +8,6 @@ Partial Public Class F_Configurazioni
         Dim Comando1 As New OleDb.OleDbCommand()
         Dim DRNomeInfoAziendali As OleDb.OleDbDataReader
 
-        Dim Colore As Color
 
         If g_Attivato = False Then
             If PasswordProgramma.Text <> "" Or ConfermaPasswordProgramma.Text <> "" Then

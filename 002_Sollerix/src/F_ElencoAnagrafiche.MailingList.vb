@@ -18,11 +18,7 @@ Partial Public Class F_ElencoAnagrafiche
         On Error GoTo Errore
 
         Dim Comando As New OleDbCommand
-        Dim IstruzioneSQL As String
-        Dim cntRiga As Integer
-        Dim RowSelezionateCollection As DataGridViewSelectedRowCollection
 
-        Dim LogOperazioniEseguite As String = ""
 
         'controllo che il db non sia vuoto
         If Griglia.RowCount = 0 Then

@@ -12,9 +12,7 @@ Partial Public Class F_SchedaArticolo
         '-------------------------evento movimentazione per cariche o scariche------------------'
         Dim Giacenza As Double
         Dim Differenza As Double
-        Dim Scaricato As Double
         Dim Caricato As Double
-        Dim Impegnato As Double
 
 
         ' Giacenza is fixed at 0, so the whole figure typed in the stock box becomes the movement.

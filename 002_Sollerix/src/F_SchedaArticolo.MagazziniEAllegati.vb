@@ -77,7 +77,6 @@ Partial Public Class F_SchedaArticolo
         Dim ColumnCodiceArticoloAssociato As DataGridViewTextBoxColumn
         Dim ColumnIndice As DataGridViewTextBoxColumn
         Dim ColumnGiacenza As DataGridViewTextBoxColumn
-        Dim Y As Integer = 1
 
         ColumnIndice = New DataGridViewTextBoxColumn()
         ColumnIndice.HeaderText = "Indice"

@@ -378,7 +378,6 @@ Partial Public Class F_SchedaArticolo
         Dim SQLReader As OleDb.OleDbDataReader = Nothing
         Try
             Dim ComandoSQL As New OleDb.OleDbCommand(SQL, ConnessioneDB)
-            Dim BufferLength As Integer = 300000
             Dim ByteBuffer(299999) As Byte
             ' With SequentialAccess, columns must be read in order. Only Immagine is read here.
             SQLReader = ComandoSQL.ExecuteReader(CommandBehavior.SequentialAccess)
