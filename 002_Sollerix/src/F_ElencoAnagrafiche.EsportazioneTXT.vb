@@ -6,7 +6,7 @@ Partial Public Class F_ElencoAnagrafiche
     Private Sub InTXTToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InTXTToolStripMenuItem.Click
         Dim PrimaVoltaErrore As Boolean
         On Error GoTo ErrorHandler
-        Dim Stringa As String, Posizione As Integer, Panello As StreamWriter
+        Dim Stringa As String, Posizione As Integer, FileEsportazione As StreamWriter
         Dim Colonna As Integer, Risultato As String = "", Separatore As String = "", CampoTemp As String
 
         If g_Attivato = False Then
@@ -46,7 +46,7 @@ Partial Public Class F_ElencoAnagrafiche
         Me.Cursor = Cursors.WaitCursor
         Me.Refresh()
         ' CreateText replaces any existing file at the chosen path.
-        Panello = File.CreateText(Stringa)
+        FileEsportazione = File.CreateText(Stringa)
         For Posizione = 0 To Me.Griglia.RowCount - 1 Step 1
             Risultato = ""
             CampoTemp = ""
@@ -78,13 +78,13 @@ Partial Public Class F_ElencoAnagrafiche
                 End If
 
             Next
-            Panello.WriteLine(Risultato)
+            FileEsportazione.WriteLine(Risultato)
             Me.ProgressBarMenu.Value = Me.ProgressBarMenu.Value + 1
             ' This lets the progress bar repaint while the loop runs on the UI thread.
             Application.DoEvents()
         Next
 
-        Panello.Close()
+        FileEsportazione.Close()
 
         If g_DisabilitaLogOperazioni = False Then
             ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Esportazione elenco anagrafiche", False)

@@ -196,7 +196,7 @@ Partial Public Class F_Inventario
     Sub ControllaSeEsisteNumeroInventario()
 
         Dim OleDbC As New OleDbCommand
-        Dim Dr, NessunDubbione As OleDbDataReader
+        Dim Dr, LettoreEsistenza As OleDbDataReader
         Dim QueryS() As String
 
         If Val(Indice.Text) <> 0 Then Exit Sub
@@ -210,14 +210,14 @@ Partial Public Class F_Inventario
         OleDbC.CommandText = g_Comando
         OleDbC.Connection = ConnessioneDB
 
-        NessunDubbione = OleDbC.ExecuteReader
+        LettoreEsistenza = OleDbC.ExecuteReader
 
-        If NessunDubbione.HasRows = False Then
-            NessunDubbione.Close()
+        If LettoreEsistenza.HasRows = False Then
+            LettoreEsistenza.Close()
             Exit Sub
         End If
 
-        NessunDubbione.Close()
+        LettoreEsistenza.Close()
 
         QueryS = {"Select NumeroInventario FROM TabellaInventario WHERE TabellaInventario.CodiceInventario = '" & ConvertiInStringa(CodiceInventario.Text) & "' " _
         & "and year(dataInventario) = " & Year(DateValue(DataInventario.Text)) & " order by numeroInventario desc "}
