@@ -637,10 +637,8 @@ Partial Public Class F_SchedaArticolo
         If KeyAscii = 27 Then : PulisciCampi()
         End If
 
-        Dim Chr13 As Integer = Convert.ToInt32(e.KeyChar)
-
         ' Marking Enter as handled keeps it from reaching the text box; other keys pass through.
-        e.Handled = Chr13 = 13
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -654,9 +652,7 @@ Partial Public Class F_SchedaArticolo
         If KeyAscii = 27 Then : PulisciCampi()
         End If
 
-        Dim Chr13 As Integer = Convert.ToInt32(e.KeyChar)
-
-        e.Handled = Chr13 = 13
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
