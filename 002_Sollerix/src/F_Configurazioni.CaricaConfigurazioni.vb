@@ -79,7 +79,7 @@ Partial Public Class F_Configurazioni
           If Not IsDBNull(d("VisualizzaLineaInStampa")) Then
              VisualizzaLineaInStampa.CheckState = d("VisualizzaLineaInStampa")
           Else
-             VisualizzaLineaInStampa.CheckState = 0
+             VisualizzaLineaInStampa.CheckState = CheckState.Unchecked
           End If
 
           
@@ -111,13 +111,13 @@ Partial Public Class F_Configurazioni
           If Not IsDBNull(d("RagioneSocialeInCorsivo")) Then
              RagioneSocialeInCorsivo.CheckState = d("RagioneSocialeInCorsivo")
           Else
-             RagioneSocialeInCorsivo.CheckState = 0
+             RagioneSocialeInCorsivo.CheckState = CheckState.Unchecked
           End If
 
           If Not IsDBNull(d("RigheInCorsivo")) Then
              RigheInCorsivo.CheckState = d("RigheInCorsivo")
           Else
-             RigheInCorsivo.CheckState = 0
+             RigheInCorsivo.CheckState = CheckState.Unchecked
           End If
 
           If Not IsDBNull(d("DimensioneCarattereRigheInStampa")) Then
@@ -158,7 +158,7 @@ Partial Public Class F_Configurazioni
           If Not IsDBNull(d("IT")) Then
              IT.CheckState = d("IT")
           Else
-             IT.CheckState = 0
+             IT.CheckState = CheckState.Unchecked
           End If
 
           ' Only the exact texts "Seriale", "Matricola" and "IMEI" change the radio buttons. Any
@@ -226,7 +226,7 @@ Partial Public Class F_Configurazioni
           If Not IsDBNull(d("SezioneTotaliInMinuscolo")) Then
              SezioneTotaliInMinuscolo.CheckState = d("SezioneTotaliInMinuscolo")
           Else
-             SezioneTotaliInMinuscolo.CheckState = 0
+             SezioneTotaliInMinuscolo.CheckState = CheckState.Unchecked
           End If
 
           If Not IsDBNull(d("PercentualeCalcoloRitenutaProposta")) Then
