@@ -1,6 +1,6 @@
 ' Stand-in for Email.exe, the vendor's mail sender that the document editor starts from the
 ' program's folder with the argument 1 when the mail client chosen is "Outlook 2003 / Windows Live
-' Mail / Outlook Express" (F_Documenti.44.vb). The program first writes Email.ini in its shared
+' Mail / Outlook Express" (F_Documenti.InvioEmail.vb). The program first writes Email.ini in its shared
 ' folder (%AppData%\Sollerix), section [Configurazioni]: Email (the recipient), OggettoEmail,
 ' PercorsoFile (the PDF to attach) and CorpoEmail. No mail leaves this machine: each call is
 ' recorded in EmailInviate.txt beside Email.ini, with what it was given and whether the
