@@ -20,11 +20,11 @@ Partial Public Class F_Documenti
 
         ' Val returns 0 for empty or non-numeric text, so these are rejected too.
         If Val(NumeroDocumentoTrasforma.Text) = 0 Then
-            MsgBox("Attenzione, inserire il numero del documento da creare!", 16)
+            MsgBox("Attenzione, inserire il numero del documento da creare!", MsgBoxStyle.Critical)
             Return
         End If
         If Not IsDateCris(DataDocumentoTrasforma.Text) Then
-            MsgBox("Attenzione, inserire correttamente la data del documento da creare!", 16)
+            MsgBox("Attenzione, inserire correttamente la data del documento da creare!", MsgBoxStyle.Critical)
             Return
         End If
 
@@ -42,21 +42,21 @@ Partial Public Class F_Documenti
         If Not g_NonVisualizzareMessaggioConfermaRegistrazioneDocumenti Then
             If LabelAnnoNumerazione.Visible = True Then
                 If SerieDocumentoTrasforma.Text <> "" Then
-                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & LabelAnnoNumerazione.Text & " " & SerieDocumentoTrasforma.Text & " ?", 36) = MsgBoxResult.No Then
+                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & LabelAnnoNumerazione.Text & " " & SerieDocumentoTrasforma.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Return
                     End If
                 Else
-                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & LabelAnnoNumerazione.Text & " ?", 36) = MsgBoxResult.No Then
+                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & LabelAnnoNumerazione.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Return
                     End If
                 End If
             Else
                 If SerieDocumentoTrasforma.Text <> "" Then
-                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & " " & SerieDocumentoTrasforma.Text & " ?", 36) = MsgBoxResult.No Then
+                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & " " & SerieDocumentoTrasforma.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Return
                     End If
                 Else
-                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & " ?", 36) = MsgBoxResult.No Then
+                    If MsgBox("Creare il documento " & TipoDocumentoTrasforma.Text & " N° " & NumeroDocumentoTrasforma.Text & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Return
                     End If
                 End If
