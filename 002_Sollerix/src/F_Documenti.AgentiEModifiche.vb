@@ -515,7 +515,7 @@ Partial Public Class F_Documenti
                         TotaleImponibile = TotaleImponibile + Imponibile
                         ' The commission of each row is taxable / 100 * rate. For example, a row
                         ' of 250.00 at 4% adds 10.00.
-                        Provvigione = Provvigione + (Imponibile / 100) * CDbl(Percprovvigione)
+                        Provvigione = Provvigione + (Imponibile / 100) * Percprovvigione
 
 
                     Else
@@ -525,7 +525,7 @@ Partial Public Class F_Documenti
                         Imponibile = FormatNumber(ConvertiInNumero((Righe.Rows(i).Cells(NumColImponibile).FormattedValue)), g_DecimaliValuta)
 
                         TotaleImponibile = TotaleImponibile + Imponibile
-                        Provvigione = FormatNumber(Provvigione + (Imponibile / 100) * CDbl(Percprovvigione), g_DecimaliValuta)
+                        Provvigione = FormatNumber(Provvigione + (Imponibile / 100) * Percprovvigione, g_DecimaliValuta)
 
 
                     End If
