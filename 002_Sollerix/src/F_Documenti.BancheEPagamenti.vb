@@ -37,9 +37,9 @@ Partial Public Class F_Documenti
         Dim AsciiChar As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        ' The existing comment calls NumColArticolo the Enter key; the same constant plays that
-        ' role in every KeyPress handler here.
-        If AsciiChar = NumColArticolo Then 'Tasto Invio
+        ' Code 13 is the Enter key, as the comment says; it plays that role in every KeyPress
+        ' handler here.
+        If AsciiChar = 13 Then 'Tasto Invio
 
             If ComuniTrovati2.SelectedItems.Count > 0 Then
 
@@ -74,7 +74,7 @@ Partial Public Class F_Documenti
 
         End If
 
-        If AsciiChar = NumColNumeroLotto Then '- (cancella campi)
+        If AsciiChar = 27 Then '- (cancella campi)
 
             ChiudiCampiRiceraComuni2()
             ComuneDestinazione.Focus()
@@ -83,8 +83,8 @@ Partial Public Class F_Documenti
 
         'Impedisce che venga emesso il suono della tastiera
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        ' Only NumColArticolo is swallowed; every other character still reaches the list.
-        e.Handled = AsciiNum = NumColArticolo
+        ' Only Enter (13) is swallowed; every other character still reaches the list.
+        e.Handled = AsciiNum = 13
     End Sub
 
     Private Sub ProvinciaDestinazione_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ProvinciaDestinazione.KeyUp
@@ -171,9 +171,9 @@ Partial Public Class F_Documenti
         CodiceBanca.SelectionStart = SelSTART
         CodiceBanca.SelectionLength = SelLENGTH
 
-        ' VBanche is read from row 1 up to NumColSeriale and the loop stops at the first blank
+        ' VBanche is read from row 1 up to 20 and the loop stops at the first blank
         ' code. Rows after a gap are never listed.
-        For i = 1 To NumColSeriale
+        For i = 1 To 20
 
             If VBanche(i, 1) <> "" Then
                 CodiceBanca.Items.Add(VBanche(i, 1))
@@ -194,7 +194,7 @@ Partial Public Class F_Documenti
         ' was typed. With no match, the bank fields keep their current values.
         Dim i As Integer
 
-        For i = 1 To NumColSeriale
+        For i = 1 To 20
             If VBanche(i, 1) <> "" Then
 
                 If UCase(VBanche(i, 1)) = UCase(ConvertiInStringa(CodiceBanca.Text)) Then
@@ -235,7 +235,7 @@ Partial Public Class F_Documenti
         Dim AsciiChar As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        If AsciiChar = NumColArticolo Then 'tasto invio
+        If AsciiChar = 13 Then 'tasto invio
 
             Banca.Focus()
 
@@ -245,7 +245,7 @@ Partial Public Class F_Documenti
 
         'Impedisce che venga emesso il suono della tastiera
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -271,7 +271,7 @@ Partial Public Class F_Documenti
         Dim AsciiChar As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        If AsciiChar = NumColArticolo Then 'tasto invio
+        If AsciiChar = 13 Then 'tasto invio
 
             Iban.Focus()
 
@@ -279,7 +279,7 @@ Partial Public Class F_Documenti
 
         'Impedisce che venga emesso il suono della tastiera
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -288,7 +288,7 @@ Partial Public Class F_Documenti
         Dim AsciiChar As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        If AsciiChar = NumColArticolo Then 'tasto invio
+        If AsciiChar = 13 Then 'tasto invio
 
             Agenzia.Focus()
 
@@ -296,7 +296,7 @@ Partial Public Class F_Documenti
 
         'Impedisce che venga emesso il suono della tastiera
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -305,7 +305,7 @@ Partial Public Class F_Documenti
         Dim AsciiChar As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        If AsciiChar = NumColArticolo Then 'tasto invio
+        If AsciiChar = 13 Then 'tasto invio
 
             Bic.Focus()
 
@@ -313,7 +313,7 @@ Partial Public Class F_Documenti
 
         'Impedisce che venga emesso il suono della tastiera
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -476,7 +476,7 @@ Partial Public Class F_Documenti
 
         Dim i As Integer
 
-        For i = 1 To NumColSeriale
+        For i = 1 To 20
             If VBanche(i, 1) <> "" Then
 
                 ' Picks the first bank whose column 8 is "1", among the rows before the first
@@ -575,14 +575,14 @@ Partial Public Class F_Documenti
         Dim AsciiCharNow As Short = Asc(e.KeyChar)
         Dim AsciiNum As Integer
 
-        If AsciiCharNow = NumColArticolo Then
+        If AsciiCharNow = 13 Then
             e.Handled = True
             ImportoSpeseIncasso.Focus()
         End If
 
-        ' This replaces the value set above, so only NumColArticolo ends up handled.
+        ' This replaces the value set above, so only Enter (13) ends up handled.
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -630,13 +630,13 @@ Partial Public Class F_Documenti
 
         If AsciiCharNow = 46 Then e.KeyChar = ","
 
-        If AsciiCharNow = NumColArticolo Then
+        If AsciiCharNow = 13 Then
             e.Handled = True
             CodiceIvaSpeseIncasso.Focus()
         End If
 
         AsciiNum = System.Convert.ToInt32(e.KeyChar)
-        e.Handled = AsciiNum = NumColArticolo
+        e.Handled = AsciiNum = 13
 
     End Sub
 
@@ -881,7 +881,7 @@ Partial Public Class F_Documenti
 
     ''' <summary>
     ''' Looks up the payment by the code in column 2 and copies its fee description, amount and VAT
-    ''' code from columns NumColOrdinaAFornitore, NumColEvaso and NumColSeriale. With no match, the
+    ''' code from columns 18, 19 and 20. With no match, the
     ''' current fee stays.
     ''' </summary>
     Sub CaricaSpeseIncassoLegateAlPagamento()
@@ -896,9 +896,9 @@ Partial Public Class F_Documenti
                 Previsto = UCase(VPagamenti(i, 2)) = UCase(ConvertiInStringa(CodicePagamento.Text))
 
                 If Previsto Then
-                    DescrizioneSpeseIncasso.Text = VPagamenti(i, NumColOrdinaAFornitore)
+                    DescrizioneSpeseIncasso.Text = VPagamenti(i, 18)
                     'PATCH PER CARICARE LE SPESE INCASSO CON PIU' DI 2 CIFRE DECIMALI DALL'ARRAY DEI PAGAMENTI
-                    ImportoSpeseIncasso.Text = FormatNumber(ConvertiInNumero(VPagamenti(i, NumColEvaso)), g_DecimaliValuta)
+                    ImportoSpeseIncasso.Text = FormatNumber(ConvertiInNumero(VPagamenti(i, 19)), g_DecimaliValuta)
 
                     ' The amount is tested after formatting, and a zero amount is left blank so
                     ' the placeholder shows.
@@ -906,7 +906,7 @@ Partial Public Class F_Documenti
 
                     If Previsto Then ImportoSpeseIncasso.Text = ""
 
-                    CodiceIvaSpeseIncasso.Text = VPagamenti(i, NumColSeriale)
+                    CodiceIvaSpeseIncasso.Text = VPagamenti(i, 20)
 
                     ' Totals are recalculated only on a match. The colouring below always runs.
                     CalcolaTotali()

@@ -412,9 +412,9 @@ Partial Public Class F_Documenti
         Dim CoppiaColore As System.Drawing.Color
         If Iban.Text <> "" Then Iban.SelectAll()
 
-        ' The IBAN is checked only when its trimmed length equals NumColNumeroLotto; any other
+        ' The IBAN is checked only when its trimmed length is 27; any other
         ' length, including empty, leaves the field white.
-        If Len(Trim(Iban.Text)) = NumColNumeroLotto Then
+        If Len(Trim(Iban.Text)) = 27 Then
             ' The check runs once, on the text present when focus arrives; editing while focused
             ' does not re-colour the field.
             If CheckIban.ValidateIBAN(Trim(Iban.Text)) = False Then
@@ -557,7 +557,7 @@ Partial Public Class F_Documenti
         If IbanBancaCliente.Text <> "" Then IbanBancaCliente.SelectAll()
 
         ' The customer IBAN follows the same length rule and validation as the supplier IBAN.
-        If Len(Trim(IbanBancaCliente.Text)) = NumColNumeroLotto Then
+        If Len(Trim(IbanBancaCliente.Text)) = 27 Then
             If CheckIban.ValidateIBAN(Trim(IbanBancaCliente.Text)) = False Then
                 IbanBancaCliente.BackColor = System.Drawing.Color.Red
             Else

@@ -3,21 +3,21 @@ Partial Public Class F_Documenti
 
     ''' <summary>
     ''' Every KeyPress handler in this form follows one pattern. The key whose code equals
-    ''' NumColArticolo moves focus to the next field of the entry order, and that character is then
+    ''' 13 (Enter) moves focus to the next field of the entry order, and that character is then
     ''' suppressed.
     ''' </summary>
     Private Sub Indirizzo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Indirizzo.KeyPress
         ' Asc gives the ANSI code and Convert.ToInt32 gives the UTF-16 code. They agree for
         ' characters below 128, so both tests see the same key.
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             Cap.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
         ' Marking the key handled stops it from being inserted into the text box after focus has
         ' already moved.
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Indirizzo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Indirizzo.LostFocus
         ' The hint label is shown again only when the field is left empty.
@@ -54,7 +54,7 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub Cap_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Cap.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' If the lookup panel is showing a match, the key accepts it. Postal code, town and
             ' province are filled together, and focus jumps past Comune and Provincia to Stato.
             If ComuneTrovato.Visible = True Then
@@ -79,15 +79,15 @@ Partial Public Class F_Documenti
                 Comune.Focus()
             End If
         End If
-        ' The NumColNumeroLotto key dismisses the lookup without copying anything. This character
+        ' The Esc key (27) dismisses the lookup without copying anything. This character
         ' is not marked handled, so it still reaches the text box.
-        If KeyAscii = NumColNumeroLotto Then
+        If KeyAscii = 27 Then
             ChiudiCampiRiceraComuni()
             Comune.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Cap_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cap.LostFocus
         If Cap.Text = "" Then
@@ -120,12 +120,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub Comune_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Comune.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             Provincia.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Comune_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Comune.LostFocus
         If Comune.Text = "" Then
@@ -170,12 +170,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub Provincia_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Provincia.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             Stato.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Provincia_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Provincia.LostFocus
         If Provincia.Text = "" Then
@@ -204,7 +204,7 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub Stato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Stato.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' Optional fields are hidden by moving them to PosizioneNascosta rather than through
             ' Visible, so the position decides whether the field is in the entry order.
             If PartitaIva.Location <> PosizioneNascosta Then
@@ -215,7 +215,7 @@ Partial Public Class F_Documenti
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Stato_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stato.LostFocus
         If Stato.Text = "" Then
@@ -245,7 +245,7 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub PartitaIva_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PartitaIva.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' The existing-record search runs only while IndiceAnagrafica reads as 0 and the VAT
             ' number is not empty. Val returns 0 for empty or non-numeric text.
             If Val(IndiceAnagrafica.Text) = 0 And Not (PartitaIva.Text = "") Then
@@ -261,7 +261,7 @@ Partial Public Class F_Documenti
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub PartitaIva_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PartitaIva.LostFocus
         If PartitaIva.Text = "" Then
@@ -269,16 +269,16 @@ Partial Public Class F_Documenti
         Else
             LabelPartitaIva.Visible = False
         End If
-        ' A value of length NumColRitenuta is checked whole. Any other length except
-        ' NumColArticolo is not checked, and its back colour is left as it was.
-        If Len(PartitaIva.Text) = NumColRitenuta Then
+        ' A value of length 11 is checked whole. Any other length except
+        ' 13 is not checked, and its back colour is left as it was.
+        If Len(PartitaIva.Text) = 11 Then
             If ControllaPIVA(PartitaIva.Text) = False Then
                 PartitaIva.BackColor = ColorePIvaErrata.BackColor
             Else
                 PartitaIva.BackColor = Color.White
             End If
-        ElseIf Len(PartitaIva.Text) = NumColArticolo Then
-            ' At length NumColArticolo the first two characters are a prefix. They are upper-cased
+        ElseIf Len(PartitaIva.Text) = 13 Then
+            ' At length 13 the first two characters are a prefix. They are upper-cased
             ' and only the rest is checked, so "ab" plus the digits becomes "AB" plus the same
             ' digits.
             PartitaIva.Text = UCase(Mid(PartitaIva.Text, 1, 2)) & Mid(PartitaIva.Text, 3, Len(PartitaIva.Text))
@@ -343,7 +343,7 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub CodiceFiscale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceFiscale.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' CodiceUfficio is skipped when it sits at PosizioneNascosta, and focus goes straight
             ' to PEC.
             If CodiceUfficio.Location <> PosizioneNascosta Then
@@ -354,7 +354,7 @@ Partial Public Class F_Documenti
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub CodiceFiscale_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceFiscale.LostFocus
         ' This resets any red failure colour set on GotFocus, so an invalid tax code stays
@@ -401,12 +401,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub CodiceUfficio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceUfficio.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             PEC.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub CodiceUfficio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CodiceUfficio.LostFocus
         If CodiceUfficio.Text = "" Then
@@ -435,12 +435,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub PEC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PEC.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             Altro.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub PEC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PEC.LostFocus
         If PEC.Text = "" Then
@@ -474,7 +474,7 @@ Partial Public Class F_Documenti
         Dim KeyAscii As Short = Asc(e.KeyChar)
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub Altro_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Altro.LostFocus
         If Altro.Text = "" Then
@@ -508,12 +508,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub RagioneSocialeDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSocialeDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             IndirizzoDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub RagioneSocialeDestinazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles RagioneSocialeDestinazione.LostFocus
         If RagioneSocialeDestinazione.Text = "" Then
@@ -542,12 +542,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub IndirizzoDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles IndirizzoDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             CapDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub IndirizzoDestinazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles IndirizzoDestinazione.LostFocus
         If IndirizzoDestinazione.Text = "" Then
@@ -576,7 +576,7 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub CapDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CapDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' Accepting a delivery lookup match fills postal code, town and province, and jumps to
             ' StatoDestinazione. The case follows IndirizzoDestinazione.
             If ComuneTrovato2.Visible = True Then
@@ -595,14 +595,14 @@ Partial Public Class F_Documenti
                 ComuneDestinazione.Focus()
             End If
         End If
-        ' The NumColNumeroLotto key dismisses the delivery lookup without copying.
-        If KeyAscii = NumColNumeroLotto Then
+        ' The Esc key (27) dismisses the delivery lookup without copying.
+        If KeyAscii = 27 Then
             ChiudiCampiRiceraComuni2()
             ComuneDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub CapDestinazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles CapDestinazione.LostFocus
         If CapDestinazione.Text = "" Then
@@ -635,12 +635,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub ComuneDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComuneDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ProvinciaDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub ComuneDestinazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComuneDestinazione.LostFocus
         If ComuneDestinazione.Text = "" Then
@@ -683,12 +683,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub ProvinciaDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ProvinciaDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             StatoDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
     Private Sub ProvinciaDestinazione_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProvinciaDestinazione.LostFocus
         If ProvinciaDestinazione.Text = "" Then
@@ -717,12 +717,12 @@ Partial Public Class F_Documenti
     End Sub
     Private Sub StatoDestinazione_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles StatoDestinazione.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             ' The delivery entry order continues to TelefonoDestinazione.
             TelefonoDestinazione.Focus()
         End If
         Dim conv As Int32
         conv = Convert.ToInt32(e.KeyChar)
-        e.Handled = (conv = NumColArticolo)
+        e.Handled = (conv = 13)
     End Sub
 End Class

@@ -56,21 +56,21 @@ Partial Public Class F_Documenti
                 If UCase(VPagamenti(i, 2)) = UCase(ConvertiInStringa(CodicePagamento.Text)) Then
                     pagNumeroRate.Text = VPagamenti(i, 5)
                     pagGiorniTraRate.Text = VPagamenti(i, 9)
-                    pagGiorniDaFineMese.Text = VPagamenti(i, NumColEnasarco)
+                    pagGiorniDaFineMese.Text = VPagamenti(i, 12)
                     pagMesiTraRate.Text = VPagamenti(i, 8)
-                    pagDecorrenzaRate.Text = VPagamenti(i, NumColRitenuta)
+                    pagDecorrenzaRate.Text = VPagamenti(i, 11)
                     pagGiorniDaPrimaRata.Text = VPagamenti(i, 7)
                     pagMesiDaPrimaRata.Text = VPagamenti(i, 6)
-                    PagRipartizioneIva.Text = VPagamenti(i, NumColPrezzoTotale)
-                    ImpostaDocumentoComePagato.Checked = Val(VPagamenti(i, NumColArticolo)) <> 0
+                    PagRipartizioneIva.Text = VPagamenti(i, 10)
+                    ImpostaDocumentoComePagato.Checked = Val(VPagamenti(i, 13)) <> 0
                     ' If both flags are 0, TipoPagamento stays blank.
-                    If Val(VPagamenti(i, NumColScarica)) = 1 And Val(VPagamenti(i, NumColCarica)) = 0 Then TipoPagamento.Text = "Riba"
-                    If Val(VPagamenti(i, NumColScarica)) = 0 And Val(VPagamenti(i, NumColCarica)) = 1 Then TipoPagamento.Text = "Bonifico"
-                    If Val(VPagamenti(i, NumColScarica)) = 1 And Val(VPagamenti(i, NumColCarica)) = 1 Then TipoPagamento.Text = "RibaBonifico"
-                    RateDiAgosto.Text = VPagamenti(i, NumColPulsanteSu)
-                    RateDiDicembre.Text = VPagamenti(i, NumColImponibile)
-                    GiorniPosticipaAgosto.Text = VPagamenti(i, NumColPulsanteGiu)
-                    GiorniPosticipaDicembre.Text = VPagamenti(i, NumColIva)
+                    If Val(VPagamenti(i, 14)) = 1 And Val(VPagamenti(i, 15)) = 0 Then TipoPagamento.Text = "Riba"
+                    If Val(VPagamenti(i, 14)) = 0 And Val(VPagamenti(i, 15)) = 1 Then TipoPagamento.Text = "Bonifico"
+                    If Val(VPagamenti(i, 14)) = 1 And Val(VPagamenti(i, 15)) = 1 Then TipoPagamento.Text = "RibaBonifico"
+                    RateDiAgosto.Text = VPagamenti(i, 21)
+                    RateDiDicembre.Text = VPagamenti(i, 23)
+                    GiorniPosticipaAgosto.Text = VPagamenti(i, 22)
+                    GiorniPosticipaDicembre.Text = VPagamenti(i, 24)
                     Exit For
                 End If
             Else
@@ -351,9 +351,7 @@ Partial Public Class F_Documenti
 
         For NumRiga = 0 To GrigliaScadenze.Rows.Count - 1
             Data = DateValue(GrigliaScadenze.Rows(NumRiga).Cells(0).FormattedValue)
-            ' NumColEnasarco is 12, so this test matches December. Changing that column constant
-            ' would also change which month this pass handles.
-            If Data.Month = NumColEnasarco Then
+            If Data.Month = 12 Then
                 Select Case RateDiDicembre.Text
                     Case "Salta"
                         RataDicembreSaltata = True

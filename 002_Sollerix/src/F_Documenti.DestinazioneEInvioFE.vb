@@ -37,12 +37,12 @@ Partial Public Class F_Documenti
     End Sub
 
     Private Sub TelefonoDestinazione_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TelefonoDestinazione.KeyPress
-        ' A key whose code equals NumColArticolo moves focus to the next field and is swallowed,
+        ' The Enter key (13) moves focus to the next field and is swallowed,
         ' so it is never inserted into the text.
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then NoteDestinazione.Focus()
+        If KeyAscii = 13 Then NoteDestinazione.Focus()
         Dim k As Integer = Convert.ToInt32(e.KeyChar)
-        e.Handled = k = NumColArticolo
+        e.Handled = k = 13
     End Sub
 
     Private Sub TelefonoDestinazione_LostFocus(sender As Object, e As System.EventArgs) Handles TelefonoDestinazione.LostFocus
@@ -80,7 +80,7 @@ Partial Public Class F_Documenti
         ' Here the key is only swallowed; focus does not move.
         Dim KeyAscii As Short = Asc(e.KeyChar)
         Dim k As Integer = Convert.ToInt32(e.KeyChar)
-        e.Handled = k = NumColArticolo
+        e.Handled = k = 13
     End Sub
 
     Private Sub NoteDestinazione_LostFocus(sender As Object, e As System.EventArgs) Handles NoteDestinazione.LostFocus
@@ -114,9 +114,9 @@ Partial Public Class F_Documenti
 
     Private Sub CodiceCommessa_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceCommessa.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then DescrizioneCommessa.Focus()
+        If KeyAscii = 13 Then DescrizioneCommessa.Focus()
         Dim k As Integer = Convert.ToInt32(e.KeyChar)
-        e.Handled = k = NumColArticolo
+        e.Handled = k = 13
     End Sub
 
     Private Sub CodiceCommessa_LostFocus(sender As Object, e As System.EventArgs) Handles CodiceCommessa.LostFocus
@@ -155,9 +155,9 @@ Partial Public Class F_Documenti
 
     Private Sub AnnotazioniCommessa_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles AnnotazioniCommessa.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Cap.Focus()
+        If KeyAscii = 13 Then Cap.Focus()
         Dim k As Integer = Convert.ToInt32(e.KeyChar)
-        e.Handled = k = NumColArticolo
+        e.Handled = k = 13
     End Sub
 
     Private Sub AnnotazioniCommessa_LostFocus(sender As Object, e As System.EventArgs) Handles AnnotazioniCommessa.LostFocus
@@ -547,9 +547,9 @@ Partial Public Class F_Documenti
 
     Private Sub Cognome_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Cognome.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Nome.Focus()
+        If KeyAscii = 13 Then Nome.Focus()
         Dim k As Integer = Convert.ToInt32(e.KeyChar)
-        e.Handled = k = NumColArticolo
+        e.Handled = k = 13
     End Sub
 
     Private Sub Cognome_LostFocus(sender As Object, e As System.EventArgs) Handles Cognome.LostFocus

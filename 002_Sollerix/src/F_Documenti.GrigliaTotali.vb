@@ -180,14 +180,14 @@ Partial Public Class F_Documenti
 
         ' These indexes come from the grid column constants, so their values (10 to 14, 20, 21,
         ' 23) pick the toolbar tools, not their names.
-        Viewer1.Toolbar.Tools(NumColPrezzoTotale).Visible = False
-        Viewer1.Toolbar.Tools(NumColRitenuta).Visible = False
-        Viewer1.Toolbar.Tools(NumColEnasarco).Visible = False
-        Viewer1.Toolbar.Tools(NumColArticolo).Visible = False
-        Viewer1.Toolbar.Tools(NumColScarica).Visible = False
-        Viewer1.Toolbar.Tools(NumColSeriale).Visible = False
-        Viewer1.Toolbar.Tools(NumColPulsanteSu).Visible = False
-        Viewer1.Toolbar.Tools(NumColImponibile).Visible = False
+        Viewer1.Toolbar.Tools(10).Visible = False
+        Viewer1.Toolbar.Tools(11).Visible = False
+        Viewer1.Toolbar.Tools(12).Visible = False
+        Viewer1.Toolbar.Tools(13).Visible = False
+        Viewer1.Toolbar.Tools(14).Visible = False
+        Viewer1.Toolbar.Tools(20).Visible = False
+        Viewer1.Toolbar.Tools(21).Visible = False
+        Viewer1.Toolbar.Tools(23).Visible = False
 
         If VisualizzaAnteprima.Checked = True Then
 

@@ -124,9 +124,8 @@ Partial Public Class F_Documenti
                 If ConvertiInNumero(Righe.Rows(Righe.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then
                     Righe.Rows(Righe.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                 End If
-                ' The text limit here is the value of NumColCarica, 15 characters, and not a
-                ' column index.
-                LunghezzaColonnaDaTroncare = NumColCarica
+                ' The text limit here is 15 characters.
+                LunghezzaColonnaDaTroncare = 15
                 ' The row total is rounded to g_DecimaliValuta decimals, and a zero total is shown
                 ' as an empty cell.
                 Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(Righe.CurrentRow.Index), g_DecimaliValuta)
@@ -152,7 +151,7 @@ Partial Public Class F_Documenti
                 If ConvertiInNumero(Righe.Rows(Righe.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then
                     Righe.Rows(Righe.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                 End If
-                LunghezzaColonnaDaTroncare = NumColCarica
+                LunghezzaColonnaDaTroncare = 15
                 Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(Righe.CurrentRow.Index), g_DecimaliValuta)
                 If Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then
                     Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""
@@ -185,7 +184,7 @@ Partial Public Class F_Documenti
                 Righe.Rows(Righe.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                 Righe.Rows(Righe.CurrentRow.Index).Cells(7).Value = ""
             End If
-            LunghezzaColonnaDaTroncare = NumColCarica
+            LunghezzaColonnaDaTroncare = 15
             Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(Righe.CurrentRow.Index), g_DecimaliValuta)
             If Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = 0 Then
                 Righe.Rows(Righe.CurrentRow.Index).Cells(NumColPrezzoTotale).Value = ""

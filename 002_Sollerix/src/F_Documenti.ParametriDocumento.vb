@@ -316,14 +316,13 @@ Partial Public Class F_Documenti
             VisualizzaLotti.Visible = False
         End If
 
-        ' Both buttons sit at x 3. Lots always go to y 53, and serials to the row given by
-        ' NumColNumeroLotto.
+        ' Both buttons sit at x 3. Lots always go to y 53, and serials to y 27.
         If Seriali.Checked = True Or Lotti.Checked = True Then
             If Seriali.Checked = True And Lotti.Checked = True Then
-                VisualizzaSeriali.Location = New Point(3, NumColNumeroLotto)
+                VisualizzaSeriali.Location = New Point(3, 27)
                 VisualizzaLotti.Location = New Point(3, 53)
             ElseIf Seriali.Checked = True And Lotti.Checked = False Then
-                VisualizzaSeriali.Location = New Point(3, NumColNumeroLotto)
+                VisualizzaSeriali.Location = New Point(3, 27)
             Else
                 VisualizzaLotti.Location = New Point(3, 53)
             End If

@@ -237,9 +237,7 @@ Partial Public Class F_Documenti
             .HeaderText = ""
             .Name = ""
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            ' The width is the value of NumColSeriale (20 pixels), so changing that constant also
-            ' resizes both arrow columns.
-            .Width = NumColSeriale
+            .Width = 20
         End With
 
         ColonnaPulsanteGiu = New DataGridViewButtonColumn
@@ -252,7 +250,7 @@ Partial Public Class F_Documenti
             .HeaderText = ""
             .Name = ""
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-            .Width = NumColSeriale
+            .Width = 20
         End With
 
         'Colonne imponbile,iva e totale.
@@ -449,8 +447,8 @@ Partial Public Class F_Documenti
         Righe.Columns(NumColPrezzoTotale).ReadOnly = True
         Righe.Columns(NumColPrezzoTotale).DefaultCellStyle.Font = New Font("Arial", 9, FontStyle.Bold)
         Righe.Columns(NumColPrezzoTotale).DefaultCellStyle.ForeColor = Color.DimGray
-        Righe.Columns(NumColPulsanteGiu).Width = NumColSeriale
-        Righe.Columns(NumColPulsanteSu).Width = NumColSeriale
+        Righe.Columns(NumColPulsanteGiu).Width = 20
+        Righe.Columns(NumColPulsanteSu).Width = 20
 
         If AbilitaRitenuta.Checked Then
             Righe.Columns(NumColRitenuta).Width = 40 '(ritenuta).

@@ -23,13 +23,13 @@ Partial Class F_Documenti
 
 
         Indice.HeaderText = "Indice"
-        Indice.Width = NumColSeriale
+        Indice.Width = 20
 
         IndiceDocumentoAssociato.HeaderText = "IndiceDocumentoAssociato"
-        Indice.Width = NumColSeriale
+        Indice.Width = 20
 
         IndiceDocumentoRiferimento.HeaderText = "IndiceDocumentoRiferimento"
-        Indice.Width = NumColSeriale
+        Indice.Width = 20
 
         ColumnRiferimentoDocumento.HeaderText = "Documento"
         ColumnRiferimentoDocumento.Width = Me.Width - 1280 + 250
@@ -57,7 +57,7 @@ Partial Class F_Documenti
         CancellaRiferimento.Image = PulsantePerImmagine.Image
         CancellaRiferimento.HeaderText = ""
         CancellaRiferimento.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        CancellaRiferimento.Width = NumColIvato
+        CancellaRiferimento.Width = 25
         CancellaRiferimento.DefaultCellStyle.BackColor = System.Drawing.Color.White
         CancellaRiferimento.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.White
         CancellaRiferimento.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
@@ -91,19 +91,19 @@ Partial Class F_Documenti
 
     Private Sub RiferimentoDocumento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RiferimentoDocumento.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then NumeroDocumentoRiferimento.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then NumeroDocumentoRiferimento.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub NumeroDocumentoRiferimento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumeroDocumentoRiferimento.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then DataDocumentoRiferimento.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then DataDocumentoRiferimento.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub DataDocumentoRiferimento_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles DataDocumentoRiferimento.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then
+        If KeyAscii = 13 Then
             DataDocumentoRiferimento.Text = ConvertiInDataSenzaMsgbox(DataDocumentoRiferimento.Text)
             If IsDateCris(DataDocumentoRiferimento.Text) = False Then DataDocumentoRiferimento.Text = ""
 
@@ -444,14 +444,14 @@ Partial Class F_Documenti
 #Region "INIZIO PARTE ULTERIORI INFORMAZIONI"
     Private Sub TrasportoAMezzoDi_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TrasportoAMezzoDi.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then DataInizioTrasporto.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then DataInizioTrasporto.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub DataInizioTrasporto_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles DataInizioTrasporto.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then OraInizioTrasporto.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then OraInizioTrasporto.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub DataInizioTrasporto_DoubleClick(sender As Object, e As EventArgs) Handles DataInizioTrasporto.DoubleClick
@@ -471,37 +471,37 @@ Partial Class F_Documenti
 
     Private Sub OraInizioTrasporto_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles OraInizioTrasporto.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Causale.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then Causale.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub Causale_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Causale.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Porto.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then Porto.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub Porto_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Porto.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Aspetto.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then Aspetto.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub Aspetto_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Aspetto.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then Colli.Focus()
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        If KeyAscii = 13 Then Colli.Focus()
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 
     Private Sub Colli_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Colli.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
-        If KeyAscii = NumColArticolo Then UMPeso.Focus()
+        If KeyAscii = 13 Then UMPeso.Focus()
 
         If KeyAscii = 46 Then
             e.KeyChar = Chr(44) 'Inserisco la virgola => "," 
         End If
 
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
     End Sub
 #End Region
 

@@ -112,7 +112,7 @@ Partial Public Class F_Documenti
         NewColonnaCancella.Image = PulsantePerImmagine.Image
         NewColonnaCancella.HeaderText = ""
         NewColonnaCancella.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        NewColonnaCancella.Width = NumColIvato
+        NewColonnaCancella.Width = 25
 
         ' MODIFICA LA SCADENZA
         Dim NewColonnaScandenzeModifica As DataGridViewButtonColumn
@@ -125,7 +125,7 @@ Partial Public Class F_Documenti
         NewColonnaScandenzeModifica.HeaderText = ""
         NewColonnaScandenzeModifica.Name = ""
         NewColonnaScandenzeModifica.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        NewColonnaScandenzeModifica.Width = NumColIvato
+        NewColonnaScandenzeModifica.Width = 25
 
         ' COLONNA DELL'INDICE NON VISIBILE
         Dim NewColonnaIndiceScadenza As DataGridViewTextBoxColumn
@@ -335,15 +335,14 @@ Partial Public Class F_Documenti
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Trim(Iban.Text)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Bic.Text) & "', "
                 ' The slices follow the Italian IBAN layout: country code at 1-2, check digits at
-                ' 3-4, CIN at 5 and ABI at 6-10. The CAB and account slices take their start or
-                ' length from NumColRitenuta and NumColEnasarco. Mid does not fail on short text
-                ' and gives a shorter or empty string instead.
+                ' 3-4, CIN at 5, ABI at 6-10, CAB at 11-15 and the account at 16-27. Mid does not
+                ' fail on short text and gives a shorter or empty string instead.
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 1, 2)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 3, 2)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 5, 1)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 6, 5)) & "', "
-                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, NumColRitenuta, 5)) & "', "
-                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 16, NumColEnasarco)) & "', "
+                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 11, 5)) & "', "
+                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(Iban.Text, 16, 12)) & "', "
 
                 g_Comando = g_Comando & "'" & ConvertiInStringa(DescrizioneBancaCliente.Text) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(AgenziaBancaCliente.Text) & "', "
@@ -353,8 +352,8 @@ Partial Public Class F_Documenti
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 3, 2)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 5, 1)) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 6, 5)) & "', "
-                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, NumColRitenuta, 5)) & "', "
-                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 16, NumColEnasarco)) & "', "
+                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 11, 5)) & "', "
+                g_Comando = g_Comando & "'" & ConvertiInStringa(Mid(IbanBancaCliente.Text, 16, 12)) & "', "
 
                 g_Comando = g_Comando & "'" & ConvertiInStringa(TipoDocumento.Text) & "', "
                 g_Comando = g_Comando & "'" & ConvertiInStringa(NumeroDocumento.Text) & "', "
@@ -464,12 +463,12 @@ Partial Public Class F_Documenti
 
         Select Case Asc(e.KeyChar)
             ' Invio, finisce l'inserimento
-            Case NumColArticolo
+            Case 13
                 ImportoScadenza.Focus()
 
         End Select
         ' The key handled above is marked as handled so it does not also reach the text box.
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
 
     End Sub
 
@@ -543,7 +542,7 @@ Partial Public Class F_Documenti
     Private Sub GrigliaScadenze_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles GrigliaScadenze.KeyPress
 
         Select Case Asc(e.KeyChar)
-            Case NumColNumeroLotto      'Seleziona un una scadenza
+            Case 27      'Seleziona un una scadenza
                 Call PulisciCampiScadenze()
         End Select
 

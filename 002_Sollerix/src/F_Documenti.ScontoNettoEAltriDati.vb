@@ -421,8 +421,8 @@ Partial Public Class F_Documenti
         GrigliaAltriDati.Columns.Insert(7, Colonna6)
         GrigliaAltriDati.Columns.Insert(8, Colonna6a)
         GrigliaAltriDati.Columns.Insert(9, Colonna7)
-        GrigliaAltriDati.Columns.Insert(NumColPrezzoTotale, Colonna8)
-        GrigliaAltriDati.Columns.Insert(NumColRitenuta, Colonna9)
+        GrigliaAltriDati.Columns.Insert(10, Colonna8)
+        GrigliaAltriDati.Columns.Insert(11, Colonna9)
 
         For s As Integer = 0 To GrigliaAltriDati.ColumnCount - 1
             GrigliaAltriDati.Columns(s).SortMode = DataGridViewColumnSortMode.NotSortable  'disattiva gestione ascendente discendente
@@ -469,9 +469,9 @@ Partial Public Class F_Documenti
                 GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(7).Value = Lettore("Ordinamento")
                 GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(8).Value = Lettore("TipoDato")
                 GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(9).Value = Lettore("RiferimentoTesto")
-                GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(NumColPrezzoTotale).Value = Lettore("RiferimentoNumero")
+                GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(10).Value = Lettore("RiferimentoNumero")
                 ' A NULL RiferimentoData leaves the cell empty, and saving writes it back as Null.
-                If IsDBNull(Lettore("RiferimentoData")) = False Then GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(NumColRitenuta).Value = FormatDateTime(Lettore("RiferimentoData"), vbShortDate)
+                If IsDBNull(Lettore("RiferimentoData")) = False Then GrigliaAltriDati.Rows(GrigliaAltriDati.RowCount - 1).Cells(11).Value = FormatDateTime(Lettore("RiferimentoData"), vbShortDate)
 
             End While
         End If
@@ -530,10 +530,10 @@ Partial Public Class F_Documenti
             g_Comando += "'" + FunzioniGenerali.ConvertiInStringa(GrigliaAltriDati.Rows(Riga).Cells(8).FormattedValue) + "',"
             g_Comando += "'" + FunzioniGenerali.ConvertiInStringa(GrigliaAltriDati.Rows(Riga).Cells(9).FormattedValue) + "',"
             ' RiferimentoNumero is written as quoted text, exactly as the cell formats it.
-            g_Comando += "'" + FunzioniGenerali.ConvertiInStringa(GrigliaAltriDati.Rows(Riga).Cells(NumColPrezzoTotale).FormattedValue) + "',"
+            g_Comando += "'" + FunzioniGenerali.ConvertiInStringa(GrigliaAltriDati.Rows(Riga).Cells(10).FormattedValue) + "',"
             ' Only cells IsDateCris accepts as a date are stored; anything else is stored as Null.
-            If IsDateCris(GrigliaAltriDati.Rows(Riga).Cells(NumColRitenuta).FormattedValue) = True Then
-                g_Comando = g_Comando & "'" & DateValue(GrigliaAltriDati.Rows(Riga).Cells(NumColRitenuta).FormattedValue) & "',"
+            If IsDateCris(GrigliaAltriDati.Rows(Riga).Cells(11).FormattedValue) = True Then
+                g_Comando = g_Comando & "'" & DateValue(GrigliaAltriDati.Rows(Riga).Cells(11).FormattedValue) & "',"
             Else
                 g_Comando += "Null,"
             End If

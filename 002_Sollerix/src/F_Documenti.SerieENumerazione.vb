@@ -184,10 +184,10 @@ Partial Public Class F_Documenti
         Dim tmpChar As Short
 
         tmpChar = Asc(e.KeyChar)
-        If tmpChar = NumColArticolo Then e.Handled = True
+        If tmpChar = 13 Then e.Handled = True
         ' This assignment replaces the result of the line above. Only the character whose code
-        ' equals NumColArticolo is swallowed.
-        e.Handled = (Convert.ToInt32(e.KeyChar) = NumColArticolo)
+        ' is 13 (Enter) is swallowed.
+        e.Handled = (Convert.ToInt32(e.KeyChar) = 13)
 
     End Sub
 

@@ -75,14 +75,14 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        ' The key equal to NumColArticolo moves on to the VAT code without reaching the text; the
+        ' The Enter key (13) moves on to the VAT code without reaching the text; the
         ' order is description, VAT code, amount.
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             e.Handled = True
             IvaSpese.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -141,13 +141,13 @@ Partial Public Class F_Documenti
             e.Handled = True
 
             ' Invio
-            If Codicetasto = NumColArticolo Then ImportoSpese.Focus()
+            If Codicetasto = 13 Then ImportoSpese.Focus()
 
         End If
 
         ' This last assignment replaces whatever e.Handled was set to above, so only a key equal
-        ' to NumColArticolo ends up suppressed and the Else branch's value does not survive.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        ' to 13 (Enter) ends up suppressed and the Else branch's value does not survive.
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -190,13 +190,13 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             e.Handled = True
             ' Order for stamp duty is description, number, amount.
             NumeroBollo.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -240,12 +240,12 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             e.Handled = True
             ImportoBollo.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -289,13 +289,13 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             e.Handled = True
             ' Order for the down payment is description, then amount.
             ImportoAcconto.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -340,13 +340,13 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             e.Handled = True
             ' The description moves on to the add or subtract type.
             TipoSottraiAggiungi.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -376,11 +376,11 @@ Partial Public Class F_Documenti
 
         Dim Codicetasto As Int16 = Asc(e.KeyChar)
 
-        If Codicetasto = NumColArticolo Then
+        If Codicetasto = 13 Then
             ImportoSottraiAggiungi.Focus()
         End If
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -402,9 +402,9 @@ Partial Public Class F_Documenti
         If codicetasto = 46 Then e.KeyChar = ","c
 
         ' Invio
-        If codicetasto = NumColArticolo Then e.Handled = True
+        If codicetasto = 13 Then e.Handled = True
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -443,10 +443,10 @@ Partial Public Class F_Documenti
         If codicetasto = 46 Then e.KeyChar = ","c
 
         ' Invio
-        If codicetasto = NumColArticolo Then e.Handled = True
+        If codicetasto = 13 Then e.Handled = True
 
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
 
     End Sub
@@ -471,10 +471,10 @@ Partial Public Class F_Documenti
         If codicetasto = 46 Then e.KeyChar = ","c
 
         ' Invio
-        If codicetasto = NumColArticolo Then e.Handled = True
+        If codicetasto = 13 Then e.Handled = True
 
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
 
     End Sub
@@ -487,10 +487,10 @@ Partial Public Class F_Documenti
         If codicetasto = 46 Then e.KeyChar = ","c
 
         ' Invio
-        If codicetasto = NumColArticolo Then e.Handled = True
+        If codicetasto = 13 Then e.Handled = True
 
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
 
     End Sub

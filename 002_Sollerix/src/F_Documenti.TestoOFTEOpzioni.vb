@@ -440,9 +440,8 @@ Partial Public Class F_Documenti
             RigaOFT.SelectionBullet = False
             tbrElenchiPuntati.Checked = False
         Else
-            ' Both the bullet and the selection indent use NumColPrezzoTotale.
-            RigaOFT.BulletIndent = NumColPrezzoTotale
-            RigaOFT.SelectionIndent = NumColPrezzoTotale
+            RigaOFT.BulletIndent = 10
+            RigaOFT.SelectionIndent = 10
             RigaOFT.SelectionBullet = True
             tbrElenchiPuntati.Checked = True
         End If

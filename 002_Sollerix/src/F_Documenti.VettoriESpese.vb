@@ -4,7 +4,7 @@ Partial Public Class F_Documenti
     Private Sub UMPeso_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles UMPeso.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 Peso.Focus()
 
@@ -12,14 +12,14 @@ Partial Public Class F_Documenti
 
         ' Marking the key handled keeps it from being inserted into the field after focus has
         ' moved.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub Peso_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Peso.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 RagioneSocialeVettore.Focus()
 
@@ -33,59 +33,59 @@ Partial Public Class F_Documenti
 
         ' The key is marked handled only when it is the focus-moving key. The rewritten comma
         ' still reaches the box.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub CodiceAutomezzo_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceAutomezzo.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 DescrizioneAutomezzo.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub DescrizioneAutomezzo_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles DescrizioneAutomezzo.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 Modello.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub Modello_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Modello.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 Targa.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub Targa_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Targa.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 Proprietario.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -96,85 +96,85 @@ Partial Public Class F_Documenti
     Private Sub RagioneSocialeVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSocialeVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 IndirizzoVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub IndirizzoVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles IndirizzoVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 CapVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub CapVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CapVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 ComuneVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub ComuneVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ComuneVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 ProvinciaVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub ProvinciaVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ProvinciaVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 PartitaIvaVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub PartitaIvaVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles PartitaIvaVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 NumeroIscrizioneAlboVettore.Focus()
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
     Private Sub NumeroIscrizioneAlboVettore_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumeroIscrizioneAlboVettore.KeyPress
         Select Case Asc(e.KeyChar)
 
-            Case NumColArticolo
+            Case 13
 
                 ' From the last carrier field, focus goes back to the vehicle description, so the
                 ' entry order cycles between the two groups.
@@ -182,7 +182,7 @@ Partial Public Class F_Documenti
 
         End Select
 
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
