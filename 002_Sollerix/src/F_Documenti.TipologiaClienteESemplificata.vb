@@ -547,23 +547,23 @@ Partial Public Class F_Documenti
         On Error Resume Next
 
         Dim Ind As Integer
-        Dim LocoPrezzoUnitario As Double = 0
+        Dim LocPrezzoUnitario As Double = 0
         Dim LocPercentualeSconto As Double = 0
-        Dim LocStoStringa0 As String = ""
+        Dim LocTestoSconto As String = ""
 
         If Righe.RowCount <= 1 Then Exit Sub
 
-        LocStoStringa0 = InputBox("Inserire la percentuale di sconto da applicare ai prezzi unitari presenti nel documento:", "Sconto multiplo")
+        LocTestoSconto = InputBox("Inserire la percentuale di sconto da applicare ai prezzi unitari presenti nel documento:", "Sconto multiplo")
 
         ' InputBox gives an empty string both on Cancel and on a blank entry; either way nothing
         ' is changed.
-        If LocStoStringa0 = "" Then Exit Sub
+        If LocTestoSconto = "" Then Exit Sub
 
         ' A point typed as decimal separator is turned into a comma before conversion, so 12.5 is
         ' passed on as 12,5.
-        LocStoStringa0 = LocStoStringa0.Replace(".", ",")
+        LocTestoSconto = LocTestoSconto.Replace(".", ",")
 
-        LocPercentualeSconto = ConvertiInNumero(LocStoStringa0)
+        LocPercentualeSconto = ConvertiInNumero(LocTestoSconto)
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -574,17 +574,17 @@ Partial Public Class F_Documenti
 
             ' The displayed text of the unit price cell (column 4) is read rather than Value, so
             ' the number is parsed from what the grid shows.
-            LocoPrezzoUnitario = ConvertiInNumeroPerDB(Righe.Rows(Ind).Cells(4).FormattedValue)
+            LocPrezzoUnitario = ConvertiInNumeroPerDB(Righe.Rows(Ind).Cells(4).FormattedValue)
 
             ' Rows whose price reads as zero are skipped, and so is the whole grid when the
             ' percentage is zero, so their cells are not rewritten or reformatted.
-            If LocPercentualeSconto <> 0 And LocoPrezzoUnitario <> 0 Then
+            If LocPercentualeSconto <> 0 And LocPrezzoUnitario <> 0 Then
 
                 ' Worked example: a unit price of 200 with a 15 percent discount becomes 200 - 200
                 ' / 100 * 15 = 170. A negative percentage raises the price, 100 sets it to zero,
                 ' and anything over 100 makes it negative. The result is rounded to
                 ' g_DecimaliPrezzo decimals.
-                Righe.Rows(Ind).Cells(4).Value = FormatNumber(LocoPrezzoUnitario - LocoPrezzoUnitario / 100 * LocPercentualeSconto, g_DecimaliPrezzo)
+                Righe.Rows(Ind).Cells(4).Value = FormatNumber(LocPrezzoUnitario - LocPrezzoUnitario / 100 * LocPercentualeSconto, g_DecimaliPrezzo)
                 ' The row total is rewritten right after its unit price, and only for rows that
                 ' were actually discounted.
                 Righe.Rows(Ind).Cells(NumColPrezzoTotale).Value = FormatNumber(TotaleRiga(Ind), g_DecimaliValuta)
