@@ -10,14 +10,14 @@ Public Class StampaCalendarioAppuntamenti
     ''' Disposes and clears the images loaded in ReportStart, so the logo file is released, and
     ''' closes the reader of the report's rows at the end of the run.
     ''' </summary>
-    Private Sub StampaInventario_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+    Private Sub StampaCalendarioAppuntamenti_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
         If Logo.Image IsNot Nothing Then Logo.Image.Dispose()
         Logo.Image = Nothing
         If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         If reader IsNot Nothing Then reader.Close()
     End Sub
-    Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub StampaCalendarioAppuntamenti_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         ' Errors are ignored only for the logo load. A missing or unreadable g_FileLogoTmp leaves
         ' the picture empty and the report still prints. Normal error handling resumes at the On
         ' Error GoTo 0 below, so query errors still surface.

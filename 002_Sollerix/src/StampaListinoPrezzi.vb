@@ -20,7 +20,7 @@ Public Class StampaListinoPrezzi
 
     End Sub
 
-    Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
+    Private Sub StampaListinoPrezzi_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
 
         'linea che seguono servono per vedere se è presente il logo
         On Error Resume Next

@@ -33,7 +33,7 @@ Public Class StampaRiba
     ''' Runs before any record is read, so the data source and its field bindings have to be in
     ''' place by the end of this handler.
     ''' </summary>
-    Private Sub StampaGenericaV_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
+    Private Sub StampaRiba_ReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
 
         ' A missing or unreadable logo file must not stop the report. On failure the picture keeps
         ' a Nothing image, and the visibility lines after it still run.
