@@ -24,7 +24,6 @@ Public Class StampaListinoPrezzi
 
         'linea che seguono servono per vedere se è presente il logo
         On Error Resume Next
-        'BUG#440
         Me.LogoFull.Image = Nothing
         Me.Logo.Image = Nothing
 
