@@ -12,9 +12,8 @@ Partial Public Class F_Documenti
 
         Dim DataBase As Date
         Dim DataVariabile As Date
-        Dim GiornoDaSpostare As String
-        Dim AnnoDaSpostare As String
         Dim MeseDaSpostare As String
+        Dim AnnoDaSpostare As String
         Dim Giorno As String
         Dim SpostamentoGiorni As Integer
 
@@ -26,94 +25,94 @@ Partial Public Class F_Documenti
         Giorno = DateValue(DataVariabile).Day
         SpostamentoGiorni = 0
 
-        GiornoDaSpostare = DateValue(DataVariabile).Month
+        MeseDaSpostare = DateValue(DataVariabile).Month
         AnnoDaSpostare = DateValue(DataVariabile).Year
 
-        ' GiornoDaSpostare holds the month number here. Adding the months before the first
+        ' MeseDaSpostare holds the month number. Adding the months before the first
         ' instalment can go past 12, and the next two steps carry the overflow into the year.
-        GiornoDaSpostare = GiornoDaSpostare + Val(pagMesiDaPrimaRata)
+        MeseDaSpostare = MeseDaSpostare + Val(pagMesiDaPrimaRata)
 
         ' Example: November (11) + 3 months = 14. Int(13 / 12) = 1, so the year goes up by one and
         ' the month becomes 14 - 12 = 2.
-        AnnoDaSpostare = AnnoDaSpostare + Int((GiornoDaSpostare - 1) / 12)
+        AnnoDaSpostare = AnnoDaSpostare + Int((MeseDaSpostare - 1) / 12)
 
         If Len(AnnoDaSpostare) < 2 Then
             AnnoDaSpostare = "0" & AnnoDaSpostare
         End If
 
-        GiornoDaSpostare = GiornoDaSpostare - (Int((GiornoDaSpostare - 1) / 12) * 12)
+        MeseDaSpostare = MeseDaSpostare - (Int((MeseDaSpostare - 1) / 12) * 12)
 
         ' The day is clamped to the length of the target month, and the amount cut off is kept in
         ' SpostamentoGiorni. Example: 31 January + 1 month gives 28 February with
         ' SpostamentoGiorni = 3.
-        If Giorno > GiorniMese(GiornoDaSpostare, AnnoDaSpostare) Then
+        If Giorno > GiorniMese(MeseDaSpostare, AnnoDaSpostare) Then
             If SpostamentoGiorni = 0 Then
-                SpostamentoGiorni = Giorno - GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+                SpostamentoGiorni = Giorno - GiorniMese(MeseDaSpostare, AnnoDaSpostare)
             End If
-            Giorno = GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+            Giorno = GiorniMese(MeseDaSpostare, AnnoDaSpostare)
         End If
 
         ' The date is rebuilt as text with the day first and parsed by DateValue, so the result
         ' follows the current culture's date order. The extra days are added after the month
         ' shift.
-        DataVariabile = DateValue(Giorno & " / " & GiornoDaSpostare & " / " & AnnoDaSpostare).AddDays(Val(pagGiorniDaPrimaRata))
+        DataVariabile = DateValue(Giorno & " / " & MeseDaSpostare & " / " & AnnoDaSpostare).AddDays(Val(pagGiorniDaPrimaRata))
         'GiorniTraRate
 
         If Val(NumeroRata) > 1 Then
             Giorno = DateValue(DataVariabile).Day
-            GiornoDaSpostare = DateValue(DataVariabile).Month
+            MeseDaSpostare = DateValue(DataVariabile).Month
             AnnoDaSpostare = DateValue(DataVariabile).Year
 
             ' Later instalments are offset from the first instalment, not from the previous one.
             ' Example: first due 15 March, one month between instalments, instalment 3 gives 3 + 1
             ' × 2 = May.
-            GiornoDaSpostare = GiornoDaSpostare + (Val(pagMesiTraRate) * (Val(NumeroRata) - 1))
-            AnnoDaSpostare = AnnoDaSpostare + Int((GiornoDaSpostare - 1) / 12)
+            MeseDaSpostare = MeseDaSpostare + (Val(pagMesiTraRate) * (Val(NumeroRata) - 1))
+            AnnoDaSpostare = AnnoDaSpostare + Int((MeseDaSpostare - 1) / 12)
 
             If Len(AnnoDaSpostare) < 2 Then
                 AnnoDaSpostare = "0" & AnnoDaSpostare
             End If
 
-            GiornoDaSpostare = GiornoDaSpostare - (Int((GiornoDaSpostare - 1) / 12) * 12)
+            MeseDaSpostare = MeseDaSpostare - (Int((MeseDaSpostare - 1) / 12) * 12)
             ' This restores the days lost to the earlier clamp. Example: 28 February + 3 gives 31
             ' again in a 31-day month.
             Giorno = Giorno + SpostamentoGiorni
-            If Giorno > GiorniMese(GiornoDaSpostare, AnnoDaSpostare) Then
+            If Giorno > GiorniMese(MeseDaSpostare, AnnoDaSpostare) Then
                 If SpostamentoGiorni = 0 Then
-                    SpostamentoGiorni = Giorno - GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+                    SpostamentoGiorni = Giorno - GiorniMese(MeseDaSpostare, AnnoDaSpostare)
                 End If
-                Giorno = GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+                Giorno = GiorniMese(MeseDaSpostare, AnnoDaSpostare)
             End If
             ' The days between instalments are also multiplied by the number of earlier
             ' instalments and added after the month shift.
-            DataVariabile = DateValue(Giorno & " / " & GiornoDaSpostare & " / " & AnnoDaSpostare).AddDays(Val(pagGiorniTraRate) * (Val(NumeroRata) - 1))
+            DataVariabile = DateValue(Giorno & " / " & MeseDaSpostare & " / " & AnnoDaSpostare).AddDays(Val(pagGiorniTraRate) * (Val(NumeroRata) - 1))
         End If
         'Decorrenza Rate
         Giorno = DateValue(DataVariabile).Day
-        GiornoDaSpostare = DateValue(DataVariabile).Month
+        MeseDaSpostare = DateValue(DataVariabile).Month
         AnnoDaSpostare = DateValue(DataVariabile).Year
         ' Only these two terms values move the date. Any other value keeps the computed date as it
         ' is.
         Select Case pagDecorrenzaRate
             Case "Fine mese data fattura"
-                Giorno = GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+                Giorno = GiorniMese(MeseDaSpostare, AnnoDaSpostare)
             Case "Fine mese data fattura + giorni"
                 ' Only days 1 to 28 are accepted because they exist in every month. The date moves
                 ' to that day of the following month, and December rolls over to January of the
                 ' next year. Any other value falls back to the end of the current month.
                 If Val(pagGiorniDaFineMese) > 0 And Val(pagGiorniDaFineMese) < 29 Then
                     Giorno = Val(pagGiorniDaFineMese)
-                    If GiornoDaSpostare < 12 Then
-                        GiornoDaSpostare = GiornoDaSpostare + 1
+                    If MeseDaSpostare < 12 Then
+                        MeseDaSpostare = MeseDaSpostare + 1
                     Else
-                        GiornoDaSpostare = 1
+                        MeseDaSpostare = 1
                         AnnoDaSpostare = AnnoDaSpostare + 1
                     End If
                 Else
-                    Giorno = GiorniMese(GiornoDaSpostare, AnnoDaSpostare)
+                    Giorno = GiorniMese(MeseDaSpostare, AnnoDaSpostare)
                 End If
         End Select
-        DataVariabile = DateValue(Giorno & " / " & GiornoDaSpostare & " / " & AnnoDaSpostare)
+        DataVariabile = DateValue(Giorno & " / " & MeseDaSpostare & " / " & AnnoDaSpostare)
         Return DataVariabile
     End Function
 
