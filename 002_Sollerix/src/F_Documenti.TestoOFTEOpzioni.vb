@@ -32,7 +32,7 @@ Partial Public Class F_Documenti
             ' Rows are indexed from 1 up to the scrollbar maximum. Columns: 2 price, 3 quantity, 4
             ' VAT code, 5 amount.
             For n As Integer = 1 To ScrollBarRigheOFT.Maximum
-                ImportoFattura = CDbl(ConvertiInNumero(VRigaOFT(n, 2)) * ConvertiInNumero(VRigaOFT(n, 3)))
+                ImportoFattura = ConvertiInNumero(VRigaOFT(n, 2)) * ConvertiInNumero(VRigaOFT(n, 3))
                 ' Excluding VAT, the row's VAT is price times quantity times rate / 100,
                 ' unrounded. Example: 50 x 2 at 22 gives 22.
                 ImportoFatturaTotale += ImportoFattura / 100 * TrovaValoreCodiceIva(VRigaOFT(n, 4))
