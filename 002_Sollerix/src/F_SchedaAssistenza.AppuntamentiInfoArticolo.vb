@@ -175,24 +175,22 @@ Partial Public Class F_SchedaAssistenza
             GrigliaTemp.Columns.Insert(7, ColumnTipo)
             GrigliaTemp.Columns.Insert(8, ColumnIndiceAnagrafica)
             GrigliaTemp.Columns.Insert(9, ColumnCodiceAnagrafica)
-            ' Insert needs an index no larger than the current column count, so NumColSeriale,
-            ' NumColSu, NumColGiu, NumColArticolo, NumColScarica and NumColImponibile have to be
-            ' 10 to 15 in that order, NumColIvato 17 and NumColCodiceMagazzino 18.
-            ' CaricaAppuntamentiGiorno reads the name at NumColSeriale and IndiceIntervento at
-            ' NumColCodiceMagazzino, so any other value either throws into the Catch or shifts the
-            ' positions read there.
-            GrigliaTemp.Columns.Insert(NumColSeriale, ColumnRagioneSociale)
+            ' Insert needs an index no larger than the current column count, so the indexes
+            ' have to be 10 to 18 in that order.
+            ' CaricaAppuntamentiGiorno reads the name at 10 and IndiceIntervento at 18, so any
+            ' other value either throws into the Catch or shifts the positions read there.
+            GrigliaTemp.Columns.Insert(10, ColumnRagioneSociale)
 
-            GrigliaTemp.Columns.Insert(NumColSu, ColumnTelefonoCasa)
-            GrigliaTemp.Columns.Insert(NumColGiu, ColumnTelefonoUfficio)
-            GrigliaTemp.Columns.Insert(NumColArticolo, ColumnCellularePrivato)
-            GrigliaTemp.Columns.Insert(NumColScarica, ColumnCellulareUfficio)
-            GrigliaTemp.Columns.Insert(NumColImponibile, ColumnEmail)
+            GrigliaTemp.Columns.Insert(11, ColumnTelefonoCasa)
+            GrigliaTemp.Columns.Insert(12, ColumnTelefonoUfficio)
+            GrigliaTemp.Columns.Insert(13, ColumnCellularePrivato)
+            GrigliaTemp.Columns.Insert(14, ColumnCellulareUfficio)
+            GrigliaTemp.Columns.Insert(15, ColumnEmail)
 
             GrigliaTemp.Columns.Insert(16, ColumnDescrizione)
-            GrigliaTemp.Columns.Insert(NumColIvato, ColumnAnnotazioni)
+            GrigliaTemp.Columns.Insert(17, ColumnAnnotazioni)
 
-            GrigliaTemp.Columns.Insert(NumColCodiceMagazzino, ColumnIndiceIntervento)
+            GrigliaTemp.Columns.Insert(18, ColumnIndiceIntervento)
 
             ' Assegno il datatable alla griglia
             Dim VistaAppuntamenti As DataView
@@ -243,10 +241,10 @@ Partial Public Class F_SchedaAssistenza
                             ' CaricaDurataIntervento treat as occupied.
                             Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(0).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(0).FormattedValue
                             If IndiceRigaDurata = 0 Then
-                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(NumColCodiceMagazzino).FormattedValue
-                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(3).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(NumColSeriale).FormattedValue
+                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(18).FormattedValue
+                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(3).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(10).FormattedValue
                             Else
-                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(NumColCodiceMagazzino).FormattedValue
+                                Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(18).FormattedValue
                                 ' Later slots of the same appointment show a grey "▼" instead of
                                 ' the name, marking them as a continuation of the row above.
                                 Griglia.Rows(IndiceRiga + IndiceRigaDurata).Cells(3).Value = "▼"
@@ -260,8 +258,8 @@ Partial Public Class F_SchedaAssistenza
                     Else
                         ' With no Durata the appointment takes only its start slot.
                         Griglia.Rows(IndiceRiga).Cells(0).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(0).FormattedValue
-                        Griglia.Rows(IndiceRiga).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(NumColCodiceMagazzino).FormattedValue
-                        Griglia.Rows(IndiceRiga).Cells(3).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(NumColSeriale).FormattedValue
+                        Griglia.Rows(IndiceRiga).Cells(2).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(18).FormattedValue
+                        Griglia.Rows(IndiceRiga).Cells(3).Value = GrigliaTemp.Rows(IndiceRigaTemp).Cells(10).FormattedValue
                         Griglia(1, IndiceRiga).Style.Font = New System.Drawing.Font("Arial", 9, FontStyle.Bold)
                         Griglia(1, IndiceRiga).Style.ForeColor = Color.Black
                         Griglia(3, IndiceRiga).Style.ForeColor = Color.Black
@@ -505,12 +503,12 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
     Private Sub DescrizioneArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DescrizioneArticolo.KeyPress
-        ' The character whose code equals NumColArticolo moves focus along Descrizione, Marca,
+        ' Enter (code 13) moves focus along Descrizione, Marca,
         ' Modello, Seriale, Accessori, Note. It is swallowed so it is not inserted.
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             MarcaArticolo.Focus()
         End If
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
     End Sub
     Private Sub DescrizioneArticolo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescrizioneArticolo.LostFocus
 
@@ -552,10 +550,10 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
     Private Sub MarcaArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MarcaArticolo.KeyPress
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             ModelloArticolo.Focus()
         End If
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
     End Sub
     Private Sub MarcaArticolo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MarcaArticolo.LostFocus
         If MarcaArticolo.Text = "" Then
@@ -590,10 +588,10 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
     Private Sub ModelloArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ModelloArticolo.KeyPress
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             SerialeArticolo.Focus()
         End If
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
     End Sub
     Private Sub ModelloArticolo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModelloArticolo.LostFocus
         If ModelloArticolo.Text = "" Then
@@ -627,10 +625,10 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
     Private Sub SerialeArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SerialeArticolo.KeyPress
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             AccessoriArticolo.Focus()
         End If
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
     End Sub
     Private Sub SerialeArticolo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles SerialeArticolo.LostFocus
         If SerialeArticolo.Text = "" Then
@@ -667,10 +665,10 @@ Partial Public Class F_SchedaAssistenza
     End Sub
     Private Sub AccessoriArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AccessoriArticolo.KeyPress
 
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             NoteArticolo.Focus()
         End If
-        e.Handled = (e.KeyChar = Chr(NumColArticolo))
+        e.Handled = (e.KeyChar = Chr(13))
 
     End Sub
     Private Sub AccessoriArticolo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccessoriArticolo.LostFocus
@@ -705,7 +703,7 @@ Partial Public Class F_SchedaAssistenza
 
     End Sub
     ''' <summary>
-    ''' NoteArticolo is the last field, so the NumColArticolo character is typed as usual here.
+    ''' NoteArticolo is the last field, so Enter is typed as usual here.
     ''' </summary>
     Private Sub NoteArticolo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NoteArticolo.KeyPress
 

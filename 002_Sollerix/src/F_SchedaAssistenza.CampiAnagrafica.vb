@@ -19,11 +19,11 @@ Partial Public Class F_SchedaAssistenza
 
             Dim strPartitaIva As String
 
-            ' Only two trimmed lengths are accepted, NumColSu and NumColArticolo. Any other length
+            ' Only two trimmed lengths are accepted, 11 and 13. Any other length
             ' leaves without a message, after the cursor is restored.
-            If Len(Trim(PartitaIva.Text)) = NumColSu Then
+            If Len(Trim(PartitaIva.Text)) = 11 Then
                 strPartitaIva = Trim(PartitaIva.Text)
-            ElseIf Len(Trim(PartitaIva.Text)) = NumColArticolo Then
+            ElseIf Len(Trim(PartitaIva.Text)) = 13 Then
                 ' With the longer form, only the first two characters are uppercased and the rest
                 ' is kept as typed. For example, "de456" becomes "DE456". Mid with a length past
                 ' the end returns the remainder.
@@ -166,15 +166,15 @@ Partial Public Class F_SchedaAssistenza
     Private Sub CodiceAnagrafica_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceAnagrafica.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then
+        If Carattere = 13 Then
             ' A record is loaded by code only while Indice is zero, so an already loaded record is
             ' not replaced.
             If Val(Indice.Text) = 0 Then CaricaDatiAnagrafica("Codice")
             RagioneSociale.Focus()
         End If
-        ' The key is marked handled only when it matches NumColArticolo, so the text box does not
+        ' The key is marked handled only when it is Enter (13), so the text box does not
         ' take it as input. Every other key is typed normally.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub CodiceAnagrafica_LostFocus(sender As Object, e As System.EventArgs) Handles CodiceAnagrafica.LostFocus
@@ -203,10 +203,10 @@ Partial Public Class F_SchedaAssistenza
     Private Sub RagioneSociale_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSociale.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then Indirizzo.Focus()
+        If Carattere = 13 Then Indirizzo.Focus()
         ' 27 is Escape. It closes the form only when g_AperturaConInvio is set.
         If Carattere = 27 And g_AperturaConInvio = True Then Me.Close()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub RagioneSociale_LostFocus(sender As Object, e As System.EventArgs) Handles RagioneSociale.LostFocus
@@ -234,8 +234,8 @@ Partial Public Class F_SchedaAssistenza
     Private Sub Indirizzo_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Indirizzo.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then Cap.Focus()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        If Carattere = 13 Then Cap.Focus()
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Indirizzo_LostFocus(sender As Object, e As System.EventArgs) Handles Indirizzo.LostFocus
@@ -260,7 +260,7 @@ Partial Public Class F_SchedaAssistenza
     Private Sub Cap_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Cap.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then
+        If Carattere = 13 Then
             ' While a suggestion is visible, the key accepts the suggested postcode, town and
             ' province. Focus then jumps to Stato, past the fields just filled.
             If ComuneTrovato.Visible Then
@@ -286,7 +286,7 @@ Partial Public Class F_SchedaAssistenza
             ChiudiCampiRiceraComuni()
             Comune.Focus()
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Cap_LostFocus(sender As Object, e As System.EventArgs) Handles Cap.LostFocus
@@ -314,8 +314,8 @@ Partial Public Class F_SchedaAssistenza
     Private Sub Comune_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Comune.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then Provincia.Focus()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        If Carattere = 13 Then Provincia.Focus()
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Comune_LostFocus(sender As Object, e As System.EventArgs) Handles Comune.LostFocus
@@ -354,8 +354,8 @@ Partial Public Class F_SchedaAssistenza
     Private Sub Provincia_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Provincia.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then Stato.Focus()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        If Carattere = 13 Then Stato.Focus()
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Provincia_LostFocus(sender As Object, e As System.EventArgs) Handles Provincia.LostFocus
@@ -380,7 +380,7 @@ Partial Public Class F_SchedaAssistenza
     Private Sub Stato_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Stato.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then
+        If Carattere = 13 Then
             ' A field placed at PosizioneNascosta is skipped, so Enter never sends focus to a
             ' field that is not visible.
             If PartitaIva.Location <> PosizioneNascosta Then
@@ -389,7 +389,7 @@ Partial Public Class F_SchedaAssistenza
                 CodiceFiscale.Focus()
             End If
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Stato_LostFocus(sender As Object, e As System.EventArgs) Handles Stato.LostFocus
@@ -419,7 +419,7 @@ Partial Public Class F_SchedaAssistenza
     Private Sub PartitaIva_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles PartitaIva.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then
+        If Carattere = 13 Then
             ' An existing customer is looked up by VAT number only for a record not yet saved and
             ' only when the field is not empty.
             If Val(IndiceAnagrafica.Text) = 0 And PartitaIva.Text <> "" Then
@@ -429,16 +429,16 @@ Partial Public Class F_SchedaAssistenza
             End If
             CodiceFiscale.Focus()
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub PartitaIva_LostFocus(sender As Object, e As System.EventArgs) Handles PartitaIva.LostFocus
         If PartitaIva.Text = "" Then LabelPartitaIva.Visible = True Else LabelPartitaIva.Visible = False
         ' The colour is updated only for the two accepted lengths. Other lengths keep whatever
         ' colour the field had.
-        If Len(PartitaIva.Text) = NumColSu Then
+        If Len(PartitaIva.Text) = 11 Then
             If Not ControllaPIVA(PartitaIva.Text) Then PartitaIva.BackColor = F_Documenti.ColorePIvaErrata.BackColor Else PartitaIva.BackColor = Color.White
-        ElseIf Len(PartitaIva.Text) = NumColArticolo Then
+        ElseIf Len(PartitaIva.Text) = 13 Then
             ' Rewriting Text raises TextChanged, which sets Modificato even if only the case
             ' changed.
             PartitaIva.Text = UCase(Mid(PartitaIva.Text, 1, 2)) & Mid(PartitaIva.Text, 3, Len(PartitaIva.Text))
@@ -490,14 +490,14 @@ Partial Public Class F_SchedaAssistenza
     Private Sub CodiceFiscale_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceFiscale.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then
+        If Carattere = 13 Then
             If CodiceUfficio.Location <> PosizioneNascosta Then
                 CodiceUfficio.Focus()
             Else
                 PEC.Focus()
             End If
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub CodiceFiscale_LostFocus(sender As Object, e As System.EventArgs) Handles CodiceFiscale.LostFocus
@@ -535,8 +535,8 @@ Partial Public Class F_SchedaAssistenza
     Private Sub CodiceUfficio_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceUfficio.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then PEC.Focus()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        If Carattere = 13 Then PEC.Focus()
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub CodiceUfficio_LostFocus(sender As Object, e As System.EventArgs) Handles CodiceUfficio.LostFocus
@@ -563,8 +563,8 @@ Partial Public Class F_SchedaAssistenza
     Private Sub PEC_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles PEC.KeyPress
         Dim Carattere As Short
         Carattere = Asc(e.KeyChar)
-        If Carattere = NumColArticolo Then Email.Focus()
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        If Carattere = 13 Then Email.Focus()
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub PEC_LostFocus(sender As Object, e As System.EventArgs) Handles PEC.LostFocus

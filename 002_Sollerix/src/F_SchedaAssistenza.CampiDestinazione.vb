@@ -26,8 +26,7 @@ Partial Public Class F_SchedaAssistenza
     End Sub
 
     ''' <summary>
-    ''' Enter moves on to Altro. Keys.Enter is 13, the same value as NumColArticolo, which the other
-    ''' fields compare against.
+    ''' Enter moves on to Altro. Keys.Enter is 13, the code the other fields compare against.
     ''' </summary>
     Private Sub Email_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Email.KeyPress
         Dim ch As Short
@@ -129,10 +128,8 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        ' Asc gives 13 for Enter, equal to NumColArticolo, so this test catches the Enter key.
-        ' Every field that moves focus on Enter compares against this constant, so a different
-        ' value would stop that navigation in all of them.
-        If ch = NumColArticolo Then
+        ' Asc gives 13 for Enter, so this test catches the Enter key.
+        If ch = 13 Then
             Me.IndirizzoDestinazione.Focus()
         End If
 
@@ -173,7 +170,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             Me.CapDestinazione.Focus()
         End If
 
@@ -221,7 +218,7 @@ Partial Public Class F_SchedaAssistenza
 
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             ' A visible ComuneTrovato2 means a lookup result is waiting to be accepted.
             If ComuneTrovato2.Visible = True Then
 
@@ -310,7 +307,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             ProvinciaDestinazione.Focus()
         End If
 
@@ -381,7 +378,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             StatoDestinazione.Focus()
         End If
 
@@ -424,7 +421,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             TelefonoDestinazione.Focus()
         End If
 
@@ -467,7 +464,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             ZonaDestinazione.Focus()
         End If
 
@@ -549,7 +546,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             ' Enter goes to Stato, the ticket status field, not to StatoDestinazione.
             Stato.Focus()
         End If
@@ -591,7 +588,7 @@ Partial Public Class F_SchedaAssistenza
         Dim ch As Short
         ch = Asc(e.KeyChar)
 
-        If ch = NumColArticolo Then
+        If ch = 13 Then
             NoteDestinazione.Focus()
         End If
 

@@ -376,7 +376,7 @@ Partial Public Class F_SchedaAssistenza
     Private Sub ComuniTrovati2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles ComuniTrovati2.KeyPress
         Dim tasto As Short = Asc(e.KeyChar)
 
-        If tasto = NumColArticolo Then
+        If tasto = 13 Then
             If ComuniTrovati2.SelectedItems.Count > 0 Then
                 ' An address in all capitals, or an empty one, makes the chosen cap, town and
                 ' province uppercase too, so they match.
@@ -406,8 +406,8 @@ Partial Public Class F_SchedaAssistenza
             ComuneDestinazione.Focus()
         End If
 
-        ' Marks the NumColArticolo key as handled so the control does not process it further.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        ' Marks the Enter key (13) as handled so the control does not process it further.
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
 
     End Sub
 
@@ -511,10 +511,10 @@ Partial Public Class F_SchedaAssistenza
 
     Private Sub Cognome_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Cognome.KeyPress
         Dim tasto As Short = Asc(e.KeyChar)
-        If tasto = NumColArticolo Then
+        If tasto = 13 Then
             Nome.Focus()
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     ''' <summary>
@@ -559,10 +559,10 @@ Partial Public Class F_SchedaAssistenza
 
     Private Sub Nome_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Nome.KeyPress
         Dim tasto As Short = Asc(e.KeyChar)
-        If tasto = NumColArticolo Then
+        If tasto = 13 Then
             Indirizzo.Focus()
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub Nome_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Nome.LostFocus

@@ -6,14 +6,13 @@ Partial Public Class F_SchedaAssistenza
 
 #Region "GRIGLIA ARTICOLI"
     Private Sub CodiceRic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CodiceRic.KeyPress
-        ' NumColArticolo is 13, the carriage-return code, so this case is the Enter key. Changing
-        ' the constant would change which key triggers insertion.
+        ' 13 is the carriage-return code, so this case is the Enter key.
         Select Case Asc(e.KeyChar)
             Case 27 'Premuto ESC
                 EscCliccatoInMagazzinoNonEseguireCellEndEdit = True
                 AbilitaDisabilitaGroupBoxArticoli("Disabilita")
                 RigheAssistenza.Focus()
-            Case NumColArticolo 'Premuto Invio
+            Case 13 'Premuto Invio
                 If GrigliaArticoli.RowCount > 0 Then
                     If TrovatoArticoloGiaInDocumento((CodiceArticolo.Text), RigaInserimentoArticolo) = False Then
                         ' When the target is the last row, a row is added first so a spare row
@@ -62,7 +61,7 @@ Partial Public Class F_SchedaAssistenza
         Codice = Convert.ToInt32(e.KeyChar)
         ' Enter is marked handled so the text box does not process it after the article has been
         ' inserted. Every other key passes through.
-        e.Handled = (Codice = NumColArticolo)
+        e.Handled = (Codice = 13)
     End Sub
 
     Private Sub DescrizioneRic_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles DescrizioneRic.GotFocus
@@ -91,7 +90,7 @@ Partial Public Class F_SchedaAssistenza
             Case 27 'Premuto ESC
                 AbilitaDisabilitaGroupBoxArticoli("Disabilita")
                 RigheAssistenza.Focus()
-            Case NumColArticolo 'Premuto Invio
+            Case 13 'Premuto Invio
                 If GrigliaArticoli.RowCount > 0 Then
                     If TrovatoArticoloGiaInDocumento((CodiceArticolo.Text), RigaInserimentoArticolo) = False Then
                         If RigheAssistenza.RowCount - 1 = RigaInserimentoArticolo Then
@@ -131,7 +130,7 @@ Partial Public Class F_SchedaAssistenza
         Codice = Convert.ToInt32(e.KeyChar)
         ' Enter is swallowed here as in the code box. Other keys reach the text box and the search
         ' timer.
-        e.Handled = (Codice = NumColArticolo)
+        e.Handled = (Codice = 13)
     End Sub
 
     Private Sub CodiceRic_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CodiceRic.KeyUp
@@ -232,7 +231,7 @@ Partial Public Class F_SchedaAssistenza
             Case 46 'Punto
                 e.KeyChar = ","c
             ' Enter is swallowed in the quantity box as well.
-            Case NumColArticolo
+            Case 13
                 e.Handled = True
         End Select
 

@@ -40,7 +40,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelEmail.ForeColor = System.Drawing.Color.LightGray
         Me.LabelEmail.Location = New System.Drawing.Point(185, 168)
         Me.LabelEmail.Name = "LabelEmail"
-        Me.LabelEmail.Size = New System.Drawing.Size(190, NumColCodiceMagazzino)
+        Me.LabelEmail.Size = New System.Drawing.Size(190, 18)
         Me.LabelEmail.TabIndex = 370
         Me.LabelEmail.Text = "Email ..."
         '
@@ -52,7 +52,7 @@ Partial Class F_SchedaAssistenza
         Me.Email.MaxLength = 255
         Me.Email.Name = "Email"
         Me.Email.Size = New System.Drawing.Size(194, 21)
-        Me.Email.TabIndex = NumColGiu
+        Me.Email.TabIndex = 12
         '
         'CaricaAnagraficaGiaPresente
         '
@@ -61,7 +61,7 @@ Partial Class F_SchedaAssistenza
         Me.CaricaAnagraficaGiaPresente.Image = CType(resources.GetObject("CaricaAnagraficaGiaPresente.Image"), System.Drawing.Image)
         Me.CaricaAnagraficaGiaPresente.Location = New System.Drawing.Point(360, 9)
         Me.CaricaAnagraficaGiaPresente.Name = "CaricaAnagraficaGiaPresente"
-        Me.CaricaAnagraficaGiaPresente.Size = New System.Drawing.Size(NumColCodiceMagazzino, NumColCodiceMagazzino)
+        Me.CaricaAnagraficaGiaPresente.Size = New System.Drawing.Size(18, 18)
         Me.CaricaAnagraficaGiaPresente.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.CaricaAnagraficaGiaPresente.TabIndex = 24
         Me.CaricaAnagraficaGiaPresente.TabStop = False
@@ -72,9 +72,9 @@ Partial Class F_SchedaAssistenza
         Me.InfoAnagrafica.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.InfoAnagrafica.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.InfoAnagrafica.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.InfoAnagrafica.Location = New System.Drawing.Point(224, NumColSu)
+        Me.InfoAnagrafica.Location = New System.Drawing.Point(224, 11)
         Me.InfoAnagrafica.Name = "InfoAnagrafica"
-        Me.InfoAnagrafica.Size = New System.Drawing.Size(137, NumColImponibile)
+        Me.InfoAnagrafica.Size = New System.Drawing.Size(137, 15)
         Me.InfoAnagrafica.TabIndex = 22
         Me.InfoAnagrafica.Text = "Anagrafica già presente"
         Me.InfoAnagrafica.TextAlign = System.Drawing.ContentAlignment.TopCenter
@@ -96,7 +96,7 @@ Partial Class F_SchedaAssistenza
         Me.ComuniTrovati.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ComuniTrovati.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ComuniTrovati.FormattingEnabled = True
-        Me.ComuniTrovati.ItemHeight = NumColImponibile
+        Me.ComuniTrovati.ItemHeight = 15
         Me.ComuniTrovati.Location = New System.Drawing.Point(46, 61)
         Me.ComuniTrovati.Name = "ComuniTrovati"
         Me.ComuniTrovati.Size = New System.Drawing.Size(220, 62)
@@ -128,7 +128,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelNome.ForeColor = System.Drawing.Color.LightGray
         Me.LabelNome.Location = New System.Drawing.Point(176, 234)
         Me.LabelNome.Name = "LabelNome"
-        Me.LabelNome.Size = New System.Drawing.Size(175, NumColCodiceMagazzino)
+        Me.LabelNome.Size = New System.Drawing.Size(175, 18)
         Me.LabelNome.TabIndex = 366
         Me.LabelNome.Text = "Nome ..."
         '
@@ -142,7 +142,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCognome.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCognome.Location = New System.Drawing.Point(5, 230)
         Me.LabelCognome.Name = "LabelCognome"
-        Me.LabelCognome.Size = New System.Drawing.Size(166, NumColCodiceMagazzino)
+        Me.LabelCognome.Size = New System.Drawing.Size(166, 18)
         Me.LabelCognome.TabIndex = 365
         Me.LabelCognome.Text = "Cognome ..."
         '
@@ -175,7 +175,7 @@ Partial Class F_SchedaAssistenza
         Me.Label30.AutoSize = True
         Me.Label30.Location = New System.Drawing.Point(183, 32)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(NumColSeriale, NumColImponibile)
+        Me.Label30.Size = New System.Drawing.Size(10, 15)
         Me.Label30.TabIndex = 362
         Me.Label30.Text = "/"
         '
@@ -184,7 +184,7 @@ Partial Class F_SchedaAssistenza
         Me.Label17.AutoSize = True
         Me.Label17.Location = New System.Drawing.Point(82, 32)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(NumColSeriale, NumColImponibile)
+        Me.Label17.Size = New System.Drawing.Size(10, 15)
         Me.Label17.TabIndex = 361
         Me.Label17.Text = "/"
         '
@@ -256,7 +256,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCodiceAnagrafica.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCodiceAnagrafica.Location = New System.Drawing.Point(4, 56)
         Me.LabelCodiceAnagrafica.Name = "LabelCodiceAnagrafica"
-        Me.LabelCodiceAnagrafica.Size = New System.Drawing.Size(96, NumColCodiceMagazzino)
+        Me.LabelCodiceAnagrafica.Size = New System.Drawing.Size(96, 18)
         Me.LabelCodiceAnagrafica.TabIndex = 355
         Me.LabelCodiceAnagrafica.Text = "Codice ..."
         '
@@ -281,7 +281,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelNazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelNazione.Location = New System.Drawing.Point(295, 124)
         Me.LabelNazione.Name = "LabelNazione"
-        Me.LabelNazione.Size = New System.Drawing.Size(80, NumColCodiceMagazzino)
+        Me.LabelNazione.Size = New System.Drawing.Size(80, 18)
         Me.LabelNazione.TabIndex = 352
         Me.LabelNazione.Text = "Sigla Naz."
         '
@@ -295,7 +295,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelProvincia.ForeColor = System.Drawing.Color.LightGray
         Me.LabelProvincia.Location = New System.Drawing.Point(268, 124)
         Me.LabelProvincia.Name = "LabelProvincia"
-        Me.LabelProvincia.Size = New System.Drawing.Size(23, NumColCodiceMagazzino)
+        Me.LabelProvincia.Size = New System.Drawing.Size(23, 18)
         Me.LabelProvincia.TabIndex = 351
         Me.LabelProvincia.Text = "Pr"
         '
@@ -309,7 +309,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelComune.ForeColor = System.Drawing.Color.LightGray
         Me.LabelComune.Location = New System.Drawing.Point(47, 124)
         Me.LabelComune.Name = "LabelComune"
-        Me.LabelComune.Size = New System.Drawing.Size(218, NumColCodiceMagazzino)
+        Me.LabelComune.Size = New System.Drawing.Size(218, 18)
         Me.LabelComune.TabIndex = 350
         Me.LabelComune.Text = "Comune ..."
         '
@@ -323,7 +323,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCap.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCap.Location = New System.Drawing.Point(4, 124)
         Me.LabelCap.Name = "LabelCap"
-        Me.LabelCap.Size = New System.Drawing.Size(38, NumColCodiceMagazzino)
+        Me.LabelCap.Size = New System.Drawing.Size(38, 18)
         Me.LabelCap.TabIndex = 349
         Me.LabelCap.Text = "Cap"
         '
@@ -334,7 +334,7 @@ Partial Class F_SchedaAssistenza
         Me.AnnullaIncolla.Image = CType(resources.GetObject("AnnullaIncolla.Image"), System.Drawing.Image)
         Me.AnnullaIncolla.Location = New System.Drawing.Point(272, 55)
         Me.AnnullaIncolla.Name = "AnnullaIncolla"
-        Me.AnnullaIncolla.Size = New System.Drawing.Size(NumColCodiceMagazzino, NumColCodiceMagazzino)
+        Me.AnnullaIncolla.Size = New System.Drawing.Size(18, 18)
         Me.AnnullaIncolla.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.AnnullaIncolla.TabIndex = 178
         Me.AnnullaIncolla.TabStop = False
@@ -363,7 +363,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCodiceFiscale.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCodiceFiscale.Location = New System.Drawing.Point(143, 146)
         Me.LabelCodiceFiscale.Name = "LabelCodiceFiscale"
-        Me.LabelCodiceFiscale.Size = New System.Drawing.Size(148, NumColCodiceMagazzino)
+        Me.LabelCodiceFiscale.Size = New System.Drawing.Size(148, 18)
         Me.LabelCodiceFiscale.TabIndex = 348
         Me.LabelCodiceFiscale.Text = "Codice Fiscale"
         '
@@ -390,7 +390,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelPartitaIva.ForeColor = System.Drawing.Color.LightGray
         Me.LabelPartitaIva.Location = New System.Drawing.Point(4, 146)
         Me.LabelPartitaIva.Name = "LabelPartitaIva"
-        Me.LabelPartitaIva.Size = New System.Drawing.Size(135, NumColCodiceMagazzino)
+        Me.LabelPartitaIva.Size = New System.Drawing.Size(135, 18)
         Me.LabelPartitaIva.TabIndex = 347
         Me.LabelPartitaIva.Text = "Partita Iva ..."
         '
@@ -428,7 +428,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelPEC.ForeColor = System.Drawing.Color.LightGray
         Me.LabelPEC.Location = New System.Drawing.Point(4, 168)
         Me.LabelPEC.Name = "LabelPEC"
-        Me.LabelPEC.Size = New System.Drawing.Size(176, NumColCodiceMagazzino)
+        Me.LabelPEC.Size = New System.Drawing.Size(176, 18)
         Me.LabelPEC.TabIndex = 346
         Me.LabelPEC.Text = "PEC ..."
         '
@@ -442,7 +442,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCodiceUfficio.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCodiceUfficio.Location = New System.Drawing.Point(295, 146)
         Me.LabelCodiceUfficio.Name = "LabelCodiceUfficio"
-        Me.LabelCodiceUfficio.Size = New System.Drawing.Size(80, NumColCodiceMagazzino)
+        Me.LabelCodiceUfficio.Size = New System.Drawing.Size(80, 18)
         Me.LabelCodiceUfficio.TabIndex = 345
         Me.LabelCodiceUfficio.Text = "Codice Sdi ..."
         '
@@ -456,7 +456,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCampoAltro.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCampoAltro.Location = New System.Drawing.Point(5, 190)
         Me.LabelCampoAltro.Name = "LabelCampoAltro"
-        Me.LabelCampoAltro.Size = New System.Drawing.Size(175, NumColCodiceMagazzino)
+        Me.LabelCampoAltro.Size = New System.Drawing.Size(175, 18)
         Me.LabelCampoAltro.TabIndex = 344
         Me.LabelCampoAltro.Text = "Altro ..."
         '
@@ -520,7 +520,7 @@ Partial Class F_SchedaAssistenza
         Me.Altro.MaxLength = 255
         Me.Altro.Name = "Altro"
         Me.Altro.Size = New System.Drawing.Size(180, 21)
-        Me.Altro.TabIndex = NumColArticolo
+        Me.Altro.TabIndex = 13
         '
         'CodiceAnagrafica
         '
@@ -560,7 +560,7 @@ Partial Class F_SchedaAssistenza
         Me.CodiceUfficio.MaxLength = 7
         Me.CodiceUfficio.Name = "CodiceUfficio"
         Me.CodiceUfficio.Size = New System.Drawing.Size(84, 21)
-        Me.CodiceUfficio.TabIndex = NumColSeriale
+        Me.CodiceUfficio.TabIndex = 10
         '
         'PEC
         '
@@ -570,7 +570,7 @@ Partial Class F_SchedaAssistenza
         Me.PEC.MaxLength = 255
         Me.PEC.Name = "PEC"
         Me.PEC.Size = New System.Drawing.Size(180, 21)
-        Me.PEC.TabIndex = NumColSu
+        Me.PEC.TabIndex = 11
         '
         'CodiceFiscale
         '
@@ -630,7 +630,7 @@ Partial Class F_SchedaAssistenza
         Me.Label12.ForeColor = System.Drawing.Color.Black
         Me.Label12.Location = New System.Drawing.Point(1, 4)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(59, NumColImponibile)
+        Me.Label12.Size = New System.Drawing.Size(59, 15)
         Me.Label12.TabIndex = 119
         Me.Label12.Text = "Aggiorna:"
         '
@@ -644,7 +644,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelIndirizzo.ForeColor = System.Drawing.Color.LightGray
         Me.LabelIndirizzo.Location = New System.Drawing.Point(4, 102)
         Me.LabelIndirizzo.Name = "LabelIndirizzo"
-        Me.LabelIndirizzo.Size = New System.Drawing.Size(371, NumColCodiceMagazzino)
+        Me.LabelIndirizzo.Size = New System.Drawing.Size(371, 18)
         Me.LabelIndirizzo.TabIndex = 353
         Me.LabelIndirizzo.Text = "Indirizzo ..."
         '
@@ -679,7 +679,7 @@ Partial Class F_SchedaAssistenza
         Me.RagioneSociale.FormattingEnabled = True
         Me.RagioneSociale.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.RagioneSociale.IntegralHeight = False
-        Me.RagioneSociale.ItemHeight = NumColImponibile
+        Me.RagioneSociale.ItemHeight = 15
         Me.RagioneSociale.Location = New System.Drawing.Point(3, 76)
         Me.RagioneSociale.MaxLength = 255
         Me.RagioneSociale.Name = "RagioneSociale"
@@ -693,9 +693,9 @@ Partial Class F_SchedaAssistenza
         Me.Label5.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.Gray
-        Me.Label5.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label5.Location = New System.Drawing.Point(3, 10)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(375, NumColCodiceMagazzino)
+        Me.Label5.Size = New System.Drawing.Size(375, 18)
         Me.Label5.TabIndex = 368
         Me.Label5.Text = "Intestatario"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -727,9 +727,9 @@ Partial Class F_SchedaAssistenza
         Me.LabelCodiceIvaAssociatoAnagrafica.AutoSize = True
         Me.LabelCodiceIvaAssociatoAnagrafica.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelCodiceIvaAssociatoAnagrafica.ForeColor = System.Drawing.Color.DarkGray
-        Me.LabelCodiceIvaAssociatoAnagrafica.Location = New System.Drawing.Point(21, NumColSeriale)
+        Me.LabelCodiceIvaAssociatoAnagrafica.Location = New System.Drawing.Point(21, 10)
         Me.LabelCodiceIvaAssociatoAnagrafica.Name = "LabelCodiceIvaAssociatoAnagrafica"
-        Me.LabelCodiceIvaAssociatoAnagrafica.Size = New System.Drawing.Size(94, NumColImponibile)
+        Me.LabelCodiceIvaAssociatoAnagrafica.Size = New System.Drawing.Size(94, 15)
         Me.LabelCodiceIvaAssociatoAnagrafica.TabIndex = 351
         Me.LabelCodiceIvaAssociatoAnagrafica.Text = "Codice IVA: E33"
         Me.LabelCodiceIvaAssociatoAnagrafica.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -791,7 +791,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelZonaDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelZonaDestinazione.Location = New System.Drawing.Point(4, 124)
         Me.LabelZonaDestinazione.Name = "LabelZonaDestinazione"
-        Me.LabelZonaDestinazione.Size = New System.Drawing.Size(372, NumColCodiceMagazzino)
+        Me.LabelZonaDestinazione.Size = New System.Drawing.Size(372, 18)
         Me.LabelZonaDestinazione.TabIndex = 365
         Me.LabelZonaDestinazione.Text = "Zona ..."
         '
@@ -813,9 +813,9 @@ Partial Class F_SchedaAssistenza
         Me.Label4.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.Color.Gray
-        Me.Label4.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label4.Location = New System.Drawing.Point(3, 10)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(375, NumColCodiceMagazzino)
+        Me.Label4.Size = New System.Drawing.Size(375, 18)
         Me.Label4.TabIndex = 363
         Me.Label4.Text = "Presso"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -837,7 +837,7 @@ Partial Class F_SchedaAssistenza
         Me.ComuniTrovati2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.ComuniTrovati2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ComuniTrovati2.FormattingEnabled = True
-        Me.ComuniTrovati2.ItemHeight = NumColImponibile
+        Me.ComuniTrovati2.ItemHeight = 15
         Me.ComuniTrovati2.Location = New System.Drawing.Point(60, 32)
         Me.ComuniTrovati2.Name = "ComuniTrovati2"
         Me.ComuniTrovati2.Size = New System.Drawing.Size(278, 47)
@@ -868,7 +868,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelTelefonoDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelTelefonoDestinazione.Location = New System.Drawing.Point(199, 102)
         Me.LabelTelefonoDestinazione.Name = "LabelTelefonoDestinazione"
-        Me.LabelTelefonoDestinazione.Size = New System.Drawing.Size(177, NumColCodiceMagazzino)
+        Me.LabelTelefonoDestinazione.Size = New System.Drawing.Size(177, 18)
         Me.LabelTelefonoDestinazione.TabIndex = 361
         Me.LabelTelefonoDestinazione.Text = "Telefono ..."
         '
@@ -882,7 +882,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelStatoDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelStatoDestinazione.Location = New System.Drawing.Point(4, 102)
         Me.LabelStatoDestinazione.Name = "LabelStatoDestinazione"
-        Me.LabelStatoDestinazione.Size = New System.Drawing.Size(190, NumColCodiceMagazzino)
+        Me.LabelStatoDestinazione.Size = New System.Drawing.Size(190, 18)
         Me.LabelStatoDestinazione.TabIndex = 360
         Me.LabelStatoDestinazione.Text = "Nazione ..."
         '
@@ -896,7 +896,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelProvinciaDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelProvinciaDestinazione.Location = New System.Drawing.Point(340, 80)
         Me.LabelProvinciaDestinazione.Name = "LabelProvinciaDestinazione"
-        Me.LabelProvinciaDestinazione.Size = New System.Drawing.Size(36, NumColCodiceMagazzino)
+        Me.LabelProvinciaDestinazione.Size = New System.Drawing.Size(36, 18)
         Me.LabelProvinciaDestinazione.TabIndex = 359
         Me.LabelProvinciaDestinazione.Text = "Pr"
         '
@@ -910,7 +910,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelComuneDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelComuneDestinazione.Location = New System.Drawing.Point(62, 80)
         Me.LabelComuneDestinazione.Name = "LabelComuneDestinazione"
-        Me.LabelComuneDestinazione.Size = New System.Drawing.Size(272, NumColCodiceMagazzino)
+        Me.LabelComuneDestinazione.Size = New System.Drawing.Size(272, 18)
         Me.LabelComuneDestinazione.TabIndex = 358
         Me.LabelComuneDestinazione.Text = "Comune ..."
         '
@@ -924,7 +924,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCapDestinazione.ForeColor = System.Drawing.Color.LightGray
         Me.LabelCapDestinazione.Location = New System.Drawing.Point(5, 80)
         Me.LabelCapDestinazione.Name = "LabelCapDestinazione"
-        Me.LabelCapDestinazione.Size = New System.Drawing.Size(53, NumColCodiceMagazzino)
+        Me.LabelCapDestinazione.Size = New System.Drawing.Size(53, 18)
         Me.LabelCapDestinazione.TabIndex = 357
         Me.LabelCapDestinazione.Text = "Cap"
     End Sub

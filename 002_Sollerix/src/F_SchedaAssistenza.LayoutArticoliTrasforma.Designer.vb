@@ -19,7 +19,7 @@ Partial Class F_SchedaAssistenza
         Me.GrigliaArticoli.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.GrigliaArticoli.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.GrigliaArticoli.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.GrigliaArticoli.Location = New System.Drawing.Point(6, NumColArticolo)
+        Me.GrigliaArticoli.Location = New System.Drawing.Point(6, 13)
         Me.GrigliaArticoli.MultiSelect = False
         Me.GrigliaArticoli.Name = "GrigliaArticoli"
         Me.GrigliaArticoli.RowHeadersVisible = False
@@ -56,7 +56,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCampo4.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo4.Location = New System.Drawing.Point(8, 85)
         Me.LabelCampo4.Name = "LabelCampo4"
-        Me.LabelCampo4.Size = New System.Drawing.Size(170, NumColCodiceMagazzino)
+        Me.LabelCampo4.Size = New System.Drawing.Size(170, 18)
         Me.LabelCampo4.TabIndex = 244
         Me.LabelCampo4.Text = "Campo 4 ..."
         Me.LabelCampo4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -71,7 +71,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCampo3.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo3.Location = New System.Drawing.Point(8, 62)
         Me.LabelCampo3.Name = "LabelCampo3"
-        Me.LabelCampo3.Size = New System.Drawing.Size(170, NumColCodiceMagazzino)
+        Me.LabelCampo3.Size = New System.Drawing.Size(170, 18)
         Me.LabelCampo3.TabIndex = 243
         Me.LabelCampo3.Text = "Campo 3 ..."
         Me.LabelCampo3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -86,7 +86,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelCampo2.ForeColor = System.Drawing.Color.Silver
         Me.LabelCampo2.Location = New System.Drawing.Point(8, 37)
         Me.LabelCampo2.Name = "LabelCampo2"
-        Me.LabelCampo2.Size = New System.Drawing.Size(170, NumColCodiceMagazzino)
+        Me.LabelCampo2.Size = New System.Drawing.Size(170, 18)
         Me.LabelCampo2.TabIndex = 242
         Me.LabelCampo2.Text = "Campo 2 ..."
         Me.LabelCampo2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -99,9 +99,9 @@ Partial Class F_SchedaAssistenza
         Me.LabelCampo1.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.LabelCampo1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelCampo1.ForeColor = System.Drawing.Color.Silver
-        Me.LabelCampo1.Location = New System.Drawing.Point(8, NumColArticolo)
+        Me.LabelCampo1.Location = New System.Drawing.Point(8, 13)
         Me.LabelCampo1.Name = "LabelCampo1"
-        Me.LabelCampo1.Size = New System.Drawing.Size(170, NumColCodiceMagazzino)
+        Me.LabelCampo1.Size = New System.Drawing.Size(170, 18)
         Me.LabelCampo1.TabIndex = 241
         Me.LabelCampo1.Text = "Campo 1 ..."
         Me.LabelCampo1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -145,7 +145,7 @@ Partial Class F_SchedaAssistenza
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Campo1.BackColor = System.Drawing.Color.White
         Me.Campo1.FormattingEnabled = True
-        Me.Campo1.Location = New System.Drawing.Point(4, NumColSu)
+        Me.Campo1.Location = New System.Drawing.Point(4, 11)
         Me.Campo1.Name = "Campo1"
         Me.Campo1.Size = New System.Drawing.Size(192, 23)
         Me.Campo1.TabIndex = 237
@@ -202,7 +202,7 @@ Partial Class F_SchedaAssistenza
         '
         Me.QtaInserimentoArticoloInGriglia.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.QtaInserimentoArticoloInGriglia.ForeColor = System.Drawing.Color.Gray
-        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(116, NumColSu)
+        Me.QtaInserimentoArticoloInGriglia.Location = New System.Drawing.Point(116, 11)
         Me.QtaInserimentoArticoloInGriglia.Name = "QtaInserimentoArticoloInGriglia"
         Me.QtaInserimentoArticoloInGriglia.Size = New System.Drawing.Size(81, 21)
         Me.QtaInserimentoArticoloInGriglia.TabIndex = 187
@@ -214,9 +214,9 @@ Partial Class F_SchedaAssistenza
         Me.Label69.AutoSize = True
         Me.Label69.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label69.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.Label69.Location = New System.Drawing.Point(6, NumColScarica)
+        Me.Label69.Location = New System.Drawing.Point(6, 14)
         Me.Label69.Name = "Label69"
-        Me.Label69.Size = New System.Drawing.Size(108, NumColImponibile)
+        Me.Label69.Size = New System.Drawing.Size(108, 15)
         Me.Label69.TabIndex = 188
         Me.Label69.Text = "Quantità proposta:"
         '
@@ -253,7 +253,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelDocumentoDiRiferimento.ForeColor = System.Drawing.Color.LightGray
         Me.LabelDocumentoDiRiferimento.Location = New System.Drawing.Point(7, 35)
         Me.LabelDocumentoDiRiferimento.Name = "LabelDocumentoDiRiferimento"
-        Me.LabelDocumentoDiRiferimento.Size = New System.Drawing.Size(213, NumColCodiceMagazzino)
+        Me.LabelDocumentoDiRiferimento.Size = New System.Drawing.Size(213, 18)
         Me.LabelDocumentoDiRiferimento.TabIndex = 353
         Me.LabelDocumentoDiRiferimento.Text = "Documento di riferimento"
         '
@@ -272,7 +272,7 @@ Partial Class F_SchedaAssistenza
         Me.Fatturato.AutoSize = True
         Me.Fatturato.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Fatturato.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Fatturato.Location = New System.Drawing.Point(5, NumColSu)
+        Me.Fatturato.Location = New System.Drawing.Point(5, 11)
         Me.Fatturato.Name = "Fatturato"
         Me.Fatturato.Size = New System.Drawing.Size(123, 19)
         Me.Fatturato.TabIndex = 1
@@ -285,7 +285,7 @@ Partial Class F_SchedaAssistenza
         Me.NonMovimentareMagazzino.AutoSize = True
         Me.NonMovimentareMagazzino.Cursor = System.Windows.Forms.Cursors.Hand
         Me.NonMovimentareMagazzino.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NonMovimentareMagazzino.Location = New System.Drawing.Point(5, NumColSeriale)
+        Me.NonMovimentareMagazzino.Location = New System.Drawing.Point(5, 10)
         Me.NonMovimentareMagazzino.Name = "NonMovimentareMagazzino"
         Me.NonMovimentareMagazzino.Size = New System.Drawing.Size(186, 19)
         Me.NonMovimentareMagazzino.TabIndex = 0
@@ -311,7 +311,7 @@ Partial Class F_SchedaAssistenza
         Me.TotaleImponibile.BackColor = System.Drawing.Color.White
         Me.TotaleImponibile.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TotaleImponibile.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.TotaleImponibile.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.TotaleImponibile.Location = New System.Drawing.Point(3, 10)
         Me.TotaleImponibile.Name = "TotaleImponibile"
         Me.TotaleImponibile.ReadOnly = True
         Me.TotaleImponibile.Size = New System.Drawing.Size(87, 21)
@@ -323,7 +323,7 @@ Partial Class F_SchedaAssistenza
         Me.TotaleIva.BackColor = System.Drawing.Color.White
         Me.TotaleIva.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TotaleIva.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.TotaleIva.Location = New System.Drawing.Point(91, NumColSeriale)
+        Me.TotaleIva.Location = New System.Drawing.Point(91, 10)
         Me.TotaleIva.Name = "TotaleIva"
         Me.TotaleIva.ReadOnly = True
         Me.TotaleIva.Size = New System.Drawing.Size(87, 21)
@@ -334,7 +334,7 @@ Partial Class F_SchedaAssistenza
         '
         Me.TotaleDocumento.BackColor = System.Drawing.Color.White
         Me.TotaleDocumento.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.TotaleDocumento.Location = New System.Drawing.Point(179, NumColSeriale)
+        Me.TotaleDocumento.Location = New System.Drawing.Point(179, 10)
         Me.TotaleDocumento.Name = "TotaleDocumento"
         Me.TotaleDocumento.ReadOnly = True
         Me.TotaleDocumento.Size = New System.Drawing.Size(87, 21)
@@ -385,9 +385,9 @@ Partial Class F_SchedaAssistenza
         '
         Me.LabelAvanzamentoRiparazione.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.LabelAvanzamentoRiparazione.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelAvanzamentoRiparazione.Location = New System.Drawing.Point(111, NumColSeriale)
+        Me.LabelAvanzamentoRiparazione.Location = New System.Drawing.Point(111, 10)
         Me.LabelAvanzamentoRiparazione.Name = "LabelAvanzamentoRiparazione"
-        Me.LabelAvanzamentoRiparazione.Size = New System.Drawing.Size(113, NumColCodiceMagazzino)
+        Me.LabelAvanzamentoRiparazione.Size = New System.Drawing.Size(113, 18)
         Me.LabelAvanzamentoRiparazione.TabIndex = 366
         Me.LabelAvanzamentoRiparazione.Text = "Accettato"
         Me.LabelAvanzamentoRiparazione.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -414,9 +414,9 @@ Partial Class F_SchedaAssistenza
         Me.Label6.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label6.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.ForeColor = System.Drawing.Color.Gray
-        Me.Label6.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label6.Location = New System.Drawing.Point(3, 10)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(222, NumColCodiceMagazzino)
+        Me.Label6.Size = New System.Drawing.Size(222, 18)
         Me.Label6.TabIndex = 364
         Me.Label6.Text = "Stato Riparazione:"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -509,7 +509,7 @@ Partial Class F_SchedaAssistenza
         Me.Label10.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label10.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.ForeColor = System.Drawing.Color.Gray
-        Me.Label10.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label10.Location = New System.Drawing.Point(3, 10)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(630, 16)
         Me.Label10.TabIndex = 181
@@ -526,7 +526,7 @@ Partial Class F_SchedaAssistenza
         Me.DocTrasforma.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DocTrasforma.FormattingEnabled = True
         Me.DocTrasforma.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.DocTrasforma.ItemHeight = NumColImponibile
+        Me.DocTrasforma.ItemHeight = 15
         Me.DocTrasforma.Location = New System.Drawing.Point(7, 29)
         Me.DocTrasforma.MaxDropDownItems = 30
         Me.DocTrasforma.Name = "DocTrasforma"
@@ -611,7 +611,7 @@ Partial Class F_SchedaAssistenza
         Me.CodiceDocumentoTrasforma.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CodiceDocumentoTrasforma.FormattingEnabled = True
         Me.CodiceDocumentoTrasforma.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CodiceDocumentoTrasforma.ItemHeight = NumColImponibile
+        Me.CodiceDocumentoTrasforma.ItemHeight = 15
         Me.CodiceDocumentoTrasforma.Location = New System.Drawing.Point(184, 180)
         Me.CodiceDocumentoTrasforma.MaxDropDownItems = 30
         Me.CodiceDocumentoTrasforma.Name = "CodiceDocumentoTrasforma"
@@ -636,7 +636,7 @@ Partial Class F_SchedaAssistenza
         'ImmagineGeneraDocumento0
         '
         Me.ImmagineGeneraDocumento0.Image = CType(resources.GetObject("ImmagineGeneraDocumento0.Image"), System.Drawing.Image)
-        Me.ImmagineGeneraDocumento0.Location = New System.Drawing.Point(1135, NumColSu)
+        Me.ImmagineGeneraDocumento0.Location = New System.Drawing.Point(1135, 11)
         Me.ImmagineGeneraDocumento0.Name = "ImmagineGeneraDocumento0"
         Me.ImmagineGeneraDocumento0.Size = New System.Drawing.Size(64, 32)
         Me.ImmagineGeneraDocumento0.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -647,7 +647,7 @@ Partial Class F_SchedaAssistenza
         'ImmagineGeneraDocumento1
         '
         Me.ImmagineGeneraDocumento1.Image = CType(resources.GetObject("ImmagineGeneraDocumento1.Image"), System.Drawing.Image)
-        Me.ImmagineGeneraDocumento1.Location = New System.Drawing.Point(1063, NumColSu)
+        Me.ImmagineGeneraDocumento1.Location = New System.Drawing.Point(1063, 11)
         Me.ImmagineGeneraDocumento1.Name = "ImmagineGeneraDocumento1"
         Me.ImmagineGeneraDocumento1.Size = New System.Drawing.Size(64, 32)
         Me.ImmagineGeneraDocumento1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -675,7 +675,7 @@ Partial Class F_SchedaAssistenza
         Me.LinkVisualizzaSchedaOnLine.Enabled = False
         Me.LinkVisualizzaSchedaOnLine.Location = New System.Drawing.Point(5, 83)
         Me.LinkVisualizzaSchedaOnLine.Name = "LinkVisualizzaSchedaOnLine"
-        Me.LinkVisualizzaSchedaOnLine.Size = New System.Drawing.Size(152, NumColImponibile)
+        Me.LinkVisualizzaSchedaOnLine.Size = New System.Drawing.Size(152, 15)
         Me.LinkVisualizzaSchedaOnLine.TabIndex = 1
         Me.LinkVisualizzaSchedaOnLine.TabStop = True
         Me.LinkVisualizzaSchedaOnLine.Text = "Visualizza scheda OnLine"
@@ -727,7 +727,7 @@ Partial Class F_SchedaAssistenza
         Me.Label11.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label11.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Gray
-        Me.Label11.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label11.Location = New System.Drawing.Point(3, 10)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(222, 16)
         Me.Label11.TabIndex = 263
@@ -767,7 +767,7 @@ Partial Class F_SchedaAssistenza
         Me.Label13.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label13.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Gray
-        Me.Label13.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label13.Location = New System.Drawing.Point(3, 10)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(222, 16)
         Me.Label13.TabIndex = 263
@@ -818,9 +818,9 @@ Partial Class F_SchedaAssistenza
         '
         Me.Label15.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label15.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label15.Location = New System.Drawing.Point(111, NumColSeriale)
+        Me.Label15.Location = New System.Drawing.Point(111, 10)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(113, NumColCodiceMagazzino)
+        Me.Label15.Size = New System.Drawing.Size(113, 18)
         Me.Label15.TabIndex = 366
         Me.Label15.Text = "Accettato"
         Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -847,9 +847,9 @@ Partial Class F_SchedaAssistenza
         Me.Label16.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label16.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.Color.Gray
-        Me.Label16.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label16.Location = New System.Drawing.Point(3, 10)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(222, NumColCodiceMagazzino)
+        Me.Label16.Size = New System.Drawing.Size(222, 18)
         Me.Label16.TabIndex = 364
         Me.Label16.Text = "Stato Riparazione:"
         Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -886,7 +886,7 @@ Partial Class F_SchedaAssistenza
         Me.Griglia.DefaultCellStyle = DataGridViewCellStyle11
         Me.Griglia.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.Griglia.GridColor = System.Drawing.Color.Gainsboro
-        Me.Griglia.Location = New System.Drawing.Point(6, NumColSeriale)
+        Me.Griglia.Location = New System.Drawing.Point(6, 10)
         Me.Griglia.MultiSelect = False
         Me.Griglia.Name = "Griglia"
         Me.Griglia.RowHeadersVisible = False

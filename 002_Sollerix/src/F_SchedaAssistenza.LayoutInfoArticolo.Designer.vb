@@ -89,7 +89,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelAccessoriArticolo.ForeColor = System.Drawing.Color.LightGray
         Me.LabelAccessoriArticolo.Location = New System.Drawing.Point(6, 127)
         Me.LabelAccessoriArticolo.Name = "LabelAccessoriArticolo"
-        Me.LabelAccessoriArticolo.Size = New System.Drawing.Size(369, NumColCodiceMagazzino)
+        Me.LabelAccessoriArticolo.Size = New System.Drawing.Size(369, 18)
         Me.LabelAccessoriArticolo.TabIndex = 376
         Me.LabelAccessoriArticolo.Text = "Accessori ..."
         '
@@ -113,7 +113,7 @@ Partial Class F_SchedaAssistenza
         Me.LabelSerialeArticolo.ForeColor = System.Drawing.Color.LightGray
         Me.LabelSerialeArticolo.Location = New System.Drawing.Point(6, 105)
         Me.LabelSerialeArticolo.Name = "LabelSerialeArticolo"
-        Me.LabelSerialeArticolo.Size = New System.Drawing.Size(369, NumColCodiceMagazzino)
+        Me.LabelSerialeArticolo.Size = New System.Drawing.Size(369, 18)
         Me.LabelSerialeArticolo.TabIndex = 374
         Me.LabelSerialeArticolo.Text = "Seriale ..."
         '
@@ -161,7 +161,7 @@ Partial Class F_SchedaAssistenza
         Me.ModelloArticolo.FormattingEnabled = True
         Me.ModelloArticolo.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.ModelloArticolo.IntegralHeight = False
-        Me.ModelloArticolo.ItemHeight = NumColImponibile
+        Me.ModelloArticolo.ItemHeight = 15
         Me.ModelloArticolo.Location = New System.Drawing.Point(5, 79)
         Me.ModelloArticolo.MaxLength = 255
         Me.ModelloArticolo.Name = "ModelloArticolo"
@@ -202,7 +202,7 @@ Partial Class F_SchedaAssistenza
         Me.MarcaArticolo.FormattingEnabled = True
         Me.MarcaArticolo.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.MarcaArticolo.IntegralHeight = False
-        Me.MarcaArticolo.ItemHeight = NumColImponibile
+        Me.MarcaArticolo.ItemHeight = 15
         Me.MarcaArticolo.Location = New System.Drawing.Point(5, 55)
         Me.MarcaArticolo.MaxLength = 255
         Me.MarcaArticolo.Name = "MarcaArticolo"
@@ -243,7 +243,7 @@ Partial Class F_SchedaAssistenza
         Me.DescrizioneArticolo.FormattingEnabled = True
         Me.DescrizioneArticolo.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.DescrizioneArticolo.IntegralHeight = False
-        Me.DescrizioneArticolo.ItemHeight = NumColImponibile
+        Me.DescrizioneArticolo.ItemHeight = 15
         Me.DescrizioneArticolo.Location = New System.Drawing.Point(5, 31)
         Me.DescrizioneArticolo.MaxLength = 255
         Me.DescrizioneArticolo.Name = "DescrizioneArticolo"
@@ -257,9 +257,9 @@ Partial Class F_SchedaAssistenza
         Me.Label19.BackColor = System.Drawing.Color.FromArgb(CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer), CType(CType(230, Byte), Integer))
         Me.Label19.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.Color.Gray
-        Me.Label19.Location = New System.Drawing.Point(3, NumColSeriale)
+        Me.Label19.Location = New System.Drawing.Point(3, 10)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(375, NumColCodiceMagazzino)
+        Me.Label19.Size = New System.Drawing.Size(375, 18)
         Me.Label19.TabIndex = 363
         Me.Label19.Text = "Informazioni Articolo"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

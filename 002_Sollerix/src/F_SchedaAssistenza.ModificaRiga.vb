@@ -265,9 +265,9 @@ Partial Public Class F_SchedaAssistenza
                 If ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                 End If
-                ' The length limit here is the value of NumColImponibile, 15 characters, applied
-                ' by the truncation at the end of this handler.
-                NumCellePerTextLenght = NumColImponibile
+                ' The length limit here is 15 characters, applied by the truncation at the end of
+                ' this handler.
+                NumCellePerTextLenght = 15
                 RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
                 ' A zero row total is shown as an empty cell.
                 If CDbl(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value) = 0 Then
@@ -295,7 +295,7 @@ Partial Public Class F_SchedaAssistenza
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(6).Value = ""
                 End If
-                NumCellePerTextLenght = NumColImponibile
+                NumCellePerTextLenght = 15
                 RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
                 If CDbl(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value) = 0 Then
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value = ""
@@ -311,7 +311,7 @@ Partial Public Class F_SchedaAssistenza
                 If ConvertiInNumero(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
                 End If
-                NumCellePerTextLenght = NumColImponibile
+                NumCellePerTextLenght = 15
                 RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheAssistenza.CurrentRow.Index), g_DecimaliValuta)
                 If CDbl(RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value) = 0 Then
                     RigheAssistenza.Rows(RigheAssistenza.CurrentRow.Index).Cells(9).Value = ""

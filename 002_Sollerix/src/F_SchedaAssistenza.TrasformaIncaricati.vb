@@ -211,9 +211,9 @@ Partial Public Class F_SchedaAssistenza
             F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(9).Value = RigheAssistenza.Rows(riga).Cells(8).Value
 
             If ConvertiInNumeroPerDB(RigheAssistenza.Rows(riga).Cells(9).Value) <> 0 Then
-                F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(NumColSeriale).Value = FormatNumber(ConvertiInNumeroPerDB(RigheAssistenza.Rows(riga).Cells(9).Value), g_DecimaliPrezzo)
+                F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(10).Value = FormatNumber(ConvertiInNumeroPerDB(RigheAssistenza.Rows(riga).Cells(9).Value), g_DecimaliPrezzo)
             Else
-                F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(NumColSeriale).Value = ""
+                F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(10).Value = ""
             End If
 
             ' The checkbox is read through FormattedValue and converted, so an unset cell still
@@ -223,7 +223,7 @@ Partial Public Class F_SchedaAssistenza
 
             F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(27).Value = ""
             F_Documenti.Righe.Rows(F_Documenti.Righe.RowCount - 2).Cells(28).Value = ""
-            F_Documenti.Righe(NumColSeriale, F_Documenti.Righe.RowCount - 2).Value = FormatNumber(F_Documenti.TotaleRiga(F_Documenti.Righe.RowCount - 2), g_DecimaliValuta)
+            F_Documenti.Righe(10, F_Documenti.Righe.RowCount - 2).Value = FormatNumber(F_Documenti.TotaleRiga(F_Documenti.Righe.RowCount - 2), g_DecimaliValuta)
 
             ' Totals are recalculated after each row so the document stays consistent while rows
             ' are added.
