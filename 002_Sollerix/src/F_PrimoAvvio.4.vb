@@ -1,4 +1,0 @@
-Partial Public Class F_PrimoAvvio
-    Inherits System.Windows.Forms.Form
-
-End Class
