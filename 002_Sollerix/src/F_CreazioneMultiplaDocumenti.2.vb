@@ -1,4 +1,0 @@
-Partial Public Class F_CreazioneMultiplaDocumenti
-    Inherits System.Windows.Forms.Form
-
-End Class
