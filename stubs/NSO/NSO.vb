@@ -1,5 +1,5 @@
 ' Stand-in for NSO.exe, the vendor's downloader of NSO orders (Nodo Smistamento Ordini) that the
-' program starts from its own folder with the argument 1 when it starts (F_PrimoAvvio.12.vb). It reads
+' program starts from its own folder with the argument 1 when it starts (F_PrimoAvvio.TimerNews.vb). It reads
 ' the account from FE-Sollerix.ini [ParametriNSO] (CodiceClientezalvoVo, PasswordCifratazalvoVo),
 ' asks the hub stand-in (stubs/Hub, FE_HUB_URL) for the orders received (GetOrdiniNSO) and adds the
 ' new ones to DBNSO.mdb, table TabellaOrdiniRicevuti (Id, DataOrdine, MittenteAcquirente, which the

@@ -600,7 +600,7 @@ Public Class EInvoiceTests
             g_PercorsoDBNSOSollerix = g_CartellaCondivisa & "\DBNSO.mdb"
             If File.Exists(g_PercorsoDBNSOSollerix) Then File.Delete(g_PercorsoDBNSOSollerix)
             Directory.CreateDirectory(g_CartellaCondivisa)
-            ' What the start does for a licensed account with an e-invoice account (F_PrimoAvvio.12).
+            ' What the start does for a licensed account with an e-invoice account (F_PrimoAvvio.TimerNews).
             ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "CodiceClientezalvoVo", g_CodiceCliente2CSolution, False)
             ScriviSuIni(g_CartellaCondivisa & "\" & g_FileFEINI, "ParametriNSO", "PasswordCifratazalvoVo", g_PasswordCifrata2CSolution, False)
             Assert.True(Process.Start(Sollerix.My.MyProject.Application.Info.DirectoryPath & "\NSO.exe", 1).WaitForExit(60000))
