@@ -180,8 +180,7 @@ Partial Public Class F_Analisi
     ''' two ways to change the box: choosing from the list, or clearing it.
     ''' </summary>
     Private Sub Campo1Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo1Anagrafiche.KeyDown
-        ' KeyCode 8 is Keys.Back and 46 is Keys.Delete.
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             ' Either key empties the whole field rather than deleting one character.
             Campo1Anagrafiche.Text = ""
             ' The grid is reloaded directly after clearing, so it stops filtering on this field.
@@ -205,7 +204,7 @@ Partial Public Class F_Analisi
     ''' </summary>
     Private Sub Campo2Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo2Anagrafiche.KeyDown
 
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo2Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -222,7 +221,7 @@ Partial Public Class F_Analisi
     ''' Same key rule as field 1.
     ''' </summary>
     Private Sub Campo3Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo3Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo3Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -239,7 +238,7 @@ Partial Public Class F_Analisi
     ''' Same key rule as field 1.
     ''' </summary>
     Private Sub Campo4Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo4Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo4Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -253,7 +252,7 @@ Partial Public Class F_Analisi
 
 
     Private Sub Campo5Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo5Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo5Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -267,7 +266,7 @@ Partial Public Class F_Analisi
 
 
     Private Sub Campo6Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo6Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo6Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -281,7 +280,7 @@ Partial Public Class F_Analisi
 
 
     Private Sub Campo7Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo7Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo7Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -295,7 +294,7 @@ Partial Public Class F_Analisi
 
 
     Private Sub Campo8Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo8Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo8Anagrafiche.Text = ""
             CaricaGriglia()
         Else
@@ -309,7 +308,7 @@ Partial Public Class F_Analisi
 
 
     Private Sub Campo9Anagrafiche_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Campo9Anagrafiche.KeyDown
-        If e.KeyCode = 8 Or e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Campo9Anagrafiche.Text = ""
             CaricaGriglia()
         Else
