@@ -387,7 +387,7 @@ Partial Public Class F_PrimoAvvio
         ' An invalid start date stops the whole generation without a message.
         If Not IsDateCris(Me.DataInizioInserimentoDocumenti.Text) Then Exit Sub
 
-        DataRiferimento = CDate(DateValue(Me.DataInizioInserimentoDocumenti.Text))
+        DataRiferimento = DateValue(Me.DataInizioInserimentoDocumenti.Text)
 
         ' Creates 200 sample jobs with codes 0001 to 0200. A second run inserts the same codes
         ' again.
