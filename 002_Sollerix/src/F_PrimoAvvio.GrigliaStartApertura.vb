@@ -188,8 +188,8 @@ Partial Public Class F_PrimoAvvio
 
             GrigliaStart.DataSource = ds.Tables("TabellaLinkStart").DefaultView
 
-        Catch costanteEx As System.Exception
-            MessageBox.Show(costanteEx.Message)
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         Finally
             ConnessioneDBLSollerix.Close()
