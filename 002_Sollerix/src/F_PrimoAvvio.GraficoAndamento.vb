@@ -108,10 +108,6 @@ Partial Public Class F_PrimoAvvio
         Dim AnnoSelezionato As Integer
         Dim Index As Integer
         Dim I As Integer
-        Dim CW As CheckState()
-        Dim CR As CheckState()
-        Dim RW As Integer()
-        Dim RR As Integer()
 
         ' Colours are picked by Index + 1. With one year, that year is blue. With two, row 0
         ' (previous year) is WhiteSmoke and row 1 is blue.
