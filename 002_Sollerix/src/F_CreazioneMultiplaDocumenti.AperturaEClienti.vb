@@ -306,13 +306,13 @@ Partial Public Class F_CreazioneMultiplaDocumenti
 
         ' With no customer loaded yet, this key looks the customer up by code and then moves focus
         ' to the name.
-        If Asc(e.KeyChar) = NumColArticolo Then
+        If Asc(e.KeyChar) = 13 Then
             e.Handled = True
             If Val(IndiceAnagrafica.Text) = 0 Then CaricaDatiAnagrafica("Codice")
             RagioneSociale.Focus()
         End If
         ' The key is swallowed whether or not a lookup ran.
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub RagioneSociale_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RagioneSociale.KeyPress
@@ -322,7 +322,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
         If Asc(e.KeyChar) = 8 Then
             PulisciCampiAnagrafica()
         End If
-        e.Handled = Convert.ToInt32(e.KeyChar) = NumColArticolo
+        e.Handled = Convert.ToInt32(e.KeyChar) = 13
     End Sub
 
     Private Sub RagioneSociale_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles RagioneSociale.SelectedIndexChanged

@@ -216,9 +216,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 ' cell.
                 RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value = FormatNumber(ConvertiInNumero(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value), g_DecimaliQta)
                 If ConvertiInNumero(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
-                ' NumColImponibile (15) is used here only as a length limit for the truncation at
-                ' the end, not as a column.
-                NumeroCaratteri = NumColImponibile
+                NumeroCaratteri = 15
                 RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheCreazioneMultiplaDocumenti.CurrentRow.Index), g_DecimaliValuta)
                 ' A zero line total is shown blank. CDbl works on the formatted text just written,
                 ' which is never empty.
@@ -249,7 +247,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                     RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(6).Value = ""
                 End If
 
-                NumeroCaratteri = NumColImponibile
+                NumeroCaratteri = 15
                 RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheCreazioneMultiplaDocumenti.CurrentRow.Index), g_DecimaliValuta)
                 If CDbl(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value) = 0 Then RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value = ""
                 If ValoreCellaRighe <> RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(5).FormattedValue Then
@@ -264,7 +262,7 @@ Partial Public Class F_CreazioneMultiplaDocumenti
                 ' cell.
                 RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value = FormatNumber(ConvertiInNumero(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value), g_DecimaliPrezzo)
                 If ConvertiInNumero(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value) = 0 Then RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(e.ColumnIndex).Value = ""
-                NumeroCaratteri = NumColImponibile
+                NumeroCaratteri = 15
                 RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value = FormatNumber(TotaleRiga(RigheCreazioneMultiplaDocumenti.CurrentRow.Index), g_DecimaliValuta)
                 If CDbl(RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value) = 0 Then RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(9).Value = ""
                 If ValoreCellaRighe <> RigheCreazioneMultiplaDocumenti.Rows(RigheCreazioneMultiplaDocumenti.CurrentRow.Index).Cells(4).FormattedValue Then
