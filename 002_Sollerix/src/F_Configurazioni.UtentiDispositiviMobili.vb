@@ -455,6 +455,7 @@ Partial Public Class F_Configurazioni
         End Try
 
         Griglia.Columns(0).Visible = False
+        Griglia.Columns(2).Visible = False
         Griglia.Columns(5).Visible = False
         Griglia.Columns(6).Visible = False
         Griglia.Columns(7).Visible = False

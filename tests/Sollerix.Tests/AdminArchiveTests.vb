@@ -748,6 +748,22 @@ Public Class AdminArchiveTests
             Assert.Equal(0, CInt(Leggi("SELECT LogoFull FROM TabellaConfigurazioni")))
             Assert.True(Sollerix.My.MyProject.Forms.F_PrimoAvvio.Visible)
 
+            ' A mobile user saved in F_Configurazioni is listed without its password, which a click on the row still loads.
+            Dim Configurazioni As F_Configurazioni = Sollerix.My.MyProject.Forms.F_Configurazioni
+            Configurazioni.Show()
+            Configurazioni.TabControl1.SelectedTab = Configurazioni.TabUtentiMobili
+            Application.DoEvents()
+            Configurazioni.Utente.Text = "tecnico1"
+            Configurazioni.Password.Text = "abcd1"
+            Configurazioni.InserisciUtenteDispositiviMobili.PerformClick()
+            Assert.False(Configurazioni.Griglia.Columns("PasswordUtente").Visible)
+            Configurazioni.Griglia.CurrentCell = Configurazioni.Griglia.Rows(0).Cells(1)
+            Assert.Equal("abcd1", Configurazioni.Password.Text)
+            Using Risposte As New RispostaAutomatica(DialogResult.No)
+                Configurazioni.Close()
+                Application.DoEvents()
+            End Using
+
             Dim Cloud As F_DBinCloud = Sollerix.My.MyProject.Forms.F_DBinCloud
             Cloud.Show()
             Assert.Contains("CloudRossi", Cloud.LabelStato.Text)
