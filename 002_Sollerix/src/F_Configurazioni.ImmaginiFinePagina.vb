@@ -200,9 +200,6 @@ Partial Public Class F_Configurazioni
         Dim Byteimmagine(CInt(FS.Length) - 1) As Byte
         FS.Read(Byteimmagine, 0, System.Convert.ToInt32(FS.Length))
         FS.Close()
-        ' Existing rows are removed before the insert so the table holds a single image. The
-        ' loader reads only the first row it gets back.
-        CancellaImmagineDBFinePaginaDocumenti()
         Dim Sql As String = "SELECT * FROM TabellaImmagineFinePaginaDocumenti"
         Dim Connessione As OleDbConnection = New OleDbConnection(g_StringaConnessioneDB)
         Try
@@ -220,6 +217,10 @@ Partial Public Class F_Configurazioni
             campo("ImmagineFinePaginaDocumenti") = Byteimmagine
             Dataset.Tables("TabellaImmagineFinePaginaDocumenti").Rows.Add(campo)
             Adattatore.Update(Dataset, "TabellaImmagineFinePaginaDocumenti")
+            ' The older rows are deleted only once the new image is stored, so a failed save keeps
+            ' the old one. The table then holds a single image, as the loader reads the first row.
+            Dim ComandoCancella As New OleDbCommand("DELETE from TabellaImmagineFinePaginaDocumenti where indice < (SELECT max(indice) from TabellaImmagineFinePaginaDocumenti)", Connessione)
+            ComandoCancella.ExecuteNonQuery()
             ' Clearing the path means a later save with no new selection skips the write instead
             ' of storing the same file twice.
             PercorsoImmagineFinePagina.Text = ""
@@ -360,8 +361,6 @@ Partial Public Class F_Configurazioni
         FS.Read(Byteimmagine, 0, System.Convert.ToInt32(FS.Length))
         FS.Close()
 
-        CancellaImmagineDBFinePaginaDocumentiA5()
-
         Dim Sql As String = "SELECT * FROM TabellaImmagineFinePaginaDocumentiA5"
         Dim Connessione As OleDbConnection = New OleDbConnection(g_StringaConnessioneDB)
         Try
@@ -375,6 +374,8 @@ Partial Public Class F_Configurazioni
             campo("ImmagineFinePaginaDocumentiA5") = Byteimmagine
             Dataset.Tables("TabellaImmagineFinePaginaDocumentiA5").Rows.Add(campo)
             Adattatore.Update(Dataset, "TabellaImmagineFinePaginaDocumentiA5")
+            Dim ComandoCancella As New OleDbCommand("DELETE from TabellaImmagineFinePaginaDocumentiA5 where indice < (SELECT max(indice) from TabellaImmagineFinePaginaDocumentiA5)", Connessione)
+            ComandoCancella.ExecuteNonQuery()
             PercorsoImmagineFinePaginaA5.Text = ""
         Catch ex As Exception
             MessageBox.Show("Errore: " & ex.Message)

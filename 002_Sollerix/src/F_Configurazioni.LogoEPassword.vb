@@ -307,10 +307,6 @@ Partial Public Class F_Configurazioni
         immagine.Read(TestoImmagine, 0, Convert.ToInt32(immagine.Length))
         immagine.Close()
 
-        ' Existing rows are deleted only once the new logo is read, so the table holds only the
-        ' new logo. CaricaImmagine reads just the first row it gets back.
-        CancellaImmagineDB()
-
         '==================================================================================================
         'Salvo i dati nel database
         Dim Connessione As OleDb.OleDbConnection
@@ -340,6 +336,10 @@ Partial Public Class F_Configurazioni
             ds.Tables("TabellaLogoAzienda").Rows.Add(row)
             ' Once the DataSet is edited, update the datasource
             da.Update(ds, "TabellaLogoAzienda")
+            ' The older rows are deleted only once the new logo is stored, so a failed save keeps
+            ' the old logo. The table then holds only the new one, which CaricaImmagine reads.
+            Dim ComandoCancella As New OleDbCommand("DELETE from TabellaLogoAzienda where indice < (SELECT max(indice) from TabellaLogoAzienda)", Connessione)
+            ComandoCancella.ExecuteNonQuery()
 
             ' The path box is cleared only after da.Update succeeds. A failed save leaves the path
             ' in place, and the next call retries it.
@@ -462,8 +462,8 @@ Partial Public Class F_Configurazioni
             i = LogoAziendaFull.Image.GetThumbnailImage(1024, 768, Nothing, IntPtr.Zero)
         End If
 
-        ' This writes the same temporary path that SalvaImmagine copies to, and that copy fails if
-        ' the file is still present.
+        ' This writes the same temporary path that SalvaImmagine copies to; that copy overwrites
+        ' the file.
         i.Save(g_CartellaCondivisa & "\immagineTMP.bmp", ImageFormat.Bmp)
         On Error GoTo 0
     End Sub
