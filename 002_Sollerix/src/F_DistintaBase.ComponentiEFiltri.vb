@@ -600,7 +600,7 @@ FineCaricamento:
         End If
 
         ' Reloading from the database makes the grid show what was actually stored. Modificato
-        ' goes back to False only here.
+        ' goes back to False here.
         Call AggiornaGrigliaComponenti()
         Call CaricaComponenti()
         Modificato = False

@@ -54,6 +54,8 @@ Partial Public Class F_DistintaBase
 
             Case MsgBoxResult.No
 
+                ' The edits are dropped, so the closing that follows does not ask again.
+                Modificato = False
                 VerificaModificato = True
 
             ' Cancel assigns nothing, so the function returns its default False and the caller
@@ -81,6 +83,13 @@ Partial Public Class F_DistintaBase
 
     Private Sub F_DistintaBase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
+        ' The title-bar close and Alt+F4 ask to save as Chiudi does, and Cancel keeps the form open.
+        If e.CloseReason = CloseReason.UserClosing And Modificato = True Then
+            If VerificaModificato() = False Then
+                e.Cancel = True
+                Exit Sub
+            End If
+        End If
 
         PulisciCampi()
         ' Clears the shared article index once the form has its own copy.
@@ -289,7 +298,7 @@ Partial Public Class F_DistintaBase
         If Modificato = True Then
 
             ' VerificaModificato is False on Cancel or on a save that did not complete, and the
-            ' form stays open. Only this menu path asks: FormClosing itself does not prompt.
+            ' form stays open.
             If VerificaModificato() = False Then
                 Exit Sub
             End If

@@ -791,6 +791,21 @@ Public Class RegistryTests
         End Using
         Assert.Equal(0, CInt(Leggi("select count(*) from TabellaDistintaBase")))
         Assert.Equal("0,00 €", Totali(2))
+
+        ' A component added and the window closed from its title bar (or Alt+F4): the same question, and Yes stores it.
+        Using Risposte As New RispostaAutomatica()
+            Moduli.F_SchedaArticolo.Show()
+            Moduli.F_SchedaArticolo.Codice.Text = "PROD"
+            Moduli.F_SchedaArticolo.CaricaArticolo("Codice")
+            NelDialogo(Of F_DistintaBase)(Sub() Moduli.F_SchedaArticolo.DistintaBase.PerformClick(),
+                Sub(D)
+                    D.GrigliaArticoli.CurrentCell = D.GrigliaArticoli.Rows.Cast(Of DataGridViewRow)().First(Function(R) CStr(R.Cells("Codice").Value) = "C1").Cells(9)
+                    GetType(F_DistintaBase).GetMethod("GrigliaArticoli_MouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(D, {Nothing, Nothing})
+                    D.Close()
+                End Sub)
+            Moduli.F_SchedaArticolo.Close()
+        End Using
+        Assert.Equal(1, CInt(Leggi("select count(*) from TabellaDistintaBase")))
         ConnessioneDB.Close()
     End Sub
 
