@@ -187,6 +187,10 @@ Partial Public Class F_StampaEtichetteNEW
                 Parametri.Add(New OleDbParameter("?", F_Magazzino.Campo5.Text))
             End If
 
+            ' The price filters test the column of the price list chosen in F_Magazzino's combo:
+            ' "Vendita 1 i.i." gives PrezzoVendita1IvaInclusa, "Acquisto" PrezzoAcquisto.
+            campoPrezzoRicerca = "Prezzo" & Replace(Replace(F_Magazzino.ComboPrezzo.Text, " i.i.", "IvaInclusa"), " ", "")
+
             If (F_Magazzino.NascondiPrezziZero.Checked = True) Then
                 SQLString = SQLString & " and not isnull(" & campoPrezzoRicerca & ") and " & campoPrezzoRicerca & " <> 0"
             End If

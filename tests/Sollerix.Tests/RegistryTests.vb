@@ -810,7 +810,8 @@ Public Class RegistryTests
     End Sub
 
     ''' <summary>
-    ''' R10: from the item list, Etichette opens the label window with both items; their code,
+    ''' R10: from the item list hiding zero prices, Etichette opens the label window with the two
+    ''' items priced; their code,
     ''' description and price become label rows; a label size is saved in the configuration form;
     ''' printing without a printer is refused, and with one the demo gate refuses it (the licence
     ''' window opens). The customer card's parcel label shows the destination's lines. The older
@@ -842,7 +843,7 @@ Public Class RegistryTests
                                        E.Chiudi.PerformClick()
                                    End Sub
         Using Risposte As New RispostaAutomatica()
-            For Each Articolo In {New String() {"ART001", "Vite 4x20", "1,20"}, New String() {"ART002", "Dado M4", "2,00"}}
+            For Each Articolo In {New String() {"ART001", "Vite 4x20", "1,20"}, New String() {"ART002", "Dado M4", "2,00"}, New String() {"ART003", "Rondella", "0"}}
                 Dim S = Moduli.F_SchedaArticolo
                 S.Show()
                 Application.DoEvents()
@@ -863,6 +864,8 @@ Public Class RegistryTests
             Dim F = Moduli.F_Magazzino
             F.Show()
             Application.DoEvents()
+            ' The list hides the items whose price is zero (ART003), and so does the label window.
+            F.NascondiPrezziZero.Checked = True
             Dim Messaggi As Integer = Risposte.Testi.Count
             Etichette.Start()
             F.Etichette.PerformClick()
