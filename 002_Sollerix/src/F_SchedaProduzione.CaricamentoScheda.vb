@@ -105,6 +105,7 @@ Partial Public Class F_SchedaProduzione
         ' both leave Esito False.
         Select Case MsgBox("Salvare le modifiche apportate?", vbYesNoCancel + vbQuestion)
             Case vbYes
+                RegistrazioneCompletata = False
                 SalvaSchedaProduzione_Click("", AcceptButton)
                 If RegistrazioneCompletata = True Then
                     Esito = True

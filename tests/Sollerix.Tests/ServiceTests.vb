@@ -172,7 +172,7 @@ Public Class ServiceTests
     ''' <summary>
     ''' V4: a product made of two components (2 of C1 and 1 of C2 each) is produced 3 at a time
     ''' under lot L001 from a new production sheet, as from the main window: the sheet is saved, its
-    ''' Produci confirmed; the lot is created for the product, the product loads 3 in the lot and
+    ''' Produci refused while the production date is wrong, then confirmed; the lot is created for the product, the product loads 3 in the lot and
     ''' the components unload 6 and 3. The sheets' list filters it by item code.
     ''' </summary>
     <Fact>
@@ -192,6 +192,7 @@ Public Class ServiceTests
         Next
 
         Dim Scheda = Sollerix.My.MyProject.Forms.F_SchedaProduzione
+        Dim Rifiutata As Integer
         Using Risposte As New RispostaAutomatica()
             Scheda.Show()
             Scheda.DataRiferimento.Text = Today.ToString("dd/MM/yyyy")
@@ -199,10 +200,16 @@ Public Class ServiceTests
             Scheda.QuantitaArticoloDaProdurre.Text = "3"
             Scheda.NumeroLotto.Text = "L001"
             Scheda.SalvaSchedaProduzione.PerformClick()
+            ' A wrong production date is refused by the save that Produci asks for: nothing is produced.
+            Scheda.DataRiferimento.Text = "31/02/2023"
+            Scheda.Produci.PerformClick()
+            Rifiutata = CInt(Leggi("Select count(*) FROM TabellaMovimentiArticoli WHERE TipoMovimento = 'Produzione'"))
+            Scheda.DataRiferimento.Text = Today.ToString("dd/MM/yyyy")
             Scheda.Produci.PerformClick()
             Scheda.Close()
         End Using
 
+        Assert.Equal(0, Rifiutata)
         Assert.Equal(1, CInt(Leggi("Select count(*) FROM TabellaLotti WHERE CodiceArticoloAssociato = 'PROD' and NumeroLotto = 'L001'")))
         Assert.Equal(3.0, CDbl(Leggi("Select Carica FROM TabellaMovimentiArticoli WHERE Codice = 'PROD' and TipoMovimento = 'Produzione' and NumeroLotto = 'L001'")))
         Assert.Equal(6.0, CDbl(Leggi("Select Scarica FROM TabellaMovimentiArticoli WHERE Codice = 'C1' and TipoMovimento = 'Produzione'")))
