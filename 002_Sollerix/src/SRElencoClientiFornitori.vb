@@ -379,6 +379,10 @@ Public Class SRElencoClientiFornitori
         Me.DataSource = reader
     End Sub
 
+    Private Sub SRElencoClientiFornitori_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If reader IsNot Nothing Then reader.Close()
+    End Sub
+
     Dim reader As OleDb.OleDbDataReader
     Dim i As Integer
     Private TotaleDareTMP As Double
