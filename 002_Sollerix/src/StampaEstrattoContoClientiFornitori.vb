@@ -12,13 +12,14 @@ Public Class StampaEstrattoContoClientiFornitori
     Dim reader As OleDb.OleDbDataReader
     ''' <summary>
     ''' Clears and disposes both logo pictures once the run ends, releasing the images loaded in
-    ''' ReportStart.
+    ''' ReportStart, and closes the report's reader.
     ''' </summary>
     Private Sub StampaSituazionePagamenti_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
         Logo.Image = Nothing
         Logo.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     Private Sub StampaSituazionePagamenti_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         Dim Comando As New OleDb.OleDbCommand
