@@ -15,6 +15,7 @@ Public Class StampaProvvigioniAgenti
 
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
 
     ''' <summary>
