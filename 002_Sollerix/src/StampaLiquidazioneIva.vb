@@ -24,6 +24,7 @@ Public Class StampaLiquidazioneIva
         If Me.LogoFull.Image IsNot Nothing Then Me.LogoFull.Image.Dispose()
         Me.LogoFull.Image = Nothing
         Me.LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
 
     ''' <summary>
