@@ -17,6 +17,7 @@ Public Class StampaListinoPrezzi
         Me.LogoFull.Image = Nothing
         Me.LogoFull.Dispose()
         'REM fine
+        If reader IsNot Nothing Then reader.Close()
 
     End Sub
 
