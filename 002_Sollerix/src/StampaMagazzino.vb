@@ -12,6 +12,10 @@ Public Class StampaMagazzino
     Dim sqlString As String
     Dim reader As OleDbDataReader
 
+    Private Sub StampaMagazzino_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If reader IsNot Nothing Then reader.Close()
+    End Sub
+
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         ' Rows print in Indice order, so Indice decides the order of items on paper.
         sqlString = "Select * FROM TabellaStampa ORDER BY TabellaStampa.Indice"
