@@ -18,6 +18,7 @@ Public Class StampaSchedaSpostamentoArticoli
         If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
     End Sub
     Private Sub StampaGenericaV_ReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportStart
         ' A missing or unreadable logo file must not stop the report. Both images are cleared
