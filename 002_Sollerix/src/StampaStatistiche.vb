@@ -15,6 +15,7 @@ Public Class StampaStatistiche
         If LogoFull.Image IsNot Nothing Then LogoFull.Image.Dispose()
         LogoFull.Image = Nothing
         LogoFull.Dispose()
+        If reader IsNot Nothing Then reader.Close()
 
     End Sub
 
