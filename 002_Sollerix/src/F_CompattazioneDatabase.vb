@@ -529,20 +529,6 @@ Public Class F_CompattazioneDatabase
         GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).DefaultCellStyle.ForeColor = Color.Gray
         GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).FormattedValue & " ... Eseguita"
         ProgressBarMenu.Value = ProgressBarMenu.Value + 1
-        'Tabella Inventario
-        GrigliaRecordCancellati.Rows.Add()
-        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = "Cancellazione --> Tabella Inventario"
-        GrigliaRecordCancellati.Refresh()
-        g_Comando = "DELETE from TabellaInventario where DataRiferimentoInventario < datevalue('" & Data.Text & "')"
-        If g_ArchivioinCloud = True Then g_Comando = TraduciQueryPerSQL(g_Comando)
-        cmd.CommandText = g_Comando
-        cmd.Connection = ConnessioneDB
-        cmd.ExecuteNonQuery()
-        cmd.Dispose()
-        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).DefaultCellStyle.BackColor = Color.LightGreen
-        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).DefaultCellStyle.ForeColor = Color.Gray
-        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).FormattedValue & " ... Eseguita"
-        ProgressBarMenu.Value = ProgressBarMenu.Value + 1
         'Tabella RigheInventario
         GrigliaRecordCancellati.Rows.Add()
         GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = "Cancellazione --> Tabella Righe Inventario"
@@ -552,7 +538,23 @@ Public Class F_CompattazioneDatabase
         Else
             g_Comando = "DELETE TabellaRigheInventario.* from "
         End If
+        ' Inventory rows are selected through their inventory's date. They must be deleted
+        ' before TabellaInventario below.
         g_Comando = g_Comando & "TabellaRigheInventario LEFT JOIN TabellaInventario ON TabellaRigheInventario.IndiceInventario = TabellaInventario.Indice where TabellaInventario.DataRiferimentoInventario < datevalue('" & Data.Text & "')"
+        If g_ArchivioinCloud = True Then g_Comando = TraduciQueryPerSQL(g_Comando)
+        cmd.CommandText = g_Comando
+        cmd.Connection = ConnessioneDB
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).DefaultCellStyle.BackColor = Color.LightGreen
+        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).DefaultCellStyle.ForeColor = Color.Gray
+        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).FormattedValue & " ... Eseguita"
+        ProgressBarMenu.Value = ProgressBarMenu.Value + 1
+        'Tabella Inventario
+        GrigliaRecordCancellati.Rows.Add()
+        GrigliaRecordCancellati.Rows(GrigliaRecordCancellati.RowCount - 1).Cells(0).Value = "Cancellazione --> Tabella Inventario"
+        GrigliaRecordCancellati.Refresh()
+        g_Comando = "DELETE from TabellaInventario where DataRiferimentoInventario < datevalue('" & Data.Text & "')"
         If g_ArchivioinCloud = True Then g_Comando = TraduciQueryPerSQL(g_Comando)
         cmd.CommandText = g_Comando
         cmd.Connection = ConnessioneDB

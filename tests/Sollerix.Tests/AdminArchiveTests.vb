@@ -401,7 +401,7 @@ Public Class AdminArchiveTests
 
     ''' <summary>
     ''' S8: Utility, Ottimizzazione. The documents dated before the date given are deleted, the
-    ''' later ones stay.
+    ''' later ones stay. An older inventory goes with its rows.
     ''' </summary>
     <Fact>
     Public Sub CompattazioneCancellaDocumentiVecchi()
@@ -411,6 +411,8 @@ Public Class AdminArchiveTests
         g_DBNome = Path.GetFileName(Cartella)
         Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, NumeroDocumento, DataDocumento) VALUES (?, ?, ?)", "FT", 1, New Date(2020, 1, 10))
         Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, NumeroDocumento, DataDocumento) VALUES (?, ?, ?)", "FT", 2, New Date(2024, 5, 2))
+        Esegui("INSERT INTO TabellaInventario (NumeroInventario, DataRiferimentoInventario) VALUES (?, ?)", 1, New Date(2020, 12, 31))
+        Esegui("INSERT INTO TabellaRigheInventario (IndiceInventario, Codice) VALUES (?, ?)", CInt(Leggi("SELECT MAX(Indice) FROM TabellaInventario")), "ART001")
 
         Dim Compattazione As F_CompattazioneDatabase = Sollerix.My.MyProject.Forms.F_CompattazioneDatabase
         Compattazione.Show()
@@ -425,6 +427,7 @@ Public Class AdminArchiveTests
         If ConnessioneDB.State = System.Data.ConnectionState.Closed Then ConnessioneDB.Open()
         Assert.Equal(0, CInt(Leggi("SELECT COUNT(*) FROM TabellaDocumenti WHERE NumeroDocumento = ?", 1)))
         Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaDocumenti WHERE NumeroDocumento = ?", 2)))
+        Assert.Equal(0, CInt(Leggi("SELECT COUNT(*) FROM TabellaRigheInventario")))
         Assert.True(g_OttimizzaAlRiavvio)
         g_OttimizzaAlRiavvio = False
         Sollerix.My.MyProject.Forms.F_SelezioneDatabase.Hide()
