@@ -906,8 +906,10 @@ Public Class F_CompattazioneDatabase
 
         ' Reloads the per-article totals for the date now in the field, before anything is
         ' deleted. ComprimiMovimentiArticoli rebuilds the balances only from this grid, and after
-        ' the deletes the totals can no longer be read from the table.
+        ' the deletes the totals can no longer be read from the table. If they could not be read
+        ' (the error is already shown), the grid has no data source and nothing is deleted.
         AggiornaGrigliaMovimentiArticoli()
+        If GrigliaMovimentiArticoli.DataSource Is Nothing Then Exit Sub
         ' The second confirmation defaults to No, so pressing Enter alone does not start the
         ' deletion.
         If MsgBox("Attenzione, OPERAZIONE IRREVERSIBILE!" & Chr(10) & Chr(13) & _
@@ -933,8 +935,9 @@ Public Class F_CompattazioneDatabase
         DimensionaGrigliaRecordCancellati()
         ' Collects documents and their attachments while TabellaDocumenti still holds them.
         ' CancellaAllegatiDocumenti works only from this grid, so filling it after CancellaDati
-        ' would find nothing to remove.
+        ' would find nothing to remove. A failed read stops the run here.
         AggiornaGrigliaAllegati()
+        If GrigliaAllegati.DataSource Is Nothing Then GoTo errore
         CancellaDati()
         If g_DisabilitaLogOperazioni = False Then
             ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Procedura di Ottimizzazione / Cancellazione avvenuta con successo")
