@@ -67,6 +67,7 @@ Partial Public Class F_Magazzino
         ListaComandi = ""
 
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
 
         'Rendo la tabella rossa
         If g_ArchivioinCloud = True Then
@@ -267,13 +268,10 @@ Partial Public Class F_Magazzino
             ListaComandi = ""
         End If
 
+        Finally
         'Rendo la tabella verde
         If g_ArchivioinCloud = True Then
             Semaforo("Verde")
-        End If
-
-        If g_DisabilitaLogOperazioni = False Then
-            ScriviLog(g_Utente, My.Computer.Name, DateTime.Now, "Cancellazione multipla degli articoli di magazzino non utilizzati eseguita correttamente", False)
         End If
 
         ' The grid is reloaded so it no longer shows the deleted items.
@@ -282,6 +280,11 @@ Partial Public Class F_Magazzino
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
         Me.Cursor = Cursors.Default
         ProgressBarMenu.Value = 0
+        End Try
+
+        If g_DisabilitaLogOperazioni = False Then
+            ScriviLog(g_Utente, My.Computer.Name, DateTime.Now, "Cancellazione multipla degli articoli di magazzino non utilizzati eseguita correttamente", False)
+        End If
 
         MsgBox("Articoli non utilizzati cancellati con successo!", MsgBoxStyle.Information)
 

@@ -57,6 +57,7 @@ Partial Public Class F_Magazzino
 
         ' The form stays locked from here until the grid has been reloaded after the last row.
         BloccaSbloccaFormPerCalcoloListini("Blocca")
+        Try
         If g_ArchivioinCloud = True Then Semaforo("Rosso")
         If g_DisabilitaLogOperazioni = False Then
             ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Avvio procedura di cancellazione multipla articoli di magazzino ...", False)
@@ -202,19 +203,21 @@ Partial Public Class F_Magazzino
         Next
 
         LabelContatore.Text = ""
-        If g_ArchivioinCloud = True Then Semaforo("Verde")
         If g_DisabilitaLogOperazioni = False Then
             ' The count is read before AggiornaGrigliaArticoli reloads the grid, so the log shows
             ' the number of rows deleted.
             ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Cancellazione multipla di " & Griglia.RowCount & " articoli di magazzino eseguita correttamente", False)
         End If
 
+        Finally
+        If g_ArchivioinCloud = True Then Semaforo("Verde")
         AggiornaGrigliaArticoli()
 
         Application.DoEvents()
         BloccaSbloccaFormPerCalcoloListini("Sblocca")
         Me.Cursor = Cursors.Default
         ProgressBarMenu.Value = 0
+        End Try
         MsgBox("Tutti gli articoli sono stati cancellati con successo!", MsgBoxStyle.Information)
     End Sub
 
