@@ -647,9 +647,10 @@ Partial Public Class F_CreazioneAggiornamentoDB
         SelezionaPercorsoArchivioComuni("CreazioneDatabase")
         Application.DoEvents()
 
-        ' Under Resume Next this entry is written even if a step above failed, so it does not
-        ' prove that every step succeeded.
-        If g_DisabilitaLogOperazioni = False Then
+        ' The entry is skipped when the archive could not be opened, since then no step ran. Under
+        ' Resume Next it is still written when a single step failed, so it does not prove that
+        ' every step succeeded.
+        If g_DisabilitaLogOperazioni = False And ConnessioneDB.State = ConnectionState.Open Then
             ScriviLog(g_Utente, My.Computer.Name, Date.Now, "Aggiornamento database completato correttamente", False)
         End If
         ' The connection is closed only after all steps and the final log entry.
