@@ -300,10 +300,6 @@ Partial Public Class F_Documenti
 
         End If
 
-        If RateDiAgosto.Text <> "" Or RateDiDicembre.Text <> "" Then
-            CalcolaAgostoDicembre()
-        End If
-
         ColoraStatoScadenze()
         GrigliaScadenze.ClearSelection()
 

@@ -272,6 +272,25 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' D1: the payment Bonifico Bancario set to postpone August due dates by 5 days, picked in an
+    ''' invoice dated 10/08/2024: its due date is 15/08/2024, and stays so when a quantity changes.
+    ''' </summary>
+    <Fact>
+    Public Sub ScadenzaDiAgostoPosticipataUnaVolta()
+        Dim F = FatturaCompilata()
+        Leggi("UPDATE TabellaPagamenti SET RateDiAgosto = 'Posticipa di', GiorniPosticipaAgosto = 5 WHERE Descrizione = 'Bonifico Bancario'")
+        CaricaVettorePagamenti()
+        F.DataDocumento.Text = "10/08/2024"
+        F.Pagamento.SelectedIndex = F.Pagamento.Items.IndexOf("Bonifico Bancario")
+        Assert.Equal("15/08/2024", F.GrigliaScadenze(0, 0).FormattedValue)
+        ScriviCella(F.Righe, F_Documenti.NumColQta, 0, "3")
+        Assert.Equal("15/08/2024", F.GrigliaScadenze(0, 0).FormattedValue)
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            F.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' D1: in an order, the ART22 line moved down (its button clicked) below the ART10 line, of
     ''' which 1,5 are delivered: the ART10 line is saved with 1,5 delivered.
     ''' </summary>
