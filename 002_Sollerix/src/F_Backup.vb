@@ -432,6 +432,7 @@ ErroreBackup:
 
 ErroreChiusura:
         MsgBox(Err.Description)
+        If Not Rd1 Is Nothing Then Rd1.Close()
     End Sub
 
     Public Function TrovaRecordTotaliArchivioinCloud() As Integer
