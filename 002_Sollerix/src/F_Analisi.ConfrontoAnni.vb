@@ -7,16 +7,16 @@ Partial Public Class F_Analisi
     ' aggiorno la griglia per il confronto intra-anno
     Public Sub CaricaGrigliaConfrontoAnni()
 
-        ' Errors are suppressed for the whole routine. A failed statement is skipped and execution
-        ' continues with the next one. A query that fails, a null total or an unparsable date
-        ' leaves the affected cells empty instead of raising an error.
-        On Error Resume Next
+        ' A failed query or read goes to ErroreCaricamento, which closes the readers and shows the
+        ' error. A null total (no amounts to sum) leaves its cell empty.
+        On Error GoTo ErroreCaricamento
 
         Dim Anno2 As Integer
 
         Dim Comando As New OleDbCommand
         Dim Comando1 As New OleDbCommand
         Dim rec As OleDbDataReader
+        Dim rec1 As OleDbDataReader
 
         Dim Query As String
 
@@ -190,7 +190,7 @@ Partial Public Class F_Analisi
                 Do While rec.Read
                     ' Math.Abs drops the sign carried by the ConSegno fields, so column 3 always
                     ' shows a magnitude whatever mix of credit and debit documents was summed.
-                    Griglia.Rows(IndiceRiga).Cells(3).Value = FormatNumber(Math.Abs(rec("SommaTotale")), g_DecimaliValuta) & " €"
+                    If Not IsDBNull(rec("SommaTotale")) Then Griglia.Rows(IndiceRiga).Cells(3).Value = FormatNumber(Math.Abs(rec("SommaTotale")), g_DecimaliValuta) & " €"
                 Loop
             End If
             rec.Close()
@@ -264,12 +264,11 @@ Partial Public Class F_Analisi
 
             Comando1.Connection = ConnessioneDB
 
-            Dim rec1 As OleDbDataReader
             rec1 = Comando1.ExecuteReader
 
             If rec1.HasRows = True Then
                 Do While rec1.Read
-                    Griglia.Rows(IndiceRiga).Cells(4).Value = FormatNumber(Math.Abs(rec1("SommaTotale")), g_DecimaliValuta) & " €"
+                    If Not IsDBNull(rec1("SommaTotale")) Then Griglia.Rows(IndiceRiga).Cells(4).Value = FormatNumber(Math.Abs(rec1("SommaTotale")), g_DecimaliValuta) & " €"
                 Loop
             End If
             rec1.Close()
@@ -292,16 +291,21 @@ Partial Public Class F_Analisi
         Griglia.Columns(5).Visible = False
 
         On Error GoTo 0
+        Exit Sub
 
+ErroreCaricamento:
+        If rec IsNot Nothing AndAlso Not rec.IsClosed Then rec.Close()
+        If rec1 IsNot Nothing AndAlso Not rec1.IsClosed Then rec1.Close()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
 
     ' aggiorno la griglia per il confronto intra-anno-mese
     Public Sub CaricaGrigliaConfrontoAnniMesi()
 
-        ' As in the yearly comparison, errors are suppressed. A failing query leaves the grid with
-        ' fewer rows and no message.
-        On Error Resume Next
+        ' As in the yearly comparison, a failed query or read goes to ErroreCaricamento, which
+        ' closes the reader and shows the error.
+        On Error GoTo ErroreCaricamento
 
         Dim Comando As New OleDbCommand
         Dim Comando1 As New OleDbCommand
@@ -400,7 +404,11 @@ Partial Public Class F_Analisi
         Griglia.Columns(5).Visible = False
 
         On Error GoTo 0
+        Exit Sub
 
+ErroreCaricamento:
+        If rec IsNot Nothing AndAlso Not rec.IsClosed Then rec.Close()
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
 End Class
