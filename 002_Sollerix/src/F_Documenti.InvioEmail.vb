@@ -137,11 +137,12 @@ Partial Public Class F_Documenti
             If TrovatoFile = True Then
                 If g_PartitaIvaInseritaInConfigurazioni = "12345678901" And g_Attivato = True And (CodiceDocumento.Text = "FAPFL" Or CodiceDocumento.Text = "FAPLOR" Or CodiceDocumento.Text = "FAPPIA" Or CodiceDocumento.Text = "FAPCON" Or CodiceDocumento.Text = "FAPPAG" Or CodiceDocumento.Text = "FAPEDP") Then
                     ' -compose takes one comma-separated list of key='value' pairs. Quoting the
-                    ' whole list keeps it as a single argument. The body here is the unencoded
-                    ' TestoEmail.
-                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " del " + DataDocumento.Text + "',body='" + TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
+                    ' whole list keeps it as a single argument. A quoted value ends at the first
+                    ' apostrophe followed by a comma, so the body goes unquoted and percent-encoded
+                    ' (UTF-8), which Thunderbird decodes back to TestoEmail.
+                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " del " + DataDocumento.Text + "',body=" + Uri.EscapeDataString(TestoEmail) + ",attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
                 Else
-                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " n° " + NumeroDocumento.Text + SerieDocumento.Text + " del " + DataDocumento.Text + "',body='" + TestoEmail + "',attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
+                    Shell(PercorsoFile + " -compose " + ArgomentoRigaDiComando("to='" + EmailAnagrafica + "',subject='" + TipoDocumento.Text + " n° " + NumeroDocumento.Text + SerieDocumento.Text + " del " + DataDocumento.Text + "',body=" + Uri.EscapeDataString(TestoEmail) + ",attachment='" + g_CartellaCondivisaFileTemporanei + "\" + VERNomeFileCopiaCartellaClientiOutlook + "'"), 1)
                 End If
             Else
                 MsgBox("Mozilla Thunderbird non risulta installato!", MsgBoxStyle.Critical)
