@@ -157,8 +157,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
 
                 'aliquota Iva Vendite
                 TotaleImponibileIva = TotaleImponibileIva + Rd1("ImpostaPerRegistroIva")
-                ' For example, 200.00 with a percentage of 22 adds 200.00 to the taxable total and
-                ' 44.00 to the tax.
+                ' The row's tax is added whole to the VAT total and by the code's deduction percentage
+                ' to the tax due, as the document save does. For example, 44.00 at 50 adds 44.00 to
+                ' the one and 22.00 to the other.
                 TotaleImposta = TotaleImposta + ((Rd1("ImpostaPerRegistroIva") * 1) / 100) * AliquotaIvaMovimento
 
                 Flag_PrimoMovimento = False
