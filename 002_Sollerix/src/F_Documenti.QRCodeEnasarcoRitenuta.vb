@@ -63,7 +63,7 @@ Partial Public Class F_Documenti
             Case "Aggiungi saldo precedente"
                 If Not Val(IndiceAnagrafica.Text) = 0 Then
                     Dim Saldo As Double = SaldoPrecedenteAnagrafica(Val(Indice.Text), CodiceAnagrafica.Text, Val(IndiceAnagrafica.Text), "") * -1
-                    If Not Saldo = 0 Then
+                    If Not Saldo = 0 And Not Double.IsNaN(Saldo) Then
                         Righe.Rows.Add(2)
                         Righe.ClearSelection()
                         CalcolaTotali()
@@ -74,7 +74,7 @@ Partial Public Class F_Documenti
                         Righe.Focus()
                         If Righe.RowCount > 2 Then Righe.FirstDisplayedScrollingRowIndex = Righe.RowCount - 2
                         Modificato = True
-                    Else
+                    ElseIf Saldo = 0 Then
                         MsgBox("Saldo precedente pari a zero!", MsgBoxStyle.Information)
                     End If
                 Else

@@ -10,15 +10,14 @@ Partial Module FunzioniGenerali
     ''' Returns the open balance of anagrafica IndiceAnagraficaTMP from TabellaScadenze and ignores
     ''' the deadlines of document IndiceDocumento. The balance is the unpaid residue on Avere rows
     ''' minus the unpaid residue on Dare rows. For example, 300 on Avere and 500 on Dare give -200.
+    ''' A query that fails shows its error and returns NaN, not a balance.
     ''' </summary>
     Public Function SaldoPrecedenteAnagrafica(IndiceDocumento As Long, CodiceAnagraficaTMP As String, IndiceAnagraficaTMP As Long, TipoSaldoTMP As String) As Double
 
-        ' Errors do not stop the function. A query that fails leaves its sum at 0, so the result
-        ' may reflect only the other side.
-        On Error Resume Next
+        On Error GoTo ErroreSaldo
 
         Dim cmd As New OleDbCommand
-        Dim rec As OleDb.OleDbDataReader
+        Dim rec As OleDb.OleDbDataReader = Nothing
         Dim ImportoDocumentoTMP As Double = 0
         Dim ImportoPagatoTMP As Double = 0
         Dim RestoTMP As Double = 0
@@ -54,6 +53,13 @@ Partial Module FunzioniGenerali
         SaldoPrecedenteAnagrafica = RestoTMP
 
         On Error GoTo 0
+        Exit Function
+
+ErroreSaldo:
+        ' The reader is closed, as above, so that later queries on the connection still run.
+        If rec IsNot Nothing Then rec.Close()
+        MsgBox("Impossibile calcolare il saldo precedente: " & Err.Description, MsgBoxStyle.Critical)
+        SaldoPrecedenteAnagrafica = Double.NaN
 
     End Function
 
