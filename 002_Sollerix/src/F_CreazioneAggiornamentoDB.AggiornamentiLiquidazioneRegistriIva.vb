@@ -72,9 +72,9 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 IndiceGestionale = Rd("IndiceDocumento")
 
                 'controllo che esigibilitä iva non sia vuoto!
-                If IsDBNull(Rd("TabellaIvaDelDocumento.EsigibilitaIva")) = False Then
-                    If Rd("TabellaIvaDelDocumento.EsigibilitaIva") <> "" Then
-                        EsigibilitaIva = Rd("TabellaIvaDelDocumento.EsigibilitaIva")
+                If IsDBNull(Rd("EsigibilitaIva")) = False Then
+                    If Rd("EsigibilitaIva") <> "" Then
+                        EsigibilitaIva = Rd("EsigibilitaIva")
                     Else
                         ' A null or empty payability is treated as Immediata.
                         EsigibilitaIva = "Immediata"
@@ -140,13 +140,13 @@ Partial Public Class F_CreazioneAggiornamentoDB
                 SerieDocumento = Rd1("SerieDocumento")
                 DataDocumento = Rd1("DataDocumento")
 
-                ' A Date cannot take DBNull, so every sales row needs DataLiquidazioneIva.
-                DataLiquidazione = Rd1("DataLiquidazioneIva")
+                ' Read from the document, as the purchase pass does, so it must hold a settlement date.
+                DataLiquidazione = DateValue(TrovaDatiDocumentoDaIndice(IndiceGestionale, "DataLiquidazioneIva"))
 
                 'controllo che esigibilitä iva non sia vuoto!
-                If IsDBNull(Rd1("TabellaIvaDelDocumento.EsigibilitaIva")) = False Then
-                    If Rd1("TabellaIvaDelDocumento.EsigibilitaIva") <> "" Then
-                        EsigibilitaIva = Rd1("TabellaIvaDelDocumento.EsigibilitaIva")
+                If IsDBNull(Rd1("EsigibilitaIva")) = False Then
+                    If Rd1("EsigibilitaIva") <> "" Then
+                        EsigibilitaIva = Rd1("EsigibilitaIva")
                     Else
                         EsigibilitaIva = "Immediata"
                     End If

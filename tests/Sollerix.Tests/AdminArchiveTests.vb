@@ -66,6 +66,27 @@ Public Class AdminArchiveTests
     End Sub
 
     ''' <summary>
+    ''' S4: an archive stamped with an older version holding a sales invoice (22 of VAT on 100) gets
+    ''' the invoice's entry in the VAT settlement register at login.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioVecchioRicostruisceLiquidazioneIva()
+        VersioneDelProgramma()
+        Dim Cartella As String = Archivio.Nuovo()
+        g_DBPercorso = Path.GetDirectoryName(Cartella)
+        g_DBNome = Path.GetFileName(Cartella)
+        Esegui("DELETE FROM TabellaVersione")
+        Esegui("INSERT INTO TabellaVersione (Versione) VALUES (?)", "5.0.0")
+        Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, TotaleIva) VALUES ('FA', 'Fattura', 1, '', ?, 'Rossi Mario Srl', 122, 22)", Now.Date)
+        Dim Indice As Integer = CInt(Leggi("SELECT MAX(Indice) FROM TabellaDocumenti"))
+        Esegui("INSERT INTO TabellaIvaDelDocumento (IndiceDocumento, CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, Codice, Valore, Imponibile, Importo) VALUES (?, 'FA', 'Fattura', 1, '', ?, '22', 22, 100, 22)", Indice, Now.Date)
+        Using Risposte As New RispostaAutomatica()
+            Assert.True(ControllaVersione())
+        End Using
+        Assert.Equal(22.0, CDbl(Leggi("SELECT IvaADebito FROM TabellaLiquidazioneIva WHERE IndiceDocumento = ? and Tipo = 'Vendita'", Indice)), 2)
+    End Sub
+
+    ''' <summary>
     ''' S2: the maintenance menu's new archive. An archive "Sorgente" is made with its schema and
     ''' listed; then "Copia" is made from it with its customers copied (INSERT ... IN '').
     ''' </summary>
