@@ -4601,6 +4601,9 @@ Partial Public Class F_Documenti
         Me.FunzioniRighe.Name = "FunzioniRighe"
         Me.FunzioniRighe.Location = New System.Drawing.Point(3, 30)
         Me.FunzioniRighe.Size = New System.Drawing.Size(195, 23)
+        Me.FunzioniRighe.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FunzioniRighe.Items.AddRange(New Object() {"-----------------  Funzioni Righe", "Inserisci Riga", "Aggiungi Riga", "Cancella Riga", "Inserisci Rivalsa INPS", "Inserisci Contributo Cassa", "Inserisci Macro", "Aggiungi saldo precedente"})
+        Me.FunzioniRighe.Text = "-----------------  Funzioni Righe"
         Me.TabPage1.Controls.Add(Me.FunzioniRighe)
         '
         'VisualizzaNote

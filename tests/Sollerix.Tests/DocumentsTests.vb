@@ -291,6 +291,24 @@ Public Class DocumentsTests
     End Sub
 
     ''' <summary>
+    ''' D1: in a new invoice for the customer of an unpaid earlier one, "Aggiungi saldo precedente"
+    ''' picked in the lines' functions adds a line with that invoice's 310.
+    ''' </summary>
+    <Fact>
+    Public Sub SaldoPrecedenteDalleFunzioniRighe()
+        Dim F = FatturaCompilata()
+        Dim Cliente = Leggi("Select IndiceAnagrafica FROM TabellaDocumenti WHERE Indice = ?", SalvaConCliente(F))
+        F.NuovoDocumento_Click(Nothing, EventArgs.Empty)
+        F.IndiceAnagrafica.Text = CStr(Cliente)
+        F.CaricaDatiAnagrafica("Indice")
+        F.FunzioniRighe.SelectedIndex = F.FunzioniRighe.Items.IndexOf("Aggiungi saldo precedente")
+        Assert.Equal("Saldo precedente: -310,00 €", CStr(F.Righe.Rows(F.Righe.RowCount - 2).Cells(1).Value))
+        Using Risposte As New RispostaAutomatica(DialogResult.No)
+            F.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' D1: in an order, the ART22 line moved down (its button clicked) below the ART10 line, of
     ''' which 1,5 are delivered: the ART10 line is saved with 1,5 delivered.
     ''' </summary>
