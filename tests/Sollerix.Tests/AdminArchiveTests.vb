@@ -23,7 +23,8 @@ Public Class AdminArchiveTests
 
     ''' <summary>
     ''' S4: an archive stamped with an older version and lacking a column is brought to the
-    ''' current version at login (ControllaVersione, as Accedi calls it): the column is back.
+    ''' current version at login (ControllaVersione, as Accedi calls it): the column is back, and an
+    ''' invoice's VAT settlement entry is rebuilt.
     ''' </summary>
     <Fact>
     Public Sub ArchivioVecchioAggiornatoAllAccesso()
@@ -40,6 +41,11 @@ Public Class AdminArchiveTests
         Esegui("INSERT INTO TabellaMovimentiArticoli (Codice, TipoMovimento, Carica) VALUES (?, 'Manuale', ?)", "A1", 1.5)
         Esegui("DELETE FROM TabellaPagamenti")
         Esegui("INSERT INTO TabellaDocumenti (IndiceAnagrafica, CodiceAnagrafica, RagioneSocialeDestinazione, BancaCliente, Banca, CodicePagamento, Pagamento) VALUES (1, ?, ?, 1, ?, '', ?)", "C0001", "Sede di Bologna", "Banca X", "Ri.Ba. 30 gg")
+        ' A sales invoice of 100 with 22 of VAT, written as an older version wrote it: its entry in
+        ' the VAT settlement register is rebuilt at login.
+        Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, TotaleIva) VALUES ('FA', 'Fattura', 1, '', ?, 'Rossi Mario Srl', 122, 22)", Now.Date)
+        Dim Indice As Integer = CInt(Leggi("SELECT MAX(Indice) FROM TabellaDocumenti"))
+        Esegui("INSERT INTO TabellaIvaDelDocumento (IndiceDocumento, CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, Codice, Valore, Imponibile, Importo) VALUES (?, 'FA', 'Fattura', 1, '', ?, '22', 22, 100, 22)", Indice, Now.Date)
 
         Using Risposte As New RispostaAutomatica()
             Assert.True(ControllaVersione())
@@ -51,6 +57,7 @@ Public Class AdminArchiveTests
         Assert.Equal(1.5, CDbl(Leggi("SELECT Qta FROM TabellaMovimentiArticoli WHERE Codice = ?", "A1")))
         Assert.Equal(1, CInt(Leggi("SELECT COUNT(*) FROM TabellaDestinazioniAnagrafica WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna")))
         Assert.Equal("1", Leggi("SELECT CodicePagamento FROM TabellaDocumenti WHERE RagioneSocialeDestinazione = ?", "Sede di Bologna"))
+        Assert.Equal(22.0, CDbl(Leggi("SELECT IvaADebito FROM TabellaLiquidazioneIva WHERE IndiceDocumento = ? and Tipo = 'Vendita'", Indice)), 2)
 
         ' The local print archive stamped 9.9.8, older than the program too, is stamped again by
         ' the check Accedi runs next.
@@ -63,27 +70,6 @@ Public Class AdminArchiveTests
         Dbl.CommandText = "SELECT Versione FROM TabellaVersione"
         Assert.Equal(g_Versione, Dbl.ExecuteScalar())
         ConnessioneDBLSollerix.Close()
-    End Sub
-
-    ''' <summary>
-    ''' S4: an archive stamped with an older version holding a sales invoice (22 of VAT on 100) gets
-    ''' the invoice's entry in the VAT settlement register at login.
-    ''' </summary>
-    <Fact>
-    Public Sub ArchivioVecchioRicostruisceLiquidazioneIva()
-        VersioneDelProgramma()
-        Dim Cartella As String = Archivio.Nuovo()
-        g_DBPercorso = Path.GetDirectoryName(Cartella)
-        g_DBNome = Path.GetFileName(Cartella)
-        Esegui("DELETE FROM TabellaVersione")
-        Esegui("INSERT INTO TabellaVersione (Versione) VALUES (?)", "5.0.0")
-        Esegui("INSERT INTO TabellaDocumenti (CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, RagioneSociale, TotaleDocumento, TotaleIva) VALUES ('FA', 'Fattura', 1, '', ?, 'Rossi Mario Srl', 122, 22)", Now.Date)
-        Dim Indice As Integer = CInt(Leggi("SELECT MAX(Indice) FROM TabellaDocumenti"))
-        Esegui("INSERT INTO TabellaIvaDelDocumento (IndiceDocumento, CodiceDocumento, TipoDocumento, NumeroDocumento, SerieDocumento, DataDocumento, Codice, Valore, Imponibile, Importo) VALUES (?, 'FA', 'Fattura', 1, '', ?, '22', 22, 100, 22)", Indice, Now.Date)
-        Using Risposte As New RispostaAutomatica()
-            Assert.True(ControllaVersione())
-        End Using
-        Assert.Equal(22.0, CDbl(Leggi("SELECT IvaADebito FROM TabellaLiquidazioneIva WHERE IndiceDocumento = ? and Tipo = 'Vendita'", Indice)), 2)
     End Sub
 
     ''' <summary>
